@@ -1,0 +1,61 @@
+Partial Class AlterFabricStockReport
+    Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+	Friend WithEvents Label11 As System.Windows.Forms.Label
+	Friend WithEvents Panel1 As System.Windows.Forms.Panel
+	Friend WithEvents Label6 As System.Windows.Forms.Label
+	Friend WithEvents txtCompany As System.Windows.Forms.TextBox
+	Friend WithEvents txtChellanRef As System.Windows.Forms.TextBox
+	Friend WithEvents lblChallanRef As System.Windows.Forms.Label
+	Friend WithEvents txtBuyer As System.Windows.Forms.TextBox
+	Friend WithEvents lblBuyer As System.Windows.Forms.Label
+	Friend WithEvents lblReceived As System.Windows.Forms.Label
+	Public WithEvents txtReceivedFrom As System.Windows.Forms.TextBox
+	Public WithEvents txtSampleType As System.Windows.Forms.TextBox
+	Friend WithEvents lblsampleType As System.Windows.Forms.Label
+	Public WithEvents txtFabricQuality As System.Windows.Forms.TextBox
+	Friend WithEvents lblFabricType As System.Windows.Forms.Label
+	Public WithEvents txtGDNNo As System.Windows.Forms.TextBox
+	Friend WithEvents lblGDNNo As System.Windows.Forms.Label
+	Public WithEvents txtStyle As System.Windows.Forms.TextBox
+	Friend WithEvents lblIpoNo As System.Windows.Forms.Label
+	Public WithEvents txtColor As System.Windows.Forms.TextBox
+	Friend WithEvents lblColor As System.Windows.Forms.Label
+	Public WithEvents txtWidth As System.Windows.Forms.TextBox
+	Public WithEvents txtGsm As System.Windows.Forms.TextBox
+	Friend WithEvents lblGSM As System.Windows.Forms.Label
+	Public WithEvents txtfabCompo As System.Windows.Forms.TextBox
+	Friend WithEvents lblFabComp As System.Windows.Forms.Label
+	Public WithEvents txtDivision As System.Windows.Forms.TextBox
+	Friend WithEvents lblDivision As System.Windows.Forms.Label
+    Friend WithEvents dtpToDate As System.Windows.Forms.DateTimePicker
+	Friend WithEvents Label16 As System.Windows.Forms.Label
+	Friend WithEvents dtpFromDate As System.Windows.Forms.DateTimePicker
+	Friend WithEvents GridDetails As AxFPSpreadADO.AxfpSpread
+	Friend WithEvents btnClear As System.Windows.Forms.Button
+    Friend WithEvents btnView As System.Windows.Forms.Button
+    Public WithEvents txtSeason As System.Windows.Forms.TextBox
+    Friend WithEvents lblSeason As System.Windows.Forms.Label
+    Friend WithEvents txtBuyerGrp As System.Windows.Forms.TextBox
+    Friend WithEvents lblBuyerGrp As System.Windows.Forms.Label
+    Friend WithEvents gbfilter As System.Windows.Forms.GroupBox
+    Friend WithEvents rbAllItems As System.Windows.Forms.RadioButton
+    Friend WithEvents rbNonStock As System.Windows.Forms.RadioButton
+    Friend WithEvents rbStockItem As System.Windows.Forms.RadioButton
+    Friend WithEvents cbWidth As System.Windows.Forms.CheckBox
+    Friend WithEvents pnlIssueQty As System.Windows.Forms.Panel
+    Friend WithEvents txtDChallanRef As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GridIssueDtl As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents txtDComp As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtDColor As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtDGSM As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtDFabType As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+#End Region
+End Class

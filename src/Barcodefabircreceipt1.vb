@@ -1,0 +1,6 @@
+Partial Class Barcodefabircreceipt
+    Partial Class BarcodeDataTable
+
+    End Class
+
+End Class

@@ -1,0 +1,6 @@
+Partial Class FabReceiptPrintDS
+    Partial Class FabricReceiptPrintDataTable
+
+    End Class
+
+End Class

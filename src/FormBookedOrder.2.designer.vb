@@ -1,0 +1,64 @@
+Partial Class FormBookedOrder
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents lblReport As System.Windows.Forms.Label
+    Friend WithEvents Groupbox As System.Windows.Forms.GroupBox
+    Friend WithEvents btnColumn As System.Windows.Forms.Button
+    Friend WithEvents butShow As System.Windows.Forms.Button
+    Friend WithEvents butexit As System.Windows.Forms.Button
+    Friend WithEvents butClear As System.Windows.Forms.Button
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnClosedNo As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtnClosedYes As System.Windows.Forms.RadioButton
+    Friend WithEvents lblClosed As System.Windows.Forms.Label
+    Friend WithEvents chkDateFilter As System.Windows.Forms.CheckBox
+    Friend WithEvents cboShipType As System.Windows.Forms.ComboBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents dtShipTo As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtShipFrom As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents cboShipMode As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbgartype As System.Windows.Forms.ComboBox
+    Friend WithEvents lblgrmtype As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents txtIPONO As System.Windows.Forms.TextBox
+    Friend WithEvents txtOrdNo As System.Windows.Forms.TextBox
+    Friend WithEvents lblOrdNo As System.Windows.Forms.Label
+    Friend WithEvents lblIPONO As System.Windows.Forms.Label
+    Friend WithEvents lblCountry As System.Windows.Forms.Label
+    Friend WithEvents txtCurrency As System.Windows.Forms.TextBox
+    Friend WithEvents txtCountry As System.Windows.Forms.TextBox
+    Friend WithEvents lblCurrency As System.Windows.Forms.Label
+    Friend WithEvents txtGarment As System.Windows.Forms.TextBox
+    Friend WithEvents lblGarment As System.Windows.Forms.Label
+    Friend WithEvents lblStyle As System.Windows.Forms.Label
+    Friend WithEvents txtStyle As System.Windows.Forms.TextBox
+    Friend WithEvents cboType As System.Windows.Forms.ComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents txtSeason As System.Windows.Forms.TextBox
+    Friend WithEvents lblSeason As System.Windows.Forms.Label
+    Friend WithEvents txtBuyer As System.Windows.Forms.TextBox
+    Friend WithEvents lblBuyer As System.Windows.Forms.Label
+    Friend WithEvents txtBGroup As System.Windows.Forms.TextBox
+    Friend WithEvents lblBuyerGroup As System.Windows.Forms.Label
+    Friend WithEvents txtCompany As System.Windows.Forms.TextBox
+    Friend WithEvents lblCompany As System.Windows.Forms.Label
+    Friend WithEvents chkStyle As System.Windows.Forms.CheckBox
+    Friend WithEvents LabelTrackChanges As System.Windows.Forms.Label
+    Friend WithEvents lblDivision As System.Windows.Forms.Label
+    Friend WithEvents txtDivision As System.Windows.Forms.TextBox
+	Friend WithEvents CheckBoxWithImage As System.Windows.Forms.CheckBox
+	Friend WithEvents GroupBoxWith As System.Windows.Forms.GroupBox
+	Friend WithEvents CheckBoxWithBalanceQty As System.Windows.Forms.CheckBox
+	Friend WithEvents CheckBoxWithShipQty As System.Windows.Forms.CheckBox
+	Friend WithEvents CheckBoxWithFabric As System.Windows.Forms.CheckBox
+	Friend WithEvents CheckBoxWithFactory As System.Windows.Forms.CheckBox
+	Friend WithEvents ComboBoxFormat As System.Windows.Forms.ComboBox
+	Friend WithEvents LabelAsOnDate As System.Windows.Forms.Label
+	Friend WithEvents CheckBoxWithOpenning As System.Windows.Forms.CheckBox
+	Friend WithEvents txtMerch As System.Windows.Forms.TextBox
+	Friend WithEvents lblMerch As System.Windows.Forms.Label
+
+End Class

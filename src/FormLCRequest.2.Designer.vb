@@ -1,0 +1,51 @@
+Partial Class FormLCRequest
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents tbrGeneral As System.Windows.Forms.ToolBar
+    Friend WithEvents ToolBarButton1 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton2 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton3 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton4 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton5 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton6 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton7 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton8 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton9 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents LabelFactory As System.Windows.Forms.Label
+    Friend WithEvents TextBoxPresentPeriod As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxFactory As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxCurrency As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxAttenPerson As System.Windows.Forms.TextBox
+    Friend WithEvents DateTimePickerShipmentDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents LabelCurrency As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxLCValue As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents LabelLcReqNO As System.Windows.Forms.Label
+    Friend WithEvents TextBoxFactoryBank As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxPayMents As System.Windows.Forms.TextBox
+    Friend WithEvents LabelFactoryBank As System.Windows.Forms.Label
+    Friend WithEvents TextBoxLCReqNo As System.Windows.Forms.TextBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents GridLCRequest As AxFPUSpreadADO.AxfpSpread
+    Friend WithEvents lblGoodsDesc As System.Windows.Forms.Label
+    Friend WithEvents TextBoxtGoodsDesc As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonAddrow As System.Windows.Forms.Button
+    Friend WithEvents ButtonDeleteRow As System.Windows.Forms.Button
+    Friend WithEvents DateTimePickerLCReqDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents ToolBarButton10 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents TextBoxSupplier As System.Windows.Forms.TextBox
+    Friend WithEvents LabelSupplierBank As System.Windows.Forms.Label
+    Friend WithEvents TabControlLcRequest As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents RichTextBoxFooter As System.Windows.Forms.RichTextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents RichTextBoxHeader As System.Windows.Forms.RichTextBox
+End Class

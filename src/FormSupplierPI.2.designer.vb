@@ -1,0 +1,66 @@
+Partial Class FormSupplierPI
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbrGeneral As System.Windows.Forms.ToolBar
+    Friend WithEvents ToolBarButton1 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton2 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton3 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton4 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton5 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton6 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton7 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton8 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton9 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton10 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents AxfpSpread2 As AxFPUSpreadADO.AxfpSpread
+    Public WithEvents imgIcon As System.Windows.Forms.ImageList
+    Public WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents LabelPINO As System.Windows.Forms.Label
+    Friend WithEvents LabelPIDate As System.Windows.Forms.Label
+    Friend WithEvents TextBoxPINo As System.Windows.Forms.TextBox
+    Friend WithEvents DtpPIDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents TextBoxSupplyTo As System.Windows.Forms.TextBox
+    Friend WithEvents LabelSupplyTo As System.Windows.Forms.Label
+    Friend WithEvents lblVendor_ As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxOrderDetails As System.Windows.Forms.GroupBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxSupplier As System.Windows.Forms.TextBox
+    Friend WithEvents LabelSupplier As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxProduct As System.Windows.Forms.TextBox
+    Friend WithEvents LabelProduct As System.Windows.Forms.Label
+    Friend WithEvents LabelRatePerPcs As System.Windows.Forms.Label
+    Friend WithEvents TextBoxRatePerPcs As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents LabelCurrency As System.Windows.Forms.Label
+    Friend WithEvents DtpDeliveryDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxPaymentTerms As System.Windows.Forms.TextBox
+    Friend WithEvents LabelPaymentTerms As System.Windows.Forms.Label
+    Friend WithEvents DtpDueDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents LabelDueDate As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxDetail As System.Windows.Forms.GroupBox
+    Friend WithEvents SpreadOrderDetail As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents AxfpSpread3 As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents SpreadDetail As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents TextBoxTotalAmount As System.Windows.Forms.TextBox
+    Friend WithEvents LabelTotalAMount As System.Windows.Forms.Label
+    Friend WithEvents TextBoxRemarks As System.Windows.Forms.TextBox
+    Friend WithEvents LabelRemarks As System.Windows.Forms.Label
+    Friend WithEvents TextBoxSearchOrderNo As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxSearchIPONo As System.Windows.Forms.TextBox
+    Friend WithEvents LabelSearch As System.Windows.Forms.Label
+    Friend WithEvents TxtSearchBuyer As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxSupplierPINo As System.Windows.Forms.TextBox
+    Friend WithEvents LabelSupplierPINo As System.Windows.Forms.Label
+    Friend WithEvents DTPSupPIDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents LblSupplierPIDate As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxStyle As System.Windows.Forms.TextBox
+
+End Class

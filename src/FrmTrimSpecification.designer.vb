@@ -1,0 +1,53 @@
+Partial Public Class FrmTrimSpecification
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents txtCons As System.Windows.Forms.TextBox
+    Friend WithEvents txtAllow As System.Windows.Forms.TextBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Public WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents GrpSize As System.Windows.Forms.GroupBox
+    Friend WithEvents btnSizeSub As System.Windows.Forms.Button
+    Public WithEvents TxtBuyer As System.Windows.Forms.TextBox
+    Friend WithEvents PanelBorder As System.Windows.Forms.Panel
+    Friend WithEvents BtnInsert As System.Windows.Forms.Button
+    Friend WithEvents GrpOrder As System.Windows.Forms.GroupBox
+    Friend WithEvents RdoGSize As System.Windows.Forms.RadioButton
+    Friend WithEvents RdoNoOpt As System.Windows.Forms.RadioButton
+    Friend WithEvents GrpCons As System.Windows.Forms.GroupBox
+    Public WithEvents txtrate As System.Windows.Forms.TextBox
+    Public WithEvents txtItStyle As System.Windows.Forms.TextBox
+    Public WithEvents TxtItSize As System.Windows.Forms.TextBox
+    Public WithEvents txtItem As System.Windows.Forms.TextBox
+    Public WithEvents TxtItCode As System.Windows.Forms.TextBox
+    Friend WithEvents GrpHeader As System.Windows.Forms.GroupBox
+    Public WithEvents txtGarment As System.Windows.Forms.TextBox
+    Friend WithEvents chkRepeat As System.Windows.Forms.CheckBox
+    Public WithEvents TxtRepeatno As System.Windows.Forms.TextBox
+    Public WithEvents txtStyle As System.Windows.Forms.TextBox
+    Public WithEvents TxtOrderno As System.Windows.Forms.TextBox
+    Public WithEvents txtIpono As System.Windows.Forms.TextBox
+    Friend WithEvents lblMinus As System.Windows.Forms.Label
+    Public WithEvents lblIpono As System.Windows.Forms.Label
+    Public WithEvents TxtItColor As System.Windows.Forms.TextBox
+    Friend WithEvents GrpItem As System.Windows.Forms.GroupBox
+    Friend WithEvents LstDesign As System.Windows.Forms.CheckedListBox
+    Friend WithEvents LstSize As System.Windows.Forms.CheckedListBox
+    Public WithEvents lblItSize As System.Windows.Forms.Label
+    Public WithEvents lblRateUom As System.Windows.Forms.Label
+    Public WithEvents lblItColor As System.Windows.Forms.Label
+    Friend WithEvents RdoGColSize As System.Windows.Forms.RadioButton
+    Friend WithEvents RdoGColor As System.Windows.Forms.RadioButton
+    Friend WithEvents chkVaries As System.Windows.Forms.CheckBox
+    Friend WithEvents lblSize As System.Windows.Forms.Label
+    Friend WithEvents lblDesign As System.Windows.Forms.Label
+    Public WithEvents TxtTotqty As System.Windows.Forms.TextBox
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents lblcolor As System.Windows.Forms.Label
+    Public WithEvents txtcurrency As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,361 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class SampleStockReport
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(SampleStockReport))
+        Me.Panel2 = New System.Windows.Forms.Panel
+        Me.Label11 = New System.Windows.Forms.Label
+        Me.Panel1 = New System.Windows.Forms.Panel
+        Me.txtTotalQty = New System.Windows.Forms.TextBox
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.pnlImage = New System.Windows.Forms.Panel
+        Me.PictureBox2 = New System.Windows.Forms.PictureBox
+        Me.pbImage = New System.Windows.Forms.PictureBox
+        Me.txtSeason = New System.Windows.Forms.TextBox
+        Me.lblSeason = New System.Windows.Forms.Label
+        Me.btnClear = New System.Windows.Forms.Button
+        Me.BtnPrint = New System.Windows.Forms.Button
+        Me.btnView = New System.Windows.Forms.Button
+        Me.GridDetails = New AxFPSpreadADO.AxfpSpread
+        Me.txtStyle = New System.Windows.Forms.TextBox
+        Me.lblStyle = New System.Windows.Forms.Label
+        Me.txtSampleType = New System.Windows.Forms.TextBox
+        Me.lblsampleType = New System.Windows.Forms.Label
+        Me.txtBuyer = New System.Windows.Forms.TextBox
+        Me.lblBuyer = New System.Windows.Forms.Label
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.txtCompany = New System.Windows.Forms.TextBox
+        Me.Panel2.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        Me.pnlImage.SuspendLayout()
+        CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.pbImage, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridDetails, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Panel2
+        '
+        Me.Panel2.BackColor = System.Drawing.Color.FromArgb(CType(CType(49, Byte), Integer), CType(CType(109, Byte), Integer), CType(CType(198, Byte), Integer))
+        Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel2.Controls.Add(Me.Label11)
+        Me.Panel2.ForeColor = System.Drawing.Color.White
+        Me.Panel2.Location = New System.Drawing.Point(1, 0)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(1292, 25)
+        Me.Panel2.TabIndex = 152
+        '
+        'Label11
+        '
+        Me.Label11.AutoSize = True
+        Me.Label11.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label11.ForeColor = System.Drawing.Color.White
+        Me.Label11.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Label11.Location = New System.Drawing.Point(554, 4)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(137, 14)
+        Me.Label11.TabIndex = 0
+        Me.Label11.Text = "Sample Stock Report"
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.txtTotalQty)
+        Me.Panel1.Controls.Add(Me.Label2)
+        Me.Panel1.Controls.Add(Me.pnlImage)
+        Me.Panel1.Controls.Add(Me.txtSeason)
+        Me.Panel1.Controls.Add(Me.lblSeason)
+        Me.Panel1.Controls.Add(Me.btnClear)
+        Me.Panel1.Controls.Add(Me.BtnPrint)
+        Me.Panel1.Controls.Add(Me.btnView)
+        Me.Panel1.Controls.Add(Me.GridDetails)
+        Me.Panel1.Controls.Add(Me.txtStyle)
+        Me.Panel1.Controls.Add(Me.lblStyle)
+        Me.Panel1.Controls.Add(Me.txtSampleType)
+        Me.Panel1.Controls.Add(Me.lblsampleType)
+        Me.Panel1.Controls.Add(Me.txtBuyer)
+        Me.Panel1.Controls.Add(Me.lblBuyer)
+        Me.Panel1.Controls.Add(Me.Label6)
+        Me.Panel1.Controls.Add(Me.txtCompany)
+        Me.Panel1.Location = New System.Drawing.Point(1, 26)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(1292, 577)
+        Me.Panel1.TabIndex = 153
+        '
+        'txtTotalQty
+        '
+        Me.txtTotalQty.AcceptsReturn = True
+        Me.txtTotalQty.BackColor = System.Drawing.SystemColors.Info
+        Me.txtTotalQty.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.txtTotalQty.Font = New System.Drawing.Font("Arial", 10.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtTotalQty.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtTotalQty.Location = New System.Drawing.Point(1059, 543)
+        Me.txtTotalQty.MaxLength = 50
+        Me.txtTotalQty.Name = "txtTotalQty"
+        Me.txtTotalQty.ReadOnly = True
+        Me.txtTotalQty.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtTotalQty.Size = New System.Drawing.Size(138, 23)
+        Me.txtTotalQty.TabIndex = 220
+        Me.txtTotalQty.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label2.Location = New System.Drawing.Point(960, 548)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(87, 13)
+        Me.Label2.TabIndex = 219
+        Me.Label2.Text = "Total Quantity"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.BottomLeft
+        '
+        'pnlImage
+        '
+        Me.pnlImage.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.pnlImage.Controls.Add(Me.PictureBox2)
+        Me.pnlImage.Controls.Add(Me.pbImage)
+        Me.pnlImage.Location = New System.Drawing.Point(718, 153)
+        Me.pnlImage.Name = "pnlImage"
+        Me.pnlImage.Size = New System.Drawing.Size(277, 160)
+        Me.pnlImage.TabIndex = 215
+        '
+        'PictureBox2
+        '
+        Me.PictureBox2.BackColor = System.Drawing.Color.Transparent
+        Me.PictureBox2.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.PictureBox2.Image = My.Resources.Resources.CloseInactive
+        Me.PictureBox2.Location = New System.Drawing.Point(235, 0)
+        Me.PictureBox2.Name = "PictureBox2"
+        Me.PictureBox2.Size = New System.Drawing.Size(42, 19)
+        Me.PictureBox2.TabIndex = 188
+        Me.PictureBox2.TabStop = False
+        '
+        'pbImage
+        '
+        Me.pbImage.Location = New System.Drawing.Point(-3, 1)
+        Me.pbImage.Name = "pbImage"
+        Me.pbImage.Size = New System.Drawing.Size(277, 142)
+        Me.pbImage.TabIndex = 0
+        Me.pbImage.TabStop = False
+        '
+        'txtSeason
+        '
+        Me.txtSeason.AcceptsReturn = True
+        Me.txtSeason.BackColor = System.Drawing.SystemColors.Window
+        Me.txtSeason.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.txtSeason.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtSeason.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtSeason.Location = New System.Drawing.Point(450, 37)
+        Me.txtSeason.MaxLength = 50
+        Me.txtSeason.Name = "txtSeason"
+        Me.txtSeason.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtSeason.Size = New System.Drawing.Size(279, 20)
+        Me.txtSeason.TabIndex = 208
+        '
+        'lblSeason
+        '
+        Me.lblSeason.AutoSize = True
+        Me.lblSeason.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSeason.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.lblSeason.Location = New System.Drawing.Point(368, 41)
+        Me.lblSeason.Name = "lblSeason"
+        Me.lblSeason.Size = New System.Drawing.Size(49, 13)
+        Me.lblSeason.TabIndex = 207
+        Me.lblSeason.Text = "Season"
+        Me.lblSeason.TextAlign = System.Drawing.ContentAlignment.BottomLeft
+        '
+        'btnClear
+        '
+        Me.btnClear.BackColor = System.Drawing.Color.FromArgb(CType(CType(49, Byte), Integer), CType(CType(109, Byte), Integer), CType(CType(198, Byte), Integer))
+        Me.btnClear.ForeColor = System.Drawing.Color.White
+        Me.btnClear.Location = New System.Drawing.Point(913, 9)
+        Me.btnClear.Name = "btnClear"
+        Me.btnClear.Size = New System.Drawing.Size(89, 25)
+        Me.btnClear.TabIndex = 206
+        Me.btnClear.Text = "Clear"
+        Me.btnClear.UseVisualStyleBackColor = False
+        '
+        'BtnPrint
+        '
+        Me.BtnPrint.BackColor = System.Drawing.Color.FromArgb(CType(CType(49, Byte), Integer), CType(CType(109, Byte), Integer), CType(CType(198, Byte), Integer))
+        Me.BtnPrint.ForeColor = System.Drawing.Color.White
+        Me.BtnPrint.Location = New System.Drawing.Point(824, 9)
+        Me.BtnPrint.Name = "BtnPrint"
+        Me.BtnPrint.Size = New System.Drawing.Size(89, 25)
+        Me.BtnPrint.TabIndex = 205
+        Me.BtnPrint.Text = "Print"
+        Me.BtnPrint.UseVisualStyleBackColor = False
+        '
+        'btnView
+        '
+        Me.btnView.BackColor = System.Drawing.Color.FromArgb(CType(CType(49, Byte), Integer), CType(CType(109, Byte), Integer), CType(CType(198, Byte), Integer))
+        Me.btnView.ForeColor = System.Drawing.Color.White
+        Me.btnView.Location = New System.Drawing.Point(735, 9)
+        Me.btnView.Name = "btnView"
+        Me.btnView.Size = New System.Drawing.Size(89, 25)
+        Me.btnView.TabIndex = 205
+        Me.btnView.Text = "View"
+        Me.btnView.UseVisualStyleBackColor = False
+        '
+        'GridDetails
+        '
+        Me.GridDetails.DataSource = Nothing
+        Me.GridDetails.Location = New System.Drawing.Point(6, 100)
+        Me.GridDetails.Name = "GridDetails"
+        Me.GridDetails.OcxState = CType(resources.GetObject("GridDetails.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.GridDetails.Size = New System.Drawing.Size(1280, 426)
+        Me.GridDetails.TabIndex = 204
+        '
+        'txtStyle
+        '
+        Me.txtStyle.AcceptsReturn = True
+        Me.txtStyle.BackColor = System.Drawing.SystemColors.Window
+        Me.txtStyle.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.txtStyle.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtStyle.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtStyle.Location = New System.Drawing.Point(80, 63)
+        Me.txtStyle.MaxLength = 50
+        Me.txtStyle.Name = "txtStyle"
+        Me.txtStyle.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtStyle.Size = New System.Drawing.Size(278, 20)
+        Me.txtStyle.TabIndex = 185
+        '
+        'lblStyle
+        '
+        Me.lblStyle.AutoSize = True
+        Me.lblStyle.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblStyle.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.lblStyle.Location = New System.Drawing.Point(15, 67)
+        Me.lblStyle.Name = "lblStyle"
+        Me.lblStyle.Size = New System.Drawing.Size(35, 13)
+        Me.lblStyle.TabIndex = 184
+        Me.lblStyle.Text = "Style"
+        '
+        'txtSampleType
+        '
+        Me.txtSampleType.AcceptsReturn = True
+        Me.txtSampleType.BackColor = System.Drawing.SystemColors.Window
+        Me.txtSampleType.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.txtSampleType.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtSampleType.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.txtSampleType.Location = New System.Drawing.Point(450, 12)
+        Me.txtSampleType.MaxLength = 50
+        Me.txtSampleType.Name = "txtSampleType"
+        Me.txtSampleType.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.txtSampleType.Size = New System.Drawing.Size(279, 20)
+        Me.txtSampleType.TabIndex = 183
+        '
+        'lblsampleType
+        '
+        Me.lblsampleType.AutoSize = True
+        Me.lblsampleType.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblsampleType.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.lblsampleType.Location = New System.Drawing.Point(367, 16)
+        Me.lblsampleType.Name = "lblsampleType"
+        Me.lblsampleType.Size = New System.Drawing.Size(80, 13)
+        Me.lblsampleType.TabIndex = 182
+        Me.lblsampleType.Text = "Sample Type"
+        '
+        'txtBuyer
+        '
+        Me.txtBuyer.BackColor = System.Drawing.Color.White
+        Me.txtBuyer.Location = New System.Drawing.Point(80, 38)
+        Me.txtBuyer.Name = "txtBuyer"
+        Me.txtBuyer.Size = New System.Drawing.Size(278, 20)
+        Me.txtBuyer.TabIndex = 179
+        '
+        'lblBuyer
+        '
+        Me.lblBuyer.AutoSize = True
+        Me.lblBuyer.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblBuyer.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.lblBuyer.Location = New System.Drawing.Point(14, 42)
+        Me.lblBuyer.Name = "lblBuyer"
+        Me.lblBuyer.Size = New System.Drawing.Size(39, 13)
+        Me.lblBuyer.TabIndex = 178
+        Me.lblBuyer.Text = "Buyer"
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label6.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label6.Location = New System.Drawing.Point(14, 18)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(58, 13)
+        Me.Label6.TabIndex = 173
+        Me.Label6.Text = "Company"
+        '
+        'txtCompany
+        '
+        Me.txtCompany.BackColor = System.Drawing.Color.White
+        Me.txtCompany.Enabled = False
+        Me.txtCompany.Location = New System.Drawing.Point(80, 13)
+        Me.txtCompany.Name = "txtCompany"
+        Me.txtCompany.Size = New System.Drawing.Size(278, 20)
+        Me.txtCompany.TabIndex = 172
+        '
+        'SampleStockReport
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(239, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.ClientSize = New System.Drawing.Size(1299, 604)
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.Panel2)
+        Me.Name = "SampleStockReport"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Sample Stock Report"
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        Me.Panel1.ResumeLayout(False)
+        Me.Panel1.PerformLayout()
+        Me.pnlImage.ResumeLayout(False)
+        CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.pbImage, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridDetails, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtCompany As System.Windows.Forms.TextBox
+    Friend WithEvents txtBuyer As System.Windows.Forms.TextBox
+    Friend WithEvents lblBuyer As System.Windows.Forms.Label
+    Public WithEvents txtSampleType As System.Windows.Forms.TextBox
+    Friend WithEvents lblsampleType As System.Windows.Forms.Label
+    Public WithEvents txtStyle As System.Windows.Forms.TextBox
+    Friend WithEvents lblStyle As System.Windows.Forms.Label
+    Friend WithEvents GridDetails As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents btnClear As System.Windows.Forms.Button
+    Friend WithEvents btnView As System.Windows.Forms.Button
+    Public WithEvents txtSeason As System.Windows.Forms.TextBox
+    Friend WithEvents lblSeason As System.Windows.Forms.Label
+    Friend WithEvents pnlImage As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents pbImage As System.Windows.Forms.PictureBox
+    Friend WithEvents BtnPrint As System.Windows.Forms.Button
+    Public WithEvents txtTotalQty As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,6 @@
+Partial Class ShippedOrder_DataSet
+    Partial Class USP_ShippedOrderReportDataTable
+
+    End Class
+
+End Class

@@ -1,0 +1,56 @@
+Partial Public Class frmBuyerOrder
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtQty As System.Windows.Forms.TextBox
+    Friend WithEvents lblMerchant As System.Windows.Forms.Label
+    Friend WithEvents lblTotalQty As System.Windows.Forms.Label
+    Friend WithEvents tbrGeneral As System.Windows.Forms.ToolBar
+    Friend WithEvents ToolBarButton1 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton2 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton3 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton4 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton5 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton6 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton7 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton8 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents ToolBarButton9 As System.Windows.Forms.ToolBarButton
+    Public WithEvents ImageList3 As System.Windows.Forms.ImageList
+    Friend WithEvents ImgLst As System.Windows.Forms.ImageList
+    Friend WithEvents grpColor As System.Windows.Forms.GroupBox
+    Friend WithEvents btColorSub As System.Windows.Forms.Button
+    Friend WithEvents btnColorAdd As System.Windows.Forms.Button
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents CmdAdd As System.Windows.Forms.Button
+    Friend WithEvents CmdClose As System.Windows.Forms.Button
+    Friend WithEvents PanCountry As System.Windows.Forms.Panel
+    Friend WithEvents txtOrderNo As System.Windows.Forms.TextBox
+    Friend WithEvents grddest As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents txtTotQty As System.Windows.Forms.TextBox
+    Friend WithEvents CmdDestSub As System.Windows.Forms.Button
+    Friend WithEvents cmdDestAdd As System.Windows.Forms.Button
+    Friend WithEvents txtUser1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAmendReason As System.Windows.Forms.TextBox
+    Friend WithEvents PanInst As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents grdInst As AxFPSpreadADO.AxfpSpread
+    Friend WithEvents cmdIClose As System.Windows.Forms.Button
+    Friend WithEvents cmdPackInst As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtLabel As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents lblnotfound As System.Windows.Forms.LinkLabel
+    Friend WithEvents OFDImage As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents txtstyle As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents TxtGarment As System.Windows.Forms.TextBox
+    Friend WithEvents lblGarment As System.Windows.Forms.Label
+    Friend WithEvents txtSeason As System.Windows.Forms.TextBox
+    Friend WithEvents lblSeason As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+End Class

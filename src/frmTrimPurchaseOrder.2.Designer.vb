@@ -1,0 +1,59 @@
+Partial Class frmTrimPurchaseOrder
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtFstPoQty As System.Windows.Forms.TextBox
+    Friend WithEvents btnSndClose As System.Windows.Forms.Button
+    Friend WithEvents btnSndCancel As System.Windows.Forms.Button
+    Friend WithEvents btnSndAdd As System.Windows.Forms.Button
+    Friend WithEvents txtFstConvQty As System.Windows.Forms.TextBox
+    Friend WithEvents txtFstUnitPer As System.Windows.Forms.TextBox
+    Friend WithEvents cboFstUnitPer As System.Windows.Forms.ComboBox
+    Friend WithEvents txtSndTotalQty As System.Windows.Forms.TextBox
+    Friend WithEvents txtSndAllow As System.Windows.Forms.TextBox
+    Friend WithEvents txtSndStock As System.Windows.Forms.TextBox
+    Friend WithEvents txtSndEst As System.Windows.Forms.TextBox
+    Friend WithEvents txtConvPoQty As System.Windows.Forms.TextBox
+    Public WithEvents lblUnitPer As System.Windows.Forms.Label
+    Friend WithEvents ToolBarButton10 As System.Windows.Forms.ToolBarButton
+    Friend WithEvents cboItemType As System.Windows.Forms.ComboBox
+    Friend WithEvents chkCombSelect As System.Windows.Forms.CheckBox
+    Friend WithEvents grdOrder As AxFPSpread.AxvaSpread
+    Friend WithEvents ImgLst As System.Windows.Forms.ImageList
+    Public WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents Tax As System.Windows.Forms.TabPage
+    Friend WithEvents pnlTaxDtl As System.Windows.Forms.Panel
+    Friend WithEvents grpColor As System.Windows.Forms.GroupBox
+    Friend WithEvents btColorSub As System.Windows.Forms.Button
+    Friend WithEvents btnColorAdd As System.Windows.Forms.Button
+    Friend WithEvents txtTaxTotal As System.Windows.Forms.TextBox
+    Friend WithEvents lblTaxTotal As System.Windows.Forms.Label
+    Friend WithEvents grdTaxDtl As AxFPSpread.AxvaSpread
+    Public WithEvents txtPlus As System.Windows.Forms.TextBox
+    Friend WithEvents cboPlus As System.Windows.Forms.ComboBox
+    Public WithEvents lblAdj As System.Windows.Forms.Label
+    Friend WithEvents txtNetAmt As System.Windows.Forms.TextBox
+    Friend WithEvents txtRemarks As System.Windows.Forms.TextBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents lblNetCaption As System.Windows.Forms.Label
+    Friend WithEvents lblTotalAmount As System.Windows.Forms.Label
+    Friend WithEvents lblNetTot_ As System.Windows.Forms.Label
+    Friend WithEvents txtNetTotal As System.Windows.Forms.TextBox
+    Friend WithEvents lblNetAmount As System.Windows.Forms.Label
+    Friend WithEvents txtBeforeNetAmount As System.Windows.Forms.TextBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents txtUnit As System.Windows.Forms.TextBox
+    Friend WithEvents lblGoods As System.Windows.Forms.Label
+    Friend WithEvents chkTaxAll As System.Windows.Forms.CheckBox
+    Friend WithEvents txtProcPoNo As System.Windows.Forms.TextBox
+    Friend WithEvents lblProcess As System.Windows.Forms.Label
+    Friend WithEvents PnlReport As System.Windows.Forms.Panel
+
+    Friend WithEvents RdBtnHTML As System.Windows.Forms.RadioButton
+    Friend WithEvents RdBtnDOS As System.Windows.Forms.RadioButton
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents TxtTopMargin As System.Windows.Forms.TextBox
+    Friend WithEvents ChkPrePrinted As System.Windows.Forms.CheckBox
+    Friend WithEvents txtDays As System.Windows.Forms.ComboBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Public WithEvents txtExRate As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,6 @@
+Partial Class gblBudget
+    Partial Class gblBudgetDtlPrintDataTable
+
+    End Class
+
+End Class
