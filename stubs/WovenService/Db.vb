@@ -1,0 +1,170 @@
+' The database side of the server stand-in: a SQLite file (Mono.Data.Sqlite) created at first
+' start from db/schema/*.sql and db/seed.sql, the program's SQL Server SQL translated for it, and
+' the stored procedures as db/procedures/NAME.sql.
+Imports System.Globalization
+Imports System.Text.RegularExpressions
+
+Public Module Db
+
+    Private Connection As SqliteConnection
+    Private ReadOnly Folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "db")
+
+    Public Sub Open(ByVal file As String)
+        Dim isNew = Not IO.File.Exists(file)
+        Connection = New SqliteConnection("Data Source=" & file & ";Version=3")
+        Connection.Open()
+        If Not isNew Then Return
+        Dim scripts As New List(Of String)(Directory.GetFiles(Path.Combine(Folder, "schema"), "*.sql"))
+        scripts.Sort(StringComparer.Ordinal)
+        scripts.Add(Path.Combine(Folder, "seed.sql"))
+        For Each script In scripts
+            Run(IO.File.ReadAllText(script), Nothing)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Runs SQL (one or more statements) with its @Name parameters; each statement that answers
+    ''' rows gives a table, named Table, Table1, ... as SQL Server's would be.
+    ''' </summary>
+    Public Function Run(ByVal sql As String, ByVal parameters As Dictionary(Of String, Object)) As DataSet
+        Dim ds As New DataSet
+        Using cmd As New SqliteCommand(sql, Connection)
+            If parameters IsNot Nothing Then
+                For Each p In parameters
+                    If Regex.IsMatch(sql, Regex.Escape(p.Key) & "\b", RegexOptions.IgnoreCase) Then cmd.Parameters.AddWithValue(p.Key, p.Value)
+                Next
+            End If
+            Using adapter As New SqliteDataAdapter(cmd)
+                adapter.Fill(ds)
+            End Using
+        End Using
+        Return ds
+    End Function
+
+    ''' <summary>
+    ''' Runs the program's own SQL, translated.
+    ''' </summary>
+    Public Function Query(ByVal sql As String, Optional ByVal parameters As Dictionary(Of String, Object) = Nothing) As DataSet
+        Return Run(Translate(sql), parameters)
+    End Function
+
+    ''' <summary>
+    ''' Runs db/procedures/NAME.sql with the parameters bound by name.
+    ''' </summary>
+    Public Function Procedure(ByVal name As String, ByVal parameters As Dictionary(Of String, Object)) As DataSet
+        If Licence.Refuses(name) Then Throw Licence.Refusal()
+        Dim file = Path.Combine(Path.Combine(Folder, "procedures"), name & ".sql")
+        If Not IO.File.Exists(file) Then Throw New ArgumentException("The server stand-in has no procedure " & name)
+        Return Run(IO.File.ReadAllText(file), parameters)
+    End Function
+
+    ''' <summary>
+    ''' A value as the program reads it in text: null empty, dates as SQL Server gives them.
+    ''' </summary>
+    Public Function Text(ByVal value As Object) As String
+        If value Is Nothing OrElse IsDBNull(value) Then Return ""
+        If TypeOf value Is Date Then Return CDate(value).ToString("yyyy-MM-dd HH:mm:ss")
+        Return Convert.ToString(value, CultureInfo.InvariantCulture)
+    End Function
+
+    ''' <summary>
+    ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., with (nolock), ISNULL,
+    ''' GETDATE, LEN, SUBSTRING, TOP, YEAR/MONTH/DAY, CONVERT (with a date style) and CAST to SQL
+    ''' Server types, and date strings in the program's formats (dd/MM/yyyy, yyyyMMdd) as
+    ''' yyyy-MM-dd, the form the dates are kept in.
+    ''' </summary>
+    Public Function Translate(ByVal sql As String) As String
+        Dim literals As New List(Of String)
+        sql = Regex.Replace(sql, "'(?:[^']|'')*'", Function(m)
+                                                      literals.Add(IsoDate(m.Value))
+                                                      Return ChrW(1) & (literals.Count - 1) & ChrW(1)
+                                                  End Function)
+        Dim ic = RegexOptions.IgnoreCase
+        sql = Regex.Replace(sql, "\bdbo\.", "", ic)
+        sql = Regex.Replace(sql, "\bwith\s*\(\s*nolock\s*\)", "", ic)
+        sql = Regex.Replace(sql, "\bisnull\s*\(", "ifnull(", ic)
+        sql = Regex.Replace(sql, "\bgetdate\s*\(\s*\)", "datetime('now','localtime')", ic)
+        sql = Regex.Replace(sql, "\blen\s*\(", "length(", ic)
+        sql = Regex.Replace(sql, "\bsubstring\s*\(", "substr(", ic)
+        Dim top = Regex.Match(sql, "^\s*select\s+(distinct\s+)?top\s+(\d+)\s+", ic)
+        If top.Success Then sql = "select " & top.Groups(1).Value & sql.Substring(top.Length).TrimEnd().TrimEnd(";"c) & " limit " & top.Groups(2).Value
+        sql = Rewrite(sql, "year", Function(a) "cast(strftime('%Y'," & a(0) & ") as integer)")
+        sql = Rewrite(sql, "month", Function(a) "cast(strftime('%m'," & a(0) & ") as integer)")
+        sql = Rewrite(sql, "day", Function(a) "cast(strftime('%d'," & a(0) & ") as integer)")
+        sql = Rewrite(sql, "convert", AddressOf ConvertCall)
+        sql = Rewrite(sql, "cast", Function(a)
+                                       Dim m = Regex.Match(a(0), "^(.*)\s+as\s+(\w+)\s*(\([^)]*\))?\s*$", ic Or RegexOptions.Singleline)
+                                       Return "cast(" & m.Groups(1).Value & " as " & SqliteType(m.Groups(2).Value) & ")"
+                                   End Function)
+        Return Regex.Replace(sql, ChrW(1) & "(\d+)" & ChrW(1), Function(m) literals(CInt(m.Groups(1).Value)))
+    End Function
+
+    Private Function ConvertCall(ByVal a As List(Of String)) As String
+        Dim type = SqliteType(Regex.Match(a(0), "\w+").Value)
+        Dim isDateType = Regex.IsMatch(a(0), "date", RegexOptions.IgnoreCase)
+        If a.Count < 3 OrElse isDateType Then Return "cast(" & a(1) & " as " & type & ")"
+        Dim format As String
+        Select Case Val(a(2))
+            Case 101 : format = "%m/%d/%Y"
+            Case 103 : format = "%d/%m/%Y"
+            Case 104 : format = "%d.%m.%Y"
+            Case 105 : format = "%d-%m-%Y"
+            Case 108 : format = "%H:%M:%S"
+            Case 111 : format = "%Y/%m/%d"
+            Case 112 : format = "%Y%m%d"
+            Case 120 : format = "%Y-%m-%d %H:%M:%S"
+            Case Else : format = "%Y-%m-%d"
+        End Select
+        Return "strftime('" & format & "'," & a(1) & ")"
+    End Function
+
+    Private Function SqliteType(ByVal sqlServerType As String) As String
+        Select Case LCase(sqlServerType)
+            Case "int", "integer", "bigint", "smallint", "tinyint", "bit" : Return "integer"
+            Case "numeric", "decimal", "float", "real", "money" : Return "real"
+            Case Else : Return "text"
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' Replaces each call name(...) by what make gives for its arguments, split at the top-level
+    ''' commas; inner calls are rewritten first.
+    ''' </summary>
+    Private Function Rewrite(ByVal sql As String, ByVal name As String, ByVal make As Func(Of List(Of String), String)) As String
+        Dim pattern As New Regex("(?<![\w.])" & name & "\s*\(", RegexOptions.IgnoreCase)
+        Dim m = pattern.Match(sql)
+        While m.Success
+            Dim depth = 1, i = m.Index + m.Length, start = i
+            Dim args As New List(Of String)
+            While i < sql.Length AndAlso depth > 0
+                Select Case sql(i)
+                    Case "("c : depth += 1
+                    Case ")"c : depth -= 1
+                    Case ","c : If depth = 1 Then args.Add(sql.Substring(start, i - start)) : start = i + 1
+                End Select
+                i += 1
+            End While
+            args.Add(sql.Substring(start, i - 1 - start))
+            For k = 0 To args.Count - 1
+                args(k) = Rewrite(args(k).Trim(), name, make)
+            Next
+            Dim replacement = make(args)
+            sql = sql.Substring(0, m.Index) & replacement & sql.Substring(i)
+            m = pattern.Match(sql, m.Index + replacement.Length)
+        End While
+        Return sql
+    End Function
+
+    ''' <summary>
+    ''' A string literal holding a date as the program writes them (dd/MM/yyyy or dd-MM-yyyy,
+    ''' yyyyMMdd, yyyy/MM/dd, each with or without a time) becomes yyyy-MM-dd.
+    ''' </summary>
+    Private Function IsoDate(ByVal literal As String) As String
+        Dim s = literal.Substring(1, literal.Length - 2).Trim()
+        Dim formats = {"dd/MM/yyyy", "d/M/yyyy", "dd-MM-yyyy", "yyyyMMdd", "yyyy/MM/dd", "dd-MMM-yyyy", "d-MMM-yyyy", "dd/MM/yyyy HH:mm:ss", "dd/MM/yyyy hh:mm:ss tt"}
+        Dim d As Date
+        If Not Date.TryParseExact(s, formats, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Return literal
+        Return "'" & d.ToString(IIf(d.TimeOfDay.Ticks = 0, "yyyy-MM-dd", "yyyy-MM-dd HH:mm:ss")) & "'"
+    End Function
+
+End Module

@@ -1,0 +1,184 @@
+' The SOAP side of the server stand-in: reads a document/literal wrapped request, finds the
+' operation of that name among the Operations files (one per area) and writes its reply.
+Imports System.Net
+Imports System.Reflection
+
+Public Module Soap
+
+    Const SoapNs As String = "http://schemas.xmlsoap.org/soap/envelope/"
+    Const XsiNs As String = "http://www.w3.org/2001/XMLSchema-instance"
+
+    ''' <summary>
+    ''' One request: its parameters by name, and the ByRef parameters to send back.
+    ''' </summary>
+    Public Class SoapCall
+        Public ReadOnly Request As XmlElement
+        Public ReadOnly Outs As New List(Of XmlElement)
+
+        Public Sub New(ByVal request As XmlElement)
+            Me.Request = request
+        End Sub
+
+        Public Function Arg(ByVal name As String) As XmlElement
+            For Each n As XmlNode In Request.ChildNodes
+                If n.NodeType = XmlNodeType.Element AndAlso n.LocalName = name Then Return n
+            Next
+            Return Nothing
+        End Function
+
+        Public Function Text(ByVal name As String) As String
+            Dim e = Arg(name)
+            Return If(e Is Nothing, "", e.InnerText)
+        End Function
+
+        ''' <summary>
+        ''' A SqlParameter() argument as name and value pairs, and it goes back unchanged as ByRef.
+        ''' </summary>
+        Public Function SqlParameters(ByVal name As String) As Dictionary(Of String, Object)
+            Dim list As New Dictionary(Of String, Object)
+            Dim e = Arg(name)
+            If e Is Nothing Then Return list
+            Outs.Add(e)
+            For Each p As XmlNode In e.ChildNodes
+                If p.NodeType <> XmlNodeType.Element Then Continue For
+                Dim pName = "", value As Object = DBNull.Value
+                For Each f As XmlNode In p.ChildNodes
+                    If f.LocalName = "ParameterName" Then pName = f.InnerText
+                    If f.LocalName = "Value" Then value = TypedValue(f)
+                Next
+                If pName <> "" Then list("@" & pName.TrimStart("@"c)) = value
+            Next
+            Return list
+        End Function
+
+        ''' <summary>
+        ''' A DataSet argument, sent as its schema followed by its diffgram.
+        ''' </summary>
+        Public Function DataSetArg(ByVal name As String) As DataSet
+            Dim ds As New DataSet
+            For Each n As XmlNode In Arg(name).ChildNodes
+                If n.LocalName = "schema" Then ds.ReadXmlSchema(New XmlNodeReader(n))
+                If n.LocalName = "diffgram" Then ds.ReadXml(New XmlNodeReader(n), XmlReadMode.DiffGram)
+            Next
+            Return ds
+        End Function
+    End Class
+
+    Private Function TypedValue(ByVal e As XmlElement) As Object
+        If e.GetAttribute("nil", XsiNs) = "true" Then Return DBNull.Value
+        Dim t = e.GetAttribute("type", XsiNs)
+        t = t.Substring(t.IndexOf(":"c) + 1)
+        Select Case t
+            Case "int", "short", "long", "byte", "unsignedByte" : Return Long.Parse(e.InnerText)
+            Case "double", "float", "decimal" : Return XmlConvert.ToDouble(e.InnerText)
+            Case "boolean" : Return IIf(XmlConvert.ToBoolean(e.InnerText), 1, 0)
+            Case "dateTime" : Return XmlConvert.ToDateTime(e.InnerText, XmlDateTimeSerializationMode.Local).ToString("yyyy-MM-dd HH:mm:ss")
+            Case Else : Return e.InnerText
+        End Select
+    End Function
+
+    Public Sub Answer(ByVal context As HttpListenerContext)
+        Dim doc As New XmlDocument
+        doc.Load(context.Request.InputStream)
+        Dim ns As New XmlNamespaceManager(doc.NameTable)
+        ns.AddNamespace("soap", SoapNs)
+        Dim request = CType(doc.SelectSingleNode("/soap:Envelope/soap:Body/*", ns), XmlElement)
+        Dim output As New MemoryStream
+        Dim w = XmlWriter.Create(output, New XmlWriterSettings With {.Encoding = New Text.UTF8Encoding(False)})
+        w.WriteStartElement("soap", "Envelope", SoapNs)
+        w.WriteAttributeString("xmlns", "xsi", Nothing, XsiNs)
+        w.WriteAttributeString("xmlns", "xsd", Nothing, "http://www.w3.org/2001/XMLSchema")
+        w.WriteStartElement("Body", SoapNs)
+        Dim status = 200
+        Try
+            Dim op = request.LocalName
+            Dim method = GetType(Operations).GetMethod(op, BindingFlags.Public Or BindingFlags.Static)
+            If method Is Nothing Then Throw New NotSupportedException("The server stand-in does not hold the operation " & op)
+            Dim soapCall As New SoapCall(request)
+            Dim result As Object
+            Try
+                result = method.Invoke(Nothing, New Object() {soapCall})
+            Catch ex As TargetInvocationException
+                Throw ex.InnerException
+            End Try
+            w.WriteStartElement(op & "Response", request.NamespaceURI)
+            If result IsNot Nothing Then
+                w.WriteStartElement(op & "Result", request.NamespaceURI)
+                WriteValue(w, result)
+                w.WriteEndElement()
+            End If
+            For Each o In soapCall.Outs
+                o.WriteTo(w)
+            Next
+            w.WriteEndElement()
+        Catch ex As Exception
+            status = 500
+            w.WriteStartElement("Fault", SoapNs)
+            w.WriteElementString("faultcode", "soap:Server")
+            w.WriteElementString("faultstring", ex.Message)
+            w.WriteEndElement()
+        End Try
+        w.WriteEndElement()
+        w.WriteEndElement()
+        w.Flush()
+        context.Response.StatusCode = status
+        context.Response.ContentType = "text/xml; charset=utf-8"
+        context.Response.ContentLength64 = output.Length
+        output.WriteTo(context.Response.OutputStream)
+        context.Response.Close()
+    End Sub
+
+    ''' <summary>
+    ''' A DataSet result goes as a proper DataSet, Rows as the DataSet.GetXml() shape that
+    ''' cnvtToDs reads, and a plain value with its xsi type, so that Object results read back too.
+    ''' </summary>
+    Private Sub WriteValue(ByVal w As XmlWriter, ByVal result As Object)
+        If TypeOf result Is DataSet Then
+            CType(result, DataSet).WriteXmlSchema(w)
+            CType(result, DataSet).WriteXml(w, XmlWriteMode.DiffGram)
+        ElseIf TypeOf result Is Rows Then
+            CType(result, Rows).Write(w)
+        Else
+            Dim type = "string"
+            If TypeOf result Is Date Then type = "dateTime"
+            If TypeOf result Is Integer Then type = "int"
+            If TypeOf result Is Boolean Then type = "boolean"
+            w.WriteAttributeString("xsi", "type", XsiNs, "xsd:" & type)
+            If TypeOf result Is Date Then
+                w.WriteString(XmlConvert.ToString(CDate(result), XmlDateTimeSerializationMode.Local))
+            ElseIf TypeOf result Is Boolean Then
+                w.WriteString(XmlConvert.ToString(CBool(result)))
+            Else
+                w.WriteString(result.ToString())
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Rows for an XmlNode result: NewDataSet with one element per row named after its table
+    ''' (Table, Table1, ...), every column written and null written empty, since cnvtToDs takes a
+    ''' table's columns from its first row.
+    ''' </summary>
+    Public Class Rows
+        Public ReadOnly Data As DataSet
+
+        Public Sub New(ByVal data As DataSet)
+            Me.Data = data
+        End Sub
+
+        Public Sub Write(ByVal w As XmlWriter)
+            w.WriteStartElement("NewDataSet", "")
+            For Each t As DataTable In Data.Tables
+                For Each r As DataRow In t.Rows
+                    w.WriteStartElement(XmlConvert.EncodeLocalName(t.TableName), "")
+                    For Each c As DataColumn In t.Columns
+                        w.WriteElementString(XmlConvert.EncodeLocalName(c.ColumnName), "", Db.Text(r(c)))
+                    Next
+                    w.WriteEndElement()
+                Next
+            Next
+            w.WriteEndElement()
+        End Sub
+    End Class
+
+End Module
