@@ -116,6 +116,8 @@ Public Module Soap
             w.WriteStartElement("Fault", SoapNs)
             w.WriteElementString("faultcode", "soap:Server")
             w.WriteElementString("faultstring", ex.Message)
+            ' With a detail element the fault is the body's, not a header's.
+            w.WriteElementString("detail", "")
             w.WriteEndElement()
         End Try
         w.WriteEndElement()
