@@ -69,7 +69,7 @@ Public Module Db
 
     ''' <summary>
     ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., with (nolock), ISNULL,
-    ''' GETDATE, LEN, SUBSTRING, TOP, YEAR/MONTH/DAY, CONVERT (with a date style) and CAST to SQL
+    ''' GETDATE, LEN, SUBSTRING, + joining strings, TOP, YEAR/MONTH/DAY, CONVERT (with a date style) and CAST to SQL
     ''' Server types, and date strings in the program's formats (dd/MM/yyyy, yyyyMMdd) as
     ''' yyyy-MM-dd, the form the dates are kept in.
     ''' </summary>
@@ -85,6 +85,8 @@ Public Module Db
         sql = Regex.Replace(sql, "\bisnull\s*\(", "ifnull(", ic)
         sql = Regex.Replace(sql, "\bgetdate\s*\(\s*\)", "datetime('now','localtime')", ic)
         sql = Regex.Replace(sql, "\blen\s*\(", "length(", ic)
+        ' + beside a string is SQL Server's concatenation.
+        sql = Regex.Replace(sql, "\s*\+\s*(?=\x01)|(?<=\x01\d+\x01)\s*\+\s*", " || ")
         sql = Regex.Replace(sql, "\bsubstring\s*\(", "substr(", ic)
         Dim top = Regex.Match(sql, "^\s*select\s+(distinct\s+)?top\s+(\d+)\s+", ic)
         If top.Success Then sql = "select " & top.Groups(1).Value & sql.Substring(top.Length).TrimEnd().TrimEnd(";"c) & " limit " & top.Groups(2).Value
