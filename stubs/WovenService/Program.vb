@@ -8,8 +8,8 @@ Imports System.Net
 Module Program
 
     Sub Main(ByVal args() As String)
-        Dim port As String = IIf(args.Length > 0, args(0), ConfigurationManager.AppSettings("Port"))
-        Dim dbFile As String = IIf(args.Length > 1, args(1), ConfigurationManager.AppSettings("Database"))
+        Dim port As String = If(args.Length > 0, args(0), ConfigurationManager.AppSettings("Port"))
+        Dim dbFile As String = If(args.Length > 1, args(1), ConfigurationManager.AppSettings("Database"))
         Db.Open(dbFile)
         Dim listener As New HttpListener
         listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
