@@ -10,7 +10,8 @@ Imports System.Windows.Forms
 
 Namespace AxFPSpread
 
-    Public Class AxvaSpread
+    ' The grid itself; AxvaSpread below adds the accessor-style calls.
+    Public Class SpreadGrid
         Inherits Control
         Implements ISupportInitialize
 
@@ -42,7 +43,7 @@ Namespace AxFPSpread
         Public Event Advance(ByVal sender As Object, ByVal e As _DSpreadEvents_AdvanceEvent)
         Public Event EditChange(ByVal sender As Object, ByVal e As _DSpreadEvents_EditChangeEvent)
         Public Event Change(ByVal sender As Object, ByVal e As _DSpreadEvents_ChangeEvent)
-        Public Shadows Event ClickEvent(ByVal sender As Object, ByVal e As _DSpreadEvents_ClickEvent)
+        Public Event ClickEvent(ByVal sender As Object, ByVal e As _DSpreadEvents_ClickEvent)
         Public Event DblClick(ByVal sender As Object, ByVal e As _DSpreadEvents_DblClickEvent)
         Public Event ComboSelChange(ByVal sender As Object, ByVal e As _DSpreadEvents_ComboSelChangeEvent)
         Public Event ButtonClicked(ByVal sender As Object, ByVal e As _DSpreadEvents_ButtonClickedEvent)
@@ -233,15 +234,16 @@ Namespace AxFPSpread
             Return b
         End Function
 
-        ' A cell's setting: its own, else its row's, else its column's, else the grid's.
+        ' A cell's setting: its own, else its row's, else its column's, else the grid's (the headers, row 0
+        ' and column 0, take none of the settings made for all rows or all columns).
         Private Function CellValue(ByVal c As Integer, ByVal r As Integer, ByVal key As String, ByVal def As Object) As Object
             Dim b As Dictionary(Of String, Object) = Nothing, v As Object = Nothing
             If r >= 0 AndAlso r < mRows.Count Then
                 If c >= 0 AndAlso mRows(r).TryGetValue(c, b) AndAlso b.TryGetValue(key, v) Then Return v
-                If mRows(r).TryGetValue(-1, b) AndAlso b.TryGetValue(key, v) Then Return v
+                If c <> 0 AndAlso mRows(r).TryGetValue(-1, b) AndAlso b.TryGetValue(key, v) Then Return v
             End If
-            If c >= 0 AndAlso c < mCols.Count AndAlso mCols(c).TryGetValue(key, v) Then Return v
-            If mAll.TryGetValue(key, v) Then Return v
+            If r <> 0 AndAlso c >= 0 AndAlso c < mCols.Count AndAlso mCols(c).TryGetValue(key, v) Then Return v
+            If r <> 0 AndAlso c <> 0 AndAlso mAll.TryGetValue(key, v) Then Return v
             Return def
         End Function
 
@@ -686,8 +688,14 @@ Namespace AxFPSpread
 #End Region
 
 #Region "Rows, columns and actions"
-        Public WriteOnly Property Action As FPSpread.ActionConstants
+        Private mAction As FPSpread.ActionConstants
+
+        Public Property Action As FPSpread.ActionConstants
+            Get
+                Return mAction
+            End Get
             Set(ByVal value As FPSpread.ActionConstants)
+                mAction = value
                 Select Case value
                     Case FPSpread.ActionConstants.ActionActiveCell, FPSpread.ActionConstants.ActionGotoCell
                         SetActiveCell(mCol, mRow)
@@ -716,10 +724,16 @@ Namespace AxFPSpread
 
         ' Scrolls so that the cell is in view.
         Public Sub ShowCell(ByVal col As Integer, ByVal row As Integer, ByVal position As FPSpread.PositionConstants)
-            If row > RowsFrozen AndAlso (row < mTopRow OrElse row >= mTopRow + Math.Max(1, VisibleRowCount() - 1)) Then
-                mTopRow = Math.Max(1, If(row < mTopRow OrElse position <> FPSpread.PositionConstants.PositionUpperLeft, row, row - Math.Max(1, VisibleRowCount() - 1) + 1))
+            If row > RowsFrozen AndAlso row <= mMaxRows Then
+                If row < mTopRow OrElse position <> FPSpread.PositionConstants.PositionUpperLeft Then mTopRow = Math.Max(1, row)
+                If row > mTopRow + 100 Then mTopRow = row - 100
+                Do While mTopRow < row AndAlso RowY(row) + RowPx(row) > DataHeight() : mTopRow += 1 : Loop
             End If
-            If col > ColsFrozen AndAlso (col < mLeftCol OrElse ColX(col) + ColPx(col) > DataWidth()) Then mLeftCol = Math.Max(1, col)
+            If col > ColsFrozen AndAlso col <= mMaxCols Then
+                If col < mLeftCol Then mLeftCol = Math.Max(1, col)
+                If col > mLeftCol + 50 Then mLeftCol = col - 50
+                Do While mLeftCol < col AndAlso ColX(col) + ColPx(col) > DataWidth() : mLeftCol += 1 : Loop
+            End If
             Relayout()
         End Sub
 
@@ -1070,9 +1084,9 @@ Namespace AxFPSpread
                 mEdit.Multiline = CBool(CellValue(mEditCol, mEditRow, "TypeEditMultiLine", False))
                 mEdit.Font = CellFont(mEditCol, mEditRow)
                 mEdit.TextAlign = If(IsNumberCell(mEditCol, mEditRow), HorizontalAlignment.Right, HorizontalAlignment.Left)
-                mEditing = mEdit
                 mEdit.Text = If(start, CellText(mEditCol, mEditRow))
                 mEdit.SelectionStart = mEdit.Text.Length
+                mEditing = mEdit
             End If
             PlaceEditor()
             mEditing.Visible = True
@@ -1292,7 +1306,11 @@ Namespace AxFPSpread
                 If r > 0 AndAlso c > 0 Then Return
             End If
             RaiseEvent ClickEvent(Me, New _DSpreadEvents_ClickEvent(c, r))
-            If e.Button = MouseButtons.Left AndAlso r > 0 AndAlso c > 0 Then ClickCell(c, r)
+            If e.Button <> MouseButtons.Left OrElse r < 1 OrElse c < 1 OrElse ClickCell(c, r) Then Return
+            If CInt(CellValue(c, r, "CellType", 1)) = FPSpread.CellTypeConstants.CellTypeComboBox Then
+                BeginEdit(Nothing)
+                If mEditing Is mCombo Then mCombo.DroppedDown = True
+            End If
         End Sub
 
         Protected Overrides Sub OnMouseDoubleClick(ByVal e As MouseEventArgs)
@@ -1337,6 +1355,18 @@ Namespace AxFPSpread
         End Sub
 #End Region
 
+    End Class
+
+    Public Class AxvaSpread
+        Inherits SpreadGrid
+
+        Public Shadows Sub set_ColWidth(ByVal col As Integer, ByVal value As Single)
+            ColWidth(col) = value
+        End Sub
+
+        Public Shadows Sub set_RowHeight(ByVal row As Integer, ByVal value As Single)
+            RowHeight(row) = value
+        End Sub
     End Class
 
 End Namespace
