@@ -257,8 +257,9 @@ Namespace AxFPSpread
         Private Sub SetP(ByVal key As String, ByVal value As Object)
             Dim c1 = mCol, c2 = mCol, r1 = mRow, r2 = mRow
             If BlockMode Then c1 = Math.Min(mCol, mCol2) : c2 = Math.Max(mCol, mCol2) : r1 = Math.Min(mRow, mRow2) : r2 = Math.Max(mRow, mRow2)
-            If c1 < 0 OrElse c2 < 0 Then c1 = -1 : c2 = -1
-            If r1 < 0 OrElse r2 < 0 Then r1 = -1 : r2 = -1
+            ' A block over every row (or column) is set as a setting of the whole columns (or rows).
+            If c1 < 0 OrElse c2 < 0 OrElse (BlockMode AndAlso c1 = 1 AndAlso c2 >= mMaxCols AndAlso c2 > 1) Then c1 = -1 : c2 = -1
+            If r1 < 0 OrElse r2 < 0 OrElse (BlockMode AndAlso r1 = 1 AndAlso r2 >= mMaxRows AndAlso r2 > 1) Then r1 = -1 : r2 = -1
             For r = r1 To r2
                 For c = c1 To c2
                     Dim b = Bag(c, r)
@@ -740,11 +741,13 @@ Namespace AxFPSpread
         Public Sub InsertRows(ByVal row As Integer, ByVal count As Integer)
             If row < 1 OrElse row > mMaxRows + 1 Then Return
             EndEdit(True)
+            ' The rows below move down; those pushed past MaxRows drop out.
             For i = 1 To count : mRows.Insert(row, New Dictionary(Of Integer, Dictionary(Of String, Object))) : Next
-            mMaxRows += count
+            mRows.RemoveRange(mMaxRows + 1, mRows.Count - mMaxRows - 1)
             For Each s In mSpans
                 If s(1) >= row Then s(1) += count
             Next
+            mSpans.RemoveAll(Function(s) s(1) > mMaxRows)
             Relayout()
         End Sub
 
@@ -766,8 +769,7 @@ Namespace AxFPSpread
             EndEdit(True)
             ShiftCols(col, count)
             For i = 1 To count : mCols.Insert(col, New Dictionary(Of String, Object)) : Next
-            mMaxCols += count
-            Relayout()
+            MaxCols = mMaxCols
         End Sub
 
         Public Sub DeleteCols(ByVal col As Integer, ByVal count As Integer)
@@ -1096,7 +1098,7 @@ Namespace AxFPSpread
         End Sub
 
         ' Closes the editor; with keep True the typed text goes into the cell.
-        Private Sub EndEdit(ByVal keep As Boolean)
+        Private Sub EndEdit(ByVal keep As Boolean, Optional ByVal refocus As Boolean = True)
             If mEditing Is Nothing Then Return
             Dim ed = mEditing
             mEditing = Nothing
@@ -1109,7 +1111,7 @@ Namespace AxFPSpread
             If changed Then Bag(mEditCol, mEditRow)("Text") = t : ChangeMade = True
             Dim hadFocus = ed.Focused
             ed.Visible = False
-            If hadFocus Then Focus()
+            If hadFocus AndAlso refocus Then Focus()
             Invalidate()
             RaiseEvent EditModeEvent(Me, New _DSpreadEvents_EditModeEvent(mEditCol, mEditRow, 0, changed))
             If changed Then RaiseEvent Change(Me, New _DSpreadEvents_ChangeEvent(mEditCol, mEditRow))
@@ -1274,7 +1276,7 @@ Namespace AxFPSpread
         End Sub
 
         Private Sub mEdit_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles mEdit.Leave, mCombo.Leave
-            If mEditing Is sender Then EndEdit(True)
+            If mEditing Is sender Then EndEdit(True, False)
         End Sub
 #End Region
 
