@@ -110,6 +110,8 @@ Namespace AxFPSpread
                 Do While mRows.Count > mMaxRows + 1 : mRows.RemoveAt(mRows.Count - 1) : Loop
                 Do While mRows.Count < mMaxRows + 1 : mRows.Add(New Dictionary(Of Integer, Dictionary(Of String, Object))) : Loop
                 mSpans.RemoveAll(Function(s) s(1) > mMaxRows)
+                mActiveRow = Math.Max(1, Math.Min(mActiveRow, mMaxRows))
+                mTopRow = Math.Max(1, Math.Min(mTopRow, mMaxRows))
                 Relayout()
             End Set
         End Property
@@ -127,6 +129,8 @@ Namespace AxFPSpread
                     For Each c In r.Keys.Where(Function(k) k > mMaxCols).ToList() : r.Remove(c) : Next
                 Next
                 mSpans.RemoveAll(Function(s) s(0) > mMaxCols)
+                mActiveCol = Math.Max(1, Math.Min(mActiveCol, mMaxCols))
+                mLeftCol = Math.Max(1, Math.Min(mLeftCol, mMaxCols))
                 Relayout()
             End Set
         End Property
