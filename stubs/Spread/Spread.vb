@@ -707,7 +707,7 @@ Namespace AxFPSpread
                     Case FPSpread.ActionConstants.ActionSelectBlock
                         Invalidate()
                     Case FPSpread.ActionConstants.ActionClear
-                        ClearRange(If(BlockMode, mCol, mCol), mRow, If(BlockMode, mCol2, mCol), If(BlockMode, mRow2, mRow), False)
+                        ClearRange(mCol, mRow, If(BlockMode, mCol2, mCol), If(BlockMode, mRow2, mRow), False)
                     Case FPSpread.ActionConstants.ActionDeleteRow
                         DeleteRows(mRow, If(BlockMode, Math.Abs(mRow2 - mRow) + 1, 1))
                     Case FPSpread.ActionConstants.ActionInsertRow
