@@ -1,0 +1,1109 @@
+' Stands in for Microsoft.Office.Interop.Excel (the Excel host program driven by automation).
+' A plain stand-in: it keeps what the program writes (cell values, formats of ranges, page setup,
+' pictures) and SaveAs writes each sheet's cells as CSV text to the file asked for.
+Imports System.IO
+Imports System.Text
+
+Namespace Microsoft.Office.Interop.Excel
+
+    Public Enum Constants
+        xlAutomatic = -4105
+        xlCenter = -4108
+        xlContinuous = 1
+        xlLeft = -4131
+        xlRight = -4152
+        xlSolid = 1
+    End Enum
+
+    Public Enum XlLineStyle
+        xlContinuous = 1
+        xlLineStyleNone = -4142
+    End Enum
+
+    Public Enum XlVAlign
+        xlVAlignBottom = -4107
+        xlVAlignCenter = -4108
+        xlVAlignTop = -4160
+    End Enum
+
+    Public Enum XlHAlign
+        xlHAlignCenter = -4108
+        xlHAlignLeft = -4131
+        xlHAlignRight = -4152
+    End Enum
+
+    Public Enum XlBorderWeight
+        xlHairline = 1
+        xlThin = 2
+        xlMedium = -4138
+        xlThick = 4
+    End Enum
+
+    Public Enum XlBordersIndex
+        xlDiagonalDown = 5
+        xlDiagonalUp = 6
+        xlEdgeLeft = 7
+        xlEdgeTop = 8
+        xlEdgeBottom = 9
+        xlEdgeRight = 10
+        xlInsideVertical = 11
+        xlInsideHorizontal = 12
+    End Enum
+
+    Public Enum XlPaperSize
+        xlPaperA3 = 8
+        xlPaperA4 = 9
+    End Enum
+
+    Public Enum XlPageOrientation
+        xlPortrait = 1
+        xlLandscape = 2
+    End Enum
+
+    Public Enum XlPattern
+        xlPatternAutomatic = -4105
+        xlPatternSolid = 1
+    End Enum
+
+    Public Enum XlSaveAsAccessMode
+        xlNoChange = 1
+    End Enum
+
+    ''' <summary>The host program: its open workbooks and the active sheet.</summary>
+    <System.Runtime.InteropServices.ProgId("Excel.Application")>
+    Public Class Application
+        Public ReadOnly Workbooks As Workbooks
+        Public Visible As Boolean
+        Public DisplayAlerts As Boolean = True
+        Public ScreenUpdating As Boolean = True
+        Public UserControl As Boolean
+        Public Caption As String = "Excel"
+
+        Public Sub New()
+            Workbooks = New Workbooks(Me)
+        End Sub
+
+        Public ReadOnly Property ActiveWorkbook As Workbook
+            Get
+                If Workbooks.Count = 0 Then Return Nothing
+                Return Workbooks.Item(Workbooks.Count)
+            End Get
+        End Property
+
+        Public ReadOnly Property ActiveSheet As Object
+            Get
+                If ActiveWorkbook Is Nothing Then Return Nothing
+                Return ActiveWorkbook.ActiveSheet
+            End Get
+        End Property
+
+        Public ReadOnly Property Worksheets As Sheets
+            Get
+                Return ActiveWorkbook.Worksheets
+            End Get
+        End Property
+
+        Public ReadOnly Property Sheets As Sheets
+            Get
+                Return ActiveWorkbook.Sheets
+            End Get
+        End Property
+
+        Public ReadOnly Property Cells As Range
+            Get
+                Return CType(ActiveSheet, Worksheet).Cells
+            End Get
+        End Property
+
+        Public ReadOnly Property Range(ByVal Cell1 As Object, Optional ByVal Cell2 As Object = Nothing) As Range
+            Get
+                Return CType(ActiveSheet, Worksheet).Range(Cell1, Cell2)
+            End Get
+        End Property
+
+        Public ReadOnly Property Columns(Optional ByVal Index As Object = Nothing) As Range
+            Get
+                Return CType(ActiveSheet, Worksheet).Columns(Index)
+            End Get
+        End Property
+
+        Public ReadOnly Property Rows(Optional ByVal Index As Object = Nothing) As Range
+            Get
+                Return CType(ActiveSheet, Worksheet).Rows(Index)
+            End Get
+        End Property
+
+        ''' <summary>The range last selected on the active sheet.</summary>
+        Public ReadOnly Property Selection As Object
+            Get
+                Dim Sheet = CType(ActiveSheet, Worksheet)
+                If Sheet.Selected Is Nothing Then Return Sheet.Cells
+                Return Sheet.Selected
+            End Get
+        End Property
+
+        Public Sub Quit()
+            Workbooks.Close()
+        End Sub
+    End Class
+
+    Public Class ApplicationClass
+        Inherits Application
+    End Class
+
+    Public Class Workbooks
+        Implements IEnumerable
+        Private ReadOnly Books As New List(Of Workbook)
+        Public ReadOnly Application As Application
+
+        Friend Sub New(ByVal App As Application)
+            Application = App
+        End Sub
+
+        Public Function Add(Optional ByVal Template As Object = Nothing) As Workbook
+            Dim Book As New Workbook(Application)
+            Books.Add(Book)
+            Return Book
+        End Function
+
+        ''' <summary>Opens a workbook: a CSV file that exists is read back into the first sheet.</summary>
+        Public Function Open(ByVal Filename As String, ParamArray ByVal Options() As Object) As Workbook
+            Dim Book = Add()
+            Book.FullName = Filename
+            If File.Exists(Filename) Then
+                Dim Sheet = CType(Book.Worksheets.Item(1), Worksheet)
+                Dim R = 1
+                For Each Line In File.ReadAllLines(Filename)
+                    Dim C = 1
+                    For Each Field In Line.Split(","c)
+                        If Field <> "" Then Sheet.SetValue(R, C, Field.Trim(""""c))
+                        C += 1
+                    Next
+                    R += 1
+                Next
+            End If
+            Return Book
+        End Function
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return Books.Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal Index As Object) As Workbook
+            Get
+                Return Books(CInt(Index) - 1)
+            End Get
+        End Property
+
+        Public Sub Close()
+            Books.Clear()
+        End Sub
+
+        Friend Sub Remove(ByVal Book As Workbook)
+            Books.Remove(Book)
+        End Sub
+
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return Books.GetEnumerator()
+        End Function
+    End Class
+
+    Public Class Workbook
+        Public ReadOnly Application As Application
+        Public ReadOnly Worksheets As Sheets
+        Public FullName As String = ""
+        Public Saved As Boolean
+
+        Friend Sub New(ByVal App As Application)
+            Application = App
+            Worksheets = New Sheets(Me)
+            For i = 1 To 3
+                Worksheets.Add()
+            Next
+            Worksheets.Active = CType(Worksheets.Item(1), Worksheet)
+        End Sub
+
+        Public ReadOnly Property Sheets As Sheets
+            Get
+                Return Worksheets
+            End Get
+        End Property
+
+        Public ReadOnly Property ActiveSheet As Object
+            Get
+                Return Worksheets.Active
+            End Get
+        End Property
+
+        ''' <summary>Writes every sheet that holds cells as CSV text; sheets after the first are headed by their name.</summary>
+        Public Sub SaveAs(Optional ByVal Filename As Object = Nothing, Optional ByVal FileFormat As Object = Nothing, Optional ByVal Password As Object = Nothing, Optional ByVal WriteResPassword As Object = Nothing, Optional ByVal ReadOnlyRecommended As Object = Nothing, Optional ByVal CreateBackup As Object = Nothing, Optional ByVal AccessMode As Object = Nothing, Optional ByVal ConflictResolution As Object = Nothing, Optional ByVal AddToMru As Object = Nothing, Optional ByVal TextCodepage As Object = Nothing, Optional ByVal TextVisualLayout As Object = Nothing, Optional ByVal Local As Object = Nothing)
+            If TypeOf Filename Is String Then FullName = CStr(Filename)
+            Dim Text As New StringBuilder
+            Dim First = True
+            For Each Sheet As Worksheet In Worksheets
+                If Sheet.CellCount = 0 AndAlso Not First Then Continue For
+                If Not First Then Text.AppendLine().AppendLine("[" & Sheet.Name & "]")
+                Text.Append(Sheet.ToCsv())
+                First = False
+            Next
+            File.WriteAllText(FullName, Text.ToString())
+            Saved = True
+        End Sub
+
+        Public Sub Save()
+            SaveAs(FullName)
+        End Sub
+
+        Public Sub Close(Optional ByVal SaveChanges As Object = Nothing, Optional ByVal Filename As Object = Nothing, Optional ByVal RouteWorkbook As Object = Nothing)
+            If TypeOf SaveChanges Is Boolean AndAlso CBool(SaveChanges) Then SaveAs(If(TypeOf Filename Is String, Filename, FullName))
+            Application.Workbooks.Remove(Me)
+        End Sub
+
+        Public Sub Activate()
+        End Sub
+    End Class
+
+    Public Class Sheets
+        Implements IEnumerable
+        Private ReadOnly List As New List(Of Worksheet)
+        Public ReadOnly Parent As Workbook
+        Friend Active As Worksheet
+
+        Friend Sub New(ByVal Book As Workbook)
+            Parent = Book
+        End Sub
+
+        Public Function Add(Optional ByVal Before As Object = Nothing, Optional ByVal After As Object = Nothing, Optional ByVal Count As Object = Nothing, Optional ByVal Type As Object = Nothing) As Object
+            Dim Sheet As New Worksheet With {.Parent = Parent, .Name = "Sheet" & (List.Count + 1)}
+            If Before IsNot Nothing Then List.Insert(List.IndexOf(CType(Before, Worksheet)), Sheet) Else List.Add(Sheet)
+            Active = Sheet
+            Return Sheet
+        End Function
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return List.Count
+            End Get
+        End Property
+
+        ''' <summary>A sheet by its number (from 1) or its name.</summary>
+        Default Public ReadOnly Property Item(ByVal Index As Object) As Object
+            Get
+                If TypeOf Index Is String Then Return List.Find(Function(S) S.Name = CStr(Index))
+                Return List(CInt(Index) - 1)
+            End Get
+        End Property
+
+        Friend Sub Remove(ByVal Sheet As Worksheet)
+            List.Remove(Sheet)
+            If Active Is Sheet Then Active = If(List.Count > 0, List(0), Nothing)
+        End Sub
+
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return List.GetEnumerator()
+        End Function
+    End Class
+
+    ''' <summary>A sheet: its cell values, the formats set on its ranges, column widths and row heights.</summary>
+    Public Class Worksheet
+        Public Name As String = "Sheet1"
+        Public Parent As Workbook
+        Public Visible As Object = True
+        Public ReadOnly PageSetup As New PageSetup
+        Public ReadOnly Shapes As New Shapes
+        ''' <summary>Formats set on ranges, by range address and property name, e.g. "A1:C1|Font.Bold".</summary>
+        Public ReadOnly Formats As New Dictionary(Of String, Object)
+        Public ReadOnly MergedAreas As New List(Of String)
+        Friend ReadOnly ColumnWidths As New Dictionary(Of Integer, Double)
+        Friend ReadOnly RowHeights As New Dictionary(Of Integer, Double)
+        Friend Selected As Range
+        Private ReadOnly Values As New Dictionary(Of Long, Object)
+        Friend Const MaxRows As Integer = 1048576
+        Friend Const MaxColumns As Integer = 16384
+
+        Public ReadOnly Property Application As Application
+            Get
+                Return If(Parent Is Nothing, Nothing, Parent.Application)
+            End Get
+        End Property
+
+        Friend Function GetValue(ByVal Row As Integer, ByVal Column As Integer) As Object
+            Dim Value As Object = Nothing
+            Values.TryGetValue(CLng(Row) * MaxColumns + Column, Value)
+            Return Value
+        End Function
+
+        Friend Sub SetValue(ByVal Row As Integer, ByVal Column As Integer, ByVal Value As Object)
+            Dim Key = CLng(Row) * MaxColumns + Column
+            If Value Is Nothing OrElse (TypeOf Value Is String AndAlso CStr(Value) = "") Then
+                Values.Remove(Key)
+            Else
+                Values(Key) = Value
+            End If
+        End Sub
+
+        Friend ReadOnly Property CellCount As Integer
+            Get
+                Return Values.Count
+            End Get
+        End Property
+
+        ''' <summary>Moves the cells of rows (or columns) from the given one on by Count; negative Count deletes.</summary>
+        Friend Sub Shift(ByVal ByRow As Boolean, ByVal From As Integer, ByVal Count As Integer)
+            Dim Moved As New Dictionary(Of Long, Object)
+            For Each Pair In Values
+                Dim R = CInt(Pair.Key \ MaxColumns), C = CInt(Pair.Key Mod MaxColumns)
+                Dim N = If(ByRow, R, C)
+                If N >= From Then
+                    If Count < 0 AndAlso N < From - Count Then Continue For
+                    N += Count
+                End If
+                If ByRow Then R = N Else C = N
+                Moved(CLng(R) * MaxColumns + C) = Pair.Value
+            Next
+            Values.Clear()
+            For Each Pair In Moved
+                Values(Pair.Key) = Pair.Value
+            Next
+        End Sub
+
+        Friend Function ToCsv() As String
+            Dim Text As New StringBuilder
+            If Values.Count = 0 Then Return ""
+            Dim LastRow = 0, LastColumn = 0
+            For Each Key In Values.Keys
+                LastRow = Math.Max(LastRow, CInt(Key \ MaxColumns))
+                LastColumn = Math.Max(LastColumn, CInt(Key Mod MaxColumns))
+            Next
+            For R = 1 To LastRow
+                Dim Fields As New List(Of String)
+                For C = 1 To LastColumn
+                    Dim Value = GetValue(R, C)
+                    Dim Field = If(Value Is Nothing, "", Convert.ToString(Value))
+                    If Field.IndexOfAny({","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then Field = """" & Field.Replace("""", """""") & """"
+                    Fields.Add(Field)
+                Next
+                Text.AppendLine(String.Join(",", Fields))
+            Next
+            Return Text.ToString()
+        End Function
+
+        Public ReadOnly Property Cells As Range
+            Get
+                Return New Range(Me, 1, 1, MaxRows, MaxColumns)
+            End Get
+        End Property
+
+        Public ReadOnly Property Range(ByVal Cell1 As Object, Optional ByVal Cell2 As Object = Nothing) As Range
+            Get
+                Return Cells.Range(Cell1, Cell2)
+            End Get
+        End Property
+
+        Public ReadOnly Property Columns(Optional ByVal Index As Object = Nothing) As Range
+            Get
+                Return Cells.Columns(Index)
+            End Get
+        End Property
+
+        Public ReadOnly Property Rows(Optional ByVal Index As Object = Nothing) As Range
+            Get
+                Return Cells.Rows(Index)
+            End Get
+        End Property
+
+        Public Sub Activate()
+            If Parent IsNot Nothing Then Parent.Worksheets.Active = Me
+        End Sub
+
+        Public Sub [Select](Optional ByVal Replace As Object = Nothing)
+            Activate()
+        End Sub
+
+        Public Sub Delete()
+            If Parent IsNot Nothing Then Parent.Worksheets.Remove(Me)
+        End Sub
+
+        ''' <summary>Saves the workbook that holds this sheet, or this sheet alone when it is in none.</summary>
+        Public Sub SaveAs(ByVal Filename As String, Optional ByVal FileFormat As Object = Nothing, Optional ByVal Password As Object = Nothing, Optional ByVal WriteResPassword As Object = Nothing, Optional ByVal ReadOnlyRecommended As Object = Nothing, Optional ByVal CreateBackup As Object = Nothing, Optional ByVal AddToMru As Object = Nothing, Optional ByVal TextCodepage As Object = Nothing, Optional ByVal TextVisualLayout As Object = Nothing, Optional ByVal Local As Object = Nothing)
+            If Parent IsNot Nothing Then Parent.SaveAs(Filename) Else File.WriteAllText(Filename, ToCsv())
+        End Sub
+    End Class
+
+    Public Class WorksheetClass
+        Inherits Worksheet
+    End Class
+
+    ''' <summary>A block of cells from (Row1, Column1) to (Row2, Column2) on one sheet.</summary>
+    Public Class Range
+        Implements IEnumerable
+        Public ReadOnly Worksheet As Worksheet
+        Friend ReadOnly Row1, Column1, Row2, Column2 As Integer
+        Private Const PointsPerCharacter As Double = 5.25
+        Private Const StandardWidth As Double = 8.43
+        Private Const StandardHeight As Double = 15
+
+        Friend Sub New(ByVal Sheet As Worksheet, ByVal R1 As Integer, ByVal C1 As Integer, ByVal R2 As Integer, ByVal C2 As Integer)
+            Worksheet = Sheet
+            Row1 = Math.Min(R1, R2) : Row2 = Math.Max(R1, R2)
+            Column1 = Math.Min(C1, C2) : Column2 = Math.Max(C1, C2)
+        End Sub
+
+        Public ReadOnly Property Application As Application
+            Get
+                Return Worksheet.Application
+            End Get
+        End Property
+
+        ''' <summary>A cell counted from this range's top left corner; setting it sets that cell's value.</summary>
+        Default Public Property Item(ByVal RowIndex As Object, Optional ByVal ColumnIndex As Object = Nothing) As Object
+            Get
+                If ColumnIndex Is Nothing Then
+                    Dim Width = Column2 - Column1 + 1
+                    Dim N = CInt(RowIndex) - 1
+                    Return Cell(Row1 + N \ Width, Column1 + N Mod Width)
+                End If
+                Return Cell(Row1 + CInt(RowIndex) - 1, Column1 + ColumnNumber(ColumnIndex) - 1)
+            End Get
+            Set(ByVal Value As Object)
+                CType(Item(RowIndex, ColumnIndex), Range).Value = Value
+            End Set
+        End Property
+
+        Private Function Cell(ByVal R As Integer, ByVal C As Integer) As Range
+            Return New Range(Worksheet, R, C, R, C)
+        End Function
+
+        Public ReadOnly Property Cells As Range
+            Get
+                Return Me
+            End Get
+        End Property
+
+        ''' <summary>A range by address ("A1", "B2:D4", "A:C", "3:5") or by two corner cells, relative to this range.</summary>
+        Public ReadOnly Property Range(ByVal Cell1 As Object, Optional ByVal Cell2 As Object = Nothing) As Range
+            Get
+                Dim First = Resolve(Cell1)
+                If Cell2 Is Nothing Then Return First
+                Dim Last = Resolve(Cell2)
+                Return New Range(Worksheet, Math.Min(First.Row1, Last.Row1), Math.Min(First.Column1, Last.Column1), Math.Max(First.Row2, Last.Row2), Math.Max(First.Column2, Last.Column2))
+            End Get
+        End Property
+
+        Private Function Resolve(ByVal Cell As Object) As Range
+            If TypeOf Cell Is Range Then Return CType(Cell, Range)
+            Dim Address = CStr(Cell).Replace("$", "").ToUpperInvariant()
+            Dim Parts = Address.Split(":"c)
+            Dim A = ParseCell(Parts(0), True), B = ParseCell(Parts(Parts.Length - 1), False)
+            Return New Range(Worksheet, Row1 + A(0) - 1, Column1 + A(1) - 1, Row1 + B(0) - 1, Column1 + B(1) - 1)
+        End Function
+
+        ''' <summary>Row and column of "B3"; a column alone ("B") or a row alone ("3") spans the sheet.</summary>
+        Private Shared Function ParseCell(ByVal Text As String, ByVal Start As Boolean) As Integer()
+            Dim Letters = New String(Text.TakeWhile(Function(Ch) Char.IsLetter(Ch)).ToArray())
+            Dim Digits = Text.Substring(Letters.Length)
+            Dim Column = If(Letters = "", If(Start, 1, Worksheet.MaxColumns), ColumnNumber(Letters))
+            Dim Row = If(Digits = "", If(Start, 1, Worksheet.MaxRows), CInt(Digits))
+            Return {Row, Column}
+        End Function
+
+        Private Shared Function ColumnNumber(ByVal Column As Object) As Integer
+            If Not TypeOf Column Is String OrElse IsNumeric(Column) Then Return CInt(Column)
+            Dim N = 0
+            For Each Ch In CStr(Column).ToUpperInvariant()
+                N = N * 26 + (AscW(Ch) - AscW("A"c) + 1)
+            Next
+            Return N
+        End Function
+
+        Private Shared Function ColumnLetters(ByVal Column As Integer) As String
+            Dim Letters = ""
+            While Column > 0
+                Letters = ChrW(AscW("A"c) + (Column - 1) Mod 26) & Letters
+                Column = (Column - 1) \ 26
+            End While
+            Return Letters
+        End Function
+
+        Public ReadOnly Property Address(Optional ByVal RowAbsolute As Object = Nothing, Optional ByVal ColumnAbsolute As Object = Nothing) As String
+            Get
+                Dim First = ColumnLetters(Column1) & Row1
+                If Row1 = Row2 AndAlso Column1 = Column2 Then Return First
+                Return First & ":" & ColumnLetters(Column2) & Row2
+            End Get
+        End Property
+
+        ''' <summary>Columns of this range; with an index, that column (a number, a letter or "A:C").</summary>
+        Public ReadOnly Property Columns(Optional ByVal Index As Object = Nothing) As Range
+            Get
+                If Index Is Nothing Then Return Me
+                If TypeOf Index Is String AndAlso Not IsNumeric(Index) Then
+                    Dim Parts = CStr(Index).Split(":"c)
+                    Return New Range(Worksheet, Row1, Column1 + ColumnNumber(Parts(0)) - 1, Row2, Column1 + ColumnNumber(Parts(Parts.Length - 1)) - 1)
+                End If
+                Dim C = Column1 + CInt(Index) - 1
+                Return New Range(Worksheet, Row1, C, Row2, C)
+            End Get
+        End Property
+
+        ''' <summary>Rows of this range; with an index, that row (a number or "3:5").</summary>
+        Public ReadOnly Property Rows(Optional ByVal Index As Object = Nothing) As Range
+            Get
+                If Index Is Nothing Then Return Me
+                Dim Parts = CStr(Index).Split(":"c)
+                Return New Range(Worksheet, Row1 + CInt(Parts(0)) - 1, Column1, Row1 + CInt(Parts(Parts.Length - 1)) - 1, Column2)
+            End Get
+        End Property
+
+        Public ReadOnly Property EntireColumn As Range
+            Get
+                Return New Range(Worksheet, 1, Column1, Worksheet.MaxRows, Column2)
+            End Get
+        End Property
+
+        Public ReadOnly Property EntireRow As Range
+            Get
+                Return New Range(Worksheet, Row1, 1, Row2, Worksheet.MaxColumns)
+            End Get
+        End Property
+
+        Public ReadOnly Property Row As Integer
+            Get
+                Return Row1
+            End Get
+        End Property
+
+        Public ReadOnly Property Column As Integer
+            Get
+                Return Column1
+            End Get
+        End Property
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return CInt(Math.Min(CLng(Row2 - Row1 + 1) * (Column2 - Column1 + 1), Integer.MaxValue))
+            End Get
+        End Property
+
+        Public ReadOnly Property Offset(Optional ByVal RowOffset As Object = Nothing, Optional ByVal ColumnOffset As Object = Nothing) As Range
+            Get
+                Dim R = If(RowOffset Is Nothing, 0, CInt(RowOffset)), C = If(ColumnOffset Is Nothing, 0, CInt(ColumnOffset))
+                Return New Range(Worksheet, Row1 + R, Column1 + C, Row2 + R, Column2 + C)
+            End Get
+        End Property
+
+        Public ReadOnly Property Resize(Optional ByVal RowSize As Object = Nothing, Optional ByVal ColumnSize As Object = Nothing) As Range
+            Get
+                Dim R = If(RowSize Is Nothing, Row2 - Row1 + 1, CInt(RowSize)), C = If(ColumnSize Is Nothing, Column2 - Column1 + 1, CInt(ColumnSize))
+                Return New Range(Worksheet, Row1, Column1, Row1 + R - 1, Column1 + C - 1)
+            End Get
+        End Property
+
+        ''' <summary>The value of a single cell; setting it on a block sets every cell of the block.</summary>
+        Public Property Value(Optional ByVal RangeValueDataType As Object = Nothing) As Object
+            Get
+                If Row1 = Row2 AndAlso Column1 = Column2 Then Return Worksheet.GetValue(Row1, Column1)
+                Dim Values = Array.CreateInstance(GetType(Object), {Row2 - Row1 + 1, Column2 - Column1 + 1}, {1, 1})
+                For R = Row1 To Row2
+                    For C = Column1 To Column2
+                        Values.SetValue(Worksheet.GetValue(R, C), R - Row1 + 1, C - Column1 + 1)
+                    Next
+                Next
+                Return Values
+            End Get
+            Set(ByVal NewValue As Object)
+                For R = Row1 To Row2
+                    For C = Column1 To Column2
+                        If TypeOf NewValue Is Array AndAlso CType(NewValue, Array).Rank = 2 Then
+                            Dim Values = CType(NewValue, Array)
+                            Worksheet.SetValue(R, C, Values.GetValue(Values.GetLowerBound(0) + R - Row1, Values.GetLowerBound(1) + C - Column1))
+                        Else
+                            Worksheet.SetValue(R, C, NewValue)
+                        End If
+                    Next
+                Next
+            End Set
+        End Property
+
+        Public Property Value2 As Object
+            Get
+                Return Value()
+            End Get
+            Set(ByVal NewValue As Object)
+                Value() = NewValue
+            End Set
+        End Property
+
+        Public Property Formula As Object
+            Get
+                Return Value()
+            End Get
+            Set(ByVal NewValue As Object)
+                Value() = NewValue
+            End Set
+        End Property
+
+        Public ReadOnly Property Text As Object
+            Get
+                Return Convert.ToString(Worksheet.GetValue(Row1, Column1))
+            End Get
+        End Property
+
+        ''' <summary>Keeps a format set on this range under its address and the property's name.</summary>
+        Friend Sub SetFormat(ByVal Name As String, ByVal Value As Object)
+            Worksheet.Formats(Address() & "|" & Name) = Value
+        End Sub
+
+        Friend Function GetFormat(ByVal Name As String) As Object
+            Dim Value As Object = Nothing
+            Worksheet.Formats.TryGetValue(Address() & "|" & Name, Value)
+            Return Value
+        End Function
+
+        Public ReadOnly Property Font As Font
+            Get
+                Return New Font(Me, "Font.")
+            End Get
+        End Property
+
+        Public ReadOnly Property Interior As Interior
+            Get
+                Return New Interior(Me, "Interior.")
+            End Get
+        End Property
+
+        Public ReadOnly Property Borders As Borders
+            Get
+                Return New Borders(Me, "Borders.")
+            End Get
+        End Property
+
+        Public Property HorizontalAlignment As Object
+            Get
+                Return GetFormat("HorizontalAlignment")
+            End Get
+            Set(ByVal Value As Object)
+                SetFormat("HorizontalAlignment", Value)
+            End Set
+        End Property
+
+        Public Property VerticalAlignment As Object
+            Get
+                Return GetFormat("VerticalAlignment")
+            End Get
+            Set(ByVal Value As Object)
+                SetFormat("VerticalAlignment", Value)
+            End Set
+        End Property
+
+        Public Property WrapText As Object
+            Get
+                Return GetFormat("WrapText")
+            End Get
+            Set(ByVal Value As Object)
+                SetFormat("WrapText", Value)
+            End Set
+        End Property
+
+        Public Property NumberFormat As Object
+            Get
+                Return GetFormat("NumberFormat")
+            End Get
+            Set(ByVal Value As Object)
+                SetFormat("NumberFormat", Value)
+            End Set
+        End Property
+
+        Public Property Orientation As Object
+            Get
+                Return GetFormat("Orientation")
+            End Get
+            Set(ByVal Value As Object)
+                SetFormat("Orientation", Value)
+            End Set
+        End Property
+
+        Public Property MergeCells As Object
+            Get
+                Return Worksheet.MergedAreas.Contains(Address())
+            End Get
+            Set(ByVal Value As Object)
+                If CBool(Value) Then Merge() Else UnMerge()
+            End Set
+        End Property
+
+        Public Sub Merge(Optional ByVal Across As Object = Nothing)
+            If Not Worksheet.MergedAreas.Contains(Address()) Then Worksheet.MergedAreas.Add(Address())
+        End Sub
+
+        Public Sub UnMerge()
+            Worksheet.MergedAreas.Remove(Address())
+        End Sub
+
+        ''' <summary>Width of the first column in characters; setting it sets every column of the range.</summary>
+        Public Property ColumnWidth As Object
+            Get
+                Dim Width As Double = StandardWidth
+                Worksheet.ColumnWidths.TryGetValue(Column1, Width)
+                Return Width
+            End Get
+            Set(ByVal Value As Object)
+                For C = Column1 To Math.Min(Column2, Column1 + 255)
+                    Worksheet.ColumnWidths(C) = CDbl(Value)
+                Next
+            End Set
+        End Property
+
+        Public Property RowHeight As Object
+            Get
+                Dim Height As Double = StandardHeight
+                Worksheet.RowHeights.TryGetValue(Row1, Height)
+                Return Height
+            End Get
+            Set(ByVal Value As Object)
+                For R = Row1 To Math.Min(Row2, Row1 + 65535)
+                    Worksheet.RowHeights(R) = CDbl(Value)
+                Next
+            End Set
+        End Property
+
+        Private Function ColumnPoints(ByVal C As Integer) As Double
+            Dim Width As Double = StandardWidth
+            Worksheet.ColumnWidths.TryGetValue(C, Width)
+            Return Width * PointsPerCharacter
+        End Function
+
+        Private Function RowPoints(ByVal R As Integer) As Double
+            Dim Height As Double = StandardHeight
+            Worksheet.RowHeights.TryGetValue(R, Height)
+            Return Height
+        End Function
+
+        ''' <summary>Position and size in points, from the column widths and row heights.</summary>
+        Public ReadOnly Property Left As Object
+            Get
+                Dim Points = 0.0
+                For C = 1 To Column1 - 1
+                    Points += ColumnPoints(C)
+                Next
+                Return Points
+            End Get
+        End Property
+
+        Public ReadOnly Property Top As Object
+            Get
+                Dim Points = 0.0
+                For R = 1 To Row1 - 1
+                    Points += RowPoints(R)
+                Next
+                Return Points
+            End Get
+        End Property
+
+        Public ReadOnly Property Width As Object
+            Get
+                Dim Points = 0.0
+                For C = Column1 To Math.Min(Column2, Column1 + 255)
+                    Points += ColumnPoints(C)
+                Next
+                Return Points
+            End Get
+        End Property
+
+        Public ReadOnly Property Height As Object
+            Get
+                Dim Points = 0.0
+                For R = Row1 To Math.Min(Row2, Row1 + 65535)
+                    Points += RowPoints(R)
+                Next
+                Return Points
+            End Get
+        End Property
+
+        ''' <summary>Fits each column to its longest value.</summary>
+        Public Function AutoFit() As Object
+            For C = Column1 To Math.Min(Column2, Column1 + 255)
+                Dim Longest = 0
+                For R = Row1 To Math.Min(Row2, Row1 + 65535)
+                    Dim Value = Worksheet.GetValue(R, C)
+                    If Value IsNot Nothing Then Longest = Math.Max(Longest, Convert.ToString(Value).Length)
+                Next
+                If Longest > 0 Then Worksheet.ColumnWidths(C) = Longest + 1
+            Next
+            Return True
+        End Function
+
+        Public Function [Select]() As Object
+            Worksheet.Selected = Me
+            Return True
+        End Function
+
+        Public Function Activate() As Object
+            Return [Select]()
+        End Function
+
+        Public Function Clear() As Object
+            ClearContents()
+            For Each Key In Worksheet.Formats.Keys.Where(Function(K) K.StartsWith(Address() & "|")).ToList()
+                Worksheet.Formats.Remove(Key)
+            Next
+            Return True
+        End Function
+
+        Public Function ClearContents() As Object
+            Value() = Nothing
+            Return True
+        End Function
+
+        ''' <summary>Deletes whole rows or columns, moving the cells after them up or left; else clears the cells.</summary>
+        Public Function Delete(Optional ByVal Shift As Object = Nothing) As Object
+            If Column1 = 1 AndAlso Column2 = Worksheet.MaxColumns Then
+                Worksheet.Shift(True, Row1, -(Row2 - Row1 + 1))
+            ElseIf Row1 = 1 AndAlso Row2 = Worksheet.MaxRows Then
+                Worksheet.Shift(False, Column1, -(Column2 - Column1 + 1))
+            Else
+                ClearContents()
+            End If
+            Return True
+        End Function
+
+        ''' <summary>Inserts rows (or, for whole columns, columns) before this range, moving the cells after it.</summary>
+        Public Function Insert(Optional ByVal Shift As Object = Nothing, Optional ByVal CopyOrigin As Object = Nothing) As Object
+            If Row1 = 1 AndAlso Row2 = Worksheet.MaxRows Then
+                Worksheet.Shift(False, Column1, Column2 - Column1 + 1)
+            Else
+                Worksheet.Shift(True, Row1, Row2 - Row1 + 1)
+            End If
+            Return True
+        End Function
+
+        ''' <summary>Copies the values to the destination's top left corner, or onto the clipboard as tab separated text.</summary>
+        Public Function Copy(Optional ByVal Destination As Object = Nothing) As Object
+            If Destination Is Nothing Then
+                Dim Text As New StringBuilder
+                For R = Row1 To Math.Min(Row2, Row1 + 65535)
+                    Dim Fields As New List(Of String)
+                    For C = Column1 To Math.Min(Column2, Column1 + 255)
+                        Fields.Add(Convert.ToString(Worksheet.GetValue(R, C)))
+                    Next
+                    Text.AppendLine(String.Join(vbTab, Fields))
+                Next
+                Try
+                    System.Windows.Forms.Clipboard.SetText(Text.ToString())
+                Catch ex As Exception
+                End Try
+                Return True
+            End If
+            Dim Target = CType(Destination, Range)
+            For R = Row1 To Math.Min(Row2, Row1 + 65535)
+                For C = Column1 To Math.Min(Column2, Column1 + 255)
+                    Target.Worksheet.SetValue(Target.Row1 + R - Row1, Target.Column1 + C - Column1, Worksheet.GetValue(R, C))
+                Next
+            Next
+            Return True
+        End Function
+
+        Public Function BorderAround(Optional ByVal LineStyle As Object = Nothing, Optional ByVal Weight As Object = Nothing, Optional ByVal ColorIndex As Object = Nothing, Optional ByVal Color As Object = Nothing) As Object
+            SetFormat("BorderAround", New Object() {LineStyle, Weight, ColorIndex, Color})
+            Return True
+        End Function
+
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Dim List As New List(Of Range)
+            For R = Row1 To Math.Min(Row2, Row1 + 65535)
+                For C = Column1 To Math.Min(Column2, Column1 + 255)
+                    List.Add(Cell(R, C))
+                Next
+            Next
+            Return List.GetEnumerator()
+        End Function
+    End Class
+
+    ''' <summary>A group of format properties of a range (font, fill, a border), kept under a prefix.</summary>
+    Public MustInherit Class FormatPart
+        Protected ReadOnly Owner As Range
+        Protected ReadOnly Prefix As String
+
+        Friend Sub New(ByVal Owner As Range, ByVal Prefix As String)
+            Me.Owner = Owner
+            Me.Prefix = Prefix
+        End Sub
+
+        Protected Function GetPart(ByVal Name As String) As Object
+            Return Owner.GetFormat(Prefix & Name)
+        End Function
+
+        Protected Sub SetPart(ByVal Name As String, ByVal Value As Object)
+            Owner.SetFormat(Prefix & Name, Value)
+        End Sub
+
+        Public Property Color As Object
+            Get
+                Return GetPart("Color")
+            End Get
+            Set(ByVal Value As Object)
+                SetPart("Color", Value)
+            End Set
+        End Property
+
+        Public Property ColorIndex As Object
+            Get
+                Return GetPart("ColorIndex")
+            End Get
+            Set(ByVal Value As Object)
+                SetPart("ColorIndex", Value)
+            End Set
+        End Property
+    End Class
+
+    Public Class Font
+        Inherits FormatPart
+
+        Friend Sub New(ByVal Owner As Range, ByVal Prefix As String)
+            MyBase.New(Owner, Prefix)
+        End Sub
+
+        Public Property Bold As Object
+            Get
+                Return GetPart("Bold")
+            End Get
+            Set(ByVal Value As Object)
+                SetPart("Bold", Value)
+            End Set
+        End Property
+
+        Public Property Italic As Object
+            Get
+                Return GetPart("Italic")
+            End Get
+            Set(ByVal Value As Object)
+                SetPart("Italic", Value)
+            End Set
+        End Property
+
+        Public Property Underline As Object
+            Get
+                Return GetPart("Underline")
+            End Get
+            Set(ByVal Value As Object)
+                SetPart("Underline", Value)
+            End Set
+        End Property
+
+        Public Property Size As Object
+            Get
+                Return GetPart("Size")
+            End Get
+            Set(ByVal Value As Object)
+                SetPart("Size", Value)
+            End Set
+        End Property
+
+        Public Property Name As Object
+            Get
+                Return GetPart("Name")
+            End Get
+            Set(ByVal Value As Object)
+                SetPart("Name", Value)
+            End Set
+        End Property
+    End Class
+
+    Public Class Interior
+        Inherits FormatPart
+
+        Friend Sub New(ByVal Owner As Range, ByVal Prefix As String)
+            MyBase.New(Owner, Prefix)
+        End Sub
+
+        Public Property Pattern As Object
+            Get
+                Return GetPart("Pattern")
+            End Get
+            Set(ByVal Value As Object)
+                SetPart("Pattern", Value)
+            End Set
+        End Property
+
+        Public Property PatternColorIndex As Object
+            Get
+                Return GetPart("PatternColorIndex")
+            End Get
+            Set(ByVal Value As Object)
+                SetPart("PatternColorIndex", Value)
+            End Set
+        End Property
+    End Class
+
+    Public Class Border
+        Inherits FormatPart
+
+        Friend Sub New(ByVal Owner As Range, ByVal Prefix As String)
+            MyBase.New(Owner, Prefix)
+        End Sub
+
+        Public Property LineStyle As Object
+            Get
+                Return GetPart("LineStyle")
+            End Get
+            Set(ByVal Value As Object)
+                SetPart("LineStyle", Value)
+            End Set
+        End Property
+
+        Public Property Weight As Object
+            Get
+                Return GetPart("Weight")
+            End Get
+            Set(ByVal Value As Object)
+                SetPart("Weight", Value)
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>The borders of a range: one by its XlBordersIndex, or all at once.</summary>
+    Public Class Borders
+        Inherits Border
+
+        Friend Sub New(ByVal Owner As Range, ByVal Prefix As String)
+            MyBase.New(Owner, Prefix)
+        End Sub
+
+        Default Public ReadOnly Property Item(ByVal Index As XlBordersIndex) As Border
+            Get
+                Return New Border(Owner, Prefix & Index.ToString() & ".")
+            End Get
+        End Property
+    End Class
+
+    Public Class PageSetup
+        Public PaperSize As Object
+        Public Orientation As Object
+        Public Zoom As Object = 100
+        Public FitToPagesWide As Object
+        Public FitToPagesTall As Object
+        Public LeftMargin, RightMargin, TopMargin, BottomMargin, HeaderMargin, FooterMargin As Object
+        Public CenterHorizontally, CenterVertically As Object
+        Public PrintTitleRows As Object
+        Public LeftHeader, CenterHeader, RightHeader, LeftFooter, CenterFooter, RightFooter As Object
+    End Class
+
+    ''' <summary>Pictures placed on a sheet: the file and where it was put.</summary>
+    Public Class Shapes
+        Public ReadOnly Pictures As New List(Of Object())
+
+        Public Function AddPicture(ByVal Filename As String, ByVal LinkToFile As Object, ByVal SaveWithDocument As Object, ByVal Left As Single, ByVal Top As Single, ByVal Width As Single, ByVal Height As Single) As Object
+            Dim Picture = New Object() {Filename, Left, Top, Width, Height}
+            Pictures.Add(Picture)
+            Return Picture
+        End Function
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return Pictures.Count
+            End Get
+        End Property
+    End Class
+End Namespace

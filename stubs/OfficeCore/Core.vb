@@ -1,0 +1,9 @@
+' Stands in for Microsoft.Office.Core (the Office shared library): the enums that the Office
+' automation calls take.
+Namespace Microsoft.Office.Core
+
+    Public Enum MsoTriState
+        msoFalse = 0
+        msoTrue = -1
+    End Enum
+End Namespace
