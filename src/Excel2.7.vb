@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Microsoft.Office.Core
-Imports Excel
-Imports Excel.Constants
+Imports Microsoft.Office.Interop.Excel
+Imports Microsoft.Office.Interop.Excel.Constants
 
 Partial Public Class Excel2
     ''' <summary>

@@ -94,7 +94,7 @@ Partial Public Class FrmTrimSpecification
             ' The whole filter is handed to the lookup with a leading " and ".
             If Len(SearchStr) > 0 Then SearchStr = " and " & SearchStr
             RetVal = aIpono.IPONOHelpOnly(Trim(txtIpono.Text), SearchStr, True, True, True, 0)
-            Application.DoEvents()
+            System.Windows.Forms.Application.DoEvents()
             Cursor.Current = Cursors.WaitCursor
 
             If RetVal.Ret Then

@@ -5,7 +5,7 @@ Imports ADODB
 Imports VB = Microsoft.VisualBasic
 Imports FPUSpreadADO
 Imports System.Drawing
-Imports Interop.Word
+Imports Microsoft.Office.Interop.Word
 
 Imports CrystalDecisions.ReportSource
 Imports CrystalDecisions.Shared

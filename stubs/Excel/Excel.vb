@@ -78,6 +78,7 @@ Namespace Microsoft.Office.Interop.Excel
         Public ScreenUpdating As Boolean = True
         Public UserControl As Boolean
         Public Caption As String = "Excel"
+        Public SheetsInNewWorkbook As Integer = 3
 
         Public Sub New()
             Workbooks = New Workbooks(Me)
@@ -139,6 +140,12 @@ Namespace Microsoft.Office.Interop.Excel
                 Dim Sheet = CType(ActiveSheet, Worksheet)
                 If Sheet.Selected Is Nothing Then Return Sheet.Cells
                 Return Sheet.Selected
+            End Get
+        End Property
+
+        Public ReadOnly Property Application As Application
+            Get
+                Return Me
             End Get
         End Property
 
@@ -219,7 +226,7 @@ Namespace Microsoft.Office.Interop.Excel
         Friend Sub New(ByVal App As Application)
             Application = App
             Worksheets = New Sheets(Me)
-            For i = 1 To 3
+            For i = 1 To Math.Max(App.SheetsInNewWorkbook, 1)
                 Worksheets.Add()
             Next
             Worksheets.Active = CType(Worksheets.Item(1), Worksheet)
@@ -296,6 +303,9 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
+        Public Sub [Select](Optional ByVal Replace As Object = Nothing)
+        End Sub
+
         Friend Sub Remove(ByVal Sheet As Worksheet)
             List.Remove(Sheet)
             If Active Is Sheet Then Active = If(List.Count > 0, List(0), Nothing)
@@ -316,6 +326,9 @@ Namespace Microsoft.Office.Interop.Excel
         ''' <summary>Formats set on ranges, by range address and property name, e.g. "A1:C1|Font.Bold".</summary>
         Public ReadOnly Formats As New Dictionary(Of String, Object)
         Public ReadOnly MergedAreas As New List(Of String)
+        ''' <summary>Comments by the address of their cell.</summary>
+        Public ReadOnly Comments As New Dictionary(Of String, Comment)
+        Public ProtectedWith As Object
         Friend ReadOnly ColumnWidths As New Dictionary(Of Integer, Double)
         Friend ReadOnly RowHeights As New Dictionary(Of Integer, Double)
         Friend Selected As Range
@@ -407,6 +420,23 @@ Namespace Microsoft.Office.Interop.Excel
                 Return Cells.Columns(Index)
             End Get
         End Property
+
+        ''' <summary>From A1 to the last row and column that hold a value.</summary>
+        Public ReadOnly Property UsedRange As Range
+            Get
+                Dim LastRow = 1, LastColumn = 1
+                For Each Key In Values.Keys
+                    LastRow = Math.Max(LastRow, CInt(Key \ MaxColumns))
+                    LastColumn = Math.Max(LastColumn, CInt(Key Mod MaxColumns))
+                Next
+                Return New Range(Me, 1, 1, LastRow, LastColumn)
+            End Get
+        End Property
+
+        ''' <summary>Keeps the password the sheet was protected with.</summary>
+        Public Sub Protect(Optional ByVal Password As Object = Nothing, Optional ByVal DrawingObjects As Object = Nothing, Optional ByVal Contents As Object = Nothing, Optional ByVal Scenarios As Object = Nothing, Optional ByVal UserInterfaceOnly As Object = Nothing)
+            ProtectedWith = If(Password, "")
+        End Sub
 
         Public ReadOnly Property Rows(Optional ByVal Index As Object = Nothing) As Range
             Get
@@ -554,6 +584,13 @@ Namespace Microsoft.Office.Interop.Excel
                 If Index Is Nothing Then Return Me
                 Dim Parts = CStr(Index).Split(":"c)
                 Return New Range(Worksheet, Row1 + CInt(Parts(0)) - 1, Column1, Row1 + CInt(Parts(Parts.Length - 1)) - 1, Column2)
+            End Get
+        End Property
+
+        ''' <summary>The sheet's used block of cells (from A1), which holds this range's cells.</summary>
+        Public ReadOnly Property CurrentRegion As Range
+            Get
+                Return Worksheet.UsedRange
             End Get
         End Property
 
@@ -905,6 +942,13 @@ Namespace Microsoft.Office.Interop.Excel
             Return True
         End Function
 
+        Public Function AddComment(Optional ByVal Text As Object = Nothing) As Comment
+            Dim Note As New Comment
+            If Text IsNot Nothing Then Note.Text(Text)
+            Worksheet.Comments(Address()) = Note
+            Return Note
+        End Function
+
         Public Function BorderAround(Optional ByVal LineStyle As Object = Nothing, Optional ByVal Weight As Object = Nothing, Optional ByVal ColorIndex As Object = Nothing, Optional ByVal Color As Object = Nothing) As Object
             SetFormat("BorderAround", New Object() {LineStyle, Weight, ColorIndex, Color})
             Return True
@@ -1001,6 +1045,15 @@ Namespace Microsoft.Office.Interop.Excel
             End Set
         End Property
 
+        Public Property FontStyle As Object
+            Get
+                Return GetPart("FontStyle")
+            End Get
+            Set(ByVal Value As Object)
+                SetPart("FontStyle", Value)
+            End Set
+        End Property
+
         Public Property Name As Object
             Get
                 Return GetPart("Name")
@@ -1076,6 +1129,17 @@ Namespace Microsoft.Office.Interop.Excel
                 Return New Border(Owner, Prefix & Index.ToString() & ".")
             End Get
         End Property
+    End Class
+
+    Public Class Comment
+        Public Visible As Object = True
+        Private Note As String = ""
+
+        ''' <summary>The comment's text; given a text, sets it first.</summary>
+        Public Function Text(Optional ByVal NewText As Object = Nothing, Optional ByVal Start As Object = Nothing, Optional ByVal Overwrite As Object = Nothing) As String
+            If NewText IsNot Nothing Then Note = CStr(NewText)
+            Return Note
+        End Function
     End Class
 
     Public Class PageSetup
