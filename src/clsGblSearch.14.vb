@@ -1,24 +1,5 @@
 Partial Public Class clsGblSearch
 
-    Structure FabPOType
-        Dim Ret As Boolean
-        Dim PurNo As String
-        Dim Finyear As Integer
-        Dim PONO As Integer
-        Dim PoDt As String
-        Dim DelDt As String
-        Dim Reference As String
-        Dim vendorId As Integer
-        Dim Vendor As String
-        Dim Curr As String
-        Dim ProcessPurNo As Integer
-        Dim ProcessPoNo As Integer
-        Dim Source As String
-        Dim PurType As String
-        Dim PoType As String
-        Dim CompanyId As Long
-        Dim Company As String
-    End Structure
     Public Function RecFabPOHelp(ByVal DefText As String, ByVal StrCond As String) As FabPOType
         ReDim StrColName(10)
         ReDim StrColCap(10)
@@ -264,27 +245,6 @@ Partial Public Class clsGblSearch
         Return TrimPOObj
     End Function
 
-    Structure FabGrType
-        Dim ret As Boolean
-        Dim SRecNo As String
-        Dim Finyear As Integer
-        Dim RecNo As Integer
-        Dim PurNo As String
-        Dim PoNo As String
-        Dim PoDt As String
-        Dim DelDt As String
-        Dim DcDt As String
-        Dim RecDt As String
-        Dim Vendor As String
-        Dim VendorId As Integer
-        Dim Curr As String
-        Dim PurType As String
-        Dim PoType As String
-        Dim DcNo As String
-        Dim Remarks As String
-        Dim Company As String
-        Dim ToUnit As Integer
-    End Structure
     Public Function FabRecHelp(ByVal DefText As String, ByVal StrCond As String, Optional ByVal Type As String = "") As FabGrType
         ReDim StrColName(17)
         ReDim StrColCap(17)

@@ -170,20 +170,6 @@ Partial Public Class clsGblSearch
     ''' <summary>
     ''' This is the result of FabPORecHelp, and Ret False means nothing was returned.
     ''' </summary>
-    Structure FabPOType
-        Dim Ret As Boolean
-        Dim PurNo As String
-        Dim Finyear As Integer
-        Dim PONO As Integer
-        Dim PoDt As String
-        Dim DelDt As String
-        Dim Reference As String
-        Dim Vendor As String
-        Dim vendorId As Integer
-        Dim Curr As String
-        Dim PurType As String
-        Dim PoType As String
-    End Structure
     ''' <summary>
     ''' This looks up open fabric purchase orders, highest PONO first.
     ''' </summary>

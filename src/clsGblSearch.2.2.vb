@@ -24,12 +24,6 @@ Partial Public Class clsGblSearch
     ''' Shared by SalesCountryMasterHelp and SalesCountryHelp, so both fill the same fields from the
     ''' chosen row.
     ''' </summary>
-    Public Structure structSalesCountries
-        Dim Ret As Boolean
-        Dim CountryId As Long
-        Dim CountryName As String
-        Dim Active As String
-    End Structure
     ''' <summary>
     ''' Lists every sales country. "where 1 = 1" lets StrCond be appended as it is, so it must be
     ''' empty or start with " And". ORDER BY is added after it.
@@ -196,25 +190,6 @@ Partial Public Class clsGblSearch
     End Function
 #End Region
 
-    Public Structure UsersType
-        Dim ret As Boolean
-        Dim UserId As Integer
-        Dim UserName As String
-        Dim UserCode As String
-        Dim PatDept As String
-        Dim PatDeptId As String
-        Dim SampleDept As String
-        Dim SampDeptId As String
-        Dim MailId As String
-        Dim Sup1 As String
-        Dim Sup2 As String
-        Dim Mailpassword As String
-        Dim DeptId As Integer
-        Dim DesgId As Integer
-        Dim LCRequstActive As String
-        Dim LCRequstMailId As Integer
-    End Structure
-
     ''' <summary>
     ''' Lists users whose Active column equals cbinausr, which defaults to "Y". DefaultIndex and
     ''' HelpName go straight to PopulateControls.
@@ -311,25 +286,6 @@ Partial Public Class clsGblSearch
     ''' PurNo is kept as text and is the first visible column, captioned PoNo. PONO is the numeric
     ''' order key.
     ''' </summary>
-    Public Structure FabPOType
-        Dim Ret As Boolean
-        Dim PurNo As String
-        Dim PONO As Integer
-        Dim PoDt As String
-        Dim DelDt As String
-        Dim Vendor As String
-        Dim vendorId As Integer
-        Dim Curr As String
-        Dim Source As String
-        Dim PurType As String
-        Dim PoType As String
-        Dim Issueno As String
-        Dim RecNo As String
-        Dim CompanyId As Long
-        Dim Company As String
-        Dim wono As Integer
-        Dim Finyear As Integer
-    End Structure
     ''' <summary>
     ''' Lists fabric purchase orders. StrCond goes after the join conditions and before ORDER BY, so
     ''' it must be empty or begin with " and". With blnPoClose True, the default, only orders with

@@ -7,10 +7,6 @@ Partial Public Class clsGblSearch
     ''' Ret is True only when the dialog left at least one row in HelpDT. Otherwise issueTo stays
     ''' Nothing.
     ''' </summary>
-    Public Structure FabricIssueType
-        Dim Ret As Boolean
-        Dim issueTo As String
-    End Structure
 
     ''' <summary>
     ''' The list holds each distinct Issue_to value from tbl_Fabric_Issue_Hdr. Only the first row of
@@ -73,6 +69,7 @@ Partial Public Class clsGblSearch
         Dim Currency As String
         Dim ColorId As Integer
         Dim ColorCode As String
+        Dim IssueTo As String
     End Structure
 
     ''' <summary>
@@ -282,11 +279,6 @@ Partial Public Class clsGblSearch
         End Try
         Return mIct
     End Function
-    Public Structure SizeType
-        Dim Ret As Boolean
-        Dim Sizes As String
-        Dim SizeId As Integer
-    End Structure
     ''' <summary>
     ''' StrCond is added only when it is not blank. It must start with " And" because ORDER BY
     ''' SizeSlNo is appended after it.

@@ -91,25 +91,6 @@ Partial Public Class clsGblSearch
     End Function
 
 
-    Public Structure TrimCodeType
-        Dim Ret As Boolean
-        Dim TrimID As Long
-        Dim ItemCode As String
-        Dim TrimDesc As String
-        Dim TrimSize As String
-        Dim TrimColor As String
-        Dim TrimStyle As String
-        Dim UOM As String
-        Dim UOMID As Integer
-        Dim Rate As Double
-        Dim RateUOM As String
-        Dim RateUOMID As Integer
-        Dim Stock As Double
-        Dim Active As String
-        Dim Currency As String
-        Dim Itemtype As String
-        Dim TypeID As Long
-    End Structure
     Public Function TrimITemCodeewithBasicTrims(Optional ByVal strDefText As String = "", Optional ByVal strCond As String = "", Optional ByVal IntDefCol As Integer = 0, Optional ByVal blnActive As Boolean = True, Optional ByVal StrHType As String = "M") As TrimCodeType
         ReDim StrColName(16)
         ReDim StrColCap(16)

@@ -235,19 +235,6 @@ Partial Public Class clsGblSearch
 
     End Structure
 
-    Structure FactoryType1
-        Dim Ret As Boolean
-        Dim FactoryId As Long
-        Dim FactoryName As String
-        Dim Shcode As String
-        Dim Addr1 As String
-        Dim Area As String
-        Dim City As String
-        Dim State As String
-        Dim Country As String
-        Dim SwiftCode As String
-    End Structure
-
     Structure GenFabIssHelp
         Dim Ret As Boolean
         Dim issuesNo As Long
@@ -899,21 +886,6 @@ Partial Public Class clsGblSearch
         Dim Ret As Boolean
     End Structure
 
-    Structure FactoryBankType
-        Dim Ret As Boolean
-        Dim BankId As Long
-        Dim BankName As String
-        Dim Shcode As String
-        Dim Addr1 As String
-        Dim Area As String
-
-        Dim City As String
-        Dim State As String
-
-        Dim Country As String
-        Dim SwiftCode As String
-    End Structure
-
     Structure CountType
         Dim CountId As Integer
         Dim Count As String
@@ -1036,6 +1008,9 @@ Partial Public Class clsGblSearch
         Dim Company As String
         Dim CompanyId As Long
         Dim Tounit As Integer
+        Dim Issueno As String
+        Dim RecNo As String
+        Dim wono As Integer
 
     End Structure
 

@@ -207,34 +207,6 @@ Partial Public Class clsGblSearch
         Dim Inst As String
     End Structure
 
-    Public Structure ItemCodeType
-        Dim FabId As Integer
-        Dim Fabric As String
-        Dim TypeId As Integer
-        Dim Contentid As Integer
-        Dim Composition As String
-        Dim ItemCode As String
-        Dim GSM As Double
-        Dim Rate As Double
-        Dim OpStock As Double
-        Dim RateUOMId As Integer
-        Dim RateUOMCode As String
-        Dim UOMID As Integer
-        Dim UOMCode As String
-
-        Dim Ret As Boolean
-
-        Dim IssueTo As String
-        Dim Cons As Double
-        Dim Allow As Double
-        Dim Position As String
-
-        Dim source As String
-        Dim Remarks As String
-
-        Dim Currency As String
-    End Structure
-
 
     Public Structure ItemType
         Dim b As String
@@ -352,24 +324,6 @@ Partial Public Class clsGblSearch
         Dim TypeId As Integer
     End Structure
 
-    Public Structure MemoType
-        Dim ret As Boolean
-        Dim memANo As Integer
-        Dim memNo As Integer
-        Dim MemDt As String
-        Dim FromId As Integer
-        Dim FromUser As String
-        Dim ToId As Integer
-        Dim ToUser As String
-        Dim FromSec As String
-        Dim ToSec As String
-        Dim Message As String
-        Dim Reference As String
-        Dim Detail As String
-        Dim company As String
-        Dim companyId As Integer
-    End Structure
-
     ''' <summary>
     ''' The ten arrays are allocated independently and start as Nothing. Reading one entry across
     ''' all of them needs a bounds check on each array.
@@ -395,13 +349,6 @@ Partial Public Class clsGblSearch
         Dim UserName As String
     End Structure
 
-    Public Structure OrderProcessType
-        Dim Ret As Boolean
-        Dim OrderID As Integer
-        Dim ProcessId As Integer
-        Dim Process As String
-        Dim ProcessType As String
-    End Structure
     Public Structure OrderType
         Dim ret As Boolean
         Dim OrderNo As String
@@ -833,12 +780,6 @@ Partial Public Class clsGblSearch
         Dim TrackId As Integer()
         Dim TrackName As String()
     End Structure
-    Public Structure TemplateType
-        Dim TemplateId As Long
-        Dim TemplateName As String
-        Dim j As String
-        Dim Ret As Boolean
-    End Structure
     Public Structure TrackNames
         Dim TrackId As Integer
         Dim TrackName As String
@@ -883,33 +824,6 @@ Partial Public Class clsGblSearch
     End Structure
 
 
-    Public Structure TrimGrType
-        Dim ret As Boolean
-
-        Dim RecSNo As Integer
-        Dim RecNo As Integer
-        Dim RecDt As String
-        Dim DcDt As String
-        Dim Vendor As String
-        Dim VendorId As Integer
-        Dim PoNo As Integer
-        Dim PurNo As String
-        Dim Remarks As String
-        Dim Curr As String
-        Dim PoDt As String
-        Dim DelDt As String
-        Dim PurType As String
-        Dim PoType As String
-        Dim DcNo As String
-
-
-
-        Dim Company As String
-        Dim CompanyId As Integer
-
-        Dim ToUnit As Integer
-    End Structure
-
     Public Structure TrimPOType
         Dim Ret As Boolean
         Dim PurNo As String
@@ -936,17 +850,6 @@ Partial Public Class clsGblSearch
         Dim CompanyId As Long
         Dim tounit As Integer
         Dim Trim_Po_ID As Integer
-    End Structure
-    Public Structure TrimPoHelp
-        Dim Ret As Boolean
-        Dim Pono As Long
-        Dim PurNo As String
-        Dim Vendor As String
-        Dim Vendorid As Long
-        Dim Podt As String
-        Dim DelDt As String
-        Dim Company As String
-        Dim CompanyId As Long
     End Structure
     Public Structure TrimQcType
         Dim Ret As Boolean
@@ -1054,7 +957,9 @@ Partial Public Class clsGblSearch
         Dim UserName As String
         Dim Dept As String
         Dim PatDept As String
+        Dim PatDeptId As String
         Dim SampleDept As String
+        Dim SampDeptId As String
         Dim Designation As String
         Dim MailId As String
         Dim Sup1 As String
@@ -1170,18 +1075,7 @@ Partial Public Class clsGblSearch
         Dim REORDERQTY As Double
 
     End Structure
-    Public Structure structDepartment
-        Dim Ret As Boolean
-        Dim DeptId As Long
-        Dim Description As String
-    End Structure
 
-    Public Structure structDesignation
-        Dim Ret As Boolean
-        Dim DesgId As Long
-        Dim Description As String
-        Dim ManagFlag As String
-    End Structure
     ''' <summary>
     ''' CreatedDate and ModifiedDate are Strings, so ordering or comparing them compares text, not
     ''' dates. CreatedBy and ModifiedBy are Long ids.

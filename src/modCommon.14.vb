@@ -348,11 +348,4 @@ Partial Public Module modCommon
 
     End Function
 
-    ''' <summary>
-    ''' Encodes markup characters in data values so they show as text, so "A&amp;B" becomes
-    ''' "A&amp;amp;B".
-    ''' </summary>
-    Private Function HtmlText(ByVal value As String) As String
-        Return System.Net.WebUtility.HtmlEncode(value)
-    End Function
 End Module
