@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports CallavelControls
+Imports CallavelMenu = IsstControls.IsstMenu
 
 Partial Public Class Authentication
 
@@ -220,6 +220,26 @@ Partial Public Class Authentication
         Next
     End Sub
 #End Region
+
+    ''' <summary>
+    ''' One node for each top menu of the form that holds items, built as SubitemsToTree builds
+    ''' the nodes below it.
+    ''' </summary>
+    Private Sub MenuItemsToTree()
+        Dim MainMenu As Windows.Forms.MainMenu = CurrentForm.Menu.GetMainMenu()
+        For Each M As MenuItem In MainMenu.MenuItems
+            If M.IsParent Then 'Loading only Parent Menu Items
+                Dim T As New Windows.Forms.TreeNode
+                T.Text = M.Text
+                T.Checked = M.Enabled
+                T.Tag = M.Tag
+                T.ImageIndex = IIf(M.Visible, 1, 0)
+                T.SelectedImageIndex = T.ImageIndex
+                TreeToLoad.Nodes.Add(T)
+                SubitemsToTree(M, T)
+            End If
+        Next
+    End Sub
 
     ''' <summary>
     ''' Only CallavelMenu items get nodes. Any other item's children are skipped along with it.

@@ -895,7 +895,7 @@ Partial Public Class clsGblSearch
 
     End Structure
     Public Structure UOMCode
-        Dim g As String
+        Dim UOMCode As String
         Dim UOMId As Integer
         Dim UOMDesc As String
         Dim Ret As Boolean

@@ -19,7 +19,7 @@ Partial Public Module modCommon
             With DsGrid
                 ' An empty table leaves the grid untouched and returns False.
                 If .Tables(tbl).Rows.Count() <> 0 Then
-                    BlockGrid(grd)
+                    BlockGrid(grd, False)
                     grd.MaxRows = DsGrid.Tables(tbl).Rows.Count
                     For j = 0 To DsGrid.Tables(tbl).Rows.Count() - 1
                         Dim TempColumn As Object = DsGrid.Tables(tbl).Rows(j)

@@ -26,6 +26,12 @@ Partial Public Module modCommon
 
     Public gblCommonno As Long
 
+    ' Day() of Microsoft.VisualBasic, which the Day enum of System.Windows.Forms (imported by the
+    ' project) would hide from the files that call it.
+    Public Function Day(ByVal DateValue As Date) As Integer
+        Return DateAndTime.Day(DateValue)
+    End Function
+
     'samp Indent
     Public gblPoNo As Long
     Public gblPotype As String
