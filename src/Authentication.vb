@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports CallavelMenu = IsstControls.IsstMenu
+Imports CallavelControls
 
 Partial Public Class Authentication
 

@@ -4,9 +4,10 @@ Option Explicit On
 Namespace WovenServ
 
     ''' <summary>
-    ''' The service's copy of the parameter type enum, as the proxy generator gives it beside
-    ''' DbParameter: the callers write WovenServ.DbType.String and so on. Names and values are those
-    ''' of System.Data.DbType, and the SOAP message carries the name.
+    ''' The service's copies of the parameter enums, as the proxy generator gives them beside
+    ''' DbParameter: the callers write WovenServ.DbType.String, WovenServ.ParameterDirection.Input
+    ''' and so on. Names and values are those of System.Data's enums, and the SOAP message carries
+    ''' the name.
     ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.5420"), _
      System.SerializableAttribute(), _
@@ -39,6 +40,16 @@ Namespace WovenServ
         Xml = 25
         DateTime2 = 26
         DateTimeOffset = 27
+    End Enum
+
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.5420"), _
+     System.SerializableAttribute(), _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/Callavel.Torsatra.Dotnet.WebService/WovenService")> _
+    Public Enum ParameterDirection
+        Input = 1
+        Output = 2
+        InputOutput = 3
+        ReturnValue = 6
     End Enum
 
 End Namespace
