@@ -188,6 +188,67 @@ Public Class frmReport
         End If
     End Sub
 
+    ''' <summary>
+    ''' Shows the copy folder and the Special and Excel flags of xml\DOSxml.xml; FstChk is set last,
+    ''' so setting the boxes here writes nothing back.
+    ''' </summary>
+    Private Sub frmReport_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        Label2.Text = GetSetting("Mail", "Path", "CopyFolder", "Path Not Yet Set")
+        If Len(Dir(Application.StartupPath + "\xml\DOSxml.xml")) Then
+            DSChar = New DataSet
+            DSChar.ReadXml(Application.StartupPath + "\xml\DOSxml.xml")
+            ChkSpecial.Checked = (Val(DSChar.Tables(0).Rows(0).Item("Special")) = 1)
+            chkExpExcel.Checked = (Val(DSChar.Tables(0).Rows(0).Item("Excel")) = 1)
+        End If
+        FstChk = True
+    End Sub
+
+    ''' <summary>
+    ''' Saves the report text into the folder set with the path button, under the name the user
+    ''' gives; Filenam2 and Fullpath then name the saved file. False when no folder is set or no
+    ''' name is given.
+    ''' </summary>
+    Private Function SaveReportAs() As Boolean
+        Regval = GetSetting("Mail", "Path", "CopyFolder")
+        If Regval = "" Then
+            MsgBox("Path Not Yet Set", MsgBoxStyle.Information, Me.Text)
+            Return False
+        End If
+        Filename1 = Trim(InputBox("File Name", Me.Text))
+        If Filename1 = "" Then Return False
+        Filenam2 = Filename1 & ".txt"
+        Fullpath = System.IO.Path.Combine(Regval, Filenam2)
+        RTB1.SaveFile(Fullpath, RichTextBoxStreamType.PlainText)
+        Return True
+    End Function
+
+    Private Sub Btn_mtf_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            If SaveReportAs() Then MsgBox("Report Saved As " & Fullpath, MsgBoxStyle.Information, Me.Text)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Opens the mail window with the report attached: the file shown (Attach), or the text saved
+    ''' first under a name of the user's (AttachAs).
+    ''' </summary>
+    Private Sub btnEmail_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            If rbattas.Checked Then
+                If Not SaveReportAs() Then Exit Sub
+            Else
+                Fullpath = FilePath
+                Filenam2 = System.IO.Path.GetFileName(FilePath)
+            End If
+            Dim Mail As New FrmOutlookMail(Fullpath, Filenam2)
+            Mail.Show()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
     Private Sub frmReport_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Raised on every close, including the close that requests a reopen.
         RaiseEvent DisposeReport()

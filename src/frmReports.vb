@@ -156,6 +156,62 @@ Public Class frmReports
             MsgBox(ex.Message)
         End Try
     End Sub
+    ''' <summary>
+    ''' Export Excel: opens the report page in Excel, as Export Word does in Word.
+    ''' </summary>
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        On Error Resume Next
+        Dim oappExcel As Object
+        oappExcel = CreateObject("Excel.Application")
+        oappExcel.Workbooks.Open(Application.CommonAppDataPath & "\Report.html")
+        oappExcel.Visible = True
+    End Sub
+
+    ''' <summary>
+    ''' Save As: copies the report page into the folder set with Change Path, under the name the
+    ''' user gives. False when no folder is set or no name is given.
+    ''' </summary>
+    Private Function SaveReportAs() As Boolean
+        Regval = GetSetting("Mail", "Path", "CopyFolder")
+        If Regval = "" Then
+            MsgBox("Path Not Yet Set", MsgBoxStyle.Information, Me.Text)
+            Return False
+        End If
+        Filename1 = Trim(InputBox("File Name", Me.Text))
+        If Filename1 = "" Then Return False
+        Filenam2 = Filename1 & ".html"
+        Fullpath = System.IO.Path.Combine(Regval, Filenam2)
+        System.IO.File.Copy(Application.CommonAppDataPath & "\Report.html", Fullpath, True)
+        Return True
+    End Function
+
+    Private Sub Txt_Mtf_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            If SaveReportAs() Then MsgBox("Report Saved As " & Fullpath, MsgBoxStyle.Information, Me.Text)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Mail: opens the mail window with the report page attached, as Report.html (Attach) or
+    ''' saved first under a name of the user's (AttachAs).
+    ''' </summary>
+    Private Sub Txt_Mail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            If rbattas.Checked Then
+                If Not SaveReportAs() Then Exit Sub
+            Else
+                Filenam2 = "Report.html"
+                Fullpath = Application.CommonAppDataPath & "\" & Filenam2
+            End If
+            Dim Mail As New FrmOutlookMail(Fullpath, Filenam2)
+            Mail.Show()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
     Private Sub WebControl_DocumentComplete(ByVal sender As Object, ByVal e As AxSHDocVW.DWebBrowserEvents2_DocumentCompleteEvent) Handles WebControl.DocumentComplete
 
     End Sub
