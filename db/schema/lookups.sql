@@ -2,7 +2,7 @@
 -- with the columns the lookups and their callers read. Plain SQLite; the server stand-in runs
 -- every db/schema/*.sql at first start.
 
-CREATE TABLE IF NOT EXISTS tblCountryMst (
+create table tblCountryMst (
     CountryId INTEGER PRIMARY KEY,
     Country TEXT NOT NULL,
     Curr TEXT,
@@ -12,7 +12,7 @@ CREATE TABLE IF NOT EXISTS tblCountryMst (
     RealPart TEXT
 );
 
-CREATE TABLE IF NOT EXISTS tblSalesCountryMst (
+create table tblSalesCountryMst (
     CountryId INTEGER PRIMARY KEY,
     CountryName TEXT NOT NULL,
     Active TEXT DEFAULT 'Y',
@@ -23,26 +23,15 @@ CREATE TABLE IF NOT EXISTS tblSalesCountryMst (
     ModifiedDate TEXT
 );
 
-CREATE TABLE IF NOT EXISTS tblCountryAssignDtl (
+create table tblCountryAssignDtl (
     BuyerId INTEGER,
     CountryId INTEGER
 );
 
--- Agents, vendors, units, banks and the other accounts: AccType tells which.
-CREATE TABLE IF NOT EXISTS tblGenMst (
-    AccId INTEGER PRIMARY KEY,
-    AccName TEXT NOT NULL,
-    AccType TEXT,
-    ShCode TEXT,
-    Addr1 TEXT, Addr2 TEXT, Addr3 TEXT, Area TEXT, City TEXT, State TEXT, Country TEXT,
-    Pincode TEXT, Tel TEXT, Cell TEXT, Fax TEXT, Person TEXT, MailId TEXT, WebSite TEXT,
-    STaxNo TEXT, CTaxNo TEXT, IACNo TEXT, AreaCode TEXT, SBINo TEXT, RegNo TEXT, STINNo TEXT,
-    SwiftCode TEXT,
-    UnitPerProd REAL DEFAULT 0,
-    UnitPassword TEXT
-);
+-- tblGenMst (agents, vendors, units, banks: AccType tells which), tblCompanyMst and tblBuyerLog
+-- stand in admin.sql.
 
-CREATE TABLE IF NOT EXISTS tblBuyerMst (
+create table tblBuyerMst (
     BuyerId INTEGER PRIMARY KEY,
     Buyer TEXT NOT NULL,
     ShCode TEXT,
@@ -57,14 +46,8 @@ CREATE TABLE IF NOT EXISTS tblBuyerMst (
     PortFolio TEXT DEFAULT ''
 );
 
--- The buyers a user may work on.
-CREATE TABLE IF NOT EXISTS tblBuyerLog (
-    BuyerId INTEGER,
-    UserId INTEGER
-);
-
 -- A buyer with its agent (an account of tblGenMst) and its buyer group (another buyer).
-CREATE VIEW IF NOT EXISTS BuyAgent AS
+create view BuyAgent AS
 SELECT B.BuyerId, B.Buyer, B.ShCode, ifnull(A.AccName, '') AS Agent, ifnull(A.ShCode, '') AS AgShort,
        B.PortFolio, B.LeadDays AS BufferDays, G.Buyer AS BuyerGrp, B.GBuyerId, B.AgentId,
        B.Addr1, B.Addr2, B.Area, B.City, B.State, B.Country
@@ -73,18 +56,18 @@ LEFT JOIN tblGenMst A ON A.AccId = B.AgentId
 LEFT JOIN tblBuyerMst G ON G.BuyerId = B.GBuyerId;
 
 -- Buyers and agents in one list, as the help that picks either reads it.
-CREATE VIEW IF NOT EXISTS BuyAgentView AS
+create view BuyAgentView AS
 SELECT Buyer AS Name, ShCode, 'B' AS Type, BuyerId AS Id FROM tblBuyerMst
 UNION ALL
 SELECT AccName, ShCode, 'A', AccId FROM tblGenMst WHERE AccType = 'A';
 
-CREATE TABLE IF NOT EXISTS tblUOMMst (
+create table tblUOMMst (
     UOMId INTEGER PRIMARY KEY,
     UOMCode TEXT NOT NULL,
     UOMDesc TEXT
 );
 
-CREATE TABLE IF NOT EXISTS tblUOMConvertMst (
+create table tblUOMConvertMst (
     UOMConverterId INTEGER PRIMARY KEY,
     Base_UOMId INTEGER,
     Target_UOMId INTEGER,
@@ -92,17 +75,17 @@ CREATE TABLE IF NOT EXISTS tblUOMConvertMst (
     ToConvertValue REAL
 );
 
-CREATE TABLE IF NOT EXISTS tblSeasonMst (
+create table tblSeasonMst (
     SeasonId INTEGER PRIMARY KEY,
     Season TEXT NOT NULL
 );
 
-CREATE TABLE IF NOT EXISTS tblDivMst (
+create table tblDivMst (
     DivId INTEGER PRIMARY KEY,
     Division TEXT NOT NULL
 );
 
-CREATE TABLE IF NOT EXISTS tblGarmentMst (
+create table tblGarmentMst (
     GarmentId INTEGER PRIMARY KEY,
     Garment TEXT NOT NULL,
     Type TEXT,
@@ -111,93 +94,93 @@ CREATE TABLE IF NOT EXISTS tblGarmentMst (
 );
 
 -- The garment types a garment's Type names.
-CREATE VIEW IF NOT EXISTS GarmentTypeView AS
+create view GarmentTypeView AS
 SELECT 'K' AS Type, 'Knits' AS TypeName
 UNION ALL SELECT 'W', 'Woven';
 
 -- Item types (fabric qualities, trim types): Type 'F' fabric, 'T' trim, 'Y' yarn, 'K' knit.
-CREATE TABLE IF NOT EXISTS tblTypeMst (
+create table tblTypeMst (
     TypeId INTEGER PRIMARY KEY,
     ItemType TEXT NOT NULL,
     Type TEXT,
     Active TEXT DEFAULT 'Y'
 );
 
-CREATE TABLE IF NOT EXISTS tblContentMst (
+create table tblContentMst (
     ContentId INTEGER PRIMARY KEY,
     Content TEXT NOT NULL,
     Type TEXT
 );
 
-CREATE TABLE IF NOT EXISTS tblCountMst (
+create table tblCountMst (
     CountId INTEGER PRIMARY KEY,
     Counts TEXT NOT NULL,
     CntCns TEXT,
     Active TEXT DEFAULT 'Y'
 );
 
-CREATE TABLE IF NOT EXISTS tblColorMst (
+create table tblColorMst (
     ColorId INTEGER PRIMARY KEY,
     ColorCode TEXT,
     ColorDesc TEXT
 );
 
-CREATE TABLE IF NOT EXISTS tblSizeMst (
+create table tblSizeMst (
     SizeId INTEGER PRIMARY KEY,
     Sizes TEXT NOT NULL,
     SizeSlno INTEGER
 );
 
-CREATE TABLE IF NOT EXISTS tblComponentMst (
+create table tblComponentMst (
     ComponentId INTEGER PRIMARY KEY,
     Component TEXT NOT NULL,
     CType TEXT
 );
 
-CREATE TABLE IF NOT EXISTS tblGarCompMst (
+create table tblGarCompMst (
     GarmentId INTEGER,
     ComponentId INTEGER,
     Slno INTEGER
 );
 
-CREATE TABLE IF NOT EXISTS tblDepartmentMst (
+create table tblDepartmentMst (
     Dept_Id INTEGER PRIMARY KEY,
     Description TEXT NOT NULL
 );
 
-CREATE TABLE IF NOT EXISTS tblDesignationMst (
+create table tblDesignationMst (
     Desg_Id INTEGER PRIMARY KEY,
     Description TEXT NOT NULL,
     ManagFlag TEXT
 );
 
-CREATE TABLE IF NOT EXISTS tblCatMst (
+create table tblCatMst (
     CatId INTEGER PRIMARY KEY,
     CatDesc TEXT NOT NULL
 );
 
-CREATE TABLE IF NOT EXISTS tblStylishMst (
+create table tblStylishMst (
     StylishId INTEGER PRIMARY KEY,
     StylishDesc TEXT NOT NULL
 );
 
-CREATE TABLE IF NOT EXISTS tblSampleTypeMst (
+create table tblSampleTypeMst (
     STypeId INTEGER PRIMARY KEY,
     SampleType TEXT NOT NULL
 );
 
-CREATE TABLE IF NOT EXISTS tblTrackMst (
+create table tblTrackMst (
     TrackId INTEGER PRIMARY KEY,
     TrackName TEXT NOT NULL
 );
 
-CREATE TABLE IF NOT EXISTS tblPPMst (
+create table tblPPMst (
     PPId INTEGER PRIMARY KEY,
     PPDesc TEXT NOT NULL,
     Type TEXT
 );
 
-CREATE TABLE IF NOT EXISTS tblTaxMst (
+create table tblTaxMst (
     TaxId INTEGER PRIMARY KEY,
     TaxName TEXT NOT NULL,
     TaxPer REAL DEFAULT 0,
@@ -206,7 +189,7 @@ CREATE TABLE IF NOT EXISTS tblTaxMst (
     SurPer REAL DEFAULT 0
 );
 
-CREATE TABLE IF NOT EXISTS tblProcessMst (
+create table tblProcessMst (
     ProcessId INTEGER PRIMARY KEY,
     Process TEXT NOT NULL,
     ShCode TEXT,
@@ -215,7 +198,7 @@ CREATE TABLE IF NOT EXISTS tblProcessMst (
     POAllow TEXT, IssueAllow TEXT, RecAllow TEXT
 );
 
-CREATE TABLE IF NOT EXISTS tblProdProcessMst (
+create table tblProdProcessMst (
     ProdProcessId INTEGER PRIMARY KEY,
     ProdName TEXT NOT NULL,
     Type TEXT,
@@ -224,21 +207,21 @@ CREATE TABLE IF NOT EXISTS tblProdProcessMst (
     PaidByTorsatra TEXT
 );
 
-CREATE VIEW IF NOT EXISTS ProcessHelpView AS
+create view ProcessHelpView AS
 SELECT ProdProcessId, ProdName, Type FROM tblProdProcessMst;
 
-CREATE TABLE IF NOT EXISTS tblMachTypeMst (
+create table tblMachTypeMst (
     MachTypeId INTEGER PRIMARY KEY,
     MachineType TEXT NOT NULL
 );
 
-CREATE TABLE IF NOT EXISTS tblMachineMst (
+create table tblMachineMst (
     MachineId INTEGER PRIMARY KEY,
     MachineName TEXT NOT NULL,
     MachTypeId INTEGER
 );
 
-CREATE TABLE IF NOT EXISTS tblFabricMst (
+create table tblFabricMst (
     FabId INTEGER PRIMARY KEY,
     ItemCode TEXT,
     UserCode TEXT,
@@ -266,7 +249,7 @@ CREATE TABLE IF NOT EXISTS tblFabricMst (
 );
 
 -- A fabric with the names of its quality, content, count and weave.
-CREATE VIEW IF NOT EXISTS FabricMst AS
+create view FabricMst AS
 SELECT F.*, T.ItemType, T.ItemType AS FabName, C.Content, N.Counts, W.ItemType AS WeavenType
 FROM tblFabricMst F
 LEFT JOIN tblTypeMst T ON T.TypeId = F.TypeId
@@ -274,7 +257,7 @@ LEFT JOIN tblContentMst C ON C.ContentId = F.ContentId
 LEFT JOIN tblCountMst N ON N.CountId = F.CountId
 LEFT JOIN tblTypeMst W ON W.TypeId = F.WeavenId;
 
-CREATE TABLE IF NOT EXISTS tblTrimMst (
+create table tblTrimMst (
     TrimId INTEGER PRIMARY KEY,
     ItemCode TEXT,
     UserCode TEXT,
@@ -301,14 +284,14 @@ CREATE TABLE IF NOT EXISTS tblTrimMst (
 );
 
 -- A trim with the names of its type, content and category.
-CREATE VIEW IF NOT EXISTS QryTrimMst AS
+create view QryTrimMst AS
 SELECT M.*, T.ItemType, T.ItemType AS Type, C.Content, K.CatDesc
 FROM tblTrimMst M
 LEFT JOIN tblTypeMst T ON T.TypeId = M.TypeId
 LEFT JOIN tblContentMst C ON C.ContentId = M.ContentId
 LEFT JOIN tblCatMst K ON K.CatId = M.CatId;
 
-CREATE TABLE IF NOT EXISTS tblYarnMst (
+create table tblYarnMst (
     YarnId INTEGER PRIMARY KEY,
     YarnName TEXT NOT NULL,
     ItemCode TEXT,
@@ -326,24 +309,24 @@ CREATE TABLE IF NOT EXISTS tblYarnMst (
     Active TEXT DEFAULT 'Y'
 );
 
-CREATE VIEW IF NOT EXISTS YarnMst AS
+create view YarnMst AS
 SELECT Y.*, T.ItemType, C.Content, N.Counts
 FROM tblYarnMst Y
 LEFT JOIN tblTypeMst T ON T.TypeId = Y.TypeId
 LEFT JOIN tblContentMst C ON C.ContentId = Y.ContentId
 LEFT JOIN tblCountMst N ON N.CountId = Y.CountId;
 
-CREATE TABLE IF NOT EXISTS tblYarnTypeMst (
+create table tblYarnTypeMst (
     Yarn_Type_Id INTEGER PRIMARY KEY,
     Yarn_Type TEXT NOT NULL
 );
 
-CREATE TABLE IF NOT EXISTS tblYarnCountMst (
+create table tblYarnCountMst (
     Yarn_Count_Id INTEGER PRIMARY KEY,
     Yarn_Count_Description TEXT NOT NULL
 );
 
-CREATE TABLE IF NOT EXISTS Yarn_Mst (
+create table Yarn_Mst (
     Yarn_Id INTEGER PRIMARY KEY,
     Yarn_Code TEXT,
     Yarn_Type_Id INTEGER,
@@ -356,7 +339,7 @@ CREATE TABLE IF NOT EXISTS Yarn_Mst (
     UOM_Id INTEGER
 );
 
-CREATE TABLE IF NOT EXISTS tblTermsTemplate (
+create table tblTermsTemplate (
     Terms_Template_Id INTEGER PRIMARY KEY,
     Terms_TemplateName TEXT NOT NULL,
     TemplateType TEXT
