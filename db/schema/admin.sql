@@ -7,7 +7,13 @@ create table tblCompanyMst (
 
 create table tblGenMst (
   AccId integer primary key, AccName text not null, AccType text default '', Type text default '',
-  ShCode text default '');
+  ShCode text default '',
+  Addr1 text default '', Addr2 text default '', Addr3 text default '', Area text default '',
+  City text default '', State text default '', Country text default '', Pincode text default '',
+  Tel text default '', Cell text default '', Fax text default '', Person text default '',
+  MailId text default '', WebSite text default '', STaxNo text default '', CTaxNo text default '',
+  IACNo text default '', AreaCode text default '', SBINo text default '', RegNo text default '',
+  STINNo text default '', SwiftCode text default '', UnitPerProd real default 0, UnitPassword text default '');
 
 -- The companies (Type C) and the units (tblGenMst, AccType U) that purchases go to.
 create view KPurchaseUnit as
