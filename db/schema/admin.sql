@@ -7,7 +7,7 @@ create table tblCompanyMst (
 
 create table tblGenMst (
   AccId integer primary key, AccName text not null, AccType text default '', Type text default '',
-  ShCode text default '');
+  ShCode text default '', Password text default '');
 
 -- The companies (Type C) and the units (tblGenMst, AccType U) that purchases go to.
 create view KPurchaseUnit as

@@ -40,4 +40,25 @@ Partial Public Class Operations
         Return IO.File.GetLastWriteTime(file)
     End Function
 
+    ''' <summary>
+    ''' Admin › Change Password (frmChangePass): the user's new password, which the next login
+    ''' reads from LoginRet; "" when done, "Error: ..." when the update fails.
+    ''' </summary>
+    Public Shared Function UserPasswordUpdate(ByVal c As SoapCall) As Object
+        Dim parameters As New Dictionary(Of String, Object)
+        parameters("@UserId") = Val(c.Text("lngUserId"))
+        parameters("@Password") = c.Text("StrPassword")
+        Return Statement(Function() Db.Run("update tblUserMst set Password = @Password where UserId = @UserId", parameters))
+    End Function
+
+    ''' <summary>
+    ''' Admin › Change Factory Password: the password of a factory (a unit of tblGenMst).
+    ''' </summary>
+    Public Shared Function FactoryPasswordUpdate(ByVal c As SoapCall) As Object
+        Dim parameters As New Dictionary(Of String, Object)
+        parameters("@AccId") = Val(c.Text("lngFactoryId"))
+        parameters("@Password") = c.Text("StrPassword")
+        Return Statement(Function() Db.Run("update tblGenMst set Password = @Password where AccId = @AccId", parameters))
+    End Function
+
 End Class
