@@ -168,10 +168,11 @@ Public Class FrmCountryMapping
   ''' Returns True when either cell has text. Otherwise it falls through and returns False.
   ''' </summary>
   Private Function RowValid(ByVal rcount As Integer) As Boolean
+      Dim Str As String
       With grddetails
           .Row = rcount
           .Col = COLBuyer
-          Dim Str As String = Trim(.Text)
+          Str = Trim(.Text)
           .Col = COLCountry
           Str = Str & Trim(.Text)
       End With
@@ -216,7 +217,7 @@ Public Class FrmCountryMapping
                           Next
                           If Len(Trim(str1)) > 0 Then
                               ' Drops the trailing comma left by the loop.
-                              str1 = Left(str1, str1.Length - 1)
+                              str1 = Microsoft.VisualBasic.Left(str1, str1.Length - 1)
                               sql = sql & " And BuyerId Not in (" & str1 & ")"
                           End If
                           .Row = .ActiveRow

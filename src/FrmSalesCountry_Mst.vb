@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports System.String
 Imports GenCode128
 Imports BarcodeLib.Barcode.WinForms
 Public Class FrmSalesCountry_Mst
