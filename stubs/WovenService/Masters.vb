@@ -1,0 +1,568 @@
+' Server stand-in operations of the Admin and Master screens (issue 9): the saves write the rows
+' of the DataSet the screen sends (its GetXml(), an XmlNode) into their tables, the deletes remove
+' them, the retrieves and the prints read them back as the screens parse them. A save or a delete
+' answers "" when it is done and the database's message when it is not.
+Imports System.Xml
+
+Partial Public Class Operations
+
+#Region "Helpers"
+
+    ''' <summary>
+    ''' An XmlNode argument holding a DataSet's GetXml(): its tables and rows, all as text.
+    ''' </summary>
+    Private Shared Function XmlArg(ByVal c As SoapCall, ByVal name As String) As DataSet
+        Dim ds As New DataSet
+        Dim e = c.Arg(name)
+        If e Is Nothing Then Return ds
+        For Each n As XmlNode In e.ChildNodes
+            If n.NodeType = XmlNodeType.Element Then
+                ds.ReadXml(New XmlNodeReader(n))
+                Exit For
+            End If
+        Next
+        Return ds
+    End Function
+
+    Private Shared Function TableOf(ByVal ds As DataSet, ByVal name As String) As DataTable
+        If ds.Tables.Contains(name) Then Return ds.Tables(name)
+        If ds.Tables.Count > 0 Then Return ds.Tables(0)
+        Return New DataTable(name)
+    End Function
+
+    Private Shared Function ColumnsOf(ByVal table As String) As HashSet(Of String)
+        Dim names As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+        For Each r As DataRow In Db.Run("pragma table_info([" & table & "])", Nothing).Tables(0).Rows
+            names.Add(CStr(r("name")))
+        Next
+        Return names
+    End Function
+
+    Private Shared Function Field(ByVal r As DataRow, ByVal name As String) As String
+        If Not r.Table.Columns.Contains(name) Then Return ""
+        Return Db.Text(r(name)).Trim()
+    End Function
+
+    ''' <summary>
+    ''' Writes the rows into the table: a row whose key is set and whose OpType is not New
+    ''' updates that record, any other row is added (under a new key when its key is 0).
+    ''' Columns that the table lacks are left aside. Answers the key of the last row.
+    ''' </summary>
+    Private Shared Function Store(ByVal t As DataTable, ByVal table As String, ByVal key As String) As Long
+        Dim columns = ColumnsOf(table)
+        Dim id As Long
+        For Each r As DataRow In t.Rows
+            id = CLng(Val(Field(r, key)))
+            Dim values As New Dictionary(Of String, Object), names As New List(Of String)
+            For Each col As DataColumn In t.Columns
+                If String.Compare(col.ColumnName, key, True) = 0 OrElse Not columns.Contains(col.ColumnName) Then Continue For
+                names.Add("[" & col.ColumnName & "]")
+                values("@p" & values.Count) = r(col)
+            Next
+            values("@Id") = id
+            Dim exists = id > 0 AndAlso Db.Run("select 1 from [" & table & "] where [" & key & "] = @Id", values).Tables(0).Rows.Count > 0
+            If exists AndAlso Not Field(r, "OpType").Equals("New", StringComparison.OrdinalIgnoreCase) Then
+                Dim sets As New List(Of String)
+                For i = 0 To names.Count - 1
+                    sets.Add(names(i) & " = @p" & i)
+                Next
+                If sets.Count > 0 Then Db.Run("update [" & table & "] set " & String.Join(",", sets) & " where [" & key & "] = @Id", values)
+            Else
+                If id > 0 Then names.Insert(0, "[" & key & "]")
+                Dim params As New List(Of String)(values.Keys)
+                params.Remove("@Id")
+                If id > 0 Then params.Insert(0, "@Id")
+                Db.Run("insert into [" & table & "] (" & String.Join(",", names) & ") values (" & String.Join(",", params) & ")", values)
+                If id <= 0 Then id = CLng(Db.Run("select last_insert_rowid()", Nothing).Tables(0).Rows(0)(0))
+            End If
+        Next
+        Return id
+    End Function
+
+    ''' <summary>
+    ''' The detail rows of one record: those of the table under the parent's key are replaced by
+    ''' the rows sent.
+    ''' </summary>
+    Private Shared Sub Replace(ByVal t As DataTable, ByVal table As String, ByVal parentKey As String, ByVal parentId As Object)
+        Dim p As New Dictionary(Of String, Object)
+        p("@Id") = parentId
+        Db.Run("delete from [" & table & "] where [" & parentKey & "] = @Id", p)
+        If t.Columns.Contains(parentKey) Then
+            For Each r As DataRow In t.Rows
+                r(parentKey) = parentId
+            Next
+        End If
+        InsertRows(t, table)
+    End Sub
+
+    Private Shared Sub InsertRows(ByVal t As DataTable, ByVal table As String)
+        Dim columns = ColumnsOf(table)
+        For Each r As DataRow In t.Rows
+            Dim values As New Dictionary(Of String, Object), names As New List(Of String)
+            For Each col As DataColumn In t.Columns
+                If Not columns.Contains(col.ColumnName) Then Continue For
+                names.Add("[" & col.ColumnName & "]")
+                values("@p" & values.Count) = r(col)
+            Next
+            Db.Run("insert into [" & table & "] (" & String.Join(",", names) & ") values (" & String.Join(",", values.Keys) & ")", values)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Saves the one table of the sent DataSet; "" when done, else the database's message.
+    ''' </summary>
+    Private Shared Function SaveMaster(ByVal c As SoapCall, ByVal arg As String, ByVal table As String, ByVal key As String) As String
+        Return Done(Sub() Store(TableOf(XmlArg(c, arg), table), table, key))
+    End Function
+
+    Private Shared Function Remove(ByVal table As String, ByVal key As String, ByVal id As Object) As String
+        Dim p As New Dictionary(Of String, Object)
+        p("@Id") = Val(id)
+        Return Done(Sub() Db.Run("delete from [" & table & "] where [" & key & "] = @Id", p))
+    End Function
+
+    Private Shared Function Done(ByVal work As Action) As String
+        Try
+            work()
+            Return ""
+        Catch ex As SqliteException
+            Return "Error: " & ex.Message
+        End Try
+    End Function
+
+    Private Shared Function Read(ByVal sql As String, ByVal ParamArray values() As Object) As Rows
+        Dim p As New Dictionary(Of String, Object)
+        For i = 0 To values.Length - 1
+            p("@p" & i) = values(i)
+        Next
+        Return New Rows(Db.Run(sql, p))
+    End Function
+
+#End Region
+
+#Region "Company, buyer and general accounts (frmMaster)"
+
+    Public Shared Function rCompanySave(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "xmlDoc", "tblCompanyMst", "CompanyId")
+    End Function
+
+    Public Shared Function rBuyerSave(ByVal c As SoapCall) As Object
+        Dim ds = XmlArg(c, "xmlDoc")
+        Return Done(Sub()
+                        Dim id = Store(TableOf(ds, "tblBuyerMst"), "tblBuyerMst", "BuyerId")
+                        If ds.Tables.Contains("tblcountryDtl") Then Replace(ds.Tables("tblcountryDtl"), "tblcountryDtl", "BuyerId", id)
+                    End Sub)
+    End Function
+
+    Public Shared Function rGenMstSave(ByVal c As SoapCall) As Object
+        Dim ds = XmlArg(c, "xmlDoc")
+        Return Done(Sub()
+                        Dim id = Store(TableOf(ds, "tblGenMst"), "tblGenMst", "AccId")
+                        If ds.Tables.Contains("tblCategoryAssignDtl") Then Replace(ds.Tables("tblCategoryAssignDtl"), "tblCategoryAssignDtl", "GenId", id)
+                    End Sub)
+    End Function
+
+    ''' <summary>
+    ''' The banks of a company, a buyer or an account: those of the first row's owner are replaced.
+    ''' </summary>
+    Public Shared Function RSaveBankAssign(ByVal c As SoapCall) As Object
+        Dim t = TableOf(XmlArg(c, "xmlDoc"), "tblBankAssignDtl")
+        If t.Rows.Count = 0 Then Return ""
+        Dim r = t.Rows(0)
+        For Each owner In {"CompanyId", "BuyerId", "GenId"}
+            If Val(Field(r, owner)) > 0 Then Return Done(Sub() Replace(t, "tblBankAssignDtl", owner, Val(Field(r, owner))))
+        Next
+        Return ""
+    End Function
+
+    Public Shared Function RSaveRegAndVAT(ByVal c As SoapCall) As Object
+        Dim t = TableOf(XmlArg(c, "xmlDoc"), "tblRegAndVATDtl")
+        If t.Rows.Count = 0 Then Return ""
+        Return Done(Sub() Replace(t, "tblRegAndVATDtl", "CompanyId", Val(Field(t.Rows(0), "CompanyId"))))
+    End Function
+
+    Public Shared Function rCompanyDet(ByVal c As SoapCall) As Object
+        Return Read("select * from tblCompanyMst where CompanyId = @p0", Val(c.Text("lngCompanyId")))
+    End Function
+
+    Public Shared Function rBuyerDet(ByVal c As SoapCall) As Object
+        Return Read("select * from tblBuyerMst where BuyerId = @p0", Val(c.Text("lngBuyerId")))
+    End Function
+
+    Public Shared Function rGeneralDet(ByVal c As SoapCall) As Object
+        Return Read("select *, AccType as MasterType from tblGenMst where AccId = @p0", Val(c.Text("lngAccId")))
+    End Function
+
+    Public Shared Function rCompanyMstDelete(ByVal c As SoapCall) As Object
+        Return Remove("tblCompanyMst", "CompanyId", c.Text("intCompanyId"))
+    End Function
+
+    Public Shared Function rBuyerMstDelete(ByVal c As SoapCall) As Object
+        Return Remove("tblBuyerMst", "BuyerId", c.Text("intBuyerId"))
+    End Function
+
+    Public Shared Function rGeneralMstDelete(ByVal c As SoapCall) As Object
+        Return Remove("tblGenMst", "AccId", c.Text("intAccId"))
+    End Function
+
+    Public Shared Function ChkRecords(ByVal c As SoapCall) As Object
+        Return Db.Query(c.Text("StrQry")).Tables(0).Rows.Count > 0
+    End Function
+
+    Public Shared Function RepCompanyMst(ByVal c As SoapCall) As Object
+        Return Read("select * from tblCompanyMst order by Company")
+    End Function
+
+    Public Shared Function RepBuyerMst(ByVal c As SoapCall) As Object
+        Return Read("select * from BuyAgent order by Buyer")
+    End Function
+
+#End Region
+
+#Region "The common masters (frmCommonMst) and the small ones"
+
+    Public Shared Function rDivisionSave(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "xmlDoc", "tblDivMst", "DivId")
+    End Function
+
+    Public Shared Function rDivisionDel(ByVal c As SoapCall) As Object
+        Return Remove("tblDivMst", "DivId", c.Text("intDivId"))
+    End Function
+
+    Public Shared Function rSeasonSave(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "xmlDoc", "tblSeasonMst", "SeasonId")
+    End Function
+
+    Public Shared Function rSeasonDel(ByVal c As SoapCall) As Object
+        Return Remove("tblSeasonMst", "SeasonId", c.Text("intSeasonId"))
+    End Function
+
+    Public Shared Function rStylishSave(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "xmlDoc", "tblStylishMst", "StylishId")
+    End Function
+
+    Public Shared Function rStylishDel(ByVal c As SoapCall) As Object
+        Return Remove("tblStylishMst", "StylishId", c.Text("intSeasonId"))
+    End Function
+
+    Public Shared Function rSampleTypeSave(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "xmlDoc", "tblSampleTypeMst", "STypeId")
+    End Function
+
+    Public Shared Function rSampleTypeDel(ByVal c As SoapCall) As Object
+        Return Remove("tblSampleTypeMst", "STypeId", c.Text("lngSTypeId"))
+    End Function
+
+    ''' <summary>
+    ''' Item types; a new one answers its id (the Trim Description screen links its suppliers to it).
+    ''' </summary>
+    Public Shared Function rTypeSave(ByVal c As SoapCall) As Object
+        Dim t = TableOf(XmlArg(c, "xmlDoc"), "tblTypeMst")
+        Dim isNew = t.Rows.Count > 0 AndAlso Field(t.Rows(0), "OpType") = "New"
+        Dim id As Long
+        Dim result = Done(Sub() id = Store(t, "tblTypeMst", "TypeId"))
+        If result = "" AndAlso isNew Then Return CStr(id)
+        Return result
+    End Function
+
+    Public Shared Function rTypeDel(ByVal c As SoapCall) As Object
+        Return Remove("tblTypeMst", "TypeId", c.Text("intTypeId"))
+    End Function
+
+    Public Shared Function rTrackSave(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "xmlDoc", "tblTrackMst", "TrackId")
+    End Function
+
+    Public Shared Function rTrackDel(ByVal c As SoapCall) As Object
+        Return Remove("tblTrackMst", "TrackId", c.Text("intTrackId"))
+    End Function
+
+    ''' <summary>
+    ''' Components: the screen sends the kind as Type, the table keeps it as CType.
+    ''' </summary>
+    Public Shared Function rComponentSave(ByVal c As SoapCall) As Object
+        Dim t = TableOf(XmlArg(c, "xmlDoc"), "tblComponentMst")
+        If t.Columns.Contains("Type") AndAlso Not t.Columns.Contains("CType") Then t.Columns("Type").ColumnName = "CType"
+        Return Done(Sub() Store(t, "tblComponentMst", "ComponentId"))
+    End Function
+
+    Public Shared Function rComponentDel(ByVal c As SoapCall) As Object
+        Return Remove("tblComponentMst", "ComponentId", c.Text("intComponentId"))
+    End Function
+
+    Public Shared Function rCountSave(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "xmlDoc", "tblCountMst", "CountId")
+    End Function
+
+    Public Shared Function rCountDel(ByVal c As SoapCall) As Object
+        Return Remove("tblCountMst", "CountId", c.Text("intCountId"))
+    End Function
+
+    Public Shared Function rContentSave(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "xmlDoc", "tblContentMst", "ContentId")
+    End Function
+
+    Public Shared Function rContentDel(ByVal c As SoapCall) As Object
+        Return Remove("tblContentMst", "ContentId", c.Text("intContentId"))
+    End Function
+
+    Public Shared Function TaxSave(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "xmlDoc", "tblTaxMst", "TaxId")
+    End Function
+
+    Public Shared Function TaxMstDel(ByVal c As SoapCall) As Object
+        Return Remove("tblTaxMst", "TaxId", c.Text("intTaxId"))
+    End Function
+
+    Public Shared Function RepCommonMst(ByVal c As SoapCall) As Object
+        Return Read("select TypeId, ItemType, Type from tblTypeMst where Type = @p0 order by ItemType", c.Text("Cond"))
+    End Function
+
+    Public Shared Function RepContentMst(ByVal c As SoapCall) As Object
+        Return Read("select ContentId, Content, Type from tblContentMst where ifnull(Type, '') like @p0 order by Content", c.Text("cond") & "%")
+    End Function
+
+    Public Shared Function rUOMSave(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "xmlDoc", "tblUOMMst", "UOMId")
+    End Function
+
+    Public Shared Function rUOMDelete(ByVal c As SoapCall) As Object
+        Return Remove("tblUOMMst", "UOMId", c.Text("intUOMId"))
+    End Function
+
+    Public Shared Function rUOMConvSave(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "xmlDoc", "tblUOMConvertMst", "UOMConverterId")
+    End Function
+
+    ''' <summary>
+    ''' The converter screen sends the base unit's id: its conversions go.
+    ''' </summary>
+    Public Shared Function rUOMConvDelete(ByVal c As SoapCall) As Object
+        Return Remove("tblUOMConvertMst", "Base_UOMId", c.Text("IntUOMConverterId"))
+    End Function
+
+    Public Shared Function bColorSave(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "xmlDoc", "tblColorMst", "ColorId")
+    End Function
+
+    Public Shared Function bColorDelete(ByVal c As SoapCall) As Object
+        Return Remove("tblColorMst", "ColorId", c.Text("intColorId"))
+    End Function
+
+    Public Shared Function RepColorMst(ByVal c As SoapCall) As Object
+        Return Read("select ColorId, ColorCode, ColorDesc from tblColorMst order by ColorCode")
+    End Function
+
+    Public Shared Function bSizeSave(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "xmlDoc", "tblSizeMst", "SizeId")
+    End Function
+
+    Public Shared Function rCountrySave(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "xmlDoc", "tblCountryMst", "CountryId")
+    End Function
+
+    Public Shared Function rCountryDelete(ByVal c As SoapCall) As Object
+        Return Remove("tblCountryMst", "CountryId", c.Text("intCountryId"))
+    End Function
+
+    Public Shared Function RepCountryMst(ByVal c As SoapCall) As Object
+        Return Read("select * from tblCountryMst order by Country")
+    End Function
+
+    Public Shared Function rCatSave(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "xmlDoc", "tblCatMst", "CatId")
+    End Function
+
+    Public Shared Function rCatDelete(ByVal c As SoapCall) As Object
+        Return Remove("tblCatMst", "CatId", c.Text("intUOMId"))
+    End Function
+
+    Public Shared Function SaveDepartment(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "XmlDoc", "tblDepartmentMst", "Dept_Id")
+    End Function
+
+    Public Shared Function SaveDesgination(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "XmlDoc", "tblDesignationMst", "Desg_Id")
+    End Function
+
+    Public Shared Function SaveSalesCountry(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "XmlDoc", "tblSalesCountryMst", "CountryId")
+    End Function
+
+#End Region
+
+#Region "Garments, fabrics, trims and processes"
+
+    Public Shared Function rGarmentSave(ByVal c As SoapCall) As Object
+        Dim ds = XmlArg(c, "xmlDoc")
+        Return Done(Sub()
+                        Dim id = Store(TableOf(ds, "tblGarmentMst"), "tblGarmentMst", "GarmentId")
+                        If ds.Tables.Contains("tblGarCompMst") Then Replace(ds.Tables("tblGarCompMst"), "tblGarCompMst", "GarmentId", id)
+                    End Sub)
+    End Function
+
+    Public Shared Function GarmentMstRet(ByVal c As SoapCall) As Object
+        Return Read("select G.ComponentId, C.Component, C.CType from tblGarCompMst G join tblComponentMst C on C.ComponentId = G.ComponentId " &
+                    "where G.GarmentId = @p0 order by G.Slno", Val(c.Text("lngGarmentId")))
+    End Function
+
+    Public Shared Function RepGarmentMst(ByVal c As SoapCall) As Object
+        Return Read("select G.GarmentId, G.Garment, G.Type, G.Gender, D.Division from tblGarmentMst G left join tblDivMst D on D.DivId = G.DivId order by G.Garment")
+    End Function
+
+    Public Shared Function FabricMstSave(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "xmlDoc", "tblFabricMst", "FabId")
+    End Function
+
+    Public Shared Function RepFabricMst(ByVal c As SoapCall) As Object
+        Return Read("select * from FabricMst order by ItemCode")
+    End Function
+
+    Public Shared Function bTrimSave(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "xmlDoc", "tblTrimMst", "TrimId")
+    End Function
+
+    Public Shared Function TrimMstRet(ByVal c As SoapCall) As Object
+        Return Read("select * from QryTrimMst where TrimId = @p0", Val(c.Text("lngTrimid")))
+    End Function
+
+    Public Shared Function ProcessMstSave(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "xmlDoc", "tblProcessMst", "ProcessId")
+    End Function
+
+    Public Shared Function ProdProcessSave(ByVal c As SoapCall) As Object
+        Dim t = XmlArg(c, "xmlDoc")
+        Return Done(Sub()
+                        For Each table As DataTable In t.Tables
+                            Store(table, "tblProdProcessMst", "ProdProcessId")
+                        Next
+                    End Sub)
+    End Function
+
+#End Region
+
+#Region "Admin: parameters, users, rights, buyer log, terms, holidays"
+
+    Public Shared Function SaveParameters(ByVal c As SoapCall) As Object
+        Return SaveMaster(c, "xmlDOC", "tblParameters", "CompanyId")
+    End Function
+
+    Public Shared Function RetParameters(ByVal c As SoapCall) As Object
+        Return Read("select * from tblParameters where CompanyId = @p0", Val(c.Text("CompanyID")))
+    End Function
+
+    ''' <summary>
+    ''' The screen sends its options as numbers (SampOrPat 1 sample, 2 pattern; Buylog and
+    ''' AdvOpts 1 yes); the table keeps them as the Y/N flags the login and UserRet read.
+    ''' </summary>
+    Public Shared Function rUserSave(ByVal c As SoapCall) As Object
+        Dim t = TableOf(XmlArg(c, "xmlDoc"), "tblUserMst")
+        For Each name In {"SampDept", "PatDept", "BuyerLog"}
+            If Not t.Columns.Contains(name) Then t.Columns.Add(name)
+        Next
+        For Each r As DataRow In t.Rows
+            r("SampDept") = IIf(Field(r, "SampOrPat") = "1", "Y", "N")
+            r("PatDept") = IIf(Field(r, "SampOrPat") = "2", "Y", "N")
+            r("BuyerLog") = IIf(Field(r, "Buylog") = "1", "Y", "N")
+            If t.Columns.Contains("AdvOpts") Then r("AdvOpts") = IIf(Field(r, "AdvOpts") = "1", "Y", "N")
+        Next
+        Return Done(Sub() Store(t, "tblUserMst", "UserId"))
+    End Function
+
+    Public Shared Function UserRet(ByVal c As SoapCall) As Object
+        Return Read("select U.*, ifnull(S1.UserName, '') as Supervisor1, ifnull(S2.UserName, '') as Supervisor2, U.LCRequstMailId as LCRequstMail " &
+                    "from tblUserMst U left join tblUserMst S1 on S1.UserId = U.Supr1UserId left join tblUserMst S2 on S2.UserId = U.Supr2UserId " &
+                    "where U.UserId = @p0", Val(c.Text("lngUserid")))
+    End Function
+
+    ''' <summary>
+    ''' The rights of one user for one product are replaced by those sent.
+    ''' </summary>
+    Public Shared Function sSaveUserRights(ByVal c As SoapCall) As Object
+        Dim t = TableOf(XmlArg(c, "xmlDOC"), "tblUserRights")
+        If t.Rows.Count = 0 Then Return ""
+        Return Done(Sub()
+                        Dim p As New Dictionary(Of String, Object)
+                        p("@UserId") = Val(Field(t.Rows(0), "UserId"))
+                        p("@Product") = Field(t.Rows(0), "Product")
+                        Db.Run("delete from tblUserRights where UserId = @UserId and Product = @Product", p)
+                        InsertRows(t, "tblUserRights")
+                    End Sub)
+    End Function
+
+    ''' <summary>
+    ''' A user's buyers: the rows sent replace the user's; with OpType Delete they only go.
+    ''' </summary>
+    Public Shared Function BuyerLogSave(ByVal c As SoapCall) As Object
+        Dim t = TableOf(XmlArg(c, "xmlDoc"), "LogSave")
+        If t.Rows.Count = 0 Then Return ""
+        Dim user = Val(Field(t.Rows(0), "UserID"))
+        Return Done(Sub()
+                        If Field(t.Rows(0), "OpType") = "Delete" Then
+                            Read("delete from tblBuyerLog where UserId = @p0", user)
+                        Else
+                            Replace(t, "tblBuyerLog", "UserId", user)
+                        End If
+                    End Sub)
+    End Function
+
+    Public Shared Function BuyerRet(ByVal c As SoapCall) As Object
+        Return Read("select L.BuyerId, B.Buyer, B.ShCode from tblBuyerLog L join tblBuyerMst B on B.BuyerId = L.BuyerId where L.UserId = @p0 order by B.Buyer", Val(c.Text("lngUserID")))
+    End Function
+
+    Public Shared Function RepBuyerLogMst(ByVal c As SoapCall) As Object
+        Return Read("select U.UserCode, U.UserName, B.Buyer from tblBuyerLog L join tblUserMst U on U.UserId = L.UserId join tblBuyerMst B on B.BuyerId = L.BuyerId " &
+                    "where @p0 = 0 or L.UserId = @p0 order by U.UserCode, B.Buyer", Val(c.Text("Cond")))
+    End Function
+
+    Public Shared Function RepBuyerLogMst_Multi(ByVal c As SoapCall) As Object
+        Return Read("select U.UserCode, U.UserName, B.Buyer from tblBuyerLog L join tblUserMst U on U.UserId = L.UserId join tblBuyerMst B on B.BuyerId = L.BuyerId " &
+                    "where L.UserId = @p0 order by B.Buyer", Val(c.Text("UserId")))
+    End Function
+
+    ''' <summary>
+    ''' Terms and conditions of a company and a purchase type (IndType): those sent replace them.
+    ''' </summary>
+    Public Shared Function PurTC(ByVal c As SoapCall) As Object
+        Dim t = TableOf(XmlArg(c, "xmlDoc"), "tblTermsAndcond")
+        If t.Rows.Count = 0 Then Return ""
+        Return Done(Sub()
+                        Read("delete from tblTermsAndcond where CompanyId = @p0 and IndType = @p1", Val(Field(t.Rows(0), "CompanyID")), Field(t.Rows(0), "INDType"))
+                        InsertRows(t, "tblTermsAndcond")
+                    End Sub)
+    End Function
+
+    ''' <summary>
+    ''' Four tables, fabric, trim, other and grey terms (Ind F, T, O, G followed by the type).
+    ''' </summary>
+    Public Shared Function TCRet(ByVal c As SoapCall) As Object
+        Dim sql = ""
+        For Each kind In {"F", "T", "O", "G"}
+            sql &= "select Description as Conditions, SLNO from tblTermsAndcond where CompanyId = @p0 and Ind = '" & kind & "' || @p1 order by SLNO;"
+        Next
+        Return Read(sql, Val(c.Text("lngCompID")), c.Text("Type"))
+    End Function
+
+    ''' <summary>
+    ''' The holidays sent (Date, Name; HolidayId 0 for a new one).
+    ''' </summary>
+    Public Shared Function PayHolidaySave(ByVal c As SoapCall) As Object
+        Dim t = TableOf(XmlArg(c, "XmlDoc"), "Table1")
+        If t.Columns.Contains("Date") Then t.Columns("Date").ColumnName = "HoliDt"
+        If t.Columns.Contains("Name") Then t.Columns("Name").ColumnName = "HoliName"
+        If t.Columns.Contains("HolidayId") Then t.Columns("HolidayId").ColumnName = "HoliId"
+        Return Done(Sub() Store(t, "TblPayHolidayMst", "HoliId"))
+    End Function
+
+    Public Shared Function PayHolidayDelete(ByVal c As SoapCall) As Object
+        Dim t = TableOf(XmlArg(c, "XmlDoc"), "tbldel")
+        Return Done(Sub()
+                        For Each r As DataRow In t.Rows
+                            Read("delete from TblPayHolidayMst where HoliId = @p0", Val(Field(r, "HolidayId")))
+                        Next
+                    End Sub)
+    End Function
+
+#End Region
+
+End Class
