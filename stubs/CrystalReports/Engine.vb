@@ -7,7 +7,6 @@ Imports CrystalDecisions.Shared
 Namespace CrystalDecisions.CrystalReports.Engine
 
     Public Class ReportDocument
-        Implements IDisposable
         ''' <summary>The layout file named in Load; it is not read, and need not be there.</summary>
         Public FileName As String = ""
         Public ReadOnly DataDefinition As New DataDefinition
@@ -81,14 +80,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Doc.Print()
         End Sub
 
-        Public Sub Refresh()
-        End Sub
-
-        Public Sub Close()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-        End Sub
     End Class
 
     Public Class DataDefinition
@@ -107,12 +98,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
                     Fields.Add(Field)
                 End If
                 Return Field
-            End Get
-        End Property
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Fields.Count
             End Get
         End Property
 
@@ -155,12 +140,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
                     List.Add(Found)
                 End If
                 Return Found
-            End Get
-        End Property
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List.Count
             End Get
         End Property
 

@@ -3,16 +3,10 @@
 Namespace CrystalDecisions.Shared
 
     Public Enum ExportFormatType
-        NoFormat = 0
-        CrystalReport = 1
-        RichText = 2
-        WordForWindows = 3
-        Excel = 4
         PortableDocFormat = 5
     End Enum
 
     Public Enum ExportDestinationType
-        NoDestination = 0
         DiskFile = 1
     End Enum
 

@@ -17,13 +17,10 @@ Namespace Microsoft.Office.Interop.Excel
 
     Public Enum XlLineStyle
         xlContinuous = 1
-        xlLineStyleNone = -4142
     End Enum
 
     Public Enum XlVAlign
-        xlVAlignBottom = -4107
         xlVAlignCenter = -4108
-        xlVAlignTop = -4160
     End Enum
 
     Public Enum XlHAlign
@@ -33,7 +30,6 @@ Namespace Microsoft.Office.Interop.Excel
     End Enum
 
     Public Enum XlBorderWeight
-        xlHairline = 1
         xlThin = 2
         xlMedium = -4138
         xlThick = 4
@@ -51,12 +47,10 @@ Namespace Microsoft.Office.Interop.Excel
     End Enum
 
     Public Enum XlPaperSize
-        xlPaperA3 = 8
         xlPaperA4 = 9
     End Enum
 
     Public Enum XlPageOrientation
-        xlPortrait = 1
         xlLandscape = 2
     End Enum
 
@@ -74,10 +68,6 @@ Namespace Microsoft.Office.Interop.Excel
     Public Class Application
         Public ReadOnly Workbooks As Workbooks
         Public Visible As Boolean
-        Public DisplayAlerts As Boolean = True
-        Public ScreenUpdating As Boolean = True
-        Public UserControl As Boolean
-        Public Caption As String = "Excel"
         Public SheetsInNewWorkbook As Integer = 3
 
         Public Sub New()
@@ -159,7 +149,6 @@ Namespace Microsoft.Office.Interop.Excel
     End Class
 
     Public Class Workbooks
-        Implements IEnumerable
         Private ReadOnly Books As New List(Of Workbook)
         Public ReadOnly Application As Application
 
@@ -170,25 +159,6 @@ Namespace Microsoft.Office.Interop.Excel
         Public Function Add(Optional ByVal Template As Object = Nothing) As Workbook
             Dim Book As New Workbook(Application)
             Books.Add(Book)
-            Return Book
-        End Function
-
-        ''' <summary>Opens a workbook: a CSV file that exists is read back into the first sheet.</summary>
-        Public Function Open(ByVal Filename As String, ParamArray ByVal Options() As Object) As Workbook
-            Dim Book = Add()
-            Book.FullName = Filename
-            If File.Exists(Filename) Then
-                Dim Sheet = CType(Book.Worksheets.Item(1), Worksheet)
-                Dim R = 1
-                For Each Line In File.ReadAllLines(Filename)
-                    Dim C = 1
-                    For Each Field In Line.Split(","c)
-                        If Field <> "" Then Sheet.SetValue(R, C, Field.Trim(""""c))
-                        C += 1
-                    Next
-                    R += 1
-                Next
-            End If
             Return Book
         End Function
 
@@ -211,17 +181,12 @@ Namespace Microsoft.Office.Interop.Excel
         Friend Sub Remove(ByVal Book As Workbook)
             Books.Remove(Book)
         End Sub
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return Books.GetEnumerator()
-        End Function
     End Class
 
     Public Class Workbook
         Public ReadOnly Application As Application
         Public ReadOnly Worksheets As Sheets
         Public FullName As String = ""
-        Public Saved As Boolean
 
         Friend Sub New(ByVal App As Application)
             Application = App
@@ -256,11 +221,6 @@ Namespace Microsoft.Office.Interop.Excel
                 First = False
             Next
             File.WriteAllText(FullName, Text.ToString())
-            Saved = True
-        End Sub
-
-        Public Sub Save()
-            SaveAs(FullName)
         End Sub
 
         Public Sub Close(Optional ByVal SaveChanges As Object = Nothing, Optional ByVal Filename As Object = Nothing, Optional ByVal RouteWorkbook As Object = Nothing)
@@ -268,8 +228,6 @@ Namespace Microsoft.Office.Interop.Excel
             Application.Workbooks.Remove(Me)
         End Sub
 
-        Public Sub Activate()
-        End Sub
     End Class
 
     Public Class Sheets
@@ -363,25 +321,6 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        ''' <summary>Moves the cells of rows (or columns) from the given one on by Count; negative Count deletes.</summary>
-        Friend Sub Shift(ByVal ByRow As Boolean, ByVal From As Integer, ByVal Count As Integer)
-            Dim Moved As New Dictionary(Of Long, Object)
-            For Each Pair In Values
-                Dim R = CInt(Pair.Key \ MaxColumns), C = CInt(Pair.Key Mod MaxColumns)
-                Dim N = If(ByRow, R, C)
-                If N >= From Then
-                    If Count < 0 AndAlso N < From - Count Then Continue For
-                    N += Count
-                End If
-                If ByRow Then R = N Else C = N
-                Moved(CLng(R) * MaxColumns + C) = Pair.Value
-            Next
-            Values.Clear()
-            For Each Pair In Moved
-                Values(Pair.Key) = Pair.Value
-            Next
-        End Sub
-
         Friend Function ToCsv() As String
             Dim Text As New StringBuilder
             If Values.Count = 0 Then Return ""
@@ -444,16 +383,8 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        Public Sub Activate()
-            If Parent IsNot Nothing Then Parent.Worksheets.Active = Me
-        End Sub
-
         Public Sub [Select](Optional ByVal Replace As Object = Nothing)
-            Activate()
-        End Sub
-
-        Public Sub Delete()
-            If Parent IsNot Nothing Then Parent.Worksheets.Remove(Me)
+            If Parent IsNot Nothing Then Parent.Worksheets.Active = Me
         End Sub
 
         ''' <summary>Saves the workbook that holds this sheet, or this sheet alone when it is in none.</summary>
@@ -468,9 +399,10 @@ Namespace Microsoft.Office.Interop.Excel
 
     ''' <summary>A block of cells from (Row1, Column1) to (Row2, Column2) on one sheet.</summary>
     Public Class Range
-        Implements IEnumerable
         Public ReadOnly Worksheet As Worksheet
         Friend ReadOnly Row1, Column1, Row2, Column2 As Integer
+        ''' <summary>What Count counts: cells, or (for Rows and Columns) rows or columns.</summary>
+        Private CountBy As Char = "C"c
         Private Const PointsPerCharacter As Double = 5.25
         Private Const StandardWidth As Double = 8.43
         Private Const StandardHeight As Double = 15
@@ -557,7 +489,7 @@ Namespace Microsoft.Office.Interop.Excel
             Return Letters
         End Function
 
-        Public ReadOnly Property Address(Optional ByVal RowAbsolute As Object = Nothing, Optional ByVal ColumnAbsolute As Object = Nothing) As String
+        Private ReadOnly Property Address As String
             Get
                 Dim First = ColumnLetters(Column1) & Row1
                 If Row1 = Row2 AndAlso Column1 = Column2 Then Return First
@@ -568,7 +500,7 @@ Namespace Microsoft.Office.Interop.Excel
         ''' <summary>Columns of this range; with an index, that column (a number, a letter or "A:C").</summary>
         Public ReadOnly Property Columns(Optional ByVal Index As Object = Nothing) As Range
             Get
-                If Index Is Nothing Then Return Me
+                If Index Is Nothing Then Return New Range(Worksheet, Row1, Column1, Row2, Column2) With {.CountBy = "K"c}
                 If TypeOf Index Is String AndAlso Not IsNumeric(Index) Then
                     Dim Parts = CStr(Index).Split(":"c)
                     Return New Range(Worksheet, Row1, Column1 + ColumnNumber(Parts(0)) - 1, Row2, Column1 + ColumnNumber(Parts(Parts.Length - 1)) - 1)
@@ -581,7 +513,7 @@ Namespace Microsoft.Office.Interop.Excel
         ''' <summary>Rows of this range; with an index, that row (a number or "3:5").</summary>
         Public ReadOnly Property Rows(Optional ByVal Index As Object = Nothing) As Range
             Get
-                If Index Is Nothing Then Return Me
+                If Index Is Nothing Then Return New Range(Worksheet, Row1, Column1, Row2, Column2) With {.CountBy = "R"c}
                 Dim Parts = CStr(Index).Split(":"c)
                 Return New Range(Worksheet, Row1 + CInt(Parts(0)) - 1, Column1, Row1 + CInt(Parts(Parts.Length - 1)) - 1, Column2)
             End Get
@@ -594,47 +526,17 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        Public ReadOnly Property EntireColumn As Range
-            Get
-                Return New Range(Worksheet, 1, Column1, Worksheet.MaxRows, Column2)
-            End Get
-        End Property
-
-        Public ReadOnly Property EntireRow As Range
-            Get
-                Return New Range(Worksheet, Row1, 1, Row2, Worksheet.MaxColumns)
-            End Get
-        End Property
-
         Public ReadOnly Property Row As Integer
             Get
                 Return Row1
             End Get
         End Property
 
-        Public ReadOnly Property Column As Integer
-            Get
-                Return Column1
-            End Get
-        End Property
-
         Public ReadOnly Property Count As Integer
             Get
+                If CountBy = "R"c Then Return Row2 - Row1 + 1
+                If CountBy = "K"c Then Return Column2 - Column1 + 1
                 Return CInt(Math.Min(CLng(Row2 - Row1 + 1) * (Column2 - Column1 + 1), Integer.MaxValue))
-            End Get
-        End Property
-
-        Public ReadOnly Property Offset(Optional ByVal RowOffset As Object = Nothing, Optional ByVal ColumnOffset As Object = Nothing) As Range
-            Get
-                Dim R = If(RowOffset Is Nothing, 0, CInt(RowOffset)), C = If(ColumnOffset Is Nothing, 0, CInt(ColumnOffset))
-                Return New Range(Worksheet, Row1 + R, Column1 + C, Row2 + R, Column2 + C)
-            End Get
-        End Property
-
-        Public ReadOnly Property Resize(Optional ByVal RowSize As Object = Nothing, Optional ByVal ColumnSize As Object = Nothing) As Range
-            Get
-                Dim R = If(RowSize Is Nothing, Row2 - Row1 + 1, CInt(RowSize)), C = If(ColumnSize Is Nothing, Column2 - Column1 + 1, CInt(ColumnSize))
-                Return New Range(Worksheet, Row1, Column1, Row1 + R - 1, Column1 + C - 1)
             End Get
         End Property
 
@@ -665,15 +567,6 @@ Namespace Microsoft.Office.Interop.Excel
         End Property
 
         Public Property Value2 As Object
-            Get
-                Return Value()
-            End Get
-            Set(ByVal NewValue As Object)
-                Value() = NewValue
-            End Set
-        End Property
-
-        Public Property Formula As Object
             Get
                 Return Value()
             End Get
@@ -753,30 +646,8 @@ Namespace Microsoft.Office.Interop.Excel
             End Set
         End Property
 
-        Public Property Orientation As Object
-            Get
-                Return GetFormat("Orientation")
-            End Get
-            Set(ByVal Value As Object)
-                SetFormat("Orientation", Value)
-            End Set
-        End Property
-
-        Public Property MergeCells As Object
-            Get
-                Return Worksheet.MergedAreas.Contains(Address())
-            End Get
-            Set(ByVal Value As Object)
-                If CBool(Value) Then Merge() Else UnMerge()
-            End Set
-        End Property
-
         Public Sub Merge(Optional ByVal Across As Object = Nothing)
             If Not Worksheet.MergedAreas.Contains(Address()) Then Worksheet.MergedAreas.Add(Address())
-        End Sub
-
-        Public Sub UnMerge()
-            Worksheet.MergedAreas.Remove(Address())
         End Sub
 
         ''' <summary>Width of the first column in characters; setting it sets every column of the range.</summary>
@@ -877,10 +748,6 @@ Namespace Microsoft.Office.Interop.Excel
             Return True
         End Function
 
-        Public Function Activate() As Object
-            Return [Select]()
-        End Function
-
         Public Function Clear() As Object
             ClearContents()
             For Each Key In Worksheet.Formats.Keys.Where(Function(K) K.StartsWith(Address() & "|")).ToList()
@@ -889,56 +756,8 @@ Namespace Microsoft.Office.Interop.Excel
             Return True
         End Function
 
-        Public Function ClearContents() As Object
+        Private Function ClearContents() As Object
             Value() = Nothing
-            Return True
-        End Function
-
-        ''' <summary>Deletes whole rows or columns, moving the cells after them up or left; else clears the cells.</summary>
-        Public Function Delete(Optional ByVal Shift As Object = Nothing) As Object
-            If Column1 = 1 AndAlso Column2 = Worksheet.MaxColumns Then
-                Worksheet.Shift(True, Row1, -(Row2 - Row1 + 1))
-            ElseIf Row1 = 1 AndAlso Row2 = Worksheet.MaxRows Then
-                Worksheet.Shift(False, Column1, -(Column2 - Column1 + 1))
-            Else
-                ClearContents()
-            End If
-            Return True
-        End Function
-
-        ''' <summary>Inserts rows (or, for whole columns, columns) before this range, moving the cells after it.</summary>
-        Public Function Insert(Optional ByVal Shift As Object = Nothing, Optional ByVal CopyOrigin As Object = Nothing) As Object
-            If Row1 = 1 AndAlso Row2 = Worksheet.MaxRows Then
-                Worksheet.Shift(False, Column1, Column2 - Column1 + 1)
-            Else
-                Worksheet.Shift(True, Row1, Row2 - Row1 + 1)
-            End If
-            Return True
-        End Function
-
-        ''' <summary>Copies the values to the destination's top left corner, or onto the clipboard as tab separated text.</summary>
-        Public Function Copy(Optional ByVal Destination As Object = Nothing) As Object
-            If Destination Is Nothing Then
-                Dim Text As New StringBuilder
-                For R = Row1 To Math.Min(Row2, Row1 + 65535)
-                    Dim Fields As New List(Of String)
-                    For C = Column1 To Math.Min(Column2, Column1 + 255)
-                        Fields.Add(Convert.ToString(Worksheet.GetValue(R, C)))
-                    Next
-                    Text.AppendLine(String.Join(vbTab, Fields))
-                Next
-                Try
-                    System.Windows.Forms.Clipboard.SetText(Text.ToString())
-                Catch ex As Exception
-                End Try
-                Return True
-            End If
-            Dim Target = CType(Destination, Range)
-            For R = Row1 To Math.Min(Row2, Row1 + 65535)
-                For C = Column1 To Math.Min(Column2, Column1 + 255)
-                    Target.Worksheet.SetValue(Target.Row1 + R - Row1, Target.Column1 + C - Column1, Worksheet.GetValue(R, C))
-                Next
-            Next
             Return True
         End Function
 
@@ -947,21 +766,6 @@ Namespace Microsoft.Office.Interop.Excel
             If Text IsNot Nothing Then Note.Text(Text)
             Worksheet.Comments(Address()) = Note
             Return Note
-        End Function
-
-        Public Function BorderAround(Optional ByVal LineStyle As Object = Nothing, Optional ByVal Weight As Object = Nothing, Optional ByVal ColorIndex As Object = Nothing, Optional ByVal Color As Object = Nothing) As Object
-            SetFormat("BorderAround", New Object() {LineStyle, Weight, ColorIndex, Color})
-            Return True
-        End Function
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Dim List As New List(Of Range)
-            For R = Row1 To Math.Min(Row2, Row1 + 65535)
-                For C = Column1 To Math.Min(Column2, Column1 + 255)
-                    List.Add(Cell(R, C))
-                Next
-            Next
-            Return List.GetEnumerator()
         End Function
     End Class
 
@@ -1015,15 +819,6 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
             Set(ByVal Value As Object)
                 SetPart("Bold", Value)
-            End Set
-        End Property
-
-        Public Property Italic As Object
-            Get
-                Return GetPart("Italic")
-            End Get
-            Set(ByVal Value As Object)
-                SetPart("Italic", Value)
             End Set
         End Property
 
@@ -1148,10 +943,8 @@ Namespace Microsoft.Office.Interop.Excel
         Public Zoom As Object = 100
         Public FitToPagesWide As Object
         Public FitToPagesTall As Object
-        Public LeftMargin, RightMargin, TopMargin, BottomMargin, HeaderMargin, FooterMargin As Object
-        Public CenterHorizontally, CenterVertically As Object
-        Public PrintTitleRows As Object
-        Public LeftHeader, CenterHeader, RightHeader, LeftFooter, CenterFooter, RightFooter As Object
+        Public LeftMargin, RightMargin, TopMargin, BottomMargin As Object
+        Public LeftHeader, RightFooter As Object
     End Class
 
     ''' <summary>Pictures placed on a sheet: the file and where it was put.</summary>

@@ -3,7 +3,6 @@
 Namespace Microsoft.Office.Core
 
     Public Enum MsoTriState
-        msoFalse = 0
         msoTrue = -1
     End Enum
 End Namespace

@@ -73,7 +73,6 @@ Namespace Microsoft.Office.Interop.Outlook
         Public BCC As String = ""
         Public Subject As String = ""
         Public Body As String = ""
-        Public HTMLBody As String = ""
         Public ReadOnly Attachments As New Attachments
 
         ''' <summary>Keeps the mail among the sent items and writes it to the Outbox folder.</summary>
@@ -86,12 +85,10 @@ Namespace Microsoft.Office.Interop.Outlook
             For Each Attached In Attachments.Files
                 Text.AppendLine("Attachment: " & Attached)
             Next
-            Text.AppendLine().Append(If(Body <> "", Body, HTMLBody))
+            Text.AppendLine().Append(Body)
             File.WriteAllText(Path.Combine(Folder, "Mail" & Application.SentItems.Count & "_" & DateTime.Now.ToString("yyyyMMddHHmmssfff") & ".txt"), Text.ToString())
         End Sub
 
-        Public Sub Display(Optional ByVal Modal As Object = Nothing)
-        End Sub
     End Class
 
     Public Class Attachments
@@ -101,11 +98,5 @@ Namespace Microsoft.Office.Interop.Outlook
             Files.Add(CStr(Source))
             Return Source
         End Function
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Files.Count
-            End Get
-        End Property
     End Class
 End Namespace

@@ -8,25 +8,16 @@ Imports System.Text
 Namespace Microsoft.Reporting.WinForms
 
     Public Enum DisplayMode
-        Normal = 0
         PrintLayout = 1
     End Enum
 
     Public Enum ZoomMode
         Percent = 0
-        PageWidth = 1
         FullPage = 2
     End Enum
 
-    Public Enum Severity
-        Warning = 0
-        [Error] = 1
-    End Enum
-
+    ''' <summary>A problem met in rendering; the plain text rendering meets none.</summary>
     Public Class Warning
-        Public Code As String = ""
-        Public Message As String = ""
-        Public Severity As Severity
     End Class
 
     Public Delegate Function CreateStreamCallback(ByVal name As String, ByVal extension As String, ByVal encoding As Encoding, ByVal mimeType As String, ByVal willSeek As Boolean) As Stream
@@ -34,13 +25,6 @@ Namespace Microsoft.Reporting.WinForms
     Public Class ReportDataSource
         Public Name As String = ""
         Public Value As Object
-
-        Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal Name As String)
-            Me.Name = Name
-        End Sub
 
         Public Sub New(ByVal Name As String, ByVal DataSourceValue As Object)
             Me.Name = Name
@@ -51,24 +35,6 @@ Namespace Microsoft.Reporting.WinForms
     Public Class ReportParameter
         Public Name As String = ""
         Public ReadOnly Values As New System.Collections.Specialized.StringCollection
-        Public Visible As Boolean = True
-
-        Public Sub New()
-        End Sub
-
-        Public Sub New(ByVal Name As String)
-            Me.Name = Name
-        End Sub
-
-        Public Sub New(ByVal Name As String, ByVal Value As String)
-            Me.Name = Name
-            Values.Add(Value)
-        End Sub
-
-        Public Sub New(ByVal Name As String, ByVal Values() As String)
-            Me.Name = Name
-            Me.Values.AddRange(Values)
-        End Sub
     End Class
 
     Public Class ReportParameterCollection
@@ -78,9 +44,7 @@ Namespace Microsoft.Reporting.WinForms
     Public Class LocalReport
         ''' <summary>The .rdlc layout named; it is not read, and need not be there.</summary>
         Public ReportPath As String = ""
-        Public ReportEmbeddedResource As String = ""
         Public EnableExternalImages As Boolean
-        Public DisplayName As String = ""
         Public ReadOnly DataSources As New List(Of ReportDataSource)
         Private ReadOnly Parameters As New List(Of ReportParameter)
 
@@ -95,10 +59,6 @@ Namespace Microsoft.Reporting.WinForms
         Public Sub SetParameters(ByVal Parameter As ReportParameter)
             SetParameters({Parameter})
         End Sub
-
-        Public Function GetParameters() As List(Of ReportParameter)
-            Return Parameters
-        End Function
 
         Friend Function ParameterTexts() As List(Of KeyValuePair(Of String, String))
             Return Parameters.Select(Function(P) New KeyValuePair(Of String, String)(P.Name, String.Join(", ", P.Values.Cast(Of String)))).ToList()
@@ -121,19 +81,12 @@ Namespace Microsoft.Reporting.WinForms
 
         ''' <summary>Renders the report as plain text into one stream got from the callback.</summary>
         Public Sub Render(ByVal Format As String, ByVal DeviceInfo As String, ByVal CreateStream As CreateStreamCallback, ByRef Warnings As Warning())
-            Dim Output = CreateStream(If(DisplayName <> "", DisplayName, Path.GetFileNameWithoutExtension(ReportPath)), "txt", Encoding.UTF8, "text/plain", True)
+            Dim Output = CreateStream(Path.GetFileNameWithoutExtension(ReportPath), "txt", Encoding.UTF8, "text/plain", True)
             Dim Bytes = Encoding.UTF8.GetBytes(ReportGrid.ToText(ReportPath, ParameterTexts(), Tables()))
             Output.Write(Bytes, 0, Bytes.Length)
             Warnings = New Warning() {}
         End Sub
 
-        ''' <summary>Renders the report as plain text and hands back its bytes.</summary>
-        Public Function Render(ByVal Format As String) As Byte()
-            Return Encoding.UTF8.GetBytes(ReportGrid.ToText(ReportPath, ParameterTexts(), Tables()))
-        End Function
-
-        Public Sub Refresh()
-        End Sub
     End Class
 
     Public Class ReportViewer
@@ -141,25 +94,15 @@ Namespace Microsoft.Reporting.WinForms
         Public ReadOnly LocalReport As New LocalReport
         Public ZoomMode As ZoomMode
         Public ZoomPercent As Integer = 100
-        Public ProcessingMode As Integer
         Private Mode As DisplayMode
 
         Public Sub SetDisplayMode(ByVal Mode As DisplayMode)
             Me.Mode = Mode
         End Sub
 
-        Public ReadOnly Property DisplayMode As DisplayMode
-            Get
-                Return Mode
-            End Get
-        End Property
-
         Public Sub RefreshReport()
             ShowReport(LocalReport.ParameterTexts(), LocalReport.Tables())
         End Sub
 
-        Public Sub Reset()
-            LocalReport.DataSources.Clear()
-        End Sub
     End Class
 End Namespace

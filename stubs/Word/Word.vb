@@ -27,9 +27,6 @@ Namespace Microsoft.Office.Interop.Word
         Public Sub AppActivate(ByVal Title As String)
         End Sub
 
-        Public Sub Quit(Optional ByVal SaveChanges As Object = Nothing)
-            Documents.List.Clear()
-        End Sub
     End Class
 
     Public Class ApplicationClass
@@ -37,38 +34,21 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Public Class Documents
-        Implements IEnumerable
         Friend ReadOnly List As New List(Of Document)
-
-        Public Function Add(Optional ByVal Template As Object = Nothing) As Document
-            Dim Doc As New Document
-            List.Add(Doc)
-            Return Doc
-        End Function
 
         ''' <summary>Opens a document: the text of a file that is there becomes its content.</summary>
         Public Function Open(ByVal FileName As Object, ParamArray ByVal Options() As Object) As Document
-            Dim Doc = Add()
-            Doc.FullName = CStr(FileName)
+            Dim Doc As New Document With {.FullName = CStr(FileName)}
             If File.Exists(Doc.FullName) Then Doc.Content.Text = File.ReadAllText(Doc.FullName)
+            List.Add(Doc)
             Return Doc
-        End Function
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List.Count
-            End Get
-        End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return List.GetEnumerator()
         End Function
     End Class
 
     Public Class Document
         Public ReadOnly Tables As New Tables
         Public ReadOnly Content As New Range
-        Public FullName As String = ""
+        Friend FullName As String = ""
 
         ''' <summary>Writes the content and then each table, a row a line with tab separated cells.</summary>
         Public Sub SaveAs(ByVal FileName As Object, ParamArray ByVal Options() As Object)
@@ -106,12 +86,6 @@ Namespace Microsoft.Office.Interop.Word
             End Get
         End Property
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return List.Count
-            End Get
-        End Property
-
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return List.GetEnumerator()
         End Function
@@ -122,10 +96,6 @@ Namespace Microsoft.Office.Interop.Word
         Public ReadOnly Rows As New Rows
         Private ReadOnly Cells As New Dictionary(Of String, Cell)
         Private LastColumn As Integer
-
-        Public Sub New()
-            Rows.Owner = Me
-        End Sub
 
         Public Function Cell(ByVal Row As Integer, ByVal Column As Integer) As Cell
             Dim Key = Row & "," & Column
@@ -150,8 +120,7 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Public Class Rows
-        Friend Owner As Table
-        Public Count As Integer
+        Friend Count As Integer
 
         Public Function Add(Optional ByVal BeforeRow As Object = Nothing) As Object
             Count += 1
