@@ -256,7 +256,7 @@ Namespace Microsoft.Office.Interop.Excel
         ''' <summary>A sheet by its number (from 1) or its name.</summary>
         Default Public ReadOnly Property Item(ByVal Index As Object) As Object
             Get
-                If TypeOf Index Is String Then Return List.Find(Function(S) S.Name = CStr(Index))
+                If TypeOf Index Is String Then Return List.Find(Function(S) String.Equals(S.Name, CStr(Index), StringComparison.OrdinalIgnoreCase))
                 Return List(CInt(Index) - 1)
             End Get
         End Property
@@ -557,7 +557,8 @@ Namespace Microsoft.Office.Interop.Excel
                     For C = Column1 To Column2
                         If TypeOf NewValue Is Array AndAlso CType(NewValue, Array).Rank = 2 Then
                             Dim Values = CType(NewValue, Array)
-                            Worksheet.SetValue(R, C, Values.GetValue(Values.GetLowerBound(0) + R - Row1, Values.GetLowerBound(1) + C - Column1))
+                            Dim I = Values.GetLowerBound(0) + R - Row1, J = Values.GetLowerBound(1) + C - Column1
+                            Worksheet.SetValue(R, C, If(I <= Values.GetUpperBound(0) AndAlso J <= Values.GetUpperBound(1), Values.GetValue(I, J), Nothing))
                         Else
                             Worksheet.SetValue(R, C, NewValue)
                         End If
