@@ -315,6 +315,16 @@ Namespace Microsoft.Office.Interop.Excel
             End If
         End Sub
 
+        ''' <summary>Row, column and value of each cell holding a value within the given bounds.</summary>
+        Friend Function CellsWithin(ByVal R1 As Integer, ByVal C1 As Integer, ByVal R2 As Integer, ByVal C2 As Integer) As List(Of Tuple(Of Integer, Integer, Object))
+            Dim Found As New List(Of Tuple(Of Integer, Integer, Object))
+            For Each Pair In Values
+                Dim R = CInt(Pair.Key \ MaxColumns), C = CInt(Pair.Key Mod MaxColumns)
+                If R >= R1 AndAlso R <= R2 AndAlso C >= C1 AndAlso C <= C2 Then Found.Add(Tuple.Create(R, C, Pair.Value))
+            Next
+            Return Found
+        End Function
+
         Friend ReadOnly Property CellCount As Integer
             Get
                 Return Values.Count
@@ -553,8 +563,18 @@ Namespace Microsoft.Office.Interop.Excel
                 Return Values
             End Get
             Set(ByVal NewValue As Object)
-                For R = Row1 To Row2
-                    For C = Column1 To Column2
+                If NewValue Is Nothing Then
+                    For Each Found In Worksheet.CellsWithin(Row1, Column1, Row2, Column2)
+                        Worksheet.SetValue(Found.Item1, Found.Item2, Nothing)
+                    Next
+                    Return
+                End If
+                ' A value for a whole row or column goes only as far as the cells in use.
+                Dim Used = Worksheet.UsedRange
+                Dim LastRow = If(Row2 = Worksheet.MaxRows, Math.Max(Row1, Used.Row2), Row2)
+                Dim LastColumn = If(Column2 = Worksheet.MaxColumns, Math.Max(Column1, Used.Column2), Column2)
+                For R = Row1 To LastRow
+                    For C = Column1 To LastColumn
                         If TypeOf NewValue Is Array AndAlso CType(NewValue, Array).Rank = 2 Then
                             Dim Values = CType(NewValue, Array)
                             Dim I = Values.GetLowerBound(0) + R - Row1, J = Values.GetLowerBound(1) + C - Column1
@@ -733,13 +753,14 @@ Namespace Microsoft.Office.Interop.Excel
 
         ''' <summary>Fits each column to its longest value.</summary>
         Public Function AutoFit() As Object
-            For C = Column1 To Math.Min(Column2, Column1 + 255)
-                Dim Longest = 0
-                For R = Row1 To Math.Min(Row2, Row1 + 65535)
-                    Dim Value = Worksheet.GetValue(R, C)
-                    If Value IsNot Nothing Then Longest = Math.Max(Longest, Convert.ToString(Value).Length)
-                Next
-                If Longest > 0 Then Worksheet.ColumnWidths(C) = Longest + 1
+            Dim Longest As New Dictionary(Of Integer, Integer)
+            For Each Found In Worksheet.CellsWithin(Row1, Column1, Row2, Column2)
+                Dim Length = Convert.ToString(Found.Item3).Length, Known = 0
+                Longest.TryGetValue(Found.Item2, Known)
+                Longest(Found.Item2) = Math.Max(Known, Length)
+            Next
+            For Each Pair In Longest
+                Worksheet.ColumnWidths(Pair.Key) = Pair.Value + 1
             Next
             Return True
         End Function
