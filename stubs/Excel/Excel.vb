@@ -112,12 +112,6 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        Public ReadOnly Property Columns(Optional ByVal Index As Object = Nothing) As Range
-            Get
-                Return CType(ActiveSheet, Worksheet).Columns(Index)
-            End Get
-        End Property
-
         Public ReadOnly Property Rows(Optional ByVal Index As Object = Nothing) As Range
             Get
                 Return CType(ActiveSheet, Worksheet).Rows(Index)
@@ -753,6 +747,8 @@ Namespace Microsoft.Office.Interop.Excel
 
         ''' <summary>Fits each column to its longest value.</summary>
         Public Function AutoFit() As Object
+            ' Rows keep their standard height: only columns are fitted.
+            If CountBy = "R"c Then Return True
             Dim Longest As New Dictionary(Of Integer, Integer)
             For Each Found In Worksheet.CellsWithin(Row1, Column1, Row2, Column2)
                 Dim Length = Convert.ToString(Found.Item3).Length, Known = 0
