@@ -24,7 +24,10 @@ create view KPurchaseUnit as
 create table tblUserMst (
   UserId integer primary key, UserCode text not null, UserName text default '', Password text default '',
   Dept text default '', PatDept text default 'N', SampDept text default 'N', BuyerLog text default 'N',
-  AdvOpts text default 'Y', MailId text default '', Logged integer default 0, LogTime text default '');
+  AdvOpts text default 'Y', MailId text default '', Logged integer default 0, LogTime text default '',
+  Active text default 'Y', DeptId integer default 0, DesgId integer default 0, Desg text default '',
+  Supr1UserId integer default 0, Supr2UserId integer default 0, MailPassword text default '',
+  LCRequstActive text default 'N', LCRequstMailId integer default 0);
 
 create table tblBuyerLog (UserId integer, BuyerId integer);
 

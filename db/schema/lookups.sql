@@ -31,6 +31,24 @@ create table tblCountryAssignDtl (
 -- tblGenMst (agents, vendors, units, banks: AccType tells which), tblCompanyMst and tblBuyerLog
 -- stand in admin.sql.
 
+-- The kinds of account of tblGenMst, by AccType.
+create table MasterType (
+    Type TEXT PRIMARY KEY,
+    MasterType TEXT NOT NULL
+);
+insert into MasterType (Type, MasterType) values
+    ('A', 'Agent'), ('B', 'Bank'), ('F', 'Factory'), ('O', 'Others'), ('P', 'Processor'),
+    ('S', 'Supplier'), ('U', 'Unit');
+
+-- The trim categories a supplier (tblGenMst) deals in.
+create table tblCategoryAssignDtl (
+    GenId INTEGER,
+    CatId INTEGER
+);
+
+-- The parameters under the name the parameter help gives them.
+create view tblParameter AS SELECT * FROM tblParameters;
+
 create table tblBuyerMst (
     BuyerId INTEGER PRIMARY KEY,
     Buyer TEXT NOT NULL,
@@ -109,13 +127,16 @@ create table tblTypeMst (
 create table tblContentMst (
     ContentId INTEGER PRIMARY KEY,
     Content TEXT NOT NULL,
-    Type TEXT
+    Type TEXT,
+    Active TEXT DEFAULT 'Y'
 );
 
 create table tblCountMst (
     CountId INTEGER PRIMARY KEY,
     Counts TEXT NOT NULL,
     CntCns TEXT,
+    Reed TEXT,
+    Pick TEXT,
     Active TEXT DEFAULT 'Y'
 );
 
@@ -194,6 +215,9 @@ create table tblProcessMst (
     Process TEXT NOT NULL,
     ShCode TEXT,
     GarmentType TEXT,
+    Type TEXT,
+    JobWork TEXT DEFAULT 'N',
+    PoApp TEXT DEFAULT 'N',
     SpecName TEXT, POName TEXT, IssName TEXT, RecName TEXT, RetName TEXT, QCName TEXT,
     POAllow TEXT, IssueAllow TEXT, RecAllow TEXT
 );
@@ -262,6 +286,7 @@ create table tblTrimMst (
     ItemCode TEXT,
     UserCode TEXT,
     ItemDesc TEXT,
+    ItemType TEXT,
     TypeId INTEGER,
     ContentId INTEGER,
     CatId INTEGER,
@@ -285,7 +310,7 @@ create table tblTrimMst (
 
 -- A trim with the names of its type, content and category.
 create view QryTrimMst AS
-SELECT M.*, T.ItemType, T.ItemType AS Type, C.Content, K.CatDesc
+SELECT M.*, T.ItemType AS Type, C.Content, K.CatDesc
 FROM tblTrimMst M
 LEFT JOIN tblTypeMst T ON T.TypeId = M.TypeId
 LEFT JOIN tblContentMst C ON C.ContentId = M.ContentId
@@ -343,4 +368,33 @@ create table tblTermsTemplate (
     Terms_Template_Id INTEGER PRIMARY KEY,
     Terms_TemplateName TEXT NOT NULL,
     TemplateType TEXT
+);
+
+create table tblShipmentMst (
+    ShipNo INTEGER PRIMARY KEY,
+    InvNo TEXT,
+    InvDt TEXT,
+    EntryDt TEXT,
+    Remarks TEXT,
+    CompanyId INTEGER,
+    BuyerId INTEGER
+);
+
+-- The colours a colour template holds.
+create table tblColor_Template_Detail (
+    Color_Template_Id INTEGER,
+    ColorId INTEGER
+);
+
+-- A buyer's and division's basic trims.
+create table tblBasicTrim_Template (
+    Basic_Trim_Template_Id INTEGER PRIMARY KEY,
+    TemplateName TEXT NOT NULL,
+    BuyerId INTEGER,
+    DeptId INTEGER
+);
+
+create table tblBasicTrim_Template_Detail (
+    Basic_Trim_Template_Id INTEGER,
+    TrimId INTEGER
 );
