@@ -46,7 +46,7 @@ Public Class LookupTests
         AddCountry(42, "Japan", "JPY")
         AddCountry(43, "Latvia", "EUR")
         Dim shown As New List(Of String)
-        Dim picked = Answering(Function() New Target.clsGblSearch().CountryMaster("", ""),
+        Dim picked = Answering(Function() New Target.clsGblSearch().CountryMaster(" Where CountryId < 50", ""),
                                Sub(help)
                                    Dim list = CType(help.Controls.Find("lstView", True)(0), ListView)
                                    For Each item As ListViewItem In list.Items
@@ -59,6 +59,24 @@ Public Class LookupTests
         Assert.Equal({"Japan", "Kenya", "Latvia"}, shown)
         Assert.True(picked.Ret)
         Assert.Equal("Kenya|41|KES", picked.Country & "|" & picked.CountryId & "|" & picked.Currency)
+    End Sub
+
+    ' The many-row help (frmHelpmulti): every ticked row comes back.
+    <Fact>
+    Public Sub TheMultiCountryHelpHandsBackEveryTickedCountry()
+        AddCountry(51, "Oman", "OMR")
+        AddCountry(52, "Peru", "PEN")
+        Dim picked = Answering(Function() New Target.clsGblSearch().CountryMasterNew(" Where CountryId > 50", ""),
+                               Sub(help)
+                                   Dim list = CType(help.Controls.Find("lstView", True)(0), ListView)
+                                   For Each item As ListViewItem In list.Items
+                                       item.Checked = True
+                                   Next
+                                   GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {New KeyEventArgs(Keys.Enter)})
+                               End Sub)
+        Assert.True(picked.Ret)
+        Assert.Equal({"Oman", "Peru"}, picked.Country)
+        Assert.Equal({51, 52}, picked.CountryId)
     End Sub
 
     <Fact>
