@@ -387,7 +387,7 @@ Partial Public Class SamFabricReceipt
                         If uom.Ret = True Then
                             .Row = GridDetails.ActiveRow
                             .Col = ColUOM
-                            .Text = Trim(uom.UOM)
+                            .Text = Trim(uom.UOMCode)
                             .CellTag = Val(uom.UOMId)
                         End If
                     End With
