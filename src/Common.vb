@@ -85,6 +85,11 @@ Module Common
     Public History_TrackChanges As String = ""
     Public History_Reason As String = ""
     Public History_Form_Id As Integer
+    ' The History form ids (tblFormdtl.Form_id) that screens give by name; the others give the
+    ' number itself.
+    Public Enum FORMID
+        TermsAndConditions = 2
+    End Enum
     Public History_Transaction_Type As String
     Public History_Transaction_Comments As String
 

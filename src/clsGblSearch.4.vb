@@ -172,7 +172,7 @@ Partial Public Class clsGblSearch
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
                 Ret.TypeId = Val(HelpDT.Rows(0)(0))
-                Ret.b = Trim(HelpDT.Rows(0)(1))
+                Ret.ItemType = Trim(HelpDT.Rows(0)(1))
                 Ret.Type = Trim(HelpDT.Rows(0)(2))
             End If
         Catch ex As Exception
@@ -250,7 +250,7 @@ Partial Public Class clsGblSearch
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
                 Ret.TypeId = Val(HelpDT.Rows(0)("Ids"))
-                Ret.b = Trim(HelpDT.Rows(0)("Trims"))
+                Ret.ItemType = Trim(HelpDT.Rows(0)("Trims"))
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)

@@ -209,7 +209,7 @@ Partial Public Class clsGblSearch
 
 
     Public Structure ItemType
-        Dim b As String
+        Dim ItemType As String
         Dim TypeId As Integer
         Dim Type As String
         Dim Ret As Boolean

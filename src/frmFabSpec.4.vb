@@ -601,7 +601,7 @@ Partial Public Class frmFabSpec
         ret = obj.ItemTypeMaster(Trim(txtQuality.Text), True, "F", True)
 
         If ret.Ret = True Then
-            txtQuality.Text = Trim(ret.b)
+            txtQuality.Text = Trim(ret.ItemType)
             txtQuality.Tag = Val(ret.TypeId)
             If txtContent.ReadOnly = False Then txtContent.Focus()
         End If
@@ -614,7 +614,7 @@ Partial Public Class frmFabSpec
         ret = New clsGblSearch.ItemType
         ret = obj.ItemTypeMaster(Trim(txtWeave.Text), True, "W", True)
         If ret.Ret = True Then
-            txtWeave.Text = Trim(ret.b)
+            txtWeave.Text = Trim(ret.ItemType)
             txtWeave.Tag = Val(ret.TypeId)
             If txtCounts.ReadOnly = False Then txtCounts.Focus()
         End If

@@ -196,7 +196,7 @@ Partial Public Class frmStatus
             End If
 
             If PC.Ret = True Then
-                txtType.Text = Trim(PC.b)
+                txtType.Text = Trim(PC.ItemType)
                 txtType.Tag = Val(PC.TypeId)
             End If
         End If
