@@ -92,10 +92,6 @@ Module Common
     End Enum
     Public History_Transaction_Type As String
     Public History_Transaction_Comments As String
-    ' History_Form_Id of the screens that name it; the others set the number itself.
-    Public Enum FORMID
-        TermsAndConditions = 26
-    End Enum
 
     Public Function DeleteHistory(ByVal FormName As String, ByVal TranDesc As String, ByVal Remarks As String, ByVal Reason As String) As String
 

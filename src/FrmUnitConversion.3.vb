@@ -489,7 +489,7 @@ Partial Public Class FrmUnitConversion
             ' The embedded quotes let one argument carry the two type codes T and P into a quoted
             ' list.
             retval = clsObj.ItemTypeMaster(Trim(txtItem.Text), True, "T', 'P", True)
-            txtItem.Text = Trim(retval.b)
+            txtItem.Text = Trim(retval.ItemType)
             txtItem.Tag = Val(retval.TypeId)
             txtItStyle.Tag = Trim(retval.Type)
             retval = Nothing

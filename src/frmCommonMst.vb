@@ -677,21 +677,21 @@ Public Class frmCommonMst
                 Case "Yarn Type"
                     Dim D As New clsGblSearch.ItemType
                     D = ObjSearch.ItemTypeMaster(Trim(txt.Text), True, "Y", True)
-                    txt.Text = Trim(D.b)
+                    txt.Text = Trim(D.ItemType)
                     txt.Tag = Val(D.TypeId)
                     D = Nothing
 
                 Case "Fabric Type"
                     Dim D As New clsGblSearch.ItemType
                     D = ObjSearch.ItemTypeMaster(Trim(txt.Text), True, "F", True)
-                    txt.Text = Trim(D.b)
+                    txt.Text = Trim(D.ItemType)
                     txt.Tag = Val(D.TypeId)
                     D = Nothing
 
                 Case "Weave Type"
                     Dim D As New clsGblSearch.ItemType
                     D = ObjSearch.ItemTypeMaster(Trim(txt.Text), True, "W", True)
-                    txt.Text = Trim(D.b)
+                    txt.Text = Trim(D.ItemType)
                     txt.Tag = Val(D.TypeId)
                     D = Nothing
 
@@ -705,7 +705,7 @@ Public Class frmCommonMst
                         strType = "O"
                     End If
                     D = ObjSearch.ItemTypeMaster(Trim(txt.Text), True, strType, True)
-                    txt.Text = Trim(D.b)
+                    txt.Text = Trim(D.ItemType)
                     txt.Tag = Val(D.TypeId)
                     D = Nothing
                     RetrieveSuppGrid()

@@ -222,7 +222,7 @@ Public Class frmFabricMst
         Dim RetType As New clsGblSearch.ItemType
         RetType = clsGblSrch.ItemTypeMaster(Trim(txtFabricType.Text), True, "F", True)
         If RetType.Ret = True Then
-            txtFabricType.Text = Trim(RetType.b)
+            txtFabricType.Text = Trim(RetType.ItemType)
             txtFabricType.Tag = Val(RetType.TypeId)
             If txtContent.ReadOnly = False Then
                 txtContent.Focus()
@@ -570,7 +570,7 @@ Public Class frmFabricMst
         Dim RetType As New clsGblSearch.ItemType
         RetType = clsGblSrch.ItemTypeMaster(Trim(txtFabricName.Text), True, "W", True)
         If RetType.Ret = True Then
-            txtFabricName.Text = Trim(RetType.b)
+            txtFabricName.Text = Trim(RetType.ItemType)
             txtFabricName.Tag = Val(RetType.TypeId)
             If txtCntcns.ReadOnly = False Then
                 txtCntcns.Focus()

@@ -71,3 +71,13 @@ create table tblTermsAndcond (
 
 create table TblPayHolidayMst (HoliId integer primary key, HoliDt text, HoliName text);
 create table TblCountryMapping (MapId integer primary key, BuyerId integer, Country text);
+
+-- The trims of a basic trim template (tblBasicTrim_Template_Detail of lookups.sql) with what
+-- FormBasicTrimsTemplate keeps of each and USP_BasicTrim_Template_Edit reads back.
+alter table tblBasicTrim_Template_Detail add column Consumption real default 0;
+alter table tblBasicTrim_Template_Detail add column Consumption_UomId integer default 0;
+alter table tblBasicTrim_Template_Detail add column Rate real default 0;
+alter table tblBasicTrim_Template_Detail add column Rate_UomId integer default 0;
+alter table tblBasicTrim_Template_Detail add column Currency text default '';
+alter table tblBasicTrim_Template_Detail add column Source text default '';
+alter table tblBasicTrim_Template_Detail add column Slno integer default 0;

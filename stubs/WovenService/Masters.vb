@@ -565,4 +565,40 @@ Partial Public Class Operations
 
 #End Region
 
+#Region "Basic trim templates"
+
+    ''' <summary>
+    ''' GetDS holds the template (its first table) and its trims (the second). New gives the
+    ''' template a new MaxIDColName, Edit keeps it, both replace its trims; Delete removes both.
+    ''' Answers the template's id, or the database's message.
+    ''' </summary>
+    Public Shared Function BasicTrimTemplate_HeaderAndDetail_Save(ByVal c As SoapCall) As Object
+        Dim ds = c.DataSetArg("GetDS"), key = c.Text("MaxIDColName"), op = c.Text("OpType")
+        If ds.Tables.Count = 0 Then Return ""
+        Dim header = ds.Tables(0)
+        Dim id As Long = CLng(Val(If(header.Rows.Count > 0, Field(header.Rows(0), key), "")))
+        Try
+            If op = "Delete" Then
+                For Each t As DataTable In ds.Tables
+                    Read("delete from [" & t.TableName & "] where [" & key & "] = @p0", id)
+                Next
+                Return CStr(id)
+            End If
+            If op = "New" Then
+                For Each r As DataRow In header.Rows
+                    r(key) = 0
+                Next
+            End If
+            id = Store(header, header.TableName, key)
+            For i = 1 To ds.Tables.Count - 1
+                Replace(ds.Tables(i), ds.Tables(i).TableName, key, id)
+            Next
+            Return CStr(id)
+        Catch ex As SqliteException
+            Return "Error: " & ex.Message
+        End Try
+    End Function
+
+#End Region
+
 End Class
