@@ -34,15 +34,6 @@ alter table tblGenMst add column CompanyId integer default 0;
 
 alter table tblParameters add column CostUnApproval text default 'N';
 
-alter table tblUserMst add column Desg text default '';
-alter table tblUserMst add column DeptId integer default 0;
-alter table tblUserMst add column DesgId integer default 0;
-alter table tblUserMst add column Supr1UserId integer default 0;
-alter table tblUserMst add column Supr2UserId integer default 0;
-alter table tblUserMst add column Active text default 'Y';
-alter table tblUserMst add column Mailpassword text default '';
-alter table tblUserMst add column LCRequstActive text default 'N';
-alter table tblUserMst add column LCRequstMailId integer default 0;
 
 alter table tblFabricMst add column LstUpdtOn text default '';
 alter table tblTrimMst add column SecUnit text default '';
