@@ -306,7 +306,7 @@ Partial Public Class frmMaster
     ''' PopulateControl runs before Init, and Init runs before the simulated click, so the click
     ''' acts on a reset form.
     ''' </summary>
-    Private Sub frmMaster_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmMaster_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim e1 As ToolBarButtonClickEventArgs
 
         PopulateControl(Tag)

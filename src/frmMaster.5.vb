@@ -41,7 +41,7 @@ Partial Public Class frmMaster
     ''' Print, F8 Mode, F9 Exit, F2 Help. A hidden button's key is ignored. The indexes must match
     ''' the toolbar layout, because ButtonClick dispatches on each button's Tag.
     ''' </summary>
-    Private Sub frmMaster_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmMaster_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Dim argsAdd, argsEdit, argsSave, argsDelete, argsPrint, argsMode, argsExit, argsHelp As System.Windows.Forms.ToolBarButtonClickEventArgs
         If e.KeyCode = Keys.F1 Then
             argsAdd = New System.Windows.Forms.ToolBarButtonClickEventArgs(tbrGeneral.Buttons(0))
@@ -83,7 +83,7 @@ Partial Public Class frmMaster
     ''' <summary>
     ''' Dispatches on the clicked button's Tag, not on its index or text.
     ''' </summary>
-    Private Sub tbrGeneral_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs)
+    Private Sub tbrGeneral_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbrGeneral.ButtonClick
         Try
             With e.Button
                 Select Case .Tag
@@ -176,7 +176,7 @@ Partial Public Class frmMaster
 
     End Sub
 
-    Private Sub frmMaster_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmMaster_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
 
     End Sub
     ''' <summary>
@@ -436,7 +436,7 @@ Partial Public Class frmMaster
 
     End Sub
 
-    Private Sub frmMaster_BackColorChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmMaster_BackColorChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.BackColorChanged
 
     End Sub
     ''' <summary>

@@ -289,7 +289,7 @@ Partial Public Class frmMaster
 
     End Sub
 
-    Private Sub TextBoxPwd_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxPwd_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxPwd.TextChanged
 
     End Sub
 
@@ -297,7 +297,7 @@ Partial Public Class frmMaster
 
     End Sub
 
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
 
     End Sub
 
@@ -305,11 +305,11 @@ Partial Public Class frmMaster
 
     End Sub
 
-    Private Sub TextBoxSMTPPort_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxSMTPPort_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxSMTPPort.TextChanged
 
     End Sub
 
-    Private Sub ChkSSL_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChkSSL_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkSSL.CheckedChanged
 
     End Sub
 
@@ -317,7 +317,7 @@ Partial Public Class frmMaster
 
     End Sub
 
-    Private Sub TextBoxOutSMTP_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxOutSMTP_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxOutSMTP.TextChanged
 
     End Sub
 
@@ -333,7 +333,7 @@ Partial Public Class frmMaster
 
     End Sub
 
-    Private Sub pnlcountry_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub pnlcountry_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlcountry.Paint
 
     End Sub
 
@@ -341,20 +341,20 @@ Partial Public Class frmMaster
 
     End Sub
 
-    Private Sub lblCompanyBank_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lblCompanyBank_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblCompanyBank.Click
         ' Passes a synthetic F2 into the key handler so that clicking the label opens the same
         ' lookup as the keyboard.
         Dim kdevent As New KeyEventArgs(Keys.F2)
         txtCompanyBank_KeyDown(sender, kdevent)
     End Sub
 
-    Private Sub txtCompanyBank_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtCompanyBank_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCompanyBank.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.F2 Then
             CompanyBankHelp()
         End If
     End Sub
 
-    Private Sub txtCompanyBank_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtCompanyBank_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCompanyBank.KeyUp
         ' Clearing the text also resets the Tag to 0, so an erased name does not leave the old
         ' bank id behind. Whitespace-only text counts as empty.
         If Len(Trim(txtCompanyBank.Text)) = 0 Then
@@ -410,18 +410,18 @@ Partial Public Class frmMaster
         End With
     End Sub
 
-    Private Sub lblCompany_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lblCompany_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblCompany.Click
         Dim kdevent As New KeyEventArgs(Keys.F2)
         txtCompany_KeyDown(sender, kdevent)
     End Sub
 
-    Private Sub txtCompany_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtCompany_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCompany.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.F2 Then
             rBankCompanyDet()
         End If
     End Sub
 
-    Private Sub txtCompany_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtCompany_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCompany.KeyUp
         ' Same rule as the bank box: an emptied company name resets the Tag to 0.
         If Len(Trim(txtCompany.Text)) = 0 Then
             txtCompany.Tag = 0

@@ -144,7 +144,7 @@ Partial Public Class frmMaster
         End If
     End Sub
 
-    Private Sub txtRegNo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtRegNo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRegNo.KeyDown
         ' For company records, Enter or Tab goes to the PF code and returns, so the branch below
         ' sees only F12 in that mode.
         If Me.Tag = "C" Then

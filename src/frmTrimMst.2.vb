@@ -132,7 +132,7 @@ Partial Public Class frmTrimMst
     ''' <summary>
     ''' Ittype selects the code-prefix parameter in Save and the type passed to ItemTypeMaster.
     ''' </summary>
-    Private Sub OptTrims_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OptTrims_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptTrims.CheckedChanged
         If OptTrims.Checked = True Then
             Ittype = "T"
             OptTrims.ForeColor = Color.Green
@@ -141,13 +141,13 @@ Partial Public Class frmTrimMst
             SelectType = ""
         End If
     End Sub
-    Private Sub OptTrims_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OptTrims_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles OptTrims.MouseMove
         Call SetFocus(sender)
     End Sub
-    Private Sub optPack_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub optPack_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles optPack.MouseMove
         Call SetFocus(sender)
     End Sub
-    Private Sub OptOthers_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OptOthers_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles OptOthers.MouseMove
         Call SetFocus(sender)
     End Sub
     Private Sub txtUserCode_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtUserCode.GotFocus
@@ -457,7 +457,7 @@ Partial Public Class frmTrimMst
         End If
     End Function
 #End Region
-    Private Sub optPack_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub optPack_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optPack.CheckedChanged
         If optPack.Checked = True Then
             Ittype = "P"
             OptTrims.ForeColor = Color.Navy
@@ -466,7 +466,7 @@ Partial Public Class frmTrimMst
             SelectType = ""
         End If
     End Sub
-    Private Sub OptOthers_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OptOthers_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptOthers.CheckedChanged
         If OptOthers.Checked = True Then
             Ittype = "O"
             OptTrims.ForeColor = Color.Navy

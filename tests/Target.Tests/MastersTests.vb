@@ -71,4 +71,106 @@ Public Class MastersTests
         form.Close()
         Assert.Equal(0, Rows("select UOMId from tblUOMMst where UOMCode = 'DOZ'").Rows.Count)
     End Sub
+    <Fact>
+    Public Sub TheSeasonMasterSavesEditsAndDeletes()
+        Dim form = Opened(Of Target.frmCommonMst)("Season")
+        Click(form, "Add")
+        Field(form, "txt").Text = "SUMMER 27"
+        Click(form, "Save")
+        Dim id = Rows("select SeasonId from tblSeasonMst where Season = 'SUMMER 27'").Rows(0)(0)
+        Click(form, "Edit")
+        Field(form, "txt").Text = "SPRING 27"
+        Field(form, "txt").Tag = id
+        Click(form, "Save")
+        Assert.Equal("SPRING 27", Rows("select Season from tblSeasonMst where SeasonId = " & id).Rows(0)(0))
+        Field(form, "txt").Text = "SPRING 27"
+        Field(form, "txt").Tag = id
+        Click(form, "Delete")
+        form.Close()
+        Assert.Equal(0, Rows("select SeasonId from tblSeasonMst where SeasonId = " & id).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub TheCompanyMasterSavesACompanyThatItsSearchShowsAgain()
+        Dim form = Opened(Of Target.frmMaster)("C")
+        Click(form, "Add")
+        For Each pair In {"txtName=NORTH MILLS", "txtShortCode=NM", "txtAddr1=12 Mill Road", "txtAddr2=Ward 4", "txtAddr3=Block B", "txtCity=Erode", "txtCountry=India", "txtTel=0424 2233"}
+            Field(form, pair.Split("="c)(0)).Text = pair.Split("="c)(1)
+        Next
+        Click(form, "Save")
+        form.Close()
+        Dim saved = Rows("select CompanyId, City, Tel from tblCompanyMst where Company = 'NORTH MILLS'")
+        Assert.Equal("Erode|0424 2233", saved.Rows(0)("City") & "|" & saved.Rows(0)("Tel"))
+        Dim ds As New DataSet
+        ds.ReadXml(New Xml.XmlNodeReader(Server.Service().rCompanyDet(saved.Rows(0)("CompanyId"))))
+        Assert.Equal("NM|12 Mill Road", ds.Tables(0).Rows(0)("ShCode") & "|" & ds.Tables(0).Rows(0)("Addr1"))
+    End Sub
+
+    ' The user screen sends its options as numbers; they come back as the flags the login reads.
+    <Fact>
+    Public Sub ANewUserIsSavedWithTheFlagsTheLoginReads()
+        Dim form = Opened(Of Target.FrmUsers)()
+        Click(form, "Add")
+        Field(form, "txtUsercode").Text = "MERCH1"
+        Field(form, "txtUserName").Text = "Merchandiser"
+        Field(form, "TxtPassword").Text = "m3rch"
+        Field(form, "TxtSup1").Tag = 1
+        Field(form, "txtSup2").Tag = 1
+        Field(form, "TextMailPassword").Text = "mail"
+        Field(form, "txtDept").Tag = 0
+        Field(form, "txtDesg").Tag = 0
+        CType(Field(form, "rdoSample"), RadioButton).Checked = True
+        CType(Field(form, "rdoBuyYes"), RadioButton).Checked = True
+        Click(form, "Save")
+        form.Close()
+        Dim user = Rows("select SampDept, PatDept, BuyerLog, Password from tblUserMst where UserCode = 'MERCH1'").Rows(0)
+        Assert.Equal("Y|N|Y|m3rch", String.Join("|", user.ItemArray))
+    End Sub
+
+    <Fact>
+    Public Sub AColorTemplateIsSavedForABuyerAndShownAgain()
+        Server.Service().ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer, ShCode) values (71, 'OCEAN WEAR', 'OW')")
+        Server.Service().ExecuteQuery("insert into tblColorMst (ColorId, ColorCode, ColorDesc) values (81, 'NVY', 'Navy'), (82, 'RED', 'Red')")
+        Dim form = Opened(Of Target.FormColorTemplate)()
+        Click(form, "Add")
+        Field(form, "txtBuyer").Tag = 71
+        Dim grid = CType(Field(form, "grdColors"), AxFPSpreadADO.AxfpSpread)
+        For Each pair In {"1=81", "2=82", "3=81"}
+            grid.Row = CInt(pair.Split("="c)(0)) : grid.Col = 1 : grid.CellTag = pair.Split("="c)(1)
+        Next
+        Click(form, "Save")
+        Assert.Equal("81,82", String.Join(",", Rows("select ColorId from tblColor_Template_Detail where Color_Template_Id = 71 order by ColorId").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
+        form.Retrieve(71)
+        grid.Row = 2 : grid.Col = 2
+        Assert.Equal("Red", grid.Text)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ABasicTrimTemplateIsSavedAndReopened()
+        Server.Service().ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer, ShCode) values (72, 'RIVER KIDS', 'RK')")
+        Server.Service().ExecuteQuery("insert into tblDivMst (DivId, Division) values (73, 'KIDS')")
+        Server.Service().ExecuteQuery("insert into tblUOMMst (UOMId, UOMCode, UOMDesc) values (74, 'PCS', 'Pieces')")
+        Server.Service().ExecuteQuery("insert into tblTrimMst (TrimId, ItemDesc) values (75, 'Main Label')")
+        Dim form = Opened(Of Target.FormBasicTrimsTemplate)()
+        Click(form, "Add")
+        Field(form, "txtTemplateName").Text = "KIDS BASIC"
+        Field(form, "txtBuyer").Tag = 72
+        Field(form, "txtDivision").Tag = 73
+        Dim grid = CType(Field(form, "grdTrims"), AxFPSpreadADO.AxfpSpread)
+        grid.Row = 1
+        grid.Col = 1 : grid.CellTag = "75"
+        grid.Col = 2 : grid.Text = "1.5"
+        grid.Col = 3 : grid.CellTag = "74"
+        Click(form, "Save")
+        Dim id = Rows("select Basic_Trim_Template_Id from tblBasicTrim_Template where TemplateName = 'KIDS BASIC'").Rows(0)(0)
+        form.Retrieve(id)
+        Assert.Equal("RIVER KIDS|KIDS", Field(form, "txtBuyer").Text & "|" & Field(form, "txtDivision").Text)
+        grid.Row = 1
+        Assert.Equal("Main Label|1.500|PCS", String.Join("|", Enumerable.Range(1, 3).Select(Function(c)
+                                                                                                    grid.Col = c
+                                                                                                    Return grid.Text
+                                                                                                End Function)))
+        form.Close()
+    End Sub
 End Class
