@@ -72,3 +72,6 @@ alter table tblBasicTrim_Template_Detail add column Rate_UomId integer default 0
 alter table tblBasicTrim_Template_Detail add column Currency text default '';
 alter table tblBasicTrim_Template_Detail add column Source text default '';
 alter table tblBasicTrim_Template_Detail add column Slno integer default 0;
+
+-- A screen's unsaved entry (SaveRestore, RestoreMe), under the machine's and the screen's name.
+create table tblRestore (FileName text primary key, Snapshot text);

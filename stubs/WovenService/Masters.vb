@@ -11,7 +11,7 @@ Partial Public Class Operations
     ''' <summary>
     ''' An XmlNode argument holding a DataSet's GetXml(): its tables and rows, all as text.
     ''' </summary>
-    Private Shared Function XmlArg(ByVal c As SoapCall, ByVal name As String) As DataSet
+    Private Shared Function MasterArg(ByVal c As SoapCall, ByVal name As String) As DataSet
         Dim ds As New DataSet
         Dim e = c.Arg(name)
         If e Is Nothing Then Return ds
@@ -24,13 +24,13 @@ Partial Public Class Operations
         Return ds
     End Function
 
-    Private Shared Function TableOf(ByVal ds As DataSet, ByVal name As String) As DataTable
+    Private Shared Function MasterTable(ByVal ds As DataSet, ByVal name As String) As DataTable
         If ds.Tables.Contains(name) Then Return ds.Tables(name)
         If ds.Tables.Count > 0 Then Return ds.Tables(0)
         Return New DataTable(name)
     End Function
 
-    Private Shared Function ColumnsOf(ByVal table As String) As HashSet(Of String)
+    Private Shared Function MasterColumns(ByVal table As String) As HashSet(Of String)
         Dim names As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
         For Each r As DataRow In Db.Run("pragma table_info([" & table & "])", Nothing).Tables(0).Rows
             names.Add(CStr(r("name")))
@@ -38,7 +38,7 @@ Partial Public Class Operations
         Return names
     End Function
 
-    Private Shared Function Field(ByVal r As DataRow, ByVal name As String) As String
+    Private Shared Function MasterField(ByVal r As DataRow, ByVal name As String) As String
         If Not r.Table.Columns.Contains(name) Then Return ""
         Return Db.Text(r(name)).Trim()
     End Function
@@ -48,11 +48,11 @@ Partial Public Class Operations
     ''' updates that record, any other row is added (under a new key when its key is 0).
     ''' Columns that the table lacks are left aside. Answers the key of the last row.
     ''' </summary>
-    Private Shared Function Store(ByVal t As DataTable, ByVal table As String, ByVal key As String) As Long
-        Dim columns = ColumnsOf(table)
+    Private Shared Function StoreMaster(ByVal t As DataTable, ByVal table As String, ByVal key As String) As Long
+        Dim columns = MasterColumns(table)
         Dim id As Long
         For Each r As DataRow In t.Rows
-            id = CLng(Val(Field(r, key)))
+            id = CLng(Val(MasterField(r, key)))
             Dim values As New Dictionary(Of String, Object), names As New List(Of String)
             For Each col As DataColumn In t.Columns
                 If String.Compare(col.ColumnName, key, True) = 0 OrElse Not columns.Contains(col.ColumnName) Then Continue For
@@ -61,7 +61,7 @@ Partial Public Class Operations
             Next
             values("@Id") = id
             Dim exists = id > 0 AndAlso Db.Run("select 1 from [" & table & "] where [" & key & "] = @Id", values).Tables(0).Rows.Count > 0
-            If exists AndAlso Not Field(r, "OpType").Equals("New", StringComparison.OrdinalIgnoreCase) Then
+            If exists AndAlso Not MasterField(r, "OpType").Equals("New", StringComparison.OrdinalIgnoreCase) Then
                 Dim sets As New List(Of String)
                 For i = 0 To names.Count - 1
                     sets.Add(names(i) & " = @p" & i)
@@ -83,7 +83,7 @@ Partial Public Class Operations
     ''' The detail rows of one record: those of the table under the parent's key are replaced by
     ''' the rows sent.
     ''' </summary>
-    Private Shared Sub Replace(ByVal t As DataTable, ByVal table As String, ByVal parentKey As String, ByVal parentId As Object)
+    Private Shared Sub ReplaceDetails(ByVal t As DataTable, ByVal table As String, ByVal parentKey As String, ByVal parentId As Object)
         Dim p As New Dictionary(Of String, Object)
         p("@Id") = parentId
         Db.Run("delete from [" & table & "] where [" & parentKey & "] = @Id", p)
@@ -92,11 +92,11 @@ Partial Public Class Operations
                 r(parentKey) = parentId
             Next
         End If
-        InsertRows(t, table)
+        InsertMasterRows(t, table)
     End Sub
 
-    Private Shared Sub InsertRows(ByVal t As DataTable, ByVal table As String)
-        Dim columns = ColumnsOf(table)
+    Private Shared Sub InsertMasterRows(ByVal t As DataTable, ByVal table As String)
+        Dim columns = MasterColumns(table)
         For Each r As DataRow In t.Rows
             Dim values As New Dictionary(Of String, Object), names As New List(Of String)
             For Each col As DataColumn In t.Columns
@@ -112,16 +112,16 @@ Partial Public Class Operations
     ''' Saves the one table of the sent DataSet; "" when done, else the database's message.
     ''' </summary>
     Private Shared Function SaveMaster(ByVal c As SoapCall, ByVal arg As String, ByVal table As String, ByVal key As String) As String
-        Return Done(Sub() Store(TableOf(XmlArg(c, arg), table), table, key))
+        Return MasterDone(Sub() StoreMaster(MasterTable(MasterArg(c, arg), table), table, key))
     End Function
 
-    Private Shared Function Remove(ByVal table As String, ByVal key As String, ByVal id As Object) As String
+    Private Shared Function RemoveMaster(ByVal table As String, ByVal key As String, ByVal id As Object) As String
         Dim p As New Dictionary(Of String, Object)
         p("@Id") = Val(id)
-        Return Done(Sub() Db.Run("delete from [" & table & "] where [" & key & "] = @Id", p))
+        Return MasterDone(Sub() Db.Run("delete from [" & table & "] where [" & key & "] = @Id", p))
     End Function
 
-    Private Shared Function Done(ByVal work As Action) As String
+    Private Shared Function MasterDone(ByVal work As Action) As String
         Try
             work()
             Return ""
@@ -130,7 +130,7 @@ Partial Public Class Operations
         End Try
     End Function
 
-    Private Shared Function Read(ByVal sql As String, ByVal ParamArray values() As Object) As Rows
+    Private Shared Function MasterRead(ByVal sql As String, ByVal ParamArray values() As Object) As Rows
         Dim p As New Dictionary(Of String, Object)
         For i = 0 To values.Length - 1
             p("@p" & i) = values(i)
@@ -147,18 +147,18 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function rBuyerSave(ByVal c As SoapCall) As Object
-        Dim ds = XmlArg(c, "xmlDoc")
-        Return Done(Sub()
-                        Dim id = Store(TableOf(ds, "tblBuyerMst"), "tblBuyerMst", "BuyerId")
-                        If ds.Tables.Contains("tblcountryDtl") Then Replace(ds.Tables("tblcountryDtl"), "tblcountryDtl", "BuyerId", id)
+        Dim ds = MasterArg(c, "xmlDoc")
+        Return MasterDone(Sub()
+                        Dim id = StoreMaster(MasterTable(ds, "tblBuyerMst"), "tblBuyerMst", "BuyerId")
+                        If ds.Tables.Contains("tblcountryDtl") Then ReplaceDetails(ds.Tables("tblcountryDtl"), "tblcountryDtl", "BuyerId", id)
                     End Sub)
     End Function
 
     Public Shared Function rGenMstSave(ByVal c As SoapCall) As Object
-        Dim ds = XmlArg(c, "xmlDoc")
-        Return Done(Sub()
-                        Dim id = Store(TableOf(ds, "tblGenMst"), "tblGenMst", "AccId")
-                        If ds.Tables.Contains("tblCategoryAssignDtl") Then Replace(ds.Tables("tblCategoryAssignDtl"), "tblCategoryAssignDtl", "GenId", id)
+        Dim ds = MasterArg(c, "xmlDoc")
+        Return MasterDone(Sub()
+                        Dim id = StoreMaster(MasterTable(ds, "tblGenMst"), "tblGenMst", "AccId")
+                        If ds.Tables.Contains("tblCategoryAssignDtl") Then ReplaceDetails(ds.Tables("tblCategoryAssignDtl"), "tblCategoryAssignDtl", "GenId", id)
                     End Sub)
     End Function
 
@@ -166,43 +166,43 @@ Partial Public Class Operations
     ''' The banks of a company, a buyer or an account: those of the first row's owner are replaced.
     ''' </summary>
     Public Shared Function RSaveBankAssign(ByVal c As SoapCall) As Object
-        Dim t = TableOf(XmlArg(c, "xmlDoc"), "tblBankAssignDtl")
+        Dim t = MasterTable(MasterArg(c, "xmlDoc"), "tblBankAssignDtl")
         If t.Rows.Count = 0 Then Return ""
         Dim r = t.Rows(0)
         For Each owner In {"CompanyId", "BuyerId", "GenId"}
-            If Val(Field(r, owner)) > 0 Then Return Done(Sub() Replace(t, "tblBankAssignDtl", owner, Val(Field(r, owner))))
+            If Val(MasterField(r, owner)) > 0 Then Return MasterDone(Sub() ReplaceDetails(t, "tblBankAssignDtl", owner, Val(MasterField(r, owner))))
         Next
         Return ""
     End Function
 
     Public Shared Function RSaveRegAndVAT(ByVal c As SoapCall) As Object
-        Dim t = TableOf(XmlArg(c, "xmlDoc"), "tblRegAndVATDtl")
+        Dim t = MasterTable(MasterArg(c, "xmlDoc"), "tblRegAndVATDtl")
         If t.Rows.Count = 0 Then Return ""
-        Return Done(Sub() Replace(t, "tblRegAndVATDtl", "CompanyId", Val(Field(t.Rows(0), "CompanyId"))))
+        Return MasterDone(Sub() ReplaceDetails(t, "tblRegAndVATDtl", "CompanyId", Val(MasterField(t.Rows(0), "CompanyId"))))
     End Function
 
     Public Shared Function rCompanyDet(ByVal c As SoapCall) As Object
-        Return Read("select * from tblCompanyMst where CompanyId = @p0", Val(c.Text("lngCompanyId")))
+        Return MasterRead("select * from tblCompanyMst where CompanyId = @p0", Val(c.Text("lngCompanyId")))
     End Function
 
     Public Shared Function rBuyerDet(ByVal c As SoapCall) As Object
-        Return Read("select * from tblBuyerMst where BuyerId = @p0", Val(c.Text("lngBuyerId")))
+        Return MasterRead("select * from tblBuyerMst where BuyerId = @p0", Val(c.Text("lngBuyerId")))
     End Function
 
     Public Shared Function rGeneralDet(ByVal c As SoapCall) As Object
-        Return Read("select *, AccType as MasterType from tblGenMst where AccId = @p0", Val(c.Text("lngAccId")))
+        Return MasterRead("select *, AccType as MasterType from tblGenMst where AccId = @p0", Val(c.Text("lngAccId")))
     End Function
 
     Public Shared Function rCompanyMstDelete(ByVal c As SoapCall) As Object
-        Return Remove("tblCompanyMst", "CompanyId", c.Text("intCompanyId"))
+        Return RemoveMaster("tblCompanyMst", "CompanyId", c.Text("intCompanyId"))
     End Function
 
     Public Shared Function rBuyerMstDelete(ByVal c As SoapCall) As Object
-        Return Remove("tblBuyerMst", "BuyerId", c.Text("intBuyerId"))
+        Return RemoveMaster("tblBuyerMst", "BuyerId", c.Text("intBuyerId"))
     End Function
 
     Public Shared Function rGeneralMstDelete(ByVal c As SoapCall) As Object
-        Return Remove("tblGenMst", "AccId", c.Text("intAccId"))
+        Return RemoveMaster("tblGenMst", "AccId", c.Text("intAccId"))
     End Function
 
     Public Shared Function ChkRecords(ByVal c As SoapCall) As Object
@@ -210,11 +210,11 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function RepCompanyMst(ByVal c As SoapCall) As Object
-        Return Read("select * from tblCompanyMst order by Company")
+        Return MasterRead("select * from tblCompanyMst order by Company")
     End Function
 
     Public Shared Function RepBuyerMst(ByVal c As SoapCall) As Object
-        Return Read("select * from BuyAgent order by Buyer")
+        Return MasterRead("select * from BuyAgent order by Buyer")
     End Function
 
 #End Region
@@ -226,7 +226,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function rDivisionDel(ByVal c As SoapCall) As Object
-        Return Remove("tblDivMst", "DivId", c.Text("intDivId"))
+        Return RemoveMaster("tblDivMst", "DivId", c.Text("intDivId"))
     End Function
 
     Public Shared Function rSeasonSave(ByVal c As SoapCall) As Object
@@ -234,7 +234,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function rSeasonDel(ByVal c As SoapCall) As Object
-        Return Remove("tblSeasonMst", "SeasonId", c.Text("intSeasonId"))
+        Return RemoveMaster("tblSeasonMst", "SeasonId", c.Text("intSeasonId"))
     End Function
 
     Public Shared Function rStylishSave(ByVal c As SoapCall) As Object
@@ -242,7 +242,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function rStylishDel(ByVal c As SoapCall) As Object
-        Return Remove("tblStylishMst", "StylishId", c.Text("intSeasonId"))
+        Return RemoveMaster("tblStylishMst", "StylishId", c.Text("intSeasonId"))
     End Function
 
     Public Shared Function rSampleTypeSave(ByVal c As SoapCall) As Object
@@ -250,23 +250,23 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function rSampleTypeDel(ByVal c As SoapCall) As Object
-        Return Remove("tblSampleTypeMst", "STypeId", c.Text("lngSTypeId"))
+        Return RemoveMaster("tblSampleTypeMst", "STypeId", c.Text("lngSTypeId"))
     End Function
 
     ''' <summary>
     ''' Item types; a new one answers its id (the Trim Description screen links its suppliers to it).
     ''' </summary>
     Public Shared Function rTypeSave(ByVal c As SoapCall) As Object
-        Dim t = TableOf(XmlArg(c, "xmlDoc"), "tblTypeMst")
-        Dim isNew = t.Rows.Count > 0 AndAlso Field(t.Rows(0), "OpType") = "New"
+        Dim t = MasterTable(MasterArg(c, "xmlDoc"), "tblTypeMst")
+        Dim isNew = t.Rows.Count > 0 AndAlso MasterField(t.Rows(0), "OpType") = "New"
         Dim id As Long
-        Dim result = Done(Sub() id = Store(t, "tblTypeMst", "TypeId"))
+        Dim result = MasterDone(Sub() id = StoreMaster(t, "tblTypeMst", "TypeId"))
         If result = "" AndAlso isNew Then Return CStr(id)
         Return result
     End Function
 
     Public Shared Function rTypeDel(ByVal c As SoapCall) As Object
-        Return Remove("tblTypeMst", "TypeId", c.Text("intTypeId"))
+        Return RemoveMaster("tblTypeMst", "TypeId", c.Text("intTypeId"))
     End Function
 
     Public Shared Function rTrackSave(ByVal c As SoapCall) As Object
@@ -274,20 +274,20 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function rTrackDel(ByVal c As SoapCall) As Object
-        Return Remove("tblTrackMst", "TrackId", c.Text("intTrackId"))
+        Return RemoveMaster("tblTrackMst", "TrackId", c.Text("intTrackId"))
     End Function
 
     ''' <summary>
     ''' Components: the screen sends the kind as Type, the table keeps it as CType.
     ''' </summary>
     Public Shared Function rComponentSave(ByVal c As SoapCall) As Object
-        Dim t = TableOf(XmlArg(c, "xmlDoc"), "tblComponentMst")
+        Dim t = MasterTable(MasterArg(c, "xmlDoc"), "tblComponentMst")
         If t.Columns.Contains("Type") AndAlso Not t.Columns.Contains("CType") Then t.Columns("Type").ColumnName = "CType"
-        Return Done(Sub() Store(t, "tblComponentMst", "ComponentId"))
+        Return MasterDone(Sub() StoreMaster(t, "tblComponentMst", "ComponentId"))
     End Function
 
     Public Shared Function rComponentDel(ByVal c As SoapCall) As Object
-        Return Remove("tblComponentMst", "ComponentId", c.Text("intComponentId"))
+        Return RemoveMaster("tblComponentMst", "ComponentId", c.Text("intComponentId"))
     End Function
 
     Public Shared Function rCountSave(ByVal c As SoapCall) As Object
@@ -295,7 +295,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function rCountDel(ByVal c As SoapCall) As Object
-        Return Remove("tblCountMst", "CountId", c.Text("intCountId"))
+        Return RemoveMaster("tblCountMst", "CountId", c.Text("intCountId"))
     End Function
 
     Public Shared Function rContentSave(ByVal c As SoapCall) As Object
@@ -303,7 +303,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function rContentDel(ByVal c As SoapCall) As Object
-        Return Remove("tblContentMst", "ContentId", c.Text("intContentId"))
+        Return RemoveMaster("tblContentMst", "ContentId", c.Text("intContentId"))
     End Function
 
     Public Shared Function TaxSave(ByVal c As SoapCall) As Object
@@ -311,15 +311,15 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function TaxMstDel(ByVal c As SoapCall) As Object
-        Return Remove("tblTaxMst", "TaxId", c.Text("intTaxId"))
+        Return RemoveMaster("tblTaxMst", "TaxId", c.Text("intTaxId"))
     End Function
 
     Public Shared Function RepCommonMst(ByVal c As SoapCall) As Object
-        Return Read("select TypeId, ItemType, Type from tblTypeMst where Type = @p0 order by ItemType", c.Text("Cond"))
+        Return MasterRead("select TypeId, ItemType, Type from tblTypeMst where Type = @p0 order by ItemType", c.Text("Cond"))
     End Function
 
     Public Shared Function RepContentMst(ByVal c As SoapCall) As Object
-        Return Read("select ContentId, Content, Type from tblContentMst where ifnull(Type, '') like @p0 order by Content", c.Text("cond") & "%")
+        Return MasterRead("select ContentId, Content, Type from tblContentMst where ifnull(Type, '') like @p0 order by Content", c.Text("cond") & "%")
     End Function
 
     Public Shared Function rUOMSave(ByVal c As SoapCall) As Object
@@ -327,7 +327,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function rUOMDelete(ByVal c As SoapCall) As Object
-        Return Remove("tblUOMMst", "UOMId", c.Text("intUOMId"))
+        Return RemoveMaster("tblUOMMst", "UOMId", c.Text("intUOMId"))
     End Function
 
     Public Shared Function rUOMConvSave(ByVal c As SoapCall) As Object
@@ -338,7 +338,7 @@ Partial Public Class Operations
     ''' The converter screen sends the base unit's id: its conversions go.
     ''' </summary>
     Public Shared Function rUOMConvDelete(ByVal c As SoapCall) As Object
-        Return Remove("tblUOMConvertMst", "Base_UOMId", c.Text("IntUOMConverterId"))
+        Return RemoveMaster("tblUOMConvertMst", "Base_UOMId", c.Text("IntUOMConverterId"))
     End Function
 
     Public Shared Function bColorSave(ByVal c As SoapCall) As Object
@@ -346,11 +346,11 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function bColorDelete(ByVal c As SoapCall) As Object
-        Return Remove("tblColorMst", "ColorId", c.Text("intColorId"))
+        Return RemoveMaster("tblColorMst", "ColorId", c.Text("intColorId"))
     End Function
 
     Public Shared Function RepColorMst(ByVal c As SoapCall) As Object
-        Return Read("select ColorId, ColorCode, ColorDesc from tblColorMst order by ColorCode")
+        Return MasterRead("select ColorId, ColorCode, ColorDesc from tblColorMst order by ColorCode")
     End Function
 
     Public Shared Function bSizeSave(ByVal c As SoapCall) As Object
@@ -362,11 +362,11 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function rCountryDelete(ByVal c As SoapCall) As Object
-        Return Remove("tblCountryMst", "CountryId", c.Text("intCountryId"))
+        Return RemoveMaster("tblCountryMst", "CountryId", c.Text("intCountryId"))
     End Function
 
     Public Shared Function RepCountryMst(ByVal c As SoapCall) As Object
-        Return Read("select * from tblCountryMst order by Country")
+        Return MasterRead("select * from tblCountryMst order by Country")
     End Function
 
     Public Shared Function rCatSave(ByVal c As SoapCall) As Object
@@ -374,7 +374,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function rCatDelete(ByVal c As SoapCall) As Object
-        Return Remove("tblCatMst", "CatId", c.Text("intUOMId"))
+        Return RemoveMaster("tblCatMst", "CatId", c.Text("intUOMId"))
     End Function
 
     Public Shared Function SaveDepartment(ByVal c As SoapCall) As Object
@@ -394,20 +394,20 @@ Partial Public Class Operations
 #Region "Garments, fabrics, trims and processes"
 
     Public Shared Function rGarmentSave(ByVal c As SoapCall) As Object
-        Dim ds = XmlArg(c, "xmlDoc")
-        Return Done(Sub()
-                        Dim id = Store(TableOf(ds, "tblGarmentMst"), "tblGarmentMst", "GarmentId")
-                        If ds.Tables.Contains("tblGarCompMst") Then Replace(ds.Tables("tblGarCompMst"), "tblGarCompMst", "GarmentId", id)
+        Dim ds = MasterArg(c, "xmlDoc")
+        Return MasterDone(Sub()
+                        Dim id = StoreMaster(MasterTable(ds, "tblGarmentMst"), "tblGarmentMst", "GarmentId")
+                        If ds.Tables.Contains("tblGarCompMst") Then ReplaceDetails(ds.Tables("tblGarCompMst"), "tblGarCompMst", "GarmentId", id)
                     End Sub)
     End Function
 
     Public Shared Function GarmentMstRet(ByVal c As SoapCall) As Object
-        Return Read("select G.ComponentId, C.Component, C.CType from tblGarCompMst G join tblComponentMst C on C.ComponentId = G.ComponentId " &
+        Return MasterRead("select G.ComponentId, C.Component, C.CType from tblGarCompMst G join tblComponentMst C on C.ComponentId = G.ComponentId " &
                     "where G.GarmentId = @p0 order by G.Slno", Val(c.Text("lngGarmentId")))
     End Function
 
     Public Shared Function RepGarmentMst(ByVal c As SoapCall) As Object
-        Return Read("select G.GarmentId, G.Garment, G.Type, G.Gender, D.Division from tblGarmentMst G left join tblDivMst D on D.DivId = G.DivId order by G.Garment")
+        Return MasterRead("select G.GarmentId, G.Garment, G.Type, G.Gender, D.Division from tblGarmentMst G left join tblDivMst D on D.DivId = G.DivId order by G.Garment")
     End Function
 
     Public Shared Function FabricMstSave(ByVal c As SoapCall) As Object
@@ -415,15 +415,11 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function RepFabricMst(ByVal c As SoapCall) As Object
-        Return Read("select * from FabricMst order by ItemCode")
-    End Function
-
-    Public Shared Function bTrimSave(ByVal c As SoapCall) As Object
-        Return SaveMaster(c, "xmlDoc", "tblTrimMst", "TrimId")
+        Return MasterRead("select * from FabricMst order by ItemCode")
     End Function
 
     Public Shared Function TrimMstRet(ByVal c As SoapCall) As Object
-        Return Read("select * from QryTrimMst where TrimId = @p0", Val(c.Text("lngTrimid")))
+        Return MasterRead("select * from QryTrimMst where TrimId = @p0", Val(c.Text("lngTrimid")))
     End Function
 
     Public Shared Function ProcessMstSave(ByVal c As SoapCall) As Object
@@ -431,10 +427,10 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function ProdProcessSave(ByVal c As SoapCall) As Object
-        Dim t = XmlArg(c, "xmlDoc")
-        Return Done(Sub()
+        Dim t = MasterArg(c, "xmlDoc")
+        Return MasterDone(Sub()
                         For Each table As DataTable In t.Tables
-                            Store(table, "tblProdProcessMst", "ProdProcessId")
+                            StoreMaster(table, "tblProdProcessMst", "ProdProcessId")
                         Next
                     End Sub)
     End Function
@@ -448,7 +444,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function RetParameters(ByVal c As SoapCall) As Object
-        Return Read("select * from tblParameters where CompanyId = @p0", Val(c.Text("CompanyID")))
+        Return MasterRead("select * from tblParameters where CompanyId = @p0", Val(c.Text("CompanyID")))
     End Function
 
     ''' <summary>
@@ -456,21 +452,21 @@ Partial Public Class Operations
     ''' AdvOpts 1 yes); the table keeps them as the Y/N flags the login and UserRet read.
     ''' </summary>
     Public Shared Function rUserSave(ByVal c As SoapCall) As Object
-        Dim t = TableOf(XmlArg(c, "xmlDoc"), "tblUserMst")
+        Dim t = MasterTable(MasterArg(c, "xmlDoc"), "tblUserMst")
         For Each name In {"SampDept", "PatDept", "BuyerLog"}
             If Not t.Columns.Contains(name) Then t.Columns.Add(name)
         Next
         For Each r As DataRow In t.Rows
-            r("SampDept") = IIf(Field(r, "SampOrPat") = "1", "Y", "N")
-            r("PatDept") = IIf(Field(r, "SampOrPat") = "2", "Y", "N")
-            r("BuyerLog") = IIf(Field(r, "Buylog") = "1", "Y", "N")
-            If t.Columns.Contains("AdvOpts") Then r("AdvOpts") = IIf(Field(r, "AdvOpts") = "1", "Y", "N")
+            r("SampDept") = IIf(MasterField(r, "SampOrPat") = "1", "Y", "N")
+            r("PatDept") = IIf(MasterField(r, "SampOrPat") = "2", "Y", "N")
+            r("BuyerLog") = IIf(MasterField(r, "Buylog") = "1", "Y", "N")
+            If t.Columns.Contains("AdvOpts") Then r("AdvOpts") = IIf(MasterField(r, "AdvOpts") = "1", "Y", "N")
         Next
-        Return Done(Sub() Store(t, "tblUserMst", "UserId"))
+        Return MasterDone(Sub() StoreMaster(t, "tblUserMst", "UserId"))
     End Function
 
     Public Shared Function UserRet(ByVal c As SoapCall) As Object
-        Return Read("select U.*, ifnull(S1.UserName, '') as Supervisor1, ifnull(S2.UserName, '') as Supervisor2, U.LCRequstMailId as LCRequstMail " &
+        Return MasterRead("select U.*, ifnull(S1.UserName, '') as Supervisor1, ifnull(S2.UserName, '') as Supervisor2, U.LCRequstMailId as LCRequstMail " &
                     "from tblUserMst U left join tblUserMst S1 on S1.UserId = U.Supr1UserId left join tblUserMst S2 on S2.UserId = U.Supr2UserId " &
                     "where U.UserId = @p0", Val(c.Text("lngUserid")))
     End Function
@@ -479,14 +475,14 @@ Partial Public Class Operations
     ''' The rights of one user for one product are replaced by those sent.
     ''' </summary>
     Public Shared Function sSaveUserRights(ByVal c As SoapCall) As Object
-        Dim t = TableOf(XmlArg(c, "xmlDOC"), "tblUserRights")
+        Dim t = MasterTable(MasterArg(c, "xmlDOC"), "tblUserRights")
         If t.Rows.Count = 0 Then Return ""
-        Return Done(Sub()
+        Return MasterDone(Sub()
                         Dim p As New Dictionary(Of String, Object)
-                        p("@UserId") = Val(Field(t.Rows(0), "UserId"))
-                        p("@Product") = Field(t.Rows(0), "Product")
+                        p("@UserId") = Val(MasterField(t.Rows(0), "UserId"))
+                        p("@Product") = MasterField(t.Rows(0), "Product")
                         Db.Run("delete from tblUserRights where UserId = @UserId and Product = @Product", p)
-                        InsertRows(t, "tblUserRights")
+                        InsertMasterRows(t, "tblUserRights")
                     End Sub)
     End Function
 
@@ -494,29 +490,29 @@ Partial Public Class Operations
     ''' A user's buyers: the rows sent replace the user's; with OpType Delete they only go.
     ''' </summary>
     Public Shared Function BuyerLogSave(ByVal c As SoapCall) As Object
-        Dim t = TableOf(XmlArg(c, "xmlDoc"), "LogSave")
+        Dim t = MasterTable(MasterArg(c, "xmlDoc"), "LogSave")
         If t.Rows.Count = 0 Then Return ""
-        Dim user = Val(Field(t.Rows(0), "UserID"))
-        Return Done(Sub()
-                        If Field(t.Rows(0), "OpType") = "Delete" Then
-                            Read("delete from tblBuyerLog where UserId = @p0", user)
+        Dim user = Val(MasterField(t.Rows(0), "UserID"))
+        Return MasterDone(Sub()
+                        If MasterField(t.Rows(0), "OpType") = "Delete" Then
+                            MasterRead("delete from tblBuyerLog where UserId = @p0", user)
                         Else
-                            Replace(t, "tblBuyerLog", "UserId", user)
+                            ReplaceDetails(t, "tblBuyerLog", "UserId", user)
                         End If
                     End Sub)
     End Function
 
     Public Shared Function BuyerRet(ByVal c As SoapCall) As Object
-        Return Read("select L.BuyerId, B.Buyer, B.ShCode from tblBuyerLog L join tblBuyerMst B on B.BuyerId = L.BuyerId where L.UserId = @p0 order by B.Buyer", Val(c.Text("lngUserID")))
+        Return MasterRead("select L.BuyerId, B.Buyer, B.ShCode from tblBuyerLog L join tblBuyerMst B on B.BuyerId = L.BuyerId where L.UserId = @p0 order by B.Buyer", Val(c.Text("lngUserID")))
     End Function
 
     Public Shared Function RepBuyerLogMst(ByVal c As SoapCall) As Object
-        Return Read("select U.UserCode, U.UserName, B.Buyer from tblBuyerLog L join tblUserMst U on U.UserId = L.UserId join tblBuyerMst B on B.BuyerId = L.BuyerId " &
+        Return MasterRead("select U.UserCode, U.UserName, B.Buyer from tblBuyerLog L join tblUserMst U on U.UserId = L.UserId join tblBuyerMst B on B.BuyerId = L.BuyerId " &
                     "where @p0 = 0 or L.UserId = @p0 order by U.UserCode, B.Buyer", Val(c.Text("Cond")))
     End Function
 
     Public Shared Function RepBuyerLogMst_Multi(ByVal c As SoapCall) As Object
-        Return Read("select U.UserCode, U.UserName, B.Buyer from tblBuyerLog L join tblUserMst U on U.UserId = L.UserId join tblBuyerMst B on B.BuyerId = L.BuyerId " &
+        Return MasterRead("select U.UserCode, U.UserName, B.Buyer from tblBuyerLog L join tblUserMst U on U.UserId = L.UserId join tblBuyerMst B on B.BuyerId = L.BuyerId " &
                     "where L.UserId = @p0 order by B.Buyer", Val(c.Text("UserId")))
     End Function
 
@@ -524,11 +520,11 @@ Partial Public Class Operations
     ''' Terms and conditions of a company and a purchase type (IndType): those sent replace them.
     ''' </summary>
     Public Shared Function PurTC(ByVal c As SoapCall) As Object
-        Dim t = TableOf(XmlArg(c, "xmlDoc"), "tblTermsAndcond")
+        Dim t = MasterTable(MasterArg(c, "xmlDoc"), "tblTermsAndcond")
         If t.Rows.Count = 0 Then Return ""
-        Return Done(Sub()
-                        Read("delete from tblTermsAndcond where CompanyId = @p0 and IndType = @p1", Val(Field(t.Rows(0), "CompanyID")), Field(t.Rows(0), "INDType"))
-                        InsertRows(t, "tblTermsAndcond")
+        Return MasterDone(Sub()
+                        MasterRead("delete from tblTermsAndcond where CompanyId = @p0 and IndType = @p1", Val(MasterField(t.Rows(0), "CompanyID")), MasterField(t.Rows(0), "INDType"))
+                        InsertMasterRows(t, "tblTermsAndcond")
                     End Sub)
     End Function
 
@@ -540,27 +536,71 @@ Partial Public Class Operations
         For Each kind In {"F", "T", "O", "G"}
             sql &= "select Description as Conditions, SLNO from tblTermsAndcond where CompanyId = @p0 and Ind = '" & kind & "' || @p1 order by SLNO;"
         Next
-        Return Read(sql, Val(c.Text("lngCompID")), c.Text("Type"))
+        Return MasterRead(sql, Val(c.Text("lngCompID")), c.Text("Type"))
     End Function
 
     ''' <summary>
     ''' The holidays sent (Date, Name; HolidayId 0 for a new one).
     ''' </summary>
     Public Shared Function PayHolidaySave(ByVal c As SoapCall) As Object
-        Dim t = TableOf(XmlArg(c, "XmlDoc"), "Table1")
+        Dim t = MasterTable(MasterArg(c, "XmlDoc"), "Table1")
         If t.Columns.Contains("Date") Then t.Columns("Date").ColumnName = "HoliDt"
         If t.Columns.Contains("Name") Then t.Columns("Name").ColumnName = "HoliName"
         If t.Columns.Contains("HolidayId") Then t.Columns("HolidayId").ColumnName = "HoliId"
-        Return Done(Sub() Store(t, "TblPayHolidayMst", "HoliId"))
+        Return MasterDone(Sub() StoreMaster(t, "TblPayHolidayMst", "HoliId"))
     End Function
 
     Public Shared Function PayHolidayDelete(ByVal c As SoapCall) As Object
-        Dim t = TableOf(XmlArg(c, "XmlDoc"), "tbldel")
-        Return Done(Sub()
+        Dim t = MasterTable(MasterArg(c, "XmlDoc"), "tbldel")
+        Return MasterDone(Sub()
                         For Each r As DataRow In t.Rows
-                            Read("delete from TblPayHolidayMst where HoliId = @p0", Val(Field(r, "HolidayId")))
+                            MasterRead("delete from TblPayHolidayMst where HoliId = @p0", Val(MasterField(r, "HolidayId")))
                         Next
                     End Sub)
+    End Function
+
+#End Region
+
+#Region "Screen snapshots, the connection, the remaining prints"
+
+    ''' <summary>
+    ''' A screen's unsaved entry (frmProcessMst), kept under the machine's and the screen's name.
+    ''' </summary>
+    Public Shared Function SaveRestore(ByVal c As SoapCall) As Object
+        Dim e = c.Arg("XmlDoc")
+        MasterRead("delete from tblRestore where FileName = @p0; insert into tblRestore (FileName, Snapshot) values (@p0, @p1)", c.Text("StrFileName"), If(e Is Nothing, "", e.InnerXml))
+        Return Nothing
+    End Function
+
+    Public Shared Function RestoreMe(ByVal c As SoapCall) As Object
+        Dim ds As New DataSet
+        Dim t = MasterRead("select Snapshot from tblRestore where FileName = @p0", c.Text("StrFileName")).Data.Tables(0)
+        If t.Rows.Count > 0 AndAlso Db.Text(t.Rows(0)(0)) <> "" Then ds.ReadXml(New StringReader(Db.Text(t.Rows(0)(0))))
+        Return New Rows(ds)
+    End Function
+
+    Public Shared Function ProdProcessRet(ByVal c As SoapCall) As Object
+        Return MasterRead("select * from tblProdProcessMst order by Slno, ProdProcessId")
+    End Function
+
+    ''' <summary>
+    ''' The parts of the connection string that the screen shows: the database file here.
+    ''' </summary>
+    Public Shared Function Connection_Informations(ByVal c As SoapCall) As Object
+        Dim file = Db.Text(Db.Run("pragma database_list", Nothing).Tables(0).Rows(0)("file"))
+        Return New String() {"Data Source=" & file, "Initial Catalog=" & Path.GetFileNameWithoutExtension(file), "Pooling=False", "Max Pool Size=1"}
+    End Function
+
+    Public Shared Function RepSeasonMst(ByVal c As SoapCall) As Object
+        Return MasterRead("select SeasonId, Season from tblSeasonMst order by Season")
+    End Function
+
+    Public Shared Function RepCountMst(ByVal c As SoapCall) As Object
+        Return MasterRead("select CountId, Counts, CntCns, Reed, Pick from tblCountMst order by Counts")
+    End Function
+
+    Public Shared Function RepTaxMst(ByVal c As SoapCall) As Object
+        Return MasterRead("select TaxId, TaxName, TaxPer, SurPer, SubTaxName, SubType from tblTaxMst order by TaxName")
     End Function
 
 #End Region
@@ -576,11 +616,11 @@ Partial Public Class Operations
         Dim ds = c.DataSetArg("GetDS"), key = c.Text("MaxIDColName"), op = c.Text("OpType")
         If ds.Tables.Count = 0 Then Return ""
         Dim header = ds.Tables(0)
-        Dim id As Long = CLng(Val(If(header.Rows.Count > 0, Field(header.Rows(0), key), "")))
+        Dim id As Long = CLng(Val(If(header.Rows.Count > 0, MasterField(header.Rows(0), key), "")))
         Try
             If op = "Delete" Then
                 For Each t As DataTable In ds.Tables
-                    Read("delete from [" & t.TableName & "] where [" & key & "] = @p0", id)
+                    MasterRead("delete from [" & t.TableName & "] where [" & key & "] = @p0", id)
                 Next
                 Return CStr(id)
             End If
@@ -589,9 +629,9 @@ Partial Public Class Operations
                     r(key) = 0
                 Next
             End If
-            id = Store(header, header.TableName, key)
+            id = StoreMaster(header, header.TableName, key)
             For i = 1 To ds.Tables.Count - 1
-                Replace(ds.Tables(i), ds.Tables(i).TableName, key, id)
+                ReplaceDetails(ds.Tables(i), ds.Tables(i).TableName, key, id)
             Next
             Return CStr(id)
         Catch ex As SqliteException

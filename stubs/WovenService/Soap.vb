@@ -140,6 +140,10 @@ Public Module Soap
             CType(result, DataSet).WriteXml(w, XmlWriteMode.DiffGram)
         ElseIf TypeOf result Is Rows Then
             CType(result, Rows).Write(w)
+        ElseIf TypeOf result Is String() Then
+            For Each item As String In CType(result, String())
+                w.WriteElementString("string", item)
+            Next
         Else
             Dim type = "string"
             If TypeOf result Is Date Then type = "dateTime"
