@@ -179,7 +179,17 @@ Partial Public Module modCommon
     '                   4 - Date
     '                   5- Money
     '------------------------------------------------------------------
-    Public Function f_ValidKey(ByVal ckey As Integer, ByVal ktype As Integer) As Integer
+    ' The key types above by name.
+    Public Enum FieldType
+        Text = 0
+        Numeric = 1
+        Name = 2
+        Tel = 3
+        [Date] = 4
+        Money = 5
+    End Enum
+
+    Public Function f_ValidKey(ByVal ckey As Integer, Optional ByVal ktype As Integer = FieldType.Text) As Integer
         On Error GoTo f_ValidKey_Err
         ' The result is the key code to accept or 0 to refuse. An unknown ktype returns 0 for
         ' every key except backspace.

@@ -43,6 +43,17 @@ Public Class ModCommonTests
         Assert.Equal(1234.6, Target.modCommon.GetNumber(1234.5678, 1))
     End Sub
 
+    ' The key filters of the entry boxes: True or 0 refuses the key.
+    <Fact>
+    Public Sub NumberBoxesRefuseLettersAndDecimalsBeyondTheLimit()
+        Assert.Equal(0, Target.modCommon.f_ValidKey(Asc("a"), Target.modCommon.FieldType.Numeric))
+        Assert.Equal(Asc("7"), Target.modCommon.f_ValidKey(Asc("7"), Target.modCommon.FieldType.Numeric))
+        Assert.Equal(0, Target.modCommon.f_ValidKey(Asc("'")))
+        Assert.True(Target.modCommon.CheckNumber("12.34", 2, New Windows.Forms.KeyPressEventArgs("5"c), 5))
+        Assert.False(Target.modCommon.CheckNumber("12.3", 2, New Windows.Forms.KeyPressEventArgs("5"c), 4))
+        Assert.True(Target.modCommon.CheckNumber("12", 0, New Windows.Forms.KeyPressEventArgs("."c), 2))
+    End Sub
+
     ' Amounts in words, in lakhs and thousands, with paise.
     <Fact>
     Public Sub AmountsInWordsCountLakhsThousandsAndHundreds()
