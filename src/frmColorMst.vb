@@ -61,6 +61,7 @@ Public Class frmColorMst
                 Case "Help"
                     Retrieve()
                 Case "Print"
+                    RepPrint()
             End Select
         End With
     End Sub
