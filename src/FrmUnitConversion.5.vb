@@ -345,7 +345,7 @@ Partial Public Class FrmUnitConversion
     Private Sub txtSupplier_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub txtSupplier_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtSupplier_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSupplier.Validated
     End Sub
 
     Private Sub txtSupplier_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)

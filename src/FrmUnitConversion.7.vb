@@ -334,13 +334,13 @@ Partial Public Class FrmUnitConversion
         End If
     End Sub
 
-    Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.GrpConsCalc.Visible = False
         txtCons.Text = Format(Val(txtCCons.Text), "#0.000")
         txtCons.Focus()
     End Sub
 
-    Private Sub txtCqtyper_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCqtyper_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCqtyper.TextChanged
         ' Resume Next makes a failing statement skip silently, so a bad entry just leaves the
         ' boxes as they were.
         On Error Resume Next
@@ -356,7 +356,7 @@ Partial Public Class FrmUnitConversion
         End If
     End Sub
 
-    Private Sub txtCqtyper_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtCqtyper_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCqtyper.KeyDown
         ' Enter accepts the calculated consumption into txtCons at 3 decimals. Escape closes the
         ' calculator and keeps the old value.
         If e.KeyCode = Keys.Enter Then

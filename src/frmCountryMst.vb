@@ -319,11 +319,11 @@ Public Class frmCountryMst
         DisposeError()
     End Sub
 
-    Private Sub txtCurr_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtCurr_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtCurr.LostFocus
         DisposeError()
     End Sub
 
-    Private Sub txtSymbol_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtSymbol_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSymbol.LostFocus
         DisposeError()
     End Sub
 

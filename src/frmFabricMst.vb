@@ -192,7 +192,7 @@ Public Class frmFabricMst
     End Sub
 
 
-    Private Sub txtContent_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtContent_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtContent.TextChanged
 
     End Sub
 
@@ -205,10 +205,10 @@ Public Class frmFabricMst
         txtITCode.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 255, 255))
 
     End Sub
-    Private Sub txtUserCode_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtUserCode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtUserCode.Leave
 
     End Sub
-    Private Sub txtcntCns_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtcntCns_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtcntCns.Leave
         txtCntcns.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 255, 255))
     End Sub
 
@@ -281,7 +281,7 @@ Public Class frmFabricMst
             txtUserCode.Focus()
         End If
     End Sub
-    Private Sub txtcntCns_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtcntCns_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcntCns.KeyDown
         If e.KeyCode = Keys.Return Or e.KeyCode = Keys.F2 Then
             CntcnsHelp()
         End If
@@ -297,7 +297,7 @@ Public Class frmFabricMst
             txtReference.Focus()
         End If
     End Sub
-    Private Sub txtUserCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtUserCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtUserCode.KeyDown
         If e.KeyCode = Keys.Return Or e.KeyCode = Keys.F2 Then
             UserCodeHelp()
         End If
@@ -578,13 +578,13 @@ Public Class frmFabricMst
 
         End If
     End Sub
-    Private Sub txtFabricName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtFabricName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFabricName.KeyDown
         If e.KeyCode = Keys.Return Or e.KeyCode = Keys.F2 Then
             WeavenHelp()
         End If
     End Sub
 
-    Private Sub txtWidth_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtWidth_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtWidth.KeyDown
         If e.KeyCode = Keys.Return Then
             txtRate.Focus()
         End If
@@ -611,7 +611,7 @@ Public Class frmFabricMst
         e.Handled = clsGblSrch.CheckNumber(txtOpStock.Text, 2, e)
     End Sub
 
-    Private Sub txtcntCns_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtcntCns_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcntCns.KeyUp
         If Len(txtCntcns.Text) = 0 Then
             txtCntcns.Tag = ""
         End If
@@ -637,7 +637,7 @@ Public Class frmFabricMst
             txtITCode.Tag = ""
         End If
     End Sub
-    Private Sub txtFabricName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtFabricName_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtFabricName.KeyUp
         If Len(txtFabricName.Text) = 0 Then
             txtFabricName.Tag = ""
         End If
@@ -648,17 +648,17 @@ Public Class frmFabricMst
         RGBVal = RGB(247, 254, 214)
         txtFabricType.BackColor = System.Drawing.ColorTranslator.FromOle(RGBVal)
     End Sub
-    Private Sub txtCntcns_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCntcns_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCntcns.GotFocus
         txtCntcns.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(247, 254, 214))
     End Sub
     Private Sub txtContent_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtContent.GotFocus
         txtContent.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(247, 254, 214))
     End Sub
-    Private Sub txtFabricName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtFabricName_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFabricName.GotFocus
         txtFabricName.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(247, 254, 214))
     End Sub
 
-    Private Sub txtFabricName_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtFabricName_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtFabricName.LostFocus
         txtFabricName.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 255, 255))
         DisposeError()
     End Sub
@@ -666,11 +666,11 @@ Public Class frmFabricMst
     Private Sub txtITCode_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtITCode.GotFocus
         txtITCode.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(247, 254, 214))
     End Sub
-    Private Sub txtUserCode_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtUserCode_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtUserCode.GotFocus
         txtUserCode.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(247, 254, 214))
     End Sub
 
-    Private Sub txtWidth_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtWidth_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtWidth.TextChanged
         Dim Str As String
         Str = Trim(txtWidth.Text)
         txtWidth.Text = Str.Replace("-", "")
@@ -732,13 +732,13 @@ Public Class frmFabricMst
     Private Sub txtContent_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtContent.LostFocus
         DisposeError()
     End Sub
-    Private Sub txtCntcns_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCntcns_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCntcns.LostFocus
         DisposeError()
     End Sub
-    Private Sub txtColor_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtColor_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtColor.LostFocus
         DisposeError()
     End Sub
-    Private Sub txtWidth_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtWidth_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtWidth.LostFocus
         DisposeError()
     End Sub
 
@@ -751,11 +751,11 @@ Public Class frmFabricMst
     End Sub
 
 
-    Private Sub Label3_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label3.Click
         WeavenHelp()
     End Sub
 
-    Private Sub Label6_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label6.Click
         CntcnsHelp()
     End Sub
 
@@ -763,18 +763,18 @@ Public Class frmFabricMst
         Retrieve()
     End Sub
 
-    Private Sub Label5_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label5.Click
         UserCodeHelp()
     End Sub
-    Private Sub txtUserCode_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtUserCode_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtUserCode.LostFocus
         txtUserCode.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(255, 255, 255))
     End Sub
-    Private Sub txtWidth_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtWidth_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWidth.KeyPress
         Dim FramNO As Long
         Dim clsGblSrch As New clsGblSearch
         e.Handled = clsGblSrch.CheckNumber(txtWidth.Text, 3, e)
     End Sub
-    Private Sub txtColor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtColor_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtColor.KeyDown
         If e.KeyCode = Keys.F2 Then
             colorHelp()
         End If
@@ -783,13 +783,13 @@ Public Class frmFabricMst
         End If
     End Sub
 
-    Private Sub cboPrimaryUnit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboPrimaryUnit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboPrimaryUnit.KeyDown
         If e.KeyCode = Keys.Return Then
             cboSecondaryUnit.Focus()
         End If
     End Sub
 
-    Private Sub cboSecondaryUnit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboSecondaryUnit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboSecondaryUnit.KeyDown
         If e.KeyCode = Keys.Return Then
             txtWidth.Focus()
         End If
@@ -806,11 +806,11 @@ Public Class frmFabricMst
 
     End Sub
 
-    Private Sub txtCntcns_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCntcns_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCntcns.TextChanged
 
     End Sub
 
-    Private Sub txtReference_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtReference_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtReference.KeyDown
         If e.KeyCode = Keys.Return Then
             txtColor.Focus()
         End If
@@ -1192,17 +1192,17 @@ TopRtn:
         End If
     End Function
 
-    Private Sub txtStockQty_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtStockQty_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtStockQty.KeyDown
 
     End Sub
 
-    Private Sub TxtGradeA_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TxtGradeA_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtGradeA.KeyDown
         If e.KeyCode = Keys.Return Then
             TxtGradeB.Focus()
         End If
     End Sub
 
-    Private Sub TxtGradeB_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TxtGradeB_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtGradeB.KeyDown
         If e.KeyCode = Keys.Return Then
             txtOpStock.Focus()
 
@@ -1210,19 +1210,19 @@ TopRtn:
 
     End Sub
 
-    Private Sub TxtGradeA_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtGradeA_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtGradeA.KeyPress
         Dim FramNO As Long
         Dim clsGblSrch As New clsGblSearch
         e.Handled = clsGblSrch.CheckNumber(TxtGradeA.Text, 3, e)
     End Sub
 
-    Private Sub TxtGradeB_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtGradeB_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtGradeB.KeyPress
         Dim FramNO As Long
         Dim clsGblSrch As New clsGblSearch
         e.Handled = clsGblSrch.CheckNumber(TxtGradeB.Text, 3, e)
     End Sub
 
-    Private Sub TxtGradeA_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtGradeA_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtGradeA.TextChanged
         Dim Str As String
         Str = Trim(TxtGradeA.Text)
 
@@ -1230,7 +1230,7 @@ TopRtn:
 
     End Sub
 
-    Private Sub TxtGradeB_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TxtGradeB_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtGradeB.TextChanged
         Dim Str As String
         Str = Trim(TxtGradeB.Text)
 
@@ -1249,7 +1249,7 @@ TopRtn:
 
     End Sub
 
-    Private Sub txtStockQty_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtStockQty_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtStockQty.TextChanged
 
     End Sub
     ''' <summary>
@@ -1266,22 +1266,22 @@ TopRtn:
             End If
         End If
     End Sub
-    Private Sub lblcolor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lblcolor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblcolor.Click
         colorHelp()
     End Sub
 
-    Private Sub txtColor_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtColor_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtColor.TextChanged
 
     End Sub
 
-    Private Sub txtColor_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtColor_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtColor.KeyPress
         ' A single quote cannot be typed, so the value cannot break a quoted SQL string.
         If e.KeyChar = Chr(39) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub txtFabricName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtFabricName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFabricName.KeyPress
         If e.KeyChar = Chr(39) Then
             e.Handled = True
         End If

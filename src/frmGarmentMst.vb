@@ -698,7 +698,7 @@ Public Class frmGarmentMst
         End If
     End Sub
 
-    Private Sub OptKnitted_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OptKnitted_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptKnitted.CheckedChanged
 
         If OptKnitted.Checked = True Then
             StrType = "K"
@@ -707,19 +707,19 @@ Public Class frmGarmentMst
 
     End Sub
 
-    Private Sub OptLeather_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OptLeather_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptLeather.CheckedChanged
         If OptLeather.Checked = True Then
             StrType = "L"
         End If
     End Sub
 
-    Private Sub OptOthers_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OptOthers_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptOthers.CheckedChanged
         If OptOthers.Checked = True Then
             StrType = "O"
         End If
     End Sub
 
-    Private Sub txtGarment_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtGarment_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtGarment.KeyUp
         If Len(txtGarment.Text) = 0 Then
             txtGarment.Tag = ""
         End If
@@ -733,7 +733,7 @@ Public Class frmGarmentMst
 
     End Sub
 
-    Private Sub grdDetails_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub grdDetails_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdDetails.Leave
     End Sub
 
     Private Sub OptWov_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptWov.CheckedChanged

@@ -175,11 +175,11 @@ Partial Public Class frmMaster
         End With
     End Sub
 
-    Private Sub Label16_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label16_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label16.Click
         pnlcountry.Visible = True
     End Sub
 
-    Private Sub CountryButton_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CountryButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CountryButton.Click
 
         AddCountryDetails()
         pnlcountry.Visible = False
@@ -243,12 +243,12 @@ Partial Public Class frmMaster
         End Try
     End Sub
 
-    Private Sub BtnCountryClose_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BtnCountryClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnCountryClose.Click
         pnlcountry.Visible = False
         CountrySelected = True
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' The country tab is tested first. When it can take focus, the category grid is not
         ' touched.
         If TabCountry.CanFocus = True Then
@@ -261,18 +261,18 @@ Partial Public Class frmMaster
 
     End Sub
 
-    Private Sub lnkCategory_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lnkCategory_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkCategory.LinkClicked
         pnlCat.Visible = True
     End Sub
 
-    Private Sub btnCatLoad_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnCatLoad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCatLoad.Click
         AddCategoryDetails()
         pnlCat.Visible = False
         ' Set to True on both load and close, matching the country panel.
         CatSelected = True
     End Sub
 
-    Private Sub btnCatClose_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnCatClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCatClose.Click
         pnlCat.Visible = False
         CatSelected = True
     End Sub
@@ -281,11 +281,11 @@ Partial Public Class frmMaster
 
     End Sub
 
-    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter
 
     End Sub
 
-    Private Sub Label20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label20.Click
 
     End Sub
 
@@ -293,7 +293,7 @@ Partial Public Class frmMaster
 
     End Sub
 
-    Private Sub Label19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label19.Click
 
     End Sub
 
@@ -301,7 +301,7 @@ Partial Public Class frmMaster
 
     End Sub
 
-    Private Sub Label18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label18.Click
 
     End Sub
 
@@ -313,7 +313,7 @@ Partial Public Class frmMaster
 
     End Sub
 
-    Private Sub Label17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label17.Click
 
     End Sub
 
@@ -437,11 +437,11 @@ Partial Public Class frmMaster
         End If
     End Sub
 
-    Private Sub ButtonAddrow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonAddrow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAddrow.Click
         Add_Delete_Row(GridBankDetails, True)
     End Sub
 
-    Private Sub ButtonDeleteRow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonDeleteRow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDeleteRow.Click
         Add_Delete_Row(GridBankDetails, False)
     End Sub
 

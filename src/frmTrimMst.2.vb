@@ -132,7 +132,7 @@ Partial Public Class frmTrimMst
     ''' <summary>
     ''' Ittype selects the code-prefix parameter in Save and the type passed to ItemTypeMaster.
     ''' </summary>
-    Private Sub OptTrims_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptTrims.CheckedChanged
+    Private Sub OptTrims_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         If OptTrims.Checked = True Then
             Ittype = "T"
             OptTrims.ForeColor = Color.Green
@@ -457,7 +457,7 @@ Partial Public Class frmTrimMst
         End If
     End Function
 #End Region
-    Private Sub optPack_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optPack.CheckedChanged
+    Private Sub optPack_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         If optPack.Checked = True Then
             Ittype = "P"
             OptTrims.ForeColor = Color.Navy
@@ -466,7 +466,7 @@ Partial Public Class frmTrimMst
             SelectType = ""
         End If
     End Sub
-    Private Sub OptOthers_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptOthers.CheckedChanged
+    Private Sub OptOthers_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         If OptOthers.Checked = True Then
             Ittype = "O"
             OptTrims.ForeColor = Color.Navy
