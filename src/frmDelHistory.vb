@@ -219,9 +219,9 @@ Public Class frmDelHistory
         ChkDtbet.Checked = False
         grdDetails.MaxRows = 0
         ' By default the range runs from seven days ago to now.
-        DtpFrom.Text = VB.Now.AddDays(-7)
+        DtpFrom.Value = VB.Now.AddDays(-7)
 
-        DtpTo.Text = VB.Now
+        DtpTo.Value = VB.Now
 
         ' Index 2 is "UnRead". Its text becomes part of the export file name.
         Cmbt.SelectedIndex = 2

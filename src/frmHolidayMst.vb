@@ -207,6 +207,8 @@ Public Class FrmHolidayMst
     End Sub
     Private Sub LabelDisplay()
         CurrentYear = Year(Today)
+        ' The year list of the designer ends at 2015; a later current year joins it.
+        If Not TxtYear.Items.Contains(CurrentYear) Then TxtYear.Items.Add(CurrentYear)
         ' When the year changes, setting SelectedItem raises SelectedIndexChanged, which also runs
         ' Retrieve.
         TxtYear.SelectedItem = CurrentYear

@@ -238,8 +238,8 @@ Public Class frmInsertHistory
         grdDetails.MaxRows = 0
         ' Sets a default seven-day window ending now. Opened on the 10th, it gives From 3rd and To
         ' 10th.
-        DtpFrom.Text = Now.AddDays(-7)
-        DtpTo.Text = Now
+        DtpFrom.Value = Now.AddDays(-7)
+        DtpTo.Value = Now
 
     End Sub
     Private Sub frmDelHistory_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

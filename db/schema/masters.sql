@@ -75,3 +75,27 @@ alter table tblBasicTrim_Template_Detail add column Slno integer default 0;
 
 -- A screen's unsaved entry (SaveRestore, RestoreMe), under the machine's and the screen's name.
 create table tblRestore (FileName text primary key, Snapshot text);
+
+-- The history screens (frmDelHistory, frmInsertHistory) read each record's number and date.
+alter table TblHistory add column HistoryId integer;
+alter table TblHistory add column TranDate text;
+create trigger TblHistoryNumber after insert on TblHistory
+begin
+  update TblHistory set HistoryId = new.rowid, TranDate = ifnull(new.DtTime, datetime('now','localtime')) where rowid = new.rowid;
+end;
+alter table tbldellog add column TranNo integer;
+alter table tbldellog add column DtTime text;
+create trigger tbldellogNumber after insert on tbldellog
+begin
+  update tbldellog set TranNo = new.rowid, DtTime = ifnull(new.DelDt, datetime('now','localtime')) where rowid = new.rowid;
+end;
+
+-- The screens of the history (History_Form_Id) by number.
+create table tblFormdtl (Form_id integer primary key, Form_Name text);
+insert into tblFormdtl (Form_id, Form_Name) values
+  (1, 'Parameter Configuration'), (2, 'Terms And Conditions'), (7, 'Company Master'), (8, 'Buyer Master'),
+  (9, 'General Master'), (10, 'Division Master'), (11, 'Garment Master'), (12, 'Color Master'),
+  (14, 'UOM Converter'), (15, 'Country Master'), (16, 'Stylish Master'), (17, 'Season Master'),
+  (18, 'Task Master'), (20, 'Composition Master'), (21, 'Size Master'), (22, 'Fabric Type Master'),
+  (23, 'Fabric Master'), (24, 'Trim Master'), (25, 'Buyer Log'), (27, 'Production Process Master'),
+  (28, 'Sample Type'), (29, 'Holiday Master');

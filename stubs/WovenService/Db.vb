@@ -69,7 +69,7 @@ Public Module Db
 
     ''' <summary>
     ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., with (nolock), ISNULL,
-    ''' GETDATE, LEN, SUBSTRING, + joining strings, TOP, YEAR/MONTH/DAY, CONVERT (with a date style) and CAST to SQL
+    ''' GETDATE, LEN, SUBSTRING, + joining strings, TOP, YEAR/MONTH/DAY, DATEPART, CONVERT (with a date style) and CAST to SQL
     ''' Server types, and date strings in the program's formats (dd/MM/yyyy, yyyyMMdd) as
     ''' yyyy-MM-dd, the form the dates are kept in.
     ''' </summary>
@@ -93,12 +93,42 @@ Public Module Db
         sql = Rewrite(sql, "year", Function(a) "cast(strftime('%Y'," & a(0) & ") as integer)")
         sql = Rewrite(sql, "month", Function(a) "cast(strftime('%m'," & a(0) & ") as integer)")
         sql = Rewrite(sql, "day", Function(a) "cast(strftime('%d'," & a(0) & ") as integer)")
+        sql = Rewrite(sql, "datepart", Function(a) "cast(strftime('" & DatePartFormat(a(0)) & "'," & a(1) & ") as integer)")
         sql = Rewrite(sql, "convert", AddressOf ConvertCall)
         sql = Rewrite(sql, "cast", Function(a)
                                        Dim m = Regex.Match(a(0), "^(.*)\s+as\s+(\w+)\s*(\([^)]*\))?\s*$", ic Or RegexOptions.Singleline)
                                        Return "cast(" & m.Groups(1).Value & " as " & SqliteType(m.Groups(2).Value) & ")"
                                    End Function)
+        sql = SplitSelects(sql)
         Return Regex.Replace(sql, ChrW(1) & "(\d+)" & ChrW(1), Function(m) literals(CInt(m.Groups(1).Value)))
+    End Function
+
+    ''' <summary>
+    ''' SQL Server runs "select ... select ..." as two statements: a select outside any
+    ''' parentheses in a statement that is a select starts the next one, unless a set operator
+    ''' (union, all, except, intersect) joins them.
+    ''' </summary>
+    Private Function SplitSelects(ByVal sql As String) As String
+        Dim out As New Text.StringBuilder, depth = 0, statementIsSelect = False, atStart = True
+        For Each m As Match In Regex.Matches(sql, "\(|\)|;|\b\w+\b|[^\w();]+")
+            Dim token = m.Value
+            Select Case token
+                Case "(" : depth += 1
+                Case ")" : depth -= 1
+                Case ";" : atStart = True : depth = 0
+            End Select
+            If Regex.IsMatch(token, "^\w+$") Then
+                If atStart Then
+                    statementIsSelect = token.Equals("select", StringComparison.OrdinalIgnoreCase)
+                    atStart = False
+                ElseIf depth = 0 AndAlso statementIsSelect AndAlso token.Equals("select", StringComparison.OrdinalIgnoreCase) AndAlso
+                       Not Regex.IsMatch(out.ToString(), "\b(union|all|except|intersect)\s*$", RegexOptions.IgnoreCase) Then
+                    out.Append(";")
+                End If
+            End If
+            out.Append(token)
+        Next
+        Return out.ToString()
     End Function
 
     Private Function ConvertCall(ByVal a As List(Of String)) As String
@@ -118,6 +148,17 @@ Public Module Db
             Case Else : format = "%Y-%m-%d"
         End Select
         Return "strftime('" & format & "'," & a(1) & ")"
+    End Function
+
+    Private Function DatePartFormat(ByVal part As String) As String
+        Select Case LCase(part.Trim())
+            Case "year", "yy", "yyyy" : Return "%Y"
+            Case "month", "mm", "m" : Return "%m"
+            Case "day", "dd", "d" : Return "%d"
+            Case "hour", "hh" : Return "%H"
+            Case "minute", "mi", "n" : Return "%M"
+            Case Else : Return "%S"
+        End Select
     End Function
 
     Private Function SqliteType(ByVal sqlServerType As String) As String

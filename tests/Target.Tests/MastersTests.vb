@@ -6,10 +6,18 @@ Imports Xunit
 ' toolbar and handlers, its result read back through the program's proxy.
 <Collection("WovenService")>
 Public Class MastersTests
+    Implements IDisposable
     Private ReadOnly Server As WovenServiceFixture
 
     Public Sub New(ByVal server As WovenServiceFixture)
         Me.Server = server
+    End Sub
+
+    ' Every window a test leaves open (a screen, a report) goes, so the next test starts alone.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each window In Application.OpenForms.Cast(Of Form)().ToList()
+            window.Dispose()
+        Next
     End Sub
 
     Private Function Rows(ByVal sql As String) As DataTable
@@ -172,5 +180,22 @@ Public Class MastersTests
                                                                                                     Return grid.Text
                                                                                                 End Function)))
         form.Close()
+    End Sub
+    <Fact>
+    Public Sub ASavedCountryShowsInTheCountryPrintAndIsDeleted()
+        Dim form = Opened(Of Target.frmCountryMst)()
+        Click(form, "Add")
+        For Each pair In {"txtCountry=Ruritania", "TxtCurr=RUR", "TxtSymbol=R", "txtExchange=2.5"}
+            Field(form, pair.Split("="c)(0)).Text = pair.Split("="c)(1)
+        Next
+        Click(form, "Save")
+        Assert.Equal("RUR|2.5", String.Join("|", Rows("select Curr, Exchange from tblCountryMst where Country = 'Ruritania'").Rows(0).ItemArray))
+        Click(form, "Print")
+        Dim report = Application.OpenForms.OfType(Of Target.frmReports)().Last()
+        Dim view = CType(GetType(Target.frmReports).GetProperty("WebControl", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(report), Control)
+        Assert.Contains("Ruritania", view.Controls(0).Text)
+        Field(form, "txtCountry").Tag = Rows("select CountryId from tblCountryMst where Country = 'Ruritania'").Rows(0)(0)
+        Click(form, "Delete")
+        Assert.Equal(0, Rows("select CountryId from tblCountryMst where Country = 'Ruritania'").Rows.Count)
     End Sub
 End Class
