@@ -361,10 +361,9 @@ Partial Public Class FrmPreCosting
     End Sub
 
     ''' <summary>
-    ''' This also runs for imgEditor.SaveImageEvent. If the call throws, the message is shown and
-    ''' the function returns 0, which is the default value of its Integer result.
+    ''' If the call throws, the message is shown and the function returns 0, which is the default value of its Integer result.
     ''' </summary>
-    Private Function SaveImage(ByVal imageId As Integer, ByVal Image As Byte()) As Integer Handles imgEditor.SaveImageEvent
+    Private Function SaveImage(ByVal imageId As Integer, ByVal Image As Byte()) As Integer
         Dim CodeDesign As WovenServ.WovenService = New WovenServ.WovenService()
         Dim Result As String
         Try

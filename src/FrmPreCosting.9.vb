@@ -49,19 +49,19 @@ Partial Public Class FrmPreCosting
                 .TypeHAlign = TypeHAlignCenter
                 .ForeColor = System.Drawing.Color.DarkRed
                 .Col = 4
-                .Text = Format(GroupNetTotCosting1, "#0.000")
+                .Text = VB.Format(GroupNetTotCosting1, "#0.000")
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
                 .Col = 5
-                .Text = Format(GroupNetTotCosting2, "#0.000")
+                .Text = VB.Format(GroupNetTotCosting2, "#0.000")
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
                 .Col = 6
-                .Text = Format(GroupNetTotCosting3, "#0.000")
+                .Text = VB.Format(GroupNetTotCosting3, "#0.000")
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
                 .Col = 7
-                .Text = Format(GroupNetTotCosting4, "#0.000")
+                .Text = VB.Format(GroupNetTotCosting4, "#0.000")
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
 
@@ -91,11 +91,11 @@ Partial Public Class FrmPreCosting
 
                     ' Every active group gets the same trim figure from txtNetTrims; trim is not
                     ' split by group.
-                    .Text = Format(GroupNetTotCosting1trim, "#0.000")
+                    .Text = VB.Format(GroupNetTotCosting1trim, "#0.000")
                     GroupNetTotCosting1 = (GroupNetTotCosting1 + GroupNetTotCosting1trim)
 
                 Else
-                    .Text = Format(0, "#0.000")
+                    .Text = VB.Format(0, "#0.000")
                     GroupNetTotCosting1 = GroupNetTotCosting1 + 0
                 End If
 
@@ -110,10 +110,10 @@ Partial Public Class FrmPreCosting
                         GroupNetTotCosting1proc = VB.Val(CalcTrimTotalCostGroupwise("Group2"))
                     End If
 
-                    .Text = Format(GroupNetTotCosting1trim, "#0.000")
+                    .Text = VB.Format(GroupNetTotCosting1trim, "#0.000")
                     GroupNetTotCosting2 = GroupNetTotCosting2 + VB.Val(GroupNetTotCosting1trim)
                 Else
-                    .Text = Format(0, "#0.000")
+                    .Text = VB.Format(0, "#0.000")
                     GroupNetTotCosting2 = GroupNetTotCosting2 + 0
                 End If
 
@@ -128,11 +128,11 @@ Partial Public Class FrmPreCosting
                         GroupNetTotCosting1proc = VB.Val(CalcTrimTotalCostGroupwise("Group3"))
                     End If
 
-                    .Text = Format(GroupNetTotCosting1trim, "#0.000")
+                    .Text = VB.Format(GroupNetTotCosting1trim, "#0.000")
                     GroupNetTotCosting3 = GroupNetTotCosting3 + VB.Val(GroupNetTotCosting1trim)
 
                 Else
-                    .Text = Format(0, "#0.000")
+                    .Text = VB.Format(0, "#0.000")
                     GroupNetTotCosting3 = GroupNetTotCosting3 + 0
                 End If
 
@@ -147,10 +147,10 @@ Partial Public Class FrmPreCosting
                         GroupNetTotCosting1proc = VB.Val(CalcTrimTotalCostGroupwise("Group4"))
                     End If
 
-                    .Text = Format(GroupNetTotCosting1trim, "#0.000")
+                    .Text = VB.Format(GroupNetTotCosting1trim, "#0.000")
                     GroupNetTotCosting4 = GroupNetTotCosting4 + VB.Val(GroupNetTotCosting1trim)
                 Else
-                    .Text = Format(0, "#0.000")
+                    .Text = VB.Format(0, "#0.000")
                     GroupNetTotCosting4 = GroupNetTotCosting4 + 0
                 End If
 
@@ -182,10 +182,10 @@ Partial Public Class FrmPreCosting
                         GroupNetTotCosting1proc = VB.Val(CalcProcTotalCostGroupwise("Group1"))
                     End If
 
-                    .Text = Format(GroupNetTotCosting1proc, "#0.000")
+                    .Text = VB.Format(GroupNetTotCosting1proc, "#0.000")
                     GroupNetTotCosting1 = GroupNetTotCosting1 + VB.Val(GroupNetTotCosting1proc)
                 Else
-                    .Text = Format(0, "#0.000")
+                    .Text = VB.Format(0, "#0.000")
                     GroupNetTotCosting1 = GroupNetTotCosting1 + 0
                 End If
 
@@ -201,10 +201,10 @@ Partial Public Class FrmPreCosting
                         GroupNetTotCosting2proc = VB.Val(CalcProcTotalCostGroupwise("Group2"))
                     End If
 
-                    .Text = Format(GroupNetTotCosting2proc, "#0.000")
+                    .Text = VB.Format(GroupNetTotCosting2proc, "#0.000")
                     GroupNetTotCosting2 = GroupNetTotCosting2 + VB.Val(GroupNetTotCosting2proc)
                 Else
-                    .Text = Format(0, "#0.000")
+                    .Text = VB.Format(0, "#0.000")
                     GroupNetTotCosting2 = GroupNetTotCosting2 + 0
                 End If
 
@@ -220,10 +220,10 @@ Partial Public Class FrmPreCosting
                         GroupNetTotCosting3proc = VB.Val(CalcProcTotalCostGroupwise("Group3"))
                     End If
 
-                    .Text = Format(GroupNetTotCosting3proc, "#0.000")
+                    .Text = VB.Format(GroupNetTotCosting3proc, "#0.000")
                     GroupNetTotCosting3 = GroupNetTotCosting3 + VB.Val(GroupNetTotCosting3proc)
                 Else
-                    .Text = Format(0, "#0.000")
+                    .Text = VB.Format(0, "#0.000")
                     GroupNetTotCosting3 = GroupNetTotCosting3 + 0
                 End If
 
@@ -239,10 +239,10 @@ Partial Public Class FrmPreCosting
                         GroupNetTotCosting4proc = VB.Val(CalcProcTotalCostGroupwise("Group4"))
                     End If
 
-                    .Text = Format(GroupNetTotCosting4proc, "#0.000")
+                    .Text = VB.Format(GroupNetTotCosting4proc, "#0.000")
                     GroupNetTotCosting4 = GroupNetTotCosting4 + VB.Val(GroupNetTotCosting4proc)
                 Else
-                    .Text = Format(0, "#0.000")
+                    .Text = VB.Format(0, "#0.000")
                     GroupNetTotCosting4 = GroupNetTotCosting4 + 0
                 End If
 
@@ -253,22 +253,22 @@ Partial Public Class FrmPreCosting
                 ' commission base and row 6 is the cost carried into row 10.
                 .Row = 5
                 .Col = 4
-                .Text = Format(GroupNetTotCosting1, "#0.000")
+                .Text = VB.Format(GroupNetTotCosting1, "#0.000")
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
 
                 .Col = 5
-                .Text = Format(GroupNetTotCosting2, "#0.000")
+                .Text = VB.Format(GroupNetTotCosting2, "#0.000")
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
 
                 .Col = 6
-                .Text = Format(GroupNetTotCosting3, "#0.000")
+                .Text = VB.Format(GroupNetTotCosting3, "#0.000")
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
 
                 .Col = 7
-                .Text = Format(GroupNetTotCosting4, "#0.000")
+                .Text = VB.Format(GroupNetTotCosting4, "#0.000")
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
 
@@ -276,43 +276,43 @@ Partial Public Class FrmPreCosting
                 .Col = 4
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
-                .Text = Format(GroupNetTotCosting1, "#0.000")
+                .Text = VB.Format(GroupNetTotCosting1, "#0.000")
 
                 .Col = 5
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
-                .Text = Format(GroupNetTotCosting2, "#0.000")
+                .Text = VB.Format(GroupNetTotCosting2, "#0.000")
 
                 .Col = 6
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
-                .Text = Format(GroupNetTotCosting3, "#0.000")
+                .Text = VB.Format(GroupNetTotCosting3, "#0.000")
 
                 .Col = 7
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
-                .Text = Format(GroupNetTotCosting4, "#0.000")
+                .Text = VB.Format(GroupNetTotCosting4, "#0.000")
 
                 .Row = 7
                 .Col = 4
                 ' Row 7 is the cost per piece: the dozen total divided by 12, for example 36.000 /
                 ' 12 = 3.000.
-                .Text = Format(GroupNetTotCosting1 / 12, "#0.00")
+                .Text = VB.Format(GroupNetTotCosting1 / 12, "#0.00")
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
 
                 .Col = 5
-                .Text = Format(GroupNetTotCosting2 / 12, "#0.000")
+                .Text = VB.Format(GroupNetTotCosting2 / 12, "#0.000")
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
 
                 .Col = 6
-                .Text = Format(GroupNetTotCosting3 / 12, "#0.000")
+                .Text = VB.Format(GroupNetTotCosting3 / 12, "#0.000")
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
 
                 .Col = 7
-                .Text = Format(GroupNetTotCosting4 / 12, "#0.000")
+                .Text = VB.Format(GroupNetTotCosting4 / 12, "#0.000")
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
 
@@ -422,32 +422,32 @@ Partial Public Class FrmPreCosting
                 ' gives 11.111, and 36.000 * 11.111 / 100 = 4.000, which is 10% of 36 + 4 = 40.
                 ' Assigning the formatted string to a Double rounds the rate to three decimals
                 ' before it is used.
-                OuterwearCommisionPer1 = Format(Val(100 / (100 - OW) * OW), "#0.000")
-                .Text = Format(OW1 * OuterwearCommisionPer1 / 100, "#0.000")
+                OuterwearCommisionPer1 = VB.Format(Val(100 / (100 - OW) * OW), "#0.000")
+                .Text = VB.Format(OW1 * OuterwearCommisionPer1 / 100, "#0.000")
                 ' CellTag keeps the commission amount next to the displayed text. Row 10 reads it
                 ' back from CellTag, not from the text.
-                .CellTag = Format(OW1 * OuterwearCommisionPer1 / 100, "#0.000")
+                .CellTag = VB.Format(OW1 * OuterwearCommisionPer1 / 100, "#0.000")
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
 
                 .Col = 5
-                OuterwearCommisionPer2 = Format(Val(100 / (100 - OW) * OW), "#0.000")
-                .Text = Format(OW2 * OuterwearCommisionPer2 / 100, "#0.000")
-                .CellTag = Format(OW2 * OuterwearCommisionPer2 / 100, "#0.000")
+                OuterwearCommisionPer2 = VB.Format(Val(100 / (100 - OW) * OW), "#0.000")
+                .Text = VB.Format(OW2 * OuterwearCommisionPer2 / 100, "#0.000")
+                .CellTag = VB.Format(OW2 * OuterwearCommisionPer2 / 100, "#0.000")
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
 
                 .Col = 6
-                OuterwearCommisionPer3 = Format(Val(100 / (100 - OW) * OW), "#0.000")
-                .Text = Format(OW3 * OuterwearCommisionPer3 / 100, "#0.000")
-                .CellTag = Format(OW3 * OuterwearCommisionPer3 / 100, "#0.000")
+                OuterwearCommisionPer3 = VB.Format(Val(100 / (100 - OW) * OW), "#0.000")
+                .Text = VB.Format(OW3 * OuterwearCommisionPer3 / 100, "#0.000")
+                .CellTag = VB.Format(OW3 * OuterwearCommisionPer3 / 100, "#0.000")
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
 
                 .Col = 7
-                OuterwearCommisionPer4 = Format(Val(100 / (100 - OW) * OW), "#0.000")
-                .Text = Format(OW4 * OuterwearCommisionPer4 / 100, "#0.000")
-                .CellTag = Format(OW4 * OuterwearCommisionPer4 / 100, "#0.000")
+                OuterwearCommisionPer4 = VB.Format(Val(100 / (100 - OW) * OW), "#0.000")
+                .Text = VB.Format(OW4 * OuterwearCommisionPer4 / 100, "#0.000")
+                .CellTag = VB.Format(OW4 * OuterwearCommisionPer4 / 100, "#0.000")
                 .CellType = CellTypeStaticText
                 .TypeHAlign = TypeHAlignRight
 
@@ -455,19 +455,19 @@ Partial Public Class FrmPreCosting
                 ' show 0.000 explicitly.
                 If OW = 0 Then
                     .Col = 4
-                    .Text = Format(0, "#0.000")
+                    .Text = VB.Format(0, "#0.000")
                     .CellType = CellTypeStaticText
                     .TypeHAlign = TypeHAlignRight
                     .Col = 5
-                    .Text = Format(0, "#0.000")
+                    .Text = VB.Format(0, "#0.000")
                     .CellType = CellTypeStaticText
                     .TypeHAlign = TypeHAlignRight
                     .Col = 6
-                    .Text = Format(0, "#0.000")
+                    .Text = VB.Format(0, "#0.000")
                     .CellType = CellTypeStaticText
                     .TypeHAlign = TypeHAlignRight
                     .Col = 7
-                    .Text = Format(0, "#0.000")
+                    .Text = VB.Format(0, "#0.000")
                     .CellType = CellTypeStaticText
                     .TypeHAlign = TypeHAlignRight
                 End If
@@ -524,32 +524,32 @@ Partial Public Class FrmPreCosting
                 .Col = 4
                 ' Row 10 is the price per dozen: the row 6 cost plus the grossed-up commission
                 ' from row 9. For example, 36.000 + 4.000 = 40.000.
-                .Text = Format(Val(Gpd1 + Gppd1), "#0.000")
+                .Text = VB.Format(Val(Gpd1 + Gppd1), "#0.000")
                 .TypeHAlign = TypeHAlignRight
                 .Col = 5
-                .Text = Format(Val(Gpd2 + Gppd2), "#0.000")
+                .Text = VB.Format(Val(Gpd2 + Gppd2), "#0.000")
                 .TypeHAlign = TypeHAlignRight
                 .Col = 6
-                .Text = Format(Val(Gpd3 + Gppd3), "#0.000")
+                .Text = VB.Format(Val(Gpd3 + Gppd3), "#0.000")
                 .TypeHAlign = TypeHAlignRight
                 .Col = 7
-                .Text = Format(Val(Gpd4 + Gppd4), "#0.000")
+                .Text = VB.Format(Val(Gpd4 + Gppd4), "#0.000")
                 .TypeHAlign = TypeHAlignRight
 
                 If Val(Gpd1) > 0 Then
                     ' This converts to a price per piece and rounds to three decimals through
                     ' Format, for example 40.000 / 12 = 3.333. A group whose cost is not positive
                     ' keeps 0 here, so rows 11 and 12 show 0 for it.
-                    Gpd1 = Format(Val((Gpd1 + Gppd1) / 12), "#0.000")
+                    Gpd1 = VB.Format(Val((Gpd1 + Gppd1) / 12), "#0.000")
                 End If
                 If Val(Gpd2) > 0 Then
-                    Gpd2 = Format(Val((Gpd2 + Gppd2) / 12), "#0.000")
+                    Gpd2 = VB.Format(Val((Gpd2 + Gppd2) / 12), "#0.000")
                 End If
                 If Val(Gpd3) > 0 Then
-                    Gpd3 = Format(Val((Gpd3 + Gppd3) / 12), "#0.000")
+                    Gpd3 = VB.Format(Val((Gpd3 + Gppd3) / 12), "#0.000")
                 End If
                 If Val(Gpd4) > 0 Then
-                    Gpd4 = Format(Val((Gpd4 + Gppd4) / 12), "#0.000")
+                    Gpd4 = VB.Format(Val((Gpd4 + Gppd4) / 12), "#0.000")
                 End If
 
 
@@ -571,42 +571,42 @@ Partial Public Class FrmPreCosting
                     ' A group with no price stays at 0, so the flat amount is never applied to an
                     ' empty size group.
                     If Gpd1 <> 0 Then
-                        .Text = Format(Gpd1 + Gnd4, "#0.000")
+                        .Text = VB.Format(Gpd1 + Gnd4, "#0.000")
                         ' Reading the price back from the formatted cell keeps the value carried
                         ' into row 12 at the same three decimals that are shown.
                         Gpd1 = Val(.Text)
                     Else
-                        .Text = Format(0, "#0.000")
+                        .Text = VB.Format(0, "#0.000")
                     End If
                     .CellType = CellTypeStaticText
                     .TypeHAlign = TypeHAlignRight
 
                     .Col = 5
                     If Gpd2 <> 0 Then
-                        .Text = Format(Gpd2 + Gnd4, "#0.000")
+                        .Text = VB.Format(Gpd2 + Gnd4, "#0.000")
                         Gpd2 = Val(.Text)
                     Else
-                        .Text = Format(0, "#0.000")
+                        .Text = VB.Format(0, "#0.000")
                     End If
                     .CellType = CellTypeStaticText
                     .TypeHAlign = TypeHAlignRight
 
                     .Col = 6
                     If Gpd3 <> 0 Then
-                        .Text = Format(Gpd3 + Gnd4, "#0.000")
+                        .Text = VB.Format(Gpd3 + Gnd4, "#0.000")
                         Gpd3 = Val(.Text)
                     Else
-                        .Text = Format(0, "#0.000")
+                        .Text = VB.Format(0, "#0.000")
                     End If
                     .CellType = CellTypeStaticText
                     .TypeHAlign = TypeHAlignRight
 
                     .Col = 7
                     If Gpd4 <> 0 Then
-                        .Text = Format(Gpd4 + Gnd4, "#0.000")
+                        .Text = VB.Format(Gpd4 + Gnd4, "#0.000")
                         Gpd4 = Val(.Text)
                     Else
-                        .Text = Format(0, "#0.000")
+                        .Text = VB.Format(0, "#0.000")
                     End If
                     .CellType = CellTypeStaticText
                     .TypeHAlign = TypeHAlignRight
@@ -617,40 +617,40 @@ Partial Public Class FrmPreCosting
 
                     .Col = 4
                     If Gpd1 <> 0 Then
-                        .Text = Format(Gpd1 - Gnd4, "#0.000")
+                        .Text = VB.Format(Gpd1 - Gnd4, "#0.000")
                         Gpd1 = Val(.Text)
                     Else
-                        .Text = Format(0, "#0.000")
+                        .Text = VB.Format(0, "#0.000")
                     End If
                     .CellType = CellTypeStaticText
                     .TypeHAlign = TypeHAlignRight
 
                     .Col = 5
                     If Gpd2 <> 0 Then
-                        .Text = Format(Gpd2 - Gnd4, "#0.000")
+                        .Text = VB.Format(Gpd2 - Gnd4, "#0.000")
                         Gpd2 = Val(.Text)
                     Else
-                        .Text = Format(0, "#0.000")
+                        .Text = VB.Format(0, "#0.000")
                     End If
                     .CellType = CellTypeStaticText
                     .TypeHAlign = TypeHAlignRight
 
                     .Col = 6
                     If Gpd3 <> 0 Then
-                        .Text = Format(Gpd3 - Gnd4, "#0.000")
+                        .Text = VB.Format(Gpd3 - Gnd4, "#0.000")
                         Gpd3 = Val(.Text)
                     Else
-                        .Text = Format(0, "#0.000")
+                        .Text = VB.Format(0, "#0.000")
                     End If
                     .CellType = CellTypeStaticText
                     .TypeHAlign = TypeHAlignRight
 
                     .Col = 7
                     If Gpd4 <> 0 Then
-                        .Text = Format(Gpd4 - Gnd4, "#0.000")
+                        .Text = VB.Format(Gpd4 - Gnd4, "#0.000")
                         Gpd4 = Val(.Text)
                     Else
-                        .Text = Format(0, "#0.000")
+                        .Text = VB.Format(0, "#0.000")
                     End If
                     .CellType = CellTypeStaticText
                     .TypeHAlign = TypeHAlignRight
@@ -658,19 +658,19 @@ Partial Public Class FrmPreCosting
                 Else
 
                     .Col = 4
-                    .Text = Format(0, "#0.000")
+                    .Text = VB.Format(0, "#0.000")
                     .CellType = CellTypeStaticText
                     .TypeHAlign = TypeHAlignRight
                     .Col = 5
-                    .Text = Format(0, "#0.000")
+                    .Text = VB.Format(0, "#0.000")
                     .CellType = CellTypeStaticText
                     .TypeHAlign = TypeHAlignRight
                     .Col = 6
-                    .Text = Format(0, "#0.000")
+                    .Text = VB.Format(0, "#0.000")
                     .CellType = CellTypeStaticText
                     .TypeHAlign = TypeHAlignRight
                     .Col = 7
-                    .Text = Format(0, "#0.000")
+                    .Text = VB.Format(0, "#0.000")
                     .CellType = CellTypeStaticText
                     .TypeHAlign = TypeHAlignRight
 
@@ -680,16 +680,16 @@ Partial Public Class FrmPreCosting
                 ' decimals.
                 .Row = 12
                 .Col = 4
-                .Text = Format(Gpd1, "#0.000")
+                .Text = VB.Format(Gpd1, "#0.000")
                 .TypeHAlign = TypeHAlignRight
                 .Col = 5
-                .Text = Format(Gpd2, "#0.000")
+                .Text = VB.Format(Gpd2, "#0.000")
                 .TypeHAlign = TypeHAlignRight
                 .Col = 6
-                .Text = Format(Gpd3, "#0.000")
+                .Text = VB.Format(Gpd3, "#0.000")
                 .TypeHAlign = TypeHAlignRight
                 .Col = 7
-                .Text = Format(Gpd4, "#0.000")
+                .Text = VB.Format(Gpd4, "#0.000")
                 .TypeHAlign = TypeHAlignRight
 
                 DisplayGroupName()

@@ -2,7 +2,6 @@ Imports System.Text
 Imports System.Web.Mail
 Imports Microsoft.Office.Interop
 Imports System.Net.Mail
-Imports System.Text.StringBuilder
 Partial Public Class frmProjectedProfitReport
     Inherits System.Windows.Forms.Form
     ''' <summary>

@@ -280,12 +280,4 @@ Partial Public Class frmReq
             MsgBox(Exp.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
     End Sub
-
-    ''' <summary>
-    ''' Encodes markup characters so that data values display as text instead of being parsed as
-    ''' HTML, e.g. "&lt;" becomes "&amp;lt;".
-    ''' </summary>
-    Private Function HtmlText(ByVal value As String) As String
-        Return System.Net.WebUtility.HtmlEncode(value)
-    End Function
 End Class
