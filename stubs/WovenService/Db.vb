@@ -49,13 +49,15 @@ Public Module Db
     End Function
 
     ''' <summary>
-    ''' Runs db/procedures/NAME.sql with the parameters bound by name.
+    ''' Runs db/procedures/NAME.sql with the parameters bound by name; {@Name} in it is replaced by
+    ''' that parameter's SQL text, translated, as a procedure that builds and runs SQL would do.
     ''' </summary>
     Public Function Procedure(ByVal name As String, ByVal parameters As Dictionary(Of String, Object)) As DataSet
         If Licence.Refuses(name) Then Throw Licence.Refusal()
         Dim file = Path.Combine(Path.Combine(Folder, "procedures"), name & ".sql")
         If Not IO.File.Exists(file) Then Throw New ArgumentException("The server stand-in has no procedure " & name)
-        Return Run(IO.File.ReadAllText(file), parameters)
+        Dim sql = Regex.Replace(IO.File.ReadAllText(file), "\{(@\w+)\}", Function(m) If(parameters IsNot Nothing AndAlso parameters.ContainsKey(m.Groups(1).Value), Translate(Text(parameters(m.Groups(1).Value))), ""))
+        Return Run(sql, parameters)
     End Function
 
     ''' <summary>
@@ -70,7 +72,7 @@ Public Module Db
     ''' <summary>
     ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., with (nolock), ISNULL,
     ''' GETDATE, LEN, SUBSTRING, + joining strings, TOP, YEAR/MONTH/DAY, CONVERT (with a date style) and CAST to SQL
-    ''' Server types, and date strings in the program's formats (dd/MM/yyyy, yyyyMMdd) as
+    ''' Server types, a table dropped when it exists and SELECT INTO, and date strings in the program's formats (dd/MM/yyyy, yyyyMMdd) as
     ''' yyyy-MM-dd, the form the dates are kept in.
     ''' </summary>
     Public Function Translate(ByVal sql As String) As String
@@ -88,6 +90,9 @@ Public Module Db
         ' + beside a string is SQL Server's concatenation.
         sql = Regex.Replace(sql, "\s*\+\s*(?=\x01)|(?<=\x01\d+\x01)\s*\+\s*", " || ")
         sql = Regex.Replace(sql, "\bsubstring\s*\(", "substr(", ic)
+        ' A table rebuilt from a query: IF EXISTS (... sysobjects ...) DROP TABLE, SELECT ... INTO.
+        sql = Regex.Replace(sql, "^\s*if\s+exists\s*\(\s*select\s+\*\s+from\s+sysobjects\s+where\s+name\s*=\s*\x01\d+\x01\s*\)\s*drop\s+table\s+(\w+)", "drop table if exists $1", ic)
+        sql = Regex.Replace(sql, "^\s*select\s+(.*?)\s+into\s+(\w+)\s+from\s+", "create table $2 as select $1 from ", ic Or RegexOptions.Singleline)
         Dim top = Regex.Match(sql, "^\s*select\s+(distinct\s+)?top\s+(\d+)\s+", ic)
         If top.Success Then sql = "select " & top.Groups(1).Value & sql.Substring(top.Length).TrimEnd().TrimEnd(";"c) & " limit " & top.Groups(2).Value
         sql = Rewrite(sql, "year", Function(a) "cast(strftime('%Y'," & a(0) & ") as integer)")

@@ -104,7 +104,7 @@ Public Module Soap
             w.WriteStartElement(op & "Response", request.NamespaceURI)
             If result IsNot Nothing Then
                 w.WriteStartElement(op & "Result", request.NamespaceURI)
-                WriteValue(w, result)
+                WriteValue(w, result, request.NamespaceURI)
                 w.WriteEndElement()
             End If
             For Each o In soapCall.Outs
@@ -131,11 +131,15 @@ Public Module Soap
     End Sub
 
     ''' <summary>
-    ''' A DataSet result goes as a proper DataSet, Rows as the DataSet.GetXml() shape that
+    ''' A String() result goes as its string elements, a DataSet as a proper DataSet, Rows as the DataSet.GetXml() shape that
     ''' cnvtToDs reads, and a plain value with its xsi type, so that Object results read back too.
     ''' </summary>
-    Private Sub WriteValue(ByVal w As XmlWriter, ByVal result As Object)
-        If TypeOf result Is DataSet Then
+    Private Sub WriteValue(ByVal w As XmlWriter, ByVal result As Object, ByVal ns As String)
+        If TypeOf result Is String() Then
+            For Each item In CType(result, String())
+                w.WriteElementString("string", ns, item)
+            Next
+        ElseIf TypeOf result Is DataSet Then
             CType(result, DataSet).WriteXmlSchema(w)
             CType(result, DataSet).WriteXml(w, XmlWriteMode.DiffGram)
         ElseIf TypeOf result Is Rows Then

@@ -1,0 +1,87 @@
+-- Marketing costing (pre costing and factory costing), their amendments, the pictures, the global
+-- budget and the supplier costing. Dates are kept as text, yyyy-MM-dd.
+create table tblPreCostHdr (
+  CostNo integer primary key, CostSno integer, CostDt text, EnqNo text, EnqDt text, CostSize text,
+  OrderType text, GarmentId integer, SeasonId integer, BuyerId integer, CompanyId integer, Curr text,
+  ArrivedPrice_Factory real default 0, TargetPrice_Factory real default 0, ArrivedPrice_Buyer real default 0,
+  TargetPrice_Buyer real default 0, ArrivedPrice_PaidByTorsatra real default 0, Orderno text, Style text,
+  FabricCost real default 0, TrimCost real default 0, ProcessCost real default 0, ProfitPer real default 0,
+  Profit real default 0, Qty real default 0, Qty_UOMId integer, Fabric text, Status text, WithGSP text,
+  Merch_UserId integer, App_UserId integer, AppFlag text default 'N', AppDt text, AppMode integer default 0,
+  FinYear integer, Fabric_AllowPer real default 0, Group1_FGTotal real default 0, Group2_FGTotal real default 0,
+  Group3_FGTotal real default 0, Group4_FGTotal real default 0, Group1_FNTotal real default 0,
+  Group2_FNTotal real default 0, Group3_FNTotal real default 0, Group4_FNTotal real default 0,
+  Trims_GTotal real default 0, Trims_NTotal real default 0, Trims_AllowPer real default 0,
+  Process_GTotal real default 0, Process_NTotal real default 0, Process_AllowPer real default 0,
+  Created_UserId integer, Created_Date text, Modify_UserId integer, Modify_Date text, AdjOper text,
+  AdjValue real default 0, Amended text default 'N', CnfGroup text default '0', ImageID integer default 0,
+  DivId integer, Approved text default 'N', FinFactoryPrice real default 0, FactoryNameId integer,
+  Ref_CostNo integer default 0, Amendedcount integer default 0);
+
+create table tblPreCostFabricDtl (
+  CostNo integer, FabId integer, Cons real, Cons_UOMId integer, Rate real, Rate_UOMId integer, Currc text,
+  Cost_Dzn real, MainFabric text, GroupList text, Source text, SupplierId integer, Remarks text,
+  FromTorsatra text, StylishId integer, Slno integer);
+
+create table tblPreCostTrimDtl (
+  CostNo integer, TrimId integer, Cons real, Cons_UOMId integer, Rate real, Rate_UOMId integer, Currc text,
+  Cost_Dzn real, Source text, SupplierId integer, Remarks text, FromTorsatra text, StylishId integer,
+  Slno integer, GroupList text);
+
+create table tblPreCostProcessDtl (
+  CostNo integer, Process text, ProdProcessId integer, Currc text, Cost_Dzn real, SupplierId integer,
+  Remarks text, FromTorsatra text, StylishId integer, Slno integer, GroupList text);
+
+create table tblPreCostBreakDownDtl (
+  CostNo integer, CostBreakDown text, Currc text, Group1 real, Group2 real, Group3 real, Group4 real,
+  Cost_Break_Type text, Slno integer);
+
+create table tblPreCostDocAttachDtl (
+  CostNo integer, DocName text, DocType text, FileUploadDt text, FileUploadby integer, FileModifydDt text,
+  FileModifyby integer, Slno integer);
+
+-- The factory costing keeps the same rows in tables of its own.
+create table tblFactoryCostHdr as select * from tblPreCostHdr where 0;
+create table tblFactoryCostFabricDtl as select * from tblPreCostFabricDtl where 0;
+create table tblFactoryCostTrimDtl as select * from tblPreCostTrimDtl where 0;
+create table tblFactoryCostProcessDtl as select * from tblPreCostProcessDtl where 0;
+create table tblFactoryCostBreakDownDtl as select * from tblPreCostBreakDownDtl where 0;
+create table tblFactoryCostDocAttachDtl as select * from tblPreCostDocAttachDtl where 0;
+
+-- An amendment keeps the reason, who and when, and the header as it stood before.
+create table tblPreCostAmendHdr (
+  CostNo integer, AmendNo integer, AmendDt text, AmendReason text, Amendby text,
+  FabricCost real, TrimCost real, ProcessCost real, ArrivedPrice_Buyer real, ArrivedPrice_Factory real);
+create table tblFactoryCostAmendHdr as select * from tblPreCostAmendHdr where 0;
+
+-- The costing lists the lookups show.
+create view preCostHdr as
+  select H.*, H.CostSno as CostsNo, ifnull(B.Buyer,'') as Buyer, ifnull(G.Garment,'') as Garment,
+         ifnull(F.AccName,'') as FactoryName
+  from tblPreCostHdr H left join tblBuyerMst B on B.BuyerId = H.BuyerId
+  left join tblGarmentMst G on G.GarmentId = H.GarmentId left join tblGenMst F on F.AccId = H.FactoryNameId;
+create view FactoryCostHdr as
+  select H.*, H.CostSno as CostsNo, ifnull(B.Buyer,'') as Buyer, ifnull(G.Garment,'') as Garment,
+         ifnull(F.AccName,'') as FactoryName
+  from tblFactoryCostHdr H left join tblBuyerMst B on B.BuyerId = H.BuyerId
+  left join tblGarmentMst G on G.GarmentId = H.GarmentId left join tblGenMst F on F.AccId = H.FactoryNameId;
+
+-- The pictures of the costings (ImageSave, ImageIdSave, ImageRetrive).
+create table tblImageMst (ImageId integer primary key, ImageData blob, Comments text);
+
+-- Global budget: one header a company and year, one row a buyer, merchandiser and sales country.
+create table tblGblBudgetHdr (
+  BudgetId integer primary key, BudgetDate text, CompanyId integer, Year text, CreatedBy integer,
+  CreatedOn text, ModifiedBy integer, ModifiedOn text);
+create table tblGblBudgetDtl (
+  BudgetDtlId integer primary key, BudgetId integer, Jan real default 0, Feb real default 0, Mar real default 0,
+  Apr real default 0, May real default 0, Jun real default 0, Jul real default 0, Aug real default 0,
+  Sep real default 0, Oct real default 0, Nov real default 0, Dec real default 0, Total real default 0,
+  BuyerId integer, MerchandiserId integer, SalesCountryId integer);
+
+-- Supplier costing of an order's processes.
+create table tblSuppCostHdr (
+  SuppCostNo integer primary key, CostDt text, DelDt text, Orderid integer, AvgCost real, SuppCost real,
+  ConfimCost real, Confimby integer, ConfirmDt text, Unit text, SupplierId integer, Approved text);
+create table tblSuppCostDtl (
+  SuppCostNo integer, ProcessDesc text, AvgCost real, SuppCost real, Currc text, Slno integer);
