@@ -85,3 +85,11 @@ create table tblSuppCostHdr (
   ConfimCost real, Confimby integer, ConfirmDt text, Unit text, SupplierId integer, Approved text);
 create table tblSuppCostDtl (
   SuppCostNo integer, ProcessDesc text, AvgCost real, SuppCost real, Currc text, Slno integer);
+
+-- What an amendment kept of the costing's break down, trims and processes (the cost reviews).
+create table tblPreCostAmendBreakDownDtl as select *, 0 as AmendNo from tblPreCostBreakDownDtl where 0;
+create table tblPreCostAmendTrimDtl as select *, 0 as AmendNo from tblPreCostTrimDtl where 0;
+create table tblPreCostAmendProcessDtl as select *, 0 as AmendNo from tblPreCostProcessDtl where 0;
+create table tblFactoryCostAmendBreakDownDtl as select *, 0 as AmendNo from tblPreCostBreakDownDtl where 0;
+create table tblFactoryCostAmendTrimDtl as select *, 0 as AmendNo from tblPreCostTrimDtl where 0;
+create table tblFactoryCostAmendProcessDtl as select *, 0 as AmendNo from tblPreCostProcessDtl where 0;

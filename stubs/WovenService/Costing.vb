@@ -65,7 +65,6 @@ Partial Public Class Operations
         Dim prefix = IIf(c.Text("BoolFactory") = "true", "tblFactoryCost", "tblPreCost")
         Dim p As New Dictionary(Of String, Object)
         p("@CostNo") = Val(c.Text("lngCostno"))
-        Dim named As New DataSet
         Dim sqls As New List(Of KeyValuePair(Of String, String))
         sqls.Add(New KeyValuePair(Of String, String)("tblPreCostHdr",
             "select " & Columns(prefix & "Hdr", "H") & ", ifnull(B.Buyer,'') as Buyer, ifnull(U.UOMDesc,'') as UOMDesc," &
@@ -95,16 +94,7 @@ Partial Public Class Operations
             "select " & Columns(prefix & "BreakDownDtl", "D") & " from " & prefix & "BreakDownDtl D where D.CostNo = @CostNo order by D.Slno"))
         sqls.Add(New KeyValuePair(Of String, String)("tblPreCostDocAttachDtl",
             "select " & Columns(prefix & "DocAttachDtl", "D") & " from " & prefix & "DocAttachDtl D where D.CostNo = @CostNo order by D.Slno"))
-        For Each q In sqls
-            Dim t = Db.Run(q.Value, p).Tables(0).Copy()
-            t.TableName = "Table" & named.Tables.Count
-            named.Tables.Add(t)
-            Dim n As New DataTable("Table" & named.Tables.Count)
-            n.Columns.Add("TblName")
-            n.Rows.Add(q.Key)
-            named.Tables.Add(n)
-        Next
-        Return named
+        Return Named(sqls, p)
     End Function
 
     ''' <summary>
@@ -152,23 +142,83 @@ Partial Public Class Operations
     ''' amendment's number.
     ''' </summary>
     Public Shared Function PreCostAmend(ByVal c As SoapCall) As Object
-        Return Amend("tblPreCostHdr", "tblPreCostAmendHdr", c)
+        Return Amend("tblPreCost", c)
     End Function
 
     Public Shared Function FactoryCostAmend(ByVal c As SoapCall) As Object
-        Return Amend("tblFactoryCostHdr", "tblFactoryCostAmendHdr", c)
+        Return Amend("tblFactoryCost", c)
     End Function
 
-    Private Shared Function Amend(ByVal headers As String, ByVal amends As String, ByVal c As SoapCall) As String
+    Private Shared Function Amend(ByVal prefix As String, ByVal c As SoapCall) As String
         Dim p As New Dictionary(Of String, Object)
         p("@CostNo") = Val(c.Text("lngCostno"))
         p("@Reason") = c.Text("StrReason")
         p("@By") = c.Text("strAmendby")
-        Return Statement(Function() Db.Run(
-            "insert into " & amends & " select CostNo, (select ifnull(max(AmendNo),0) + 1 from " & amends & " where CostNo = @CostNo)," &
-            " date('now','localtime'), @Reason, @By, FabricCost, TrimCost, ProcessCost, ArrivedPrice_Buyer, ArrivedPrice_Factory from " & headers & " where CostNo = @CostNo;" &
-            "update " & headers & " set Amended = 'Y', Amendedcount = ifnull(Amendedcount,0) + 1 where CostNo = @CostNo;" &
-            "select max(AmendNo) from " & amends & " where CostNo = @CostNo", p))
+        Dim kept As New Text.StringBuilder
+        For Each detail In {"BreakDownDtl", "TrimDtl", "ProcessDtl"}
+            kept.Append("insert into " & prefix & "Amend" & detail & " select *, @AmendNo from " & prefix & detail & " where CostNo = @CostNo;")
+        Next
+        Return Statement(Function()
+                             p("@AmendNo") = Val(Db.Text(Db.Run("select ifnull(max(AmendNo),0) + 1 from " & prefix & "AmendHdr where CostNo = @CostNo", p).Tables(0).Rows(0)(0)))
+                             Return Db.Run(
+                                 "insert into " & prefix & "AmendHdr select CostNo, @AmendNo, date('now','localtime'), @Reason, @By, FabricCost, TrimCost," &
+                                 " ProcessCost, ArrivedPrice_Buyer, ArrivedPrice_Factory from " & prefix & "Hdr where CostNo = @CostNo;" & kept.ToString() &
+                                 "update " & prefix & "Hdr set Amended = 'Y', Amendedcount = ifnull(Amendedcount,0) + 1 where CostNo = @CostNo;" &
+                                 "select @AmendNo", p)
+                         End Function)
+    End Function
+
+    ''' <summary>
+    ''' The cost review (frmcostreview): each table followed by a one-row table that names it:
+    ''' tblNoofAmends (the amendments and the current cost), tblCostingSummary (the break down
+    ''' rows of each, by row then amendment, the current one as amendment 100), tblFabricDetails
+    ''' (the groups' main fabrics), tblTrimsDetailsValues and the process rows the same way, and
+    ''' the header.
+    ''' </summary>
+    Public Shared Function PreCostingSummaryRet(ByVal c As SoapCall) As Object
+        Return CostingSummary("tblPreCost", "tblPreCostProcessDtl", "tblPreCostHeader", Val(c.Text("lngCostno")))
+    End Function
+
+    Public Shared Function FactoryCostingSummaryRet(ByVal c As SoapCall) As Object
+        Return CostingSummary("tblFactoryCost", "tblFactoryCostProcessDtl", "tblFactoryCostHeader", Val(c.Text("lngCostno")))
+    End Function
+
+    Private Shared Function CostingSummary(ByVal prefix As String, ByVal processName As String, ByVal headerName As String, ByVal costNo As Long) As DataSet
+        Dim p As New Dictionary(Of String, Object)
+        p("@CostNo") = costNo
+        Dim groups As New List(Of String)
+        For g = 1 To 4
+            groups.Add("ifnull(max(case when GroupList = 'Group" & g & "' and MainFabric = 'Y' then ifnull(F.ItemCode,'') end),'') as Group" & g)
+        Next
+        Dim versions = " from (select *, 100 as AmendNo from {0} where CostNo = @CostNo union all select * from {1} where CostNo = @CostNo) D"
+        Dim sqls As New List(Of KeyValuePair(Of String, String))
+        sqls.Add(New KeyValuePair(Of String, String)("tblNoofAmends", "select count(*) + 1 as NoofAmends from " & prefix & "AmendHdr where CostNo = @CostNo"))
+        sqls.Add(New KeyValuePair(Of String, String)("tblCostingSummary", "select D.CostBreakDown, D.Group1, D.Group2, D.Group3, D.Group4, D.Slno, D.AmendNo" &
+            String.Format(versions, prefix & "BreakDownDtl", prefix & "AmendBreakDownDtl") & " order by D.Slno, D.AmendNo"))
+        sqls.Add(New KeyValuePair(Of String, String)("tblFabricDetails", "select " & String.Join(", ", groups) & " from " & prefix & "FabricDtl D left join tblFabricMst F on F.FabId = D.FabId where D.CostNo = @CostNo"))
+        sqls.Add(New KeyValuePair(Of String, String)("tblTrimsDetailsValues", "select D.Slno, ifnull(I.ItemDesc,'') as ItemDesc, D.Cost_Dzn, D.AmendNo" &
+            String.Format(versions, prefix & "TrimDtl", prefix & "AmendTrimDtl") & " left join tblTrimMst I on I.TrimId = D.TrimId order by D.Slno, D.AmendNo"))
+        sqls.Add(New KeyValuePair(Of String, String)(processName, "select D.Slno, ifnull(D.Process,'') as Process, D.Cost_Dzn, D.AmendNo" &
+            String.Format(versions, prefix & "ProcessDtl", prefix & "AmendProcessDtl") & " order by D.Slno, D.AmendNo"))
+        sqls.Add(New KeyValuePair(Of String, String)(headerName, "select " & Columns(prefix & "Hdr", "H") & " from " & prefix & "Hdr H where H.CostNo = @CostNo"))
+        Return Named(sqls, p)
+    End Function
+
+    ''' <summary>
+    ''' Runs each query and answers its table followed by a one-row table holding its name.
+    ''' </summary>
+    Private Shared Function Named(ByVal sqls As List(Of KeyValuePair(Of String, String)), ByVal p As Dictionary(Of String, Object)) As DataSet
+        Dim ds As New DataSet
+        For Each q In sqls
+            Dim t = Db.Run(q.Value, p).Tables(0).Copy()
+            t.TableName = "Table" & ds.Tables.Count
+            ds.Tables.Add(t)
+            Dim n As New DataTable("Table" & ds.Tables.Count)
+            n.Columns.Add("TblName")
+            n.Rows.Add(q.Key)
+            ds.Tables.Add(n)
+        Next
+        Return ds
     End Function
 
     ''' <summary>
