@@ -298,6 +298,39 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
+    ''' Supplier costing save (frmSupplierCosting): tblSuppCostHdr with its Optype and the process
+    ''' rows; answers the supplier cost number, or "Error: ...".
+    ''' </summary>
+    Public Shared Function BSupplierCostingSave(ByVal c As SoapCall) As Object
+        Try
+            Dim ds = XmlArg(c, "xmlDoc")
+            Dim hdr = ds.Tables("tblSuppCostHdr").Rows(0)
+            Dim p As New Dictionary(Of String, Object)
+            Dim no = Val(hdr("SuppCostNo"))
+            If Db.Text(hdr("Optype")) = "New" Then no = Val(Db.Text(Db.Run("select ifnull(max(SuppCostNo),0) + 1 from tblSuppCostHdr", Nothing).Tables(0).Rows(0)(0)))
+            p("@SuppCostNo") = no
+            Db.Run("delete from tblSuppCostDtl where SuppCostNo = @SuppCostNo; delete from tblSuppCostHdr where SuppCostNo = @SuppCostNo", p)
+            If Db.Text(hdr("Optype")) <> "Delete" Then
+                Insert("tblSuppCostHdr", ds.Tables("tblSuppCostHdr"), no, "SuppCostNo")
+                If ds.Tables.Contains("tblSuppCostDtl") Then Insert("tblSuppCostDtl", ds.Tables("tblSuppCostDtl"), no, "SuppCostNo")
+            End If
+            Return CStr(no)
+        Catch ex As Exception
+            Return "Error: " & ex.Message
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' A supplier costing's process rows, then its header (the factory's average cost).
+    ''' </summary>
+    Public Shared Function SupplierCostNoRetrieve(ByVal c As SoapCall) As Object
+        Dim p As New Dictionary(Of String, Object)
+        p("@SuppCostNo") = Val(c.Text("strSuppCostNo"))
+        Return New Rows(Db.Run("select ProcessDesc, Currc, AvgCost, SuppCost, Slno from tblSuppCostDtl where SuppCostNo = @SuppCostNo order by Slno;" &
+                               "select H.*, ifnull(S.AccName,'') as Supplier from tblSuppCostHdr H left join tblGenMst S on S.AccId = H.SupplierId where H.SuppCostNo = @SuppCostNo", p))
+    End Function
+
+    ''' <summary>
     ''' An XmlNode argument that holds a DataSet's GetXml().
     ''' </summary>
     Private Shared Function XmlArg(ByVal c As SoapCall, ByVal name As String) As DataSet
