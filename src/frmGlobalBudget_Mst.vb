@@ -924,11 +924,10 @@ Public Class frmGlobalBudget_Mst
 
          For i As Integer = COLJAN To COLDEC
             .Col = i
-            ' Keeps the first three characters of the month header and appends the two-digit year.
-            ' For example, "Jan" with year 2024 becomes "Jan - 24". Since only the first three
-            ' characters are kept, calling this again replaces the year instead of stacking it.
-            ' The header text must be at least 3 characters and the year text at least 4.
-            .Text = .Text.Substring(0, 3) & " - " & dtpkrYear.Text.Substring(2, 2)
+            ' The month's short name and the two-digit year: with year 2024 the first month column
+            ' reads "Jan - 24", and calling this again replaces the year instead of stacking it.
+            ' The year text must be at least 4 characters.
+            .Text = MonthName(i - COLJAN + 1, True) & " - " & dtpkrYear.Text.Substring(2, 2)
          Next
 
       End With

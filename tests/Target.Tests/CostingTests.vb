@@ -1,0 +1,177 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+' The marketing costing screens run as the program joins them, against the server stand-in: the
+' toolbar buttons and the screens' own methods, the dialogs they open answered as a user would.
+<Collection("WovenService")>
+Public Class CostingTests
+    Private ReadOnly Server As WovenServiceFixture
+    Private Shared Seeded As Boolean
+
+    Public Sub New(ByVal server As WovenServiceFixture)
+        Me.Server = server
+        If Seeded Then Return
+        Seeded = True
+        For Each query In {"insert into tblBuyerMst (BuyerId, Buyer) values (501, 'NORDIC WEAR')",
+                         "insert into tblUOMMst (UOMId, UOMCode, UOMDesc) values (501, 'DZN', 'Dozen')",
+                         "insert into tblSeasonMst (SeasonId, Season) values (501, 'SUMMER 27')",
+                         "insert into tblDivMst (DivId, Division) values (501, 'MENS')",
+                         "insert into tblGarmentMst (GarmentId, Garment) values (501, 'SHIRT')",
+                         "insert into tblFabricMst (FabId, ItemCode) values (501, 'POPLIN 40S')",
+                         "insert into tblTrimMst (TrimId, ItemDesc) values (501, 'BUTTON 18L')"}
+            server.Service().ExecuteQuery(query)
+        Next
+        Target.gblCompDet.CompanyId = 1
+        Target.gblCompDet.Company = "TARGET GARMENTS"
+        Target.gblUserId = 1
+        Target.gblUserName = "ADMIN"
+        Target.gblUserDet.intUserId = 1
+        Target.gblUserDet.strBuyerIds = "(501)"
+    End Sub
+
+    ' What the dialogs said; each is answered with the first of its buttons named in answers, and
+    ' an input box gets the text "test".
+    Private ReadOnly Said As New List(Of String)
+
+    Private Function Answering(ByVal run As Action, ByVal ParamArray answers() As String) As List(Of String)
+        Said.Clear()
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each window As Form In Application.OpenForms
+                                       If Not window.Visible OrElse Not (window.Modal OrElse window.GetType().Name.Contains("MessageBox")) Then Continue For
+                                       Dim texts As New List(Of String), buttons As New List(Of Button)
+                                       For Each c As Control In window.Controls
+                                           If TypeOf c Is Button Then buttons.Add(c) Else texts.Add(c.Text)
+                                           If TypeOf c Is TextBox Then c.Text = "test"
+                                       Next
+                                       ' The message box draws its text itself.
+                                       Dim message = window.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                       If message IsNot Nothing Then texts.Add(message.GetValue(window))
+                                       Said.Add(String.Join(" ", texts).Trim())
+                                       Dim pick = buttons.Find(Function(b) Array.IndexOf(answers, b.Text.Replace("&", "")) >= 0)
+                                       If pick Is Nothing Then pick = buttons(0)
+                                       pick.PerformClick()
+                                       Exit For
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            run()
+        Finally
+            timer.Dispose()
+        End Try
+        Return Said
+    End Function
+
+    Private Shared Function Find(Of T As Control)(ByVal form As Form, ByVal name As String) As T
+        Return CType(form.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Shared Sub Click(ByVal form As Form, ByVal button As String)
+        Dim bar = Find(Of ToolBar)(form, "tbrGeneral")
+        For Each b As ToolBarButton In bar.Buttons
+            If CStr(b.Tag) = button Then
+                GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(bar, {New ToolBarButtonClickEventArgs(b)})
+                Return
+            End If
+        Next
+        Throw New ArgumentException(button)
+    End Sub
+
+    Private Shared Function Rows(ByVal service As Target.WovenServ.WovenService, ByVal sql As String) As DataTable
+        Dim ds As New DataSet
+        ds.ReadXml(New Xml.XmlNodeReader(service.ExecuteQuery(sql)))
+        Return If(ds.Tables.Count = 0, New DataTable, ds.Tables(0))
+    End Function
+
+    Private Shared Sub SetTag(ByVal form As Form, ByVal name As String, ByVal text As String, ByVal tag As Object)
+        Dim box = Find(Of TextBox)(form, name)
+        box.Text = text
+        box.Tag = tag
+    End Sub
+
+    ' Pre costing: New, the sheet filled in, Save; the costing reads back in a new screen (Edit),
+    ' and Delete removes it.
+    <Fact>
+    Public Sub APreCostingIsSavedReadBackAndDeleted()
+        Dim f As New Target.FrmPreCosting With {.Tag = "precost"}
+        f.Show()
+        Click(f, "Add")
+        SetTag(f, "txtBuyer", "NORDIC WEAR", 501)
+        SetTag(f, "txtUOM", "Dozen", 501)
+        SetTag(f, "txtMerch", "ADMIN", 1)
+        SetTag(f, "txtCompany", "TARGET GARMENTS", 1)
+        SetTag(f, "txtSeason", "SUMMER 27", 501)
+        SetTag(f, "txtDivision", "MENS", 501)
+        SetTag(f, "txtGarment", "SHIRT", 501)
+        SetTag(f, "txtStyle", "ST-900", Nothing)
+        SetTag(f, "txtCostSize", "M", Nothing)
+        SetTag(f, "txtCurrency", "USD", Nothing)
+        SetTag(f, "txtQty", "1200", Nothing)
+        SetTag(f, "txtFabric", "POPLIN", Nothing)
+        With Find(Of AxFPSpread.AxvaSpread)(f, "GrdFabric")
+            .Row = 1
+            .Col = 1 : .Text = "1"
+            .Col = 2 : .Text = "POPLIN 40S" : .CellTag = "501"
+            .Col = 5 : .Text = "2.5"
+            .Col = 6 : .Text = "Dozen" : .CellTag = "501"
+            .Col = 7 : .Text = "3"
+            .Col = 8 : .Text = "Dozen" : .CellTag = "501"
+            .Col = 9 : .Text = "USD"
+            .Col = 10 : .Text = "7.5"
+            .Col = 11 : .Value = 1
+            .Col = 12 : .Text = "Group1"
+            .Col = 13 : .Text = "Local"
+        End With
+        AddHandler Application.ThreadException, Sub(o, ev) Console.WriteLine("THREADEX " & ev.Exception.ToString())
+        With Find(Of AxFPSpread.AxvaSpread)(f, "GrdTrims")
+            .Row = 1
+            .Col = 1 : .Text = "1"
+            .Col = 2 : .Text = "BUTTON 18L" : .CellTag = "501"
+            .Col = 3 : .Text = "12"
+            .Col = 4 : .Text = "Dozen" : .CellTag = "501"
+            .Col = 5 : .Text = "0.1"
+            .Col = 6 : .Text = "Dozen" : .CellTag = "501"
+            .Col = 7 : .Text = "USD"
+            .Col = 8 : .Text = "1.2"
+            .Col = 9 : .Text = "Local"
+        End With
+        With Find(Of AxFPSpread.AxvaSpread)(f, "GrdProcess")
+            .Row = 1
+            .Col = 1 : .Text = "1"
+            .Col = 2 : .Text = "WASHING"
+            .Col = 3 : .Text = "USD"
+            .Col = 4 : .Text = "2"
+        End With
+        With Find(Of AxFPSpread.AxvaSpread)(f, "GrdMisc")
+            .Row = 9 : .Col = 2 : .Text = "10"
+        End With
+        Dim said = Answering(Sub() Click(f, "Save"), "No", "OK")
+        Console.WriteLine("DEBUG said=" & said.Count & " " & String.Join("|", said) & " op=" & f.GetType().GetField("OpType", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+        Dim service = Server.Service()
+        Dim saved = Rows(service, "select CostNo, CostSno, Style, BuyerId, CostDt from tblPreCostHdr where Style = 'ST-900'")
+        Assert.True(saved.Rows.Count = 1, String.Join(" | ", said))
+        Assert.Contains("Record Added", said)
+        Assert.Equal(Today.ToString("yyyy-MM-dd"), saved.Rows(0)("CostDt"))
+        Dim costNo = CInt(saved.Rows(0)("CostNo"))
+        Dim fabric = Rows(service, "select FabId, Cons, Cost_Dzn, GroupList from tblPreCostFabricDtl where CostNo = " & costNo)
+        Assert.Equal("501|2.5|7.5|Group1", String.Join("|", fabric.Rows(0).ItemArray))
+        f.Close()
+
+        Dim again As New Target.FrmPreCosting With {.Tag = "precost"}
+        again.Show()
+        again.EditRetrive(costNo)
+        Assert.Equal("ST-900|NORDIC WEAR|SUMMER 27|SHIRT", Find(Of TextBox)(again, "txtStyle").Text & "|" & Find(Of TextBox)(again, "txtBuyer").Text & "|" & Find(Of TextBox)(again, "txtSeason").Text & "|" & Find(Of TextBox)(again, "txtGarment").Text)
+        With Find(Of AxFPSpread.AxvaSpread)(again, "GrdFabric")
+            .Row = 1 : .Col = 2
+            Assert.Equal("501", CStr(.CellTag))
+        End With
+
+        said = Answering(Sub() Click(again, "Delete"), "Yes", "OK")
+        Assert.Contains("Record Deleted", said)
+        Assert.Equal(0, Rows(service, "select CostNo from tblPreCostHdr where CostNo = " & costNo).Rows.Count)
+        again.Close()
+    End Sub
+
+End Class
