@@ -124,7 +124,6 @@ Public Class CostingTests
             .Col = 12 : .Text = "Group1"
             .Col = 13 : .Text = "Local"
         End With
-        AddHandler Application.ThreadException, Sub(o, ev) Console.WriteLine("THREADEX " & ev.Exception.ToString())
         With Find(Of AxFPSpread.AxvaSpread)(f, "GrdTrims")
             .Row = 1
             .Col = 1 : .Text = "1"
@@ -148,7 +147,6 @@ Public Class CostingTests
             .Row = 9 : .Col = 2 : .Text = "10"
         End With
         Dim said = Answering(Sub() Click(f, "Save"), "No", "OK")
-        Console.WriteLine("DEBUG said=" & said.Count & " " & String.Join("|", said) & " op=" & f.GetType().GetField("OpType", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
         Dim service = Server.Service()
         Dim saved = Rows(service, "select CostNo, CostSno, Style, BuyerId, CostDt from tblPreCostHdr where Style = 'ST-900'")
         Assert.True(saved.Rows.Count = 1, String.Join(" | ", said))
