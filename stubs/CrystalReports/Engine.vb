@@ -112,8 +112,12 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Public Name As String = ""
         Public CurrentValues As New ParameterValues
 
+        ''' <summary>Keeps the values as they are now: a caller may change and reuse the value objects.</summary>
         Public Sub ApplyCurrentValues(ByVal Values As ParameterValues)
-            CurrentValues = Values
+            CurrentValues = New ParameterValues
+            For Each V In Values
+                CurrentValues.Add(If(TypeOf V Is ParameterDiscreteValue, New ParameterDiscreteValue With {.Value = CType(V, ParameterDiscreteValue).Value}, V))
+            Next
         End Sub
 
         Friend ReadOnly Property Text As String

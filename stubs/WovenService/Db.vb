@@ -45,6 +45,16 @@ Public Module Db
     ''' Runs the program's own SQL, translated.
     ''' </summary>
     Public Function Query(ByVal sql As String, Optional ByVal parameters As Dictionary(Of String, Object) = Nothing) As DataSet
+        ' EXEC NAME @a = 1, @b = 'x' runs the procedure NAME with those values.
+        Dim exec = Regex.Match(sql, "^\s*exec(?:ute)?\s+(?:dbo\.)?(\w+)\s*(.*)$", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
+        If exec.Success Then
+            Dim values As New Dictionary(Of String, Object)
+            For Each m As Match In Regex.Matches(exec.Groups(2).Value, "@(\w+)\s*=\s*('(?:[^']|'')*'|[^,]+)")
+                Dim v = m.Groups(2).Value.Trim()
+                values("@" & m.Groups(1).Value) = If(v.StartsWith("'"), v.Substring(1, v.Length - 2).Replace("''", "'"), v)
+            Next
+            Return Procedure(exec.Groups(1).Value, values)
+        End If
         Return Run(Translate(sql), parameters)
     End Function
 

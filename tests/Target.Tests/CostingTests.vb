@@ -30,12 +30,14 @@ Public Class CostingTests
         Target.gblUserDet.strBuyerIds = "(501)"
     End Sub
 
-    ' What the dialogs said; each is answered with the first of its buttons named in answers, and
-    ' an input box gets the text "test".
+    ' What the dialogs said; each is answered with the first of its buttons named in answers (or
+    ' by a "question=>button" answer), and an input box gets the text "test".
     Private ReadOnly Said As New List(Of String)
+    Private Report As CrystalDecisions.CrystalReports.Engine.ReportDocument
 
     Private Function Answering(ByVal run As Action, ByVal ParamArray answers() As String) As List(Of String)
         Said.Clear()
+        Report = Nothing
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    For Each window As Form In Application.OpenForms
@@ -49,7 +51,18 @@ Public Class CostingTests
                                        Dim message = window.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                        If message IsNot Nothing Then texts.Add(message.GetValue(window))
                                        Said.Add(String.Join(" ", texts).Trim())
-                                       Dim pick = buttons.Find(Function(b) Array.IndexOf(answers, b.Text.Replace("&", "")) >= 0)
+                                       If TypeOf window Is Target.frmCryReport Then
+                                           Report = CType(window.Controls(0), CrystalDecisions.Windows.Forms.CrystalReportViewer).ReportSource
+                                           window.Close()
+                                           Exit For
+                                       End If
+                                       ' "question=>button" answers a message holding the question; a plain name any other.
+                                       Dim last As String = Said(Said.Count - 1), choice As String = Nothing
+                                       For Each answer In answers
+                                           Dim rule = Split(answer, "=>")
+                                           If rule.Length = 2 AndAlso last.Contains(rule(0)) Then choice = rule(1) : Exit For
+                                       Next
+                                       Dim pick = buttons.Find(Function(b) b.Text.Replace("&", "") = choice OrElse (choice Is Nothing AndAlso Array.IndexOf(answers, b.Text.Replace("&", "")) >= 0))
                                        If pick Is Nothing Then pick = buttons(0)
                                        pick.PerformClick()
                                        Exit For
@@ -91,12 +104,9 @@ Public Class CostingTests
         box.Tag = tag
     End Sub
 
-    ' Pre costing: New, the sheet filled in, Save; the costing reads back in a new screen (Edit),
-    ' and Delete removes it.
-    <Fact>
-    Public Sub APreCostingIsSavedReadBackAndDeleted()
-        Dim f As New Target.FrmPreCosting With {.Tag = "precost"}
-        f.Show()
+    ' A costing sheet as the user fills it in after New: the header, a fabric, a trim and a process
+    ' row, and the markup.
+    Private Shared Sub FillIn(ByVal f As Form, ByVal style As String)
         Click(f, "Add")
         SetTag(f, "txtBuyer", "NORDIC WEAR", 501)
         SetTag(f, "txtUOM", "Dozen", 501)
@@ -105,7 +115,7 @@ Public Class CostingTests
         SetTag(f, "txtSeason", "SUMMER 27", 501)
         SetTag(f, "txtDivision", "MENS", 501)
         SetTag(f, "txtGarment", "SHIRT", 501)
-        SetTag(f, "txtStyle", "ST-900", Nothing)
+        SetTag(f, "txtStyle", style, Nothing)
         SetTag(f, "txtCostSize", "M", Nothing)
         SetTag(f, "txtCurrency", "USD", Nothing)
         SetTag(f, "txtQty", "1200", Nothing)
@@ -146,6 +156,15 @@ Public Class CostingTests
         With Find(Of AxFPSpread.AxvaSpread)(f, "GrdMisc")
             .Row = 9 : .Col = 2 : .Text = "10"
         End With
+    End Sub
+
+    ' Pre costing: New, the sheet filled in, Save; the costing reads back in a new screen (Edit),
+    ' and Delete removes it.
+    <Fact>
+    Public Sub APreCostingIsSavedReadBackAndDeleted()
+        Dim f As New Target.FrmPreCosting With {.Tag = "precost"}
+        f.Show()
+        FillIn(f, "ST-900")
         Dim said = Answering(Sub() Click(f, "Save"), "No", "OK")
         Dim service = Server.Service()
         Dim saved = Rows(service, "select CostNo, CostSno, Style, BuyerId, CostDt from tblPreCostHdr where Style = 'ST-900'")
@@ -170,6 +189,73 @@ Public Class CostingTests
         Assert.Contains("Record Deleted", said)
         Assert.Equal(0, Rows(service, "select CostNo from tblPreCostHdr where CostNo = " & costNo).Rows.Count)
         again.Close()
+    End Sub
+
+    Private Function SaveCosting(ByVal tag As String, ByVal style As String) As Target.FrmPreCosting
+        Dim f As New Target.FrmPreCosting With {.Tag = tag}
+        f.Show()
+        FillIn(f, style)
+        Answering(Sub() Click(f, "Save"), "No", "OK")
+        f.Close()
+        Dim again As New Target.FrmPreCosting With {.Tag = tag}
+        again.Show()
+        Dim table = IIf(tag = "factory", "tblFactoryCostHdr", "tblPreCostHdr")
+        again.EditRetrive(CInt(Rows(Server.Service(), "select CostNo from " & table & " where Style = '" & style & "'").Rows(0)(0)))
+        Return again
+    End Function
+
+    ' Print: the sheet saved and printed goes to the report window with the group's main fabric
+    ' and who made it.
+    <Fact>
+    Public Sub APreCostingPrintsItsSheet()
+        Dim f As New Target.FrmPreCosting With {.Tag = "precost"}
+        f.Show()
+        FillIn(f, "ST-901")
+        Answering(Sub() Click(f, "Save"), "Print?=>Yes", "No", "OK")
+        Assert.True(Report IsNot Nothing, String.Join(" | ", Said))
+        Assert.EndsWith("POPLIN 40S", Report.Parameters().Find(Function(p) p.Key = "Group1").Value)
+        Assert.StartsWith("Administrator", Report.Parameters().Find(Function(p) p.Key = "CreatedBy").Value)
+        f.Close()
+    End Sub
+
+    ' Factory costing: the same sheet under the Factory Costing menu is kept as a factory costing,
+    ' and an amendment keeps the costing as it stood; the factory cost review then shows the
+    ' amendment beside the current cost.
+    <Fact>
+    Public Sub AFactoryCostingIsSavedAmendedAndReviewed()
+        Dim f = SaveCosting("factory", "ST-902")
+        Dim costNo = CInt(Find(Of TextBox)(f, "txtCostNo").Tag)
+        Assert.Equal("ST-902", Find(Of TextBox)(f, "txtStyle").Text)
+        Click(f, "Edit")
+        Find(Of CheckBox)(f, "ChkAmendment").Checked = True
+        Dim said = Answering(Sub() Click(f, "Save"), "No", "OK")
+        Assert.Contains("Amendment No : 1", said)
+        Assert.Contains("Record Updated", said)
+        f.Close()
+        Dim review As New Target.frmFactorycostreview
+        review.Show()
+        Find(Of TextBox)(review, "txtcostNo").Tag = costNo
+        Answering(Sub() CType(review.Controls.Find("cmdExecute", True)(0), Button).PerformClick(), "OK")
+        Dim summary = Find(Of AxFPSpread.AxvaSpread)(review, "grdCostSummary")
+        Assert.Equal(3, summary.MaxCols)
+        review.Close()
+    End Sub
+
+    ' Costing approval: the list shows the company's costings, and a double click opens the sheet.
+    <Fact>
+    Public Sub TheApprovalListShowsTheSavedCosting()
+        SaveCosting("precost", "ST-903").Close()
+        Dim app As New Target.frmCostingStatusApp With {.Tag = "C"}
+        app.Show()
+        Answering(Sub() GetType(Target.frmCostingStatusApp).GetMethod("CostStatus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing), "OK")
+        Dim grid As Object = app.Controls.Find("GrdDetails", True)(0)
+        Dim styles As New List(Of String)
+        For r = 1 To grid.MaxRows
+            grid.Row = r : grid.Col = 4
+            styles.Add(grid.Text)
+        Next
+        Assert.Contains("ST-903", styles)
+        app.Close()
     End Sub
 
 End Class
