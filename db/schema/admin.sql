@@ -7,7 +7,13 @@ create table tblCompanyMst (
 
 create table tblGenMst (
   AccId integer primary key, AccName text not null, AccType text default '', Type text default '',
-  ShCode text default '', Password text default '');
+  ShCode text default '',
+  Addr1 text default '', Addr2 text default '', Addr3 text default '', Area text default '',
+  City text default '', State text default '', Country text default '', Pincode text default '',
+  Tel text default '', Cell text default '', Fax text default '', Person text default '',
+  MailId text default '', WebSite text default '', STaxNo text default '', CTaxNo text default '',
+  IACNo text default '', AreaCode text default '', SBINo text default '', RegNo text default '',
+  STINNo text default '', SwiftCode text default '', UnitPerProd real default 0, UnitPassword text default '');
 
 -- The companies (Type C) and the units (tblGenMst, AccType U) that purchases go to.
 create view KPurchaseUnit as
@@ -18,7 +24,10 @@ create view KPurchaseUnit as
 create table tblUserMst (
   UserId integer primary key, UserCode text not null, UserName text default '', Password text default '',
   Dept text default '', PatDept text default 'N', SampDept text default 'N', BuyerLog text default 'N',
-  AdvOpts text default 'Y', MailId text default '', Logged integer default 0, LogTime text default '');
+  AdvOpts text default 'Y', MailId text default '', Logged integer default 0, LogTime text default '',
+  Active text default 'Y', DeptId integer default 0, DesgId integer default 0, Desg text default '',
+  Supr1UserId integer default 0, Supr2UserId integer default 0, MailPassword text default '',
+  LCRequstActive text default 'N', LCRequstMailId integer default 0);
 
 create table tblBuyerLog (UserId integer, BuyerId integer);
 

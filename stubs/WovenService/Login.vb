@@ -58,7 +58,7 @@ Partial Public Class Operations
         Dim parameters As New Dictionary(Of String, Object)
         parameters("@AccId") = Val(c.Text("lngFactoryId"))
         parameters("@Password") = c.Text("StrPassword")
-        Return Statement(Function() Db.Run("update tblGenMst set Password = @Password where AccId = @AccId", parameters))
+        Return Statement(Function() Db.Run("update tblGenMst set UnitPassword = @Password where AccId = @AccId", parameters))
     End Function
 
 End Class
