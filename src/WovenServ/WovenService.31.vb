@@ -352,7 +352,7 @@ Namespace WovenServ
         
         '''<remarks/>
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/Callavel.Torsatra.Dotnet.WebService/WovenService/FillDatasetFromProcedure", RequestNamespace:="http://tempuri.org/Callavel.Torsatra.Dotnet.WebService/WovenService", ResponseNamespace:="http://tempuri.org/Callavel.Torsatra.Dotnet.WebService/WovenService", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
-        Public Function FillDatasetFromProcedure(ByVal ProcedureName As String, ByRef Parameters() As SqlParameter) As System.Xml.XmlNode
+        Public Function FillDatasetFromProcedure(ByVal ProcedureName As String, Optional ByRef Parameters() As SqlParameter = Nothing) As System.Xml.XmlNode
             ' This has the same shape as FillDatasetFromQuery, but the service gets a procedure
             ' name instead of query text, and the result is again an unparsed XmlNode.
             Dim results() As Object = Me.Invoke("FillDatasetFromProcedure", New Object() {ProcedureName, Parameters})
