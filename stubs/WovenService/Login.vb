@@ -52,7 +52,7 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
-    ''' Admin › Change Factory Password: the password of a factory (a unit of tblGenMst).
+    ''' Admin › Change Factory Password: the password of a factory (UnitPassword of its tblGenMst row).
     ''' </summary>
     Public Shared Function FactoryPasswordUpdate(ByVal c As SoapCall) As Object
         Dim parameters As New Dictionary(Of String, Object)
