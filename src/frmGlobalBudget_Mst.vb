@@ -635,7 +635,7 @@ Public Class frmGlobalBudget_Mst
             MsgBox("Budget already exist for this company in the year", vbCritical, Me.Text)
             ' Puts the picker back to 1 January of the previous year, so the duplicate year is not
             ' kept. True here means a budget already exists.
-            dtpkrYear.Text = CDate("#01/01/" & oldYear.ToString & "#")
+            dtpkrYear.Value = CDate("#01/01/" & oldYear.ToString & "#")
             Return True
          End If
       End If
@@ -666,10 +666,10 @@ Public Class frmGlobalBudget_Mst
          Search = clsSearch.GlobalBudgetHelp(StrWhere, "", 1)
          If .Ret = True Then
             dtpkrYear.Tag = Val(.BudgetId)
-            DtPckBudgetDate.Text = .BudgetDate
+            DtPckBudgetDate.Value = Date.ParseExact(.BudgetDate, "dd/MM/yyyy", Nothing)
             ' Sets the picker to 1 January of the loaded year. Setting oldYear and newYear to the
             ' same year means the year-change check sees no change.
-            dtpkrYear.Text = CDate("#01/01/" & .Year & "#")
+            dtpkrYear.Value = CDate("#01/01/" & .Year & "#")
             oldYear = Val(dtpkrYear.Text)
             newYear = Val(dtpkrYear.Text)
             DtPckBudgetDate.Focus()
@@ -1144,7 +1144,7 @@ Public Class frmGlobalBudget_Mst
       Call setGridToDefault()
       ' Resets the budget date to now and clears the loaded BudgetId and operation, so the next
       ' Save is treated as new unless Edit is chosen.
-      DtPckBudgetDate.Text = Date.Now.ToString
+      DtPckBudgetDate.Value = Date.Now
       OpType = ""
       dtpkrYear.Tag = ""
       DtPckBudgetDate.Enabled = False

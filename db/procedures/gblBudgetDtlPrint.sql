@@ -4,4 +4,4 @@ select D.Jan, D.Feb, D.Mar, D.Apr, D.May, D.Jun, D.Jul, D.Aug, D.Sep, D.Oct, D.N
 from tblGblBudgetHdr H join tblGblBudgetDtl D on D.BudgetId = H.BudgetId
 left join tblBuyerMst B on B.BuyerId = D.BuyerId left join tblUserMst U on U.UserId = D.MerchandiserId
 left join tblSalesCountryMst S on S.CountryId = D.SalesCountryId
-where H.CompanyId = @companyId and H.Year = cast(@year as text) order by D.BudgetDtlId;
+where H.CompanyId = @companyId and cast(H.Year as integer) = @year order by D.BudgetDtlId;

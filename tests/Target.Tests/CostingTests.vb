@@ -19,7 +19,8 @@ Public Class CostingTests
                          "insert into tblDivMst (DivId, Division) values (501, 'MENS')",
                          "insert into tblGarmentMst (GarmentId, Garment) values (501, 'SHIRT')",
                          "insert into tblFabricMst (FabId, ItemCode) values (501, 'POPLIN 40S')",
-                         "insert into tblTrimMst (TrimId, ItemDesc) values (501, 'BUTTON 18L')"}
+                         "insert into tblTrimMst (TrimId, ItemDesc) values (501, 'BUTTON 18L')",
+                         "insert into tblSalesCountryMst (CountryId, CountryName) values (501, 'NORWAY')"}
             server.Service().ExecuteQuery(query)
         Next
         Target.gblCompDet.CompanyId = 1
@@ -51,6 +52,13 @@ Public Class CostingTests
                                        Dim message = window.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                        If message IsNot Nothing Then texts.Add(message.GetValue(window))
                                        Said.Add(String.Join(" ", texts).Trim())
+                                       If TypeOf window Is Target.frmHelp Then
+                                           ' A help list: the first row picked with Enter.
+                                           Dim list = CType(window.Controls.Find("lstView", True)(0), ListView)
+                                           list.Items(0).Selected = True
+                                           GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {New KeyEventArgs(Keys.Enter)})
+                                           Exit For
+                                       End If
                                        If TypeOf window Is Target.frmCryReport Then
                                            Report = CType(window.Controls(0), CrystalDecisions.Windows.Forms.CrystalReportViewer).ReportSource
                                            window.Close()
@@ -256,6 +264,51 @@ Public Class CostingTests
         Next
         Assert.Contains("ST-903", styles)
         app.Close()
+    End Sub
+
+    ' Budget Input: New, a buyer's months entered (the row total is the screen's), Save; the budget
+    ' shows again through its help and prints with its rows; the Global Budget Report sums it.
+    <Fact>
+    Public Sub AGlobalBudgetIsSavedFoundAgainAndPrinted()
+        Dim f As New Target.frmGlobalBudget_Mst
+        Answering(Sub() f.Show(), "OK")
+        Click(f, "Add")
+        Dim grid As Object = f.Controls.Find("GridDetails", True)(0)
+        grid.Row = 1
+        grid.Col = 1 : grid.Text = "1"
+        grid.Col = 2 : grid.Text = "NORDIC WEAR" : grid.CellTag = "501"
+        grid.Col = 3 : grid.Text = "ADMIN" : grid.CellTag = "1"
+        grid.Col = 4 : grid.Text = "NORWAY" : grid.CellTag = "501"
+        grid.Col = 5 : grid.Text = "100"
+        grid.Col = 6 : grid.Text = "50.5"
+        GetType(Target.frmGlobalBudget_Mst).GetMethod("calculateGridTotal", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {1})
+        grid.Col = 17
+        Assert.Equal(150.5, Val(grid.Text))
+        Dim said = Answering(Sub() Click(f, "Save"), "OK")
+        Assert.Contains("Record saved successfully", said)
+
+        Answering(Sub() Click(f, "Help"), "OK")
+        grid.Row = 1
+        grid.Col = 2 : Assert.Equal("NORDIC WEAR", grid.Text)
+        grid.Col = 6 : Assert.Equal(50.5, Val(grid.Text))
+        grid.Col = 17 : Assert.Equal(150.5, Val(grid.Text))
+
+        Answering(Sub() Click(f, "Print"), "Yes", "OK")
+        Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+        Dim printed = CType(viewer.Controls(0), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources(0).Value
+        Assert.Equal("NORDIC WEAR|150.5", CType(printed, DataTable).Rows(0)("Buyer") & "|" & CType(printed, DataTable).Rows(0)("Total"))
+        viewer.Close()
+        f.Close()
+
+        Dim report As New Target.GblbudgetReport
+        report.Show()
+        SetTag(report, "txtCompany", "TARGET GARMENTS", 1)
+        Answering(Sub() CType(report.Controls.Find("butShow", True)(0), Button).PerformClick(), "OK")
+        viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+        printed = CType(viewer.Controls(0), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources(0).Value
+        Assert.Equal("NORDIC WEAR|Administrator|NORWAY|150.5", CType(printed, DataTable).Rows(0)("Buyer") & "|" & CType(printed, DataTable).Rows(0)("MerchandiserName") & "|" & CType(printed, DataTable).Rows(0)("SalesCountryName") & "|" & CType(printed, DataTable).Rows(0)("Total"))
+        viewer.Close()
+        report.Close()
     End Sub
 
 End Class
