@@ -135,7 +135,7 @@ Partial Public Class FrmTrimSpec
                                 ' date, so entry is still open on the due date itself. For
                                 ' example, one day past gives a difference of 1 and blocks; the
                                 ' same day gives 0 and does not.
-                                Dim difference As Boolean = (DateDiff(DateInterval.Day, clsRet.TLockDt, gDate)) > 0
+                                Dim difference As Boolean = (DateDiff(DateInterval.Day, CDate(clsRet.TLockDt), CDate(gDate))) > 0
                                 If difference = True Then
                                     Dim StrMessage As String = "Sorry  " & gblUserName & " , this Specification Entry Period is Expired, Pls Contact Administrator" & vbCrLf & vbCrLf
                                     StrMessage = StrMessage & "Order EntryDate           : " & Trim(clsRet.IPODt) & vbCrLf & vbCrLf

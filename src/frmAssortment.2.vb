@@ -5,6 +5,8 @@ Imports Target.WovenServ
 Imports System.Web
 Partial Public Class frmAssortment
     Inherits System.Windows.Forms.Form
+    ' Alignment codes of ChangeCellByCell: 1 left, 2 centre, 3 right.
+    Private Const AlignCellTextLeft As Short = 1, AlignCellTextCenter As Short = 2, AlignCellTextRight As Short = 3
 
     Private Sub Init()
         OpType = ""

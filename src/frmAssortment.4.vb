@@ -483,7 +483,7 @@ Partial Public Class frmAssortment
 		End If
 		grdAssort.Row = grdAssort.ActiveRow
 		grdAssort.Col = grdAssort.ActiveCol
-		If (e.keyCode() = 113 Or e.keyCode() = 13) And grdAssort.ActiveCol = 1 Then
+		If (e.keyCode = 113 Or e.keyCode = 13) And grdAssort.ActiveCol = 1 Then
 
 			If grdAssort.CellType = 5 Then
 

@@ -381,7 +381,7 @@ Partial Public Class frmBuyerOrder
         ' On success the returned string is the order number, so Val takes it as the number shown
         ' in the form.
         txtIPONo.Text = Val(strErr)
-        HistorySave()
+        HistorySave(Trim(txtAmendReason.Text))
         If OpType = "New" Then txtIPONo.Text = Val(strErr)
         MsgBox("Records Saved", MsgBoxStyle.Information, Text)
         If OpType = "New" Then

@@ -103,7 +103,7 @@ Partial Public Class frmBuyerOrder
                     Dim FStream As New MemoryStream(Bytes)
                     ' The stream is left open because an image made by Image.FromStream needs its
                     ' stream for as long as the image lives.
-                    TempImg = Image.FromStream(FStream)
+                    TempImg = System.Drawing.Image.FromStream(FStream)
                     pbxPhoto.Image = TempImg
                     pbxPhoto.SizeMode = PictureBoxSizeMode.StretchImage
 
@@ -374,7 +374,7 @@ Partial Public Class frmBuyerOrder
                         Dim Stream As MemoryStream
                         ImgByte = CType(SampleDS.Tables("tblImage").Rows(0).Item("Image"), Byte())
                         Stream = New MemoryStream(ImgByte)
-                        TempImg = Image.FromStream(Stream)
+                        TempImg = System.Drawing.Image.FromStream(Stream)
                         pbxPhoto.Image = TempImg
                         pbxPhoto.SizeMode = PictureBoxSizeMode.StretchImage
                         If pbxPhoto.Image Is Nothing Then

@@ -225,7 +225,7 @@ Partial Public Class frmBuyerOrder
         Dim StrReturnValue As String
         Dim StrWhere As String
         Dim ObjCountry As clsGblSearch.CountryType
-        Dim objfabsearch As clsGblSearch.fabricType
+        Dim objfabsearch As clsGblSearch.FabItemType
         Dim STyle As clsGblSearch.StylishType
         With fpDetail
             .Row = intActRow

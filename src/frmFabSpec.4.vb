@@ -258,7 +258,7 @@ Partial Public Class frmFabSpec
                             ' DateDiff counts whole days from the lock date to gDate, so entry is
                             ' still allowed on the lock date itself. With a lock date of the 10th
                             ' and gDate of the 11th the result is 1, and entry is blocked.
-                            If DateDiff(DateInterval.Day, IpoType.FLockDt, gDate) > 0 Then
+                            If DateDiff(DateInterval.Day, CDate(IpoType.FLockDt), CDate(gDate)) > 0 Then
                                 Msgstr = "Sorry  " & gblUserName & " , this Specification Entry Period is Expired, Pls Contact Administrator" & vbCrLf & vbCrLf
                                 Msgstr = Msgstr & "Order Recd Date           : " & Trim(IpoType.IPODt) & vbCrLf & vbCrLf
                                 Msgstr = Msgstr & "Due Date For Spec Entry : " & Trim(IpoType.FLockDt) & vbCrLf & vbCrLf

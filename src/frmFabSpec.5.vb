@@ -1,7 +1,6 @@
 Imports VB = Microsoft.VisualBasic
 Imports WovenClass
 Imports Target.WovenServ
-Imports System.String
 Imports IsstNumberintoWords
 Partial Public Class frmFabSpec
     Inherits System.Windows.Forms.Form

@@ -42,7 +42,7 @@ Namespace AxSHDocVw
         Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
 
-        Public Sub Navigate2(ByVal URL As Object)
+        Public Sub Navigate2(ByVal URL As Object, Optional ByVal Flags As Object = Nothing, Optional ByVal TargetFrameName As Object = Nothing, Optional ByVal PostData As Object = Nothing, Optional ByVal Headers As Object = Nothing)
             Navigate(CStr(URL))
         End Sub
 
