@@ -1,6 +1,6 @@
 ' Server stand-in operations of the merchandising and order screens (issue 11): the buyer order
 ' (frmBuyerOrder) saved, read back and deleted in tblOrderHdr, tblOrderDtl, tblOrderCountryDtl and
-' tblInstDtl.
+' tblInstDtl; the assortment of an order line (frmAssortment); the fabric specification (frmFabSpec).
 Imports System.Xml
 Imports System.Text.RegularExpressions
 
@@ -89,6 +89,98 @@ Partial Public Class Operations
         If Db.Run("select 1 from tblOrderDtl where IpoNo = @IpoNo and Assorted = 'Y'", key).Tables(0).Rows.Count > 0 Then Return "Assortment has been made, cannot be deleted"
         Db.Run("delete from tblInstDtl where IPONO = @IpoNo; delete from tblOrderCountryDtl where IPONO = @IpoNo;" &
                " delete from tblOrderDtl where IpoNo = @IpoNo; delete from tblOrderHdr where IpoNo = @IpoNo", key)
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' frmAssortment: tblAssortHdr (a row a colour) and tblAssortDtl (a row a colour and size) of
+    ''' one order line, written in place of its assortment; the line is then marked assorted.
+    ''' "" when done.
+    ''' </summary>
+    Public Shared Function rAssortmentInsert(ByVal c As SoapCall) As Object
+        Dim ds = XmlArg(c, "XmlDoc")
+        If Not ds.Tables.Contains("tblAssortHdr") Then Return "No assortment to save"
+        Dim key As New Dictionary(Of String, Object) From {{"@OrderId", Val(ds.Tables("tblAssortHdr").Rows(0)("Orderid"))}}
+        Db.Run("delete from tblAssortDtl where OrderId = @OrderId; delete from tblAssortHdr where OrderId = @OrderId", key)
+        Dim ids As New Dictionary(Of String, Long)
+        For Each r As DataRow In ds.Tables("tblAssortHdr").Rows
+            Dim id = NextNumber("tblAssortHdr", "AssortId")
+            ids(CStr(r("ColorSlNo"))) = id
+            InsertRow("tblAssortHdr", r, New Dictionary(Of String, Object) From {{"AssortId", id}})
+        Next
+        If ds.Tables.Contains("tblAssortDtl") Then
+            For Each r As DataRow In ds.Tables("tblAssortDtl").Rows
+                InsertRow("tblAssortDtl", r, New Dictionary(Of String, Object) From {{"AssortId", ids(CStr(r("ColorSlNo")))}})
+            Next
+        End If
+        Db.Run("update tblOrderDtl set Assorted = 'Y' where OrderId = @OrderId", key)
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' "Size": the sizes of the line's assortment in order (ASize, SizeId); "Record": a row a
+    ''' colour and size, with the colour's header values (Hdr...) beside the size's (Dtl...).
+    ''' </summary>
+    Public Shared Function AssortRet(ByVal c As SoapCall) As Object
+        Dim key As New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("lngOrderid"))}}
+        If c.Text("Optype") = "Size" Then
+            Return New Rows(Db.Run("select ASize, SizeId from tblAssortDtl where OrderId = @OrderId group by SizeSlNo, ASize, SizeId order by SizeSlNo", key))
+        End If
+        Return New Rows(Db.Run("select h.AssortType as Type, ifnull(cl.ColorCode,'') as ColorCode, h.Color as ColorDesc, h.ColorId," &
+            " h.Allow as HdrAllow, h.AssortId, h.Rate as HdrRate, 0 as TranQty, h.OrderQty as HdrOrderQty, h.Qty as HdrQty," &
+            " d.OrderQty as DtlOrderQty, d.Qty as DtlQty, d.Ratio, d.ASize, d.SizeId" &
+            " from tblAssortHdr h join tblAssortDtl d on d.AssortId = h.AssortId left join tblColorMst cl on cl.ColorId = h.ColorId" &
+            " where h.OrderId = @OrderId order by h.ColorSlNo, d.SizeSlNo", key))
+    End Function
+
+    Public Shared Function AssortDel(ByVal c As SoapCall) As Object
+        Dim key As New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("lngOrderid"))}}
+        If Db.Run("select 1 from tblFabSpec where OrderId = @OrderId union select 1 from tblTrimSpec where OrderId = @OrderId", key).Tables(0).Rows.Count > 0 Then Return "Spec has been raised, cannot be deleted"
+        Db.Run("delete from tblAssortDtl where OrderId = @OrderId; delete from tblAssortHdr where OrderId = @OrderId;" &
+               " update tblOrderDtl set Assorted = 'N' where OrderId = @OrderId", key)
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' frmFabSpec: the rows of tblFabSpec, each written under its InsertId (a new one when 0) and
+    ''' the order line's spec number (SpNo, the next one when 0); Del.DelId lists the InsertIds
+    ''' taken off ("Z" for none). "" when done.
+    ''' </summary>
+    Public Shared Function FabricSpecSave(ByVal c As SoapCall) As Object
+        Dim ds = XmlArg(c, "xmlDoc")
+        If ds.Tables.Contains("Del") Then
+            For Each r As DataRow In ds.Tables("Del").Rows
+                For Each id In CStr(r("DelId")).Split(","c)
+                    If Val(id) > 0 Then Db.Run("delete from tblFabSpec where InsertId = @Id", New Dictionary(Of String, Object) From {{"@Id", Val(id)}})
+                Next
+            Next
+        End If
+        If Not ds.Tables.Contains("tblFabSpec") Then Return ""
+        Dim spNo As Long = 0
+        For Each r As DataRow In ds.Tables("tblFabSpec").Rows
+            If spNo = 0 Then spNo = CLng(Val(r("SpNo")))
+            If spNo = 0 Then spNo = CLng(Val(Db.Run("select ifnull((select SpNo from tblFabSpec where OrderId = @OrderId limit 1), (select ifnull(max(SpNo),0) + 1 from tblFabSpec))", New Dictionary(Of String, Object) From {{"@OrderId", Val(r("OrderId"))}}).Tables(0).Rows(0)(0)))
+            Dim id = CLng(Val(r("InsertId")))
+            If id = 0 Then id = NextNumber("tblFabSpec", "InsertId")
+            Db.Run("delete from tblFabSpec where InsertId = " & id, Nothing)
+            InsertRow("tblFabSpec", r, New Dictionary(Of String, Object) From {{"InsertId", id}, {"SpNo", spNo}})
+        Next
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' The fabric specification of an order line (the argument is its OrderId) with the names of
+    ''' the fabric, its type, content, count, weave and vendor.
+    ''' </summary>
+    Public Shared Function FabricSpecRetrieve(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Run("select s.*, ifnull(f.ItemCode,'') as ItemCode, ifnull(f.ItemType,'') as ItemType, ifnull(f.Content,'') as Content," &
+            " ifnull(f.Counts,'') as Counts, ifnull(f.WeavenType,'') as WeavenType, ifnull(v.AccName,'') as Vendor, s.Cons as FinalCons, 0 as Ordered" &
+            " from tblFabSpec s left join FabricMst f on f.FabId = s.FabId left join tblGenMst v on v.AccId = s.VendorId" &
+            " where s.OrderId = @OrderId order by s.InsertId", New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("StrIpono"))}}))
+    End Function
+
+    Public Shared Function FabricSpecDel(ByVal c As SoapCall) As Object
+        Db.Run("delete from tblFabSpec where OrderId = @OrderId", New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("StrIpono"))}})
         Return ""
     End Function
 
