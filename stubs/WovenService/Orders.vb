@@ -147,23 +147,26 @@ Partial Public Class Operations
     ''' taken off ("Z" for none). "" when done.
     ''' </summary>
     Public Shared Function FabricSpecSave(ByVal c As SoapCall) As Object
-        Dim ds = XmlArg(c, "xmlDoc")
+        Return SaveSpec(XmlArg(c, "xmlDoc"), "tblFabSpec", "OrderId")
+    End Function
+
+    Private Shared Function SaveSpec(ByVal ds As DataSet, ByVal table As String, ByVal owner As String) As String
         If ds.Tables.Contains("Del") Then
             For Each r As DataRow In ds.Tables("Del").Rows
                 For Each id In CStr(r("DelId")).Split(","c)
-                    If Val(id) > 0 Then Db.Run("delete from tblFabSpec where InsertId = @Id", New Dictionary(Of String, Object) From {{"@Id", Val(id)}})
+                    If Val(id) > 0 Then Db.Run("delete from " & table & " where InsertId = @Id", New Dictionary(Of String, Object) From {{"@Id", Val(id)}})
                 Next
             Next
         End If
-        If Not ds.Tables.Contains("tblFabSpec") Then Return ""
+        If Not ds.Tables.Contains(table) Then Return ""
         Dim spNo As Long = 0
-        For Each r As DataRow In ds.Tables("tblFabSpec").Rows
+        For Each r As DataRow In ds.Tables(table).Rows
             If spNo = 0 Then spNo = CLng(Val(r("SpNo")))
-            If spNo = 0 Then spNo = CLng(Val(Db.Run("select ifnull((select SpNo from tblFabSpec where OrderId = @OrderId limit 1), (select ifnull(max(SpNo),0) + 1 from tblFabSpec))", New Dictionary(Of String, Object) From {{"@OrderId", Val(r("OrderId"))}}).Tables(0).Rows(0)(0)))
+            If spNo = 0 Then spNo = CLng(Val(Db.Run("select ifnull((select SpNo from " & table & " where " & owner & " = @Owner limit 1), (select ifnull(max(SpNo),0) + 1 from " & table & "))", New Dictionary(Of String, Object) From {{"@Owner", Val(r(owner))}}).Tables(0).Rows(0)(0)))
             Dim id = CLng(Val(r("InsertId")))
-            If id = 0 Then id = NextNumber("tblFabSpec", "InsertId")
-            Db.Run("delete from tblFabSpec where InsertId = " & id, Nothing)
-            InsertRow("tblFabSpec", r, New Dictionary(Of String, Object) From {{"InsertId", id}, {"SpNo", spNo}})
+            If id = 0 Then id = NextNumber(table, "InsertId")
+            Db.Run("delete from " & table & " where InsertId = " & id, Nothing)
+            InsertRow(table, r, New Dictionary(Of String, Object) From {{"InsertId", id}, {"SpNo", spNo}})
         Next
         Return ""
     End Function
@@ -182,6 +185,85 @@ Partial Public Class Operations
     Public Shared Function FabricSpecDel(ByVal c As SoapCall) As Object
         Db.Run("delete from tblFabSpec where OrderId = @OrderId", New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("StrIpono"))}})
         Return ""
+    End Function
+
+    ''' <summary>
+    ''' FrmTrimSpecification: the rows of tblTrimSpec of an IPO, each under its InsertId (a new one
+    ''' when 0) and the IPO's spec number (Spno, the next one when 0); Del.DelId lists the
+    ''' InsertIds taken off ("Z" for none). "" when done.
+    ''' </summary>
+    Public Shared Function TrimSpecSave(ByVal c As SoapCall) As Object
+        Return SaveSpec(XmlArg(c, "xmlDoc"), "tblTrimSpec", "Ipono")
+    End Function
+
+    Public Shared Function TrimSpecDel(ByVal c As SoapCall) As Object
+        Db.Run("delete from tblTrimSpec where Ipono = @Ipono", New Dictionary(Of String, Object) From {{"@Ipono", Val(c.Text("StrIpono"))}})
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' The trim specification of an IPO in the columns of FrmTrimSpecification's grid, a column a
+    ''' grid column; a name ending in "_" is the cell tag of the column before it (LoadGrid).
+    ''' </summary>
+    Public Shared Function bTrimSpecRet(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Run("select s.Approved, s.ItemDesc, s.TrimId as TrimId_, s.ITSize, s.ITColor, s.ITStyle," &
+            " ifnull(st.StylishDesc,'') as Stylish, s.StylishId as StylishId_, ifnull(o.StyleNo,'') as Style," &
+            " ifnull(o.OrderNo,'') as OrderNo, s.OrderId as OrderId_, ifnull(cl.ColorDesc,'') as GarColor, s.Garment_ColorId as Garment_ColorId_," &
+            " ifnull(sz.Sizes,'') as GarSize, s.Garment_SizeId as Garment_SizeId_, '' as Position, s.QtyPcs, s.Cons," &
+            " ifnull(cu.UOMCode,'') as ConsUom, s.Cons_UOMId as Cons_UOMId_, s.Allow, s.Estimate, ifnull(qu.UOMCode,'') as QtyUom, s.Qty_UOMID as Qty_UOMID_," &
+            " s.Rate, ifnull(ru.UOMCode,'') as RateUom, s.Rate_UOMId as Rate_UOMId_, s.Amount, s.Currc, s.Source, s.ItemType as ItemType_," &
+            " s.SuppliedBy, ifnull(v.AccName,'') as Vendor, s.VendorId as VendorId_, s.Remarks, s.InsertId as InsertId_," &
+            " case when s.TrimReqDt in ('', '19000101') then '' else strftime('%d/%m/%Y', s.TrimReqDt) end as TrimReqDt, s.Spno as SPNO" &
+            " from tblTrimSpec s left join tblStylishMst st on st.StylishId = s.StylishId left join QryBookedOrders o on o.OrderId = s.OrderId" &
+            " left join tblColorMst cl on cl.ColorId = s.Garment_ColorId left join tblSizeMst sz on sz.SizeId = s.Garment_SizeId" &
+            " left join tblUOMMst cu on cu.UOMId = s.Cons_UOMId left join tblUOMMst qu on qu.UOMId = s.Qty_UOMID" &
+            " left join tblUOMMst ru on ru.UOMId = s.Rate_UOMId left join tblGenMst v on v.AccId = s.VendorId" &
+            " where s.Ipono = @Ipono order by s.Slno", New Dictionary(Of String, Object) From {{"@Ipono", Val(c.Text("lngIpono"))}}))
+    End Function
+
+    ''' <summary>
+    ''' The colours and sizes of an IPO's assorted lines: pairs of a one-row table naming the next
+    ''' (OrderList, StyleColor, StyleSize, StyleColorSize, OrderColor, OrderSize, OrderColorSize).
+    ''' </summary>
+    Public Shared Function bSpecOrderColorSizeRet(ByVal c As SoapCall) As Object
+        Dim key As New Dictionary(Of String, Object) From {{"@Ipono", Val(c.Text("LngIpono"))}}
+        Const Lines = " from tblAssortDtl d join tblOrderDtl o on o.OrderId = d.OrderId left join tblColorMst cl on cl.ColorId = d.ColorId where o.IpoNo = @Ipono"
+        Return New Rows(Db.Run(
+            "select 'OrderList'; select OrderId, OrderNo, Qty as OrdQty from tblOrderDtl where IpoNo = @Ipono order by OrderSLNo;" &
+            "select 'StyleColor'; select d.ColorId, ifnull(cl.ColorCode,'') as ColorCode, d.Color, sum(d.Qty) as Qty" & Lines & " group by d.ColorId, d.Color order by min(d.ColorSlNo);" &
+            "select 'StyleSize'; select d.SizeId, d.ASize as Sizes, sum(d.Qty) as Qty" & Lines & " group by d.SizeId, d.ASize order by min(d.SizeSlNo);" &
+            "select 'StyleColorSize'; select d.ColorId, d.Color, d.SizeId, d.ASize as Sizes, sum(d.Qty) as Qty" & Lines & " group by d.ColorId, d.Color, d.SizeId, d.ASize;" &
+            "select 'OrderColor'; select d.OrderId, d.ColorId, ifnull(cl.ColorCode,'') as ColorCode, d.Color, sum(d.Qty) as Qty" & Lines & " group by d.OrderId, d.ColorId, d.Color;" &
+            "select 'OrderSize'; select d.OrderId, d.SizeId, d.ASize as Sizes, sum(d.Qty) as Qty" & Lines & " group by d.OrderId, d.SizeId, d.ASize;" &
+            "select 'OrderColorSize'; select d.OrderId, d.ColorId, d.Color, d.SizeId, d.ASize as Sizes, d.Qty" & Lines, key))
+    End Function
+
+    ''' <summary>
+    ''' The sizes ("Size"), colours ("Color") or colour and size rows ("") of an order line's
+    ''' assortment, narrowed by the caller's condition (" and ColorSlno in (...)").
+    ''' </summary>
+    Public Shared Function ColorSizeRet(ByVal c As SoapCall) As Object
+        Dim key As New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("lngOrderid"))}}
+        Dim where = " from tblAssortDtl where OrderId = @OrderId " & c.Text("StrCond")
+        Select Case c.Text("Optype")
+            Case "Size" : Return New Rows(Db.Run("select ASize, SizeSlNo as SizeSlno, SizeId, sum(Qty) as OrdQty" & where & " group by SizeSlNo, ASize, SizeId order by SizeSlNo", key))
+            Case "Color" : Return New Rows(Db.Run("select Color, ColorSlNo as ColorSlno, ColorId, sum(Qty) as OrdQty" & where & " group by ColorSlNo, Color, ColorId order by ColorSlNo", key))
+            Case Else : Return New Rows(Db.Run("select Color, ColorSlNo as ColorSlno, ColorId, ASize, SizeSlNo as SizeSlno, SizeId, Qty as OrdQty" & where & " order by ColorSlNo, SizeSlNo", key))
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' A new trim item (tblItemMst of the screens) in tblTrimMst: "OK" and its TrimId, or "EX" and
+    ''' the TrimId of the item of the same type, description, size, colour and style.
+    ''' </summary>
+    Public Shared Function bTrimSave(ByVal c As SoapCall) As Object
+        Dim r = XmlArg(c, "xmlDoc").Tables("tblItemMst").Rows(0)
+        Dim same As New Dictionary(Of String, Object) From {{"@TypeId", Val(r("TypeId"))}, {"@ItemDesc", r("ItemDesc")}, {"@ItSize", r("ItSize")}, {"@ItColor", r("ItColor")}, {"@ItStyle", r("ItStyle")}}
+        Dim found = Db.Run("select TrimId from tblTrimMst where TypeId = @TypeId and ItemDesc = @ItemDesc and ItSize = @ItSize and ItColor = @ItColor and ItStyle = @ItStyle", same).Tables(0)
+        If found.Rows.Count > 0 Then Return "EX" & found.Rows(0)(0)
+        Dim id = NextNumber("tblTrimMst", "TrimId")
+        InsertRow("tblTrimMst", r, New Dictionary(Of String, Object) From {{"TrimId", id}})
+        Return "OK" & id
     End Function
 
     ''' <summary>
@@ -204,6 +286,7 @@ Partial Public Class Operations
     ''' </summary>
     Private Shared Sub InsertRow(ByVal table As String, ByVal r As DataRow, ByVal fixedValues As Dictionary(Of String, Object))
         Dim cols = Db.Run("pragma table_info(" & table & ")", Nothing).Tables(0)
+        fixedValues = New Dictionary(Of String, Object)(fixedValues, StringComparer.OrdinalIgnoreCase)
         Dim names As New List(Of String), values As New Dictionary(Of String, Object)
         For Each col As DataRow In cols.Rows
             Dim name = CStr(col("name")), value As Object = Nothing
