@@ -1,24 +1,140 @@
--- Orders: the buyer order (IPO) header, its order lines, their country split and instructions.
+-- The buyer orders (an IPO header, its order lines and their country split) and the views over
+-- them that the order lookups (IPOHelp and the others of clsGblSearch) read.
+
 create table tblOrderHdr (
-  IpoNo integer primary key, CompanyId integer, BuyerId integer, IPODt text, PckDt text,
-  UserId integer, TotalQty integer default 0, WithLc text default 'N', OrderType text default 'B',
-  Term1 text default '', Term2 text default '', IsAmend text default 'N', GarmentType text default 'W',
-  Sample text default '', Label text default '', Amendby text default '', AmendReason text default '',
-  F_GarmentId integer default 0, F_SeasonId integer default 0, StyleNo text default '', Fabric text default '',
-  F_ImageId integer default 0, F_CostNo integer default 0, F_EnqNo integer default 0, F_SampleNo integer default 0,
-  Composition_Id integer default 0, Division_Id integer default 0, SCountryId integer default 0,
-  Approved text default 'N', Closed text default 'N');
+    IPONO INTEGER PRIMARY KEY,
+    IPODt TEXT,
+    PckDt TEXT,
+    CompanyId INTEGER,
+    BuyerId INTEGER,
+    UserId INTEGER,
+    TotalQty INTEGER DEFAULT 0,
+    WithLc TEXT,
+    OrderType TEXT,
+    Term1 TEXT,
+    Term2 TEXT,
+    IsAmend TEXT,
+    GarmentType TEXT,
+    Sample TEXT,
+    SampleTypeId INTEGER DEFAULT 0,
+    Label TEXT,
+    Amendby TEXT,
+    AmendReason TEXT,
+    F_GarmentId INTEGER,
+    F_SeasonId INTEGER,
+    StyleNo TEXT,
+    Fabric TEXT,
+    F_ImageId INTEGER,
+    F_CostNo INTEGER DEFAULT 0,
+    F_EnqNo INTEGER DEFAULT 0,
+    F_SampleNo INTEGER DEFAULT 0,
+    Composition_Id INTEGER,
+    Division_Id INTEGER,
+    SCountryId INTEGER
+);
+
 create table tblOrderDtl (
-  OrderId integer primary key, IpoNo integer, CompanyId integer, BuyerId integer, CountryId integer default 0,
-  OrderNo text, ModelNo text default '', ArtNo text default '', Qty integer default 0, Rate real default 0,
-  Costno integer default 0, SampleNo integer default 0, Exchange_Rate real default 0, Curr text default '',
-  Unit text default '', ShipMode text default '', OrderDt text, ShipDt text, FacDelDt text default '19000101',
-  Dest text default '', CatCode text default '', IsAmend text default 'N', OrderSLNo integer,
-  FabLockDt text, TrimLockDt text, GarmentDesc text default '', StylishId integer default 0,
-  Assorted text default 'N', Cancelled text default 'N', Closed text default 'N');
+    OrderId INTEGER PRIMARY KEY,
+    IPONO INTEGER,
+    CompanyId INTEGER,
+    BuyerId INTEGER,
+    CountryId INTEGER,
+    GarmentId INTEGER,
+    SeasonId INTEGER,
+    OrderNo TEXT,
+    ModelNo TEXT,
+    ArtNo TEXT,
+    Style TEXT,
+    GarmentDesc TEXT,
+    Qty INTEGER DEFAULT 0,
+    ShipQty INTEGER DEFAULT 0,
+    WdQty INTEGER DEFAULT 0,
+    Rate REAL DEFAULT 0,
+    CostNo INTEGER DEFAULT 0,
+    SampleNo INTEGER DEFAULT 0,
+    Exchange_Rate REAL DEFAULT 1,
+    Curr TEXT,
+    Unit TEXT,
+    ShipMode TEXT,
+    OrderDt TEXT,
+    ShipDt TEXT,
+    FacDelDt TEXT,
+    Dest TEXT,
+    CatCode TEXT,
+    IsAmend TEXT,
+    OrderSLNo INTEGER,
+    FabLockDt TEXT,
+    TrimLockDt TEXT,
+    StylishId INTEGER,
+    FabSpec TEXT DEFAULT 'N',
+    TrimSpec TEXT DEFAULT 'N',
+    PropSpec TEXT DEFAULT 'N',
+    Assorted TEXT DEFAULT 'N',
+    BudgetFlag TEXT DEFAULT 'N',
+    Closed TEXT DEFAULT 'N',
+    Cancelled TEXT DEFAULT 'N'
+);
+
+-- The quantity of an order line that goes to each country.
 create table tblOrderCountryDtl (
-  IPONO integer, CountryID integer, Dest text default '', Rate real default 0, nQty integer default 0,
-  OrderSLNO integer, ConSLNo integer, DelDt text default '', Remarks text default '');
+    IPONO INTEGER,
+    OrderSLNo INTEGER,
+    ConSLNo INTEGER,
+    CountryId INTEGER,
+    Dest TEXT,
+    Rate REAL DEFAULT 0,
+    nQty INTEGER DEFAULT 0,
+    DelDt TEXT,
+    Remarks TEXT
+);
+
+-- Each order line with its IPO header and the names of its buyer, company, garment, season,
+-- country, division, sample type, buyer group and merchandiser.
+create view QryBookedOrders AS
+SELECT D.OrderId, D.IPONO, D.OrderNo, D.ModelNo, D.ArtNo, D.Style, H.StyleNo, H.IPODt, D.OrderDt,
+       D.ShipDt, D.FacDelDt, D.Qty, D.ShipQty, D.WdQty, D.Rate, D.Curr, D.Exchange_Rate AS Exchange,
+       D.CostNo, D.FabSpec, D.TrimSpec, D.PropSpec, D.FabLockDt, D.TrimLockDt, D.Assorted,
+       D.Closed, D.Cancelled, H.OrderType, H.GarmentType, H.Sample,
+       D.CompanyId, C.Company, D.BuyerId, B.Buyer, B.ShCode AS BShCode,
+       B.GBuyerId AS BuyerGroupId, G.Buyer AS BuyerGroup,
+       D.GarmentId, GM.Garment, D.SeasonId, S.Season, D.CountryId, CO.Country,
+       H.Division_Id, DV.Division, H.SampleTypeId, ST.SampleType, H.UserId, U.UserName
+FROM tblOrderDtl D
+JOIN tblOrderHdr H ON H.IPONO = D.IPONO
+LEFT JOIN tblCompanyMst C ON C.CompanyId = D.CompanyId
+LEFT JOIN tblBuyerMst B ON B.BuyerId = D.BuyerId
+LEFT JOIN tblBuyerMst G ON G.BuyerId = B.GBuyerId
+LEFT JOIN tblGarmentMst GM ON GM.GarmentId = D.GarmentId
+LEFT JOIN tblSeasonMst S ON S.SeasonId = D.SeasonId
+LEFT JOIN tblCountryMst CO ON CO.CountryId = D.CountryId
+LEFT JOIN tblDivMst DV ON DV.DivId = H.Division_Id
+LEFT JOIN tblSampleTypeMst ST ON ST.STypeId = H.SampleTypeId
+LEFT JOIN tblUserMst U ON U.UserId = H.UserId;
+
+-- An IPO header with its company and the costing and sample it was booked from.
+create view QryBookedOrderHeader AS
+SELECT H.IPONO, H.CompanyId, C.Company, H.F_CostNo AS CostNo, H.F_CostNo AS CostsNo,
+       H.F_SampleNo, H.F_SampleNo AS SampleSNo
+FROM tblOrderHdr H
+LEFT JOIN tblCompanyMst C ON C.CompanyId = H.CompanyId;
+
+-- Each country's share of an order line.
+create view QryCountryOrders AS
+SELECT D.OrderId, D.IPONO, D.OrderNo, D.Style, D.ArtNo, D.OrderSLNo, CD.ConSLNo, CD.CountryId,
+       CO.Country, CD.Dest, CD.Rate, CD.nQty AS OrderQty, CD.DelDt, D.Curr, D.CompanyId, C.Company,
+       D.BuyerId, B.Buyer, GM.Garment, S.Season
+FROM tblOrderCountryDtl CD
+JOIN tblOrderDtl D ON D.IPONO = CD.IPONO AND D.OrderSLNo = CD.OrderSLNo
+LEFT JOIN tblCountryMst CO ON CO.CountryId = CD.CountryId
+LEFT JOIN tblCompanyMst C ON C.CompanyId = D.CompanyId
+LEFT JOIN tblBuyerMst B ON B.BuyerId = D.BuyerId
+LEFT JOIN tblGarmentMst GM ON GM.GarmentId = D.GarmentId
+LEFT JOIN tblSeasonMst S ON S.SeasonId = D.SeasonId;
+
+create view IPOStyleView AS
+SELECT DISTINCT IPONO, Style FROM tblOrderDtl;
+
+-- The packing and special instructions of an IPO.
 create table tblInstDtl (IPONO integer, Inst text default '', InsType text default 'S', SlNo integer);
 -- The assortment of an order line: a row a colour (tblAssortHdr), a row a colour and size (tblAssortDtl).
 create table tblAssortHdr (
@@ -49,22 +165,3 @@ create table tblTrimSpec (
   Remarks text default '', Type text default '', Process text default '', ProcessText text default '',
   Unit text default '', Divide real default 0, TrimReqMadeDt text default '', TrimReqDt text default '',
   Slno integer default 0, ReqRcd text default 'N');
--- Every booked order line with its IPO, masters and progress, as the screens and lookups read it.
-create view QryBookedOrders as
-select o.OrderId, o.IpoNo, o.OrderNo, o.OrderSLNo, o.OrderDt, o.ShipDt, o.FacDelDt, o.FacDelDt as DelvDt,
-  o.ModelNo, o.ArtNo, o.Qty, o.Rate, o.Curr, o.Curr as Currency, o.Unit, o.Exchange_Rate as Exchange,
-  o.Qty * o.Rate as TotalAmount, o.ShipMode, o.Dest, o.CatCode, o.GarmentDesc, o.StylishId, o.CountryId,
-  ifnull(cn.Country,'') as Country, o.FabLockDt, o.TrimLockDt, o.Assorted, o.Cancelled, o.Closed,
-  h.IPODt as IpoDt, h.CompanyId, ifnull(cm.Company,'') as Company, h.BuyerId, ifnull(b.Buyer,'') as Buyer,
-  h.StyleNo as Style, h.StyleNo, h.Fabric, h.F_GarmentId as GarmentId, ifnull(g.Garment,'') as Garment,
-  h.GarmentType, h.F_SeasonId as SeasonId, ifnull(s.Season,'') as Season, h.OrderType, h.OrderType as Type,
-  h.Sample, h.F_CostNo as CostNo, h.Division_Id, ifnull(d.Division,'') as Division, h.UserId,
-  ifnull(u.UserName,'') as UserName, h.Approved,
-  case when exists (select 1 from tblFabSpec f where f.OrderId = o.OrderId) then 'Y' else 'N' end as FabSpec,
-  case when exists (select 1 from tblTrimSpec t where t.OrderId = o.OrderId) then 'Y' else 'N' end as TrimSpec,
-  0 as WDQty, 0 as ShipQty, 0 as CancelQty, o.Qty as BalQty
-from tblOrderDtl o join tblOrderHdr h on h.IpoNo = o.IpoNo
-  left join tblCountryMst cn on cn.CountryId = o.CountryId left join tblCompanyMst cm on cm.CompanyId = h.CompanyId
-  left join tblBuyerMst b on b.BuyerId = h.BuyerId left join tblGarmentMst g on g.GarmentId = h.F_GarmentId
-  left join tblSeasonMst s on s.SeasonId = h.F_SeasonId left join tblDivMst d on d.DivId = h.Division_Id
-  left join tblUserMst u on u.UserId = h.UserId;

@@ -33,7 +33,7 @@ Partial Public Class Operations
                     Dim id = CLng(Val(r("OrderId")))
                     If id = 0 Then id = NextNumber("tblOrderDtl", "OrderId")
                     Db.Run("delete from tblOrderDtl where OrderId = " & id, Nothing)
-                    InsertRow("tblOrderDtl", r, New Dictionary(Of String, Object) From {{"OrderId", id}, {"IpoNo", ipo}})
+                    InsertRow("tblOrderDtl", r, New Dictionary(Of String, Object) From {{"OrderId", id}, {"IpoNo", ipo}, {"GarmentId", hdr("F_GarmentId")}, {"SeasonId", hdr("F_SeasonId")}, {"Style", hdr("StyleNo")}})
                     kept.Add(id.ToString)
                 Next
             End If
@@ -150,6 +150,14 @@ Partial Public Class Operations
         Return SaveSpec(XmlArg(c, "xmlDoc"), "tblFabSpec", "OrderId")
     End Function
 
+    ''' <summary>
+    ''' The order lines' FabSpec and TrimSpec flags (read by QryBookedOrders) say whether a spec is held.
+    ''' </summary>
+    Private Shared Sub MarkSpecs()
+        Db.Run("update tblOrderDtl set FabSpec = case when exists (select 1 from tblFabSpec f where f.OrderId = tblOrderDtl.OrderId) then 'Y' else 'N' end," &
+               " TrimSpec = case when exists (select 1 from tblTrimSpec t where t.OrderId = tblOrderDtl.OrderId) then 'Y' else 'N' end", Nothing)
+    End Sub
+
     Private Shared Function SaveSpec(ByVal ds As DataSet, ByVal table As String, ByVal owner As String) As String
         If ds.Tables.Contains("Del") Then
             For Each r As DataRow In ds.Tables("Del").Rows
@@ -168,6 +176,7 @@ Partial Public Class Operations
             Db.Run("delete from " & table & " where InsertId = " & id, Nothing)
             InsertRow(table, r, New Dictionary(Of String, Object) From {{"InsertId", id}, {"SpNo", spNo}})
         Next
+        MarkSpecs()
         Return ""
     End Function
 
@@ -184,6 +193,7 @@ Partial Public Class Operations
 
     Public Shared Function FabricSpecDel(ByVal c As SoapCall) As Object
         Db.Run("delete from tblFabSpec where OrderId = @OrderId", New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("StrIpono"))}})
+        MarkSpecs()
         Return ""
     End Function
 
@@ -198,6 +208,7 @@ Partial Public Class Operations
 
     Public Shared Function TrimSpecDel(ByVal c As SoapCall) As Object
         Db.Run("delete from tblTrimSpec where Ipono = @Ipono", New Dictionary(Of String, Object) From {{"@Ipono", Val(c.Text("StrIpono"))}})
+        MarkSpecs()
         Return ""
     End Function
 
