@@ -33,7 +33,7 @@ Partial Public Class Operations
                     Dim id = CLng(Val(r("OrderId")))
                     If id = 0 Then id = NextNumber("tblOrderDtl", "OrderId")
                     Db.Run("delete from tblOrderDtl where OrderId = " & id, Nothing)
-                    InsertRow("tblOrderDtl", r, New Dictionary(Of String, Object) From {{"OrderId", id}, {"IpoNo", ipo}, {"GarmentId", hdr("F_GarmentId")}, {"SeasonId", hdr("F_SeasonId")}, {"Style", hdr("StyleNo")}})
+                    InsertRow("tblOrderDtl", r, New Dictionary(Of String, Object) From {{"OrderId", id}, {"IpoNo", ipo}, {"GarmentId", Field(hdr, "F_GarmentId")}, {"SeasonId", Field(hdr, "F_SeasonId")}, {"Style", Field(hdr, "StyleNo")}})
                     kept.Add(id.ToString)
                 Next
             End If
@@ -285,6 +285,13 @@ Partial Public Class Operations
         Dim e = c.Arg(name)
         If e IsNot Nothing AndAlso e.FirstChild IsNot Nothing Then ds.ReadXml(New XmlNodeReader(e.FirstChild))
         Return ds
+    End Function
+
+    ''' <summary>
+    ''' A value of the sent row; a DataSet's XML leaves out empty values.
+    ''' </summary>
+    Private Shared Function Field(ByVal r As DataRow, ByVal name As String) As Object
+        Return If(r.Table.Columns.Contains(name), r(name), DBNull.Value)
     End Function
 
     Private Shared Function NextNumber(ByVal table As String, ByVal column As String) As Long
