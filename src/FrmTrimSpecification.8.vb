@@ -219,7 +219,7 @@ Partial Public Class FrmTrimSpecification
         Dim TypeInfo As clsGblSearch.ItemType = New clsGblSearch.ItemType
         Dim TypeCriteria As String = "T"
         TypeInfo = clsObj.ItemTypeMaster(Trim(TextBoxTrimCategory.Text), True, TypeCriteria, True)
-        TextBoxTrimCategory.Text = Trim(TypeInfo.b)
+        TextBoxTrimCategory.Text = Trim(TypeInfo.ItemTypeName)
         TextBoxTrimCategory.Tag = Val(TypeInfo.TypeId)
         TypeInfo = New clsGblSearch.ItemType
     End Sub

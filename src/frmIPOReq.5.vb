@@ -184,7 +184,7 @@ Partial Public Class frmIPOReq
         End If
         Ret = HelpS.OrderItemType(Str, Trim(txtItCode.Text), True)
         If Ret.Ret Then
-            txtItCode.Text = Trim(Ret.b)
+            txtItCode.Text = Trim(Ret.sName)
             ' TypeId is kept in the Tag, and ListDetails filters on it.
             txtItCode.Tag = Trim(Ret.TypeId)
         End If

@@ -111,12 +111,15 @@ LEFT JOIN tblDivMst DV ON DV.DivId = H.Division_Id
 LEFT JOIN tblSampleTypeMst ST ON ST.STypeId = H.SampleTypeId
 LEFT JOIN tblUserMst U ON U.UserId = H.UserId;
 
--- An IPO header with its company and the costing and sample it was booked from.
+-- An IPO header with its company, division and merchandiser, and the costing and sample it was
+-- booked from.
 create view QryBookedOrderHeader AS
 SELECT H.IPONO, H.CompanyId, C.Company, H.F_CostNo AS CostNo, H.F_CostNo AS CostsNo,
-       H.F_SampleNo, H.F_SampleNo AS SampleSNo
+       H.F_SampleNo, H.F_SampleNo AS SampleSNo, DV.Division, U.UserName AS Merchandiser
 FROM tblOrderHdr H
-LEFT JOIN tblCompanyMst C ON C.CompanyId = H.CompanyId;
+LEFT JOIN tblCompanyMst C ON C.CompanyId = H.CompanyId
+LEFT JOIN tblDivMst DV ON DV.DivId = H.Division_Id
+LEFT JOIN tblUserMst U ON U.UserId = H.UserId;
 
 -- Each country's share of an order line.
 create view QryCountryOrders AS
