@@ -816,6 +816,7 @@ Partial Public Class frmBuyerOrder
         '
         'cboOrderType
         '
+        Me.cboOrderType.Items.AddRange(New Object() {"Bulk", "Sample", "Job Order"})
         Me.cboOrderType.Name = "cboOrderType"
         Me.cboOrderType.TabIndex = 70
         Me.cboOrderType.Location = New System.Drawing.Point(108, 466)
@@ -831,6 +832,7 @@ Partial Public Class frmBuyerOrder
         '
         'cboFType
         '
+        Me.cboFType.Items.AddRange(New Object() {"Woven", "Knits", "Leather", "Others"})
         Me.cboFType.Name = "cboFType"
         Me.cboFType.TabIndex = 72
         Me.cboFType.Location = New System.Drawing.Point(353, 466)
@@ -842,8 +844,7 @@ Partial Public Class frmBuyerOrder
         Me.DtPckDate.TabIndex = 73
         Me.DtPckDate.Location = New System.Drawing.Point(498, 466)
         Me.DtPckDate.Size = New System.Drawing.Size(235, 22)
-        Me.DtPckDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtPckDate.CustomFormat = "dd/MM/yyyy"
+        Me.DtPckDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         '
         'lblRepeat
         '
@@ -905,8 +906,7 @@ Partial Public Class frmBuyerOrder
         Me.DtIPODate.TabIndex = 81
         Me.DtIPODate.Location = New System.Drawing.Point(108, 522)
         Me.DtIPODate.Size = New System.Drawing.Size(135, 22)
-        Me.DtIPODate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtIPODate.CustomFormat = "dd/MM/yyyy"
+        Me.DtIPODate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         '
         'lblEntryDt
         '

@@ -285,8 +285,7 @@ Partial Class frmIPOReq
         Me.txtSampDt.TabIndex = 25
         Me.txtSampDt.Location = New System.Drawing.Point(843, 140)
         Me.txtSampDt.Size = New System.Drawing.Size(135, 22)
-        Me.txtSampDt.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.txtSampDt.CustomFormat = "dd/MM/yyyy"
+        Me.txtSampDt.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         '
         'Panel4
         '
@@ -454,8 +453,7 @@ Partial Class frmIPOReq
         Me.txtBulkReceived.TabIndex = 45
         Me.txtBulkReceived.Location = New System.Drawing.Point(498, 280)
         Me.txtBulkReceived.Size = New System.Drawing.Size(235, 22)
-        Me.txtBulkReceived.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.txtBulkReceived.CustomFormat = "dd/MM/yyyy"
+        Me.txtBulkReceived.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         '
         'Label4
         '
@@ -479,8 +477,7 @@ Partial Class frmIPOReq
         Me.txtFirstReceived.TabIndex = 48
         Me.txtFirstReceived.Location = New System.Drawing.Point(108, 308)
         Me.txtFirstReceived.Size = New System.Drawing.Size(135, 22)
-        Me.txtFirstReceived.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.txtFirstReceived.CustomFormat = "dd/MM/yyyy"
+        Me.txtFirstReceived.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         '
         'txtfooter3
         '

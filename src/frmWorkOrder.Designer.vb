@@ -253,8 +253,7 @@ Partial Public Class frmWorkOrder
         Me.DateTimePickerShipdate.TabIndex = 11
         Me.DateTimePickerShipdate.Location = New System.Drawing.Point(598, 74)
         Me.DateTimePickerShipdate.Size = New System.Drawing.Size(135, 22)
-        Me.DateTimePickerShipdate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DateTimePickerShipdate.CustomFormat = "dd/MM/yyyy"
+        Me.DateTimePickerShipdate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         '
         'LabelCostBuyerPerPcs_Curr
         '
@@ -452,8 +451,7 @@ Partial Public Class frmWorkOrder
         Me.txtWoDate.TabIndex = 37
         Me.txtWoDate.Location = New System.Drawing.Point(498, 214)
         Me.txtWoDate.Size = New System.Drawing.Size(235, 22)
-        Me.txtWoDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.txtWoDate.CustomFormat = "dd/MM/yyyy"
+        Me.txtWoDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         '
         'txtFactoryUnit
         '
@@ -468,8 +466,7 @@ Partial Public Class frmWorkOrder
         Me.txtDelDate.TabIndex = 39
         Me.txtDelDate.Location = New System.Drawing.Point(8, 242)
         Me.txtDelDate.Size = New System.Drawing.Size(235, 22)
-        Me.txtDelDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.txtDelDate.CustomFormat = "dd/MM/yyyy"
+        Me.txtDelDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
         '
         'txtTotal
         '

@@ -269,7 +269,7 @@ Namespace AxFPSpread
                     Dim b = Bag(c, r)
                     If b IsNot Nothing Then b(key) = value
                     If r < 0 OrElse c < 0 Then
-                        For rr = If(r < 0, 1, r) To If(r < 0, mMaxRows, r)
+                        For rr = If(r < 0, 1, r) To If(r < 0, mMaxRows, Math.Min(r, mMaxRows))
                             For cc = If(c < 0, 1, c) To If(c < 0, mMaxCols, c)
                                 Dim cb As Dictionary(Of String, Object) = Nothing
                                 If mRows(rr).TryGetValue(cc, cb) Then cb.Remove(key)
