@@ -529,7 +529,7 @@ Partial Public Class FrmTrimSpec
         If e.KeyCode = 13 Or e.KeyCode = 113 Then
             Dim itmrtn As New clsGblSearch.ItemType
             itmrtn = clsObj.ItemTypeMaster(Trim(txtItem.Text), True, "T', 'P", True)
-            txtItem.Text = Trim(itmrtn.b)
+            txtItem.Text = Trim(itmrtn.ItemType)
             txtItem.Tag = Val(itmrtn.TypeId)
             txtItStyle.Tag = Trim(itmrtn.Type)
             itmrtn = New clsGblSearch.ItemType

@@ -212,10 +212,10 @@ Partial Public Class frmAssortment
             If .ActiveRow = 0 Then Exit Sub
             Select Case .ActiveCol
                 Case 1 To 4
-                    e.keyAscii = f_ValidKey(e.keyAscii, 0)
+                    e.keyAscii = f_ValidKey(e.keyAscii)
 
                 Case 5 To .MaxCols
-                    e.keyAscii = f_ValidKey(e.keyAscii, 1)
+                    e.keyAscii = f_ValidKey(e.keyAscii, FieldType.Numeric)
             End Select
         End With
     End Sub
