@@ -156,7 +156,11 @@ create table tblFabSpec (
   PrintingText text default '', Bleach text default '', BleachText text default '', FabReqDt text default '',
   TypeId integer default 0, ContentId integer default 0, Width text default '', WidthUnit text default '',
   CountId integer default 0, Reference text default '', Design text default '', Unit text default '',
-  UserCode text default '', WeavenId integer default 0, SpecType text default 'F', ReqRcd text default 'N');
+  UserCode text default '', WeavenId integer default 0, SpecType text default 'F', ReqRcd text default 'N',
+  Ipono integer default 0, Fabric_ColorId integer default 0, Ref1 text default '', StylishId integer default 0,
+  Garment_ColorId integer default 0, Garment_SizeId integer default 0, Qty_UOMID integer default 0, Rate real default 0,
+  Rate_UOMId integer default 0, Amount real default 0, Currc text default '', SuppliedBy text default '',
+  FabReqMadeDt text default '');
 create table tblTrimSpec (
   InsertId integer primary key, Spno integer, Ipono integer default 0, OrderId integer, Approved text default 'N',
   TrimId integer default 0, ItemDesc text default '', ITSize text default '', ITColor text default '',

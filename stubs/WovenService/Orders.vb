@@ -147,7 +147,29 @@ Partial Public Class Operations
     ''' taken off ("Z" for none). "" when done.
     ''' </summary>
     Public Shared Function FabricSpecSave(ByVal c As SoapCall) As Object
-        Return SaveSpec(XmlArg(c, "xmlDoc"), "tblFabSpec", "OrderId")
+        Dim ds = XmlArg(c, "xmlDoc")
+        ' FrmFabricSpec1 sends an IPO's spec (one number for the IPO), frmFabSpec an order line's.
+        Dim byIpo = ds.Tables.Contains("tblFabSpec") AndAlso ds.Tables("tblFabSpec").Columns.Contains("Ipono")
+        Return SaveSpec(ds, "tblFabSpec", If(byIpo, "Ipono", "OrderId"))
+    End Function
+
+    ''' <summary>
+    ''' FrmFabricSpec1: an IPO's fabric specification in its grid's columns (as bTrimSpecRet).
+    ''' </summary>
+    Public Shared Function bFabSpecRet(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Run("select s.Approved, ifnull(f.ItemCode,'') as Fabric, s.FabId as FabId_, ifnull(f.GSM,'') as GSM," &
+            " ifnull(fc.ColorDesc,'') as FabColor, s.Fabric_ColorId as Fabric_ColorId_, s.Ref1," &
+            " ifnull(st.StylishDesc,'') as Stylish, s.StylishId as StylishId_, ifnull(o.StyleNo,'') as Style," &
+            " ifnull(o.OrderNo,'') as OrderNo, s.OrderId as OrderId_, ifnull(cl.ColorDesc,'') as GarColor, s.Garment_ColorId as Garment_ColorId_," &
+            " ifnull(sz.Sizes,'') as GarSize, s.Garment_SizeId as Garment_SizeId_, s.Pos, s.QtyPcs, s.Cons, s.Allow, s.Estimate," &
+            " ifnull(qu.UOMCode,'') as QtyUom, s.Qty_UOMID as Qty_UOMID_, s.Rate, ifnull(ru.UOMCode,'') as RateUom, s.Rate_UOMId as Rate_UOMId_," &
+            " s.Amount, s.Currc, s.Source, s.SuppliedBy, ifnull(v.AccName,'') as Vendor, s.VendorId as VendorId_, s.Remarks, s.InsertId as InsertId_," &
+            " case when s.FabReqDt in ('', '19000101') then '' else strftime('%d/%m/%Y', s.FabReqDt) end as FabReqDt, s.SpNo as SPNO" &
+            " from tblFabSpec s left join tblFabricMst f on f.FabId = s.FabId left join tblColorMst fc on fc.ColorId = s.Fabric_ColorId" &
+            " left join tblStylishMst st on st.StylishId = s.StylishId left join QryBookedOrders o on o.OrderId = s.OrderId" &
+            " left join tblColorMst cl on cl.ColorId = s.Garment_ColorId left join tblSizeMst sz on sz.SizeId = s.Garment_SizeId" &
+            " left join tblUOMMst qu on qu.UOMId = s.Qty_UOMID left join tblUOMMst ru on ru.UOMId = s.Rate_UOMId left join tblGenMst v on v.AccId = s.VendorId" &
+            " where s.Ipono = @Ipono order by s.InsertId", New Dictionary(Of String, Object) From {{"@Ipono", Val(c.Text("lngIpono"))}}))
     End Function
 
     ''' <summary>
@@ -192,7 +214,8 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function FabricSpecDel(ByVal c As SoapCall) As Object
-        Db.Run("delete from tblFabSpec where OrderId = @OrderId", New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("StrIpono"))}})
+        ' FrmFabricSpec1 names the IPO; frmFabSpec, whose rows carry no IPO, names their order line.
+        Db.Run("delete from tblFabSpec where Ipono = @Id or (ifnull(Ipono, 0) = 0 and OrderId = @Id)", New Dictionary(Of String, Object) From {{"@Id", Val(c.Text("StrIpono"))}})
         MarkSpecs()
         Return ""
     End Function
