@@ -91,7 +91,7 @@ create table tblOrderCountryDtl (
 -- Each order line with its IPO header and the names of its buyer, company, garment, season,
 -- country, division, sample type, buyer group and merchandiser.
 create view QryBookedOrders AS
-SELECT D.OrderId, D.IPONO, D.OrderNo, D.ModelNo, D.ArtNo, D.Style, H.StyleNo, H.IPODt, D.OrderDt,
+SELECT D.OrderId, D.IPONO, D.OrderNo, D.OrderSLNo, D.ModelNo, D.ArtNo, D.Style, H.StyleNo, H.IPODt, D.OrderDt,
        D.ShipDt, D.FacDelDt, D.Qty, D.ShipQty, D.WdQty, D.Rate, D.Curr, D.Exchange_Rate AS Exchange,
        D.CostNo, D.FabSpec, D.TrimSpec, D.PropSpec, D.FabLockDt, D.TrimLockDt, D.Assorted,
        D.Closed, D.Cancelled, H.OrderType, H.GarmentType, H.Sample,

@@ -1,3 +1,5 @@
+Imports System.Reflection
+Imports System.Windows.Forms
 Imports Xunit
 
 ' The merchandising and order screens (issue 11) against the server stand-in.
@@ -28,6 +30,76 @@ Public Class OrdersTests
         x.LoadXml(ds.GetXml)
         Return x
     End Function
+
+    ' A screen's own private method or handler, called as its button or key would.
+    Private Shared Function Run(ByVal f As Form, ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Return f.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(f, args)
+    End Function
+
+    ' A control or field of a screen (the designer's Friend members) by its name.
+    Private Shared Function Member(ByVal o As Object, ByVal name As String) As Object
+        Const Any = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase
+        Dim p = o.GetType().GetProperty(name, Any)
+        Return If(p IsNot Nothing, p.GetValue(o), o.GetType().GetField(name, Any).GetValue(o))
+    End Function
+
+    ' The toolbar button of the given tag pressed.
+    Private Shared Sub Click(ByVal form As Form, ByVal tag As String)
+        Dim bar = CType(Member(form, "tbrGeneral"), ToolBar)
+        Dim button = bar.Buttons.Cast(Of ToolBarButton)().First(Function(b) CStr(b.Tag) = tag)
+        Run(form, "tbrGeneral_ButtonClick", bar, New ToolBarButtonClickEventArgs(button))
+    End Sub
+
+    ' An IPO of one order line (as frmBuyerOrder saves it) of the given quantity; its OrderId.
+    Private Function NewOrder(ByVal orderNo As String, ByVal qty As Integer) As Long
+        Dim ds As New DataSet
+        ds.Tables.Add(Table("tblBuyerHdr", "CompanyId", 1, "BuyerId", 1, "IPONO", 0, "IPODt", "20261201", "PckDt", "20261220", "UserId", 1, "TotalQty", qty, "OrderType", "B", "StyleNo", "ST-" & orderNo, "OpType", "New"))
+        ds.Tables.Add(Table("tblBuyerDtl", "OrderId", 0, "CompanyId", 1, "BuyerId", 1, "ORderNo", orderNo, "Qty", qty, "Rate", 2.5, "OrderDt", "20261201", "ShipDt", "20270115", "FacDelDt", "19000101", "OrderSLNo", 1))
+        Dim ipo = Server.Service().tBuyerOrderSaveV2(Doc(ds), Doc(New DataSet))
+        Return CLng(Tables(Server.Service().ExecuteQuery("select OrderId from tblOrderDtl where IpoNo = " & Val(ipo))).Tables(0).Rows(0)(0))
+    End Function
+
+    Private Shared Function Tables(ByVal node As Xml.XmlNode) As DataSet
+        Dim ds As New DataSet
+        ds.ReadXml(New Xml.XmlNodeReader(node))
+        Return ds
+    End Function
+
+    ' Assortment Details: an order line's sizes and colour quantities saved from the grid, then
+    ' shown again when the line is opened.
+    <Fact>
+    Public Sub AnAssortmentSavedShowsAgainInTheGrid()
+        Server.Service().ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer) select 1, 'ACME' where not exists (select 1 from tblBuyerMst where BuyerId = 1)")
+        Server.Service().ExecuteQuery("insert into tblColorMst (ColorId, ColorCode, ColorDesc) values (71, 'RD', 'RED')")
+        Dim orderId = NewOrder("ASR-1", 100)
+        Dim ipo = Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0)
+        Using f As New Target.frmAssortment, boxes As New Dialogs()
+            f.Show()
+            f.LoadOrders(CInt(ipo))
+            Assert.Equal("ASR-1", Member(f, "txtOrderNo").Text)
+            With Member(f, "grdAssort")
+                .MaxCols = 7
+                .Row = 0 : .Col = 6 : .Text = "S" : .CellTag = "11"
+                .Col = 7 : .Text = "M" : .CellTag = "12"
+                .MaxRows = 1
+                .Row = 1 : .Col = 1 : .Text = "RD-RED" : .CellTag = "71"
+                .Col = 2 : .Text = "S"
+                .Col = 6 : .Text = "60"
+                .Col = 7 : .Text = "40"
+            End With
+            Click(f, "Save")
+            Assert.Contains(boxes.Seen, Function(m) m.Contains("Record Saved"))
+        End Using
+        Dim rows = Tables(Server.Service().AssortRet(orderId, "Record")).Tables(0)
+        Assert.Equal("S 60|M 40", rows.Rows(0)("ASize") & " " & rows.Rows(0)("DtlOrderQty") & "|" & rows.Rows(1)("ASize") & " " & rows.Rows(1)("DtlOrderQty"))
+        Using f As New Target.frmAssortment, boxes As New Dialogs()
+            f.Show()
+            Run(f, "ReterivalIPo", orderId)
+            Dim grid = Member(f, "grdAssort")
+            grid.Row = 1 : grid.Col = 7
+            Assert.Equal("40", grid.Text)
+        End Using
+    End Sub
 
     ' The buyer order as frmBuyerOrder.Save sends it, read back as frmBuyerOrder.Retrieve reads it.
     <Fact>
