@@ -172,3 +172,14 @@ create table tblTrimSpec (
   Remarks text default '', Type text default '', Process text default '', ProcessText text default '',
   Unit text default '', Divide real default 0, TrimReqMadeDt text default '', TrimReqDt text default '',
   Slno integer default 0, ReqRcd text default 'N');
+-- The factory order sheet (work order) of an IPO: its header and its colour and size quantities.
+create table tblWoHdr (
+  WoNo integer primary key, OrderId integer default 0, Ipono integer default 0, WoDt text, UnitId integer default 0,
+  DelDt text default '19000101', WoQty integer default 0, DeliverId integer default 0, Type text default '',
+  DeliverIDT integer default 0, TypeT text default '', Mode text default '', SuppCostNo integer default 0,
+  ConfimCost real default 0);
+create table tblWoDtl (
+  WoNo integer, OrderId integer, ColorSlNo integer, SizeSlNo integer, Allow real default 0, Rate real default 0,
+  Color text default '', ColorId integer default 0, RowType integer default 0, Qty integer default 0,
+  AllowQty integer default 0, ASize text default '', SizeId integer default 0, WoQty integer default 0,
+  Factory_Delivery_Date text default '');

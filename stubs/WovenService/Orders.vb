@@ -301,6 +301,98 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
+    ''' frmWorkOrder: the header (the first table) and the colour and size quantities (the
+    ''' second) of a factory order sheet, written in place of the sheet of the same WoNo (a new
+    ''' number when 0); the order lines' WdQty follow. Answers the WoNo, or the message and "~".
+    ''' </summary>
+    Public Shared Function WorkOrderSave(ByVal c As SoapCall) As Object
+        Dim ds = XmlArg(c, "XmlDoc")
+        Try
+            Dim hdr = ds.Tables(0).Rows(0)
+            Dim woNo = CLng(Val(hdr("WoNo")))
+            If woNo = 0 Then woNo = NextNumber("tblWoHdr", "WoNo")
+            Dim key As New Dictionary(Of String, Object) From {{"@WoNo", woNo}}
+            Db.Run("delete from tblWoDtl where WoNo = @WoNo; delete from tblWoHdr where WoNo = @WoNo", key)
+            InsertRow("tblWoHdr", hdr, New Dictionary(Of String, Object) From {{"WoNo", woNo}})
+            If ds.Tables.Count > 1 Then
+                For Each r As DataRow In ds.Tables(1).Rows
+                    InsertRow("tblWoDtl", r, New Dictionary(Of String, Object) From {{"WoNo", woNo}})
+                Next
+            End If
+            MarkWorkOrders()
+            Return woNo.ToString
+        Catch ex As Exception
+            Return ex.Message & "~"
+        End Try
+    End Function
+
+    Public Shared Function WorkOrderDelete(ByVal c As SoapCall) As Object
+        Db.Run("delete from tblWoDtl where WoNo = @WoNo; delete from tblWoHdr where WoNo = @WoNo", New Dictionary(Of String, Object) From {{"@WoNo", Val(c.Text("lngWoNo"))}})
+        MarkWorkOrders()
+        Return ""
+    End Function
+
+    Private Shared Sub MarkWorkOrders()
+        Db.Run("update tblOrderDtl set WdQty = ifnull((select sum(Qty) from tblWoDtl w where w.OrderId = tblOrderDtl.OrderId), 0)", Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' A new factory order sheet of an IPO: a row a line and colour (OrderId, OrderNo, Color,
+    ''' ColorId, ColorSlNo, Rate, FacDelDt, ShipDt) then a column a size holding what is assorted
+    ''' and not yet on a sheet; tblSizeDtl the sizes.
+    ''' </summary>
+    Public Shared Function WorkOrderDetNew(ByVal c As SoapCall) As Object
+        Dim key As New Dictionary(Of String, Object) From {{"@Ipono", Val(c.Text("lngIpono"))}}
+        Dim sizes = IpoSizes(key)
+        Dim ds = Db.Run("select a.OrderId, o.OrderNo, a.Color, a.ColorId, min(a.ColorSlNo) as ColorSlNo, o.Rate, o.FacDelDt, o.ShipDt" & SizeColumns(sizes, "a.Qty - ifnull((select sum(w.Qty) from tblWoDtl w where w.OrderId = a.OrderId and w.ColorId = a.ColorId and w.SizeId = a.SizeId), 0)") &
+            " from tblAssortDtl a join tblOrderDtl o on o.OrderId = a.OrderId where o.IpoNo = @Ipono group by a.OrderId, o.OrderNo, a.Color, a.ColorId order by o.OrderSLNo, min(a.ColorSlNo)", key)
+        ds.Tables.Add(sizes)
+        Return New Rows(ds)
+    End Function
+
+    ''' <summary>
+    ''' A factory order sheet in its grid's rows: four a line and colour (1 what is assorted, 2 on
+    ''' this sheet, 3 its allowance, 4 still to put on a sheet), each OrderId, OrderNo, Color,
+    ''' ColorId, Rate, Allow, FacDelDt, then a column a size, then ShipDt; tblSizeDtl the sizes;
+    ''' WoValidation what has been issued against the sheet.
+    ''' </summary>
+    Public Shared Function WorkOrderRet(ByVal c As SoapCall) As Object
+        Dim key As New Dictionary(Of String, Object) From {{"@Ipono", Val(c.Text("lngIpono"))}, {"@WoNo", Val(c.Text("lngWoNo"))}}
+        Dim sizes = IpoSizes(key)
+        Dim rows As String() = {"a.Qty", "ifnull(w.Qty, 0)", "ifnull(w.AllowQty, 0)", "a.Qty - ifnull((select sum(x.Qty) from tblWoDtl x where x.OrderId = a.OrderId and x.ColorId = a.ColorId and x.SizeId = a.SizeId), 0)"}
+        Dim parts As New List(Of String)
+        For i = 0 To 3
+            parts.Add("select a.OrderId, case when " & i & " = 0 then o.OrderNo else '' end as OrderNo, a.Color, a.ColorId, max(ifnull(w.Rate, o.Rate)) as Rate, max(ifnull(w.Allow, 0)) as Allow," &
+                " max(ifnull(w.Factory_Delivery_Date, '')) as FacDelDt" & SizeColumns(sizes, rows(i)) & ", o.ShipDt, o.OrderSLNo as Sort1, min(a.ColorSlNo) as Sort2, " & i & " as Sort3" &
+                " from tblAssortDtl a join tblOrderDtl o on o.OrderId = a.OrderId left join tblWoDtl w on w.WoNo = @WoNo and w.OrderId = a.OrderId and w.ColorId = a.ColorId and w.SizeId = a.SizeId" &
+                " where o.IpoNo = @Ipono group by a.OrderId, o.OrderNo, a.Color, a.ColorId")
+        Next
+        Dim ds = Db.Run(String.Join(" union all ", parts) & " order by Sort1, Sort2, Sort3;" &
+            "select 0 as Fabiss, 0 as TrimIss, 0 as ProdIss, (select count(*) from tblWoHdr where Ipono = @Ipono and WoNo > @WoNo) as WoCount", key)
+        ds.Tables(1).TableName = "WoValidation"
+        ds.Tables.Add(sizes)
+        Return New Rows(ds)
+    End Function
+
+    Private Shared Function IpoSizes(ByVal key As Dictionary(Of String, Object)) As DataTable
+        Dim t = Db.Run("select a.ASize, a.SizeId from tblAssortDtl a join tblOrderDtl o on o.OrderId = a.OrderId where o.IpoNo = @Ipono group by a.SizeId, a.ASize order by min(a.SizeSlNo)", key).Tables(0)
+        t.DataSet.Tables.Remove(t)
+        t.TableName = "tblSizeDtl"
+        Return t
+    End Function
+
+    ''' <summary>
+    ''' A column a size (S1, S2, ...) summing the given quantity over the size's rows.
+    ''' </summary>
+    Private Shared Function SizeColumns(ByVal sizes As DataTable, ByVal quantity As String) As String
+        Dim s = ""
+        For i = 0 To sizes.Rows.Count - 1
+            s &= ", sum(case when a.SizeId = " & CLng(sizes.Rows(i)("SizeId")) & " then " & quantity & " else 0 end) as S" & (i + 1)
+        Next
+        Return s
+    End Function
+
+    ''' <summary>
     ''' An XmlNode argument that carries a DataSet's XML (GetXMLDoc).
     ''' </summary>
     Private Shared Function XmlArg(ByVal c As SoapCall, ByVal name As String) As DataSet
