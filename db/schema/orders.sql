@@ -30,7 +30,9 @@ create table tblOrderHdr (
     F_SampleNo INTEGER DEFAULT 0,
     Composition_Id INTEGER,
     Division_Id INTEGER,
-    SCountryId INTEGER
+    SCountryId INTEGER,
+    S_FabSpec TEXT DEFAULT 'N',
+    S_TrimSpec TEXT DEFAULT 'N'
 );
 
 create table tblOrderDtl (

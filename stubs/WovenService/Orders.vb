@@ -173,11 +173,14 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
-    ''' The order lines' FabSpec and TrimSpec flags (read by QryBookedOrders) say whether a spec is held.
+    ''' The order lines' FabSpec and TrimSpec flags (read by QryBookedOrders) and their IPO's
+    ''' S_FabSpec and S_TrimSpec (read by the IPO lookups) say whether a spec is held.
     ''' </summary>
     Private Shared Sub MarkSpecs()
         Db.Run("update tblOrderDtl set FabSpec = case when exists (select 1 from tblFabSpec f where f.OrderId = tblOrderDtl.OrderId) then 'Y' else 'N' end," &
-               " TrimSpec = case when exists (select 1 from tblTrimSpec t where t.OrderId = tblOrderDtl.OrderId) then 'Y' else 'N' end", Nothing)
+               " TrimSpec = case when exists (select 1 from tblTrimSpec t where t.OrderId = tblOrderDtl.OrderId) then 'Y' else 'N' end;" &
+               " update tblOrderHdr set S_FabSpec = case when exists (select 1 from tblOrderDtl o where o.IPONO = tblOrderHdr.IPONO and o.FabSpec = 'Y') then 'Y' else 'N' end," &
+               " S_TrimSpec = case when exists (select 1 from tblOrderDtl o where o.IPONO = tblOrderHdr.IPONO and o.TrimSpec = 'Y') then 'Y' else 'N' end", Nothing)
     End Sub
 
     Private Shared Function SaveSpec(ByVal ds As DataSet, ByVal table As String, ByVal owner As String) As String

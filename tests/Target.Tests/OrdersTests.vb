@@ -101,6 +101,47 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    ' Fabric Specification: an IPO's fabric lines saved from the grid; the IPO's spec read back
+    ' into the grid as the screen's edit does (bFabSpecRet through LoadGrid), the order line and
+    ' its IPO marked as specified.
+    <Fact>
+    Public Sub AFabricSpecificationSavedIsReadBackIntoTheGrid()
+        Server.Service().ExecuteQuery("insert into tblFabricMst (FabId, ItemCode) values (81, 'POPLIN-40')")
+        Dim orderId = NewOrder("FS-1", 200)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Using f As New Target.FrmFabricSpec1, boxes As New Dialogs()
+            f.Show()
+            Click(f, "Add")
+            Member(f, "txtIpono").Text = ipo
+            With Member(f, "grdFabricDetails")
+                .MaxRows = 1
+                .Row = 1 : .Col = 1 : .Text = "1"
+                .Col = 2 : .Text = "POPLIN-40" : .CellTag = "81"
+                .Col = 8 : .Text = "FS-1" : .CellTag = orderId
+                .Col = 12 : .Text = "200"
+                .Col = 13 : .Text = "1.25"
+                .Col = 15 : .Text = "250"
+                .Col = 24 : .Text = "LINING"
+            End With
+            Click(f, "Save")
+            Assert.Contains(boxes.Seen, Function(m) m.Contains("Records Saved"))
+        End Using
+        Using f As New Target.FrmFabricSpec1
+            f.Show()
+            Dim x As New Xml.XmlDocument
+            x.LoadXml(Server.Service().bFabSpecRet(ipo).OuterXml)
+            Dim grid = Member(f, "grdFabricDetails")
+            Assert.True(Target.modCommon.LoadGrid(Target.modCommon.cnvtToDs(x), grid, ""))
+            grid.Row = 1 : grid.Col = 2
+            Assert.Equal("POPLIN-40|81", grid.Text & "|" & grid.CellTag)
+            grid.Col = 13
+            Assert.Equal(1.25, Val(grid.Text))
+            grid.Col = 24
+            Assert.Equal("LINING", grid.Text)
+        End Using
+        Assert.Equal("Y|Y", String.Join("|", Tables(Server.Service().ExecuteQuery("select FabSpec from tblOrderDtl where OrderId = " & orderId & " union all select S_FabSpec from tblOrderHdr where IPONO = " & ipo)).Tables(0).Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+    End Sub
+
     ' The buyer order as frmBuyerOrder.Save sends it, read back as frmBuyerOrder.Retrieve reads it.
     <Fact>
     Public Sub ABuyerOrderSavedIsReadBackAndDeleted()
