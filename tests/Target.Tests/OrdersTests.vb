@@ -142,6 +142,50 @@ Public Class OrdersTests
         Assert.Equal("Y|Y", String.Join("|", Tables(Server.Service().ExecuteQuery("select FabSpec from tblOrderDtl where OrderId = " & orderId & " union all select S_FabSpec from tblOrderHdr where IPONO = " & ipo)).Tables(0).Rows.Cast(Of DataRow).Select(Function(r) r(0))))
     End Sub
 
+    ' Trim Specification: an IPO's trim lines saved from the grid and read back into it
+    ' (bTrimSpecRet through LoadGrid); Delete takes the IPO's spec off.
+    <Fact>
+    Public Sub ATrimSpecificationSavedIsReadBackAndDeleted()
+        Dim orderId = NewOrder("TS-1", 300)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Using f As New Target.FrmTrimSpecification, boxes As New Dialogs()
+            f.Show()
+            Click(f, "Add")
+            Member(f, "TxtBuyer").Tag = 1
+            Member(f, "txtIpono").Text = ipo : Member(f, "txtIpono").Tag = orderId
+            With Member(f, "grdTrimDetails")
+                .MaxRows = 1
+                .Row = 1 : .Col = 2 : .Text = "BUTTON 4 HOLE" : .CellTag = "91"
+                .Col = 8 : .Text = "TS-1" : .CellTag = orderId
+                .Col = 12 : .Text = "300"
+                .Col = 13 : .Text = "6"
+                .Col = 16 : .Text = "1800"
+                .Col = 25 : .Text = "FRONT PLACKET"
+            End With
+            Click(f, "Save")
+            Assert.Contains(boxes.Seen, Function(m) m.Contains("Records Saved"))
+        End Using
+        Using f As New Target.FrmTrimSpecification
+            f.Show()
+            Dim x As New Xml.XmlDocument
+            x.LoadXml(Server.Service().bTrimSpecRet(ipo).OuterXml)
+            Dim grid = Member(f, "grdTrimDetails")
+            Assert.True(Target.modCommon.LoadGrid(Target.modCommon.cnvtToDs(x), grid, ""))
+            grid.Row = 1 : grid.Col = 2
+            Assert.Equal("BUTTON 4 HOLE|91", grid.Text & "|" & grid.CellTag)
+            grid.Col = 16
+            Assert.Equal(1800, Val(grid.Text))
+            grid.Col = 25
+            Assert.Equal("FRONT PLACKET", grid.Text)
+            Member(f, "txtIpono").Text = ipo
+            Using boxes As New Dialogs("Yes")
+                Click(f, "Delete")
+                Assert.Contains(boxes.Seen, Function(m) m.Contains("Records Deleted"))
+            End Using
+        End Using
+        Assert.Equal("N", Tables(Server.Service().ExecuteQuery("select TrimSpec from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+    End Sub
+
     ' The buyer order as frmBuyerOrder.Save sends it, read back as frmBuyerOrder.Retrieve reads it.
     <Fact>
     Public Sub ABuyerOrderSavedIsReadBackAndDeleted()
