@@ -10,12 +10,6 @@ Partial Public Class FormTrimPurchase
     Inherits System.Windows.Forms.Form
 
 #Region " Declarations "
-    Const COLPOQTY As Integer = 10
-    Const COLUOM As Integer = 11
-    Const COLBALQTY As Integer = 12
-    Const COLRATE As Integer = 13
-    Const COLRATEUOM As Integer = 14
-    Const COLAMOUNT As Integer = 15
 
 #End Region
 

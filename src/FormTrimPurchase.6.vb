@@ -14,12 +14,6 @@ Partial Public Class FormTrimPurchase
 	''' <summary>
 	''' Grid columns are 1-based; columns 1 to 9 and 16 are addressed by literal numbers.
 	''' </summary>
-	Private Const COLPOQTY As Int32 = 10
-	Private Const COLUOM As Int32 = 11
-	Private Const COLBALQTY As Int32 = 12
-	Private Const COLRATE As Int32 = 13
-	Private Const COLRATEUOM As Int32 = 14
-	Private Const COLAMOUNT As Int32 = 15
 
 
 #End Region

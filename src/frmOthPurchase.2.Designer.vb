@@ -27,4 +27,5 @@ Partial Class frmOthPurchase
     Friend WithEvents Label21 As System.Windows.Forms.Label
     Friend WithEvents txtSupp As System.Windows.Forms.RichTextBox
     Friend WithEvents RADCry As System.Windows.Forms.RadioButton
+    Friend WithEvents lblYear As System.Windows.Forms.Label
 End Class

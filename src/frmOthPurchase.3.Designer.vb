@@ -105,6 +105,7 @@ Partial Class frmOthPurchase
         Me.lblCompany = New System.Windows.Forms.LinkLabel
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.LabCaption = New System.Windows.Forms.Label
+        Me.lblYear = New System.Windows.Forms.Label
         Me.tbrGeneral = New System.Windows.Forms.ToolBar
         Me.ToolBarButton1 = New System.Windows.Forms.ToolBarButton
         Me.ToolBarButton2 = New System.Windows.Forms.ToolBarButton
@@ -1290,6 +1291,7 @@ Partial Class frmOthPurchase
         Me.Panel2.Controls.Add(Me.lblCompany)
         Me.Panel2.Controls.Add(Me.GroupBox1)
         Me.Panel2.Controls.Add(Me.LabCaption)
+        Me.Panel2.Controls.Add(Me.lblYear)
         Me.Panel2.Location = New System.Drawing.Point(52, 53)
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(887, 20)
@@ -1328,6 +1330,13 @@ Partial Class frmOthPurchase
         Me.LabCaption.Size = New System.Drawing.Size(212, 15)
         Me.LabCaption.TabIndex = 0
         Me.LabCaption.Text = "          TARGET - Other Purchase"
+        '
+        'lblYear
+        '
+        Me.lblYear.AutoSize = True
+        Me.lblYear.ForeColor = System.Drawing.Color.White
+        Me.lblYear.Location = New System.Drawing.Point(214, 1)
+        Me.lblYear.Name = "lblYear"
         '
         'tbrGeneral
         '

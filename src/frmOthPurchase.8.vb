@@ -29,7 +29,7 @@ Partial Public Class frmOthPurchase
                     EnaTermsAndCond()
                     ' Delivery date defaults to seven days after the order date shown in the
                     ' picker, e.g. an order dated 1 March gets 8 March.
-                    txtDelDt.Text = DateAdd(DateInterval.Day, 7, txtPoDT.Text)
+                    txtDelDt.Text = DateAdd(DateInterval.Day, 7, CDate(txtPoDT.Text))
 
                     Call ToolbarWhenAdd(tbrGeneral)
                     txtVendor.Focus()

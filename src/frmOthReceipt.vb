@@ -189,7 +189,7 @@ Public Class frmOthReceipt
                 Str2 = ""
             End If
 
-            PC.PrintItem(Str1, Str2)
+            PC.PrintItem(New String() {Str1, Str2})
             PC.NewLine()
             PC.Tab(PC.LeftMargin)
 
@@ -199,10 +199,10 @@ Public Class frmOthReceipt
         PC.NewLine()
         PC.Tab(PC.LeftMargin)
 
-        PC._PrintItem("Supp Dc.No./DC.Date : " & Trim(dtrow.Item("DCNO")) & "/" & Trim(dtrow.Item("DcDate")), "GRN No./Date : " & Trim(dtrow.Item("RecNO")) & "/" & Trim(dtrow.Item("RecDate")))
+        PC._PrintItem(New String() {"Supp Dc.No./DC.Date : " & Trim(dtrow.Item("DCNO")) & "/" & Trim(dtrow.Item("DcDate")), "GRN No./Date : " & Trim(dtrow.Item("RecNO")) & "/" & Trim(dtrow.Item("RecDate"))})
         PC.NewLine()
         PC.Tab(PC.LeftMargin)
-        PC._PrintItem("PO. NO./Date : " & Trim(dtrow.Item("PoNO")) & "/" & Trim(dtrow.Item("PoDate")), "")
+        PC._PrintItem(New String() {"PO. NO./Date : " & Trim(dtrow.Item("PoNO")) & "/" & Trim(dtrow.Item("PoDate")), ""})
         dtrow = Nothing
         PC.NewLine()
 
@@ -489,7 +489,7 @@ Public Class frmOthReceipt
             PS.ReportName = "OtherRec"
             If PS.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Select Case PS.TypeOfReport
-                    Case frmPrintSetting.ReportType.Printer
+                    Case frmPrintSetting.ReportType.DOS
                         PrintFabReciept()
                         Exit Select
                     Case frmPrintSetting.ReportType.Crystal
@@ -1071,7 +1071,7 @@ Public Class frmOthReceipt
         ' positive. For example, with 7 days, a receipt date earlier than gDate minus 7 days is
         ' rejected.
         If AllowDays > 0 And OpType = "New" Then
-            If txtGrDt.Text < DateAdd(DateInterval.Day, -AllowDays, gDate) Then
+            If txtGrDt.Text < DateAdd(DateInterval.Day, -AllowDays, CDate(gDate)) Then
                 MsgBox("Past Date Should not be allow More then " & AllowDays & " Days", MsgBoxStyle.Critical, Me.Text)
                 If txtGrDt.Enabled = True Then txtGrDt.Focus()
                 Dim ErrorMessage As String = "Past Date Not been Allowed"

@@ -374,7 +374,7 @@ Rep_1:          StrReason = InputBox("Enter Reason", "Reason")
                 ' Users whose login name contains "administrator" in any case skip this check.
                 ' Everyone else may move an edited PO date forward but never before the date held
                 ' in txtPoDT.Tag.
-                If DateDiff(DateInterval.Day, txtPoDT.Tag, txtPoDT.Text) < 0 Then
+                If DateDiff(DateInterval.Day, CDate(txtPoDT.Tag), CDate(txtPoDT.Text)) < 0 Then
                     MsgBox(" PO. Date Cannot be Change backward," & vbNewLine & vbNewLine & _
                             " PoDt is          : " & Trim(txtPoDT.Tag) & vbNewLine & vbNewLine & _
                             " Now Changed has  : " & Trim(txtPoDT.Text), MsgBoxStyle.Critical, "Po Date Validation")

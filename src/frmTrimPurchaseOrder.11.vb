@@ -6,7 +6,6 @@ Imports Microsoft.VisualBasic.Compatibility
 Partial Public Class frmTrimPurchaseOrder
     Inherits System.Windows.Forms.Form
 
-    Const COLSIZE As Integer = 10
 
 
     ''' <summary>

@@ -5,7 +5,6 @@ Imports Target.WovenServ
 Partial Public Class frmTrimPurchaseOrder
     Inherits System.Windows.Forms.Form
 
-    Private Const COLSIZE As Integer = 10
 
     '------------
     'Tax Calculation

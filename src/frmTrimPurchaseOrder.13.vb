@@ -23,7 +23,6 @@ Partial Public Class frmTrimPurchaseOrder
     ''' Spread columns are 1-based. Columns 1 to 9 and 16 are addressed by number, and col 16 is the
     ''' quantity being ordered.
     ''' </summary>
-    Private Const COLSIZE As Integer = 10
 
 
 #End Region

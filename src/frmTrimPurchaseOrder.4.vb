@@ -8,7 +8,6 @@ Partial Public Class frmTrimPurchaseOrder
     ''' These values serve as slot numbers in the column arrays of OrderIdHelp. COLSTOCK - 1 = 11
     ''' gives twelve slots (0 to 11), one for each column that HelpQry selects.
     ''' </summary>
-    Const COLSIZE = 10, COLITSTYLE = 11, COLSTOCK = 12
 
     Private Sub txtBuyer_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBuyer.GotFocus
         ' The focus tint is reset to white in the matching LostFocus handler.

@@ -3,7 +3,6 @@ Imports System.Data.SqlClient
 Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class frmTrimPurchaseOrder
     Inherits System.Windows.Forms.Form
-    Private Const COLSIZE As Integer = 10
     Private Const COLITSTYLE As Integer = 11
     Private Const COLSTOCK As Integer = 12
     Private Const COLESTQTY As Integer = 13
@@ -198,7 +197,7 @@ EventExitSub:
                                             ' only switches the check on when above zero and sets
                                             ' no length here. The company on the form is used, or
                                             ' the logged-in company when none is set.
-                                            If DateDiff(DateInterval.Day, CDate(strLckDt), gDate) > 0 Then
+                                            If DateDiff(DateInterval.Day, CDate(strLckDt), CDate(gDate)) > 0 Then
                                                 grd.Row = grd.Row
                                                 grd.Col = 1
                                                 grd.CellType = FPSpread.CellTypeConstants.CellTypeStaticText
@@ -275,7 +274,7 @@ EventExitSub:
                                 intDays = Trim(gblParameterValue("TrimPoLockDays", IIf(Val(lblCompany.Tag) > 0, Val(lblCompany.Tag), Val(gblCompDet.CompanyId))))
                                 If intDays > 0 Then
                                     If Not strLckDt = "01/01/1900" Then
-                                        If DateDiff(DateInterval.Day, CDate(strLckDt), gDate) > 0 Then
+                                        If DateDiff(DateInterval.Day, CDate(strLckDt), CDate(gDate)) > 0 Then
                                             grd.Row = grd.Row
                                             grd.Col = 1
                                             grd.CellType = FPSpread.CellTypeConstants.CellTypeStaticText

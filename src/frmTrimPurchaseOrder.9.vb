@@ -13,7 +13,6 @@ Partial Public Class frmTrimPurchaseOrder
     ''' <summary>
     ''' Column 16, the PO quantity, has no constant and is referred to by number throughout.
     ''' </summary>
-    Const COLSIZE = 10
     Private Sub Retrieve_Edit(ByVal lngPoNo As Long)
         Dim xmlTrimPO As New XmlDocument
 

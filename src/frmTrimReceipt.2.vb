@@ -145,9 +145,9 @@ Partial Public Class frmTrimReceipt
 
                 If PS.ShowDialog = Windows.Forms.DialogResult.OK Then
                     Select Case PS.TypeOfReport
-                        Case frmPrintSetting.ReportType.Report1
+                        Case frmPrintSetting.ReportType.DOS
                             PrintTrimGenReceipt()
-                        Case frmPrintSetting.ReportType.Report2
+                        Case frmPrintSetting.ReportType.Crystal
                             DisplayReport2()
                     End Select
                 End If
@@ -158,9 +158,9 @@ Partial Public Class frmTrimReceipt
 
                 If PS.ShowDialog = Windows.Forms.DialogResult.OK Then
                     Select Case PS.TypeOfReport
-                        Case frmPrintSetting.ReportType.Report1
+                        Case frmPrintSetting.ReportType.DOS
                             PrintTrimReceipt()
-                        Case frmPrintSetting.ReportType.Report2
+                        Case frmPrintSetting.ReportType.Crystal
                             DisplayReport1()
                     End Select
                 End If
