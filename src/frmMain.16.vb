@@ -679,7 +679,7 @@ Partial Public Class frmMain : Inherits System.Windows.Forms.Form
     End Sub
 
     Private Sub MenuItem70_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim ofrm As New frmOthIssues
+        Dim ofrm As New frmTrimGeneralIssues
         ofrm.Tag = "Other"
         ofrm.MdiParent = Me
         ofrm.tbrGeneral.ImageList = imgIcon

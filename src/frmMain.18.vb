@@ -358,8 +358,8 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub mnuOtherIssues_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOtherIssues.Click
-        ' The local name frmOtherReceipt holds a frmOthIssues instance in this method.
-        Dim frmOtherReceipt As New frmOthIssues
+        ' The Other Issues screen is frmTrimGeneralIssues (its Load handler is frmOtherIssues_Load).
+        Dim frmOtherReceipt As New frmTrimGeneralIssues
         frmOtherReceipt.MdiParent = Me
         frmOtherReceipt.tbrGeneral.ImageList = imgIcon
         LoadColorstoControl(frmOtherReceipt)

@@ -1,0 +1,57 @@
+-- Purchase, inventory, supplier PI and logistics (issue 12): the trim and other purchase orders,
+-- their receipts, QC and issues, the LC requests, as the screens save and read them.
+
+-- A purchase order of any kind (PoType O other, G general trim, T trim; PurType R/A).
+create table tblTrimPurHdr (
+  PoNo integer primary key, PurNo integer, Finyear integer, PoDt text, DelDt text, PoType text,
+  VendorID integer, Reference text default '', CompanyID integer, PurType text, BDetails text default '',
+  MDetails text default '', PDestination text default '', POrigin text default '', FShip1 text default '',
+  FShip2 text default '', FPMTBY text default '', FTerms text default '', FPTransmit text default '',
+  FMode text default '', Curr text default '', Source text default '', ProcessPoNo text default '',
+  TaxID integer default 0, SurPer real default 0, TaxPer real default 0, TaxAmt real default 0,
+  SurAmt real default 0, NetAmt real default 0, TotAmt real default 0, Remarks text default '',
+  ToUnit integer, Type text, OrderID integer default 0, ExRate real default 0, OtherTaxCap text default '',
+  OtherTaxAmt real default 0, AdjCap text default '', RndAmt real default 0, SampleNo integer default 0,
+  ProcPurNo text default '', ProcPoNo integer default 0, ETD text, ETA text, PartShip text default '',
+  TranShip text default '', ExcessQty text default '', DrawBack text default 'N', BankID integer default 0,
+  Process text default '', TestRpt text default 'N', EntryId integer, TotalDiscountAmt real default 0,
+  ToSupp text default '', BillBy text default '', BillAt text default '', DeliveryBy text default '',
+  DeliveryAt text default '', Approved text default 'N', PoClose text default 'N');
+
+create table tblTrimPurDtl (
+  PoNo integer, POSLNo integer, TrimId integer, SPNO integer default 0, Allow real default 0,
+  nRate real default 0, nQty real default 0, Amount real default 0, Unit text default '',
+  ActConvQty real default 0, FstConvQty real default 0, FstUnit text default '', FstActQty real default 0,
+  SndConvQty real default 0, SndUnit text default '', SndActQty real default 0, Color text default '',
+  ASize text default '', SDelDt text, Remarks text default '', StyleNo text default '',
+  StylishId integer default 0, Ref1 text default '', Ref2 text default '', Qty_UomId integer default 0,
+  Rate real default 0, Rate_UomId integer default 0, Closed text default 'N');
+
+create table tblPoTaxDtl (
+  PoNo integer, SlNo integer, TaxName1 text, TaxName2 text, PoType text, TaxPer1 real default 0,
+  TaxPer2 real default 0, TaxAmt1 real default 0, TaxAmt2 real default 0, TaxType text default '');
+
+-- Receipts of purchases (trim receipts and other receipts alike; RecType tells them apart).
+create table tblTrimRecHdr (
+  RecNo integer primary key, RecSNo integer, Finyear integer, PONo integer, RecDt text, DCNO text default '',
+  DCDt text, Remarks text default '', RecType text default '');
+
+create table tblTrimRecDtl (
+  RecNo integer, RecSLNO integer, PONo integer, POSLNo integer, TrimID integer, RecQty real default 0,
+  Unit text default '', FstConvQty real default 0, Fstunit text default '', FstActQty real default 0,
+  SndConvQty real default 0, Sndunit text default '', SndActQty real default 0, ActQty real default 0);
+
+-- LC requests (FormLCRequest) and their orders.
+create table tblLCRequestHdr (
+  LCRequestID integer primary key, LCRequestDate text, CompanyId integer, FactoryId integer,
+  LCExpiryDateNeeded text, Currency text default '', LCValue real default 0, ShipDate text,
+  PresentationPeriod text default '', BankId integer default 0, GoodsDesc text default '',
+  AttnPerson text default '', Payment text default '', BuyerBankId integer default 0, Header text default '',
+  Footer text default '', Subject text default '', CreatedBy text, CreatedDate text, ModifiedBy text,
+  ModifiedDate text, BuyerId integer, LCRequestRcd text default 'N', LCEntryStatus text default 'N');
+
+create table tblLCRequestDtl (
+  LCRequestID integer, LCRequestDetailID integer primary key, OrderId integer, GoodsDescription text default '',
+  Dest text default '', ModeofShipment text default '', FOB real default 0, FactoryFOB real default 0,
+  OrderQty real default 0, Amount real default 0, FactoryAmount real default 0, Slno integer,
+  LCEntryStatus text default 'N');

@@ -1,0 +1,252 @@
+' Server stand-in operations of the purchase, inventory, supplier PI and logistics screens
+' (issue 12): the saves write the rows of the DataSet the screen sends (its GetXml) into the tables
+' of db/schema/purchase.sql, the retrieves and prints read them back in the shape the screens
+' parse.
+Imports System.Text.RegularExpressions
+Imports System.Xml
+
+Partial Public Class Operations
+
+    ' ---------------------------------------------------------------- purchase orders
+
+    ''' <summary>
+    ''' tblTrimPurHdr, tblTrimPurDtl (RowType 0 new, 1 changed, 3 removed) and tblPoTaxDtl (its
+    ''' first row is blank); answers "PurNo#PoNo", the number shown and the key.
+    ''' </summary>
+    Public Shared Function TrimPurchaseSave(ByVal c As SoapCall) As Object
+        Dim ds = XmlDataSet(c, "xmlDoc")
+        Dim hdr = ds.Tables("tblTrimPurHdr").Rows(0)
+        Dim poNo = Val(Field(hdr, "PoNo")), purNo As Long
+        If Field(hdr, "Optype") = "New" OrElse poNo = 0 Then
+            poNo = NextNumber("tblTrimPurHdr", "PoNo", "")
+            purNo = NextNumber("tblTrimPurHdr", "PurNo", "PoType = @PoType", P("@PoType", Field(hdr, "PoType")))
+        Else
+            purNo = Val(Db.Text(Scalar("select PurNo from tblTrimPurHdr where PoNo = @PoNo", P("@PoNo", poNo))))
+            Db.Run("delete from tblTrimPurHdr where PoNo = @PoNo; delete from tblPoTaxDtl where PoNo = @PoNo", P("@PoNo", poNo))
+        End If
+        Insert("tblTrimPurHdr", hdr, P("@PoNo", poNo, "@PurNo", purNo))
+        If ds.Tables.Contains("tblTrimPurDtl") Then
+            For Each r As DataRow In ds.Tables("tblTrimPurDtl").Rows
+                Db.Run("delete from tblTrimPurDtl where PoNo = @PoNo and POSLNo = @POSLNo", P("@PoNo", poNo, "@POSLNo", Val(Field(r, "POSLNo"))))
+                If Field(r, "RowType") <> "3" Then Insert("tblTrimPurDtl", r, P("@PoNo", poNo))
+            Next
+        End If
+        If ds.Tables.Contains("tblPoTaxDtl") Then
+            For Each r As DataRow In ds.Tables("tblPoTaxDtl").Rows
+                If Val(Field(r, "SlNo")) <> 0 Then Insert("tblPoTaxDtl", r, P("@PoNo", poNo))
+            Next
+        End If
+        Return purNo & "#" & poNo
+    End Function
+
+    ''' <summary>"" when deleted; a received order is kept and the reason answered.</summary>
+    Public Shared Function TrimPurchaseDelete(ByVal c As SoapCall) As Object
+        Dim poNo = P("@PoNo", Val(c.Text("lngPoNo")))
+        If Val(Db.Text(Scalar("select count(*) from tblTrimRecHdr where PONo = @PoNo", poNo))) > 0 Then Return "Goods are received against this order; it cannot be deleted."
+        Db.Run("delete from tblTrimPurDtl where PoNo = @PoNo; delete from tblPoTaxDtl where PoNo = @PoNo; delete from tblTrimPurHdr where PoNo = @PoNo", poNo)
+        Return ""
+    End Function
+
+    Const PurLinesSql As String =
+        "select D.*, D.Amount as Amt, ifnull(T.ItemDesc, '') as ItemDesc, ifnull(T.ItemCode, '') as ItemCode, " &
+        "ifnull(T.OpStock, 0) + ifnull(T.StockQty, 0) as Stock, " &
+        "ifnull((select sum(R.RecQty) from tblTrimRecDtl R where R.PONo = D.PoNo and R.POSLNo = D.POSLNo), 0) as Received " &
+        "from tblTrimPurDtl D left join tblTrimMst T on T.TrimId = D.TrimId where D.PoNo = @PoNo order by D.POSLNo;"
+
+    ''' <summary>Table: the order; Table1: its lines; Table2: the unit it goes to.</summary>
+    Public Shared Function KTrimGenPurRet(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Run("select * from tblTrimPurHdr where PoNo = @PoNo;" & PurLinesSql &
+            "select U.UnitName, H.ToUnit, H.Type from tblTrimPurHdr H join KPurchaseUnit U on U.TypeID = H.ToUnit and U.Type = H.Type where H.PoNo = @PoNo;",
+            P("@PoNo", Val(c.Text("lngPono")))))
+    End Function
+
+    Public Shared Function TrimPurchaseRet(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Run("select H.*, G.AccName as Vendor from tblTrimPurHdr H left join tblGenMst G on G.AccId = H.VendorID where H.PoNo = @PoNo;" & PurLinesSql,
+            P("@PoNo", Val(c.Text("lngPoNo")))))
+    End Function
+
+    Public Shared Function PoTaxDetRet(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Run("select * from tblPoTaxDtl where PoNo = @PoNo order by SlNo", P("@PoNo", Val(c.Text("lngPoNo")))))
+    End Function
+
+    ''' <summary>
+    ''' Table: the order with the unit's address and tax numbers; Table1: the vendor; Table2: the
+    ''' lines.
+    ''' </summary>
+    Public Shared Function OthPurPrint(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Run(
+            "select H.*, H.FShip1 as Fship, strftime('%d/%m/%Y', H.ETD) as ExpTD, strftime('%d/%m/%Y', H.ETA) as ExpTA, " &
+            "U.AccName as UnitName, U.Fax, U.STaxNo, U.CTaxNo, U.AreaCode, '' as PanNo, U.STINNo " &
+            "from tblTrimPurHdr H left join tblGenMst U on U.AccId = H.ToUnit where H.PoNo = @PoNo;" &
+            "select G.* from tblTrimPurHdr H join tblGenMst G on G.AccId = H.VendorID where H.PoNo = @PoNo;" & PurLinesSql,
+            P("@PoNo", Val(c.Text("lngPoNo")))))
+    End Function
+
+    ' ---------------------------------------------------------------- other receipts
+
+    Const OthRecLinesSql As String =
+        "select D.TrimId as TrimID, ifnull(T.ItemDesc, '') as ItemDesc, D.nQty as POQty, D.Unit, D.POSLNo as POSLNO, " &
+        "ifnull((select sum(R.RecQty) from tblTrimRecDtl R where R.PONo = D.PoNo and R.POSLNo = D.POSLNo and R.RecNo <> @RecNo), 0) as AlRec, "
+
+    ''' <summary>The lines of an order still to receive: ordered, received so far, balance.</summary>
+    Public Shared Function OthRetNew(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Run(OthRecLinesSql & "0 as RecNow, 0 as RecslNo, " &
+            "D.nQty - ifnull((select sum(R.RecQty) from tblTrimRecDtl R where R.PONo = D.PoNo and R.POSLNo = D.POSLNo), 0) as BalQty " &
+            "from tblTrimPurDtl D left join tblTrimMst T on T.TrimId = D.TrimId where D.PoNo = @PoNo order by D.POSLNo",
+            P("@PoNo", Val(c.Text("lngPoNo")), "@RecNo", 0)))
+    End Function
+
+    ''' <summary>The lines of a receipt with what its order still lacks beside this receipt.</summary>
+    Public Shared Function OthRetEdit(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Run(OthRecLinesSql & "R0.RecQty as RecNow, R0.RecSLNO as RecslNo, " &
+            "D.nQty - ifnull((select sum(R.RecQty) from tblTrimRecDtl R where R.PONo = D.PoNo and R.POSLNo = D.POSLNo and R.RecNo <> @RecNo), 0) as BalQty " &
+            "from tblTrimRecDtl R0 join tblTrimPurDtl D on D.PoNo = R0.PONo and D.POSLNo = R0.POSLNo " &
+            "left join tblTrimMst T on T.TrimId = D.TrimId where R0.RecNo = @RecNo order by R0.RecSLNO",
+            P("@RecNo", Val(c.Text("lngGrNo")))))
+    End Function
+
+    ''' <summary>tblOthRecHdr/tblOthRecDtl into the receipt tables; answers the RecNo.</summary>
+    Public Shared Function kOthRecSave(ByVal c As SoapCall) As Object
+        Return SaveReceipt(XmlDataSet(c, "xmlDoc"), "tblOthRecHdr", "tblOthRecDtl", "O")
+    End Function
+
+    Private Shared Function SaveReceipt(ByVal ds As DataSet, ByVal hdrName As String, ByVal dtlName As String, ByVal recType As String) As String
+        Dim hdr = ds.Tables(hdrName).Rows(0)
+        Dim recNo = Val(Field(hdr, "RecNo")), recsNo As Long
+        Dim opType = Field(hdr, "Optype")
+        If opType = "New" OrElse recNo = 0 Then
+            recNo = NextNumber("tblTrimRecHdr", "RecNo", "")
+            recsNo = NextNumber("tblTrimRecHdr", "RecSNo", "RecType = @RecType", P("@RecType", recType))
+        Else
+            recsNo = Val(Db.Text(Scalar("select RecSNo from tblTrimRecHdr where RecNo = @RecNo", P("@RecNo", recNo))))
+            Db.Run("delete from tblTrimRecDtl where RecNo = @RecNo; delete from tblTrimRecHdr where RecNo = @RecNo", P("@RecNo", recNo))
+        End If
+        If opType = "Delete" Then Return recNo.ToString
+        Insert("tblTrimRecHdr", hdr, P("@RecNo", recNo, "@RecSNo", recsNo, "@RecType", recType))
+        If ds.Tables.Contains(dtlName) Then
+            For Each r As DataRow In ds.Tables(dtlName).Rows
+                Insert("tblTrimRecDtl", r, P("@RecNo", recNo))
+            Next
+        End If
+        Return recNo.ToString
+    End Function
+
+    ''' <summary>Table: the receipt with its order and vendor; Table1: its lines.</summary>
+    Public Shared Function SH_OtherRecieptPrint(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Procedure("SH_OtherRecieptPrint", P("@RecNO", Val(c.Text("lngGrNo")))))
+    End Function
+
+    ' ---------------------------------------------------------------- LC requests
+
+    ''' <summary>
+    ''' tblLCRequestHdr and tblLCRequestDtl; OpType New numbers the request, Edit rewrites it,
+    ''' Delete removes it. Answers the LCRequestID.
+    ''' </summary>
+    Public Shared Function LCRequestSave(ByVal c As SoapCall) As Object
+        Dim ds = XmlDataSet(c, "xmlDoc")
+        Dim hdr = ds.Tables("tblLCRequestHdr").Rows(0)
+        Dim id = Val(Field(hdr, "LCRequestID"))
+        Dim opType = Field(hdr, "OpType")
+        If opType = "New" OrElse id = 0 Then
+            id = NextNumber("tblLCRequestHdr", "LCRequestID", "")
+        Else
+            Db.Run("delete from tblLCRequestDtl where LCRequestID = @Id; delete from tblLCRequestHdr where LCRequestID = @Id", P("@Id", id))
+        End If
+        If opType = "Delete" Then Return id.ToString
+        Insert("tblLCRequestHdr", hdr, P("@LCRequestID", id))
+        If ds.Tables.Contains("tblLCRequestDtl") Then
+            For Each r As DataRow In ds.Tables("tblLCRequestDtl").Rows
+                Dim detailId = Val(Field(r, "LCRequestDetailID"))
+                If detailId = 0 Then detailId = NextNumber("tblLCRequestDtl", "LCRequestDetailID", "")
+                Insert("tblLCRequestDtl", r, P("@LCRequestID", id, "@LCRequestDetailID", detailId))
+            Next
+        End If
+        Return id.ToString
+    End Function
+
+    Const LCHeaderSql As String =
+        "select H.*, ifnull(B.Buyer, '') as Buyer, ifnull(F.AccName, '') as FACTORYNAME, ifnull(K.AccName, '') as BANKNAME, " &
+        "ifnull(BB.AccName, '') as BuyerBANKNAME, H.BuyerBankId as BuyerBANKID, C.Company " &
+        "from tblLCRequestHdr H left join tblBuyerMst B on B.BuyerId = H.BuyerId left join tblGenMst F on F.AccId = H.FactoryId " &
+        "left join tblGenMst K on K.AccId = H.BankId left join tblGenMst BB on BB.AccId = H.BuyerBankId " &
+        "left join tblCompanyMst C on C.CompanyId = H.CompanyId where H.LCRequestID = @Id;"
+
+    Const LCLinesSql As String =
+        "select D.*, ifnull(B.Buyer, '') as Buyer, H.BuyerId, '' as Ipono, '' as StyleNo, '' as Orderno, '' as ModelNo, " &
+        "'' as ArtNo, H.Currency as Curr from tblLCRequestDtl D join tblLCRequestHdr H on H.LCRequestID = D.LCRequestID " &
+        "left join tblBuyerMst B on B.BuyerId = H.BuyerId where D.LCRequestID = @Id order by D.Slno;"
+
+    ''' <summary>Table: the request; Table1: its orders.</summary>
+    Public Shared Function LCRequestRetrive(ByVal c As SoapCall) As Object
+        Return Db.Run(LCHeaderSql & LCLinesSql, P("@Id", Val(c.Text("lngLcRequestNo"))))
+    End Function
+
+    ''' <summary>One table: the request's orders, each with the request's header fields.</summary>
+    Public Shared Function LCRequestPrint(ByVal c As SoapCall) As Object
+        Return Db.Run(LCLinesSql.Replace("select D.*,", "select H.*, D.GoodsDescription, D.Dest, D.ModeofShipment, D.FOB, D.FactoryFOB, D.OrderQty, D.Amount, D.FactoryAmount, D.Slno,"),
+                      P("@Id", Val(c.Text("lngLcRequestNo"))))
+    End Function
+
+    Public Shared Function LCRequestOrderPrint(ByVal c As SoapCall) As Object
+        Return Db.Run(LCHeaderSql & LCLinesSql, P("@Id", Val(c.Text("lngLcRequestNo"))))
+    End Function
+
+    ' ---------------------------------------------------------------- helpers
+
+    ''' <summary>An XmlNode argument that holds a DataSet's GetXml (every value as text).</summary>
+    Private Shared Function XmlDataSet(ByVal c As SoapCall, ByVal name As String) As DataSet
+        Dim ds As New DataSet
+        For Each n As XmlNode In c.Arg(name).ChildNodes
+            If n.NodeType = XmlNodeType.Element Then ds.ReadXml(New XmlNodeReader(n)) : Exit For
+        Next
+        Return ds
+    End Function
+
+    Private Shared Function Field(ByVal r As DataRow, ByVal name As String) As String
+        If Not r.Table.Columns.Contains(name) Then Return ""
+        Return Db.Text(r(name)).Trim
+    End Function
+
+    Private Shared Function P(ByVal ParamArray nameValues() As Object) As Dictionary(Of String, Object)
+        Dim d As New Dictionary(Of String, Object)
+        For i = 0 To nameValues.Length - 2 Step 2
+            d(CStr(nameValues(i))) = nameValues(i + 1)
+        Next
+        Return d
+    End Function
+
+    Private Shared Function Scalar(ByVal sql As String, ByVal parameters As Dictionary(Of String, Object)) As Object
+        Dim t = Db.Run(sql, parameters).Tables(0)
+        Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
+    End Function
+
+    Private Shared Function NextNumber(ByVal table As String, ByVal column As String, ByVal where As String, Optional ByVal parameters As Dictionary(Of String, Object) = Nothing) As Long
+        Return CLng(Scalar("select ifnull(max(" & column & "), 0) + 1 from " & table & If(where = "", "", " where " & where), parameters))
+    End Function
+
+    ''' <summary>
+    ''' Writes a sent row into the table: the columns that the table has, the given values over
+    ''' the row's, and dates sent as yyyymmdd kept as yyyy-mm-dd.
+    ''' </summary>
+    Private Shared Sub Insert(ByVal table As String, ByVal row As DataRow, ByVal values As Dictionary(Of String, Object))
+        Dim names As New List(Of String), all As New Dictionary(Of String, Object)
+        For Each col As DataRow In Db.Run("pragma table_info(" & table & ")", Nothing).Tables(0).Rows
+            Dim name = CStr(col("name")), value As Object = Nothing
+            Dim given = values.Keys.FirstOrDefault(Function(k) String.Equals(k, "@" & name, StringComparison.OrdinalIgnoreCase))
+            If given IsNot Nothing Then
+                value = values(given)
+            Else
+                Dim sent = row.Table.Columns.Cast(Of DataColumn).FirstOrDefault(Function(k) String.Equals(k.ColumnName, name, StringComparison.OrdinalIgnoreCase))
+                If sent Is Nothing OrElse IsDBNull(row(sent)) Then Continue For
+                value = row(sent)
+                If TypeOf value Is String AndAlso Regex.IsMatch(CStr(value), "^\d{8}$") AndAlso Regex.IsMatch(name, "(Dt|Date|Needed|^ETA|^ETD)$", RegexOptions.IgnoreCase) Then
+                    value = CStr(value).Substring(0, 4) & "-" & CStr(value).Substring(4, 2) & "-" & CStr(value).Substring(6, 2)
+                End If
+            End If
+            names.Add(name)
+            all("@p" & all.Count) = value
+        Next
+        Db.Run("insert into " & table & " (" & String.Join(",", names) & ") values (" & String.Join(",", all.Keys) & ")", all)
+    End Sub
+
+End Class
