@@ -64,12 +64,16 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
-    ''' DOc is a DataSet's GetXml(); TranNo is not kept.
+    ''' DOc is a DataSet's GetXml(); TranNo is not kept. Answers the log row's number, since
+    ''' Common.DeleteHistory takes an empty answer for no answer.
     ''' </summary>
     Public Shared Function SaveDeleteHistory(ByVal c As SoapCall) As Object
         Dim ds As New DataSet
         ds.ReadXml(New StringReader(c.Text("DOc")))
-        Return Statement(Function() Save(ds))
+        Return Statement(Function()
+                             Save(ds)
+                             Return Db.Run("select last_insert_rowid()", Nothing)
+                         End Function)
     End Function
 
     ''' <summary>
