@@ -188,7 +188,7 @@ Partial Public Class frmTrimPurchaseOrder
 
         c = obj.ItemTypeMaster(Trim(txtItem.Text), True, qur, True)
         If c.Ret = True Then
-            txtItem.Text = Trim(c.b)
+            txtItem.Text = Trim(c.ItemType)
             txtItem.Tag = Trim(c.TypeId)
         End If
     End Sub

@@ -1,0 +1,85 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+Imports Target
+
+' The purchase, inventory and logistics screens against the server stand-in, driven through their
+' own toolbars and handlers as a user runs them.
+<Collection("WovenService")>
+Public Class PurchaseTests
+    Private ReadOnly Server As WovenServiceFixture
+
+    Public Sub New(ByVal server As WovenServiceFixture)
+        Me.Server = server
+        gblCompDet.CompanyId = 1 : gblCompDet.Company = "TARGET GARMENTS" : gblCompId = 1
+        gblUserId = 1 : gblUserName = "ADMIN" : gblUserDet.strUserName = "ADMIN" : gDate = Today.ToString("dd/MM/yyyy")
+        Run("insert or ignore into tblGenMst (AccId, AccName, AccType) values (501, 'SUPPLIER ONE', 'O')")
+        Run("insert or ignore into tblTrimMst (TrimId, ItemCode, ItemDesc, Rate, UOMId) values (601, 'OTH1', 'PACKING TAPE', 2.5, 1)")
+    End Sub
+
+    Private Function Run(ByVal sql As String) As DataTable
+        Dim ds As New DataSet
+        ds.ReadXml(New Xml.XmlNodeReader(Server.Service().ExecuteQuery(sql)))
+        Return If(ds.Tables.Count = 0, New DataTable, ds.Tables(0))
+    End Function
+
+    ' A control or field of a screen (the designer's Friend members) by its name.
+    Private Shared Function Member(ByVal o As Object, ByVal name As String) As Object
+        Const Any = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase
+        Dim p = o.GetType().GetProperty(name, Any)
+        Return If(p IsNot Nothing, p.GetValue(o), o.GetType().GetField(name, Any).GetValue(o))
+    End Function
+
+    Private Shared Sub Click(ByVal form As Form, ByVal tag As String)
+        Dim bar = CType(Member(form, "tbrGeneral"), ToolBar)
+        Dim button = bar.Buttons.Cast(Of ToolBarButton)().First(Function(b) CStr(b.Tag) = tag)
+        form.GetType().GetMethod("tbrGeneral_ButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {bar, New ToolBarButtonClickEventArgs(button)})
+    End Sub
+
+    ' The texts of a row's cells, joined by "|".
+    Private Shared Function Cells(ByVal grid As Object, ByVal row As Integer, ByVal ParamArray cols() As Integer) As String
+        Return String.Join("|", cols.Select(Function(c)
+                                                Dim v As Object = Nothing
+                                                grid.GetText(c, row, v)
+                                                Return CStr(v)
+                                            End Function))
+    End Function
+
+    Private Shared Sub Invoke(ByVal o As Object, ByVal name As String, ByVal ParamArray args() As Object)
+        o.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(o, args)
+    End Sub
+
+    ' Add, Save; the saved order opened again (as its lookup opens it); Delete with a reason.
+    <Fact>
+    Public Sub OtherPurchaseSavesRetrievesAndDeletesAnOrder()
+        Dim f As New frmOthPurchase
+        f.Show()
+        Using d As New Dialogs("OK", "No")
+            Click(f, "Add")
+            Member(f, "txtVendor").Text = "SUPPLIER ONE" : Member(f, "txtVendor").Tag = 501
+            With Member(f, "grdDetails")
+                .SetText(1, 1, 1) : .SetText(2, 1, 601) : .SetText(3, 1, "PACKING TAPE")
+                .SetText(5, 1, 10) : .SetText(6, 1, "NOS") : .SetText(7, 1, 2.5) : .SetText(8, 1, 25)
+            End With
+            Click(f, "Save")
+            Assert.Contains("Records Saved", String.Join("|", d.Seen))
+        End Using
+        f.Close()
+        Dim hdr = Run("select PoNo, PurNo, PoType, VendorID, TotAmt from tblTrimPurHdr where VendorID = 501 order by PoNo desc").Rows(0)
+        Assert.Equal("O|501", hdr("PoType") & "|" & hdr("VendorID"))
+        Dim lines = Run("select TrimId, nQty, nRate, Amount from tblTrimPurDtl where PoNo = " & hdr("PoNo")).Rows
+        Assert.Equal("601|10|2.5|25", lines(0)("TrimId") & "|" & lines(0)("nQty") & "|" & lines(0)("nRate") & "|" & lines(0)("Amount"))
+
+        f = New frmOthPurchase
+        f.Show()
+        Member(f, "txtPoNo").Tag = hdr("PoNo")
+        Invoke(f, "RetrieveEdit", CLng(hdr("PoNo")))
+        Assert.Equal("601|PACKING TAPE|10|25.0000", Cells(Member(f, "grdDetails"), 1, 2, 3, 5, 8))
+        Using d As New Dialogs("Yes", "=wrong supplier", "OK")
+            Click(f, "Delete")
+            Assert.Contains("Records Deleted", String.Join("|", d.Seen))
+        End Using
+        f.Close()
+        Assert.Equal(0, Run("select * from tblTrimPurDtl where PoNo = " & hdr("PoNo")).Rows.Count)
+    End Sub
+End Class
