@@ -82,4 +82,45 @@ Public Class PurchaseTests
         f.Close()
         Assert.Equal(0, Run("select * from tblTrimPurDtl where PoNo = " & hdr("PoNo")).Rows.Count)
     End Sub
+    ' An order of 10 tapes to receive against.
+    Private Function NewOrder() As Long
+        Dim poNo = CLng(Run("select ifnull(max(PoNo), 0) + 1 from tblTrimPurHdr").Rows(0)(0))
+        Run("insert into tblTrimPurHdr (PoNo, PurNo, PoType, PoDt, DelDt, VendorID, CompanyID, ToUnit, Type) values (" & poNo & ", " & poNo & ", 'O', date('now', '-1 day'), date('now'), 501, 1, 1, 'C')")
+        Run("insert into tblTrimPurDtl (PoNo, POSLNo, TrimId, nQty, nRate, Amount, Unit) values (" & poNo & ", 1, 601, 10, 2.5, 25, 'NOS')")
+        Return poNo
+    End Function
+
+    ' Add, the order's lines to receive, Save; more than the order (no allowance) is refused.
+    <Fact>
+    Public Sub OtherReceiptSavesWhatIsReceivedAndRefusesMoreThanTheOrder()
+        Dim poNo = NewOrder()
+        Dim f As New frmOthReceipt
+        f.Show()
+        Click(f, "Add")
+        Member(f, "txtVendor").Text = "SUPPLIER ONE" : Member(f, "txtVendor").Tag = 501
+        Member(f, "txtPoNo").Text = poNo : Member(f, "txtPoNo").Tag = poNo
+        Member(f, "DateTimePickerPoDt").Value = Today.AddDays(-1)
+        Member(f, "txtDcNo").Text = "DC-7"
+        Invoke(f, "RetrieveNew", CInt(poNo))
+        Dim grid = Member(f, "grdDetails")
+        Assert.Equal("601|PACKING TAPE|10|0|10", Cells(grid, 1, 2, 3, 4, 5, 7))
+        grid.SetText(1, 1, 1) : grid.SetText(6, 1, 12)
+        Using d As New Dialogs("OK")
+            Click(f, "Save")
+            Assert.Contains("Rec. Qty. Could not be more than 0% order Qty", String.Join("|", d.Seen))
+        End Using
+        grid.SetText(6, 1, 4)
+        Using d As New Dialogs("OK", "Cancel")
+            Click(f, "Save")
+            Assert.Contains("Record Saved", String.Join("|", d.Seen))
+        End Using
+        f.Close()
+        Dim rec = Run("select H.DCNO, D.TrimID, D.RecQty from tblTrimRecHdr H join tblTrimRecDtl D on D.RecNo = H.RecNo where H.PONo = " & poNo).Rows(0)
+        Assert.Equal("DC-7|601|4", rec("DCNO") & "|" & rec("TrimID") & "|" & rec("RecQty"))
+        Dim again As New frmOthReceipt
+        again.Show()
+        Invoke(again, "RetrieveNew", CInt(poNo))
+        Assert.Equal("10|4|6", Cells(Member(again, "grdDetails"), 1, 4, 5, 7))
+        again.Close()
+    End Sub
 End Class
