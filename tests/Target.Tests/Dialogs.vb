@@ -17,11 +17,12 @@ Public Class Dialogs
     End Sub
 
     Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
-        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+            Dim controls = All(f).ToList()
+            If Not controls.OfType(Of Button)().Any() Then Continue For
             Dim field = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             Seen.Add(f.Text & ": " & If(field Is Nothing, "", CStr(field.GetValue(f))))
             Dim answer = If(Answers.Count > 0, Answers.Dequeue(), "OK")
-            Dim controls = All(f).ToList()
             If answer.StartsWith("=") Then
                 controls.OfType(Of TextBox)().First().Text = answer.Substring(1)
                 answer = "OK"
