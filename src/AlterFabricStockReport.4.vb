@@ -261,7 +261,7 @@ Partial Public Class AlterFabricStockReport
         If Val(gblCompDet.CompanyId) > 0 Then strCondition = strCondition & " and CompanyId=" & Val(gblCompDet.CompanyId)
         If Val(txtBuyer.Tag) > 0 Then strCondition += " and BuyerID=" & Val(txtBuyer.Tag)
         strCondition += " and Closed='N'"
-        strSearch = objGBLSearch.IPOHelp(Trim(txtStyle.Text), strCondition, False, True, True, clsGblSearch.IPOsOnly.BuyerStyle)
+        strSearch = objGBLSearch.IPOHelp(Trim(txtStyle.Text), strCondition, False, True, True, 3)
         Application.DoEvents()
         If strSearch.Ret = True Then
             txtStyle.Text = strSearch.Style
@@ -326,7 +326,7 @@ Partial Public Class AlterFabricStockReport
         Dim strSearch As New clsGblSearch.ItemType
         objGblSearch = New clsGblSearch
         strSearch = objGblSearch.ItemTypeMaster(Trim(txtFabricQuality.Text), True, "F", True)
-        txtFabricQuality.Text = strSearch.ItName
+        txtFabricQuality.Text = strSearch.b
         txtFabricQuality.Tag = strSearch.TypeId
     End Sub
 

@@ -340,7 +340,7 @@ Partial Public Class SamFabricReceipt
                         .Col = ColFabQuality
                         ItemtypeHelp = myGBlsearch.ItemTypeMaster(Trim(.Text), True, "F", True)
                         .Col = ColFabQuality
-                        .Text = Trim(ItemtypeHelp.ItemType)
+                        .Text = Trim(ItemtypeHelp.b)
                         .CellTag = Val(ItemtypeHelp.TypeId)
                     End With
 
@@ -387,7 +387,7 @@ Partial Public Class SamFabricReceipt
                         If uom.Ret = True Then
                             .Row = GridDetails.ActiveRow
                             .Col = ColUOM
-                            .Text = Trim(uom.UOM)
+                            .Text = Trim(uom.UOMCode)
                             .CellTag = Val(uom.UOMId)
                         End If
                     End With

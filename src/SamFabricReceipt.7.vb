@@ -7,20 +7,8 @@ Partial Public Class SamFabricReceipt
 #Region "Variables and Constants"
 
     'Grid column constant
-    Const ColSeason As Int32 = 10
-    Const ColHOD As Int32 = 11
-    Const ColFabType As Int32 = 12
-    Const ColFabQuality As Int32 = 13
-    Const ColFabComposition As Int32 = 14
-    Const ColGSM As Int32 = 15
 
-    Const ColRecQty As Int32 = 19
-    Const ColUOM As Int32 = 20
-    Const ColRate As Int32 = 21
-    Const ColSwatchImage As Int32 = 23
-    Const ColViewSwatch As Int32 = 24
 
-    Const ColImage As Int32 = 27
 
 #End Region
 

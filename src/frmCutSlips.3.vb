@@ -64,7 +64,7 @@ Partial Public Class frmCutSlips
                 ShowError(txtCutSlipDt, Msg)
                 ' Jumping to EndFn leaves Flag False, so the save is refused.
                 GoTo EndFn
-            ElseIf DateDiff(DateInterval.Day, txtCutSlipDt.Text, Today) > 7 Then
+            ElseIf DateDiff(DateInterval.Day, CDate(txtCutSlipDt.Text), Today) > 7 Then
                 MsgBox("Past Date not Allowed more then 7 days", MsgBoxStyle.Critical, Me.Text)
                 If txtCutSlipDt.Enabled Then
                     txtCutSlipDt.Focus()

@@ -599,7 +599,7 @@ Partial Public Class frmCutSlips
             txtCompany.Text = ""
             txtCompany.Tag = ""
         Else
-            CompanyHelp()
+            Supplier()
         End If
     End Sub
     Private Sub Label2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _

@@ -26,6 +26,7 @@ Partial Public Class frmCutSlips
     Dim AssDt As DataTable
     Dim finyear As Long
     Dim StrReason As String
+    Dim gReportPath As String
 
     ''' <summary>
     ''' Column positions in a spread grid, starting at 1. Changing a value moves every cell read or

@@ -2,6 +2,14 @@ Partial Public Class frmDispatch
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' The positions of tbrGeneral's buttons that the code shows or hides by name.
+    ''' </summary>
+    Private Enum ToolBarButtons
+        Edit = 1
+        Save = 4
+    End Enum
+
+    ''' <summary>
     ''' Runs on every activation, so the financial year is reloaded each time the form regains
     ''' focus.
     ''' </summary>

@@ -250,7 +250,7 @@ Partial Public Class frmSample
         ' The key is passed on first so form-wide shortcuts also work inside the grid.
         Call frmSample_KeyDown(sender, keyA)
         ' F2 opens the colour lookup only in the colour column.
-        If e.keyCode = vbKeyF2 And grdAssort.ActiveCol = 1 Then
+        If e.keyCode = Keys.F2 And grdAssort.ActiveCol = 1 Then
             Call GetDetails(Val(grdAssort.ActiveRow), Val(grdAssort.ActiveCol))
         ElseIf e.keyCode = 37 Then
             grdAssort.SetActiveCell(grdAssort.ActiveCol - 1, grdAssort.ActiveRow)
