@@ -55,7 +55,10 @@ Public Module Db
         If Licence.Refuses(name) Then Throw Licence.Refusal()
         Dim file = Path.Combine(Path.Combine(Folder, "procedures"), name & ".sql")
         If Not IO.File.Exists(file) Then Throw New ArgumentException("The server stand-in has no procedure " & name)
-        Return Run(IO.File.ReadAllText(file), parameters)
+        ' A procedure that runs the SQL it is handed (SQL Server's EXEC of a string, such as a
+        ' report's @Strcond) writes that parameter as {@Name}: it goes in as SQL, translated.
+        Dim sql = Regex.Replace(IO.File.ReadAllText(file), "\{(@\w+)\}", Function(m) Translate(Text((From p In parameters Where String.Equals(p.Key, m.Groups(1).Value, StringComparison.OrdinalIgnoreCase) Select p.Value).FirstOrDefault())))
+        Return Run(sql, parameters)
     End Function
 
     ''' <summary>
@@ -113,7 +116,8 @@ Public Module Db
             Case 105 : format = "%d-%m-%Y"
             Case 108 : format = "%H:%M:%S"
             Case 111 : format = "%Y/%m/%d"
-            Case 112 : format = "%Y%m%d"
+            ' yyyyMMdd literals are kept as yyyy-MM-dd (IsoDate), so style 112 compares in that form.
+            Case 112 : format = "%Y-%m-%d"
             Case 120 : format = "%Y-%m-%d %H:%M:%S"
             Case Else : format = "%Y-%m-%d"
         End Select
