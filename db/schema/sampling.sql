@@ -123,3 +123,23 @@ left join tblSample_CutSlipFabricDtl F on F.rowid = (select min(rowid) from tblS
 -- dispatch of each; the dispatch's garment lookup reads it.
 create table TempSampleCutSlipAssortDtl (
   SAssortDtlId integer, SCutSlipId integer, BarCode integer, Colour text, Size text, Qty real, BalQty real);
+
+-- The pictures kept for an order (IPONO) or a sample (SAMPLENO) in the Sample Viewer
+-- (frmSamplePicView); MARKING_IMAGE_ID names the picture.
+create table ORDER_IMAGE_MARK (
+  ORDER_IMAGE_MARK_ID integer primary key, BUYERID integer, SEASONID integer, IPONO integer,
+  SAMPLENO integer, IMAGE_NAME text, SAMPLE_TYPE_ID integer, MARKING_IMAGE_ID integer,
+  LAST_UPDATED_BY integer, LAST_UPDATION_TIME datetime, COMMENTS text);
+
+-- The sample status (frmSampDetails): the garments finished of each sample, its job processes
+-- and the patterns.
+create table tblSampleSizeDtl (
+  SampNo integer, Progid integer, slno integer, Color text, ASize text, ColorSlNo integer,
+  SizeSlNo integer, FinQty real, CompleteOn datetime, CompleteTime text);
+create table tbljobProcdtl (
+  SampNo integer, slNo integer, Process text, StartDate datetime, StartTime text, EndDate datetime,
+  EndTime text);
+create table tblPatternHdr (
+  PatternNo integer primary key, CompId integer, UserId integer, BuyerId integer, CountryId integer,
+  GarmentId integer, Style text, SSizeSet text, SPurpose text, IDeliveryOn datetime,
+  JtobeCompDate datetime, JRemarks text);

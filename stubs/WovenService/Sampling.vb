@@ -55,6 +55,24 @@ Partial Public Class Operations
         Return Db.Run("select SampPic from tblSampleHdr where SampNo = @Id and SampPic is not null", Values("@Id", Val(c.Text("lngSampleNo"))))
     End Function
 
+    ''' <summary>
+    ''' The Sample Viewer's picture row: a new one gets the next MARKING_IMAGE_ID, a known one is
+    ''' replaced; answers that id.
+    ''' </summary>
+    Public Shared Function BSamplePictureSave(ByVal c As SoapCall) As Object
+        Dim ds As New DataSet
+        For Each n As XmlNode In c.Arg("xmlDoc").ChildNodes
+            If n.NodeType = XmlNodeType.Element Then ds.ReadXml(New XmlNodeReader(n))
+        Next
+        Dim r = ds.Tables(0).Rows(0)
+        Dim id = CLng(Val(r("MARKING_IMAGE_ID").ToString))
+        If id = 0 Then id = CLng(Db.Run("select ifnull(max(MARKING_IMAGE_ID), 0) + 1 from ORDER_IMAGE_MARK", Nothing).Tables(0).Rows(0)(0))
+        r("MARKING_IMAGE_ID") = id
+        Db.Run("delete from ORDER_IMAGE_MARK where MARKING_IMAGE_ID = @Id", Values("@Id", id))
+        Insert("ORDER_IMAGE_MARK", r)
+        Return id.ToString
+    End Function
+
     Public Shared Function SampleCutSlipTranRetrieve(ByVal c As SoapCall) As Object
         Dim id = Values("@Id", Val(c.Text("lngSampCutSlipId")))
         Return Named(id, "SampleCutSlipFabric", "select SFabId, Brcode, FabricType, FabricQuaility, FabricComposition, GSM, Width, Color, HOD from tblSample_CutSlipFabricDtl where SCutSlipId = @Id",

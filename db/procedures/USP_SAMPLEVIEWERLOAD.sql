@@ -1,0 +1,10 @@
+-- The pictures of an order (@IPONO) or a sample (@SAMPLENO), or those that @StrCond picks (I the
+-- picture).
+select I.*, strftime('%d/%m/%Y', I.LAST_UPDATION_TIME) as LAST_UPDATION_ON, ifnull(U.UserName, '') as LASTUPDATEDNAME,
+       ifnull(T.SampleType, '') as SAMPLETYPE
+  from ORDER_IMAGE_MARK I
+  left join tblUserMst U on U.UserId = I.LAST_UPDATED_BY
+  left join tblSampleTypeMst T on T.STypeId = I.SAMPLE_TYPE_ID
+ where ((@IPONO > 0 and I.IPONO = @IPONO) or (@SAMPLENO > 0 and I.SAMPLENO = @SAMPLENO) or (@IPONO is null and @SAMPLENO is null))
+ {@StrCond}
+ order by I.ORDER_IMAGE_MARK_ID;
