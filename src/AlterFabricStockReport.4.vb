@@ -326,7 +326,7 @@ Partial Public Class AlterFabricStockReport
         Dim strSearch As New clsGblSearch.ItemType
         objGblSearch = New clsGblSearch
         strSearch = objGblSearch.ItemTypeMaster(Trim(txtFabricQuality.Text), True, "F", True)
-        txtFabricQuality.Text = strSearch.b
+        txtFabricQuality.Text = strSearch.ItemType
         txtFabricQuality.Tag = strSearch.TypeId
     End Sub
 

@@ -408,7 +408,7 @@ Public Class FabricGRNReport
         It = New clsGblSearch.ItemType
         Ar = New clsGblSearch
         It = Ar.ItemTypeMaster(Trim(txtFabricType.Text), True, "F", True)
-        txtFabricType.Text = It.b
+        txtFabricType.Text = It.ItemType
         txtFabricType.Tag = It.TypeId
     End Sub
 

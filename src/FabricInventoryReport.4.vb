@@ -446,7 +446,7 @@ Partial Public Class FabricInventoryReport
         Dim ItemType As New clsGblSearch.ItemType
         Dim objGblSearch As New clsGblSearch
         ItemType = objGblSearch.ItemTypeMaster(Trim(txtFabricQuality.Text), True, "F", True)
-        txtFabricQuality.Text = ItemType.b
+        txtFabricQuality.Text = ItemType.ItemType
         txtFabricQuality.Tag = ItemType.TypeId
     End Sub
 

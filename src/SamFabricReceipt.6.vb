@@ -340,7 +340,7 @@ Partial Public Class SamFabricReceipt
                         .Col = ColFabQuality
                         ItemtypeHelp = myGBlsearch.ItemTypeMaster(Trim(.Text), True, "F", True)
                         .Col = ColFabQuality
-                        .Text = Trim(ItemtypeHelp.b)
+                        .Text = Trim(ItemtypeHelp.ItemType)
                         .CellTag = Val(ItemtypeHelp.TypeId)
                     End With
 
