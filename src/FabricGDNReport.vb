@@ -451,7 +451,7 @@ Public Class FabricGDNReport
         Dim ItemtypeRet As New clsGblSearch.ItemType
         gs = New clsGblSearch
         ItemtypeRet = gs.ItemTypeMaster(Trim(txtFabricType.Text), True, "F", True)
-        txtFabricType.Text = ItemtypeRet.b
+        txtFabricType.Text = ItemtypeRet.ItemType
         txtFabricType.Tag = ItemtypeRet.TypeId
     End Sub
 	Private Sub lblGSM_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblGSM.Click
