@@ -9,6 +9,7 @@ Public Class frmRDLCReportViewer
 
     Public Sub New()
         ReportViewer1 = New Microsoft.Reporting.WinForms.ReportViewer
+        ReportViewer1.Name = "ReportViewer1"
         ReportViewer1.Dock = DockStyle.Fill
         Controls.Add(ReportViewer1)
         Text = "Report Viewer"

@@ -185,7 +185,7 @@ Partial Public Class Operations
             Dim value As Object = r(col).ToString
             Dim d As Date
             If known(name) = "datetime" AndAlso Date.TryParseExact(value, {"yyyyMMdd", "dd/MM/yyyy", "d/M/yyyy", "yyyy-MM-dd", "dd-MMM-yyyy"}, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then value = d.ToString("yyyy-MM-dd")
-            If known(name) = "blob" Then value = Convert.FromBase64String(value)
+            If known(name) = "blob" Then value = If(value.Length > 10, Convert.FromBase64String(value), DBNull.Value)
             names.Add("[" & col.ColumnName & "]")
             values("@p" & values.Count) = value
         Next
