@@ -49,7 +49,6 @@ Partial Public Class formStyleProdEntry
         Dim SizeCap As String
         Dim SizeCol As Long
     End Structure
-    Private Quantity()() As Integer
 
     Private Sub grdDetails_KeyDownEvent(ByVal sender As Object, ByVal e As AxFPSpread._DSpreadEvents_KeyDownEvent) Handles grdDetails.KeyDownEvent
         Dim col As Integer = grdDetails.ActiveCol

@@ -1,7 +1,6 @@
 Partial Public Class formStyleProdEntry
     Inherits System.Windows.Forms.Form
 #Region " Windows Form Designer generated code "
-    Dim Quantity()() As Integer
 
 #Region "dataset New"
     ''' <summary>

@@ -4,10 +4,6 @@ Option Explicit On
 Partial Public Class formStyleProdEntry
 	Inherits System.Windows.Forms.Form
 	
-    ''' <summary>
-    ''' This array is sized to the grid in LoadGrid.
-    ''' </summary>
-    Dim Quantity()() As Integer
 	
 	Private Function LoadGrid() As Boolean
         Dim objDS As New DataSet

@@ -1222,6 +1222,15 @@ Public Class frmCriticalPathUpdate
 
 #Region "Taskstatus"
 
+    ''' <summary>
+    ''' The task status filter kept in the header's Status column.
+    ''' </summary>
+    Private Enum TaskStatus
+        All
+        Completed
+        NotCompleted
+    End Enum
+
     Private Sub rbtnPending_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtnPending.CheckedChanged
         If rbtnPending.Checked = True Then
             DS.Tables("Header").Rows(0)("Status") = TaskStatus.NotCompleted

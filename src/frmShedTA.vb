@@ -43,7 +43,7 @@ Partial Public Class frmShedTA
     Dim TempDT As New DataTable("Temptbl") : Dim TempDR As DataRow : Dim InitialDir As String = "C:\"
     Dim TempImg As Image
     'EPC2
-    Dim cx, cy, gac, gar As Long : Dim DEPID(0) As Integer
+    Dim cx, cy As Long : Dim DEPID(0) As Integer
     Dim pc As Boolean = True
     'EPC2
 
