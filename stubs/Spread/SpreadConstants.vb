@@ -271,3 +271,18 @@ Namespace FPUSpreadADO
         BorderStyleFixedSingle = 1
     End Enum
 End Namespace
+' The Spread controls' global constants under their VB6 names, as the screens write them unqualified.
+Public Module SpreadGlobalConstants
+    Public Const SS_CELL_TYPE_EDIT As Integer = FPSpread.CellTypeConstants.CellTypeEdit
+    Public Const SS_CELL_TYPE_STATIC_TEXT As Integer = FPSpread.CellTypeConstants.CellTypeStaticText
+    Public Const SS_CELL_TYPE_FLOAT As Integer = FPSpread.CellTypeConstants.CellTypeFloat
+    Public Const SS_CELL_TYPE_BUTTON As Integer = FPSpread.CellTypeConstants.CellTypeButton
+    Public Const SS_ACTION_ACTIVE_CELL As Integer = FPSpread.ActionConstants.ActionActiveCell
+    Public Const SS_ACTION_DELETE_COL As Integer = FPSpread.ActionConstants.ActionDeleteCol
+    Public Const SS_ACTION_DELETE_ROW As Integer = FPSpread.ActionConstants.ActionDeleteRow
+    Public Const SS_ACTION_INSERT_COL As Integer = FPSpread.ActionConstants.ActionInsertCol
+    Public Const SS_ACTION_INSERT_ROW As Integer = FPSpread.ActionConstants.ActionInsertRow
+    Public Const SS_CELL_H_ALIGN_LEFT As Integer = FPSpread.TypeHAlignConstants.TypeHAlignLeft
+    Public Const SS_CELL_H_ALIGN_RIGHT As Integer = FPSpread.TypeHAlignConstants.TypeHAlignRight
+    Public Const SS_CELL_H_ALIGN_CENTER As Integer = FPSpread.TypeHAlignConstants.TypeHAlignCenter
+End Module
