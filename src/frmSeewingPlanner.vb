@@ -180,12 +180,12 @@ Public Class frmSeewingPlanner
             sqlParamI(1) = New Target.WovenServ.SqlParameter
             sqlParamI(1).ParameterName = "@s"
             sqlParamI(1).DbType = Target.WovenServ.DbType.String
-            sqlParamI(1).Value = Format(sdt, SQLDateFormat)
+            sqlParamI(1).Value = Strings.Format(sdt, SQLDateFormat)
 
             sqlParamI(2) = New Target.WovenServ.SqlParameter
             sqlParamI(2).ParameterName = "@e"
             sqlParamI(2).DbType = Target.WovenServ.DbType.String
-            sqlParamI(2).Value = Format(txtendDt.Value, SQLDateFormat)
+            sqlParamI(2).Value = Strings.Format(txtendDt.Value, SQLDateFormat)
             sqlParam = sqlParamI
             ' A missing result, no tables or no rows are all reported as free. This return comes
             ' before the tick check, so the free message shows even when no line is ticked.
