@@ -69,7 +69,7 @@ Public Module Db
 
     ''' <summary>
     ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., with (nolock), ISNULL,
-    ''' GETDATE, LEN, SUBSTRING, + joining strings, TOP, YEAR/MONTH/DAY, CONVERT (with a date style) and CAST to SQL
+    ''' GETDATE, LEN, SUBSTRING, + joining strings, TOP, YEAR/MONTH/DAY, DATEDIFF in days, DATENAME of the weekday, CONVERT (with a date style) and CAST to SQL
     ''' Server types, and date strings in the program's formats (dd/MM/yyyy, yyyyMMdd) as
     ''' yyyy-MM-dd, the form the dates are kept in.
     ''' </summary>
@@ -93,6 +93,9 @@ Public Module Db
         sql = Rewrite(sql, "year", Function(a) "cast(strftime('%Y'," & a(0) & ") as integer)")
         sql = Rewrite(sql, "month", Function(a) "cast(strftime('%m'," & a(0) & ") as integer)")
         sql = Rewrite(sql, "day", Function(a) "cast(strftime('%d'," & a(0) & ") as integer)")
+        sql = Rewrite(sql, "datediff", Function(a) "cast(julianday(" & a(2) & ") - julianday(" & a(1) & ") as integer)")
+        sql = Rewrite(sql, "datename", Function(a) "(case cast(strftime('%w'," & a(1) & ") as integer) when 0 then 'Sunday' when 1 then 'Monday' when 2 then 'Tuesday' " &
+                                                   "when 3 then 'Wednesday' when 4 then 'Thursday' when 5 then 'Friday' else 'Saturday' end)")
         sql = Rewrite(sql, "convert", AddressOf ConvertCall)
         sql = Rewrite(sql, "cast", Function(a)
                                        Dim m = Regex.Match(a(0), "^(.*)\s+as\s+(\w+)\s*(\([^)]*\))?\s*$", ic Or RegexOptions.Singleline)

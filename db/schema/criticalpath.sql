@@ -1,0 +1,67 @@
+-- Critical path (time and action): the task templates (frmTrackAssignment), the critical paths
+-- of orders and samples with their tasks, users and work-in-progress notes (Form1,
+-- frmCriticalPathUpdate, frmmyTask), the T&A schedules (frmShedTA, frmUpdateTA), the holidays the
+-- plan skips and the target chat (FrmAlert).
+
+-- Template rows: the tasks of a template (Type: R, S, E, G or the template's name), in Slno order.
+create table tblTrackAssign (
+  TrackID integer, Slno integer, Type text, Days integer default 0, DependID integer default 0,
+  TaskGroup text default 'D', TemplateGroup text default '', UserList text default '');
+
+-- One row a template, as the template lookup lists them.
+create view ViewTrackAssign as
+  select Type as TATemplateDays, Type, max(TemplateGroup) as TemplateGroup
+    from tblTrackAssign group by Type;
+
+create table tblpayholidaymst (HoliId integer primary key, HoliName text, HoliDt text);
+
+-- The week's day off of each company (1 Sunday .. 7 Saturday), which the plan skips.
+alter table tblCompanyMst add column WeekDays integer default 1;
+
+-- A critical path: Type B (an order, by Ipono) or S (a sample, by SampleId).
+create table tblCPhdr (
+  TANo integer primary key, TADt text, Type text default 'B', CompanyID integer default 0,
+  BuyerID integer default 0, Ipono integer default 0, SampleID integer default 0,
+  SampleNo integer default 0, SampleDate text, OrderNo text default '', Qty integer default 0,
+  UOM text default '', OrderDate text, ShipDt text, Style text default '', SeasonID integer default 0,
+  GarmentID integer default 0, PlanDtBasedOn text default 'O', PlanDtType text default 'F',
+  PlanBaseDate text, EntryUserID integer default 0, EntryDt text, LstModifyId integer default 0,
+  LstUpdDt text, Closed text default 'N', Template_Type text default '');
+
+create table tblCPdtl (
+  TANo integer, TaSlno integer, TrackID integer, First_PlannedDt text, PlannedDt text,
+  LeadDays integer default 0, Depend_TrackID integer default 0, TaskGroup text default 'D');
+
+-- The users of each task (one row a colour for a colour-wise task), and how far each got.
+create table tblCPuserdtl (
+  TANo integer, TrackID integer, ColorID integer default 0, UserID integer,
+  ActualDt text, Status text default 'N', Remarks text default '');
+
+-- The work-in-progress notes of a task.
+create table tblCPhistorydtl (
+  TANo integer, TrackId integer, ColorId integer default 0, UserId integer default 0,
+  WIPDt text, WIP text default '');
+
+create view vCP as
+  select H.*, ifnull(C.Company, '') as Company, ifnull(B.Buyer, '') as Buyer,
+         ifnull(S.Season, '') as Season, ifnull(G.Garment, '') as Garment
+    from tblCPhdr H
+    left join tblCompanyMst C on C.CompanyId = H.CompanyID
+    left join tblBuyerMst B on B.BuyerId = H.BuyerID
+    left join tblSeasonMst S on S.SeasonId = H.SeasonID
+    left join tblGarmentMst G on G.GarmentId = H.GarmentID;
+
+create view vBulkCP as select * from vCP where Type = 'B';
+create view vSampleCP as select * from vCP where Type = 'S';
+
+create view vCPdetail as
+  select D.*, T.TrackName, ifnull(DT.TrackName, '') as DependantTrack
+    from tblCPdtl D
+    join tblTrackMst T on T.TrackId = D.TrackID
+    left join tblTrackMst DT on DT.TrackId = D.Depend_TrackID;
+
+-- Target chat: who has joined, and the messages, each to one user.
+create table tblChatUserList (UserID integer primary key, JoinDt text, Active text default 'Y');
+create table tblChatMsg (
+  MsgId integer primary key, UserId integer, FromUserId integer, Msg text,
+  MsgDt text default (datetime('now','localtime')), Seen text default 'N');
