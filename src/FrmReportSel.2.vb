@@ -234,37 +234,6 @@ Partial Public Class FrmReportSel
 #Region "IPO Help"
 
     ''' <summary>
-    ''' Result of GIPOHelp. Ret is True only after a row was picked, and the other fields are
-    ''' meaningful only then.
-    ''' </summary>
-    Structure IPONO
-        Dim Orderid As Integer
-        Dim Ipono As Integer
-        Dim OrderNo As String
-        Dim Style As String
-        Dim Article As String
-        Dim Garment As String
-        Dim Buyer As String
-        Dim Season As String
-        Dim Qty As Double
-        Dim Company As String
-        Dim GarmentId As Integer
-        Dim SeasonID As Integer
-        Dim CompanyID As Integer
-        Dim BuyerID As Integer
-        Dim country As String
-        Dim CountryID As Integer
-        Dim OrderDt As String
-        Dim WoQty As Double
-        Dim FabSpec As String
-        Dim TrimSpec As String
-        Dim GarmentType As String
-        Dim Ret As Boolean
-
-        Dim ShipDate As String
-        Dim FacDelDate As String
-    End Structure
-    ''' <summary>
     ''' Shows the booked-order lookup and returns the picked row. StrCond is appended as raw SQL
     ''' after the WHERE clause, so it must start with " And". With blnChkBuyerLog, strBuyerIds must
     ''' already be a parenthesised list for IN.

@@ -10,14 +10,6 @@ Imports CrystalDecisions.CrystalReports.Engine
 
 Partial Module ModReport
     ''' <summary>
-    ''' Concatenating with "" first turns Nothing or DBNull into an empty string, so missing values
-    ''' encode as blank cells instead of failing.
-    ''' </summary>
-    Private Function HtmlText(ByVal value As Object) As String
-        Return WebUtility.HtmlEncode(Convert.ToString("" & value))
-    End Function
-
-    ''' <summary>
     ''' Builds the sample request report page from strQuery's result and opens it in a report
     ''' window. Each field flag set to "H" puts that field in a header block taken from the first
     ''' row, and "D" adds it as a table column. Any other value shows the field in neither place.

@@ -192,8 +192,8 @@ Partial Module ModReport
                 ' are set again for this table, and the bracketed aliases are replaced by readable
                 ' headers.
                 objDosPrint.Table = oRs.Tables(0)
-                objDosPrint.Columns(0) = 15
-                objDosPrint.Columns(1) = 20
+                objDosPrint.ColumnWidth(0) = 15
+                objDosPrint.ColumnWidth(1) = 20
                 objDosPrint.ColumnHeader(0) = "Trim/Item Desc"
                 objDosPrint.ColumnHeader(2) = "It/GrColor"
                 objDosPrint.ColumnHeader(3) = "It/GrSize"

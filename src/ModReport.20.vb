@@ -16,7 +16,6 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.ReportSource
 Imports CrystalDecisions.Shared
 Imports System.Reflection
-Imports System.String
 
 Partial Module ModReport
     ''' <summary>

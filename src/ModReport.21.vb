@@ -337,4 +337,26 @@ Partial Module ModReport
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The production section as the report prints it: its rows, then one total row that sums each
+    ''' numeric column under the first column's caption "Total".
+    ''' </summary>
+    Private Function TempDT(ByVal dtProduction As DataTable) As DataTable
+        Dim dtTemp As DataTable = dtProduction.Copy()
+        Dim drTotal As DataRow = dtTemp.NewRow()
+        Dim drRow As DataRow
+        Dim intCol As Integer
+        Dim dblTotal As Double
+        drTotal(0) = "Total"
+        For intCol = 1 To dtTemp.Columns.Count - 1
+            dblTotal = 0
+            For Each drRow In dtProduction.Rows
+                dblTotal = dblTotal + Val(drRow(intCol) & "")
+            Next
+            drTotal(intCol) = dblTotal
+        Next
+        dtTemp.Rows.Add(drTotal)
+        Return dtTemp
+    End Function
+
 End Module

@@ -68,22 +68,22 @@ Partial Module ModReport
             .Tab(.LeftMargin)
             .TableColumnCount = 2
             ' Two 37-character columns plus the left margin of 2 fit inside the 77-character rule.
-            .col(0) = 37
-            .col(1) = 37
+            .ColumnWidth(0) = 37
+            .ColumnWidth(1) = 37
             ' Labels are padded to 20 characters so the colons line up across rows.
-            .PrintItem(" Company".PadRight(20) & ":" & txtcompany, " Buyer".PadRight(20) & ":" & txtBuyer)
+            .PrintItem(New String() {" Company".PadRight(20) & ":" & txtcompany, " Buyer".PadRight(20) & ":" & txtBuyer})
             .NewLine()
             .Tab(.LeftMargin)
-            .PrintItem(" IpoNo".PadRight(20) & ":" & txtipono, " OrderNo".PadRight(20) & ":" & OrderNo)
+            .PrintItem(New String() {" IpoNo".PadRight(20) & ":" & txtipono, " OrderNo".PadRight(20) & ":" & OrderNo})
             .NewLine()
             .Tab(.LeftMargin)
-            .PrintItem(" Style".PadRight(20) & ":" & txtstyle, " Garment".PadRight(20) & ":" & txtgarment)
+            .PrintItem(New String() {" Style".PadRight(20) & ":" & txtstyle, " Garment".PadRight(20) & ":" & txtgarment})
             .NewLine()
             .Tab(.LeftMargin)
-            .PrintItem(" Ship Dt ".PadRight(20) & ":" & txtShipdt, " Delivery Dt".PadRight(20) & ":" & txtDeliverydt)
+            .PrintItem(New String() {" Ship Dt ".PadRight(20) & ":" & txtShipdt, " Delivery Dt".PadRight(20) & ":" & txtDeliverydt})
             .NewLine()
             .Tab(.LeftMargin)
-            .PrintItem(" Bulk Dt   ".PadRight(20) & ":" & CType(ModReport.ReturnDate(ProductionRow!BulkRecDt), String), " Start Dt".PadRight(20) & ":" & CType(ModReport.ReturnDate(ProductionRow!StartDt), String))
+            .PrintItem(New String() {" Bulk Dt   ".PadRight(20) & ":" & CType(ModReport.ReturnDate(ProductionRow!BulkRecDt), String), " Start Dt".PadRight(20) & ":" & CType(ModReport.ReturnDate(ProductionRow!StartDt), String)})
             .NewLine()
             .Tab(.LeftMargin)
             Dim WorkingqtyPerday As Long
@@ -92,7 +92,7 @@ Partial Module ModReport
             ' negative quantity skips the day calculation and leaves Required Days blank.
             WorkingQty = CType(Val(ProductionRow!TotalQty), Long)
             WorkingqtyPerday = CType(Val(ProductionRow!PerDayProd), Long)
-            .PrintItem(" Factory   ".PadRight(20) + ":" + ProductionRow!AccName, " Production\Day".PadRight(20) & ":" & WorkingqtyPerday.ToString)
+            .PrintItem(New String() {" Factory   ".PadRight(20) + ":" + ProductionRow!AccName, " Production\Day".PadRight(20) & ":" & WorkingqtyPerday.ToString})
             .NewLine()
             .Tab(.LeftMargin)
 
@@ -140,7 +140,7 @@ Partial Module ModReport
                 End If
             End If
 
-            .PrintItem(" WO QTY   ".PadRight(20) & ":" & WorkingQty.ToString, " Required Days".PadRight(20) & ":" & CType(strworkingdays, String))
+            .PrintItem(New String() {" WO QTY   ".PadRight(20) & ":" & WorkingQty.ToString, " Required Days".PadRight(20) & ":" & CType(strworkingdays, String)})
             .NewLine()
             .Tab(.LeftMargin)
             .DrawLine(77)
@@ -184,7 +184,7 @@ Partial Module ModReport
 
             .Table = dtProdPlan
             ' Widens the process name column for the schedule table.
-            .col(0) = 30
+            .ColumnWidth(0) = 30
             .PrintTable()
             .EndPage()
             .DisplayReport(1)
@@ -234,28 +234,28 @@ Partial Module ModReport
             .NewLine()
             .Tab(.LeftMargin)
             .TableColumnCount = 2
-            .col(0) = 37
-            .col(1) = 37
-            .PrintItem(" Company".PadRight(20) & ":" & txtcompany, " Buyer".PadRight(20) & ":" & txtBuyer)
+            .ColumnWidth(0) = 37
+            .ColumnWidth(1) = 37
+            .PrintItem(New String() {" Company".PadRight(20) & ":" & txtcompany, " Buyer".PadRight(20) & ":" & txtBuyer})
             .NewLine()
             .Tab(.LeftMargin)
-            .PrintItem(" IpoNo".PadRight(20) & ":" & txtipono, " OrderNo".PadRight(20) & ":" & OrderNo)
+            .PrintItem(New String() {" IpoNo".PadRight(20) & ":" & txtipono, " OrderNo".PadRight(20) & ":" & OrderNo})
             .NewLine()
             .Tab(.LeftMargin)
-            .PrintItem(" Style".PadRight(20) & ":" & txtstyle, " Garment".PadRight(20) & ":" & txtgarment)
+            .PrintItem(New String() {" Style".PadRight(20) & ":" & txtstyle, " Garment".PadRight(20) & ":" & txtgarment})
             .NewLine()
             .Tab(.LeftMargin)
-            .PrintItem(" Ship Dt ".PadRight(20) & ":" & txtShipdt, " Delivery Dt".PadRight(20) & ":" & txtDeliverydt)
+            .PrintItem(New String() {" Ship Dt ".PadRight(20) & ":" & txtShipdt, " Delivery Dt".PadRight(20) & ":" & txtDeliverydt})
             .NewLine()
             .Tab(.LeftMargin)
-            .PrintItem(" Bulk Dt   ".PadRight(20) & ":" & CType(ModReport.ReturnDate(ProductionRow!BulkRecDt), String), " Start Dt".PadRight(20) & ":" & CType(ModReport.ReturnDate(ProductionRow!StartDt), String))
+            .PrintItem(New String() {" Bulk Dt   ".PadRight(20) & ":" & CType(ModReport.ReturnDate(ProductionRow!BulkRecDt), String), " Start Dt".PadRight(20) & ":" & CType(ModReport.ReturnDate(ProductionRow!StartDt), String)})
             .NewLine()
             .Tab(.LeftMargin)
             Dim WorkingqtyPerday As Long
             Dim WorkingQty As Long
             WorkingQty = CType(Val(ProductionRow!TotalQty), Long)
             WorkingqtyPerday = CType(Val(ProductionRow!PerDayProd), Long)
-            .PrintItem(" Factory   ".PadRight(20) + ":" + ProductionRow!AccName, " Production\Day".PadRight(20) & ":" & WorkingqtyPerday.ToString)
+            .PrintItem(New String() {" Factory   ".PadRight(20) + ":" + ProductionRow!AccName, " Production\Day".PadRight(20) & ":" & WorkingqtyPerday.ToString})
             .NewLine()
             .Tab(.LeftMargin)
 
@@ -298,7 +298,7 @@ Partial Module ModReport
                 End If
             End If
 
-            .PrintItem(" WO QTY   ".PadRight(20) & ":" & WorkingQty.ToString, " Required Days".PadRight(20) & ":" & CType(strworkingdays, String))
+            .PrintItem(New String() {" WO QTY   ".PadRight(20) & ":" & WorkingQty.ToString, " Required Days".PadRight(20) & ":" & CType(strworkingdays, String)})
             .NewLine()
             .Tab(.LeftMargin)
             .DrawLine(77)
@@ -337,7 +337,7 @@ Partial Module ModReport
 
 
             .Table = dtProdPlan
-            .col(0) = 40
+            .ColumnWidth(0) = 40
             .PrintTable()
             .EndPage()
             .DisplayReport(1)

@@ -5,7 +5,7 @@ Imports AxFPSpreadADO
 Imports System.Drawing.Printing
 Imports System.Web.Mail
 
-Partial Public Module ModReport
+Partial Module ModReport
 
 #Region "Report: Production Planing Report "
 

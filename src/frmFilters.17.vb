@@ -5,8 +5,6 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class frmFilters
     Inherits System.Windows.Forms.Form
 
-    Private Const TOTALLINES As Int32 = 65
-
     Private Sub GenerateReports()
         Dim strWhere As String
         Dim StrDtFrom As String
