@@ -49,13 +49,15 @@ Public Module Db
     End Function
 
     ''' <summary>
-    ''' Runs db/procedures/NAME.sql with the parameters bound by name.
+    ''' Runs db/procedures/NAME.sql with the parameters bound by name; {@Name} in it is replaced by
+    ''' that parameter's SQL text, translated, as a procedure that builds and runs SQL would do.
     ''' </summary>
     Public Function Procedure(ByVal name As String, ByVal parameters As Dictionary(Of String, Object)) As DataSet
         If Licence.Refuses(name) Then Throw Licence.Refusal()
         Dim file = Path.Combine(Path.Combine(Folder, "procedures"), name & ".sql")
         If Not IO.File.Exists(file) Then Throw New ArgumentException("The server stand-in has no procedure " & name)
-        Return Run(IO.File.ReadAllText(file), parameters)
+        Dim sql = Regex.Replace(IO.File.ReadAllText(file), "\{(@\w+)\}", Function(m) If(parameters IsNot Nothing AndAlso parameters.ContainsKey(m.Groups(1).Value), Translate(Text(parameters(m.Groups(1).Value))), ""))
+        Return Run(sql, parameters)
     End Function
 
     ''' <summary>

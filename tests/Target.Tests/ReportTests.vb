@@ -1,0 +1,72 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+' The report selection screens (FrmReportSelNew) and the report module, driven as the menu opens
+' them, against the server stand-in.
+<Collection("WovenService")>
+Public Class ReportTests
+    Private ReadOnly Server As WovenServiceFixture
+
+    Public Sub New(ByVal server As WovenServiceFixture)
+        Me.Server = server
+    End Sub
+
+    Private Function Rows(ByVal sql As String) As DataTable
+        Dim ds As New DataSet
+        ds.ReadXml(New Xml.XmlNodeReader(Server.Service().ExecuteQuery(sql)))
+        Return If(ds.Tables.Count = 0, New DataTable, ds.Tables(0))
+    End Function
+
+    ' An IPO of the buyer with one order line a quantity, shipping today.
+    Private Sub AddOrder(ByVal ipono As Integer, ByVal buyerId As Integer, ByVal ParamArray quantities() As Integer)
+        Dim service = Server.Service()
+        service.ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer) values (" & buyerId & ", 'Buyer " & buyerId & "')")
+        service.ExecuteQuery("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType) values (" & ipono & ", 1, " & buyerId & ", 'B')")
+        For i = 0 To quantities.Length - 1
+            service.ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, Style, Qty, ShipQty, Rate, OrderDt, ShipDt) values (" &
+                                 ipono * 10 + i & ", " & ipono & ", 1, " & buyerId & ", 'ORD" & ipono & "-" & i & "', 'STY" & i & "', " & quantities(i) & ", 10, 2, '" & Format(Today, "yyyyMMdd") & "', '" & Format(Today, "yyyyMMdd") & "')")
+        Next
+    End Sub
+
+    Private Shared Function Find(ByVal form As Form, ByVal name As String) As Object
+        Return form.Controls.Find(name, True)(0)
+    End Function
+
+    Private Shared Sub Click(ByVal form As Form, ByVal name As String)
+        CType(Find(form, name), Button).PerformClick()
+    End Sub
+
+    Private Function Column(ByVal sql As String) As String
+        Dim values As New List(Of String)
+        For Each r As DataRow In Rows(sql).Rows
+            values.Add(r(0).ToString())
+        Next
+        Return String.Join(",", values)
+    End Function
+
+    ' Logistics › Order Closing: View lists the buyer's open order lines; ticking one and pressing
+    ' the print button closes that line alone.
+    <Fact>
+    Public Sub OrderClosingClosesTheTickedOrderLines()
+        AddOrder(701, 71, 100, 50)
+        Dim screen As New Target.FrmReportSelNew With {.Tag = "OC"}
+        screen.Show()
+        Find(screen, "txtBuyerName").Tag = 71
+        Find(screen, "ComboBoxClosed").SelectedIndex = 1
+        Dim grid = Find(screen, "AxfpSpreadOrderReview")
+        Using dialogs As New Dialogs()
+            Click(screen, "ButtonView")
+            Assert.Equal(2, grid.MaxRows)
+            Assert.Contains("Total Balance Qty =130", Find(screen, "lblTotalQty").Text)
+            grid.Row = 2
+            grid.Col = 1
+            grid.Text = 1
+            Click(screen, "CmdWindowsPrint")
+            Assert.Equal({"Order Closing: Orders Closed"}, dialogs.Seen)
+        End Using
+        screen.Close()
+        Assert.Equal("N,Y", Column("select Closed from tblOrderDtl where IPONO = 701 order by OrderId"))
+    End Sub
+
+End Class
