@@ -69,4 +69,27 @@ Public Class ReportTests
         Assert.Equal("N,Y", Column("select Closed from tblOrderDtl where IPONO = 701 order by OrderId"))
     End Sub
 
+    ' Order Transfer (FrmReportSel, Tag OT): the IPO and its lines move to the new company and
+    ' buyer once the user confirms and gives a reason, which the deletion log keeps.
+    <Fact>
+    Public Sub OrderTransferMovesTheIpoToTheNewBuyer()
+        AddOrder(702, 72, 40)
+        Server.Service().ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer) values (73, 'Buyer 73')")
+        Dim screen As New Target.FrmReportSel With {.Tag = "OT"}
+        screen.Show()
+        Find(screen, "TxtIpono").Text = "702"
+        Find(screen, "TxtOrderNo").Tag = 7020
+        Find(screen, "txtCompany").Tag = 1
+        Find(screen, "txtBuyerName").Tag = 72
+        Find(screen, "txtNewCompany").Tag = 1
+        Find(screen, "txtNewBuyer").Tag = 73
+        Using dialogs As New Dialogs("Yes", "=Wrong buyer")
+            Click(screen, "CmdChange")
+            Assert.Equal("Record Transfered", dialogs.Seen.Last().Split(":"c).Last().Trim())
+        End Using
+        screen.Close()
+        Assert.Equal("73,73", Column("select BuyerId from tblOrderHdr where IPONO = 702 union all select BuyerId from tblOrderDtl where IPONO = 702"))
+        Assert.Contains("Wrong buyer", Column("select Remarks from tbldellog"))
+    End Sub
+
 End Class
