@@ -92,4 +92,27 @@ Public Class ReportTests
         Assert.Contains("Wrong buyer", Column("select Remarks from tbldellog"))
     End Sub
 
+    ' A report's Mail button (frmReports, FrmOutlookMail): the report page is attached as it opens,
+    ' Upload adds it to the list, and Send hands the mail to Outlook; To and Subject are required.
+    <Fact>
+    Public Sub TheReportMailIsSentWithTheReportAttached()
+        Dim page = IO.Path.Combine(IO.Path.GetTempPath(), "Report.html")
+        IO.File.WriteAllText(page, "<Html><Body>Order Closing</Body></Html>")
+        Dim subject = "Report " & Guid.NewGuid().ToString("N")
+        Dim mail As New Target.FrmOutlookMail(page, "Report.html")
+        mail.Show()
+        Using dialogs As New Dialogs()
+            Click(mail, "Button1")
+            Find(mail, "TxtTo").Text = "buyer@example.com"
+            Find(mail, "TxtSub").Text = subject
+            CType(Find(mail, "LinkLabel1"), LinkLabel).GetType().GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Find(mail, "LinkLabel1"), {New LinkLabelLinkClickedEventArgs(Nothing)})
+            Click(mail, "Button1")
+            Assert.Equal({": Select the To Address", ": Mail Successfully Send"}, dialogs.Seen.Select(Function(x) x.Substring(x.IndexOf(":"))).ToArray())
+        End Using
+        mail.Close()
+        Dim sent = IO.Directory.GetFiles(IO.Path.Combine(IO.Path.GetTempPath(), "Outbox")).Select(Function(f) IO.File.ReadAllText(f)).Single(Function(t) t.Contains(subject))
+        Assert.Contains("To: buyer@example.com", sent)
+        Assert.Contains("Attachment: " & page, sent)
+    End Sub
+
 End Class
