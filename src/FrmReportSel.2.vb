@@ -265,7 +265,6 @@ Partial Public Class FrmReportSel
 
         HelpQry = HelpQry & " Order by Ipono Desc"
 
-        HelpQry = HelpQry & " Order by Ipono Desc"
         Dim frmHlp As New frmHelp
         If frmHlp.PopulateControls(1, "IPO Selection", 1, Trim(StrDeftext), True) = True Then
             frmHlp.ShowDialog()

@@ -13,3 +13,14 @@ JOIN tblOrderHdr H ON H.IPONO = D.IPONO
 LEFT JOIN tblBuyerMst B ON B.BuyerId = D.BuyerId
 LEFT JOIN tblGarmentMst G ON G.GarmentId = D.GarmentId
 LEFT JOIN tblSeasonMst S ON S.SeasonId = D.SeasonId;
+
+-- An order's costing (the order line's CostNo): the cost of a piece in fabric, trims, process and
+-- other expenses, which the Cost Estimation report multiplies by the ordered quantity.
+create table tblCostHdr (
+    CostNo INTEGER PRIMARY KEY,
+    FabricCost REAL DEFAULT 0,
+    TrimCost REAL DEFAULT 0,
+    ProcessCost REAL DEFAULT 0,
+    OthExp REAL DEFAULT 0,
+    SampPic BLOB
+);

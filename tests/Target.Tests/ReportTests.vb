@@ -92,6 +92,33 @@ Public Class ReportTests
         Assert.Contains("Wrong buyer", Column("select Remarks from tbldellog"))
     End Sub
 
+    ' Cost Estimation (Tag CE): View lists the orders, and a double click on one shows its costing
+    ' times its quantity as an HTML page in the report window.
+    <Fact>
+    Public Sub CostEstimationShowsTheOrdersCostsTimesItsQuantity()
+        AddOrder(703, 74, 200)
+        Dim service = Server.Service()
+        service.ExecuteQuery("insert into tblSeasonMst (SeasonId, Season) values (74, 'SUMMER 74')")
+        service.ExecuteQuery("insert into tblGarmentMst (GarmentId, Garment) values (74, 'SHIRT 74')")
+        service.ExecuteQuery("insert into tblCostHdr (CostNo, FabricCost, TrimCost, ProcessCost, OthExp) values (74, 2.5, 1, 0.5, 0.25)")
+        service.ExecuteQuery("update tblOrderDtl set SeasonId = 74, GarmentId = 74, CostNo = 74 where IPONO = 703")
+        Dim screen As New Target.FrmReportSelNew With {.Tag = "CE"}
+        screen.Show()
+        Find(screen, "txtBuyerName").Tag = 74
+        Click(screen, "ButtonView")
+        Dim grid = Find(screen, "AxfpSpreadOrderReview")
+        grid.SetActiveCell(2, 1)
+        screen.GetType().GetMethod("AxfpSpreadOrderReview_DblClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(screen, {grid, New AxFPSpreadADO._DSpreadEvents_DblClickEvent(2, 1)})
+        Dim report = Application.OpenForms.OfType(Of Target.frmReports)().Last()
+        report.Close()
+        screen.Close()
+        Dim page = IO.File.ReadAllText(IO.Path.Combine(Application.CommonAppDataPath, "Report.html"))
+        Assert.Contains("SHIRT 74", page)
+        For Each cost In {"500.00", "200.00", "100.00", "50.00", "850.00"}
+            Assert.Contains(">" & cost & " <", page.Replace("</font>", " <").Replace("  <", " <"))
+        Next
+    End Sub
+
     ' A report's Mail button (frmReports, FrmOutlookMail): the report page is attached as it opens,
     ' Upload adds it to the list, and Send hands the mail to Outlook; To and Subject are required.
     <Fact>
