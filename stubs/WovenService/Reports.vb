@@ -28,4 +28,50 @@ Partial Public Class Operations
                                            "update tblAssortDtl set Color = @NewColor where OrderId = @OrderId and Color = @OldColor", parameters))
     End Function
 
+    ''' <summary>
+    ''' The order sheet of an IPO (Excel_Reports/Excel2.OrderSheetPrint): its order lines, sizes, colours,
+    ''' the quantity of each colour in each size, packing and special instructions, picture, terms, then
+    ''' the ratio colours and their size ratios, in the order the callers name the tables.
+    ''' </summary>
+    Public Shared Function OrderSheetReteriveForPrint(ByVal c As SoapCall) As Object
+        Return OrderSheet(Val(c.Text("lngIpono")), 0)
+    End Function
+
+    ''' <summary>
+    ''' The factory order sheet (Excel_Reports/Excel2.FactoryOrderSheet): the order sheet of the lines
+    ''' of one work order.
+    ''' </summary>
+    Public Shared Function FactoryOrderSheetReteriveForPrint(ByVal c As SoapCall) As Object
+        Return OrderSheet(Val(c.Text("lngIpono")), Val(c.Text("lngWono")))
+    End Function
+
+    Private Const OrderLines As String = "from tblOrderDtl D left join tblWoHdr W on W.OrderId = D.OrderId where D.IPONO = @Ipono and (@WoNo = 0 or W.WoNo = @WoNo)"
+    Private Const Sizes As String = "(select A.ASize, min(A.SizeSlNo) as SlNo from tblAssortDtl A where A.OrderId in (select D.OrderId " & OrderLines & ") group by A.ASize)"
+
+    Private Shared Function OrderSheet(ByVal ipono As Integer, ByVal wono As Integer) As DataSet
+        Dim parameters As New Dictionary(Of String, Object)
+        parameters("@Ipono") = ipono
+        parameters("@WoNo") = wono
+        Dim colours = "from tblAssortHdr H left join tblColorMst C on C.ColorId = H.ColorId where H.OrderId in (select D.OrderId " & OrderLines & ") and H.AssortType {0} 'R'"
+        Dim sizeQty = "select H.OrderId, H.ColorId, H.ColorSlNo as ColorSlno, S.ASize, ifnull((select sum(A.{1}) from tblAssortDtl A where A.OrderId = H.OrderId and A.ColorSlNo = H.ColorSlNo and A.ASize = S.ASize), 0) as Qty " &
+                      "from tblAssortHdr H, " & Sizes & " S where H.OrderId in (select D.OrderId " & OrderLines & ") and H.AssortType {0} 'R' order by H.OrderId, H.ColorSlNo, S.SlNo;"
+        Dim instructions = "select Ins from (select Inst as Ins, SlNo from tblInstDtl where IPONO = @Ipono and InsType = '{0}' union all " &
+                           "select '', 0 where not exists (select 1 from tblInstDtl where IPONO = @Ipono and InsType = '{0}')) order by SlNo;"
+        Return Db.Run(
+            "select D.OrderId, ifnull(B.Buyer,'') as Buyer, ifnull(F.ShCode,'') as SupplierCode, ifnull(F.AccName,'') as Factory, ifnull(F.Addr1,'') as Addr1, " &
+            "ifnull(F.Addr2,'') as Addr2, ifnull(D.Style,'') as StyleNo, ifnull(G.Garment,'') as Garment, ifnull(H.Fabric,'') as Fabric, ifnull(D.OrderNo,'') as Pono, " &
+            "ifnull(D.ModelNo,'') as ModelNo, ifnull(D.ArtNo,'') as Article, ifnull(CO.Country,'') as Country, ifnull(D.Dest,'') as Dest, D.Qty, D.ShipDt, " &
+            "ifnull(W.ConfimCost,0) as Factory_Price, ifnull(D.Rate,0) as Buyer_Price from tblOrderDtl D join tblOrderHdr H on H.IPONO = D.IPONO " &
+            "left join tblBuyerMst B on B.BuyerId = D.BuyerId left join tblGarmentMst G on G.GarmentId = D.GarmentId left join tblCountryMst CO on CO.CountryId = D.CountryId " &
+            "left join tblWoHdr W on W.OrderId = D.OrderId left join tblGenMst F on F.AccId = W.UnitId where D.IPONO = @Ipono and (@WoNo = 0 or W.WoNo = @WoNo) order by F.AccName, D.OrderId;" &
+            "select ASize from " & Sizes & " order by SlNo;" &
+            "select H.OrderId, H.ColorId, H.ColorSlNo as ColorSlno, ifnull(C.ColorCode,'') as ColorCode, ifnull(C.ColorDesc, H.Color) as ColorDesc, H.AssortType " & String.Format(colours, "<>") & " order by H.OrderId, H.ColorSlNo;" &
+            String.Format(sizeQty, "<>", "Qty") &
+            String.Format(instructions, "P") & String.Format(instructions, "S") &
+            "select ifnull((select I.ImageData from tblImageMst I where I.ImageId = H.F_ImageId), X'') as ImageData from tblOrderHdr H where H.IPONO = @Ipono;" &
+            "select trim(ifnull(Term1,'') || ' ' || ifnull(Term2,'')) as TermsAndCond from tblOrderHdr where IPONO = @Ipono;" &
+            "select H.OrderId, H.ColorId, H.ColorSlNo as ColorSlno, ifnull(C.ColorCode,'') as ColorCode, ifnull(C.ColorDesc, H.Color) as ColorDesc, H.AssortType, H.Qty " & String.Format(colours, "=") & " order by H.OrderId, H.ColorSlNo;" &
+            String.Format(sizeQty, "=", "Ratio"), parameters)
+    End Function
+
 End Class
