@@ -119,27 +119,32 @@ Public Class ReportTests
         Next
     End Sub
 
-    ' A report's Mail button (frmReports, FrmOutlookMail): the report page is attached as it opens,
-    ' Upload adds it to the list, and Send hands the mail to Outlook; To and Subject are required.
+    ' A report's Mail button (frmReports, Attach): the mail window opens with the report page
+    ' attached, Upload adds it to the list, and Send hands the mail to Outlook; To and Subject are
+    ' required.
     <Fact>
     Public Sub TheReportMailIsSentWithTheReportAttached()
-        Dim page = IO.Path.Combine(IO.Path.GetTempPath(), "Report.html")
+        Dim page = IO.Path.Combine(Application.CommonAppDataPath, "Report.html")
         IO.File.WriteAllText(page, "<Html><Body>Order Closing</Body></Html>")
         Dim subject = "Report " & Guid.NewGuid().ToString("N")
-        Dim mail As New Target.FrmOutlookMail(page, "Report.html")
-        mail.Show()
+        Dim report As New Target.frmReports
+        report.Show()
+        CType(Find(report, "rbatt"), RadioButton).Checked = True
+        Click(report, "Txt_Mail")
+        Dim mail = Application.OpenForms.OfType(Of Target.FrmOutlookMail)().Single()
         Using dialogs As New Dialogs()
             Click(mail, "Button1")
             Find(mail, "TxtTo").Text = "buyer@example.com"
             Find(mail, "TxtSub").Text = subject
-            CType(Find(mail, "LinkLabel1"), LinkLabel).GetType().GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Find(mail, "LinkLabel1"), {New LinkLabelLinkClickedEventArgs(Nothing)})
+            GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Find(mail, "LinkLabel1"), {New LinkLabelLinkClickedEventArgs(Nothing)})
             Click(mail, "Button1")
             Assert.Equal({": Select the To Address", ": Mail Successfully Send"}, dialogs.Seen.Select(Function(x) x.Substring(x.IndexOf(":"))).ToArray())
         End Using
         mail.Close()
+        report.Close()
         Dim sent = IO.Directory.GetFiles(IO.Path.Combine(IO.Path.GetTempPath(), "Outbox")).Select(Function(f) IO.File.ReadAllText(f)).Single(Function(t) t.Contains(subject))
         Assert.Contains("To: buyer@example.com", sent)
-        Assert.Contains("Attachment: " & page, sent)
+        Assert.Contains("Attachment: " & Application.CommonAppDataPath & "\Report.html", sent)
     End Sub
 
 End Class
