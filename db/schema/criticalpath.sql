@@ -13,7 +13,6 @@ create view ViewTrackAssign as
   select Type as TATemplateDays, Type, max(TemplateGroup) as TemplateGroup
     from tblTrackAssign group by Type;
 
-create table tblpayholidaymst (HoliId integer primary key, HoliName text, HoliDt text);
 
 -- The week's day off of each company (1 Sunday .. 7 Saturday), which the plan skips.
 alter table tblCompanyMst add column WeekDays integer default 1;

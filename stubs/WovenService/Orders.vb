@@ -396,16 +396,6 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
-    ''' An XmlNode argument that carries a DataSet's XML (GetXMLDoc).
-    ''' </summary>
-    Private Shared Function XmlArg(ByVal c As SoapCall, ByVal name As String) As DataSet
-        Dim ds As New DataSet
-        Dim e = c.Arg(name)
-        If e IsNot Nothing AndAlso e.FirstChild IsNot Nothing Then ds.ReadXml(New XmlNodeReader(e.FirstChild))
-        Return ds
-    End Function
-
-    ''' <summary>
     ''' A value of the sent row; a DataSet's XML leaves out empty values.
     ''' </summary>
     Private Shared Function Field(ByVal r As DataRow, ByVal name As String) As Object

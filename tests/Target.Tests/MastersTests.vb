@@ -6,6 +6,7 @@ Imports Xunit
 ' toolbar and handlers, its result read back through the program's proxy.
 <Collection("WovenService")>
 Public Class MastersTests
+    Implements IClassFixture(Of WovenServiceFixture)
     Private ReadOnly Server As WovenServiceFixture
 
     Public Sub New(ByVal server As WovenServiceFixture)

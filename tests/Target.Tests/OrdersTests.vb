@@ -5,6 +5,7 @@ Imports Xunit
 ' The merchandising and order screens (issue 11) against the server stand-in.
 <Collection("WovenService")>
 Public Class OrdersTests
+    Implements IClassFixture(Of WovenServiceFixture)
     Private ReadOnly Server As WovenServiceFixture
 
     Public Sub New(ByVal server As WovenServiceFixture)
