@@ -1,6 +1,6 @@
 ''' <summary>
-''' The window that shows an RDLC report: the print jobs set ReportViewer1's report path, data
-''' sources and parameters, refresh it and show the window.
+''' The window that shows an RDLC report: the print jobs set ReportViewer1's LocalReport (the
+''' report file, its data sources and parameters), then call RefreshReport and show the window.
 ''' </summary>
 Public Class frmRDLCReportViewer
     Inherits System.Windows.Forms.Form

@@ -6,6 +6,7 @@ Imports Xunit
 ' toolbar buttons and the screens' own methods, the dialogs they open answered as a user would.
 <Collection("WovenService")>
 Public Class CostingTests
+    Implements IClassFixture(Of WovenServiceFixture)
     Private ReadOnly Server As WovenServiceFixture
     Private Shared Seeded As Boolean
 
