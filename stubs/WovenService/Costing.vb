@@ -98,7 +98,7 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
-    ''' Pre costing print (CostSheetDoc): table 0 the header, 1 to 3 the fabric, trim and process
+    ''' Pre costing print (CostSheetDoc): table 0 the header (with the amendment asked for), 1 to 3 the fabric, trim and process
     ''' totals, 4 the group names (each group's main fabric), 5 the break down totals, 6 the
     ''' attachments, 7 who made it and when, and 8 the amendment when lngAmendNo names one.
     ''' </summary>
@@ -108,6 +108,13 @@ Partial Public Class Operations
 
     Public Shared Function FactoryCostPrinting(ByVal c As SoapCall) As Object
         Return CostingPrint("tblFactoryCost", "tblFactoryCostAmendHdr", Val(c.Text("lngCostNo")), Val(c.Text("lngAmendNo")))
+    End Function
+
+    ''' <summary>
+    ''' The factory cost sheet as the buying house (Torsatra) prints it: the same rows.
+    ''' </summary>
+    Public Shared Function TorsatraFactoryCostPrinting(ByVal c As SoapCall) As Object
+        Return FactoryCostPrinting(c)
     End Function
 
     Private Shared Function CostingPrint(ByVal prefix As String, ByVal amends As String, ByVal costNo As Long, ByVal amendNo As Long) As Rows
@@ -120,7 +127,8 @@ Partial Public Class Operations
         Next
         Dim sql =
             "select H.*, ifnull(B.Buyer,'') as Buyer, ifnull(G.Garment,'') as Garment, ifnull(S.Season,'') as Season, ifnull(C.Company,'') as Company," &
-            " ifnull(U.UOMDesc,'') as UOMDesc, ifnull(F.AccName,'') as FactoryName from " & prefix & "Hdr H" &
+            " ifnull(U.UOMDesc,'') as UOMDesc, ifnull(F.AccName,'') as FactoryName, @AmendNo as AmendNo," &
+            " ifnull((select strftime('%d/%m/%Y', AmendDt) from " & amends & " where CostNo = @CostNo and AmendNo = @AmendNo),'') as AmendDt from " & prefix & "Hdr H" &
             " left join tblBuyerMst B on B.BuyerId = H.BuyerId left join tblGarmentMst G on G.GarmentId = H.GarmentId" &
             " left join tblSeasonMst S on S.SeasonId = H.SeasonId left join tblCompanyMst C on C.CompanyId = H.CompanyId" &
             " left join tblUOMMst U on U.UOMId = H.Qty_UOMId left join tblGenMst F on F.AccId = H.FactoryNameId where H.CostNo = @CostNo;" &

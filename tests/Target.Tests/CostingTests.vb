@@ -312,4 +312,24 @@ Public Class CostingTests
         report.Close()
     End Sub
 
+    ' Request Prn › Pre Costing Print: the costing picked by its number prints its sheet, and in the
+    ' Excel format the sheet is written to a workbook.
+    <Fact>
+    Public Sub ThePreCostingPrintScreenPrintsTheSheet()
+        Dim sheet = SaveCosting("precost", "ST-904")
+        Dim costNo = sheet.Controls.Find("txtCostNo", True)(0)
+        Dim number = costNo.Text, key = costNo.Tag
+        sheet.Close()
+        Dim f As New Target.frmReq With {.Tag = "COST"}
+        f.Show()
+        SetTag(f, "txtReqNo", number, key)
+        Answering(Sub() CType(f.Controls.Find("CmdPrint", True)(0), Button).PerformClick(), "OK")
+        Assert.True(Report IsNot Nothing, String.Join(" | ", Said))
+        Assert.EndsWith("POPLIN 40S", Report.Parameters().Find(Function(p) p.Key = "Group1").Value)
+        Assert.StartsWith("Final Costing", Report.Parameters().Find(Function(p) p.Key = "Amend").Value)
+        CType(f.Controls.Find("ComboBoxFormat", True)(0), ComboBox).SelectedIndex = 1
+        Assert.Empty(Answering(Sub() CType(f.Controls.Find("CmdPrint", True)(0), Button).PerformClick(), "OK"))
+        f.Close()
+    End Sub
+
 End Class
