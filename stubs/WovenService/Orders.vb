@@ -396,6 +396,81 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
+    ''' The first five tables of an IPO's printed sheets (frmBuyerOrder's order sheet, frmIPOReq's
+    ''' requisitions): 0 the IPO, 1 its sizes, 2 its order lines, 3 a row a line and colour, 4 a
+    ''' row a line, colour and size (every size, 0 where none).
+    ''' </summary>
+    Private Shared Function IpoSheet(ByVal key As Dictionary(Of String, Object)) As DataSet
+        Const Lines = " from tblAssortDtl a join tblOrderDtl o on o.OrderId = a.OrderId where o.IPONO = @Ipono"
+        Return Db.Run(
+            "select h.IPONO as IpoNo, h.IPODt as IpoDt, ifnull((select group_concat(OrderNo, '/') from tblOrderDtl where IPONO = h.IPONO), '') as BuyerOrdNo," &
+            " ifnull(b.Buyer,'') as Buyer, ifnull(cm.Company,'') as Company, h.F_EnqNo, h.StyleNo, ifnull(g.Garment,'') as Garment, h.TotalQty," &
+            " ifnull((select Unit from tblOrderDtl where IPONO = h.IPONO limit 1), '') as Unit, h.Fabric, ifnull(s.Season,'') as Season, h.Label as Packing," &
+            " h.Term1 as ShipSystem, ifnull((select ShipMode from tblOrderDtl where IPONO = h.IPONO limit 1), '') as Shipmode," &
+            " ifnull((select min(ShipDt) from tblOrderDtl where IPONO = h.IPONO), h.PckDt) as DelDt, h.PckDt as ReqDt" &
+            " from tblOrderHdr h left join tblBuyerMst b on b.BuyerId = h.BuyerId left join tblCompanyMst cm on cm.CompanyId = h.CompanyId" &
+            " left join tblGarmentMst g on g.GarmentId = h.F_GarmentId left join tblSeasonMst s on s.SeasonId = h.F_SeasonId where h.IPONO = @Ipono;" &
+            "select a.ASize as Sizes, a.SizeId" & Lines & " group by a.SizeId, a.ASize order by min(a.SizeSlNo);" &
+            "select o.OrderId, o.OrderNo as AssortNo, o.ModelNo, o.Dest as Destination, o.ShipDt as Shipdt from tblOrderDtl o where o.IPONO = @Ipono order by o.OrderSLNo;" &
+            "select a.OrderId, a.ColorId as Colorid, a.Color, ifnull(st.StylishDesc,'') as StylishDesc, sum(a.Qty) as Qty" &
+            " from tblAssortDtl a join tblOrderDtl o on o.OrderId = a.OrderId left join tblStylishMst st on st.StylishId = o.StylishId where o.IPONO = @Ipono" &
+            " group by a.OrderId, a.ColorId, a.Color, st.StylishDesc order by a.OrderId, min(a.ColorSlNo);" &
+            "select c.OrderId, c.ColorId as Colorid, z.SizeId, ifnull((select sum(x.Qty) from tblAssortDtl x where x.OrderId = c.OrderId and x.ColorId = c.ColorId and x.SizeId = z.SizeId), 0) as Qty" &
+            " from (select distinct a.OrderId, a.ColorId" & Lines & ") c, (select a.SizeId, min(a.SizeSlNo) as SizeSlNo" & Lines & " group by a.SizeId) z" &
+            " order by c.OrderId, c.ColorId, z.SizeSlNo", key)
+    End Function
+
+    ''' <summary>
+    ''' frmBuyerOrder's order sheet: IpoSheet, then 5 the lines' prices and 6 the IPO's
+    ''' production processes (a blank row when there are none, as the sheet checks).
+    ''' </summary>
+    Public Shared Function OrderSheetPrinting(ByVal c As SoapCall) As Object
+        Dim key As New Dictionary(Of String, Object) From {{"@Ipono", Val(c.Text("LngIpono"))}}
+        Dim ds = IpoSheet(key)
+        For Each t As DataTable In Db.Run(
+            "select ifnull(st.StylishDesc,'') as stylishDesc, o.Qty, o.Unit, o.Rate, o.Rate * o.Exchange_Rate as BuyerPrice" &
+            " from tblOrderDtl o left join tblStylishMst st on st.StylishId = o.StylishId where o.IPONO = @Ipono" &
+            " union all select '', 0, '', 0, 0 where not exists (select 1 from tblOrderDtl where IPONO = @Ipono) order by 1;" &
+            "select '' as StylishDesc, '' as ProdName, '' as FromTorsatra", key).Tables.Cast(Of DataTable).ToList()
+            t.DataSet.Tables.Remove(t)
+            t.TableName = "Table" & ds.Tables.Count
+            ds.Tables.Add(t)
+        Next
+        Return New Rows(ds)
+    End Function
+
+    ''' <summary>
+    ''' frmIPOReq's fabric requisition: IpoSheet, then 5 the IPO's fabric specification.
+    ''' </summary>
+    Public Shared Function FabricReqPrinting(ByVal c As SoapCall) As Object
+        Return IpoRequisition(c, "select ifnull(f.ItemCode,'') as fabric, ifnull(f.GSM,'') as Gsm, s.Color, ifnull(cl.ColorDesc,'') as Gar_Color, s.Cons, s.Estimate as Qty," &
+            " s.Source, s.Allow, s.Amount, ifnull(u.UOMCode, s.Unit) as UOMCode, s.FabReqDt as RequiredDate" &
+            " from tblFabSpec s join tblOrderDtl o on o.OrderId = s.OrderId left join tblFabricMst f on f.FabId = s.FabId" &
+            " left join tblColorMst cl on cl.ColorId = s.Garment_ColorId left join tblUOMMst u on u.UOMId = s.Qty_UOMID where o.IPONO = @Ipono order by s.InsertId")
+    End Function
+
+    ''' <summary>
+    ''' frmIPOReq's trim requisition: IpoSheet, then 5 the IPO's trim specification.
+    ''' </summary>
+    Public Shared Function TrimReqPrinting(ByVal c As SoapCall) As Object
+        Return IpoRequisition(c, "select s.ItemDesc, s.ITSize as Quality, s.ITColor as Color, ifnull(sz.Sizes,'') as GarSize, s.ITStyle as Ref, s.Cons, s.Estimate as Qty," &
+            " s.Source, s.Allow, s.Amount, ifnull(u.UOMCode, s.Unit) as UOMCode, s.TrimReqDt as RequiredDate" &
+            " from tblTrimSpec s left join tblSizeMst sz on sz.SizeId = s.Garment_SizeId left join tblUOMMst u on u.UOMId = s.Qty_UOMID" &
+            " where s.Ipono = @Ipono order by s.Slno")
+    End Function
+
+    Private Shared Function IpoRequisition(ByVal c As SoapCall, ByVal items As String) As Object
+        Dim key As New Dictionary(Of String, Object) From {{"@Ipono", Val(c.Text("LngIpono"))}}
+        Dim ds = IpoSheet(key)
+        Dim t = Db.Run(items, key).Tables(0)
+        t.DataSet.Tables.Remove(t)
+        If t.Rows.Count = 0 Then t.Rows.Add(t.NewRow)
+        t.TableName = "Table5"
+        ds.Tables.Add(t)
+        Return New Rows(ds)
+    End Function
+
+    ''' <summary>
     ''' An XmlNode argument that carries a DataSet's XML (GetXMLDoc).
     ''' </summary>
     Private Shared Function XmlArg(ByVal c As SoapCall, ByVal name As String) As DataSet

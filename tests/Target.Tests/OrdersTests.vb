@@ -186,6 +186,36 @@ Public Class OrdersTests
         Assert.Equal("N", Tables(Server.Service().ExecuteQuery("select TrimSpec from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
     End Sub
 
+    ' Fabric Requisition (frmIPOReq by its Tag FABIPO): Print writes the IPO's sizes, its order
+    ' lines' colour quantities and its fabric specification into the report it shows.
+    <Fact>
+    Public Sub TheFabricRequisitionPrintsTheIposAssortmentAndFabrics()
+        Server.Service().ExecuteQuery("insert into tblFabricMst (FabId, ItemCode) values (82, 'TWILL-20')")
+        Dim orderId = NewOrder("FR-1", 90)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Dim assort As New DataSet
+        assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "NAVY", "ColorSlNo", 1, "Qty", 90, "OrderQty", 90, "AssortType", "S", "ColorId", 72))
+        assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "NAVY", "ColorSlNo", 1, "Qty", 90, "OrderQty", 90, "ASize", "XL", "SizeSlNo", 1, "ColorId", 72, "SizeId", 13))
+        Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        Dim spec As New DataSet
+        spec.Tables.Add(Table("tblFabSpec", "OrderId", orderId, "SpNo", 0, "InsertId", 0, "FabId", 82, "Cons", 1.4, "Estimate", 126, "Source", "Local"))
+        Assert.Equal("", Server.Service().FabricSpecSave(Doc(spec)))
+        Using f As New Target.frmIPOReq With {.Tag = "FABIPO"}, boxes As New Dialogs()
+            f.Show()
+            Member(f, "txtIpoNo").Text = ipo
+            Member(f, "ChkBreakdown").Checked = True
+            Run(f, "CmdPrint_Click", f, EventArgs.Empty)
+            Dim html = IO.File.ReadAllText(Application.CommonAppDataPath & "\Report.html")
+            Assert.Contains("XL", html)
+            Assert.Contains("NAVY", html)
+            Assert.Contains("TWILL-20", html)
+        End Using
+        ' The report window the print opened.
+        For Each window In Application.OpenForms.Cast(Of Form)().ToList()
+            window.Close()
+        Next
+    End Sub
+
     ' The buyer order as frmBuyerOrder.Save sends it, read back as frmBuyerOrder.Retrieve reads it.
     <Fact>
     Public Sub ABuyerOrderSavedIsReadBackAndDeleted()
