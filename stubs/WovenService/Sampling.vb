@@ -9,30 +9,30 @@ Partial Public Class Operations
 
     Public Shared Function kSampleSave(ByVal c As SoapCall) As Object
         Dim photo = c.Text("Photo")
-        Return SaveDocument(c, "SampNo", "SampsNo",
+        Return SaveDocument(c, "SampNo", "SampsNo", {"tblSampleAssort", "tblSampleFabricDtl", "tblSampleTrims", "tblProdProcess", "tblAPP"},
                             Sub(id) If photo <> "" Then Db.Run("update tblSampleHdr set SampPic = @Pic where SampNo = @Id", Values("@Pic", Convert.FromBase64String(photo), "@Id", id)))
     End Function
 
     Public Shared Function kSampleCutSlipSave(ByVal c As SoapCall) As Object
-        Return SaveDocument(c, "SCutSlipId", "SCutSlipNo")
+        Return SaveDocument(c, "SCutSlipId", "SCutSlipNo", {"tblSample_CutSlipFabricDtl", "TblSample_CutSlipAssortDtl"})
     End Function
 
     Public Shared Function kSampleDispatchSave(ByVal c As SoapCall) As Object
-        Return SaveDocument(c, "DispatchId", "DispatchNo")
+        Return SaveDocument(c, "DispatchId", "DispatchNo", {"tblSample_DispatchDtl"})
     End Function
 
     ''' <summary>
     ''' The receipt's id (FabRecid), under which FabricImageSave keeps the swatches.
     ''' </summary>
     Public Shared Function FabricReceiptSave(ByVal c As SoapCall) As Object
-        Return SaveDocument(c, "FabRecid", "Grn_no", Nothing, True)
+        Return SaveDocument(c, "FabRecid", "Grn_no", {"tblFabricRecDtl"}, Nothing, True)
     End Function
 
     ''' <summary>
     ''' The delivery note's id; each received line keeps what is issued of it (updateIssQty).
     ''' </summary>
     Public Shared Function FabricIssueSave(ByVal c As SoapCall) As Object
-        Dim result = SaveDocument(c, "FabricIssue_id", "Gdn_no", Nothing, True)
+        Dim result = SaveDocument(c, "FabricIssue_id", "Gdn_no", {"tblFabricIssueDtl"}, Nothing, True)
         Db.Run("update tblFabricRecDtl set updateIssQty = ifnull((select sum(Issue_Qty) from tblFabricIssueDtl where FabRecDtlId = tblFabricRecDtl.FabRecDtlid), 0)", Nothing)
         Return result
     End Function
@@ -134,11 +134,12 @@ Partial Public Class Operations
         "ifnull(C.City, '') as cmCity, ifnull(C.State, '') as cmState, ifnull(C.Country, '') as cmCountry, ifnull(C.Pincode, '') as cmPincode, '' as cmTel, '' as cmMailId, '' as cmWebsite"
 
     ''' <summary>
-    ''' Writes a document: on New the header gets the next id and number and every row the id; on
-    ''' Edit the rows kept under the id are replaced by the sent ones; on Delete they are removed.
+    ''' Writes a document (a header and its detail tables): on New the header gets the next id and
+    ''' number and every row the id; on Edit the rows kept under the id are replaced by the sent
+    ''' ones; on Delete they are removed.
     ''' Answers the document's number (its id where byId), or "Error: ..." when the SQL fails.
     ''' </summary>
-    Private Shared Function SaveDocument(ByVal c As SoapCall, ByVal idColumn As String, ByVal noColumn As String,
+    Private Shared Function SaveDocument(ByVal c As SoapCall, ByVal idColumn As String, ByVal noColumn As String, ByVal details() As String,
                                          Optional ByVal saved As Action(Of Long) = Nothing, Optional ByVal byId As Boolean = False) As String
         Dim ds As New DataSet
         For Each n As XmlNode In c.Arg("xmlDoc").ChildNodes
@@ -155,8 +156,8 @@ Partial Public Class Operations
                 no = Db.Run("select ifnull(max(cast(" & noColumn & " as integer)), 0) + 1 from " & table, Nothing).Tables(0).Rows(0)(0).ToString
                 header(noColumn) = no
             End If
-            For Each t As DataTable In ds.Tables
-                If Columns(t.TableName).ContainsKey(idColumn.ToLower) Then Db.Run("delete from " & t.TableName & " where " & idColumn & " = @Id", Values("@Id", id))
+            For Each table In details.Concat({ds.Tables(0).TableName})
+                Db.Run("delete from " & table & " where " & idColumn & " = @Id", Values("@Id", id))
             Next
             If opType <> "Delete" Then
                 For Each t As DataTable In ds.Tables

@@ -1,0 +1,253 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+' The sampling and sample inventory screens against the server stand-in: each job run through the
+' screen's own toolbar and methods, the result read back through the program's proxy.
+<Collection("WovenService")>
+Public Class SamplingTests
+    Private ReadOnly Server As WovenServiceFixture
+
+    Public Sub New(ByVal server As WovenServiceFixture)
+        Me.Server = server
+    End Sub
+
+    Private Function Rows(ByVal sql As String) As DataTable
+        Dim ds = Target.modCommon.cnvtToDs(ToDocument(Server.Service().ExecuteQuery(sql)))
+        Return If(ds.Tables.Count = 0, New DataTable, ds.Tables(0))
+    End Function
+
+    Private Shared Function ToDocument(ByVal node As Xml.XmlNode) As Xml.XmlDocument
+        Dim doc As New Xml.XmlDocument
+        doc.LoadXml(node.OuterXml)
+        Return doc
+    End Function
+
+    ' Calls a screen's own (private) method, answering Yes or OK to each message box it shows;
+    ' gives back the messages' texts.
+    Private Shared Function Run(ByVal screen As Form, ByVal method As String, ByVal ParamArray args() As Object) As List(Of String)
+        Dim messages As New List(Of String)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each window As Form In Application.OpenForms
+                                       If window Is screen OrElse Not window.Visible OrElse Not window.Modal Then Continue For
+                                       Dim text = window.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                       messages.Add(If(text Is Nothing, window.Text, CStr(text.GetValue(window))))
+                                       For Each button In window.Controls.OfType(Of Button)()
+                                           If button.Text.Replace("&", "") = "Yes" OrElse button.Text = "OK" Then button.PerformClick() : Exit For
+                                       Next
+                                       Exit For
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            screen.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(screen, args)
+        Finally
+            timer.Dispose()
+        End Try
+        Return messages
+    End Function
+
+    ' Presses a toolbar button, found by its tag, as a click on it does.
+    Private Shared Function Press(ByVal screen As Form, ByVal tag As String) As List(Of String)
+        Dim bar = CType(screen.Controls.Find("tbrGeneral", True)(0), ToolBar)
+        Dim button = bar.Buttons.Cast(Of ToolBarButton)().First(Function(b) CStr(b.Tag) = tag)
+        Return Run(screen, "tbrGeneral_ButtonClick", bar, New ToolBarButtonClickEventArgs(button))
+    End Function
+
+    Private Shared Function Find(ByVal screen As Form, ByVal name As String) As Object
+        Return screen.Controls.Find(name, True)(0)
+    End Function
+
+    Private Shared Sub SetCell(ByVal grid As Object, ByVal row As Integer, ByVal col As Integer, ByVal text As String, Optional ByVal tag As String = Nothing)
+        grid.Row = row
+        grid.Col = col
+        grid.Text = text
+        If tag IsNot Nothing Then grid.CellTag = tag
+    End Sub
+
+    Private Shared Function Cell(ByVal grid As Object, ByVal row As Integer, ByVal col As Integer) As String
+        grid.Row = row
+        grid.Col = col
+        Return grid.Text
+    End Function
+
+    Private Sub AddMasters()
+        Dim service = Server.Service()
+        service.ExecuteQuery("insert or replace into tblBuyerMst (BuyerId, Buyer) values (71, 'NORDIC WEAR')")
+        service.ExecuteQuery("insert or replace into tblSampleTypeMst (STypeId, SampleType) values (72, 'FIT SAMPLE')")
+        service.ExecuteQuery("insert or replace into tblGarmentMst (GarmentId, Garment) values (73, 'SHIRT')")
+    End Sub
+
+    ' Cut Slip: New, fields and grids filled, Save; the slip is kept with its fabric and garments
+    ' and a reopened screen shows them again.
+    <Fact>
+    Public Sub ACutSlipSavedFromTheScreenIsKeptAndShowsAgainWhenReopened()
+        Dim slip = SaveCutSlip("B7", 7001)
+        Assert.Equal("71|B7|" & Today.ToString("dd/MM/yyyy"), slip("BuyerId") & "|" & slip("BoxNo") & "|" & slip("SCutslipDate"))
+        Dim reopened As New Target.frmCutSlips(CLng(slip("SCutSlipId")))
+        Assert.Equal("5001|POPLIN", Cell(reopened.grdFabDetails, 1, 2) & "|" & Cell(reopened.grdFabDetails, 1, 4))
+        Assert.Equal("NAVY|M|12|7001", Cell(reopened.GrdAssort, 1, 2) & "|" & Cell(reopened.GrdAssort, 1, 3) & "|" & Cell(reopened.GrdAssort, 1, 4) & "|" & Cell(reopened.GrdAssort, 1, 5))
+        reopened.Dispose()
+    End Sub
+
+    ' Cut Slip: Delete, answered Yes, removes the slip and its lines.
+    <Fact>
+    Public Sub ACutSlipDeletedFromTheScreenIsGone()
+        Dim slip = SaveCutSlip("B8", 7002)
+        Dim id = slip("SCutSlipId")
+        Dim screen As New Target.frmCutSlips
+        screen.Show()
+        ' As the cut slip lookup leaves it.
+        screen.txtCutSlipNo.Text = slip("SCutSlipNo") : screen.txtCutSlipNo.Tag = id
+        Assert.Contains("Record Deleted", Press(screen, "Delete"))
+        screen.Close()
+        Assert.Equal("0|0", Rows("select count(*) from tblSample_CutSlipHdr where SCutSlipId = " & id).Rows(0)(0) & "|" & Rows("select count(*) from TblSample_CutSlipAssortDtl where SCutSlipId = " & id).Rows(0)(0))
+    End Sub
+
+    ' Dispatch: garments of a cut slip sent out; the sample stock report shows what is left.
+    <Fact>
+    Public Sub ADispatchFromACutSlipLowersItsSampleStock()
+        Dim id = SaveCutSlip("B9", 7003)("SCutSlipId")
+        Dim garment = Rows("select SAssortDtlId from TblSample_CutSlipAssortDtl where SCutSlipId = " & id).Rows(0)(0)
+        Dim screen As New Target.frmDispatch
+        screen.Show()
+        Press(screen, "Add")
+        Find(screen, "txtCompany").Tag = 1
+        Find(screen, "txtDispatchTo").Tag = 71
+        Find(screen, "txtCutNo").Tag = id
+        Dim grid = Find(screen, "grdGarmentDetails")
+        SetCell(grid, 1, 1, "1")
+        SetCell(grid, 1, 2, "7003", garment)
+        SetCell(grid, 1, 3, "NAVY")
+        SetCell(grid, 1, 4, "M")
+        SetCell(grid, 1, 5, "12")
+        SetCell(grid, 1, 6, "12")
+        SetCell(grid, 1, 7, "5")
+        Assert.Contains("Record Saved", Press(screen, "Save"))
+        screen.Close()
+
+        Dim report As New Target.SampleStockReport
+        report.Show()
+        Run(report, "View")
+        Dim stock = Find(report, "GridDetails")
+        Dim found = Enumerable.Range(1, stock.MaxRows).Where(Function(r) Enumerable.Range(1, stock.MaxCols).Any(Function(c) Cell(stock, r, c) = "B9")).ToList()
+        Assert.Single(found)
+        Dim line = Enumerable.Range(1, stock.MaxCols).Select(Function(c) Cell(stock, found(0), c)).ToList()
+        Assert.Equal({"12", "5", "7"}, line.Skip(line.IndexOf("M") + 1).Take(3))
+        report.Close()
+    End Sub
+
+    ' Saves a cut slip of one fabric and one garment line (box, garment barcode) through the Cut
+    ' Slip screen; gives its header as kept.
+    Private Function SaveCutSlip(ByVal box As String, ByVal barcode As Integer) As DataRow
+        AddMasters()
+        Dim screen As New Target.frmCutSlips
+        screen.Show()
+        Press(screen, "Add")
+        screen.txtCompany.Tag = 1
+        screen.txtBuyer.Text = "NORDIC WEAR" : screen.txtBuyer.Tag = 71
+        screen.txtSampleType.Text = "FIT SAMPLE" : screen.txtSampleType.Tag = 72
+        screen.txtStyle.Text = "NW-100"
+        screen.txtGarDesc.Text = "SHIRT" : screen.txtGarDesc.Tag = 73
+        screen.txtBoxNo.Text = box
+        SetCell(screen.grdFabDetails, 1, 1, "1")
+        SetCell(screen.grdFabDetails, 1, 2, "5001", "9")
+        SetCell(screen.grdFabDetails, 1, 4, "POPLIN")
+        SetCell(screen.GrdAssort, 1, 1, "1")
+        SetCell(screen.GrdAssort, 1, 2, "NAVY", "4")
+        SetCell(screen.GrdAssort, 1, 3, "M")
+        SetCell(screen.GrdAssort, 1, 4, "12")
+        SetCell(screen.GrdAssort, 1, 5, CStr(barcode))
+        Assert.Contains("Record Saved", Press(screen, "Save"))
+        screen.Close()
+        Return Rows("select SCutSlipId, SCutSlipNo, BuyerId, BoxNo, convert(varchar(10), SCutslipDate, 103) as SCutslipDate from tblSample_CutSlipHdr where BoxNo = '" & box & "'").Rows(0)
+    End Function
+
+    ' Goods Receipt Note: a received roll saved from the screen is kept with its GRN number, and the
+    ' print it offers shows the roll in the report window.
+    <Fact>
+    Public Sub AGoodsReceiptSavedFromTheScreenIsKeptAndPrinted()
+        Dim roll = ReceiveRoll("CH-11", "8101", 40)
+        Assert.Equal("NAVY|40|0", roll("Color") & "|" & roll("Qty_Received") & "|" & roll("updateIssQty"))
+        Assert.Equal("CH-11|NAVY|40", Printed.Rows(0)("ChallanRef") & "|" & Printed.Rows(0)("Color") & "|" & Printed.Rows(0)("Qty_Received"))
+    End Sub
+
+    ' Goods Delivery Note: a roll loaded by its barcode and issued in part; the receipt's line
+    ' keeps what is issued, and the inventory report shows what is left.
+    <Fact>
+    Public Sub AnIssueFromAReceivedRollLowersItsStockInTheInventoryReport()
+        ReceiveRoll("CH-12", "8102", 25)
+        Dim issue As New Target.SamFabricIssue
+        issue.Show()
+        Press(issue, "Add")
+        Find(issue, "txtCompany").Tag = 1
+        Find(issue, "txtPrepared").Tag = 1
+        Find(issue, "txtIssueTo").Text = "CUTTING"
+        Run(issue, "RetriveReceipt_Edit_New", CLng(8102))
+        SetCell(Find(issue, "GridDetails"), 1, 18, "10")
+        Assert.Contains("Record Saved", Press(issue, "Save"))
+        issue.Close()
+        Dim printed = CloseViewers()
+        Assert.Equal("NAVY|10", printed.Rows(0)("Color") & "|" & printed.Rows(0)("Issue_Qty"))
+        Assert.Equal("10", Rows("select updateIssQty from tblFabricRecDtl where Fbarcode = '8102'").Rows(0)(0))
+
+        Dim report As New Target.FabricInventoryReport
+        report.Show()
+        Find(report, "cbWidth").Checked = True
+        Run(report, "View")
+        Dim grid = Find(report, "GridDetails")
+        Dim found = Enumerable.Range(1, grid.MaxRows).Where(Function(r) Cell(grid, r, 1) = "CH-12").ToList()
+        Assert.Single(found)
+        report.Close()
+        Dim stock = Rows("select Qty_Received - updateIssQty from tblFabricRecDtl where Fbarcode = '8102'")
+        Assert.Equal("15", stock.Rows(0)(0))
+    End Sub
+
+    ' The lines of the last print the screens showed, whose report windows it closes.
+    Private Printed As DataTable
+
+    Private Shared Function CloseViewers() As DataTable
+        Dim viewers = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().ToList()
+        Dim lines = CType(Find(viewers.Last(), "ReportViewer1").LocalReport.DataSources(0).Value, DataTable)
+        viewers.ForEach(Sub(v) v.Close())
+        Return lines
+    End Function
+
+    ' Saves one received roll through the Goods Receipt Note screen; gives its line as kept.
+    Private Function ReceiveRoll(ByVal challan As String, ByVal barcode As String, ByVal quantity As Integer) As DataRow
+        AddMasters()
+        Server.Service().ExecuteQuery("insert or replace into tblGenMst (AccId, AccName, AccType) values (74, 'COTTON MILLS', 'S')")
+        Server.Service().ExecuteQuery("insert or replace into tblTypeMst (TypeId, ItemType, Type) values (75, 'POPLIN', 'F')")
+        Server.Service().ExecuteQuery("insert or replace into tblContentMst (ContentId, Content) values (76, 'COTTON 100%')")
+        Server.Service().ExecuteQuery("insert or replace into tblUOMMst (UOMId, UOMCode, UOMDesc) values (77, 'MTR', 'METRES')")
+        Dim screen As New Target.SamFabricReceipt
+        ' The login's date, which the receipt's date may not pass.
+        Target.modCommon.gDate = CStr(Today)
+        screen.Show()
+        Press(screen, "Add")
+        Find(screen, "txtCompany").Tag = 1
+        Find(screen, "txtPrepared").Tag = 1
+        screen.txtSupplier.Text = "COTTON MILLS" : screen.txtSupplier.Tag = 74
+        Find(screen, "txtChellanRef").Text = challan
+        Dim grid = Find(screen, "GridDetails")
+        SetCell(grid, 1, 1, "1")
+        SetCell(grid, 1, 2, "NORDIC WEAR", "71")
+        SetCell(grid, 1, 5, "Development")
+        SetCell(grid, 1, 6, "NW-100")
+        SetCell(grid, 1, 11, "HOD-A")
+        SetCell(grid, 1, 13, "POPLIN", "75")
+        SetCell(grid, 1, 14, "COTTON 100%", "76")
+        SetCell(grid, 1, 15, "120")
+        SetCell(grid, 1, 16, "58")
+        SetCell(grid, 1, 17, "NAVY")
+        SetCell(grid, 1, 19, CStr(quantity))
+        SetCell(grid, 1, 20, "MTR", "77")
+        SetCell(grid, 1, 26, barcode)
+        Assert.Contains("Record Saved", Press(screen, "Save"))
+        screen.Close()
+        Printed = CloseViewers()
+        Return Rows("select * from tblFabricRecDtl where Fbarcode = '" & barcode & "'").Rows(0)
+    End Function
+
+End Class
