@@ -15,8 +15,8 @@ create view ViewTrackAssign as
 
 create table tblpayholidaymst (HoliId integer primary key, HoliName text, HoliDt text);
 
--- The week's day off of each company (1 Sunday .. 7 Saturday), which the plan skips.
-alter table tblCompanyMst add column WeekDays integer default 1;
+-- The week's day off of each company (0 Sunday .. 6 Saturday), which the plan skips.
+alter table tblCompanyMst add column WeekDays integer default 0;
 
 -- A critical path: Type B (an order, by Ipono) or S (a sample, by SampleId).
 create table tblCPhdr (

@@ -30,6 +30,7 @@ create table tblOrderHdr (
     F_SampleNo INTEGER DEFAULT 0,
     Composition_Id INTEGER,
     Division_Id INTEGER,
+    TAStatus TEXT DEFAULT 'N',
     SCountryId INTEGER
 );
 

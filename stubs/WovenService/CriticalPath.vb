@@ -46,7 +46,10 @@ Partial Public Class Operations
                          End Function)
     End Function
 
-    ''' <summary>Saves a new critical path (its Header, Detail and UserDetail tables) and answers its number.</summary>
+    ''' <summary>
+    ''' Saves a new critical path (its Header, Detail and UserDetail tables) and answers its number; the
+    ''' order is marked as having one (TAStatus), as the IPO lookup of a new path reads it.
+    ''' </summary>
     Public Shared Function InsertCriticalPath(ByVal c As SoapCall) As Object
         Dim cp = c.DataSetArg("CriticalPathS")
         Dim no = CInt(Db.Run("select ifnull(max(TANo), 0) + 1 from tblCPhdr", Nothing).Tables(0).Rows(0)(0))
@@ -54,9 +57,10 @@ Partial Public Class Operations
         Dim values = HeaderValues(h, no)
         values("@EntryUserID") = h("CreatorID")
         Db.Run("insert into tblCPhdr (TANo, TADt, Type, CompanyID, BuyerID, Ipono, SampleID, SampleNo, SampleDate, OrderNo, Qty, UOM, " &
-               "OrderDate, ShipDt, Style, SeasonID, GarmentID, PlanDtBasedOn, PlanDtType, PlanBaseDate, EntryUserID, EntryDt, Closed, Template_Type) " &
-               "values (@TANo, @TADt, @Type, @CompanyID, @BuyerID, @Ipono, @SampleID, @SampleNo, @SampleDate, @OrderNo, @Qty, @UOM, " &
-               "@OrderDate, @ShipDt, @Style, @SeasonID, @GarmentID, @PlanDtBasedOn, @PlanDtType, @PlanBaseDate, @EntryUserID, datetime('now','localtime'), @Closed, @Template_Type)", values)
+               "OrderDate, ShipDt, Style, SeasonID, GarmentID, PlanDtBasedOn, PlanDtType, PlanBaseDate, EntryUserID, EntryDt, LstModifyId, LstUpdDt, Closed, Template_Type) " &
+               "values (@TANo, @TADt, @Type, @CompanyID, @BuyerID, @Ipono, @SampleID, @SampleNo, @SampleDate, @OrderNo, @Qty, @UOM, @OrderDate, @ShipDt, @Style, " &
+               "@SeasonID, @GarmentID, @PlanDtBasedOn, @PlanDtType, @PlanBaseDate, @EntryUserID, datetime('now','localtime'), @EntryUserID, datetime('now','localtime'), @Closed, @Template_Type); " &
+               "update tblOrderHdr set TAStatus = 'Y' where IPONO = @Ipono and @Type = 'B'", values)
         SaveTasks(cp, no)
         Return no
     End Function
@@ -78,7 +82,8 @@ Partial Public Class Operations
 
     Public Shared Function DeleteCriticalPath(ByVal c As SoapCall) As Object
         Dim no = Named("@TANo", c.DataSetArg("CriticalPathS").Tables("Header").Rows(0)("CriticalPathNo"))
-        Db.Run("delete from tblCPhistorydtl where TANo = @TANo; delete from tblCPuserdtl where TANo = @TANo; " &
+        Db.Run("update tblOrderHdr set TAStatus = 'N' where IPONO = (select Ipono from tblCPhdr where TANo = @TANo and Type = 'B'); " &
+               "delete from tblCPhistorydtl where TANo = @TANo; delete from tblCPuserdtl where TANo = @TANo; " &
                "delete from tblCPdtl where TANo = @TANo; delete from tblCPhdr where TANo = @TANo", no)
         Return True
     End Function

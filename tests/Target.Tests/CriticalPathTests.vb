@@ -102,4 +102,69 @@ Public Class CriticalPathTests
         again.Close()
     End Sub
 
+    ' Picks the first row of the help list that the action opens.
+    Private Shared Sub PickingFirst(ByVal action As Action)
+        Dim timer As New Timer With {.Interval = 150}
+        AddHandler timer.Tick, Sub()
+                                   For Each window In Application.OpenForms.Cast(Of Form)().ToArray()
+                                       Dim found = window.Controls.Find("lstView", True)
+                                       If window.Visible AndAlso found.Length > 0 AndAlso CType(found(0), ListView).Items.Count > 0 Then
+                                           timer.Stop()
+                                           CType(found(0), ListView).Items(0).Selected = True
+                                           GetType(Control).GetMethod("OnKeyDown", Flags).Invoke(found(0), {New KeyEventArgs(Keys.Enter)})
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Dispose()
+        End Try
+    End Sub
+
+    ' A critical path planned from a template: the tasks' dates skip the holiday and the company's
+    ' day off (Sunday), the path saves, shows again through the screen's lookup, and deletes.
+    <Fact>
+    Public Sub ACriticalPathIsPlannedSavedFoundAgainAndDeleted()
+        Sql("insert into tblTrackMst (TrackId, TrackName) values (201, 'Lab dips'), (202, 'Fit sample')")
+        Sql("insert into tblTrackAssign (TrackID, Slno, Type, Days, DependID, TaskGroup, UserList) values (201, 1, 'T30', 3, 0, 'D', '1'), (202, 2, 'T30', 4, 201, 'D', '')")
+        Sql("insert into tblpayholidaymst (HoliId, HoliName, HoliDt) values (1, 'Pongal', '2026-01-07')")
+        Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId) values (9001, 1, 1)")
+        Target.modCommon.gblUserDet.strBuyerIds = "(1)"
+        Dim f As New Target.Form1
+        f.Show()
+        Press(f, "Add")
+        Dim cp = CType(f.GetType().GetField("CriticalPathS", Flags).GetValue(f), DataSet)
+        With cp.Tables("Header").Rows(0)
+            .Item("CompanyID") = 1 : .Item("Company") = "TARGET GARMENTS" : .Item("BuyerID") = 1 : .Item("Buyer") = "ACME"
+            .Item("Style") = "ST-1" : .Item("OrderTypeIsBulk") = True : .Item("Ipono") = 9001 : .Item("OrderQty") = 500
+            .Item("OrderNo") = "PO-1" : .Item("OrderDate") = #1/5/2026# : .Item("ShipDate") = #2/20/2026# : .Item("Template") = "T30"
+        End With
+        Run(f, "ResetHeaderBindings")
+        f.GetType().GetField("WeekDay", Flags).SetValue(f, Run(f, "GetWeekDay", 1))
+        Ctl(Of TextBox)(f, "txtTemplate").Text = "T30"
+        Run(f, "LoadTemplate", "T30")
+        Press(f, "Save")
+
+        Dim saved = Rows("select H.TANo, D.TrackID, D.PlannedDt from tblCPhdr H join tblCPdtl D on D.TANo = H.TANo where H.Ipono = 9001 order by D.TaSlno")
+        Assert.Equal("201 2026-01-09|202 2026-01-14", String.Join("|", saved.Rows.Cast(Of DataRow)().Select(Function(r) r("TrackID") & " " & r("PlannedDt"))))
+        Assert.Equal("201 1", Rows("select TrackID || ' ' || UserID from tblCPuserdtl").Rows(0)(0))
+        Assert.Equal("Y", Rows("select TAStatus from tblOrderHdr where IPONO = 9001").Rows(0)(0))
+        f.Close()
+
+        Dim again As New Target.Form1
+        again.Show()
+        PickingFirst(Sub() Run(again, "CriticalPathHelp", ""))
+        Assert.Equal(saved.Rows(0)("TANo").ToString, Ctl(Of TextBox)(again, "txtCriticalPathNo").Text)
+        Assert.Equal("ST-1", Ctl(Of TextBox)(again, "txtStyle").Text)
+        Dim grid = Ctl(Of AxFPSpread.AxvaSpread)(again, "grdDetails")
+        Assert.Equal("Lab dips|Fit sample|Lab dips|Administrator", String.Join("|", Cell(grid, 1, 2), Cell(grid, 2, 2), Cell(grid, 2, 5), Cell(grid, 1, 7)))
+
+        Press(again, "Delete")
+        Assert.Equal(0, Rows("select * from tblCPhdr where Ipono = 9001").Rows.Count)
+        Assert.Equal("N", Rows("select TAStatus from tblOrderHdr where IPONO = 9001").Rows(0)(0))
+        again.Close()
+    End Sub
+
 End Class
