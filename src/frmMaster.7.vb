@@ -175,11 +175,11 @@ Partial Public Class frmMaster
         End With
     End Sub
 
-    Private Sub Label16_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label16_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label16.Click
         pnlcountry.Visible = True
     End Sub
 
-    Private Sub CountryButton_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CountryButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CountryButton.Click
 
         AddCountryDetails()
         pnlcountry.Visible = False
@@ -243,12 +243,12 @@ Partial Public Class frmMaster
         End Try
     End Sub
 
-    Private Sub BtnCountryClose_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BtnCountryClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnCountryClose.Click
         pnlcountry.Visible = False
         CountrySelected = True
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' The country tab is tested first. When it can take focus, the category grid is not
         ' touched.
         If TabCountry.CanFocus = True Then
@@ -261,18 +261,18 @@ Partial Public Class frmMaster
 
     End Sub
 
-    Private Sub lnkCategory_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lnkCategory_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkCategory.LinkClicked
         pnlCat.Visible = True
     End Sub
 
-    Private Sub btnCatLoad_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnCatLoad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCatLoad.Click
         AddCategoryDetails()
         pnlCat.Visible = False
         ' Set to True on both load and close, matching the country panel.
         CatSelected = True
     End Sub
 
-    Private Sub btnCatClose_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnCatClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCatClose.Click
         pnlCat.Visible = False
         CatSelected = True
     End Sub
@@ -281,43 +281,43 @@ Partial Public Class frmMaster
 
     End Sub
 
-    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupBox1.Enter
 
     End Sub
 
-    Private Sub Label20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label20.Click
 
     End Sub
 
-    Private Sub TextBoxPwd_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxPwd_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxPwd.TextChanged
 
     End Sub
 
-    Private Sub Label19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label19.Click
 
     End Sub
 
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
 
     End Sub
 
-    Private Sub Label18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label18_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label18.Click
 
     End Sub
 
-    Private Sub TextBoxSMTPPort_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxSMTPPort_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxSMTPPort.TextChanged
 
     End Sub
 
-    Private Sub ChkSSL_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChkSSL_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkSSL.CheckedChanged
 
     End Sub
 
-    Private Sub Label17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label17.Click
 
     End Sub
 
-    Private Sub TextBoxOutSMTP_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TextBoxOutSMTP_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxOutSMTP.TextChanged
 
     End Sub
 
@@ -333,7 +333,7 @@ Partial Public Class frmMaster
 
     End Sub
 
-    Private Sub pnlcountry_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub pnlcountry_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlcountry.Paint
 
     End Sub
 
@@ -341,20 +341,20 @@ Partial Public Class frmMaster
 
     End Sub
 
-    Private Sub lblCompanyBank_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lblCompanyBank_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblCompanyBank.Click
         ' Passes a synthetic F2 into the key handler so that clicking the label opens the same
         ' lookup as the keyboard.
         Dim kdevent As New KeyEventArgs(Keys.F2)
         txtCompanyBank_KeyDown(sender, kdevent)
     End Sub
 
-    Private Sub txtCompanyBank_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtCompanyBank_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCompanyBank.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.F2 Then
             CompanyBankHelp()
         End If
     End Sub
 
-    Private Sub txtCompanyBank_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtCompanyBank_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCompanyBank.KeyUp
         ' Clearing the text also resets the Tag to 0, so an erased name does not leave the old
         ' bank id behind. Whitespace-only text counts as empty.
         If Len(Trim(txtCompanyBank.Text)) = 0 Then
@@ -410,18 +410,18 @@ Partial Public Class frmMaster
         End With
     End Sub
 
-    Private Sub lblCompany_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lblCompany_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblCompany.Click
         Dim kdevent As New KeyEventArgs(Keys.F2)
         txtCompany_KeyDown(sender, kdevent)
     End Sub
 
-    Private Sub txtCompany_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtCompany_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCompany.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.F2 Then
             rBankCompanyDet()
         End If
     End Sub
 
-    Private Sub txtCompany_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtCompany_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCompany.KeyUp
         ' Same rule as the bank box: an emptied company name resets the Tag to 0.
         If Len(Trim(txtCompany.Text)) = 0 Then
             txtCompany.Tag = 0
@@ -437,11 +437,11 @@ Partial Public Class frmMaster
         End If
     End Sub
 
-    Private Sub ButtonAddrow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonAddrow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonAddrow.Click
         Add_Delete_Row(GridBankDetails, True)
     End Sub
 
-    Private Sub ButtonDeleteRow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButtonDeleteRow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDeleteRow.Click
         Add_Delete_Row(GridBankDetails, False)
     End Sub
 

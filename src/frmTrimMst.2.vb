@@ -141,13 +141,13 @@ Partial Public Class frmTrimMst
             SelectType = ""
         End If
     End Sub
-    Private Sub OptTrims_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OptTrims_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles OptTrims.MouseMove
         Call SetFocus(sender)
     End Sub
-    Private Sub optPack_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub optPack_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles optPack.MouseMove
         Call SetFocus(sender)
     End Sub
-    Private Sub OptOthers_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OptOthers_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles OptOthers.MouseMove
         Call SetFocus(sender)
     End Sub
     Private Sub txtUserCode_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtUserCode.GotFocus
