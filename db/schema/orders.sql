@@ -30,6 +30,7 @@ create table tblOrderHdr (
     F_SampleNo INTEGER DEFAULT 0,
     Composition_Id INTEGER,
     Division_Id INTEGER,
+    TAStatus TEXT DEFAULT 'N',
     SCountryId INTEGER,
     S_FabSpec TEXT DEFAULT 'N',
     S_TrimSpec TEXT DEFAULT 'N'
