@@ -13,8 +13,8 @@ Partial Public Class frmProjectedProfitReport
         radSDDes.Enabled = True
         radSDAsc.Checked = True
         ' Both ends of the range start at the current date, so the default range is a single day.
-        dtShipFrom.Text = Now()
-        dtShipTo.Text = Now()
+        dtShipFrom.Value = Now()
+        dtShipTo.Value = Now()
         ' Setting SelectedIndex to 0 throws if the combo has no items at design time.
         cboShipMode.SelectedIndex = 0
         cboType.SelectedIndex = 0

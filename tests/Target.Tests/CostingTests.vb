@@ -351,4 +351,34 @@ Public Class CostingTests
         f.Close()
     End Sub
 
+    ' M I S › Projected Profit Report: an order booked on a costing shows its buyer value, its
+    ' factory value at the costing's factory price, and the profit between them.
+    <Fact>
+    Public Sub TheProjectedProfitOfAnOrderComesFromItsCosting()
+        Dim sheet = SaveCosting("precost", "ST-906")
+        Dim costNo = CInt(sheet.Controls.Find("txtCostNo", True)(0).Tag)
+        sheet.Close()
+        Dim service = Server.Service()
+        service.ExecuteQuery("update tblPreCostHdr set ArrivedPrice_Factory = 4 where CostNo = " & costNo)
+        service.ExecuteQuery("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType, StyleNo, F_CostNo) values (906, 1, 501, 'B', 'ST-906', " & costNo & ")")
+        service.ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, SeasonId, GarmentId, OrderNo, Style, Qty, Rate) values (9060, 906, 1, 501, 501, 501, 'PO-906', 'ST-906', 1000, 6)")
+        Dim f As New Target.frmProjectedProfitReport With {.Tag = "PPR"}
+        f.Show()
+        Answering(Sub() CType(f.Controls.Find("butShow", True)(0), Button).PerformClick(), "OK")
+        Dim grid As Object = f.Controls.Find("GrdDetails", True)(0)
+        Dim found = False
+        For r = 1 To grid.MaxRows
+            grid.Row = r : grid.Col = 6
+            If grid.Text.StartsWith("906 /") Then
+                found = True
+                grid.Col = 12 : Assert.Equal("1000", grid.Text)
+                grid.Col = 13 : Assert.Equal("$4.00", grid.Text)
+                grid.Col = 14 : Assert.Equal("$6.00", grid.Text)
+                grid.Col = 15 : Assert.Equal("$4000", grid.Text)
+            End If
+        Next
+        Assert.True(found, String.Join(" | ", Said))
+        f.Close()
+    End Sub
+
 End Class
