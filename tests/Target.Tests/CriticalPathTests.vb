@@ -6,6 +6,7 @@ Imports Xunit
 ' handlers, read back as the screen reads it; then the rules the screens compute.
 <Collection("WovenService")>
 Public Class CriticalPathTests
+    Implements IClassFixture(Of WovenServiceFixture)
     Private ReadOnly Server As WovenServiceFixture
     Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
 

@@ -6,6 +6,7 @@ Imports Xunit
 ' screen's own toolbar and methods, the result read back through the program's proxy.
 <Collection("WovenService")>
 Public Class SamplingTests
+    Implements IClassFixture(Of WovenServiceFixture)
     Private ReadOnly Server As WovenServiceFixture
 
     Public Sub New(ByVal server As WovenServiceFixture)
