@@ -341,13 +341,15 @@ Partial Public Class Operations
 
     ''' <summary>
     ''' A new factory order sheet of an IPO: a row a line and colour (OrderId, OrderNo, Color,
-    ''' ColorId, ColorSlNo, Rate, FacDelDt, ShipDt) then a column a size holding what is assorted
-    ''' and not yet on a sheet; tblSizeDtl the sizes.
+    ''' ColorId, FactoryPrice (the rate the line last went to a factory at), Buyer_Price, FacDelDt,
+    ''' ShipDt) then a column a size holding what is assorted and not yet on a sheet; tblSizeDtl
+    ''' the sizes.
     ''' </summary>
     Public Shared Function WorkOrderDetNew(ByVal c As SoapCall) As Object
         Dim key As New Dictionary(Of String, Object) From {{"@Ipono", Val(c.Text("lngIpono"))}}
         Dim sizes = IpoSizes(key)
-        Dim ds = Db.Run("select a.OrderId, o.OrderNo, a.Color, a.ColorId, min(a.ColorSlNo) as ColorSlNo, o.Rate, o.FacDelDt, o.ShipDt" & SizeColumns(sizes, "a.Qty - ifnull((select sum(w.Qty) from tblWoDtl w where w.OrderId = a.OrderId and w.ColorId = a.ColorId and w.SizeId = a.SizeId), 0)") &
+        Dim ds = Db.Run("select a.OrderId, o.OrderNo, a.Color, a.ColorId, ifnull((select max(w.Rate) from tblWoDtl w where w.OrderId = a.OrderId), 0) as FactoryPrice," &
+            " o.Rate as Buyer_Price, o.FacDelDt, o.ShipDt" & SizeColumns(sizes, "a.Qty - ifnull((select sum(w.Qty) from tblWoDtl w where w.OrderId = a.OrderId and w.ColorId = a.ColorId and w.SizeId = a.SizeId), 0)") &
             " from tblAssortDtl a join tblOrderDtl o on o.OrderId = a.OrderId where o.IpoNo = @Ipono group by a.OrderId, o.OrderNo, a.Color, a.ColorId order by o.OrderSLNo, min(a.ColorSlNo)", key)
         ds.Tables.Add(sizes)
         Return New Rows(ds)
@@ -356,7 +358,7 @@ Partial Public Class Operations
     ''' <summary>
     ''' A factory order sheet in its grid's rows: four a line and colour (1 what is assorted, 2 on
     ''' this sheet, 3 its allowance, 4 still to put on a sheet), each OrderId, OrderNo, Color,
-    ''' ColorId, Rate, Allow, FacDelDt, then a column a size, then ShipDt; tblSizeDtl the sizes;
+    ''' ColorId, Rate, Allow, FacDelDt, then a column a size, then ShipDt and Buyer_Price; tblSizeDtl the sizes;
     ''' WoValidation what has been issued against the sheet.
     ''' </summary>
     Public Shared Function WorkOrderRet(ByVal c As SoapCall) As Object
@@ -366,7 +368,7 @@ Partial Public Class Operations
         Dim parts As New List(Of String)
         For i = 0 To 3
             parts.Add("select a.OrderId, case when " & i & " = 0 then o.OrderNo else '' end as OrderNo, a.Color, a.ColorId, max(ifnull(w.Rate, o.Rate)) as Rate, max(ifnull(w.Allow, 0)) as Allow," &
-                " max(ifnull(w.Factory_Delivery_Date, '')) as FacDelDt" & SizeColumns(sizes, rows(i)) & ", o.ShipDt, o.OrderSLNo as Sort1, min(a.ColorSlNo) as Sort2, " & i & " as Sort3" &
+                " max(ifnull(w.Factory_Delivery_Date, '')) as FacDelDt" & SizeColumns(sizes, rows(i)) & ", o.ShipDt, o.Rate as Buyer_Price, o.OrderSLNo as Sort1, min(a.ColorSlNo) as Sort2, " & i & " as Sort3" &
                 " from tblAssortDtl a join tblOrderDtl o on o.OrderId = a.OrderId left join tblWoDtl w on w.WoNo = @WoNo and w.OrderId = a.OrderId and w.ColorId = a.ColorId and w.SizeId = a.SizeId" &
                 " where o.IpoNo = @Ipono group by a.OrderId, o.OrderNo, a.Color, a.ColorId")
         Next
@@ -483,7 +485,7 @@ Partial Public Class Operations
 
     ''' <summary>
     ''' Inserts the row's columns that the table has (the values of fixed overriding them); an
-    ''' eight-digit date (yyyyMMdd) of a date column is kept as yyyy-MM-dd.
+    ''' eight-digit date (yyyyMMdd) of a date column (…Dt, …Date) is kept as yyyy-MM-dd.
     ''' </summary>
     Private Shared Sub InsertRow(ByVal table As String, ByVal r As DataRow, ByVal fixedValues As Dictionary(Of String, Object))
         Dim cols = Db.Run("pragma table_info(" & table & ")", Nothing).Tables(0)
@@ -498,7 +500,7 @@ Partial Public Class Operations
                     If String.Equals(dc.ColumnName, name, StringComparison.OrdinalIgnoreCase) Then value = r(dc)
                 Next
                 If value Is Nothing Then Continue For
-                If name.EndsWith("Dt") AndAlso name <> "DelDt" AndAlso Regex.IsMatch(CStr(value), "^\d{8}$") AndAlso CStr(value) <> "19000101" Then
+                If (name.EndsWith("Dt") OrElse name.EndsWith("Date")) AndAlso name <> "DelDt" AndAlso Regex.IsMatch(CStr(value), "^\d{8}$") AndAlso CStr(value) <> "19000101" Then
                     value = CStr(value).Substring(0, 4) & "-" & CStr(value).Substring(4, 2) & "-" & CStr(value).Substring(6, 2)
                 End If
             End If

@@ -217,6 +217,51 @@ Public Class OrdersTests
         Next
     End Sub
 
+    ' Factory Order Sheet (frmWorkOrder): a new sheet lists what the IPO's assortment holds; the
+    ' quantities entered are saved as a work order and shown again when it is opened.
+    <Fact>
+    Public Sub AFactoryOrderSheetSavedShowsAgainInTheGrid()
+        Server.Service().ExecuteQuery("insert into tblGenMst (AccId, AccName, AccType) values (51, 'UNIT ONE', 'U')")
+        Dim orderId = NewOrder("WO-1", 50)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Dim assort As New DataSet
+        assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "GREY", "ColorSlNo", 1, "Qty", 50, "OrderQty", 50, "AssortType", "S", "ColorId", 73))
+        assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "GREY", "ColorSlNo", 1, "Qty", 50, "OrderQty", 50, "ASize", "L", "SizeSlNo", 1, "ColorId", 73, "SizeId", 14))
+        Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        Using f As New Target.frmWorkOrder With {.Tag = "Normal"}, boxes As New Dialogs("Yes", "OK", "No")
+            f.Show()
+            Click(f, "Add")
+            Member(f, "txtIpoNo").Text = ipo : Member(f, "txtOrderNo").Tag = orderId
+            Member(f, "txtFactoryUnit").Tag = 51 : Member(f, "txtWoDate").Text = Today.ToShortDateString()
+            Run(f, "RetrieveForNew", CLng(ipo))
+            With Member(f, "grdDetails")
+                .Row = 1 : .Col = 3
+                Assert.Equal("50", .Text)
+                .Row = 2 : .Col = 3 : .Text = "30"
+                .Col = Member(f, "COLRATE") : .Text = "2"
+                .Col = Member(f, "COLBuyerPrice") : .Text = "2.5"
+                .Col = Member(f, "COLFactoryDelDate") : .Text = Today.AddDays(30).ToShortDateString()
+            End With
+            Click(f, "Save")
+            Assert.True(boxes.Seen.Any(Function(m) m.Contains("Record Saved")), String.Join(" / ", boxes.Seen))
+        End Using
+        Dim woNo = CLng(Tables(Server.Service().ExecuteQuery("select WoNo from tblWoHdr where Ipono = " & ipo)).Tables(0).Rows(0)(0))
+        Assert.Equal("30", Tables(Server.Service().ExecuteQuery("select WdQty from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Using f As New Target.frmWorkOrder With {.Tag = "Normal"}, boxes As New Dialogs()
+            f.Show()
+            Run(f, "Retrieve", woNo, CLng(ipo))
+            With Member(f, "grdDetails")
+                .Row = 2 : .Col = 3
+                Assert.Equal("30", .Text)
+                Dim rows = ""
+                For r = 1 To 4
+                    .Row = r : rows &= .Text & "|"
+                Next
+                Assert.Equal("50|30|0|20|", rows)
+            End With
+        End Using
+    End Sub
+
     ' The buyer order as frmBuyerOrder.Save sends it, read back as frmBuyerOrder.Retrieve reads it.
     <Fact>
     Public Sub ABuyerOrderSavedIsReadBackAndDeleted()
