@@ -17,6 +17,9 @@ Public Class WovenServiceFixture
 
     Public Sub New()
         Dim here = AppDomain.CurrentDomain.BaseDirectory
+        ' The screens write copies of what they send under C:\ (C:\FabSpec27.xml, C:\XmlData\...);
+        ' with MONO_IOMAP that is a folder C: in the working directory.
+        Directory.CreateDirectory("C:/XmlData")
         Dim configuration = New DirectoryInfo(here).Parent.Name
         Dim exe = Path.GetFullPath(Path.Combine(here, "..", "..", "..", "..", "..", "stubs", "WovenService", "bin", configuration, "net48", "WovenService.exe"))
         Dim probe As New TcpListener(IPAddress.Loopback, 0)
