@@ -262,6 +262,33 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    ' Order Sheet (FrmOrderSheet, Format 1): the print hands the report the IPO's lines with their
+    ' colours and sizes and its packing instructions.
+    <Fact>
+    Public Sub TheOrderSheetPrintsTheIposLinesAndInstructions()
+        Dim orderId = NewOrder("OS-1", 40)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Server.Service().ExecuteQuery("insert into tblInstDtl (IPONO, Inst, InsType, SlNo) values (" & ipo & ", 'ONE PER POLYBAG', 'P', 1)")
+        Dim assort As New DataSet
+        assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "WHITE", "ColorSlNo", 1, "Qty", 40, "OrderQty", 40, "AssortType", "S", "ColorId", 74))
+        assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "WHITE", "ColorSlNo", 1, "Qty", 40, "OrderQty", 40, "ASize", "XS", "SizeSlNo", 1, "ColorId", 74, "SizeId", 15))
+        Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        Using f As New Target.FrmOrderSheet, boxes As New Dialogs()
+            f.Show()
+            Member(f, "txtIpono").Text = ipo
+            Member(f, "ComboBoxFormat").SelectedIndex = 0
+            Run(f, "cmdWindows_Click", f, EventArgs.Empty)
+            Assert.True(Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Any(), String.Join(" / ", boxes.Seen))
+            Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+            Dim sources = CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources
+            Dim lines = CType(sources.First(Function(d) d.Name.EndsWith("Format1")).Value, DataTable)
+            Assert.Equal("OS-1|WHITE|XS|40", lines.Rows(0)("OrderNo") & "|" & lines.Rows(0)("Color") & "|" & lines.Rows(0)("ASize") & "|" & lines.Rows(0)("Qty"))
+            Dim packing = CType(sources.First(Function(d) d.Name.EndsWith("PackingIns")).Value, DataTable)
+            Assert.Equal("ONE PER POLYBAG", packing.Rows(0)("Instruction"))
+            viewer.Close()
+        End Using
+    End Sub
+
     ' The buyer order as frmBuyerOrder.Save sends it, read back as frmBuyerOrder.Retrieve reads it.
     <Fact>
     Public Sub ABuyerOrderSavedIsReadBackAndDeleted()
