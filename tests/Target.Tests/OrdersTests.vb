@@ -313,6 +313,23 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    ' M I S > Booked Order Detail (FormBookedOrder, Tag BOR): Show hands the report the booked
+    ' order lines of the buyer chosen.
+    <Fact>
+    Public Sub TheBookedOrderReportShowsTheBuyersOrderLines()
+        Dim orderId = NewOrder("BR-1", 70)
+        Using f As New Target.FormBookedOrder With {.Tag = "BOR"}, boxes As New Dialogs()
+            f.Show()
+            Member(f, "txtBuyer").Text = "ACME" : Member(f, "txtBuyer").Tag = 1
+            Run(f, "butShow_Click", f, EventArgs.Empty)
+            Assert.True(Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Any(), String.Join(" / ", boxes.Seen))
+            Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+            Dim lines = CType(CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources(0).Value, DataTable)
+            Assert.Contains(lines.Rows.Cast(Of DataRow)(), Function(r) r("OrderNo").ToString() = "BR-1" AndAlso Val(r("Qty")) = 70)
+            viewer.Close()
+        End Using
+    End Sub
+
     ' The buyer order as frmBuyerOrder.Save sends it, read back as frmBuyerOrder.Retrieve reads it.
     <Fact>
     Public Sub ABuyerOrderSavedIsReadBackAndDeleted()
