@@ -262,7 +262,7 @@ Public Class OrdersTests
         End Using
     End Sub
 
-    ' Order Sheet (FrmOrderSheet, Format 1): the print hands the report the IPO's lines with their
+    ' Request Prn > Order Sheet (FrmOrderSheet, Tag FORMAT2, Format 1): the print hands the report the IPO's lines with their
     ' colours and sizes and its packing instructions.
     <Fact>
     Public Sub TheOrderSheetPrintsTheIposLinesAndInstructions()
@@ -273,7 +273,7 @@ Public Class OrdersTests
         assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "WHITE", "ColorSlNo", 1, "Qty", 40, "OrderQty", 40, "AssortType", "S", "ColorId", 74))
         assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "WHITE", "ColorSlNo", 1, "Qty", 40, "OrderQty", 40, "ASize", "XS", "SizeSlNo", 1, "ColorId", 74, "SizeId", 15))
         Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
-        Using f As New Target.FrmOrderSheet, boxes As New Dialogs()
+        Using f As New Target.FrmOrderSheet With {.Tag = "FORMAT2"}, boxes As New Dialogs()
             f.Show()
             Member(f, "txtIpono").Text = ipo
             Member(f, "ComboBoxFormat").SelectedIndex = 0
