@@ -330,6 +330,31 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    ' Trim Requisition (frmIPOReq by its Tag TRIMIPO): Print writes the IPO's trim specification
+    ' into the report it shows.
+    <Fact>
+    Public Sub TheTrimRequisitionPrintsTheIposTrims()
+        Dim orderId = NewOrder("TR-1", 60)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Dim assort As New DataSet
+        assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "RED", "ColorSlNo", 1, "Qty", 60, "OrderQty", 60, "AssortType", "S", "ColorId", 76))
+        assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "RED", "ColorSlNo", 1, "Qty", 60, "OrderQty", 60, "ASize", "S", "SizeSlNo", 1, "ColorId", 76, "SizeId", 17))
+        Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        Dim spec As New DataSet
+        spec.Tables.Add(Table("tblTrimSpec", "Ipono", ipo, "OrderId", orderId, "Spno", 0, "InsertId", 0, "ItemDesc", "ZIP 7 INCH", "Cons", 1, "Estimate", 60, "Source", "Local"))
+        Assert.Equal("", Server.Service().TrimSpecSave(Doc(spec)))
+        Using f As New Target.frmIPOReq With {.Tag = "TRIMIPO"}, boxes As New Dialogs()
+            f.Show()
+            Member(f, "txtIpoNo").Text = ipo
+            Run(f, "CmdPrint_Click", f, EventArgs.Empty)
+            Assert.True(IO.File.Exists(Application.CommonAppDataPath & "\Report.html"), String.Join(" / ", boxes.Seen))
+            Assert.Contains("ZIP 7 INCH", IO.File.ReadAllText(Application.CommonAppDataPath & "\Report.html"))
+        End Using
+        For Each window In Application.OpenForms.Cast(Of Form)().ToList()
+            window.Close()
+        Next
+    End Sub
+
     ' The buyer order as frmBuyerOrder.Save sends it, read back as frmBuyerOrder.Retrieve reads it.
     <Fact>
     Public Sub ABuyerOrderSavedIsReadBackAndDeleted()
