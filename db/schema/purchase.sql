@@ -55,3 +55,14 @@ create table tblLCRequestDtl (
   Dest text default '', ModeofShipment text default '', FOB real default 0, FactoryFOB real default 0,
   OrderQty real default 0, Amount real default 0, FactoryAmount real default 0, Slno integer,
   LCEntryStatus text default 'N');
+
+-- Issues of trims and other items to a unit (Type G: general issues; RefType G, R order, S sample).
+create table tblTrimIssueHdr (
+  IssueNo integer primary key, IssuesNo integer, Finyear integer, UnitId integer, CompanyId integer,
+  Pupose text default '', IssueDt text, Type text default 'G', RefNo integer default 0, RefType text default 'G',
+  CurrUnit integer default 0, CType text default '');
+
+create table tblTrimIssueDtl (
+  IssueNo integer, SlNo integer, TrimId integer, Unit text default '', nQty real default 0,
+  IssQtyA real default 0, IssQtyB real default 0, SPNO integer default 0, StyleNo text default '',
+  StylishId integer default 0, Ref1 text default '', Ref2 text default '', Qty_UomId integer default 0);

@@ -119,7 +119,8 @@ Partial Public Class Operations
             recsNo = NextNumber("tblTrimRecHdr", "RecSNo", "RecType = @RecType", P("@RecType", recType))
         Else
             recsNo = Val(Db.Text(Scalar("select RecSNo from tblTrimRecHdr where RecNo = @RecNo", P("@RecNo", recNo))))
-            Db.Run("delete from tblTrimRecDtl where RecNo = @RecNo; delete from tblTrimRecHdr where RecNo = @RecNo", P("@RecNo", recNo))
+            Db.Run("update tblTrimMst set StockQty = StockQty - ifnull((select sum(RecQty) from tblTrimRecDtl D where D.RecNo = @RecNo and D.TrimID = tblTrimMst.TrimId), 0);" &
+                   "delete from tblTrimRecDtl where RecNo = @RecNo; delete from tblTrimRecHdr where RecNo = @RecNo", P("@RecNo", recNo))
         End If
         If opType = "Delete" Then Return recNo.ToString
         Insert("tblTrimRecHdr", hdr, P("@RecNo", recNo, "@RecSNo", recsNo, "@RecType", recType))
@@ -127,6 +128,7 @@ Partial Public Class Operations
             For Each r As DataRow In ds.Tables(dtlName).Rows
                 Insert("tblTrimRecDtl", r, P("@RecNo", recNo))
             Next
+            Db.Run("update tblTrimMst set StockQty = StockQty + ifnull((select sum(RecQty) from tblTrimRecDtl D where D.RecNo = @RecNo and D.TrimID = tblTrimMst.TrimId), 0)", P("@RecNo", recNo))
         End If
         Return recNo.ToString
     End Function
@@ -134,6 +136,59 @@ Partial Public Class Operations
     ''' <summary>Table: the receipt with its order and vendor; Table1: its lines.</summary>
     Public Shared Function SH_OtherRecieptPrint(ByVal c As SoapCall) As Object
         Return New Rows(Db.Procedure("SH_OtherRecieptPrint", P("@RecNO", Val(c.Text("lngGrNo")))))
+    End Function
+
+    ' ---------------------------------------------------------------- general issues
+
+    ''' <summary>
+    ''' tblTrimIssueHdr and tblTrimIssueDtl of a general issue (Type G); the issued quantities
+    ''' leave the items' stock. Answers the IssueNo.
+    ''' </summary>
+    Public Shared Function SaveTrimGeneralIssues(ByVal c As SoapCall) As Object
+        Dim ds = XmlDataSet(c, "XmlDoc")
+        Dim hdr = ds.Tables("tblTrimIssueHdr").Rows(0)
+        Dim issueNo = Val(Field(hdr, "IssueNo")), issuesNo As Long
+        If Field(hdr, "OpType") = "New" OrElse issueNo = 0 Then
+            issueNo = NextNumber("tblTrimIssueHdr", "IssueNo", "")
+            issuesNo = NextNumber("tblTrimIssueHdr", "IssuesNo", "Type = 'G'")
+        Else
+            issuesNo = Val(Db.Text(Scalar("select IssuesNo from tblTrimIssueHdr where IssueNo = @IssueNo", P("@IssueNo", issueNo))))
+            RemoveIssue(issueNo)
+        End If
+        Insert("tblTrimIssueHdr", hdr, P("@IssueNo", issueNo, "@IssuesNo", issuesNo, "@Type", "G"))
+        If ds.Tables.Contains("tblTrimIssueDtl") Then
+            For Each r As DataRow In ds.Tables("tblTrimIssueDtl").Rows
+                Insert("tblTrimIssueDtl", r, P("@IssueNo", issueNo))
+            Next
+        End If
+        Db.Run("update tblTrimMst set StockQty = StockQty - ifnull((select sum(nQty) from tblTrimIssueDtl D where D.IssueNo = @IssueNo and D.TrimId = tblTrimMst.TrimId), 0)", P("@IssueNo", issueNo))
+        Return issueNo.ToString
+    End Function
+
+    Private Shared Sub RemoveIssue(ByVal issueNo As Long)
+        Db.Run("update tblTrimMst set StockQty = StockQty + ifnull((select sum(nQty) from tblTrimIssueDtl D where D.IssueNo = @IssueNo and D.TrimId = tblTrimMst.TrimId), 0);" &
+               "delete from tblTrimIssueDtl where IssueNo = @IssueNo; delete from tblTrimIssueHdr where IssueNo = @IssueNo", P("@IssueNo", issueNo))
+    End Sub
+
+    ''' <summary>"" when deleted.</summary>
+    Public Shared Function DeleteTrimIssue(ByVal c As SoapCall) As Object
+        RemoveIssue(Val(c.Text("IssueNo")))
+        Return ""
+    End Function
+
+    ''' <summary>One row per line, each with the issue's header fields.</summary>
+    Public Shared Function RetTrimGeneralIssue(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Run(
+            "select H.*, C.Company, G.AccName as UnitName, D.StyleNo, D.TrimId as TrimID, ifnull(T.ItemDesc, '') as ItemDesc, ifnull(T.ItemCode, '') as ItemCode, D.StylishId as STYLIShId, ifnull(S.StylishDesc, '') as STYLIShDesc, D.Ref1, D.Ref2, " &
+            "ifnull(T.OpStock, 0) + ifnull(T.StockQty, 0) as StockQTy, D.nQty as nqty, ifnull(U.UOMCode, D.Unit) as UOMDesc, D.Qty_UomId " &
+            "from tblTrimIssueHdr H join tblTrimIssueDtl D on D.IssueNo = H.IssueNo left join tblCompanyMst C on C.CompanyId = H.CompanyId " &
+            "left join tblGenMst G on G.AccId = H.UnitId left join tblTrimMst T on T.TrimId = D.TrimId left join tblUOMMst U on U.UOMId = D.Qty_UomId left join tblStylishMst S on S.StylishId = D.StylishId " &
+            "where H.IssueNo = @IssueNo order by D.SlNo", P("@IssueNo", Val(c.Text("IssueNo")))))
+    End Function
+
+    ''' <summary>The challan: kfabGenIssPrint.</summary>
+    Public Shared Function FabGenIssuePrint(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Procedure("kfabGenIssPrint", P("@IssueNo", Val(c.Text("lngIssueNO")), "@Type", c.Text("Type"))))
     End Function
 
     ' ---------------------------------------------------------------- LC requests

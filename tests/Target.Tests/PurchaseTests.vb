@@ -123,4 +123,43 @@ Public Class PurchaseTests
         Assert.Equal("10|4|6", Cells(Member(again, "grdDetails"), 1, 4, 5, 7))
         again.Close()
     End Sub
+    ' Other Issues (frmTrimGeneralIssues as the menu opens it): Add, Save takes the quantity out of
+    ' stock, the saved issue shows again, Delete puts it back.
+    <Fact>
+    Public Sub OtherIssuesSavesAnIssueOutOfStockAndDeleteReturnsIt()
+        Run("insert or ignore into tblUOMMst (UOMId, UOMCode) values (1, 'NOS')")
+        Run("update tblTrimMst set StockQty = 20 where TrimId = 601")
+        Dim f As New frmTrimGeneralIssues With {.Tag = "Other"}
+        f.Show()
+        Click(f, "Add")
+        Member(f, "tbCompany").Text = "TARGET GARMENTS" : Member(f, "tbCompany").Tag = 1
+        Member(f, "tbissuedto").Text = "MAIN UNIT" : Member(f, "tbissuedto").Tag = 1
+        Member(f, "tbpurpose").Text = "PACKING"
+        With Member(f, "grdDetails")
+            .Row = 1 : .Col = 1 : .Text = "1"
+            .Col = 3 : .Text = "PACKING TAPE" : .CellTag = 601
+            .Col = 8 : .Text = "20"
+            .Col = 9 : .Text = "3"
+            .Col = 11 : .Text = "NOS" : .CellTag = 1
+        End With
+        Using d As New Dialogs("OK", "Cancel")
+            Click(f, "Save")
+            Assert.Contains("Record Saved", String.Join("|", d.Seen))
+        End Using
+        f.Close()
+        Dim issueNo = Run("select max(IssueNo) from tblTrimIssueHdr").Rows(0)(0)
+        Assert.Equal("17", CStr(Run("select StockQty from tblTrimMst where TrimId = 601").Rows(0)(0)))
+        f = New frmTrimGeneralIssues
+        f.Show()
+        Member(f, "tbissuedno").Tag = issueNo
+        Invoke(f, "DisplayDetails")
+        Assert.Equal("MAIN UNIT|PACKING", Member(f, "tbissuedto").Text & "|" & Member(f, "tbpurpose").Text)
+        Assert.Equal("PACKING TAPE|3|NOS", Cells(Member(f, "grdDetails"), 1, 3, 9, 11))
+        Using d As New Dialogs("Yes", "=issued twice", "OK")
+            Click(f, "Delete")
+            Assert.Contains("Record Deleted", String.Join("|", d.Seen))
+        End Using
+        f.Close()
+        Assert.Equal("20", CStr(Run("select StockQty from tblTrimMst where TrimId = 601").Rows(0)(0)))
+    End Sub
 End Class
