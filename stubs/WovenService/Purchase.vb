@@ -16,10 +16,10 @@ Partial Public Class Operations
     Public Shared Function TrimPurchaseSave(ByVal c As SoapCall) As Object
         Dim ds = XmlDataSet(c, "xmlDoc")
         Dim hdr = ds.Tables("tblTrimPurHdr").Rows(0)
-        Dim poNo = Val(Field(hdr, "PoNo")), purNo As Long
-        If Field(hdr, "Optype") = "New" OrElse poNo = 0 Then
+        Dim poNo = Val(FieldText(hdr, "PoNo")), purNo As Long
+        If FieldText(hdr, "Optype") = "New" OrElse poNo = 0 Then
             poNo = NextNumber("tblTrimPurHdr", "PoNo", "")
-            purNo = NextNumber("tblTrimPurHdr", "PurNo", "PoType = @PoType", P("@PoType", Field(hdr, "PoType")))
+            purNo = NextNumber("tblTrimPurHdr", "PurNo", "PoType = @PoType", P("@PoType", FieldText(hdr, "PoType")))
         Else
             purNo = Val(Db.Text(Scalar("select PurNo from tblTrimPurHdr where PoNo = @PoNo", P("@PoNo", poNo))))
             Db.Run("delete from tblTrimPurHdr where PoNo = @PoNo; delete from tblPoTaxDtl where PoNo = @PoNo", P("@PoNo", poNo))
@@ -27,13 +27,13 @@ Partial Public Class Operations
         Insert("tblTrimPurHdr", hdr, P("@PoNo", poNo, "@PurNo", purNo))
         If ds.Tables.Contains("tblTrimPurDtl") Then
             For Each r As DataRow In ds.Tables("tblTrimPurDtl").Rows
-                Db.Run("delete from tblTrimPurDtl where PoNo = @PoNo and POSLNo = @POSLNo", P("@PoNo", poNo, "@POSLNo", Val(Field(r, "POSLNo"))))
-                If Field(r, "RowType") <> "3" Then Insert("tblTrimPurDtl", r, P("@PoNo", poNo))
+                Db.Run("delete from tblTrimPurDtl where PoNo = @PoNo and POSLNo = @POSLNo", P("@PoNo", poNo, "@POSLNo", Val(FieldText(r, "POSLNo"))))
+                If FieldText(r, "RowType") <> "3" Then Insert("tblTrimPurDtl", r, P("@PoNo", poNo))
             Next
         End If
         If ds.Tables.Contains("tblPoTaxDtl") Then
             For Each r As DataRow In ds.Tables("tblPoTaxDtl").Rows
-                If Val(Field(r, "SlNo")) <> 0 Then Insert("tblPoTaxDtl", r, P("@PoNo", poNo))
+                If Val(FieldText(r, "SlNo")) <> 0 Then Insert("tblPoTaxDtl", r, P("@PoNo", poNo))
             Next
         End If
         Return purNo & "#" & poNo
@@ -112,8 +112,8 @@ Partial Public Class Operations
 
     Private Shared Function SaveReceipt(ByVal ds As DataSet, ByVal hdrName As String, ByVal dtlName As String, ByVal recType As String) As String
         Dim hdr = ds.Tables(hdrName).Rows(0)
-        Dim recNo = Val(Field(hdr, "RecNo")), recsNo As Long
-        Dim opType = Field(hdr, "Optype")
+        Dim recNo = Val(FieldText(hdr, "RecNo")), recsNo As Long
+        Dim opType = FieldText(hdr, "Optype")
         If opType = "New" OrElse recNo = 0 Then
             recNo = NextNumber("tblTrimRecHdr", "RecNo", "")
             recsNo = NextNumber("tblTrimRecHdr", "RecSNo", "RecType = @RecType", P("@RecType", recType))
@@ -200,8 +200,8 @@ Partial Public Class Operations
     Public Shared Function LCRequestSave(ByVal c As SoapCall) As Object
         Dim ds = XmlDataSet(c, "xmlDoc")
         Dim hdr = ds.Tables("tblLCRequestHdr").Rows(0)
-        Dim id = Val(Field(hdr, "LCRequestID"))
-        Dim opType = Field(hdr, "OpType")
+        Dim id = Val(FieldText(hdr, "LCRequestID"))
+        Dim opType = FieldText(hdr, "OpType")
         If opType = "New" OrElse id = 0 Then
             id = NextNumber("tblLCRequestHdr", "LCRequestID", "")
         Else
@@ -211,7 +211,7 @@ Partial Public Class Operations
         Insert("tblLCRequestHdr", hdr, P("@LCRequestID", id))
         If ds.Tables.Contains("tblLCRequestDtl") Then
             For Each r As DataRow In ds.Tables("tblLCRequestDtl").Rows
-                Dim detailId = Val(Field(r, "LCRequestDetailID"))
+                Dim detailId = Val(FieldText(r, "LCRequestDetailID"))
                 If detailId = 0 Then detailId = NextNumber("tblLCRequestDtl", "LCRequestDetailID", "")
                 Insert("tblLCRequestDtl", r, P("@LCRequestID", id, "@LCRequestDetailID", detailId))
             Next
@@ -257,7 +257,7 @@ Partial Public Class Operations
         Return ds
     End Function
 
-    Private Shared Function Field(ByVal r As DataRow, ByVal name As String) As String
+    Private Shared Function FieldText(ByVal r As DataRow, ByVal name As String) As String
         If Not r.Table.Columns.Contains(name) Then Return ""
         Return Db.Text(r(name)).Trim
     End Function

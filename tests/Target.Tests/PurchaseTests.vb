@@ -7,6 +7,7 @@ Imports Target
 ' own toolbars and handlers as a user runs them.
 <Collection("WovenService")>
 Public Class PurchaseTests
+    Implements IClassFixture(Of WovenServiceFixture)
     Private ReadOnly Server As WovenServiceFixture
 
     Public Sub New(ByVal server As WovenServiceFixture)

@@ -5,8 +5,9 @@ Imports System.Net.Sockets
 Imports Xunit
 
 ' Starts the server stand-in (stubs/WovenService, built through the test project's reference to
-' it) on a free port with a fresh database, and points the program's proxy setting at it. Tests of
-' any area that talk to the server join the "WovenService" collection and take this fixture.
+' it) on a free port with a fresh database, and points the program's proxy setting at it. Each test
+' class that talks to the server takes its own (IClassFixture), so that its data starts clean, and
+' joins the "WovenService" collection, so that the classes run one after another.
 Public Class WovenServiceFixture
     Implements IDisposable
 
@@ -47,5 +48,4 @@ End Class
 
 <CollectionDefinition("WovenService")>
 Public Class WovenServiceCollection
-    Implements ICollectionFixture(Of WovenServiceFixture)
 End Class

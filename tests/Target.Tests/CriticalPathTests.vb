@@ -1,0 +1,171 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+' The critical path screens against the server stand-in: each job through the screen's own
+' handlers, read back as the screen reads it; then the rules the screens compute.
+<Collection("WovenService")>
+Public Class CriticalPathTests
+    Implements IClassFixture(Of WovenServiceFixture)
+    Private ReadOnly Server As WovenServiceFixture
+    Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+
+    Public Sub New(ByVal server As WovenServiceFixture)
+        Me.Server = server
+    End Sub
+
+    Private Sub Sql(ByVal statement As String)
+        Server.Service().FillDatasetFromQuery(statement, Nothing)
+    End Sub
+
+    Private Function Rows(ByVal query As String) As DataTable
+        Dim ds As New DataSet
+        ds.ReadXml(New Xml.XmlNodeReader(Server.Service().FillDatasetFromQuery(query, Nothing)))
+        Return If(ds.Tables.Count = 0, New DataTable, ds.Tables(0))
+    End Function
+
+    Private Shared Function Ctl(Of T)(ByVal form As Form, ByVal name As String) As T
+        Dim p = form.GetType().GetProperty(name, Flags)
+        Return CType(If(p IsNot Nothing, p.GetValue(form), form.GetType().GetField(name, Flags).GetValue(form)), T)
+    End Function
+
+    Private Shared Function Run(ByVal target As Object, ByVal method As String, ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(method, Flags).Invoke(target, args)
+    End Function
+
+    ' Presses a toolbar button (by its Tag) while a timer answers Yes to each message box it raises.
+    Private Shared Sub Press(ByVal form As Form, ByVal tag As String)
+        Dim bar = Ctl(Of ToolBar)(form, "tbrGeneral")
+        Dim button = bar.Buttons.Cast(Of ToolBarButton)().First(Function(b) CStr(b.Tag) = tag)
+        Answering(Sub() Run(form, "tbrGeneral_ButtonClick", bar, New ToolBarButtonClickEventArgs(button)))
+    End Sub
+
+    Private Shared Sub Answering(ByVal action As Action)
+        Dim timer As New Timer With {.Interval = 150}
+        AddHandler timer.Tick, Sub()
+                                   For Each window In Application.OpenForms.Cast(Of Form)().ToArray()
+                                       If window.Modal Then window.DialogResult = DialogResult.Yes
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Dispose()
+        End Try
+    End Sub
+
+    Private Shared Sub SetCell(ByVal grid As AxFPSpreadADO.AxfpSpread, ByVal row As Integer, ByVal col As Integer, ByVal text As String, Optional ByVal tag As String = Nothing)
+        If grid.MaxRows < row Then grid.MaxRows = row
+        grid.Row = row
+        grid.Col = col
+        grid.Text = text
+        If tag IsNot Nothing Then grid.CellTag = tag
+    End Sub
+
+    Private Shared Function Cell(ByVal grid As Object, ByVal row As Integer, ByVal col As Integer) As String
+        grid.Row = row
+        grid.Col = col
+        Return grid.Text
+    End Function
+
+    <Fact>
+    Public Sub ATemplateSavedInItsScreenShowsAgainInAReopenedOne()
+        Sql("insert into tblTrackMst (TrackId, TrackName) values (101, 'Fabric booking'), (102, 'Fabric in-house')")
+        Dim f As New Target.frmTrackAssignment With {.Tag = "T&A-Templates"}
+        f.Show()
+        Press(f, "Add")
+        Ctl(Of TextBox)(f, "txtdays").Text = "T45"
+        Ctl(Of TextBox)(f, "txtCPGroup").Text = "Woven"
+        Dim grid = Ctl(Of AxFPSpreadADO.AxfpSpread)(f, "grdGeneral")
+        SetCell(grid, 1, 1, "Fabric booking", "101")
+        SetCell(grid, 1, 2, "5")
+        SetCell(grid, 1, 3, "", "0")
+        SetCell(grid, 2, 1, "Fabric in-house", "102")
+        SetCell(grid, 2, 2, "20")
+        SetCell(grid, 2, 3, "Fabric booking", "101")
+        SetCell(grid, 2, 4, "1")
+        SetCell(grid, 2, 5, "Administrator", "1")
+        Press(f, "Save")
+        f.Close()
+
+        Dim again As New Target.frmTrackAssignment With {.Tag = "T&A-Templates"}
+        again.Show()
+        Ctl(Of TextBox)(again, "txtdays").Text = "T45"
+        again.DisplayTATemplate()
+        grid = Ctl(Of AxFPSpreadADO.AxfpSpread)(again, "grdGeneral")
+        Assert.Equal("Fabric booking|5||Fabric in-house|20|Fabric booking|1|Administrator",
+                     String.Join("|", Cell(grid, 1, 1), Cell(grid, 1, 2), Cell(grid, 1, 3), Cell(grid, 2, 1), Cell(grid, 2, 2), Cell(grid, 2, 3), Cell(grid, 2, 4), Cell(grid, 2, 5)))
+        Assert.Equal("Woven", Rows("select TemplateGroup from ViewTrackAssign where Type = 'T45'").Rows(0)(0))
+
+        Press(again, "Delete")
+        Assert.Equal(0, Rows("select * from tblTrackAssign where Type = 'T45'").Rows.Count)
+        again.Close()
+    End Sub
+
+    ' Picks the first row of the help list that the action opens.
+    Private Shared Sub PickingFirst(ByVal action As Action)
+        Dim timer As New Timer With {.Interval = 150}
+        AddHandler timer.Tick, Sub()
+                                   For Each window In Application.OpenForms.Cast(Of Form)().ToArray()
+                                       Dim found = window.Controls.Find("lstView", True)
+                                       If window.Visible AndAlso found.Length > 0 AndAlso CType(found(0), ListView).Items.Count > 0 Then
+                                           timer.Stop()
+                                           CType(found(0), ListView).Items(0).Selected = True
+                                           GetType(Control).GetMethod("OnKeyDown", Flags).Invoke(found(0), {New KeyEventArgs(Keys.Enter)})
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Dispose()
+        End Try
+    End Sub
+
+    ' A critical path planned from a template: the tasks' dates skip the holiday and the company's
+    ' day off (Sunday), the path saves, shows again through the screen's lookup, and deletes.
+    <Fact>
+    Public Sub ACriticalPathIsPlannedSavedFoundAgainAndDeleted()
+        Sql("insert into tblTrackMst (TrackId, TrackName) values (201, 'Lab dips'), (202, 'Fit sample')")
+        Sql("insert into tblTrackAssign (TrackID, Slno, Type, Days, DependID, TaskGroup, UserList) values (201, 1, 'T30', 3, 0, 'D', '1'), (202, 2, 'T30', 4, 201, 'D', '')")
+        Sql("insert into tblpayholidaymst (HoliId, HoliName, HoliDt) values (1, 'Pongal', '2026-01-07')")
+        Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId) values (9001, 1, 1)")
+        Target.modCommon.gblUserDet.strBuyerIds = "(1)"
+        Dim f As New Target.Form1
+        f.Show()
+        Press(f, "Add")
+        Dim cp = CType(f.GetType().GetField("CriticalPathS", Flags).GetValue(f), DataSet)
+        With cp.Tables("Header").Rows(0)
+            .Item("CompanyID") = 1 : .Item("Company") = "TARGET GARMENTS" : .Item("BuyerID") = 1 : .Item("Buyer") = "ACME"
+            .Item("Style") = "ST-1" : .Item("OrderTypeIsBulk") = True : .Item("Ipono") = 9001 : .Item("OrderQty") = 500
+            .Item("OrderNo") = "PO-1" : .Item("OrderDate") = #1/5/2026# : .Item("ShipDate") = #2/20/2026# : .Item("Template") = "T30"
+        End With
+        Run(f, "ResetHeaderBindings")
+        f.GetType().GetField("WeekDay", Flags).SetValue(f, Run(f, "GetWeekDay", 1))
+        Ctl(Of TextBox)(f, "txtTemplate").Text = "T30"
+        Run(f, "LoadTemplate", "T30")
+        Press(f, "Save")
+
+        Dim saved = Rows("select H.TANo, D.TrackID, D.PlannedDt from tblCPhdr H join tblCPdtl D on D.TANo = H.TANo where H.Ipono = 9001 order by D.TaSlno")
+        Assert.Equal("201 2026-01-09|202 2026-01-14", String.Join("|", saved.Rows.Cast(Of DataRow)().Select(Function(r) r("TrackID") & " " & r("PlannedDt"))))
+        Assert.Equal("201 1", Rows("select TrackID || ' ' || UserID from tblCPuserdtl").Rows(0)(0))
+        Assert.Equal("Y", Rows("select TAStatus from tblOrderHdr where IPONO = 9001").Rows(0)(0))
+        f.Close()
+
+        Dim again As New Target.Form1
+        again.Show()
+        PickingFirst(Sub() Run(again, "CriticalPathHelp", ""))
+        Assert.Equal(saved.Rows(0)("TANo").ToString, Ctl(Of TextBox)(again, "txtCriticalPathNo").Text)
+        Assert.Equal("ST-1", Ctl(Of TextBox)(again, "txtStyle").Text)
+        Dim grid = Ctl(Of AxFPSpread.AxvaSpread)(again, "grdDetails")
+        Assert.Equal("Lab dips|Fit sample|Lab dips|Administrator", String.Join("|", Cell(grid, 1, 2), Cell(grid, 2, 2), Cell(grid, 2, 5), Cell(grid, 1, 7)))
+
+        Press(again, "Delete")
+        Assert.Equal(0, Rows("select * from tblCPhdr where Ipono = 9001").Rows.Count)
+        Assert.Equal("N", Rows("select TAStatus from tblOrderHdr where IPONO = 9001").Rows(0)(0))
+        again.Close()
+    End Sub
+
+End Class
