@@ -73,11 +73,11 @@ Public Class FormLCStatus
     Public Sub LoadGrid()
         Dim Params As New List(Of WovenServ.SqlParameter)
         Dim Qry As String = "select H.LCRequestID as [LC Request No], H.LCRequestDate as [Request Date], B.Buyer, G.AccName as Factory, " &
-            "D.OrderId as [Order Id], D.OrderQty as [Order Qty], D.Amount, H.Currency, H.LCValue as [LC Value], H.ShipDate as [Ship Date], " &
+            "O.OrderNo as [Order No], D.OrderQty as [Order Qty], D.Amount, H.Currency, H.LCValue as [LC Value], H.ShipDate as [Ship Date], " &
             "case when H.LCRequestRcd = 'Y' then 'Received' else 'Pending' end as [Request Status], " &
             "case when H.LCEntryStatus = 'Y' then 'LC Opened' else 'Not Opened' end as [LC Status] " &
             "from tblLCRequestHdr H join tblBuyerMst B on B.BuyerId = H.BuyerId join tblGenMst G on G.AccId = H.FactoryId " &
-            "left join tblLCRequestDtl D on D.LCRequestID = H.LCRequestID" &
+            "left join tblLCRequestDtl D on D.LCRequestID = H.LCRequestID left join tblOrderDtl O on O.OrderId = D.OrderId " &
             "where H.CompanyId = @CompanyId"
         Params.Add(Param("@CompanyId", Val(gblCompDet.CompanyId)))
         If Val(TextBoxBuyer.Tag) > 0 Then Qry &= " and H.BuyerId = @BuyerId" : Params.Add(Param("@BuyerId", Val(TextBoxBuyer.Tag)))

@@ -227,9 +227,10 @@ Partial Public Class Operations
         "left join tblCompanyMst C on C.CompanyId = H.CompanyId where H.LCRequestID = @Id;"
 
     Const LCLinesSql As String =
-        "select D.*, ifnull(B.Buyer, '') as Buyer, H.BuyerId, '' as Ipono, '' as StyleNo, '' as Orderno, '' as ModelNo, " &
-        "'' as ArtNo, H.Currency as Curr from tblLCRequestDtl D join tblLCRequestHdr H on H.LCRequestID = D.LCRequestID " &
-        "left join tblBuyerMst B on B.BuyerId = H.BuyerId where D.LCRequestID = @Id order by D.Slno;"
+        "select D.*, ifnull(B.Buyer, '') as Buyer, H.BuyerId, ifnull(O.IPONO, '') as Ipono, ifnull(O.Style, '') as StyleNo, " &
+        "ifnull(O.OrderNo, '') as Orderno, ifnull(O.ModelNo, '') as ModelNo, ifnull(O.ArtNo, '') as ArtNo, ifnull(O.Curr, H.Currency) as Curr, H.Currency as Factory_Curr " &
+        "from tblLCRequestDtl D join tblLCRequestHdr H on H.LCRequestID = D.LCRequestID left join tblBuyerMst B on B.BuyerId = H.BuyerId " &
+        "left join tblOrderDtl O on O.OrderId = D.OrderId where D.LCRequestID = @Id order by D.Slno;"
 
     ''' <summary>Table: the request; Table1: its orders.</summary>
     Public Shared Function LCRequestRetrive(ByVal c As SoapCall) As Object

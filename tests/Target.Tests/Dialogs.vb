@@ -1,8 +1,8 @@
 Imports System.Reflection
 Imports System.Windows.Forms
 
-' Answers the modal boxes that a screen opens while a test drives it (MsgBox, InputBox, the print
-' setting): each box gets the next answer (the caption of the button to press, or "=text" to type
+' Answers the modal boxes that a screen opens on the test's thread while the test drives it
+' (MsgBox, InputBox, the print setting): each box gets the next answer (the caption of the button to press, or "=text" to type
 ' into an InputBox before OK), else its OK or first button; what each box said is kept in Seen.
 Public Class Dialogs
     Implements IDisposable
@@ -17,7 +17,7 @@ Public Class Dialogs
     End Sub
 
     Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
-        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible).ToList()
+        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible AndAlso Not x.InvokeRequired).ToList()
             Dim controls = All(f).ToList()
             If Not controls.OfType(Of Button)().Any() Then Continue For
             Dim field = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)

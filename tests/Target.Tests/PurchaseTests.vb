@@ -163,4 +163,48 @@ Public Class PurchaseTests
         f.Close()
         Assert.Equal("20", CStr(Run("select StockQty from tblTrimMst where TrimId = 601").Rows(0)(0)))
     End Sub
+    ' LC Request: a factory FOB above the buyer's in the same currency is refused; Add and Save
+    ' keep the request with its order, which the screen reads back.
+    <Fact>
+    Public Sub LCRequestSavesARequestForAnOrderAndRefusesAFactoryFOBAboveTheBuyers()
+        Run("insert or ignore into tblBuyerMst (BuyerId, Buyer) values (701, 'NORD MODE')")
+        Run("insert or ignore into tblGenMst (AccId, AccName, AccType) values (502, 'FACTORY TWO', 'U')")
+        Run("insert or ignore into tblOrderDtl (OrderId, IPONO, BuyerId, OrderNo, Style, Qty, Rate, Curr, Dest, ShipMode) values (801, 901, 701, 'ORD-1', 'ST-9', 100, 5, 'USD', 'HAMBURG', 'SEA')")
+        Dim f As New FormLCRequest
+        f.Show()
+        Click(f, "Add")
+        Member(f, "TextBoxBuyer").Text = "NORD MODE" : Member(f, "TextBoxBuyer").Tag = 701
+        Member(f, "TextBoxFactory").Text = "FACTORY TWO" : Member(f, "TextBoxFactory").Tag = 502
+        Member(f, "TextBoxPayMents").Text = "90 DAYS"
+        Member(f, "TextBoxCurrency").Text = "USD"
+        Member(f, "DateTimePickerShipmentDate").Value = Today.AddDays(30)
+        Dim grid = Member(f, "GridLCRequest")
+        With grid
+            .Row = 1 : .Col = 1 : .Text = "1"
+            .Col = 3 : .Text = "901" : .CellTag = 801
+            .Col = 6 : .CellTag = "USD"
+            .Col = 8 : .Text = "WOVEN SHIRTS" : .Col = 9 : .Text = "HAMBURG" : .Col = 10 : .Text = "SEA"
+            .Col = 11 : .Text = "6" : .CellTag = "6" : .Col = 12 : .Text = "USD"
+            .Col = 13 : .Text = "5" : .CellTag = "USD" : .Col = 14 : .Text = "USD" : .Col = 15 : .Text = "100"
+        End With
+        Using d As New Dialogs("OK")
+            Click(f, "Save")
+            Assert.Contains("Factory FOB should not be more than Buyer FOB", String.Join("|", d.Seen))
+        End Using
+        grid.Row = 1 : grid.Col = 11 : grid.Text = "4" : grid.CellTag = "4"
+        Using d As New Dialogs("OK", "No", "No")
+            Click(f, "Save")
+            Assert.Contains("Record Added", String.Join("|", d.Seen))
+        End Using
+        f.Close()
+        Dim id = Run("select max(LCRequestID) from tblLCRequestHdr").Rows(0)(0)
+        Dim line = Run("select OrderId, FOB, FactoryFOB, OrderQty, Dest from tblLCRequestDtl where LCRequestID = " & id).Rows(0)
+        Assert.Equal("801|5|4|100|HAMBURG", String.Join("|", line.ItemArray))
+        f = New FormLCRequest
+        f.Show()
+        Invoke(f, "EditRetrive", CInt(id))
+        Assert.Equal("NORD MODE|FACTORY TWO", Member(f, "TextBoxBuyer").Text & "|" & Member(f, "TextBoxFactory").Text)
+        Assert.Equal("901|ST-9|ORD-1|WOVEN SHIRTS|HAMBURG|SEA|5", Cells(Member(f, "GridLCRequest"), 1, 3, 4, 5, 8, 9, 10, 13))
+        f.Close()
+    End Sub
 End Class
