@@ -133,7 +133,9 @@ Partial Public Class Operations
             v("@TrackID") = u("TaskID")
             v("@UserID") = u("UserID")
             Dim was = old.Tables(1).Select("TrackID = " & CInt(u("TaskID")) & " and UserID = " & CInt(u("UserID")))
-            v("@ActualDt") = If(was.Length > 0, was(0)("ActualDt"), DBNull.Value)
+            ' A task not yet done shows its planned date as the date to complete it on.
+            Dim planned = cp.Tables("Detail").Select("TaskID = " & CInt(u("TaskID")))
+            v("@ActualDt") = If(was.Length > 0, was(0)("ActualDt"), If(planned.Length > 0, DateText(planned(0)("PlannedDate")), DBNull.Value))
             v("@Status") = If(was.Length > 0, was(0)("Status"), "N")
             v("@Remarks") = If(was.Length > 0, was(0)("Remarks"), "")
             Db.Run("insert into tblCPuserdtl (TANo, TrackID, ColorID, UserID, ActualDt, Status, Remarks) " &
@@ -147,7 +149,7 @@ Partial Public Class Operations
             Dim v = TaskKey(t)
             Dim done = Not IsDBNull(t("Completed")) AndAlso CBool(t("Completed"))
             v("@Status") = IIf(done, "Y", "N")
-            v("@ActualDt") = IIf(done, DateText(t("CompletedDate")), DBNull.Value)
+            v("@ActualDt") = DateText(t("CompletedDate"))
             v("@Remarks") = t("Remarks")
             Db.Run("update tblCPuserdtl set Status = @Status, ActualDt = @ActualDt, Remarks = @Remarks " &
                    "where TANo = @TANo and TrackID = @TrackID and ColorID = @ColorID and UserID = @UserID", v)

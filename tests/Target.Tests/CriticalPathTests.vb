@@ -6,6 +6,7 @@ Imports Xunit
 ' handlers, read back as the screen reads it; then the rules the screens compute.
 <Collection("WovenService")>
 Public Class CriticalPathTests
+    Implements IClassFixture(Of WovenServiceFixture)
     Private ReadOnly Server As WovenServiceFixture
     Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
 
@@ -165,6 +166,53 @@ Public Class CriticalPathTests
         Assert.Equal(0, Rows("select * from tblCPhdr where Ipono = 9001").Rows.Count)
         Assert.Equal("N", Rows("select TAStatus from tblOrderHdr where IPONO = 9001").Rows(0)(0))
         again.Close()
+    End Sub
+
+    ' Raises a grid event of the screen through its own handler: the handler's argument type built from its values.
+    Private Shared Sub GridEvent(ByVal form As Form, ByVal handler As String, ParamArray values() As Object)
+        Dim method = form.GetType().GetMethod(handler, Flags)
+        Dim args = Activator.CreateInstance(method.GetParameters()(1).ParameterType, values)
+        Answering(Sub() method.Invoke(form, {form, args}))
+    End Sub
+
+    ' The user loads the orders that have a critical path, opens one, ticks a task done with its
+    ' date, updates, and adds a work-in-progress note to it.
+    <Fact>
+    Public Sub ATaskIsMarkedDoneAndGetsANoteInTheUpdateScreen()
+        Sql("insert into tblTrackMst (TrackId, TrackName) values (301, 'Cutting')")
+        Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType) values (9101, 1, 1, 'B')")
+        Sql("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, GarmentId, Style, Qty) values (91011, 9101, 1, 1, 1, 'ST-9', 100)")
+        Sql("insert into tblCPhdr (TANo, Type, CompanyID, BuyerID, Ipono, Style) values (501, 'B', 1, 1, 9101, 'ST-9')")
+        Sql("insert into tblCPdtl (TANo, TaSlno, TrackID, PlannedDt, LeadDays) values (501, 1, 301, '2026-03-02', 5)")
+        Sql("insert into tblCPuserdtl (TANo, TrackID, ColorID, UserID, ActualDt, Status) values (501, 301, 0, 1, '2026-03-02', 'N')")
+        ' As the login leaves them.
+        Target.modCommon.gblUserDet.strBuyerIds = "(1)"
+        Target.modCommon.gblUserId = 1
+        Target.modCommon.gblUserName = "Administrator"
+        Dim f As New Target.frmCriticalPathUpdate
+        f.Show()
+        Run(f, "btnLoad_Click", f, EventArgs.Empty)
+        Dim orders = Ctl(Of AxFPSpread.AxvaSpread)(f, "grdIPO")
+        Assert.Equal("ST-9|9101", Cell(orders, 1, 1) & "|" & Cell(orders, 1, 2))
+        GridEvent(f, "grdIPO_DblClick", 1, 1)
+        Dim tasks = Ctl(Of AxFPSpread.AxvaSpread)(f, "grdTask")
+        Assert.Equal("Cutting", Cell(tasks, 1, 2))
+        tasks.Row = 1 : tasks.Col = 6 : tasks.Text = New Date(2026, 3, 5).ToShortDateString()
+        tasks.Col = 8 : tasks.Text = "1"
+        GridEvent(f, "grdTask_Change", 8, 1)
+        tasks.Col = 9 : tasks.Text = "Cut in two lots"
+        GridEvent(f, "grdTask_Change", 9, 1)
+        Assert.Equal("3", Cell(tasks, 1, 7))
+        Answering(Sub() Run(f, "btnUpdate_Click", f, EventArgs.Empty))
+        Assert.Equal("Y|2026-03-05|Cut in two lots", Rows("select Status || '|' || ActualDt || '|' || Remarks from tblCPuserdtl where TANo = 501").Rows(0)(0))
+
+        GridEvent(f, "grdTask_ButtonClicked", 5, 1, CShort(0))
+        Dim notes = Ctl(Of AxFPSpread.AxvaSpread)(f, "grdWIP")
+        notes.Row = notes.MaxRows : notes.Col = 4 : notes.Text = "Fabric short by 20 m"
+        GridEvent(f, "grdWIP_Change", 4, notes.MaxRows)
+        Run(f, "btnUpdateWIP_Click", f, EventArgs.Empty)
+        Assert.Equal("Fabric short by 20 m", Rows("select WIP from tblCPhistorydtl where TANo = 501 and TrackId = 301").Rows(0)(0))
+        f.Close()
     End Sub
 
 End Class
