@@ -215,4 +215,62 @@ Public Class CriticalPathTests
         f.Close()
     End Sub
 
+    ' Target chat: two users join; one picks the other from the active users and sends; the
+    ' other's screen reads the message on its next tick; closing takes a user off the list.
+    <Fact>
+    Public Sub AChatMessageReachesTheActiveUserItIsSentTo()
+        Sql("insert into tblUserMst (UserId, UserCode, UserName) values (2, 'MERCH', 'Merchandiser')")
+        Target.modCommon.gblUserId = 2
+        Target.modCommon.gblUserName = "Merchandiser"
+        Dim other As New Target.FrmAlert
+        other.Show()
+        Target.modCommon.gblUserId = 1
+        Target.modCommon.gblUserName = "Administrator"
+        Target.modCommon.gblUserDet.strUserCode = "ADMIN"
+        Dim f As New Target.FrmAlert
+        f.Show()
+        Dim users = Ctl(Of ListView)(f, "LstVActUsers")
+        Dim merch = users.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "Merchandiser")
+        merch.Selected = True
+        Run(f, "LstVActUsers_DoubleClick", users, EventArgs.Empty)
+        Ctl(Of TextBox)(f, "txtSendmsg").Text = "Lab dips approved"
+        Answering(Sub() Run(f, "Button1_Click", f, EventArgs.Empty))
+        Assert.Equal("2|1|Lab dips approved", Rows("select UserId || '|' || FromUserId || '|' || Msg from tblChatMsg").Rows(0)(0))
+
+        Target.modCommon.gblUserId = 2
+        Run(other, "TimerLoad_Tick", other, EventArgs.Empty)
+        Assert.Contains("ADMIN : Lab dips approved", Ctl(Of RichTextBox)(other, "RtxtReciveMsg").Text)
+        other.Close()
+        Assert.Equal("N", Rows("select Active from tblChatUserList where UserID = 2").Rows(0)(0))
+        Target.modCommon.gblUserId = 1
+        f.Close()
+    End Sub
+
+    ' An alert composed in FrmAlerts goes to the users picked, and shows in their alert list.
+    <Fact>
+    Public Sub AnAlertSentInTheAlertScreenReachesItsUser()
+        Sql("insert into tblUserMst (UserId, UserCode, UserName) values (3, 'QA', 'Quality')")
+        Target.modCommon.gblUserId = 1
+        Dim f As New Target.FrmAlerts
+        f.Show()
+        Dim sendTo = Ctl(Of TextBox)(f, "TxtTo")
+        sendTo.Text = "Quality"
+        sendTo.Tag = "3"
+        Ctl(Of TextBox)(f, "txtSubj").Text = "Inspection"
+        Ctl(Of TextBox)(f, "txtSendmsg").Text = "Final inspection on Monday"
+        Ctl(Of ComboBox)(f, "CmbPriority").SelectedIndex = 0
+        Answering(Sub() Run(f, "Button1_Click", f, EventArgs.Empty))
+        Dim number = Rows("select AltertId from tblalertmsgDtl where UserId = 3").Rows(0)(0)
+        f.Close()
+
+        Target.modCommon.gblUserId = 3
+        Dim other As New Target.FrmAlerts
+        other.Show()
+        Dim alerts = CType(Run(other, "GetDataset"), DataSet).Tables(0)
+        Assert.Equal(number & "|Inspection|Final inspection on Monday|Administrator|1",
+                     String.Join("|", alerts.Rows(0)("AltertId"), alerts.Rows(0)("AlSubj"), alerts.Rows(0)("AlMsg"), alerts.Rows(0)("AlCrBy"), alerts.Rows(0)("AlPriority")))
+        other.Close()
+        Target.modCommon.gblUserId = 1
+    End Sub
+
 End Class
