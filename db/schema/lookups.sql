@@ -198,7 +198,8 @@ create table tblTrackMst (
 create table tblPPMst (
     PPId INTEGER PRIMARY KEY,
     PPDesc TEXT NOT NULL,
-    Type TEXT
+    Type TEXT,
+    Slno INTEGER DEFAULT 0
 );
 
 create table tblTaxMst (
