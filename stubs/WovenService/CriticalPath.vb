@@ -210,6 +210,39 @@ Partial Public Class Operations
         Return last
     End Function
 
+    Const TrackFrom As String =
+        " from tblCPhdr T join tblCPdtl TD on TD.TANo = T.TANo join tblCPuserdtl TU on TU.TANo = TD.TANo and TU.TrackID = TD.TrackID " &
+        " join tblOrderHdr H on H.IPONO = T.Ipono join tblOrderDtl O on O.IPONO = T.Ipono left join tblOrderDtl HH on HH.OrderId = O.OrderId " &
+        " left join tblGarmentMst G on G.GarmentId = T.GarmentID left join tblBuyerMst B on B.BuyerId = T.BuyerID left join tblUserMst U on U.UserId = TU.UserID " &
+        " left join (select Type as TemplateType, max(TemplateGroup) as TemplateGroup from tblTrackAssign group by Type) TG on TG.TemplateType = T.Template_Type where T.Type = 'B' "
+
+    ''' <summary>
+    ''' The critical path status (frmCriticalPathrRPTs, Tag TRACKSTATUS, for frmTandATracking): the
+    ''' tasks (of the template chosen), the orders with a path, and each order's task, user, planned
+    ''' and actual dates and the days late, the order lines and the tasks' notes. The conditions come as the screen writes them over the
+    ''' path (T, TD, TU), the order (H, HH, O), garment (G) and template group.
+    ''' </summary>
+    Public Shared Function GetTA(ByVal c As SoapCall) As Object
+        Dim taskCond = c.Text("TrackIdCond"), userCond = c.Text("TrackCond"), cond = c.Text("StrCond")
+        Dim ds = Db.Query("select TD.TrackID as TrackId, M.TrackName from tblTrackAssign TD join tblTrackMst M on M.TrackId = TD.TrackID where 1=1 " &
+                          taskCond & " " & c.Text("StrTempType") & " group by TD.TrackID, M.TrackName order by min(TD.Slno), TD.TrackID;" &
+                          "select T.Ipono, T.TANo as TaNo, T.Style, ifnull(B.Buyer, '') as Buyer, strftime('%d/%m/%Y', min(O.ShipDt)) as ShipDDt, " &
+                          "cast(julianday(min(O.ShipDt)) - julianday(date('now','localtime')) as integer) as ToGo, T.Qty as OrderQty" & TrackFrom & cond & " " & userCond & " " & taskCond &
+                          " group by T.TANo order by T.Ipono;" &
+                          "select T.Ipono as IPONO, TD.TrackID as Trackid, T.TANo as TaNo, TU.Status, TU.UserID as UserId, ifnull(U.UserName, '') as UserName, ifnull(TU.Remarks, '') as Remarks, " &
+                          "strftime('%d/%m/%Y', TD.PlannedDt) as PlanDt, case when TU.Status = 'Y' then strftime('%d/%m/%Y', TU.ActualDt) else '' end as ActualDt, " &
+                          "cast(julianday(case when TU.Status = 'Y' then TU.ActualDt else date('now','localtime') end) - julianday(TD.PlannedDt) as integer) as Devation" &
+                          TrackFrom & cond & " " & userCond & " " & taskCond & " group by T.TANo, TD.TrackID, TU.UserID order by T.Ipono, TD.TaSlno;" &
+                          "select L.IPONO, L.Style, L.OrderNo, strftime('%d/%m/%Y', L.OrderDt) as OrderDt, ifnull(S.Season, '') as Season, ifnull(GM.Garment, '') as Garment, L.Qty, " &
+                          "strftime('%d/%m/%Y', L.ShipDt) as ShipDt, cast(julianday(L.ShipDt) - julianday(date('now','localtime')) as integer) as ToGo, ifnull(L.ShipMode, '') as ShipMode, " &
+                          "ifnull(CO.Country, '') as Country, L.FabSpec, L.TrimSpec, L.WdQty as WDQty from tblOrderDtl L left join tblSeasonMst S on S.SeasonId = L.SeasonId " &
+                          "left join tblGarmentMst GM on GM.GarmentId = L.GarmentId left join tblCountryMst CO on CO.CountryId = L.CountryId " &
+                          "where L.IPONO in (select T.Ipono" & TrackFrom & cond & " " & userCond & " " & taskCond & ") order by L.IPONO, L.OrderId;" &
+                          "select W.TANo as TaNo, W.UserId, W.TrackId, strftime('%d/%m/%Y %H:%M', W.WIPDt) as WorkDt, W.WIP as WorkDesc from tblCPhistorydtl W " &
+                          "where W.TANo in (select T.TANo" & TrackFrom & cond & " " & userCond & " " & taskCond & ") order by W.WIPDt")
+        Return ds
+    End Function
+
     Private Shared Function Named(ByVal name As String, ByVal value As Object) As Dictionary(Of String, Object)
         Dim v As New Dictionary(Of String, Object)
         v(name) = value

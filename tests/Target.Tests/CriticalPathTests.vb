@@ -273,4 +273,32 @@ Public Class CriticalPathTests
         Target.modCommon.gblUserId = 1
     End Sub
 
+    ' The critical path status of a company's orders for a template: the order's row and its task's
+    ' planned date, in the status window the report screen opens.
+    <Fact>
+    Public Sub TheCriticalPathStatusShowsEachOrdersTasks()
+        Sql("insert into tblTrackMst (TrackId, TrackName) values (401, 'Trims in-house')")
+        Sql("insert into tblTrackAssign (TrackID, Slno, Type, Days, DependID, TemplateGroup) values (401, 1, 'T60', 10, 0, 'Knits')")
+        Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType) values (9201, 1, 1, 'B')")
+        Sql("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, Style, Qty, ShipDt, Closed, Cancelled) values (92011, 9201, 1, 1, 'ST-20', 300, '2026-05-30', 'N', 'N')")
+        Sql("insert into tblCPhdr (TANo, Type, CompanyID, BuyerID, Ipono, Style, Qty, Template_Type) values (601, 'B', 1, 1, 9201, 'ST-20', 300, 'T60')")
+        Sql("insert into tblCPdtl (TANo, TaSlno, TrackID, PlannedDt) values (601, 1, 401, '2026-04-15')")
+        Sql("insert into tblCPuserdtl (TANo, TrackID, ColorID, UserID, ActualDt, Status) values (601, 401, 0, 1, '2026-04-15', 'N')")
+        Sql("insert into tblDivMst (DivId, Division) values (1, 'Woven')")
+        Target.modCommon.gblUserDet.strBuyerIds = "(1)"
+        Dim f As New Target.frmCriticalPathrRPTs With {.Tag = "TRACKSTATUS"}
+        f.Show()
+        Dim company = Ctl(Of TextBox)(f, "txtCompany")
+        company.Text = "TARGET GARMENTS"
+        company.Tag = 1
+        Ctl(Of TextBox)(f, "TxtTATemplate").Text = "T60"
+        Answering(Sub() Run(f, "cmdWindows_Click", f, EventArgs.Empty))
+        Dim status = Application.OpenForms.OfType(Of Target.frmTandATracking)().Single()
+        Dim grid = Ctl(Of AxFPSpreadADO.AxfpSpread)(status, "GridDetail")
+        Assert.Equal("9201|ST-20|300", Cell(grid, 2, 1) & "|" & Cell(grid, 2, 2) & "|" & Cell(grid, 2, 6))
+        Assert.Contains("15/04/2026", Enumerable.Range(7, 3).Select(Function(c) Cell(grid, 2, c)))
+        status.Close()
+        f.Close()
+    End Sub
+
 End Class
