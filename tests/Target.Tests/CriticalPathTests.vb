@@ -301,4 +301,20 @@ Public Class CriticalPathTests
         f.Close()
     End Sub
 
+    ' The delivery schedule on the calendar loads the open bulk orders with their ship dates, and
+    ' the holidays, from its own queries.
+    <Fact>
+    Public Sub TheCalendarScheduleLoadsTheOpenOrdersAndHolidays()
+        Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType) values (9301, 1, 1, 'B')")
+        Sql("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, Style, ArtNo, Qty, ShipDt, Closed, Cancelled) values (93011, 9301, 1, 1, 'PO-93', 'ST-93', 'A1', 250, '2026-06-12', 'N', 'N')")
+        Sql("insert into tblpayholidaymst (HoliId, HoliName, HoliDt) values (9, 'Bakrid', '2026-05-27')")
+        Dim f As New Target.FrmDaySchedule
+        f.Show()
+        Dim orders = CType(f.GetType().GetField("DS", Flags).GetValue(f), DataSet).Tables(0).Select("ipono = '9301'")
+        Assert.Equal("ST-93/A1|12/06/2026|250", orders(0)("Sty_ArtNo") & "|" & orders(0)("ShipDt") & "|" & orders(0)("OrderQty"))
+        Dim holidays = CType(f.GetType().GetField("HDS", Flags).GetValue(f), DataSet).Tables(0).Select("HoliName = 'Bakrid'")
+        Assert.Equal("27/05/2026", holidays(0)("HoliDt"))
+        f.Close()
+    End Sub
+
 End Class
