@@ -113,7 +113,7 @@ Public Class ReportTests
         Dim report = Application.OpenForms.OfType(Of Target.frmReports)().Last()
         report.Close()
         screen.Close()
-        Dim page = IO.File.ReadAllText(IO.Path.Combine(Application.CommonAppDataPath, "Report.html"))
+        Dim page = IO.File.ReadAllText(Application.CommonAppDataPath & "\Report.html")
         Assert.Contains("SHIRT 74", page)
         For Each cost In {"500.00", "200.00", "100.00", "50.00", "850.00"}
             Assert.Contains(">" & cost & " <", page.Replace("</font>", " <").Replace("  <", " <"))
@@ -125,8 +125,7 @@ Public Class ReportTests
     ' required.
     <Fact>
     Public Sub TheReportMailIsSentWithTheReportAttached()
-        Dim page = IO.Path.Combine(Application.CommonAppDataPath, "Report.html")
-        IO.File.WriteAllText(page, "<Html><Body>Order Closing</Body></Html>")
+        IO.File.WriteAllText(Application.CommonAppDataPath & "\Report.html", "<Html><Body>Order Closing</Body></Html>")
         Dim subject = "Report " & Guid.NewGuid().ToString("N")
         Dim report As New Target.frmReports
         report.Show()
