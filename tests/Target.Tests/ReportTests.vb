@@ -93,6 +93,56 @@ Public Class ReportTests
         Assert.Contains("Wrong buyer", Column("select Remarks from tbldellog"))
     End Sub
 
+    ' Colour Transfer (FrmReportSel, Tag CT): the old colour of the order line's assortment takes
+    ' the new name once the user confirms and gives a reason.
+    <Fact>
+    Public Sub ColourTransferRenamesTheColourOfTheAssortment()
+        AddOrder(704, 75, 60)
+        Server.Service().ExecuteQuery("insert into tblAssortHdr (AssortId, OrderId, Color, ColorSlNo, Qty) values (7040, 7040, 'NAVY', 1, 60)")
+        Server.Service().ExecuteQuery("insert into tblAssortDtl (AssortId, OrderId, Color, ColorSlNo, Qty, ASize, SizeSlNo) values (7040, 7040, 'NAVY', 1, 60, 'M', 1)")
+        Dim screen As New Target.FrmReportSel With {.Tag = "CT"}
+        screen.Show()
+        Find(screen, "TxtOrderNo").Tag = 7040
+        Find(screen, "txtNewCompany").Text = "NAVY"
+        Find(screen, "txtNewBuyer").Text = "MIDNIGHT"
+        Using dialogs As New Dialogs("Yes", "=Buyer renamed it")
+            Click(screen, "CmdChange")
+            Assert.Equal("Record Transfered", dialogs.Seen.Last().Split(":"c).Last().Trim())
+        End Using
+        screen.Close()
+        Assert.Equal("MIDNIGHT,MIDNIGHT", Column("select Color from tblAssortHdr where OrderId = 7040 union all select Color from tblAssortDtl where OrderId = 7040"))
+    End Sub
+
+    ' The Excel order sheet (Excel_Reports.OrderSheetPrint) of an IPO: a line a colour with its
+    ' quantity in each size, the factory of its work order, and the packing instructions, saved in
+    ' the folder the report window's Change Path set.
+    <Fact>
+    Public Sub TheOrderSheetListsEachColourInEachSize()
+        AddOrder(705, 76, 300)
+        Dim service = Server.Service()
+        service.ExecuteQuery("insert into tblGenMst (AccId, AccName, ShCode) values (76, 'FACTORY 76', 'F76')")
+        service.ExecuteQuery("insert into tblWoHdr (WoNo, OrderId, Ipono, UnitId, ConfimCost) values (76, 7050, 705, 76, 3.25)")
+        service.ExecuteQuery("insert into tblAssortHdr (AssortId, OrderId, Color, ColorSlNo, Qty, AssortType) values (7051, 7050, 'RED', 1, 200, 'S'), (7052, 7050, 'BLUE', 2, 100, 'S')")
+        service.ExecuteQuery("insert into tblAssortDtl (AssortId, OrderId, Color, ColorSlNo, Qty, ASize, SizeSlNo) values (7051, 7050, 'RED', 1, 120, 'M', 1), (7051, 7050, 'RED', 1, 80, 'L', 2), (7052, 7050, 'BLUE', 2, 100, 'L', 2)")
+        service.ExecuteQuery("insert into tblInstDtl (IPONO, Inst, InsType, SlNo) values (705, 'Fold and poly bag', 'P', 1)")
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "OrderSheet" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        SaveSetting("Mail", "Path", "CopyFolder", folder)
+        Try
+            Using New Dialogs()
+                Call New Target.Excel_Reports().OrderSheetPrint(705)
+            End Using
+        Finally
+            DeleteSetting("Mail", "Path")
+        End Try
+        Dim sheet = IO.File.ReadAllLines(folder & "\OrderSheet - .Xls")
+        Assert.Contains(",Supplier Code,PONO,Style,Factory,ModelNo,ArtNo,Style,Garment,Country,Dest.,Color Code,Fabric,Pack Type,M,L,Total,Total,Ship Date,Factory Price,Buyer Price", sheet)
+        Assert.Contains(sheet, Function(line) line.StartsWith(",F76,ORD705-0,,FACTORY 76,") AndAlso line.Contains(",-RED,,Solid,120,80,200,300,"))
+        Assert.Contains(sheet, Function(line) line.Contains(",-BLUE,,Solid,0,100,100,"))
+        Assert.Contains(sheet, Function(line) line.StartsWith(",Grand Total") AndAlso line.Contains(",120,180,300,300,"))
+        Assert.Contains(",,Fold and poly bag,,,,,,,,,,,,,,,,,,", sheet)
+    End Sub
+
     ' Cost Estimation (Tag CE): View lists the orders, and a double click on one shows its costing
     ' times its quantity as an HTML page in the report window.
     <Fact>
