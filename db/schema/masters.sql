@@ -16,7 +16,6 @@ alter table tblCompanyMst add column ESICode text default '';
 alter table tblCompanyMst add column PFCode text default '';
 alter table tblCompanyMst add column PanNo text default '';
 alter table tblCompanyMst add column STINNo text default '';
-alter table tblCompanyMst add column WeekDays text default '';
 alter table tblCompanyMst add column ToMailId text default '';
 alter table tblCompanyMst add column EmailPassword text default '';
 alter table tblCompanyMst add column SMTPServer text default '';

@@ -4,6 +4,7 @@ Imports Xunit
 ' The program's proxy against the server stand-in: the start, the login and the generic operations.
 <Collection("WovenService")>
 Public Class ServerTests
+    Implements IClassFixture(Of WovenServiceFixture)
     Private ReadOnly Server As WovenServiceFixture
 
     Public Sub New(ByVal server As WovenServiceFixture)

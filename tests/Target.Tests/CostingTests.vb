@@ -1,0 +1,384 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+' The marketing costing screens run as the program joins them, against the server stand-in: the
+' toolbar buttons and the screens' own methods, the dialogs they open answered as a user would.
+<Collection("WovenService")>
+Public Class CostingTests
+    Implements IClassFixture(Of WovenServiceFixture)
+    Private ReadOnly Server As WovenServiceFixture
+    Private Shared Seeded As Boolean
+
+    Public Sub New(ByVal server As WovenServiceFixture)
+        Me.Server = server
+        If Seeded Then Return
+        Seeded = True
+        For Each query In {"insert into tblBuyerMst (BuyerId, Buyer) values (501, 'NORDIC WEAR')",
+                         "insert into tblUOMMst (UOMId, UOMCode, UOMDesc) values (501, 'DZN', 'Dozen')",
+                         "insert into tblSeasonMst (SeasonId, Season) values (501, 'SUMMER 27')",
+                         "insert into tblDivMst (DivId, Division) values (501, 'MENS')",
+                         "insert into tblGarmentMst (GarmentId, Garment) values (501, 'SHIRT')",
+                         "insert into tblFabricMst (FabId, ItemCode) values (501, 'POPLIN 40S')",
+                         "insert into tblTrimMst (TrimId, ItemDesc) values (501, 'BUTTON 18L')",
+                         "insert into tblSalesCountryMst (CountryId, CountryName) values (501, 'NORWAY')"}
+            server.Service().ExecuteQuery(query)
+        Next
+        Target.gblCompDet.CompanyId = 1
+        Target.gblCompDet.Company = "TARGET GARMENTS"
+        Target.gblUserId = 1
+        Target.gblUserName = "ADMIN"
+        Target.gblUserDet.intUserId = 1
+        Target.gblUserDet.strBuyerIds = "(501)"
+    End Sub
+
+    ' What the dialogs said; each is answered with the first of its buttons named in answers (or
+    ' by a "question=>button" answer), and an input box gets the text "test".
+    Private ReadOnly Said As New List(Of String)
+    Private Report As CrystalDecisions.CrystalReports.Engine.ReportDocument
+
+    Private Function Answering(ByVal run As Action, ByVal ParamArray answers() As String) As List(Of String)
+        Said.Clear()
+        Report = Nothing
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   For Each window As Form In Application.OpenForms
+                                       ' The processing window runs on a thread of its own.
+                                       If Not window.Visible OrElse TypeOf window Is Target.PleaseWait OrElse Not (window.Modal OrElse window.GetType().Name.Contains("MessageBox")) Then Continue For
+                                       Dim texts As New List(Of String), buttons As New List(Of Button)
+                                       For Each c As Control In window.Controls
+                                           If TypeOf c Is Button Then buttons.Add(c) Else texts.Add(c.Text)
+                                           If TypeOf c Is TextBox Then c.Text = "test"
+                                       Next
+                                       ' The message box draws its text itself.
+                                       Dim message = window.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                       If message IsNot Nothing Then texts.Add(message.GetValue(window))
+                                       Said.Add(String.Join(" ", texts).Trim())
+                                       If TypeOf window Is Target.frmHelp Then
+                                           ' A help list: the first row picked with Enter.
+                                           Dim list = CType(window.Controls.Find("lstView", True)(0), ListView)
+                                           list.Items(0).Selected = True
+                                           GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {New KeyEventArgs(Keys.Enter)})
+                                           Exit For
+                                       End If
+                                       If TypeOf window Is Target.frmCryReport Then
+                                           Report = CType(window.Controls(0), CrystalDecisions.Windows.Forms.CrystalReportViewer).ReportSource
+                                           window.Close()
+                                           Exit For
+                                       End If
+                                       ' "question=>button" answers a message holding the question; a plain name any other.
+                                       Dim last As String = Said(Said.Count - 1), choice As String = Nothing
+                                       For Each answer In answers
+                                           Dim rule = Split(answer, "=>")
+                                           If rule.Length = 2 AndAlso last.Contains(rule(0)) Then choice = rule(1) : Exit For
+                                       Next
+                                       If buttons.Count = 0 Then Continue For
+                                       Dim pick = buttons.Find(Function(b) b.Text.Replace("&", "") = choice OrElse (choice Is Nothing AndAlso Array.IndexOf(answers, b.Text.Replace("&", "")) >= 0))
+                                       If pick Is Nothing Then pick = buttons(0)
+                                       pick.PerformClick()
+                                       Exit For
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            run()
+        Finally
+            timer.Dispose()
+        End Try
+        Return Said
+    End Function
+
+    Private Shared Function Find(Of T As Control)(ByVal form As Form, ByVal name As String) As T
+        Return CType(form.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Shared Sub Click(ByVal form As Form, ByVal button As String)
+        Dim bar = Find(Of ToolBar)(form, "tbrGeneral")
+        For Each b As ToolBarButton In bar.Buttons
+            If CStr(b.Tag) = button Then
+                GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(bar, {New ToolBarButtonClickEventArgs(b)})
+                Return
+            End If
+        Next
+        Throw New ArgumentException(button)
+    End Sub
+
+    Private Shared Function Rows(ByVal service As Target.WovenServ.WovenService, ByVal sql As String) As DataTable
+        Dim ds As New DataSet
+        ds.ReadXml(New Xml.XmlNodeReader(service.ExecuteQuery(sql)))
+        Return If(ds.Tables.Count = 0, New DataTable, ds.Tables(0))
+    End Function
+
+    Private Shared Sub SetTag(ByVal form As Form, ByVal name As String, ByVal text As String, ByVal tag As Object)
+        Dim box = Find(Of TextBox)(form, name)
+        box.Text = text
+        box.Tag = tag
+    End Sub
+
+    ' A costing sheet as the user fills it in after New: the header, a fabric, a trim and a process
+    ' row, and the markup.
+    Private Shared Sub FillIn(ByVal f As Form, ByVal style As String)
+        Click(f, "Add")
+        SetTag(f, "txtBuyer", "NORDIC WEAR", 501)
+        SetTag(f, "txtUOM", "Dozen", 501)
+        SetTag(f, "txtMerch", "ADMIN", 1)
+        SetTag(f, "txtCompany", "TARGET GARMENTS", 1)
+        SetTag(f, "txtSeason", "SUMMER 27", 501)
+        SetTag(f, "txtDivision", "MENS", 501)
+        SetTag(f, "txtGarment", "SHIRT", 501)
+        SetTag(f, "txtStyle", style, Nothing)
+        SetTag(f, "txtCostSize", "M", Nothing)
+        SetTag(f, "txtCurrency", "USD", Nothing)
+        SetTag(f, "txtQty", "1200", Nothing)
+        SetTag(f, "txtFabric", "POPLIN", Nothing)
+        With Find(Of AxFPSpread.AxvaSpread)(f, "GrdFabric")
+            .Row = 1
+            .Col = 1 : .Text = "1"
+            .Col = 2 : .Text = "POPLIN 40S" : .CellTag = "501"
+            .Col = 5 : .Text = "2.5"
+            .Col = 6 : .Text = "Dozen" : .CellTag = "501"
+            .Col = 7 : .Text = "3"
+            .Col = 8 : .Text = "Dozen" : .CellTag = "501"
+            .Col = 9 : .Text = "USD"
+            .Col = 10 : .Text = "7.5"
+            .Col = 11 : .Value = 1
+            .Col = 12 : .Text = "Group1"
+            .Col = 13 : .Text = "Local"
+        End With
+        With Find(Of AxFPSpread.AxvaSpread)(f, "GrdTrims")
+            .Row = 1
+            .Col = 1 : .Text = "1"
+            .Col = 2 : .Text = "BUTTON 18L" : .CellTag = "501"
+            .Col = 3 : .Text = "12"
+            .Col = 4 : .Text = "Dozen" : .CellTag = "501"
+            .Col = 5 : .Text = "0.1"
+            .Col = 6 : .Text = "Dozen" : .CellTag = "501"
+            .Col = 7 : .Text = "USD"
+            .Col = 8 : .Text = "1.2"
+            .Col = 9 : .Text = "Local"
+        End With
+        With Find(Of AxFPSpread.AxvaSpread)(f, "GrdProcess")
+            .Row = 1
+            .Col = 1 : .Text = "1"
+            .Col = 2 : .Text = "WASHING"
+            .Col = 3 : .Text = "USD"
+            .Col = 4 : .Text = "2"
+        End With
+        With Find(Of AxFPSpread.AxvaSpread)(f, "GrdMisc")
+            .Row = 9 : .Col = 2 : .Text = "10"
+        End With
+    End Sub
+
+    ' Pre costing: New, the sheet filled in, Save; the costing reads back in a new screen (Edit),
+    ' and Delete removes it.
+    <Fact>
+    Public Sub APreCostingIsSavedReadBackAndDeleted()
+        Dim f As New Target.FrmPreCosting With {.Tag = "precost"}
+        f.Show()
+        FillIn(f, "ST-900")
+        Dim said = Answering(Sub() Click(f, "Save"), "No", "OK")
+        Dim service = Server.Service()
+        Dim saved = Rows(service, "select CostNo, CostSno, Style, BuyerId, CostDt from tblPreCostHdr where Style = 'ST-900'")
+        Assert.True(saved.Rows.Count = 1, String.Join(" | ", said))
+        Assert.Contains("Record Added", said)
+        Assert.Equal(Today.ToString("yyyy-MM-dd"), saved.Rows(0)("CostDt"))
+        Dim costNo = CInt(saved.Rows(0)("CostNo"))
+        Dim fabric = Rows(service, "select FabId, Cons, Cost_Dzn, GroupList from tblPreCostFabricDtl where CostNo = " & costNo)
+        Assert.Equal("501|2.5|7.5|Group1", String.Join("|", fabric.Rows(0).ItemArray))
+        f.Close()
+
+        Dim again As New Target.FrmPreCosting With {.Tag = "precost"}
+        again.Show()
+        again.EditRetrive(costNo)
+        Assert.Equal("ST-900|NORDIC WEAR|SUMMER 27|SHIRT", Find(Of TextBox)(again, "txtStyle").Text & "|" & Find(Of TextBox)(again, "txtBuyer").Text & "|" & Find(Of TextBox)(again, "txtSeason").Text & "|" & Find(Of TextBox)(again, "txtGarment").Text)
+        With Find(Of AxFPSpread.AxvaSpread)(again, "GrdFabric")
+            .Row = 1 : .Col = 2
+            Assert.Equal("501", CStr(.CellTag))
+        End With
+
+        said = Answering(Sub() Click(again, "Delete"), "Yes", "OK")
+        Assert.Contains("Record Deleted", said)
+        Assert.Equal(0, Rows(service, "select CostNo from tblPreCostHdr where CostNo = " & costNo).Rows.Count)
+        again.Close()
+    End Sub
+
+    Private Function SaveCosting(ByVal tag As String, ByVal style As String) As Target.FrmPreCosting
+        Dim f As New Target.FrmPreCosting With {.Tag = tag}
+        f.Show()
+        FillIn(f, style)
+        Answering(Sub() Click(f, "Save"), "No", "OK")
+        f.Close()
+        Dim again As New Target.FrmPreCosting With {.Tag = tag}
+        again.Show()
+        Dim table = IIf(tag = "factory", "tblFactoryCostHdr", "tblPreCostHdr")
+        again.EditRetrive(CInt(Rows(Server.Service(), "select CostNo from " & table & " where Style = '" & style & "'").Rows(0)(0)))
+        Return again
+    End Function
+
+    ' Print: the sheet saved and printed goes to the report window with the group's main fabric
+    ' and who made it.
+    <Fact>
+    Public Sub APreCostingPrintsItsSheet()
+        Dim f As New Target.FrmPreCosting With {.Tag = "precost"}
+        f.Show()
+        FillIn(f, "ST-901")
+        Answering(Sub() Click(f, "Save"), "Print?=>Yes", "No", "OK")
+        Assert.True(Report IsNot Nothing, String.Join(" | ", Said))
+        Assert.EndsWith("POPLIN 40S", Report.Parameters().Find(Function(p) p.Key = "Group1").Value)
+        Assert.StartsWith("Administrator", Report.Parameters().Find(Function(p) p.Key = "CreatedBy").Value)
+        f.Close()
+    End Sub
+
+    ' Factory costing: the same sheet under the Factory Costing menu is kept as a factory costing,
+    ' and an amendment keeps the costing as it stood; the factory cost review then shows the
+    ' amendment beside the current cost.
+    <Fact>
+    Public Sub AFactoryCostingIsSavedAmendedAndReviewed()
+        Dim f = SaveCosting("factory", "ST-902")
+        Dim costNo = CInt(Find(Of TextBox)(f, "txtCostNo").Tag)
+        Assert.Equal("ST-902", Find(Of TextBox)(f, "txtStyle").Text)
+        Click(f, "Edit")
+        Find(Of CheckBox)(f, "ChkAmendment").Checked = True
+        Dim said = Answering(Sub() Click(f, "Save"), "No", "OK")
+        Assert.Contains("Amendment No : 1", said)
+        Assert.Contains("Record Updated", said)
+        f.Close()
+        Dim review As New Target.frmFactorycostreview
+        review.Show()
+        Find(Of TextBox)(review, "txtcostNo").Tag = costNo
+        Answering(Sub() CType(review.Controls.Find("cmdExecute", True)(0), Button).PerformClick(), "OK")
+        Dim summary = Find(Of AxFPSpread.AxvaSpread)(review, "grdCostSummary")
+        Assert.Equal(3, summary.MaxCols)
+        review.Close()
+    End Sub
+
+    ' Costing approval: the list shows the company's costings, and a double click opens the sheet.
+    <Fact>
+    Public Sub TheApprovalListShowsTheSavedCosting()
+        SaveCosting("precost", "ST-903").Close()
+        Dim app As New Target.frmCostingStatusApp With {.Tag = "C"}
+        app.Show()
+        Answering(Sub() GetType(Target.frmCostingStatusApp).GetMethod("CostStatus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing), "OK")
+        Dim grid As Object = app.Controls.Find("GrdDetails", True)(0)
+        Dim styles As New List(Of String)
+        For r = 1 To grid.MaxRows
+            grid.Row = r : grid.Col = 4
+            styles.Add(grid.Text)
+        Next
+        Assert.Contains("ST-903", styles)
+        app.Close()
+    End Sub
+
+    ' Budget Input: New, a buyer's months entered (the row total is the screen's), Save; the budget
+    ' shows again through its help and prints with its rows; the Global Budget Report sums it.
+    <Fact>
+    Public Sub AGlobalBudgetIsSavedFoundAgainAndPrinted()
+        Dim f As New Target.frmGlobalBudget_Mst
+        Answering(Sub() f.Show(), "OK")
+        Click(f, "Add")
+        Dim grid As Object = f.Controls.Find("GridDetails", True)(0)
+        grid.Row = 1
+        grid.Col = 1 : grid.Text = "1"
+        grid.Col = 2 : grid.Text = "NORDIC WEAR" : grid.CellTag = "501"
+        grid.Col = 3 : grid.Text = "ADMIN" : grid.CellTag = "1"
+        grid.Col = 4 : grid.Text = "NORWAY" : grid.CellTag = "501"
+        grid.Col = 5 : grid.Text = "100"
+        grid.Col = 6 : grid.Text = "50.5"
+        GetType(Target.frmGlobalBudget_Mst).GetMethod("calculateGridTotal", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {1})
+        grid.Col = 17
+        Assert.Equal(150.5, Val(grid.Text))
+        Dim said = Answering(Sub() Click(f, "Save"), "OK")
+        Assert.Contains("Record saved successfully", said)
+
+        Answering(Sub() Click(f, "Help"), "OK")
+        grid.Row = 1
+        grid.Col = 2 : Assert.Equal("NORDIC WEAR", grid.Text)
+        grid.Col = 6 : Assert.Equal(50.5, Val(grid.Text))
+        grid.Col = 17 : Assert.Equal(150.5, Val(grid.Text))
+
+        Answering(Sub() Click(f, "Print"), "Yes", "OK")
+        Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+        Dim printed = CType(viewer.Controls(0), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources(0).Value
+        Assert.Equal("NORDIC WEAR|150.5", CType(printed, DataTable).Rows(0)("Buyer") & "|" & CType(printed, DataTable).Rows(0)("Total"))
+        viewer.Close()
+        f.Close()
+
+        Dim report As New Target.GblbudgetReport
+        report.Show()
+        SetTag(report, "txtCompany", "TARGET GARMENTS", 1)
+        Answering(Sub() CType(report.Controls.Find("butShow", True)(0), Button).PerformClick(), "OK")
+        viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+        printed = CType(viewer.Controls(0), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources(0).Value
+        Assert.Equal("NORDIC WEAR|Administrator|NORWAY|150.5", CType(printed, DataTable).Rows(0)("Buyer") & "|" & CType(printed, DataTable).Rows(0)("MerchandiserName") & "|" & CType(printed, DataTable).Rows(0)("SalesCountryName") & "|" & CType(printed, DataTable).Rows(0)("Total"))
+        viewer.Close()
+        report.Close()
+    End Sub
+
+    ' Request Prn › Pre Costing Print: the costing picked by its number prints its sheet, and in the
+    ' Excel format the sheet is written to a workbook.
+    <Fact>
+    Public Sub ThePreCostingPrintScreenPrintsTheSheet()
+        Dim sheet = SaveCosting("precost", "ST-904")
+        Dim costNo = sheet.Controls.Find("txtCostNo", True)(0)
+        Dim number = costNo.Text, key = costNo.Tag
+        sheet.Close()
+        Dim f As New Target.frmReq With {.Tag = "COST"}
+        f.Show()
+        SetTag(f, "txtReqNo", number, key)
+        Answering(Sub() CType(f.Controls.Find("CmdPrint", True)(0), Button).PerformClick(), "OK")
+        Assert.True(Report IsNot Nothing, String.Join(" | ", Said))
+        Assert.EndsWith("POPLIN 40S", Report.Parameters().Find(Function(p) p.Key = "Group1").Value)
+        Assert.StartsWith("Final Costing", Report.Parameters().Find(Function(p) p.Key = "Amend").Value)
+        CType(f.Controls.Find("ComboBoxFormat", True)(0), ComboBox).SelectedIndex = 1
+        Assert.Empty(Answering(Sub() CType(f.Controls.Find("CmdPrint", True)(0), Button).PerformClick(), "OK"))
+        f.Close()
+    End Sub
+
+    ' M I S › Costing Status: the company's costings listed with their prices and group fabrics.
+    <Fact>
+    Public Sub CostingStatusListsTheCostings()
+        SaveCosting("precost", "ST-905").Close()
+        Dim f As New Target.frmCostingStatus With {.Tag = "C"}
+        f.Show()
+        Answering(Sub() CType(f.Controls.Find("cmdWindows", True)(0), Button).PerformClick(), "OK")
+        Dim grid As Object = f.Controls.Find("GrdDetails", True)(0)
+        Dim styles As New List(Of String)
+        For r = 1 To grid.MaxRows
+            grid.Row = r : grid.Col = 6
+            styles.Add(grid.Text)
+        Next
+        Assert.True(styles.Contains("ST-905"), String.Join(" | ", Said) & " / " & String.Join(",", styles))
+        f.Close()
+    End Sub
+
+    ' M I S › Projected Profit Report: an order booked on a costing shows its buyer value, its
+    ' factory value at the costing's factory price, and the profit between them.
+    <Fact>
+    Public Sub TheProjectedProfitOfAnOrderComesFromItsCosting()
+        Dim sheet = SaveCosting("precost", "ST-906")
+        Dim costNo = CInt(sheet.Controls.Find("txtCostNo", True)(0).Tag)
+        sheet.Close()
+        Dim service = Server.Service()
+        service.ExecuteQuery("update tblPreCostHdr set ArrivedPrice_Factory = 4 where CostNo = " & costNo)
+        service.ExecuteQuery("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType, StyleNo, F_CostNo) values (906, 1, 501, 'B', 'ST-906', " & costNo & ")")
+        service.ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, SeasonId, GarmentId, OrderNo, Style, Qty, Rate) values (9060, 906, 1, 501, 501, 501, 'PO-906', 'ST-906', 1000, 6)")
+        Dim f As New Target.frmProjectedProfitReport With {.Tag = "PPR"}
+        f.Show()
+        Answering(Sub() CType(f.Controls.Find("butShow", True)(0), Button).PerformClick(), "OK")
+        Dim grid As Object = f.Controls.Find("GrdDetails", True)(0)
+        Dim found = False
+        For r = 1 To grid.MaxRows
+            grid.Row = r : grid.Col = 6
+            If grid.Text.StartsWith("906 /") Then
+                found = True
+                grid.Col = 12 : Assert.Equal("1000", grid.Text)
+                grid.Col = 13 : Assert.Equal("$4.00", grid.Text)
+                grid.Col = 14 : Assert.Equal("$6.00", grid.Text)
+                grid.Col = 15 : Assert.Equal("$4000", grid.Text)
+            End If
+        Next
+        Assert.True(found, String.Join(" | ", Said))
+        f.Close()
+    End Sub
+
+End Class
