@@ -32,6 +32,8 @@ alter table tblGenMst add column AccNo text default '';
 alter table tblGenMst add column CompanyId integer default 0;
 
 alter table tblParameters add column CostUnApproval text default 'N';
+alter table tblParameters add column InvAuto text default 'N';
+alter table tblParameters add column FabCostingApprovalRequired text default 'N';
 
 
 alter table tblFabricMst add column LstUpdtOn text default '';

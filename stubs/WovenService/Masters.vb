@@ -44,8 +44,8 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
-    ''' Writes the rows into the table: a row whose key is set and whose OpType is not New
-    ''' updates that record, any other row is added (under a new key when its key is 0).
+    ''' Writes the rows into the table: a row whose key names a record updates it, any other row
+    ''' is added (under a new key when its key is 0).
     ''' Columns that the table lacks are left aside. Answers the key of the last row.
     ''' </summary>
     Private Shared Function StoreMaster(ByVal t As DataTable, ByVal table As String, ByVal key As String) As Long
@@ -61,7 +61,7 @@ Partial Public Class Operations
             Next
             values("@Id") = id
             Dim exists = id > 0 AndAlso Db.Run("select 1 from [" & table & "] where [" & key & "] = @Id", values).Tables(0).Rows.Count > 0
-            If exists AndAlso Not MasterField(r, "OpType").Equals("New", StringComparison.OrdinalIgnoreCase) Then
+            If exists Then
                 Dim sets As New List(Of String)
                 For i = 0 To names.Count - 1
                     sets.Add(names(i) & " = @p" & i)
@@ -444,7 +444,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function RetParameters(ByVal c As SoapCall) As Object
-        Return MasterRead("select * from tblParameters where CompanyId = @p0", Val(c.Text("CompanyID")))
+        Return MasterRead("select P.*, ifnull(U.UOMCode, '') as UomCode from tblParameters P left join tblUOMMst U on U.UOMId = P.Pcs_UomId where P.CompanyId = @p0", Val(c.Text("CompanyID")))
     End Function
 
     ''' <summary>

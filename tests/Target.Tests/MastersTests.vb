@@ -198,4 +198,17 @@ Public Class MastersTests
         Click(form, "Delete")
         Assert.Equal(0, Rows("select CountryId from tblCountryMst where Country = 'Ruritania'").Rows.Count)
     End Sub
+    <Fact>
+    Public Sub TheParametersOfACompanyAreSavedAndShownAgain()
+        Dim form = Opened(Of Target.frmParameters)()
+        Field(form, "tbcompany").Tag = 1
+        Field(form, "tbfpod").Text = "12"
+        Field(form, "tbfc").Text = "FB"
+        Click(form, "Save")
+        Assert.Equal("12|FB", String.Join("|", Rows("select FabPoDays, FabCode from tblParameters where CompanyId = 1").Rows(0).ItemArray))
+        Dim again = Opened(Of Target.frmParameters)()
+        Field(again, "tbcompany").Tag = 1
+        again.DisplayDetails()
+        Assert.Equal("12|FB", Field(again, "tbfpod").Text & "|" & Field(again, "tbfc").Text)
+    End Sub
 End Class
