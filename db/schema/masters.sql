@@ -100,3 +100,37 @@ insert into tblFormdtl (Form_id, Form_Name) values
   (18, 'Task Master'), (20, 'Composition Master'), (21, 'Size Master'), (22, 'Fabric Type Master'),
   (23, 'Fabric Master'), (24, 'Trim Master'), (25, 'Buyer Log'), (27, 'Production Process Master'),
   (28, 'Sample Type'), (29, 'Holiday Master');
+
+-- The records that others use, which the master screens may not delete (modCommon.Check4Del
+-- reads "select count from MstV... where id = N"): one view a master, its ids as used.
+create view MstVCountry as select CountryId as id from tblcountryDtl union all select CountryId from tblOrderDtl union all select CountryId from tblSampleHdr;
+create view MStVHoliday as select HoliId as id from TblPayHolidayMst where 0;
+create view MstVColor as select ColorId as id from tblColor_Template_Detail union all select ColorId from tblAssortDtl union all select ColorId from tblWoDtl;
+create view MStvComponent as select ComponentId as id from tblGarCompMst;
+create view MstVCount as select CountId as id from tblFabricMst union all select CountId from tblYarnMst union all select CountId from tblFabSpec;
+create view MstVSample as select STypeId as id from tblSample_CutSlipHdr union all select STypeId from tblSample_DispatchHdr;
+create view MstVTrimMst as select TrimId as id from tblBasicTrim_Template_Detail union all select TrimId from tblTrimSpec union all select TrimId from tblTrimPurDtl union all select TrimId from tblPreCostTrimDtl;
+create view MstVUOM as select UOMId as id from tblFabricMst union all select UOMId from tblTrimMst union all select Base_UOMId from tblUOMConvertMst union all select Target_UOMId from tblUOMConvertMst;
+create view MstvAcc as select AgentId as id from tblBuyerMst union all select BankId from tblBankAssignDtl union all select VendorId from tblTrimPurHdr union all select VendorId from tblFabSpec;
+create view MstvContent as select ContentId as id from tblFabricMst union all select ContentId from tblTrimMst union all select ContentId from tblYarnMst;
+create view MstvGarment as select GarmentId as id from tblOrderDtl union all select GarmentId from tblSampleHdr union all select GarmentId from tblPreCostHdr;
+create view MstvSeason as select SeasonId as id from tblOrderDtl union all select SeasonId from tblSampleHdr union all select SeasonId from tblPreCostHdr;
+create view MstvTax as select TaxId as id from tblTrimPurHdr;
+create view MstvUser as select UserId as id from tblOrderHdr union all select UserId from tblSampleHdr;
+create view MstvWeaven as select WeavenId as id from tblFabricMst union all select WeavenId from tblFabSpec;
+create view mstvCompany as select CompanyId as id from tblOrderHdr union all select CompanyId from tblGenMst union all select CompanyId from tblTrimPurHdr;
+create view mstvTrack as select TrackId as id from tblTrackAssign union all select TrackId from tblCPdtl;
+create view mstvdivision as select DivId as id from tblGarmentMst union all select DeptId from tblBasicTrim_Template union all select DivId from tblPreCostHdr;
+
+-- What frmMaster looks at before an account goes: the LCs of a bank, the purchases of a fabric
+-- or yarn supplier.
+create table tblLcHdr (LcId integer primary key, LcNo text, BankId integer, CompanyId integer);
+create table tblFabPurHdr (FabPurId integer primary key, PurNo text, VendorId integer, CompanyId integer);
+create table tblYarnPurHdr (YarnPurId integer primary key, PurNo text, VendorId integer, CompanyId integer);
+
+-- The suppliers of a trim description (an item type), ticked in frmCommonMst (HSaveSupplier).
+create table TblSupType (TypeId integer, SuppId integer);
+
+-- The reports whose columns frmReportSetting lays out (Sh_ReportMaster).
+create table tblReportMst (ReportId integer primary key, ReportName text, ReportCode text);
+create table tblReportDtl (ReportId integer, ColumnName text, Selected text default 'T', Alignment integer default 0, ColWidth real default 10, Slno integer);
