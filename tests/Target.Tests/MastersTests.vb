@@ -211,4 +211,22 @@ Public Class MastersTests
         again.DisplayDetails()
         Assert.Equal("12|FB", Field(again, "tbfpod").Text & "|" & Field(again, "tbfc").Text)
     End Sub
+    ' The small masters: a new record typed in and saved through the screen's toolbar is in its table.
+    <Theory>
+    <InlineData("Frmtaxmst", "txtTaxName=VAT 5;TxtTaxPer=5;TxtSurPer=1", "select TaxPer || '/' || SurPer from tblTaxMst where TaxName = 'VAT 5'", "5.0/1.0")>
+    <InlineData("frmTrimCategoryMaster", "txtCategory=LABELS", "select count(*) from tblCatMst where CatDesc = 'LABELS'", "1")>
+    <InlineData("frmColorMst", "txtColorCode=OLV;txtColorDesc=Olive", "select ColorDesc from tblColorMst where ColorCode = 'OLV'", "Olive")>
+    <InlineData("FrmDepartmetMst", "txtDescription=MERCHANDISING", "select count(*) from tblDepartmentMst where Description = 'MERCHANDISING'", "1")>
+    <InlineData("FrmDesignationMst", "txtDescription=MANAGER", "select count(*) from tblDesignationMst where Description = 'MANAGER'", "1")>
+    <InlineData("FrmSalesCountry_Mst", "txtSalesCountryHelp=NORWAY", "select Active from tblSalesCountryMst where CountryName = 'NORWAY'", "Y")>
+    Public Sub ASmallMasterSavesANewRecord(ByVal screen As String, ByVal fields As String, ByVal check As String, ByVal expected As String)
+        Dim form = CType(Activator.CreateInstance(GetType(Target.frmMaster).Assembly.GetType("Target." & screen, True, True)), Form)
+        form.Show()
+        Click(form, "Add")
+        For Each pair In fields.Split(";"c)
+            Field(form, pair.Split("="c)(0)).Text = pair.Split("="c)(1)
+        Next
+        Click(form, "Save")
+        Assert.Equal(expected, CStr(Rows(check).Rows(0)(0)))
+    End Sub
 End Class
