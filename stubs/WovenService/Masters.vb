@@ -529,12 +529,14 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
-    ''' Four tables, fabric, trim, other and grey terms (Ind F, T, O, G followed by the type).
+    ''' Four tables, fabric, trim, other and grey terms (Ind F, T, O, G followed by the type), each
+    ''' led by a row of SLNO 0 that the screen skips: its grid rows are the table's rows, counted
+    ''' from that leading row.
     ''' </summary>
     Public Shared Function TCRet(ByVal c As SoapCall) As Object
         Dim sql = ""
         For Each kind In {"F", "T", "O", "G"}
-            sql &= "select Description as Conditions, SLNO from tblTermsAndcond where CompanyId = @p0 and Ind = '" & kind & "' || @p1 order by SLNO;"
+            sql &= "select '' as Conditions, 0 as SLNO union all select Description, SLNO from tblTermsAndcond where CompanyId = @p0 and Ind = '" & kind & "' || @p1 order by SLNO;"
         Next
         Return MasterRead(sql, Val(c.Text("lngCompID")), c.Text("Type"))
     End Function

@@ -229,4 +229,19 @@ Public Class MastersTests
         Click(form, "Save")
         Assert.Equal(expected, CStr(Rows(check).Rows(0)(0)))
     End Sub
+    <Fact>
+    Public Sub TermsAndConditionsOfACompanyAreSavedAndLoadedAgain()
+        Dim form = Opened(Of Target.frmInstructions)("Purchase")
+        Field(form, "txtCompany").Tag = 1
+        Dim grid = CType(Field(form, "grdFabDetails"), AxFPSpread.AxvaSpread)
+        grid.Row = 1 : grid.Col = 1 : grid.Text = "Payment within 60 days"
+        grid.Row = 2 : grid.Col = 1 : grid.Text = "Shade band to be approved"
+        Click(form, "Save")
+        Assert.Equal("Payment within 60 days|Shade band to be approved", String.Join("|", Rows("select Description from tblTermsAndcond where CompanyId = 1 and Ind = 'FP' order by SLNO").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
+        Dim again = Opened(Of Target.frmInstructions)("Purchase")
+        GetType(Target.frmInstructions).GetMethod("LoadTermsAndCond", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(again, {1L})
+        Dim shown = CType(Field(again, "grdFabDetails"), AxFPSpread.AxvaSpread)
+        shown.Row = 2 : shown.Col = 1
+        Assert.Equal("Shade band to be approved", shown.Text)
+    End Sub
 End Class
