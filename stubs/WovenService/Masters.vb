@@ -542,13 +542,17 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
-    ''' The holidays sent (Date, Name; HolidayId 0 for a new one).
+    ''' The holidays sent (Date as yyyyMMdd, kept as yyyy-MM-dd; Name; HolidayId 0 for a new one).
     ''' </summary>
     Public Shared Function PayHolidaySave(ByVal c As SoapCall) As Object
         Dim t = MasterTable(MasterArg(c, "XmlDoc"), "Table1")
         If t.Columns.Contains("Date") Then t.Columns("Date").ColumnName = "HoliDt"
         If t.Columns.Contains("Name") Then t.Columns("Name").ColumnName = "HoliName"
         If t.Columns.Contains("HolidayId") Then t.Columns("HolidayId").ColumnName = "HoliId"
+        For Each r As DataRow In t.Rows
+            Dim d = MasterField(r, "HoliDt")
+            If d.Length = 8 AndAlso IsNumeric(d) Then r("HoliDt") = d.Substring(0, 4) & "-" & d.Substring(4, 2) & "-" & d.Substring(6, 2)
+        Next
         Return MasterDone(Sub() StoreMaster(t, "TblPayHolidayMst", "HoliId"))
     End Function
 

@@ -244,4 +244,30 @@ Public Class MastersTests
         shown.Row = 2 : shown.Col = 1
         Assert.Equal("Shade band to be approved", shown.Text)
     End Sub
+    ' Dates as the program reads and writes them, day/month/year (./start runs it in en_GB).
+    <Fact>
+    Public Sub AHolidayOfThisYearIsSavedAndListedAgain()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            Dim form = Opened(Of Target.FrmHolidayMst)()
+            Click(form, "Edit")
+            CType(Field(form, "btnColorAdd"), Button).PerformClick()
+            Dim grid = CType(Field(form, "grddetails"), AxFPSpreadADO.AxfpSpread)
+            Dim day = New Date(Today.Year, 12, 25)
+            grid.Row = 1
+            grid.Col = 1 : grid.Text = day.ToShortDateString()
+            grid.Col = 3 : grid.Text = "Christmas"
+            Click(form, "Save")
+            Assert.Equal(day.ToString("yyyy-MM-dd"), Rows("select HoliDt from TblPayHolidayMst where HoliName = 'Christmas'").Rows(0)(0))
+            Dim again = Opened(Of Target.FrmHolidayMst)()
+            Dim shown = CType(Field(again, "grddetails"), AxFPSpreadADO.AxfpSpread)
+            shown.Row = 1 : shown.Col = 1
+            Assert.Equal(day.ToString("dd/MM/yyyy"), shown.Text)
+            shown.Col = 3
+            Assert.Equal("Christmas", shown.Text)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
 End Class
