@@ -502,8 +502,12 @@ Partial Public Class Operations
                     End Sub)
     End Function
 
+    ''' <summary>
+    ''' Every buyer, BuyerControl 1 where the user has it: the screen ticks those.
+    ''' </summary>
     Public Shared Function BuyerRet(ByVal c As SoapCall) As Object
-        Return MasterRead("select L.BuyerId, B.Buyer, B.ShCode from tblBuyerLog L join tblBuyerMst B on B.BuyerId = L.BuyerId where L.UserId = @p0 order by B.Buyer", Val(c.Text("lngUserID")))
+        Return MasterRead("select case when L.UserId is null then 0 else 1 end as BuyerControl, B.BuyerId, ifnull(B.ShCode, '') as BuyerCode, B.Buyer " &
+                          "from tblBuyerMst B left join tblBuyerLog L on L.BuyerId = B.BuyerId and L.UserId = @p0 order by B.Buyer", Val(c.Text("lngUserID")))
     End Function
 
     Public Shared Function RepBuyerLogMst(ByVal c As SoapCall) As Object

@@ -270,4 +270,20 @@ Public Class MastersTests
             Threading.Thread.CurrentThread.CurrentCulture = culture
         End Try
     End Sub
+    ' A user's buyers: the ticked ones are kept and come back ticked.
+    <Fact>
+    Public Sub TheBuyersTickedForAUserAreKeptAndTickedAgain()
+        Server.Service().ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer, ShCode) values (61, 'ALPHA KNITS', 'AK'), (62, 'BETA MODE', 'BM')")
+        Dim form = Opened(Of Target.FrmBuyerLog)()
+        Field(form, "txtUserName").Tag = 1
+        Dim read = GetType(Target.FrmBuyerLog).GetMethod("ReadRecords", BindingFlags.NonPublic Or BindingFlags.Instance)
+        read.Invoke(form, {1L})
+        Dim list = CType(Field(form, "LStBuyer"), ListView)
+        list.Items(1).Checked = True
+        Click(form, "Save")
+        Assert.Equal("62", String.Join(",", Rows("select BuyerId from tblBuyerLog where UserId = 1").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
+        Field(form, "txtUserName").Tag = 1
+        read.Invoke(form, {1L})
+        Assert.Equal({False, True}, list.Items.Cast(Of ListViewItem)().Select(Function(i) i.Checked).ToArray())
+    End Sub
 End Class
