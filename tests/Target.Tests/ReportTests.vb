@@ -170,6 +170,33 @@ Public Class ReportTests
         Next
     End Sub
 
+    ' Order Review (Tag OrderReview): a double click on a listed order shows its trims with what
+    ' their purchase orders ordered and received, the rate, the amount received and the vendor.
+    <Fact>
+    Public Sub OrderReviewShowsWhatTheTrimsPurchaseOrdersOrderedAndReceived()
+        AddOrder(706, 77, 100)
+        Dim service = Server.Service()
+        service.ExecuteQuery("insert into tblTrimSpec (InsertId, Spno, OrderId, Ipono, ItemDesc, Estimate, Rate) values (77, 77, 7060, 706, 'BUTTON', 400, 0.1)")
+        service.ExecuteQuery("insert into tblGenMst (AccId, AccName) values (77, 'TRIM VENDOR 77')")
+        service.ExecuteQuery("insert into tblTrimPurHdr (PoNo, PoDt, DelDt, VendorID) values (77, '2026-12-02', '2026-12-09', 77)")
+        service.ExecuteQuery("insert into tblTrimPurDtl (PoNo, POSLNo, SPNO, nQty, nRate) values (77, 1, 77, 400, 0.12)")
+        service.ExecuteQuery("insert into tblTrimRecDtl (RecNo, PONo, POSLNo, RecQty) values (77, 77, 1, 250)")
+        Dim screen As New Target.FrmReportSelNew With {.Tag = "OrderReview"}
+        screen.Show()
+        Find(screen, "txtBuyerName").Tag = 77
+        Click(screen, "ButtonView")
+        Dim grid = Find(screen, "AxfpSpreadOrderReview")
+        grid.SetActiveCell(2, 1)
+        screen.GetType().GetMethod("AxfpSpreadOrderReview_DblClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(screen, {grid, New AxFPSpreadADO._DSpreadEvents_DblClickEvent(2, 1)})
+        Application.OpenForms.OfType(Of Target.frmReports)().Last().Close()
+        screen.Close()
+        Dim page = IO.File.ReadAllText(Application.CommonAppDataPath & "\Report.html")
+        Dim trims = page.Substring(page.IndexOf("Trims Details"))
+        For Each value In {"BUTTON&nbsp;", ">400.00<", ">250.00<", ">0.12<", ">30.00<", ">77-02/12/2026<", ">TRIM VENDOR 77<"}
+            Assert.Contains(value, trims.Replace("</font>", "<").Replace("</Td>", "<"))
+        Next
+    End Sub
+
     ' A report's Mail button (frmReports, Attach): the mail window opens with the report page
     ' attached, Upload adds it to the list, and Send hands the mail to Outlook; To and Subject are
     ' required.
