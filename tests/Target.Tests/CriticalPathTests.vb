@@ -1,0 +1,320 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+' The critical path screens against the server stand-in: each job through the screen's own
+' handlers, read back as the screen reads it; then the rules the screens compute.
+<Collection("WovenService")>
+Public Class CriticalPathTests
+    Implements IClassFixture(Of WovenServiceFixture)
+    Private ReadOnly Server As WovenServiceFixture
+    Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+
+    Public Sub New(ByVal server As WovenServiceFixture)
+        Me.Server = server
+    End Sub
+
+    Private Sub Sql(ByVal statement As String)
+        Server.Service().FillDatasetFromQuery(statement, Nothing)
+    End Sub
+
+    Private Function Rows(ByVal query As String) As DataTable
+        Dim ds As New DataSet
+        ds.ReadXml(New Xml.XmlNodeReader(Server.Service().FillDatasetFromQuery(query, Nothing)))
+        Return If(ds.Tables.Count = 0, New DataTable, ds.Tables(0))
+    End Function
+
+    Private Shared Function Ctl(Of T)(ByVal form As Form, ByVal name As String) As T
+        Dim p = form.GetType().GetProperty(name, Flags)
+        Return CType(If(p IsNot Nothing, p.GetValue(form), form.GetType().GetField(name, Flags).GetValue(form)), T)
+    End Function
+
+    Private Shared Function Run(ByVal target As Object, ByVal method As String, ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(method, Flags).Invoke(target, args)
+    End Function
+
+    ' Presses a toolbar button (by its Tag) while a timer answers Yes to each message box it raises.
+    Private Shared Sub Press(ByVal form As Form, ByVal tag As String)
+        Dim bar = Ctl(Of ToolBar)(form, "tbrGeneral")
+        Dim button = bar.Buttons.Cast(Of ToolBarButton)().First(Function(b) CStr(b.Tag) = tag)
+        Answering(Sub() Run(form, "tbrGeneral_ButtonClick", bar, New ToolBarButtonClickEventArgs(button)))
+    End Sub
+
+    Private Shared Sub Answering(ByVal action As Action)
+        Dim timer As New Timer With {.Interval = 150}
+        AddHandler timer.Tick, Sub()
+                                   For Each window In Application.OpenForms.Cast(Of Form)().ToArray()
+                                       If window.Modal Then window.DialogResult = DialogResult.Yes
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Dispose()
+        End Try
+    End Sub
+
+    Private Shared Sub SetCell(ByVal grid As AxFPSpreadADO.AxfpSpread, ByVal row As Integer, ByVal col As Integer, ByVal text As String, Optional ByVal tag As String = Nothing)
+        If grid.MaxRows < row Then grid.MaxRows = row
+        grid.Row = row
+        grid.Col = col
+        grid.Text = text
+        If tag IsNot Nothing Then grid.CellTag = tag
+    End Sub
+
+    Private Shared Function Cell(ByVal grid As Object, ByVal row As Integer, ByVal col As Integer) As String
+        grid.Row = row
+        grid.Col = col
+        Return grid.Text
+    End Function
+
+    <Fact>
+    Public Sub ATemplateSavedInItsScreenShowsAgainInAReopenedOne()
+        Sql("insert into tblTrackMst (TrackId, TrackName) values (101, 'Fabric booking'), (102, 'Fabric in-house')")
+        Dim f As New Target.frmTrackAssignment With {.Tag = "T&A-Templates"}
+        f.Show()
+        Press(f, "Add")
+        Ctl(Of TextBox)(f, "txtdays").Text = "T45"
+        Ctl(Of TextBox)(f, "txtCPGroup").Text = "Woven"
+        Dim grid = Ctl(Of AxFPSpreadADO.AxfpSpread)(f, "grdGeneral")
+        SetCell(grid, 1, 1, "Fabric booking", "101")
+        SetCell(grid, 1, 2, "5")
+        SetCell(grid, 1, 3, "", "0")
+        SetCell(grid, 2, 1, "Fabric in-house", "102")
+        SetCell(grid, 2, 2, "20")
+        SetCell(grid, 2, 3, "Fabric booking", "101")
+        SetCell(grid, 2, 4, "1")
+        SetCell(grid, 2, 5, "Administrator", "1")
+        Press(f, "Save")
+        f.Close()
+
+        Dim again As New Target.frmTrackAssignment With {.Tag = "T&A-Templates"}
+        again.Show()
+        Ctl(Of TextBox)(again, "txtdays").Text = "T45"
+        again.DisplayTATemplate()
+        grid = Ctl(Of AxFPSpreadADO.AxfpSpread)(again, "grdGeneral")
+        Assert.Equal("Fabric booking|5||Fabric in-house|20|Fabric booking|1|Administrator",
+                     String.Join("|", Cell(grid, 1, 1), Cell(grid, 1, 2), Cell(grid, 1, 3), Cell(grid, 2, 1), Cell(grid, 2, 2), Cell(grid, 2, 3), Cell(grid, 2, 4), Cell(grid, 2, 5)))
+        Assert.Equal("Woven", Rows("select TemplateGroup from ViewTrackAssign where Type = 'T45'").Rows(0)(0))
+
+        Press(again, "Delete")
+        Assert.Equal(0, Rows("select * from tblTrackAssign where Type = 'T45'").Rows.Count)
+        again.Close()
+    End Sub
+
+    ' Picks the first row of the help list that the action opens.
+    Private Shared Sub PickingFirst(ByVal action As Action)
+        Dim timer As New Timer With {.Interval = 150}
+        AddHandler timer.Tick, Sub()
+                                   For Each window In Application.OpenForms.Cast(Of Form)().ToArray()
+                                       Dim found = window.Controls.Find("lstView", True)
+                                       If window.Visible AndAlso found.Length > 0 AndAlso CType(found(0), ListView).Items.Count > 0 Then
+                                           timer.Stop()
+                                           CType(found(0), ListView).Items(0).Selected = True
+                                           GetType(Control).GetMethod("OnKeyDown", Flags).Invoke(found(0), {New KeyEventArgs(Keys.Enter)})
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            action()
+        Finally
+            timer.Dispose()
+        End Try
+    End Sub
+
+    ' A critical path planned from a template: the tasks' dates skip the holiday and the company's
+    ' day off (Sunday), the path saves, shows again through the screen's lookup, and deletes.
+    <Fact>
+    Public Sub ACriticalPathIsPlannedSavedFoundAgainAndDeleted()
+        Sql("insert into tblTrackMst (TrackId, TrackName) values (201, 'Lab dips'), (202, 'Fit sample')")
+        Sql("insert into tblTrackAssign (TrackID, Slno, Type, Days, DependID, TaskGroup, UserList) values (201, 1, 'T30', 3, 0, 'D', '1'), (202, 2, 'T30', 4, 201, 'D', '')")
+        Sql("insert into tblpayholidaymst (HoliId, HoliName, HoliDt) values (1, 'Pongal', '2026-01-07')")
+        Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId) values (9001, 1, 1)")
+        Target.modCommon.gblUserDet.strBuyerIds = "(1)"
+        Dim f As New Target.Form1
+        f.Show()
+        Press(f, "Add")
+        Dim cp = CType(f.GetType().GetField("CriticalPathS", Flags).GetValue(f), DataSet)
+        With cp.Tables("Header").Rows(0)
+            .Item("CompanyID") = 1 : .Item("Company") = "TARGET GARMENTS" : .Item("BuyerID") = 1 : .Item("Buyer") = "ACME"
+            .Item("Style") = "ST-1" : .Item("OrderTypeIsBulk") = True : .Item("Ipono") = 9001 : .Item("OrderQty") = 500
+            .Item("OrderNo") = "PO-1" : .Item("OrderDate") = #1/5/2026# : .Item("ShipDate") = #2/20/2026# : .Item("Template") = "T30"
+        End With
+        Run(f, "ResetHeaderBindings")
+        f.GetType().GetField("WeekDay", Flags).SetValue(f, Run(f, "GetWeekDay", 1))
+        Ctl(Of TextBox)(f, "txtTemplate").Text = "T30"
+        Run(f, "LoadTemplate", "T30")
+        Press(f, "Save")
+
+        Dim saved = Rows("select H.TANo, D.TrackID, D.PlannedDt from tblCPhdr H join tblCPdtl D on D.TANo = H.TANo where H.Ipono = 9001 order by D.TaSlno")
+        Assert.Equal("201 2026-01-09|202 2026-01-14", String.Join("|", saved.Rows.Cast(Of DataRow)().Select(Function(r) r("TrackID") & " " & r("PlannedDt"))))
+        Assert.Equal("201 1", Rows("select TrackID || ' ' || UserID from tblCPuserdtl").Rows(0)(0))
+        Assert.Equal("Y", Rows("select TAStatus from tblOrderHdr where IPONO = 9001").Rows(0)(0))
+        f.Close()
+
+        Dim again As New Target.Form1
+        again.Show()
+        PickingFirst(Sub() Run(again, "CriticalPathHelp", ""))
+        Assert.Equal(saved.Rows(0)("TANo").ToString, Ctl(Of TextBox)(again, "txtCriticalPathNo").Text)
+        Assert.Equal("ST-1", Ctl(Of TextBox)(again, "txtStyle").Text)
+        Dim grid = Ctl(Of AxFPSpread.AxvaSpread)(again, "grdDetails")
+        Assert.Equal("Lab dips|Fit sample|Lab dips|Administrator", String.Join("|", Cell(grid, 1, 2), Cell(grid, 2, 2), Cell(grid, 2, 5), Cell(grid, 1, 7)))
+
+        Press(again, "Delete")
+        Assert.Equal(0, Rows("select * from tblCPhdr where Ipono = 9001").Rows.Count)
+        Assert.Equal("N", Rows("select TAStatus from tblOrderHdr where IPONO = 9001").Rows(0)(0))
+        again.Close()
+    End Sub
+
+    ' Raises a grid event of the screen through its own handler: the handler's argument type built from its values.
+    Private Shared Sub GridEvent(ByVal form As Form, ByVal handler As String, ParamArray values() As Object)
+        Dim method = form.GetType().GetMethod(handler, Flags)
+        Dim args = Activator.CreateInstance(method.GetParameters()(1).ParameterType, values)
+        Answering(Sub() method.Invoke(form, {form, args}))
+    End Sub
+
+    ' The user loads the orders that have a critical path, opens one, ticks a task done with its
+    ' date, updates, and adds a work-in-progress note to it.
+    <Fact>
+    Public Sub ATaskIsMarkedDoneAndGetsANoteInTheUpdateScreen()
+        Sql("insert into tblTrackMst (TrackId, TrackName) values (301, 'Cutting')")
+        Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType) values (9101, 1, 1, 'B')")
+        Sql("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, GarmentId, Style, Qty) values (91011, 9101, 1, 1, 1, 'ST-9', 100)")
+        Sql("insert into tblCPhdr (TANo, Type, CompanyID, BuyerID, Ipono, Style) values (501, 'B', 1, 1, 9101, 'ST-9')")
+        Sql("insert into tblCPdtl (TANo, TaSlno, TrackID, PlannedDt, LeadDays) values (501, 1, 301, '2026-03-02', 5)")
+        Sql("insert into tblCPuserdtl (TANo, TrackID, ColorID, UserID, ActualDt, Status) values (501, 301, 0, 1, '2026-03-02', 'N')")
+        ' As the login leaves them.
+        Target.modCommon.gblUserDet.strBuyerIds = "(1)"
+        Target.modCommon.gblUserId = 1
+        Target.modCommon.gblUserName = "Administrator"
+        Dim f As New Target.frmCriticalPathUpdate
+        f.Show()
+        Run(f, "btnLoad_Click", f, EventArgs.Empty)
+        Dim orders = Ctl(Of AxFPSpread.AxvaSpread)(f, "grdIPO")
+        Assert.Equal("ST-9|9101", Cell(orders, 1, 1) & "|" & Cell(orders, 1, 2))
+        GridEvent(f, "grdIPO_DblClick", 1, 1)
+        Dim tasks = Ctl(Of AxFPSpread.AxvaSpread)(f, "grdTask")
+        Assert.Equal("Cutting", Cell(tasks, 1, 2))
+        tasks.Row = 1 : tasks.Col = 6 : tasks.Text = New Date(2026, 3, 5).ToShortDateString()
+        tasks.Col = 8 : tasks.Text = "1"
+        GridEvent(f, "grdTask_Change", 8, 1)
+        tasks.Col = 9 : tasks.Text = "Cut in two lots"
+        GridEvent(f, "grdTask_Change", 9, 1)
+        Assert.Equal("3", Cell(tasks, 1, 7))
+        Answering(Sub() Run(f, "btnUpdate_Click", f, EventArgs.Empty))
+        Assert.Equal("Y|2026-03-05|Cut in two lots", Rows("select Status || '|' || ActualDt || '|' || Remarks from tblCPuserdtl where TANo = 501").Rows(0)(0))
+
+        GridEvent(f, "grdTask_ButtonClicked", 5, 1, CShort(0))
+        Dim notes = Ctl(Of AxFPSpread.AxvaSpread)(f, "grdWIP")
+        notes.Row = notes.MaxRows : notes.Col = 4 : notes.Text = "Fabric short by 20 m"
+        GridEvent(f, "grdWIP_Change", 4, notes.MaxRows)
+        Run(f, "btnUpdateWIP_Click", f, EventArgs.Empty)
+        Assert.Equal("Fabric short by 20 m", Rows("select WIP from tblCPhistorydtl where TANo = 501 and TrackId = 301").Rows(0)(0))
+        f.Close()
+    End Sub
+
+    ' Target chat: two users join; one picks the other from the active users and sends; the
+    ' other's screen reads the message on its next tick; closing takes a user off the list.
+    <Fact>
+    Public Sub AChatMessageReachesTheActiveUserItIsSentTo()
+        Sql("insert into tblUserMst (UserId, UserCode, UserName) values (2, 'MERCH', 'Merchandiser')")
+        Target.modCommon.gblUserId = 2
+        Target.modCommon.gblUserName = "Merchandiser"
+        Dim other As New Target.FrmAlert
+        other.Show()
+        Target.modCommon.gblUserId = 1
+        Target.modCommon.gblUserName = "Administrator"
+        Target.modCommon.gblUserDet.strUserCode = "ADMIN"
+        Dim f As New Target.FrmAlert
+        f.Show()
+        Dim users = Ctl(Of ListView)(f, "LstVActUsers")
+        Dim merch = users.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "Merchandiser")
+        merch.Selected = True
+        Run(f, "LstVActUsers_DoubleClick", users, EventArgs.Empty)
+        Ctl(Of TextBox)(f, "txtSendmsg").Text = "Lab dips approved"
+        Answering(Sub() Run(f, "Button1_Click", f, EventArgs.Empty))
+        Assert.Equal("2|1|Lab dips approved", Rows("select UserId || '|' || FromUserId || '|' || Msg from tblChatMsg").Rows(0)(0))
+
+        Target.modCommon.gblUserId = 2
+        Run(other, "TimerLoad_Tick", other, EventArgs.Empty)
+        Assert.Contains("ADMIN : Lab dips approved", Ctl(Of RichTextBox)(other, "RtxtReciveMsg").Text)
+        other.Close()
+        Assert.Equal("N", Rows("select Active from tblChatUserList where UserID = 2").Rows(0)(0))
+        Target.modCommon.gblUserId = 1
+        f.Close()
+    End Sub
+
+    ' An alert composed in FrmAlerts goes to the users picked, and shows in their alert list.
+    <Fact>
+    Public Sub AnAlertSentInTheAlertScreenReachesItsUser()
+        Sql("insert into tblUserMst (UserId, UserCode, UserName) values (3, 'QA', 'Quality')")
+        Target.modCommon.gblUserId = 1
+        Dim f As New Target.FrmAlerts
+        f.Show()
+        Dim sendTo = Ctl(Of TextBox)(f, "TxtTo")
+        sendTo.Text = "Quality"
+        sendTo.Tag = "3"
+        Ctl(Of TextBox)(f, "txtSubj").Text = "Inspection"
+        Ctl(Of TextBox)(f, "txtSendmsg").Text = "Final inspection on Monday"
+        Ctl(Of ComboBox)(f, "CmbPriority").SelectedIndex = 0
+        Answering(Sub() Run(f, "Button1_Click", f, EventArgs.Empty))
+        Dim number = Rows("select AltertId from tblalertmsgDtl where UserId = 3").Rows(0)(0)
+        f.Close()
+
+        Target.modCommon.gblUserId = 3
+        Dim other As New Target.FrmAlerts
+        other.Show()
+        Dim alerts = CType(Run(other, "GetDataset"), DataSet).Tables(0)
+        Assert.Equal(number & "|Inspection|Final inspection on Monday|Administrator|1",
+                     String.Join("|", alerts.Rows(0)("AltertId"), alerts.Rows(0)("AlSubj"), alerts.Rows(0)("AlMsg"), alerts.Rows(0)("AlCrBy"), alerts.Rows(0)("AlPriority")))
+        other.Close()
+        Target.modCommon.gblUserId = 1
+    End Sub
+
+    ' The critical path status of a company's orders for a template: the order's row and its task's
+    ' planned date, in the status window the report screen opens.
+    <Fact>
+    Public Sub TheCriticalPathStatusShowsEachOrdersTasks()
+        Sql("insert into tblTrackMst (TrackId, TrackName) values (401, 'Trims in-house')")
+        Sql("insert into tblTrackAssign (TrackID, Slno, Type, Days, DependID, TemplateGroup) values (401, 1, 'T60', 10, 0, 'Knits')")
+        Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType) values (9201, 1, 1, 'B')")
+        Sql("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, Style, Qty, ShipDt, Closed, Cancelled) values (92011, 9201, 1, 1, 'ST-20', 300, '2026-05-30', 'N', 'N')")
+        Sql("insert into tblCPhdr (TANo, Type, CompanyID, BuyerID, Ipono, Style, Qty, Template_Type) values (601, 'B', 1, 1, 9201, 'ST-20', 300, 'T60')")
+        Sql("insert into tblCPdtl (TANo, TaSlno, TrackID, PlannedDt) values (601, 1, 401, '2026-04-15')")
+        Sql("insert into tblCPuserdtl (TANo, TrackID, ColorID, UserID, ActualDt, Status) values (601, 401, 0, 1, '2026-04-15', 'N')")
+        Sql("insert into tblDivMst (DivId, Division) values (1, 'Woven')")
+        Target.modCommon.gblUserDet.strBuyerIds = "(1)"
+        Dim f As New Target.frmCriticalPathrRPTs With {.Tag = "TRACKSTATUS"}
+        f.Show()
+        Dim company = Ctl(Of TextBox)(f, "txtCompany")
+        company.Text = "TARGET GARMENTS"
+        company.Tag = 1
+        Ctl(Of TextBox)(f, "TxtTATemplate").Text = "T60"
+        Answering(Sub() Run(f, "cmdWindows_Click", f, EventArgs.Empty))
+        Dim status = Application.OpenForms.OfType(Of Target.frmTandATracking)().Single()
+        Dim grid = Ctl(Of AxFPSpreadADO.AxfpSpread)(status, "GridDetail")
+        Assert.Equal("9201|ST-20|300", Cell(grid, 2, 1) & "|" & Cell(grid, 2, 2) & "|" & Cell(grid, 2, 6))
+        Assert.Contains("15/04/2026", Enumerable.Range(7, 3).Select(Function(c) Cell(grid, 2, c)))
+        status.Close()
+        f.Close()
+    End Sub
+
+    ' The delivery schedule on the calendar loads the open bulk orders with their ship dates, and
+    ' the holidays, from its own queries.
+    <Fact>
+    Public Sub TheCalendarScheduleLoadsTheOpenOrdersAndHolidays()
+        Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType) values (9301, 1, 1, 'B')")
+        Sql("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, Style, ArtNo, Qty, ShipDt, Closed, Cancelled) values (93011, 9301, 1, 1, 'PO-93', 'ST-93', 'A1', 250, '2026-06-12', 'N', 'N')")
+        Sql("insert into tblpayholidaymst (HoliId, HoliName, HoliDt) values (9, 'Bakrid', '2026-05-27')")
+        Dim f As New Target.FrmDaySchedule
+        f.Show()
+        Dim orders = CType(f.GetType().GetField("DS", Flags).GetValue(f), DataSet).Tables(0).Select("ipono = '9301'")
+        Assert.Equal("ST-93/A1|12/06/2026|250", orders(0)("Sty_ArtNo") & "|" & orders(0)("ShipDt") & "|" & orders(0)("OrderQty"))
+        Dim holidays = CType(f.GetType().GetField("HDS", Flags).GetValue(f), DataSet).Tables(0).Select("HoliName = 'Bakrid'")
+        Assert.Equal("27/05/2026", holidays(0)("HoliDt"))
+        f.Close()
+    End Sub
+
+End Class
