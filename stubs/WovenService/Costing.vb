@@ -339,6 +339,44 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
+    ''' An order line's costing for a new supplier costing: first the factory price (the approved
+    ''' factory costing's, else the pre costing's), then each process of the costing with its cost.
+    ''' </summary>
+    Public Shared Function ProcessDescRetrieve(ByVal c As SoapCall) As Object
+        Dim p As New Dictionary(Of String, Object)
+        p("@OrderId") = Val(c.Text("strOrderId"))
+        Dim costNo = "(select case when D.CostNo > 0 then D.CostNo else H.F_CostNo end from tblOrderDtl D join tblOrderHdr H on H.IPONO = D.IPONO where D.OrderId = @OrderId)"
+        Return New Rows(Db.Run(
+            "select ProcessDesc, AvgCost from (" &
+            " select 0 as Slno, 'Factory Price' as ProcessDesc, ifnull((select case when F.FinFactoryPrice > 0 then F.FinFactoryPrice else P.ArrivedPrice_Factory end" &
+            " from tblPreCostHdr P left join tblFactoryCostHdr F on F.Ref_CostNo = P.CostSno and F.Approved = 'Y' where P.CostNo = " & costNo & "),0) as AvgCost" &
+            " union all select Slno, Process, Cost_Dzn from tblPreCostProcessDtl where CostNo = " & costNo & ") order by Slno", p))
+    End Function
+
+    ''' <summary>
+    ''' A supplier costing's print: its header, its process rows, and who confirmed it.
+    ''' </summary>
+    Public Shared Function SupplierCostPrintRet(ByVal c As SoapCall) As Object
+        Dim p As New Dictionary(Of String, Object)
+        p("@SuppCostNo") = Val(c.Text("lngCostno"))
+        Return New Rows(Db.Run("select AvgCost, SuppCost, ifnull(Unit,'') as Unit, ConfimCost from tblSuppCostHdr where SuppCostNo = @SuppCostNo;" &
+                               "select SuppCostNo, ProcessDesc, Currc, AvgCost, SuppCost from tblSuppCostDtl where SuppCostNo = @SuppCostNo order by Slno;" &
+                               "select H.ConfimCost, ifnull(strftime('%d/%m/%Y', H.ConfirmDt),'') as ConfirmDt, ifnull(U.UserName,'') as UserName" &
+                               " from tblSuppCostHdr H left join tblUserMst U on U.UserId = H.Confimby where H.SuppCostNo = @SuppCostNo", p))
+    End Function
+
+    ''' <summary>
+    ''' The picture of an order line's costing, as SampPic.
+    ''' </summary>
+    Public Shared Function PhotoRetrive(ByVal c As SoapCall) As Object
+        Dim p As New Dictionary(Of String, Object)
+        p("@OrderId") = Val(c.Text("lngCostno"))
+        Return Db.Run("select I.ImageData as SampPic from tblOrderDtl D join tblOrderHdr H on H.IPONO = D.IPONO" &
+                      " join tblPreCostHdr P on P.CostNo = case when D.CostNo > 0 then D.CostNo else H.F_CostNo end" &
+                      " join tblImageMst I on I.ImageId = P.ImageID where D.OrderId = @OrderId", p)
+    End Function
+
+    ''' <summary>
     ''' An XmlNode argument that holds a DataSet's GetXml().
     ''' </summary>
     Private Shared Function XmlArg(ByVal c As SoapCall, ByVal name As String) As DataSet

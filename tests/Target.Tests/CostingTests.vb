@@ -381,4 +381,38 @@ Public Class CostingTests
         f.Close()
     End Sub
 
+    ' Supplier Costing: an order line's costing processes come in at their average cost, the
+    ' supplier's costs are entered and saved, and the costing reads back under its number.
+    <Fact>
+    Public Sub ASupplierCostingIsSavedFromTheOrdersCosting()
+        Dim sheet = SaveCosting("precost", "ST-907")
+        Dim costNo = CInt(sheet.Controls.Find("txtCostNo", True)(0).Tag)
+        sheet.Close()
+        Dim service = Server.Service()
+        service.ExecuteQuery("insert into tblGenMst (AccId, AccName, AccType) values (507, 'STITCH WORKS', 'S')")
+        service.ExecuteQuery("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType, StyleNo, F_CostNo) values (907, 1, 501, 'B', 'ST-907', " & costNo & ")")
+        service.ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, Style, Qty, Rate) values (9070, 907, 1, 501, 'PO-907', 'ST-907', 500, 6)")
+        Dim f As New Target.frmSupplierCosting
+        f.Show()
+        Click(f, "Add")
+        SetTag(f, "txtIPoNo", "907", Nothing)
+        SetTag(f, "txtOrderNo", "PO-907", 9070)
+        SetTag(f, "txtBuyer", "NORDIC WEAR", 501)
+        SetTag(f, "txtSupplierId", "STITCH WORKS", 507)
+        Dim company = f.Controls.Find("lblCompany", True)(0)
+        company.Text = "TARGET GARMENTS" : company.Tag = 1
+        GetType(Target.frmSupplierCosting).GetMethod("RetrieveNew", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {9070L})
+        Dim grid As Object = f.Controls.Find("grdDetails", True)(0)
+        grid.Row = 1
+        grid.Col = 2 : Assert.Equal("WASHING", grid.Text)
+        grid.Col = 4 : Assert.Equal(2, Val(grid.Text))
+        grid.Col = 3 : grid.Text = "USD"
+        grid.Col = 5 : grid.Text = "1.8"
+        Dim said = Answering(Sub() Click(f, "Save"), "Print ?=>No", "OK")
+        Dim saved = Rows(service, "select D.ProcessDesc, D.AvgCost, D.SuppCost, H.SupplierId from tblSuppCostDtl D join tblSuppCostHdr H on H.SuppCostNo = D.SuppCostNo where H.Orderid = 9070")
+        Assert.True(saved.Rows.Count = 1, String.Join(" | ", said))
+        Assert.Equal("WASHING|2|1.8|507", String.Join("|", saved.Rows(0).ItemArray))
+        f.Close()
+    End Sub
+
 End Class
