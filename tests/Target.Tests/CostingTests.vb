@@ -270,7 +270,8 @@ Public Class CostingTests
     End Sub
 
     ' Budget Input: New, a buyer's months entered (the row total is the screen's), Save; the budget
-    ' shows again through its help and prints with its rows; the Global Budget Report sums it.
+    ' shows again through its help and prints with its rows; the Global Budget Report sums it, and
+    ' Budget Vs Actual sets the orders of the month beside it.
     <Fact>
     Public Sub AGlobalBudgetIsSavedFoundAgainAndPrinted()
         Dim f As New Target.frmGlobalBudget_Mst
@@ -312,6 +313,18 @@ Public Class CostingTests
         Assert.Equal("NORDIC WEAR|Administrator|NORWAY|150.5", CType(printed, DataTable).Rows(0)("Buyer") & "|" & CType(printed, DataTable).Rows(0)("MerchandiserName") & "|" & CType(printed, DataTable).Rows(0)("SalesCountryName") & "|" & CType(printed, DataTable).Rows(0)("Total"))
         viewer.Close()
         report.Close()
+
+        Server.Service().ExecuteQuery("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, UserId, OrderType) values (908, 1, 501, 1, 'B')")
+        Server.Service().ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, Qty, ShipQty, Rate, OrderDt) values (9080, 908, 1, 501, 'PO-908', 10, 4, 3, '" & Today.Year & "0115')")
+        Dim actual As New Target.GblbudgetVvActalReport
+        actual.Show()
+        SetTag(actual, "txtCompany", "TARGET GARMENTS", 1)
+        Answering(Sub() CType(actual.Controls.Find("butShow", True)(0), Button).PerformClick(), "OK")
+        viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+        Dim compared = CType(CType(viewer.Controls(0), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources(0).Value, DataTable).Rows(0)
+        Assert.Equal("NORDIC WEAR|100|30|12|150.5", compared("Buyer") & "|" & compared("JanBudgetOrder") & "|" & compared("JanActualOrder") & "|" & compared("JanActualShipped") & "|" & compared("TotalBudgetOrder"))
+        viewer.Close()
+        actual.Close()
     End Sub
 
     ' Request Prn › Pre Costing Print: the costing picked by its number prints its sheet, and in the
