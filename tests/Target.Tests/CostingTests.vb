@@ -231,7 +231,7 @@ Public Class CostingTests
 
     ' Factory costing: the same sheet under the Factory Costing menu is kept as a factory costing,
     ' and an amendment keeps the costing as it stood; the factory cost review then shows the
-    ' amendment beside the current cost.
+    ' amendment beside the current cost, and the factory costing approval lists it.
     <Fact>
     Public Sub AFactoryCostingIsSavedAmendedAndReviewed()
         Dim f = SaveCosting("factory", "ST-902")
@@ -250,9 +250,41 @@ Public Class CostingTests
         Dim summary = Find(Of AxFPSpread.AxvaSpread)(review, "grdCostSummary")
         Assert.Equal(3, summary.MaxCols)
         review.Close()
+
+        Dim app As New Target.frmFactoryCostingStatusApp With {.Tag = "FC"}
+        app.Show()
+        Answering(Sub() GetType(Target.frmFactoryCostingStatusApp).GetMethod("CostStatus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing), "OK")
+        Dim grid As Object = app.Controls.Find("GrdDetails", True)(0)
+        Dim styles As New List(Of String)
+        For r = 1 To grid.MaxRows
+            grid.Row = r : grid.Col = 4
+            styles.Add(grid.Text)
+        Next
+        Assert.Contains("ST-902", styles)
+        app.Close()
     End Sub
 
-    ' Costing approval: the list shows the company's costings, and a double click opens the sheet.
+    ' Pre Costing Review: an amended pre costing shows the amendment and the current cost side by
+    ' side, four groups each.
+    <Fact>
+    Public Sub AnAmendedPreCostingShowsInTheCostReview()
+        Dim f = SaveCosting("precost", "ST-908")
+        Dim costNo = CInt(Find(Of TextBox)(f, "txtCostNo").Tag)
+        Click(f, "Edit")
+        Find(Of CheckBox)(f, "ChkAmendment").Checked = True
+        Assert.Contains("Amendment No : 1", Answering(Sub() Click(f, "Save"), "No", "OK"))
+        f.Close()
+        Dim review As New Target.frmcostreview
+        review.Show()
+        Find(Of TextBox)(review, "txtcostNo").Tag = costNo
+        Answering(Sub() CType(review.Controls.Find("cmdExecute", True)(0), Button).PerformClick(), "OK")
+        Dim summary = Find(Of AxFPSpread.AxvaSpread)(review, "grdCostSummary")
+        Assert.Equal(9, summary.MaxCols)
+        review.Close()
+    End Sub
+
+    ' Costing approval: the list shows the company's costings, and a double click opens the sheet
+    ' that the approver approves.
     <Fact>
     Public Sub TheApprovalListShowsTheSavedCosting()
         SaveCosting("precost", "ST-903").Close()
@@ -266,6 +298,18 @@ Public Class CostingTests
             styles.Add(grid.Text)
         Next
         Assert.Contains("ST-903", styles)
+
+        ' The approver opens the costing from the list, picks the approved group and saves it.
+        grid.SetActiveCell(4, styles.IndexOf("ST-903") + 1)
+        GetType(Target.frmCostingStatusApp).GetMethod("GrdDetails_DblClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, {grid, New AxFPUSpreadADO._DSpreadEvents_DblClickEvent(4, styles.IndexOf("ST-903") + 1)})
+        Dim sheet = Application.OpenForms.OfType(Of Target.FrmPreCosting)().Last()
+        Assert.Equal("ST-903", Find(Of TextBox)(sheet, "txtStyle").Text)
+        Click(sheet, "Edit")
+        Find(Of RadioButton)(sheet, "RbtnG1").Checked = True
+        Dim said = Answering(Sub() Click(sheet, "Save"), "No", "OK")
+        Assert.Contains("Record Updated", said)
+        Dim approved = Rows(Server.Service(), "select AppFlag, App_UserId, CnfGroup from tblPreCostHdr where Style = 'ST-903'")
+        Assert.Equal("Y|1|1", String.Join("|", approved.Rows(0).ItemArray))
         app.Close()
     End Sub
 
