@@ -124,4 +124,87 @@ Public Class PurchaseTests
         Assert.Equal("10|4|6", Cells(Member(again, "grdDetails"), 1, 4, 5, 7))
         again.Close()
     End Sub
+    ' Other Issues (frmTrimGeneralIssues as the menu opens it): Add, Save takes the quantity out of
+    ' stock, the saved issue shows again, Delete puts it back.
+    <Fact>
+    Public Sub OtherIssuesSavesAnIssueOutOfStockAndDeleteReturnsIt()
+        Run("insert or ignore into tblUOMMst (UOMId, UOMCode) values (1, 'NOS')")
+        Run("update tblTrimMst set StockQty = 20 where TrimId = 601")
+        Dim f As New frmTrimGeneralIssues With {.Tag = "Other"}
+        f.Show()
+        Click(f, "Add")
+        Member(f, "tbCompany").Text = "TARGET GARMENTS" : Member(f, "tbCompany").Tag = 1
+        Member(f, "tbissuedto").Text = "MAIN UNIT" : Member(f, "tbissuedto").Tag = 1
+        Member(f, "tbpurpose").Text = "PACKING"
+        With Member(f, "grdDetails")
+            .Row = 1 : .Col = 1 : .Text = "1"
+            .Col = 3 : .Text = "PACKING TAPE" : .CellTag = 601
+            .Col = 8 : .Text = "20"
+            .Col = 9 : .Text = "3"
+            .Col = 11 : .Text = "NOS" : .CellTag = 1
+        End With
+        Using d As New Dialogs("OK", "Cancel")
+            Click(f, "Save")
+            Assert.Contains("Record Saved", String.Join("|", d.Seen))
+        End Using
+        f.Close()
+        Dim issueNo = Run("select max(IssueNo) from tblTrimIssueHdr").Rows(0)(0)
+        Assert.Equal("17", CStr(Run("select StockQty from tblTrimMst where TrimId = 601").Rows(0)(0)))
+        f = New frmTrimGeneralIssues
+        f.Show()
+        Member(f, "tbissuedno").Tag = issueNo
+        Invoke(f, "DisplayDetails")
+        Assert.Equal("MAIN UNIT|PACKING", Member(f, "tbissuedto").Text & "|" & Member(f, "tbpurpose").Text)
+        Assert.Equal("PACKING TAPE|3|NOS", Cells(Member(f, "grdDetails"), 1, 3, 9, 11))
+        Using d As New Dialogs("Yes", "=issued twice", "OK")
+            Click(f, "Delete")
+            Assert.Contains("Record Deleted", String.Join("|", d.Seen))
+        End Using
+        f.Close()
+        Assert.Equal("20", CStr(Run("select StockQty from tblTrimMst where TrimId = 601").Rows(0)(0)))
+    End Sub
+    ' LC Request: a factory FOB above the buyer's in the same currency is refused; Add and Save
+    ' keep the request with its order, which the screen reads back.
+    <Fact>
+    Public Sub LCRequestSavesARequestForAnOrderAndRefusesAFactoryFOBAboveTheBuyers()
+        Run("insert or ignore into tblBuyerMst (BuyerId, Buyer) values (701, 'NORD MODE')")
+        Run("insert or ignore into tblGenMst (AccId, AccName, AccType) values (502, 'FACTORY TWO', 'U')")
+        Run("insert or ignore into tblOrderDtl (OrderId, IPONO, BuyerId, OrderNo, Style, Qty, Rate, Curr, Dest, ShipMode) values (801, 901, 701, 'ORD-1', 'ST-9', 100, 5, 'USD', 'HAMBURG', 'SEA')")
+        Dim f As New FormLCRequest
+        f.Show()
+        Click(f, "Add")
+        Member(f, "TextBoxBuyer").Text = "NORD MODE" : Member(f, "TextBoxBuyer").Tag = 701
+        Member(f, "TextBoxFactory").Text = "FACTORY TWO" : Member(f, "TextBoxFactory").Tag = 502
+        Member(f, "TextBoxPayMents").Text = "90 DAYS"
+        Member(f, "TextBoxCurrency").Text = "USD"
+        Member(f, "DateTimePickerShipmentDate").Value = Today.AddDays(30)
+        Dim grid = Member(f, "GridLCRequest")
+        With grid
+            .Row = 1 : .Col = 1 : .Text = "1"
+            .Col = 3 : .Text = "901" : .CellTag = 801
+            .Col = 6 : .CellTag = "USD"
+            .Col = 8 : .Text = "WOVEN SHIRTS" : .Col = 9 : .Text = "HAMBURG" : .Col = 10 : .Text = "SEA"
+            .Col = 11 : .Text = "6" : .CellTag = "6" : .Col = 12 : .Text = "USD"
+            .Col = 13 : .Text = "5" : .CellTag = "USD" : .Col = 14 : .Text = "USD" : .Col = 15 : .Text = "100"
+        End With
+        Using d As New Dialogs("OK")
+            Click(f, "Save")
+            Assert.Contains("Factory FOB should not be more than Buyer FOB", String.Join("|", d.Seen))
+        End Using
+        grid.Row = 1 : grid.Col = 11 : grid.Text = "4" : grid.CellTag = "4"
+        Using d As New Dialogs("OK", "No", "No")
+            Click(f, "Save")
+            Assert.Contains("Record Added", String.Join("|", d.Seen))
+        End Using
+        f.Close()
+        Dim id = Run("select max(LCRequestID) from tblLCRequestHdr").Rows(0)(0)
+        Dim line = Run("select OrderId, FOB, FactoryFOB, OrderQty, Dest from tblLCRequestDtl where LCRequestID = " & id).Rows(0)
+        Assert.Equal("801|5|4|100|HAMBURG", String.Join("|", line.ItemArray))
+        f = New FormLCRequest
+        f.Show()
+        Invoke(f, "EditRetrive", CInt(id))
+        Assert.Equal("NORD MODE|FACTORY TWO", Member(f, "TextBoxBuyer").Text & "|" & Member(f, "TextBoxFactory").Text)
+        Assert.Equal("901|ST-9|ORD-1|WOVEN SHIRTS|HAMBURG|SEA|5", Cells(Member(f, "GridLCRequest"), 1, 3, 4, 5, 8, 9, 10, 13))
+        f.Close()
+    End Sub
 End Class
