@@ -472,4 +472,31 @@ Public Class CostingTests
         f.Close()
     End Sub
 
+    ' The sheet's fabric rule: each ticked row costs its consumption times its rate, the rows add up
+    ' by group, and the allowance percent goes on top; a sheet without a buyer is not saved.
+    <Fact>
+    Public Sub TheFabricCostAddsUpByGroupWithTheAllowanceAndABuyerIsRequired()
+        Dim f As New Target.FrmPreCosting With {.Tag = "precost"}
+        f.Show()
+        Click(f, "Add")
+        With Find(Of AxFPSpread.AxvaSpread)(f, "GrdFabric")
+            For Each row In {New Object() {1, "2.5", "3", "Group1"}, New Object() {2, "1.25", "2", "Group1"}, New Object() {3, "4", "1.5", "Group2"}, New Object() {4, "9", "9", "Group3"}}
+                .Row = row(0)
+                .Col = 1 : .Text = If(row(0) = 4, "0", "1")
+                .Col = 5 : .Text = row(1)
+                .Col = 7 : .Text = row(2)
+                .Col = 12 : .Text = row(3)
+            Next
+        End With
+        Find(Of Control)(f, "txtNetPer").Text = "4"
+        GetType(Target.FrmPreCosting).GetMethod("FabricCalculation", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing)
+        Assert.Equal("10.000|6.000|0.000", Find(Of Control)(f, "txtGroup1").Text & "|" & Find(Of Control)(f, "txtGroup2").Text & "|" & Find(Of Control)(f, "txtGroup3").Text)
+        Assert.Equal("10.400|6.240", Find(Of Control)(f, "txtNet1").Text & "|" & Find(Of Control)(f, "txtNet2").Text)
+
+        SetTag(f, "txtStyle", "ST-909", Nothing)
+        Assert.Equal({"Select the Buyer"}, Answering(Sub() Click(f, "Save"), "OK"))
+        Assert.Equal(0, Rows(Server.Service(), "select CostNo from tblPreCostHdr where Style = 'ST-909'").Rows.Count)
+        f.Close()
+    End Sub
+
 End Class
