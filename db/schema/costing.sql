@@ -93,3 +93,7 @@ create table tblPreCostAmendProcessDtl as select *, 0 as AmendNo from tblPreCost
 create table tblFactoryCostAmendBreakDownDtl as select *, 0 as AmendNo from tblPreCostBreakDownDtl where 0;
 create table tblFactoryCostAmendTrimDtl as select *, 0 as AmendNo from tblPreCostTrimDtl where 0;
 create table tblFactoryCostAmendProcessDtl as select *, 0 as AmendNo from tblPreCostProcessDtl where 0;
+
+-- The last amendment of each factory costing, which the factory costing screen rebuilds
+-- (TempAmend) and its lookup reads.
+create table TempAmendNo (Amendno integer, CostNo integer);

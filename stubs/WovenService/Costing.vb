@@ -43,7 +43,11 @@ Partial Public Class Operations
                 Db.Run("delete from " & prefix & detail & " where CostNo = @CostNo", p)
             Next
             Db.Run("delete from " & prefix & "Hdr where CostNo = @CostNo", p)
-            If Db.Text(hdr("OpType")) <> "Delete" Then
+            If Db.Text(hdr("OpType")) = "Delete" Then
+                For Each kept In {"AmendHdr", "AmendBreakDownDtl", "AmendTrimDtl", "AmendProcessDtl"}
+                    Db.Run("delete from " & prefix & kept & " where CostNo = @CostNo", p)
+                Next
+            Else
                 hdr("CostNo") = key
                 hdr("CostSno") = sno
                 Insert(prefix & "Hdr", ds.Tables("tblPreCostHdr"), key)
@@ -374,6 +378,18 @@ Partial Public Class Operations
         Return Db.Run("select I.ImageData as SampPic from tblOrderDtl D join tblOrderHdr H on H.IPONO = D.IPONO" &
                       " join tblPreCostHdr P on P.CostNo = case when D.CostNo > 0 then D.CostNo else H.F_CostNo end" &
                       " join tblImageMst I on I.ImageId = P.ImageID where D.OrderId = @OrderId", p)
+    End Function
+
+    ''' <summary>
+    ''' The service's address, from which the approval mails of the costing build their links; the
+    ''' stand-in has one address inside and outside.
+    ''' </summary>
+    Public Shared Function GetURL(ByVal c As SoapCall) As Object
+        Return Soap.Address
+    End Function
+
+    Public Shared Function GetURLOutSide(ByVal c As SoapCall) As Object
+        Return Soap.Address
     End Function
 
     ''' <summary>

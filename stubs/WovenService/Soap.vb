@@ -77,7 +77,13 @@ Public Module Soap
         End Select
     End Function
 
+    ''' <summary>
+    ''' The address the last request came to (the service's own URL).
+    ''' </summary>
+    Public Address As String = ""
+
     Public Sub Answer(ByVal context As HttpListenerContext)
+        Address = context.Request.Url.GetLeftPart(UriPartial.Path)
         Dim doc As New XmlDocument
         doc.Load(context.Request.InputStream)
         Dim ns As New XmlNamespaceManager(doc.NameTable)
