@@ -21,7 +21,8 @@ Public Class CostingTests
                          "insert into tblGarmentMst (GarmentId, Garment) values (501, 'SHIRT')",
                          "insert into tblFabricMst (FabId, ItemCode) values (501, 'POPLIN 40S')",
                          "insert into tblTrimMst (TrimId, ItemDesc) values (501, 'BUTTON 18L')",
-                         "insert into tblSalesCountryMst (CountryId, CountryName) values (501, 'NORWAY')"}
+                         "insert into tblSalesCountryMst (CountryId, CountryName) values (501, 'NORWAY')",
+                         "update tblParameters set FinYear = '2026' where CompanyId = 1"}
             server.Service().ExecuteQuery(query)
         Next
         Target.gblCompDet.CompanyId = 1
@@ -169,8 +170,8 @@ Public Class CostingTests
         End With
     End Sub
 
-    ' Pre costing: New, the sheet filled in, Save; the costing reads back in a new screen (Edit),
-    ' and Delete removes it.
+    ' Pre costing: New, the sheet filled in, Save; the costing is found again by its number through
+    ' the screen's help and reads back in a new screen, and Delete removes it.
     <Fact>
     Public Sub APreCostingIsSavedReadBackAndDeleted()
         Dim f As New Target.FrmPreCosting With {.Tag = "precost"}
@@ -189,7 +190,9 @@ Public Class CostingTests
 
         Dim again As New Target.FrmPreCosting With {.Tag = "precost"}
         again.Show()
-        again.EditRetrive(costNo)
+        Find(Of TextBox)(again, "txtCostNo").Text = saved.Rows(0)("CostSno")
+        Answering(Sub() Click(again, "Help"), "OK")
+        Assert.Equal(costNo, CInt(Find(Of TextBox)(again, "txtCostNo").Tag))
         Assert.Equal("ST-900|NORDIC WEAR|SUMMER 27|SHIRT", Find(Of TextBox)(again, "txtStyle").Text & "|" & Find(Of TextBox)(again, "txtBuyer").Text & "|" & Find(Of TextBox)(again, "txtSeason").Text & "|" & Find(Of TextBox)(again, "txtGarment").Text)
         With Find(Of AxFPSpread.AxvaSpread)(again, "GrdFabric")
             .Row = 1 : .Col = 2
