@@ -502,4 +502,34 @@ Public Class CostingTests
         f.Close()
     End Sub
 
+    ' The sheet's picture: a picture picked and updated is kept under an id that the costing saves,
+    ' and it shows again when the costing is read back.
+    <Fact>
+    Public Sub ThePictureOfACostingIsKeptAndShownAgain()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "a10-costing-picture.jpg")
+        Using picture As New Drawing.Bitmap(40, 30)
+            picture.Save(file, Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim f As New Target.FrmPreCosting With {.Tag = "precost"}
+        f.Show()
+        FillIn(f, "ST-910")
+        ' The file as the picture dialog hands it back.
+        CType(GetType(Target.FrmPreCosting).GetProperty("OFDImage", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), OpenFileDialog).FileName = file
+        Dim box = Find(Of PictureBox)(f, "pbxPhoto")
+        box.Image = Drawing.Image.FromFile(file)
+        ' Update, on the picture's tab.
+        Assert.Contains("Image SucessFully Updated", Answering(Sub() GetType(Target.FrmPreCosting).GetMethod("BtnUpdate_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty}), "OK"))
+        Dim imageId = CInt(box.Tag)
+        Assert.True(imageId > 0)
+        Answering(Sub() Click(f, "Save"), "No", "OK")
+        f.Close()
+        Dim costNo = CInt(Rows(Server.Service(), "select CostNo from tblPreCostHdr where Style = 'ST-910' and ImageID = " & imageId).Rows(0)(0))
+        Dim again As New Target.FrmPreCosting With {.Tag = "precost"}
+        again.Show()
+        again.EditRetrive(costNo)
+        Assert.NotNull(Find(Of PictureBox)(again, "pbxPhoto").Image)
+        Assert.Equal(imageId, CInt(Find(Of PictureBox)(again, "pbxPhoto").Tag))
+        again.Close()
+    End Sub
+
 End Class
