@@ -187,3 +187,7 @@ create table tblWoDtl (
   Color text default '', ColorId integer default 0, RowType integer default 0, Qty integer default 0,
   AllowQty integer default 0, ASize text default '', SizeId integer default 0, WoQty integer default 0,
   Factory_Delivery_Date text default '');
+-- The fabric descriptions (type, content, GSM) the buyer order offers for its Fabric.
+create view ViewFabricTypeContentGSM as
+select distinct trim(ifnull(T.ItemType,'') || ' ' || ifnull(C.Content,'') || ' ' || ifnull(F.GSM,'')) as Fabric
+  from tblFabricMst F left join tblTypeMst T on T.TypeId = F.TypeId left join tblContentMst C on C.ContentId = F.ContentId;
