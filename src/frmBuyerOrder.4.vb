@@ -291,7 +291,7 @@ Partial Public Class frmBuyerOrder
             Case "Mode" : If MsgBox("Do You want to ignore Changes(Y/N)?", MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
                 DtPckDate.Enabled = False
                 Call Init()
-            Case "Print"
+            Case "Print" : Call Print()
         End Select
 
     End Sub

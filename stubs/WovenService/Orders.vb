@@ -473,6 +473,23 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
+    ''' frmBuyerOrder's order sheet print: the IPO's picture (SamplePict); the argument is the IPO.
+    ''' </summary>
+    Public Shared Function ImagePrint(ByVal c As SoapCall) As Object
+        Return Db.Run("select i.ImageData as SamplePict from tblImageMst i join tblOrderHdr h on h.F_ImageId = i.ImageId where h.IPONO = @Ipono",
+                      New Dictionary(Of String, Object) From {{"@Ipono", Val(c.Text("lngCostno"))}})
+    End Function
+
+    ''' <summary>
+    ''' frmBuyerOrder, when an IPO is booked from a costing: the costing's production processes,
+    ''' then a one-row table naming them.
+    ''' </summary>
+    Public Shared Function RetrieveProcessName(ByVal c As SoapCall) As Object
+        Return Db.Run("select p.Process, p.ProdProcessId, p.StylishId, p.FromTorsatra, p.Slno from tblPreCostProcessDtl p where p.CostNo = @CostNo order by p.Slno;" &
+                      "select 'tblOrderProcDtl'", New Dictionary(Of String, Object) From {{"@CostNo", Val(c.Text("CostNo"))}})
+    End Function
+
+    ''' <summary>
     ''' A value of the sent row; a DataSet's XML leaves out empty values.
     ''' </summary>
     Private Shared Function Field(ByVal r As DataRow, ByVal name As String) As Object
