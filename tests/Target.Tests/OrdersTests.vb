@@ -53,6 +53,7 @@ Public Class OrdersTests
 
     ' An IPO of one order line (as frmBuyerOrder saves it) of the given quantity; its OrderId.
     Private Function NewOrder(ByVal orderNo As String, ByVal qty As Integer) As Long
+        Server.Service().ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer) select 1, 'ACME' where not exists (select 1 from tblBuyerMst where BuyerId = 1)")
         Dim ds As New DataSet
         ds.Tables.Add(Table("tblBuyerHdr", "CompanyId", 1, "BuyerId", 1, "IPONO", 0, "IPODt", "20261201", "PckDt", "20261220", "UserId", 1, "TotalQty", qty, "OrderType", "B", "StyleNo", "ST-" & orderNo, "OpType", "New"))
         ds.Tables.Add(Table("tblBuyerDtl", "OrderId", 0, "CompanyId", 1, "BuyerId", 1, "ORderNo", orderNo, "Qty", qty, "Rate", 2.5, "OrderDt", "20261201", "ShipDt", "20270115", "FacDelDt", "19000101", "OrderSLNo", 1))
@@ -70,7 +71,6 @@ Public Class OrdersTests
     ' shown again when the line is opened.
     <Fact>
     Public Sub AnAssortmentSavedShowsAgainInTheGrid()
-        Server.Service().ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer) select 1, 'ACME' where not exists (select 1 from tblBuyerMst where BuyerId = 1)")
         Server.Service().ExecuteQuery("insert into tblColorMst (ColorId, ColorCode, ColorDesc) values (71, 'RD', 'RED')")
         Dim orderId = NewOrder("ASR-1", 100)
         Dim ipo = Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0)
@@ -349,6 +349,27 @@ Public Class OrdersTests
             Run(f, "CmdPrint_Click", f, EventArgs.Empty)
             Assert.True(IO.File.Exists(Application.CommonAppDataPath & "\Report.html"), String.Join(" / ", boxes.Seen))
             Assert.Contains("ZIP 7 INCH", IO.File.ReadAllText(Application.CommonAppDataPath & "\Report.html"))
+        End Using
+        For Each window In Application.OpenForms.Cast(Of Form)().ToList()
+            window.Close()
+        Next
+    End Sub
+
+    ' M I S > Monthly Ordered and Shipped (FormOrderStatus, by buyer): the report gives each
+    ' buyer's quantity and value ordered in the month its lines ship.
+    <Fact>
+    Public Sub TheMonthlyOrderedReportSumsTheBuyersOrdersOfTheMonth()
+        Dim orderId = NewOrder("MO-1", 400)
+        Target.modCommon.gblUserDet.strBuyerIds = "(1)"
+        Using f As New Target.FormOrderStatus, boxes As New Dialogs()
+            f.Show()
+            Member(f, "rbtBuyer").Checked = True
+            Member(f, "TxtCompany").Tag = 1
+            Member(f, "Fromdate").Value = New Date(2027, 1, 1) : Member(f, "Todate").Value = New Date(2027, 1, 31)
+            Run(f, "btnview_Click", f, EventArgs.Empty)
+            Dim page = IO.File.ReadAllText(Application.CommonAppDataPath & "\Report.html")
+            Assert.Contains("ACME", page)
+            Assert.Contains(">400<", page.Replace(" ", ""))
         End Using
         For Each window In Application.OpenForms.Cast(Of Form)().ToList()
             window.Close()
