@@ -360,12 +360,13 @@ Public Class OrdersTests
     <Fact>
     Public Sub TheMonthlyOrderedReportSumsTheBuyersOrdersOfTheMonth()
         Dim orderId = NewOrder("MO-1", 400)
+        Server.Service().ExecuteQuery("update tblOrderDtl set ShipDt = '2028-03-10' where OrderId = " & orderId)
         Target.modCommon.gblUserDet.strBuyerIds = "(1)"
         Using f As New Target.FormOrderStatus, boxes As New Dialogs()
             f.Show()
             Member(f, "rbtBuyer").Checked = True
             Member(f, "TxtCompany").Tag = 1
-            Member(f, "Fromdate").Value = New Date(2027, 1, 1) : Member(f, "Todate").Value = New Date(2027, 1, 31)
+            Member(f, "Fromdate").Value = New Date(2028, 3, 1) : Member(f, "Todate").Value = New Date(2028, 3, 31)
             Run(f, "btnview_Click", f, EventArgs.Empty)
             Dim page = IO.File.ReadAllText(Application.CommonAppDataPath & "\Report.html")
             Assert.Contains("ACME", page)
