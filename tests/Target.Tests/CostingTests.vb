@@ -43,7 +43,8 @@ Public Class CostingTests
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    For Each window As Form In Application.OpenForms
-                                       If Not window.Visible OrElse Not (window.Modal OrElse window.GetType().Name.Contains("MessageBox")) Then Continue For
+                                       ' The processing window runs on a thread of its own.
+                                       If Not window.Visible OrElse TypeOf window Is Target.PleaseWait OrElse Not (window.Modal OrElse window.GetType().Name.Contains("MessageBox")) Then Continue For
                                        Dim texts As New List(Of String), buttons As New List(Of Button)
                                        For Each c As Control In window.Controls
                                            If TypeOf c Is Button Then buttons.Add(c) Else texts.Add(c.Text)
@@ -71,6 +72,7 @@ Public Class CostingTests
                                            Dim rule = Split(answer, "=>")
                                            If rule.Length = 2 AndAlso last.Contains(rule(0)) Then choice = rule(1) : Exit For
                                        Next
+                                       If buttons.Count = 0 Then Continue For
                                        Dim pick = buttons.Find(Function(b) b.Text.Replace("&", "") = choice OrElse (choice Is Nothing AndAlso Array.IndexOf(answers, b.Text.Replace("&", "")) >= 0))
                                        If pick Is Nothing Then pick = buttons(0)
                                        pick.PerformClick()
@@ -310,6 +312,73 @@ Public Class CostingTests
         Assert.Equal("NORDIC WEAR|Administrator|NORWAY|150.5", CType(printed, DataTable).Rows(0)("Buyer") & "|" & CType(printed, DataTable).Rows(0)("MerchandiserName") & "|" & CType(printed, DataTable).Rows(0)("SalesCountryName") & "|" & CType(printed, DataTable).Rows(0)("Total"))
         viewer.Close()
         report.Close()
+    End Sub
+
+    ' Request Prn › Pre Costing Print: the costing picked by its number prints its sheet, and in the
+    ' Excel format the sheet is written to a workbook.
+    <Fact>
+    Public Sub ThePreCostingPrintScreenPrintsTheSheet()
+        Dim sheet = SaveCosting("precost", "ST-904")
+        Dim costNo = sheet.Controls.Find("txtCostNo", True)(0)
+        Dim number = costNo.Text, key = costNo.Tag
+        sheet.Close()
+        Dim f As New Target.frmReq With {.Tag = "COST"}
+        f.Show()
+        SetTag(f, "txtReqNo", number, key)
+        Answering(Sub() CType(f.Controls.Find("CmdPrint", True)(0), Button).PerformClick(), "OK")
+        Assert.True(Report IsNot Nothing, String.Join(" | ", Said))
+        Assert.EndsWith("POPLIN 40S", Report.Parameters().Find(Function(p) p.Key = "Group1").Value)
+        Assert.StartsWith("Final Costing", Report.Parameters().Find(Function(p) p.Key = "Amend").Value)
+        CType(f.Controls.Find("ComboBoxFormat", True)(0), ComboBox).SelectedIndex = 1
+        Assert.Empty(Answering(Sub() CType(f.Controls.Find("CmdPrint", True)(0), Button).PerformClick(), "OK"))
+        f.Close()
+    End Sub
+
+    ' M I S › Costing Status: the company's costings listed with their prices and group fabrics.
+    <Fact>
+    Public Sub CostingStatusListsTheCostings()
+        SaveCosting("precost", "ST-905").Close()
+        Dim f As New Target.frmCostingStatus With {.Tag = "C"}
+        f.Show()
+        Answering(Sub() CType(f.Controls.Find("cmdWindows", True)(0), Button).PerformClick(), "OK")
+        Dim grid As Object = f.Controls.Find("GrdDetails", True)(0)
+        Dim styles As New List(Of String)
+        For r = 1 To grid.MaxRows
+            grid.Row = r : grid.Col = 6
+            styles.Add(grid.Text)
+        Next
+        Assert.True(styles.Contains("ST-905"), String.Join(" | ", Said) & " / " & String.Join(",", styles))
+        f.Close()
+    End Sub
+
+    ' M I S › Projected Profit Report: an order booked on a costing shows its buyer value, its
+    ' factory value at the costing's factory price, and the profit between them.
+    <Fact>
+    Public Sub TheProjectedProfitOfAnOrderComesFromItsCosting()
+        Dim sheet = SaveCosting("precost", "ST-906")
+        Dim costNo = CInt(sheet.Controls.Find("txtCostNo", True)(0).Tag)
+        sheet.Close()
+        Dim service = Server.Service()
+        service.ExecuteQuery("update tblPreCostHdr set ArrivedPrice_Factory = 4 where CostNo = " & costNo)
+        service.ExecuteQuery("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType, StyleNo, F_CostNo) values (906, 1, 501, 'B', 'ST-906', " & costNo & ")")
+        service.ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, SeasonId, GarmentId, OrderNo, Style, Qty, Rate) values (9060, 906, 1, 501, 501, 501, 'PO-906', 'ST-906', 1000, 6)")
+        Dim f As New Target.frmProjectedProfitReport With {.Tag = "PPR"}
+        f.Show()
+        Answering(Sub() CType(f.Controls.Find("butShow", True)(0), Button).PerformClick(), "OK")
+        Dim grid As Object = f.Controls.Find("GrdDetails", True)(0)
+        Dim found = False
+        For r = 1 To grid.MaxRows
+            grid.Row = r : grid.Col = 6
+            If grid.Text.StartsWith("906 /") Then
+                found = True
+                grid.Col = 12 : Assert.Equal("1000", grid.Text)
+                grid.Col = 13 : Assert.Equal("$4.00", grid.Text)
+                grid.Col = 14 : Assert.Equal("$6.00", grid.Text)
+                grid.Col = 15 : Assert.Equal("$4000", grid.Text)
+            End If
+        Next
+        Assert.True(found, String.Join(" | ", Said))
+        f.Close()
     End Sub
 
 End Class
