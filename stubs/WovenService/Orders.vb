@@ -239,6 +239,30 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
+    ''' FrmTrimSpec: an order line's trim specification rows, as TrimSpecSave keeps an IPO's.
+    ''' </summary>
+    Public Shared Function bTrimSpecSave(ByVal c As SoapCall) As Object
+        Return SaveSpec(XmlArg(c, "XmlDoc"), "tblTrimSpec", "OrderId")
+    End Function
+
+    ''' <summary>
+    ''' FrmTrimSpec: "DelOpt" removes the order line's rows the caller's condition names
+    ''' (" and Spno in (...)"); "Update" keeps the order lines' spec flags. True when done.
+    ''' </summary>
+    Public Shared Function bTrimSpecUpdDel(ByVal c As SoapCall) As Object
+        Dim key As New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("lngOrderid"))}}
+        If c.Text("Optype") = "DelOpt" Then Db.Run("delete from tblTrimSpec where OrderId = @OrderId " & Db.Translate(c.Text("StrCond")), key)
+        MarkSpecs()
+        Return True
+    End Function
+
+    Public Shared Function rTrimSpecDel(ByVal c As SoapCall) As Object
+        Db.Run("delete from tblTrimSpec where OrderId = @OrderId", New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("lngOrderid"))}})
+        MarkSpecs()
+        Return ""
+    End Function
+
+    ''' <summary>
     ''' The trim specification of an IPO in the columns of FrmTrimSpecification's grid, a column a
     ''' grid column; a name ending in "_" is the cell tag of the column before it (LoadGrid).
     ''' </summary>
