@@ -377,6 +377,30 @@ Public Class OrdersTests
         Next
     End Sub
 
+    ' M I S > Factory Order Report (FormFactoryOrderSheet): View hands the report the work orders
+    ' of the factory chosen.
+    <Fact>
+    Public Sub TheFactoryOrderReportShowsTheFactorysWorkOrders()
+        Server.Service().ExecuteQuery("insert into tblGenMst (AccId, AccName, AccType) values (53, 'UNIT THREE', 'U')")
+        Dim orderId = NewOrder("FR-9", 35)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Dim wo As New DataSet
+        wo.Tables.Add(Table("Table1", "WoNo", 0, "OrderId", orderId, "Ipono", ipo, "WoDt", "20261205", "UnitId", 53))
+        wo.Tables.Add(Table("Table2", "OrderId", orderId, "Color", "BLUE", "ColorId", 77, "ColorSlNo", 1, "ASize", "L", "SizeId", 18, "SizeSlNo", 1, "Qty", 35, "WoQty", 35, "Rate", 3))
+        Dim woNo = Server.Service().WorkOrderSave(Doc(wo))
+        Target.modCommon.gblUserDet.strBuyerIds = "(1)"
+        Using f As New Target.FormFactoryOrderSheet, boxes As New Dialogs()
+            f.Show()
+            Member(f, "TxtFactory").Text = "UNIT THREE" : Member(f, "TxtFactory").Tag = 53
+            Run(f, "btnview_Click", f, EventArgs.Empty)
+            Assert.True(Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Any(), String.Join(" / ", boxes.Seen))
+            Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+            Dim rows = CType(CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources(0).Value, DataTable)
+            Assert.Equal(woNo & "|FR-9|UNIT THREE|35", rows.Rows(0)("WoNo") & "|" & rows.Rows(0)("OrderNo") & "|" & rows.Rows(0)("Factory") & "|" & rows.Rows(0)("WoQty"))
+            viewer.Close()
+        End Using
+    End Sub
+
     ' The buyer order as frmBuyerOrder.Save sends it, read back as frmBuyerOrder.Retrieve reads it.
     <Fact>
     Public Sub ABuyerOrderSavedIsReadBackAndDeleted()
