@@ -66,3 +66,28 @@ create table tblTrimIssueDtl (
   IssueNo integer, SlNo integer, TrimId integer, Unit text default '', nQty real default 0,
   IssQtyA real default 0, IssQtyB real default 0, SPNO integer default 0, StyleNo text default '',
   StylishId integer default 0, Ref1 text default '', Ref2 text default '', Qty_UomId integer default 0);
+
+-- Supplier proforma invoices (FormSupplierPI, adjusted by FormSupplierPIAdjustment) for the
+-- orders a factory makes, and their payments (FormSupplierPIPayment).
+create table TblSupplierPIHeader (
+  PIID integer primary key, PINO integer, PIDate text, CompanyID integer, SupplierID integer,
+  Currency text default '', DeliveryDate text, DueDate text, ETDDate text, PaymentTerms text default '',
+  Remarks text default '', FactoryId integer default 0, BuyerId integer default 0, TotalAmount real default 0,
+  TotalAdjustAmount real default 0, TotalPOQty real default 0, PaidAmount real default 0,
+  SupplierPINO text default '', SupplierPIDate text, CreatedBy integer, CreatedDate text, ModifiedBy integer,
+  ModifiedDate text, RatePerPcs real default 0, ConvertRate real default 0, TotalRate real default 0,
+  BillAmount real default 0);
+
+create table TblSupplierPIDetail (
+  PIID integer, ProductId integer default 0, IpoNO integer, OrderId integer, OrderNo text default '',
+  OrderDate text, OrderQty real default 0, POQty real default 0, RatePerPcs real default 0, Amount real default 0,
+  AdjustRate real default 0, AdjustAmount real default 0, Remarks text default '');
+
+create table TblSupplierPIPaymentHeader (
+  PaymentID integer primary key, PaymentNO integer, PaymentDate text, CompanyID integer, SupplierID integer,
+  Paymode text default '', Remarks text default '', TotalAmount real default 0, Balance real default 0,
+  CreatedBy integer, CreatedDate text, ModifiedBy integer, ModifiedDate text);
+
+create table TblSupplierPIPaymentDetail (
+  PaymentID integer, PIID integer, PIAmount real default 0, AlreadyPaid real default 0, PayNow real default 0,
+  Balance real default 0, PaidOn text, Remarks text default '');

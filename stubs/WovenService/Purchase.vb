@@ -191,6 +191,65 @@ Partial Public Class Operations
         Return New Rows(Db.Procedure("kfabGenIssPrint", P("@IssueNo", Val(c.Text("lngIssueNO")), "@Type", c.Text("Type"))))
     End Function
 
+    ' ---------------------------------------------------------------- supplier PIs
+
+    ''' <summary>
+    ''' The PI header and its lines (the screens' unnamed tables, in that order); OpType New
+    ''' numbers it, Edit rewrites it, Delete removes it. Answers the PIID; an error ends in "~".
+    ''' </summary>
+    Public Shared Function SupplierPISave(ByVal c As SoapCall) As Object
+        Dim ds = XmlDataSet(c, "XmlDoc")
+        Dim hdr = ds.Tables(0).Rows(0)
+        Dim id = Val(Field(hdr, "PIID")), no As Long, paid As Double
+        Dim opType = Field(hdr, "Optype")
+        If opType = "New" OrElse id = 0 Then
+            id = NextNumber("TblSupplierPIHeader", "PIID", "")
+            no = NextNumber("TblSupplierPIHeader", "PINO", "")
+        Else
+            Dim old = Db.Run("select PINO, PaidAmount from TblSupplierPIHeader where PIID = @Id", P("@Id", id)).Tables(0)
+            If old.Rows.Count = 0 Then Return "No such PI~"
+            no = CLng(old.Rows(0)(0)) : paid = CDbl(old.Rows(0)(1))
+            If opType = "Delete" AndAlso paid > 0 Then Return "Payments are made against this PI; it cannot be deleted~"
+            Db.Run("delete from TblSupplierPIDetail where PIID = @Id; delete from TblSupplierPIHeader where PIID = @Id", P("@Id", id))
+        End If
+        If opType = "Delete" Then Return id.ToString
+        Insert("TblSupplierPIHeader", hdr, P("@PIID", id, "@PINO", no, "@PaidAmount", paid))
+        If ds.Tables.Count > 1 Then
+            For Each r As DataRow In ds.Tables(1).Rows
+                Insert("TblSupplierPIDetail", r, P("@PIID", id))
+            Next
+        End If
+        Return id.ToString
+    End Function
+
+    ''' <summary>
+    ''' The payment header and its lines; each PI's PaidAmount follows what its payments pay.
+    ''' Answers the PaymentID; an error ends in "~".
+    ''' </summary>
+    Public Shared Function SupplierPIPaymentSave(ByVal c As SoapCall) As Object
+        Dim ds = XmlDataSet(c, "XmlDoc")
+        Dim hdr = ds.Tables(0).Rows(0)
+        Dim id = Val(Field(hdr, "PaymentID")), no As Long
+        Dim opType = Field(hdr, "Optype")
+        If opType = "New" OrElse id = 0 Then
+            id = NextNumber("TblSupplierPIPaymentHeader", "PaymentID", "")
+            no = NextNumber("TblSupplierPIPaymentHeader", "PaymentNO", "")
+        Else
+            no = Val(Db.Text(Scalar("select PaymentNO from TblSupplierPIPaymentHeader where PaymentID = @Id", P("@Id", id))))
+            Db.Run("delete from TblSupplierPIPaymentDetail where PaymentID = @Id; delete from TblSupplierPIPaymentHeader where PaymentID = @Id", P("@Id", id))
+        End If
+        If opType <> "Delete" Then
+            Insert("TblSupplierPIPaymentHeader", hdr, P("@PaymentID", id, "@PaymentNO", no))
+            If ds.Tables.Count > 1 Then
+                For Each r As DataRow In ds.Tables(1).Rows
+                    Insert("TblSupplierPIPaymentDetail", r, P("@PaymentID", id))
+                Next
+            End If
+        End If
+        Db.Run("update TblSupplierPIHeader set PaidAmount = ifnull((select sum(PayNow) from TblSupplierPIPaymentDetail D where D.PIID = TblSupplierPIHeader.PIID), 0)", Nothing)
+        Return id.ToString
+    End Function
+
     ' ---------------------------------------------------------------- LC requests
 
     ''' <summary>

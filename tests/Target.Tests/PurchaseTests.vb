@@ -12,6 +12,8 @@ Public Class PurchaseTests
 
     Public Sub New(ByVal server As WovenServiceFixture)
         Me.Server = server
+        ' The program reads and writes dates as day/month/year, its users' regional setting.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
         gblCompDet.CompanyId = 1 : gblCompDet.Company = "TARGET GARMENTS" : gblCompId = 1
         gblUserId = 1 : gblUserName = "ADMIN" : gblUserDet.strUserName = "ADMIN" : gDate = Today.ToString("dd/MM/yyyy")
         Run("insert or ignore into tblGenMst (AccId, AccName, AccType) values (501, 'SUPPLIER ONE', 'O')")
@@ -205,6 +207,40 @@ Public Class PurchaseTests
         Invoke(f, "EditRetrive", CInt(id))
         Assert.Equal("NORD MODE|FACTORY TWO", Member(f, "TextBoxBuyer").Text & "|" & Member(f, "TextBoxFactory").Text)
         Assert.Equal("901|ST-9|ORD-1|WOVEN SHIRTS|HAMBURG|SEA|5", Cells(Member(f, "GridLCRequest"), 1, 3, 4, 5, 8, 9, 10, 13))
+        f.Close()
+    End Sub
+    ' Supplier PI: the buyer's orders listed, one ticked and inserted with its product and rate,
+    ' Save keeps the PI and its line, which the screen reads back.
+    <Fact>
+    Public Sub SupplierPISavesAPIForAnOrderOfTheBuyer()
+        Run("insert or ignore into tblBuyerMst (BuyerId, Buyer) values (702, 'SUD MODE')")
+        Run("insert or ignore into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, Style, ArtNo, Qty, Rate, Curr, OrderDt) values (802, 902, 1, 702, 'ORD-2', 'ST-8', 'A-1', 100, 5, 'USD', date('now'))")
+        Run("insert or ignore into tblWoHdr (WoNo, OrderId, Ipono, UnitId) values (1, 802, 902, 1)")
+        Dim f As New FormSupplierPI
+        f.Show()
+        Click(f, "Add")
+        Member(f, "TextBoxBuyer").Text = "SUD MODE" : Member(f, "TextBoxBuyer").Tag = 702
+        Invoke(f, "RetriveFactoryOrder")
+        Dim orders = Member(f, "SpreadOrderDetail")
+        Assert.Equal("902|ORD-2|100.00", Cells(orders, 1, 2, 6, 7))
+        orders.Row = 1 : orders.Col = 1 : orders.Text = "1"
+        Member(f, "TextBoxProduct").Text = "PACKING TAPE" : Member(f, "TextBoxProduct").Tag = 601
+        Member(f, "TextBoxRatePerPcs").Text = "3" : Member(f, "TextBoxConvertRate").Text = "1" : Member(f, "TextBoxTotalRate").Text = "3"
+        Invoke(f, "InsertRecords")
+        Member(f, "TextBoxSupplier").Text = "SUPPLIER ONE" : Member(f, "TextBoxSupplier").Tag = 501
+        Member(f, "TextBoxSupplierPINo").Text = "SP-11" : Member(f, "TextBoxBillAmount").Text = "300"
+        Using d As New Dialogs("OK")
+            Click(f, "Save")
+            Assert.Contains("Record Saved", String.Join("|", d.Seen))
+        End Using
+        f.Close()
+        Dim pi = Run("select H.PIID, H.SupplierPINO, D.OrderId, D.POQty, D.RatePerPcs, D.Amount from TblSupplierPIHeader H join TblSupplierPIDetail D on D.PIID = H.PIID where H.SupplierID = 501").Rows(0)
+        Assert.Equal("SP-11|802|100|3|300", String.Join("|", pi.ItemArray.Skip(1)))
+        f = New FormSupplierPI
+        f.Show()
+        Member(f, "TextBoxPINo").Tag = pi("PIID")
+        Invoke(f, "RetrivePIDetails", CInt(pi("PIID")))
+        Assert.Equal("PACKING TAPE|902|ORD-2", Cells(Member(f, "SpreadDetail"), 1, 1, 2, 4))
         f.Close()
     End Sub
 End Class
