@@ -217,6 +217,144 @@ Public Class OrdersTests
         Next
     End Sub
 
+    ' Factory Order Sheet (frmWorkOrder): a new sheet lists what the IPO's assortment holds; the
+    ' quantities entered are saved as a work order and shown again when it is opened.
+    <Fact>
+    Public Sub AFactoryOrderSheetSavedShowsAgainInTheGrid()
+        Server.Service().ExecuteQuery("insert into tblGenMst (AccId, AccName, AccType) values (51, 'UNIT ONE', 'U')")
+        Dim orderId = NewOrder("WO-1", 50)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Dim assort As New DataSet
+        assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "GREY", "ColorSlNo", 1, "Qty", 50, "OrderQty", 50, "AssortType", "S", "ColorId", 73))
+        assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "GREY", "ColorSlNo", 1, "Qty", 50, "OrderQty", 50, "ASize", "L", "SizeSlNo", 1, "ColorId", 73, "SizeId", 14))
+        Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        Using f As New Target.frmWorkOrder With {.Tag = "Normal"}, boxes As New Dialogs("Yes", "OK", "No")
+            f.Show()
+            Click(f, "Add")
+            Member(f, "txtIpoNo").Text = ipo : Member(f, "txtOrderNo").Tag = orderId
+            Member(f, "txtFactoryUnit").Tag = 51 : Member(f, "txtWoDate").Text = Today.ToShortDateString()
+            Run(f, "RetrieveForNew", CLng(ipo))
+            With Member(f, "grdDetails")
+                .Row = 1 : .Col = 3
+                Assert.Equal("50", .Text)
+                .Row = 2 : .Col = 3 : .Text = "30"
+                .Col = Member(f, "COLRATE") : .Text = "2"
+                .Col = Member(f, "COLBuyerPrice") : .Text = "2.5"
+                .Col = Member(f, "COLFactoryDelDate") : .Text = Today.AddDays(30).ToShortDateString()
+            End With
+            Click(f, "Save")
+            Assert.True(boxes.Seen.Any(Function(m) m.Contains("Record Saved")), String.Join(" / ", boxes.Seen))
+        End Using
+        Dim woNo = CLng(Tables(Server.Service().ExecuteQuery("select WoNo from tblWoHdr where Ipono = " & ipo)).Tables(0).Rows(0)(0))
+        Assert.Equal("30", Tables(Server.Service().ExecuteQuery("select WdQty from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Using f As New Target.frmWorkOrder With {.Tag = "Normal"}, boxes As New Dialogs()
+            f.Show()
+            Run(f, "Retrieve", woNo, CLng(ipo))
+            With Member(f, "grdDetails")
+                .Row = 2 : .Col = 3
+                Assert.Equal("30", .Text)
+                Dim rows = ""
+                For r = 1 To 4
+                    .Row = r : rows &= .Text & "|"
+                Next
+                Assert.Equal("50|30|0|20|", rows)
+            End With
+        End Using
+    End Sub
+
+    ' Request Prn > Order Sheet (FrmOrderSheet, Tag FORMAT2, Format 1): the print hands the report the IPO's lines with their
+    ' colours and sizes and its packing instructions.
+    <Fact>
+    Public Sub TheOrderSheetPrintsTheIposLinesAndInstructions()
+        Dim orderId = NewOrder("OS-1", 40)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Server.Service().ExecuteQuery("insert into tblInstDtl (IPONO, Inst, InsType, SlNo) values (" & ipo & ", 'ONE PER POLYBAG', 'P', 1)")
+        Dim assort As New DataSet
+        assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "WHITE", "ColorSlNo", 1, "Qty", 40, "OrderQty", 40, "AssortType", "S", "ColorId", 74))
+        assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "WHITE", "ColorSlNo", 1, "Qty", 40, "OrderQty", 40, "ASize", "XS", "SizeSlNo", 1, "ColorId", 74, "SizeId", 15))
+        Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        Using f As New Target.FrmOrderSheet With {.Tag = "FORMAT2"}, boxes As New Dialogs()
+            f.Show()
+            Member(f, "txtIpono").Text = ipo
+            Member(f, "ComboBoxFormat").SelectedIndex = 0
+            Run(f, "cmdWindows_Click", f, EventArgs.Empty)
+            Assert.True(Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Any(), String.Join(" / ", boxes.Seen))
+            Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+            Dim sources = CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources
+            Dim lines = CType(sources.First(Function(d) d.Name.EndsWith("Format1")).Value, DataTable)
+            Assert.Equal("OS-1|WHITE|XS|40", lines.Rows(0)("OrderNo") & "|" & lines.Rows(0)("Color") & "|" & lines.Rows(0)("ASize") & "|" & lines.Rows(0)("Qty"))
+            Dim packing = CType(sources.First(Function(d) d.Name.EndsWith("PackingIns")).Value, DataTable)
+            Assert.Equal("ONE PER POLYBAG", packing.Rows(0)("Instruction"))
+            viewer.Close()
+        End Using
+    End Sub
+
+    ' Request Prn > Factory Order Sheet (frmWO, Tag FBOM, Format 1): the print hands the report the
+    ' work order's colours and sizes with the factory it goes to.
+    <Fact>
+    Public Sub TheFactoryOrderSheetPrintsTheWorkOrder()
+        Server.Service().ExecuteQuery("insert into tblGenMst (AccId, AccName, AccType) values (52, 'UNIT TWO', 'U')")
+        Dim orderId = NewOrder("FO-1", 20)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Dim wo As New DataSet
+        wo.Tables.Add(Table("Table1", "WoNo", 0, "OrderId", orderId, "Ipono", ipo, "WoDt", "20261205", "UnitId", 52))
+        wo.Tables.Add(Table("Table2", "OrderId", orderId, "Color", "BLACK", "ColorId", 75, "ColorSlNo", 1, "ASize", "M", "SizeId", 16, "SizeSlNo", 1, "Qty", 20, "WoQty", 20))
+        Dim woNo = Server.Service().WorkOrderSave(Doc(wo))
+        Using f As New Target.frmWO With {.Tag = "FBOM"}, boxes As New Dialogs()
+            f.Show()
+            Member(f, "txtReqNo").Text = woNo : Member(f, "txtIpoNo").Text = ipo
+            Member(f, "ComboBoxFormat").SelectedIndex = 0
+            Run(f, "CmdPrint_Click", f, EventArgs.Empty)
+            Assert.True(Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Any(), String.Join(" / ", boxes.Seen))
+            Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+            Dim sheet = CType(CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources.First(Function(d) d.Name.EndsWith("FactoryOrderSheet_New")).Value, DataTable)
+            Assert.Equal("UNIT TWO|BLACK|M|20", sheet.Rows(0)("Factory") & "|" & sheet.Rows(0)("Color") & "|" & sheet.Rows(0)("ASize") & "|" & sheet.Rows(0)("Qty"))
+            viewer.Close()
+        End Using
+    End Sub
+
+    ' M I S > Booked Order Detail (FormBookedOrder, Tag BOR): Show hands the report the booked
+    ' order lines of the buyer chosen.
+    <Fact>
+    Public Sub TheBookedOrderReportShowsTheBuyersOrderLines()
+        Dim orderId = NewOrder("BR-1", 70)
+        Using f As New Target.FormBookedOrder With {.Tag = "BOR"}, boxes As New Dialogs()
+            f.Show()
+            Member(f, "txtBuyer").Text = "ACME" : Member(f, "txtBuyer").Tag = 1
+            Run(f, "butShow_Click", f, EventArgs.Empty)
+            Assert.True(Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Any(), String.Join(" / ", boxes.Seen))
+            Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+            Dim lines = CType(CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources(0).Value, DataTable)
+            Assert.Contains(lines.Rows.Cast(Of DataRow)(), Function(r) r("OrderNo").ToString() = "BR-1" AndAlso Val(r("Qty")) = 70)
+            viewer.Close()
+        End Using
+    End Sub
+
+    ' Trim Requisition (frmIPOReq by its Tag TRIMIPO): Print writes the IPO's trim specification
+    ' into the report it shows.
+    <Fact>
+    Public Sub TheTrimRequisitionPrintsTheIposTrims()
+        Dim orderId = NewOrder("TR-1", 60)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Dim assort As New DataSet
+        assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "RED", "ColorSlNo", 1, "Qty", 60, "OrderQty", 60, "AssortType", "S", "ColorId", 76))
+        assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "RED", "ColorSlNo", 1, "Qty", 60, "OrderQty", 60, "ASize", "S", "SizeSlNo", 1, "ColorId", 76, "SizeId", 17))
+        Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        Dim spec As New DataSet
+        spec.Tables.Add(Table("tblTrimSpec", "Ipono", ipo, "OrderId", orderId, "Spno", 0, "InsertId", 0, "ItemDesc", "ZIP 7 INCH", "Cons", 1, "Estimate", 60, "Source", "Local"))
+        Assert.Equal("", Server.Service().TrimSpecSave(Doc(spec)))
+        Using f As New Target.frmIPOReq With {.Tag = "TRIMIPO"}, boxes As New Dialogs()
+            f.Show()
+            Member(f, "txtIpoNo").Text = ipo
+            Run(f, "CmdPrint_Click", f, EventArgs.Empty)
+            Assert.True(IO.File.Exists(Application.CommonAppDataPath & "\Report.html"), String.Join(" / ", boxes.Seen))
+            Assert.Contains("ZIP 7 INCH", IO.File.ReadAllText(Application.CommonAppDataPath & "\Report.html"))
+        End Using
+        For Each window In Application.OpenForms.Cast(Of Form)().ToList()
+            window.Close()
+        Next
+    End Sub
+
     ' The buyer order as frmBuyerOrder.Save sends it, read back as frmBuyerOrder.Retrieve reads it.
     <Fact>
     Public Sub ABuyerOrderSavedIsReadBackAndDeleted()
