@@ -13,7 +13,7 @@ Partial Public Class frmCutSlips
         txtCutSlipNo.Text = "" : txtCutSlipNo.Tag = ""
         txtCutSlipDt.Text = Today
         ' The parts are not zero-padded, so 9:05:07 is written as 9:5:7.
-        txtSampTime.Text = Now.Hour & ":" & Now.Minute & ":" & Now.Second
+        txtSampTime.Text = Format(Now, "HH:mm:ss")
         txtWarp.Text = ""
         txtFabType.Text = ""
         txtGSM.Text = ""

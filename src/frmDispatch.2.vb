@@ -27,7 +27,7 @@ Partial Public Class frmDispatch
         txtDispatchNo.Tag = ""
         txtDispatchDt.Text = Today
         ' The parts are not zero-padded, so 9:05:03 is written as 9:5:3.
-        txtSampTime.Text = Now.Hour & ":" & Now.Minute & ":" & Now.Second
+        txtSampTime.Text = Format(Now, "HH:mm:ss")
         txtWarp.Text = ""
         txtDispatchTo.Text = ""
         txtDispatchTo.Tag = ""

@@ -15,7 +15,7 @@ Partial Public Class frmSample
         txtOrderNo.Text = "" : txtStyle.Text = "" : txtSampNo.Text = ""
         txtSampNo.Tag = "" : txtRepSampNo.Text = "" : txtRepSampNo.Tag = ""
         txtTotAssort.Text = Format(Val(0), "#.00")
-        txtSampDt.Text = Today() : txtSampTime.Text = Now.Hour & ":" & Now.Minute & ":" & Now.Second
+        txtSampDt.Text = Today() : txtSampTime.Text = Format(Now, "HH:mm:ss")
         OptRegular.Checked = False : OptRegular.Checked = True : txtIpoNo.Text = ""
         txtOrderDT.Text = Today() : txtPurpose.Text = "" : txtWarp.Text = ""
         txtDelReqOn.Text = Today() : chkEntryFinished.Checked = False

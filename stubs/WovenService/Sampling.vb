@@ -86,7 +86,12 @@ Partial Public Class Operations
 
     Public Shared Function SampleTranRetrieve(ByVal c As SoapCall) As Object
         Return Named(Values("@Id", Val(c.Text("lngSampNo"))),
-            "SampleHeader", "select H.*, H.CompID as CompanyID, ifnull(C.Company,'') as Company, ifnull(B.Buyer,'') as Buyer, ifnull(G.Garment,'') as Garment, ifnull(S.Season,'') as Season, " &
+            "SampleHeader", "select H.SampNo, H.SampsNo, H.BuyerID, H.GarmentID, H.SeasonId, H.SuppId, H.UOMId as UomId, H.UserID as UserId, H.DivId, H.Quantity, H.Style, H.ArtNo, " &
+                "H.OrderNo, H.SampleType, H.Type, H.Instructions, H.Purpose, H.PatternType, H.WashDesc, H.Fabric, H.PackingIns, H.Reference, H.ModelNo, H.MFinished, H.AmendHis, H.SampleSize, " &
+                "H.FabricOrigin, H.EmbroideryDesc, H.PrintDesc, H.OrigSampleReq, H.WITHGSP, H.Approved, ifnull(H.DelReqDate, '1900-01-01') as DelReqDate, substr(H.ReqTime, 1, 5) as ReqTime, " &
+                "ifnull(H.CadRcdDate, '1900-01-01') as CadRcdDate, ifnull(strftime('%d/%m/%Y', H.OriginalSampleReceiptDate), '') as OriginalSampleReceiptDate, " &
+                "ifnull(strftime('%d/%m/%Y', H.FabricRcdTargetDate), '') as FabricRcdTargetDate, ifnull(strftime('%d/%m/%Y', H.FabricRcdDate), '') as FabricRcdDate, " &
+                "ifnull(strftime('%d/%m/%Y', H.SampleSendingDate), '') as SampleSendingDate, H.CompID as CompanyID, ifnull(C.Company,'') as Company, ifnull(B.Buyer,'') as Buyer, ifnull(G.Garment,'') as Garment, ifnull(S.Season,'') as Season, " &
                 "ifnull(U.UnitName,'') as UnitName, ifnull(M.UOMDesc,'') as UomDesc, ifnull(R.UserName,'') as UserName, ifnull(D.Division,'') as Division " &
                 "from tblSampleHdr H left join tblCompanyMst C on C.CompanyId = H.CompID left join tblBuyerMst B on B.BuyerId = H.BuyerID left join tblGarmentMst G on G.GarmentId = H.GarmentID " &
                 "left join tblSeasonMst S on S.SeasonId = H.SeasonID left join KPurchaseUnit U on U.TypeID = H.SuppId left join tblUOMMst M on M.UOMId = H.UOMId " &

@@ -164,6 +164,69 @@ Public Class SamplingTests
         Return Rows("select SCutSlipId, SCutSlipNo, BuyerId, BoxNo, convert(varchar(10), SCutslipDate, 103) as SCutslipDate from tblSample_CutSlipHdr where BoxNo = '" & box & "'").Rows(0)
     End Function
 
+    ' Sampling: a sample with its assortment and fabric saved from the screen is kept, and the
+    ' screen's own retrieve shows it again.
+    <Fact>
+    Public Sub ASampleSavedFromTheScreenIsKeptAndShowsAgain()
+        AddMasters()
+        Dim service = Server.Service()
+        service.ExecuteQuery("insert or replace into tblSeasonMst (SeasonId, Season) values (78, 'SUMMER 27')")
+        service.ExecuteQuery("insert or replace into tblDivMst (DivId, Division) values (79, 'MENS')")
+        service.ExecuteQuery("insert or replace into tblUOMMst (UOMId, UOMCode, UOMDesc) values (77, 'MTR', 'METRES')")
+        service.ExecuteQuery("insert or replace into tblFabricMst (FabId, ItemCode) values (9, 'FB-POPLIN')")
+        service.ExecuteQuery("insert or replace into tblOrderHdr (IPONO, Sample, Fabric, Label, F_ImageId) values (801, 'FIT SAMPLE', 'POPLIN', 'POLYBAG', 0)")
+        Dim screen As New Target.frmSample
+        screen.Show()
+        Press(screen, "Add")
+        Find(screen, "txtCompany").Tag = 1
+        Find(screen, "txtBuyer").Text = "NORDIC WEAR" : Find(screen, "txtBuyer").Tag = 71
+        Find(screen, "txtSeason").Text = "SUMMER 27" : Find(screen, "txtSeason").Tag = 78
+        Find(screen, "txtSupplier").Text = "TARGET GARMENTS" : Find(screen, "txtSupplier").Tag = 1
+        Find(screen, "txtGarDesc").Text = "SHIRT" : Find(screen, "txtGarDesc").Tag = 73
+        ' The sample type, fabric and packing of the order the sample is for.
+        screen.RetBulkHeader(801)
+        Find(screen, "txtQty").Text = "6"
+        Find(screen, "txtTotAssort").Text = "6"
+        Find(screen, "txtStyle").Text = "NW-200"
+        Find(screen, "txtMerchand").Tag = 1
+        Find(screen, "txtUOM").Text = "METRES" : Find(screen, "txtUOM").Tag = 77
+        Find(screen, "TextBoxDivision").Text = "MENS" : Find(screen, "TextBoxDivision").Tag = 79
+        ' The assortment as an order's leaves it: a caption row of sizes, a row a colour, a total.
+        Dim assort = Find(screen, "grdAssort")
+        assort.MaxRows = 2 : assort.MaxCols = 3
+        SetCell(assort, 1, 2, "M")
+        SetCell(assort, 2, 1, "NAVY", "4")
+        SetCell(assort, 2, 2, "6")
+        SetCell(assort, 2, assort.MaxCols, "6")
+        Dim fabric = Find(screen, "grdFabDetails")
+        SetCell(fabric, 1, 1, "1")
+        SetCell(fabric, 1, 2, "FB-POPLIN", "9")
+        SetCell(fabric, 1, 6, "NAVY", "4")
+        SetCell(fabric, 1, 7, "NAVY", "4")
+        SetCell(fabric, 1, 8, "6")
+        SetCell(fabric, 1, 10, "MTR", "77")
+        SetCell(fabric, 1, 16, "LOCAL")
+        Dim trims = Find(screen, "grdTrimDetails")
+        SetCell(trims, 1, 1, "1")
+        SetCell(trims, 1, 2, "BUTTON", "11")
+        SetCell(trims, 1, 5, "12")
+        SetCell(trims, 1, 7, "PCS", "77")
+        SetCell(trims, 1, 12, "LOCAL")
+        Dim messages = Press(screen, "Save")
+        Assert.Contains("Record Saved", messages)
+        screen.Close()
+        Dim sample = Rows("select SampNo, Style, Quantity from tblSampleHdr where Style = 'NW-200'")
+        Assert.Equal("6", sample.Rows(0)("Quantity"))
+        Assert.Equal("NAVY|M|6", String.Join("|", Rows("select Colour, Asize, OrdQty from tblSampleAssort where SampNo = " & sample.Rows(0)("SampNo")).Rows(0).ItemArray))
+
+        Dim reopened As New Target.frmSample
+        reopened.Show()
+        Assert.Empty(Run(reopened, "GenRetrieve", CLng(sample.Rows(0)("SampNo")), False, CLng(0)))
+        Assert.Equal("NORDIC WEAR|NW-200|SUMMER 27", Find(reopened, "txtBuyer").Text & "|" & Find(reopened, "txtStyle").Text & "|" & Find(reopened, "txtSeason").Text)
+        Assert.Equal("FB-POPLIN", Cell(Find(reopened, "grdFabDetails"), 1, 2))
+        reopened.Close()
+    End Sub
+
     ' Goods Receipt Note: a received roll saved from the screen is kept with its GRN number, and the
     ' print it offers shows the roll in the report window.
     <Fact>
