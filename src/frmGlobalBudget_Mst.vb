@@ -635,7 +635,7 @@ Public Class frmGlobalBudget_Mst
             MsgBox("Budget already exist for this company in the year", vbCritical, Me.Text)
             ' Puts the picker back to 1 January of the previous year, so the duplicate year is not
             ' kept. True here means a budget already exists.
-            dtpkrYear.Text = CDate("#01/01/" & oldYear.ToString & "#")
+            dtpkrYear.Value = CDate("#01/01/" & oldYear.ToString & "#")
             Return True
          End If
       End If
@@ -666,10 +666,10 @@ Public Class frmGlobalBudget_Mst
          Search = clsSearch.GlobalBudgetHelp(StrWhere, "", 1)
          If .Ret = True Then
             dtpkrYear.Tag = Val(.BudgetId)
-            DtPckBudgetDate.Text = .BudgetDate
+            DtPckBudgetDate.Value = Date.ParseExact(.BudgetDate, "dd/MM/yyyy", Nothing)
             ' Sets the picker to 1 January of the loaded year. Setting oldYear and newYear to the
             ' same year means the year-change check sees no change.
-            dtpkrYear.Text = CDate("#01/01/" & .Year & "#")
+            dtpkrYear.Value = CDate("#01/01/" & .Year & "#")
             oldYear = Val(dtpkrYear.Text)
             newYear = Val(dtpkrYear.Text)
             DtPckBudgetDate.Focus()
@@ -924,11 +924,10 @@ Public Class frmGlobalBudget_Mst
 
          For i As Integer = COLJAN To COLDEC
             .Col = i
-            ' Keeps the first three characters of the month header and appends the two-digit year.
-            ' For example, "Jan" with year 2024 becomes "Jan - 24". Since only the first three
-            ' characters are kept, calling this again replaces the year instead of stacking it.
-            ' The header text must be at least 3 characters and the year text at least 4.
-            .Text = .Text.Substring(0, 3) & " - " & dtpkrYear.Text.Substring(2, 2)
+            ' The month's short name and the two-digit year: with year 2024 the first month column
+            ' reads "Jan - 24", and calling this again replaces the year instead of stacking it.
+            ' The year text must be at least 4 characters.
+            .Text = MonthName(i - COLJAN + 1, True) & " - " & dtpkrYear.Text.Substring(2, 2)
          Next
 
       End With
@@ -1145,7 +1144,7 @@ Public Class frmGlobalBudget_Mst
       Call setGridToDefault()
       ' Resets the budget date to now and clears the loaded BudgetId and operation, so the next
       ' Save is treated as new unless Edit is chosen.
-      DtPckBudgetDate.Text = Date.Now.ToString
+      DtPckBudgetDate.Value = Date.Now
       OpType = ""
       dtpkrYear.Tag = ""
       DtPckBudgetDate.Enabled = False

@@ -1,20 +1,15 @@
 ''' <summary>
-''' The window the RDLC reports open in (no file of the program holds it): a ReportViewer filling
-''' the form; the callers set ReportViewer1's LocalReport, refresh it and show the form.
+''' The window that shows an RDLC report: the print jobs set ReportViewer1's LocalReport (the
+''' report file, its data sources and parameters), then call RefreshReport and show the window.
 ''' </summary>
 Public Class frmRDLCReportViewer
     Inherits System.Windows.Forms.Form
-
-    Friend WithEvents ReportViewer1 As Microsoft.Reporting.WinForms.ReportViewer
+    Friend WithEvents ReportViewer1 As New Microsoft.Reporting.WinForms.ReportViewer
 
     Public Sub New()
-        ReportViewer1 = New Microsoft.Reporting.WinForms.ReportViewer
-        ReportViewer1.Name = "ReportViewer1"
+        Me.Text = "Report"
+        Me.WindowState = FormWindowState.Maximized
         ReportViewer1.Dock = DockStyle.Fill
-        Controls.Add(ReportViewer1)
-        Text = "Report Viewer"
-        Size = New Size(900, 600)
-        StartPosition = FormStartPosition.CenterScreen
+        Me.Controls.Add(ReportViewer1)
     End Sub
-
 End Class

@@ -5,7 +5,6 @@ Imports Target.WovenServ
 Partial Public Class frmTrimPurchaseOrder
     Inherits System.Windows.Forms.Form
 
-    Private Const COLSIZE As Integer = 10
 
     '------------
     'Tax Calculation
@@ -189,7 +188,7 @@ Partial Public Class frmTrimPurchaseOrder
 
         c = obj.ItemTypeMaster(Trim(txtItem.Text), True, qur, True)
         If c.Ret = True Then
-            txtItem.Text = Trim(c.b)
+            txtItem.Text = Trim(c.ItemType)
             txtItem.Tag = Trim(c.TypeId)
         End If
     End Sub

@@ -6,6 +6,7 @@ Imports Xunit
 ' server stand-in and hands back the row the user picks.
 <Collection("WovenService")>
 Public Class LookupTests
+    Implements IClassFixture(Of WovenServiceFixture)
     Private ReadOnly Server As WovenServiceFixture
 
     Public Sub New(ByVal server As WovenServiceFixture)

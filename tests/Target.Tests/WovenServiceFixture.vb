@@ -5,8 +5,9 @@ Imports System.Net.Sockets
 Imports Xunit
 
 ' Starts the server stand-in (stubs/WovenService, built through the test project's reference to
-' it) on a free port with a fresh database, and points the program's proxy setting at it. Tests of
-' any area that talk to the server join the "WovenService" collection and take this fixture.
+' it) on a free port with a fresh database, and points the program's proxy setting at it. Each test
+' class that talks to the server takes its own (IClassFixture), so that its data starts clean, and
+' joins the "WovenService" collection, so that the classes run one after another.
 Public Class WovenServiceFixture
     Implements IDisposable
 
@@ -16,6 +17,9 @@ Public Class WovenServiceFixture
 
     Public Sub New()
         Dim here = AppDomain.CurrentDomain.BaseDirectory
+        ' The screens write copies of what they send under C:\ (C:\FabSpec27.xml, C:\XmlData\...);
+        ' with MONO_IOMAP that is a folder C: in the working directory.
+        Directory.CreateDirectory("C:/XmlData")
         Dim configuration = New DirectoryInfo(here).Parent.Name
         Dim exe = Path.GetFullPath(Path.Combine(here, "..", "..", "..", "..", "..", "stubs", "WovenService", "bin", configuration, "net48", "WovenService.exe"))
         Dim probe As New TcpListener(IPAddress.Loopback, 0)
@@ -47,5 +51,4 @@ End Class
 
 <CollectionDefinition("WovenService")>
 Public Class WovenServiceCollection
-    Implements ICollectionFixture(Of WovenServiceFixture)
 End Class

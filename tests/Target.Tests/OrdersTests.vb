@@ -1,0 +1,382 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+' The merchandising and order screens (issue 11) against the server stand-in.
+<Collection("WovenService")>
+Public Class OrdersTests
+    Implements IClassFixture(Of WovenServiceFixture)
+    Private ReadOnly Server As WovenServiceFixture
+
+    Public Sub New(ByVal server As WovenServiceFixture)
+        Me.Server = server
+    End Sub
+
+    Private Shared Function Table(ByVal name As String, ByVal ParamArray columnsAndValues() As Object) As DataTable
+        Dim t As New DataTable(name)
+        Dim r = t.NewRow
+        For i = 0 To columnsAndValues.Length - 1 Step 2
+            t.Columns.Add(CStr(columnsAndValues(i)))
+        Next
+        r = t.NewRow
+        For i = 0 To columnsAndValues.Length - 1 Step 2
+            r(CStr(columnsAndValues(i))) = columnsAndValues(i + 1)
+        Next
+        t.Rows.Add(r)
+        Return t
+    End Function
+
+    Private Shared Function Doc(ByVal ds As DataSet) As Xml.XmlDocument
+        Dim x As New Xml.XmlDocument
+        x.LoadXml(ds.GetXml)
+        Return x
+    End Function
+
+    ' A screen's own private method or handler, called as its button or key would.
+    Private Shared Function Run(ByVal f As Form, ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Return f.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(f, args)
+    End Function
+
+    ' A control or field of a screen (the designer's Friend members) by its name.
+    Private Shared Function Member(ByVal o As Object, ByVal name As String) As Object
+        Const Any = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase
+        Dim p = o.GetType().GetProperty(name, Any)
+        Return If(p IsNot Nothing, p.GetValue(o), o.GetType().GetField(name, Any).GetValue(o))
+    End Function
+
+    ' The toolbar button of the given tag pressed.
+    Private Shared Sub Click(ByVal form As Form, ByVal tag As String)
+        Dim bar = CType(Member(form, "tbrGeneral"), ToolBar)
+        Dim button = bar.Buttons.Cast(Of ToolBarButton)().First(Function(b) CStr(b.Tag) = tag)
+        Run(form, "tbrGeneral_ButtonClick", bar, New ToolBarButtonClickEventArgs(button))
+    End Sub
+
+    ' An IPO of one order line (as frmBuyerOrder saves it) of the given quantity; its OrderId.
+    Private Function NewOrder(ByVal orderNo As String, ByVal qty As Integer) As Long
+        Dim ds As New DataSet
+        ds.Tables.Add(Table("tblBuyerHdr", "CompanyId", 1, "BuyerId", 1, "IPONO", 0, "IPODt", "20261201", "PckDt", "20261220", "UserId", 1, "TotalQty", qty, "OrderType", "B", "StyleNo", "ST-" & orderNo, "OpType", "New"))
+        ds.Tables.Add(Table("tblBuyerDtl", "OrderId", 0, "CompanyId", 1, "BuyerId", 1, "ORderNo", orderNo, "Qty", qty, "Rate", 2.5, "OrderDt", "20261201", "ShipDt", "20270115", "FacDelDt", "19000101", "OrderSLNo", 1))
+        Dim ipo = Server.Service().tBuyerOrderSaveV2(Doc(ds), Doc(New DataSet))
+        Return CLng(Tables(Server.Service().ExecuteQuery("select OrderId from tblOrderDtl where IpoNo = " & Val(ipo))).Tables(0).Rows(0)(0))
+    End Function
+
+    Private Shared Function Tables(ByVal node As Xml.XmlNode) As DataSet
+        Dim ds As New DataSet
+        ds.ReadXml(New Xml.XmlNodeReader(node))
+        Return ds
+    End Function
+
+    ' Assortment Details: an order line's sizes and colour quantities saved from the grid, then
+    ' shown again when the line is opened.
+    <Fact>
+    Public Sub AnAssortmentSavedShowsAgainInTheGrid()
+        Server.Service().ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer) select 1, 'ACME' where not exists (select 1 from tblBuyerMst where BuyerId = 1)")
+        Server.Service().ExecuteQuery("insert into tblColorMst (ColorId, ColorCode, ColorDesc) values (71, 'RD', 'RED')")
+        Dim orderId = NewOrder("ASR-1", 100)
+        Dim ipo = Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0)
+        Using f As New Target.frmAssortment, boxes As New Dialogs()
+            f.Show()
+            f.LoadOrders(CInt(ipo))
+            Assert.Equal("ASR-1", Member(f, "txtOrderNo").Text)
+            With Member(f, "grdAssort")
+                .MaxCols = 7
+                .Row = 0 : .Col = 6 : .Text = "S" : .CellTag = "11"
+                .Col = 7 : .Text = "M" : .CellTag = "12"
+                .MaxRows = 1
+                .Row = 1 : .Col = 1 : .Text = "RD-RED" : .CellTag = "71"
+                .Col = 2 : .Text = "S"
+                .Col = 6 : .Text = "60"
+                .Col = 7 : .Text = "40"
+            End With
+            Click(f, "Save")
+            Assert.Contains(boxes.Seen, Function(m) m.Contains("Record Saved"))
+        End Using
+        Dim rows = Tables(Server.Service().AssortRet(orderId, "Record")).Tables(0)
+        Assert.Equal("S 60|M 40", rows.Rows(0)("ASize") & " " & rows.Rows(0)("DtlOrderQty") & "|" & rows.Rows(1)("ASize") & " " & rows.Rows(1)("DtlOrderQty"))
+        Using f As New Target.frmAssortment, boxes As New Dialogs()
+            f.Show()
+            Run(f, "ReterivalIPo", orderId)
+            Dim grid = Member(f, "grdAssort")
+            grid.Row = 1 : grid.Col = 7
+            Assert.Equal("40", grid.Text)
+        End Using
+    End Sub
+
+    ' Fabric Specification: an IPO's fabric lines saved from the grid; the IPO's spec read back
+    ' into the grid as the screen's edit does (bFabSpecRet through LoadGrid), the order line and
+    ' its IPO marked as specified.
+    <Fact>
+    Public Sub AFabricSpecificationSavedIsReadBackIntoTheGrid()
+        Server.Service().ExecuteQuery("insert into tblFabricMst (FabId, ItemCode) values (81, 'POPLIN-40')")
+        Dim orderId = NewOrder("FS-1", 200)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Using f As New Target.FrmFabricSpec1, boxes As New Dialogs()
+            f.Show()
+            Click(f, "Add")
+            Member(f, "txtIpono").Text = ipo
+            With Member(f, "grdFabricDetails")
+                .MaxRows = 1
+                .Row = 1 : .Col = 1 : .Text = "1"
+                .Col = 2 : .Text = "POPLIN-40" : .CellTag = "81"
+                .Col = 8 : .Text = "FS-1" : .CellTag = orderId
+                .Col = 12 : .Text = "200"
+                .Col = 13 : .Text = "1.25"
+                .Col = 15 : .Text = "250"
+                .Col = 24 : .Text = "LINING"
+            End With
+            Click(f, "Save")
+            Assert.Contains(boxes.Seen, Function(m) m.Contains("Records Saved"))
+        End Using
+        Using f As New Target.FrmFabricSpec1
+            f.Show()
+            Dim x As New Xml.XmlDocument
+            x.LoadXml(Server.Service().bFabSpecRet(ipo).OuterXml)
+            Dim grid = Member(f, "grdFabricDetails")
+            Assert.True(Target.modCommon.LoadGrid(Target.modCommon.cnvtToDs(x), grid, ""))
+            grid.Row = 1 : grid.Col = 2
+            Assert.Equal("POPLIN-40|81", grid.Text & "|" & grid.CellTag)
+            grid.Col = 13
+            Assert.Equal(1.25, Val(grid.Text))
+            grid.Col = 24
+            Assert.Equal("LINING", grid.Text)
+        End Using
+        Assert.Equal("Y|Y", String.Join("|", Tables(Server.Service().ExecuteQuery("select FabSpec from tblOrderDtl where OrderId = " & orderId & " union all select S_FabSpec from tblOrderHdr where IPONO = " & ipo)).Tables(0).Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+    End Sub
+
+    ' Trim Specification: an IPO's trim lines saved from the grid and read back into it
+    ' (bTrimSpecRet through LoadGrid); Delete takes the IPO's spec off.
+    <Fact>
+    Public Sub ATrimSpecificationSavedIsReadBackAndDeleted()
+        Dim orderId = NewOrder("TS-1", 300)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Using f As New Target.FrmTrimSpecification, boxes As New Dialogs()
+            f.Show()
+            Click(f, "Add")
+            Member(f, "TxtBuyer").Tag = 1
+            Member(f, "txtIpono").Text = ipo : Member(f, "txtIpono").Tag = orderId
+            With Member(f, "grdTrimDetails")
+                .MaxRows = 1
+                .Row = 1 : .Col = 2 : .Text = "BUTTON 4 HOLE" : .CellTag = "91"
+                .Col = 8 : .Text = "TS-1" : .CellTag = orderId
+                .Col = 12 : .Text = "300"
+                .Col = 13 : .Text = "6"
+                .Col = 16 : .Text = "1800"
+                .Col = 25 : .Text = "FRONT PLACKET"
+            End With
+            Click(f, "Save")
+            Assert.Contains(boxes.Seen, Function(m) m.Contains("Records Saved"))
+        End Using
+        Using f As New Target.FrmTrimSpecification
+            f.Show()
+            Dim x As New Xml.XmlDocument
+            x.LoadXml(Server.Service().bTrimSpecRet(ipo).OuterXml)
+            Dim grid = Member(f, "grdTrimDetails")
+            Assert.True(Target.modCommon.LoadGrid(Target.modCommon.cnvtToDs(x), grid, ""))
+            grid.Row = 1 : grid.Col = 2
+            Assert.Equal("BUTTON 4 HOLE|91", grid.Text & "|" & grid.CellTag)
+            grid.Col = 16
+            Assert.Equal(1800, Val(grid.Text))
+            grid.Col = 25
+            Assert.Equal("FRONT PLACKET", grid.Text)
+            Member(f, "txtIpono").Text = ipo
+            Using boxes As New Dialogs("Yes")
+                Click(f, "Delete")
+                Assert.Contains(boxes.Seen, Function(m) m.Contains("Records Deleted"))
+            End Using
+        End Using
+        Assert.Equal("N", Tables(Server.Service().ExecuteQuery("select TrimSpec from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+    End Sub
+
+    ' Fabric Requisition (frmIPOReq by its Tag FABIPO): Print writes the IPO's sizes, its order
+    ' lines' colour quantities and its fabric specification into the report it shows.
+    <Fact>
+    Public Sub TheFabricRequisitionPrintsTheIposAssortmentAndFabrics()
+        Server.Service().ExecuteQuery("insert into tblFabricMst (FabId, ItemCode) values (82, 'TWILL-20')")
+        Dim orderId = NewOrder("FR-1", 90)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Dim assort As New DataSet
+        assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "NAVY", "ColorSlNo", 1, "Qty", 90, "OrderQty", 90, "AssortType", "S", "ColorId", 72))
+        assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "NAVY", "ColorSlNo", 1, "Qty", 90, "OrderQty", 90, "ASize", "XL", "SizeSlNo", 1, "ColorId", 72, "SizeId", 13))
+        Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        Dim spec As New DataSet
+        spec.Tables.Add(Table("tblFabSpec", "OrderId", orderId, "SpNo", 0, "InsertId", 0, "FabId", 82, "Cons", 1.4, "Estimate", 126, "Source", "Local"))
+        Assert.Equal("", Server.Service().FabricSpecSave(Doc(spec)))
+        Using f As New Target.frmIPOReq With {.Tag = "FABIPO"}, boxes As New Dialogs()
+            f.Show()
+            Member(f, "txtIpoNo").Text = ipo
+            Member(f, "ChkBreakdown").Checked = True
+            Run(f, "CmdPrint_Click", f, EventArgs.Empty)
+            Dim html = IO.File.ReadAllText(Application.CommonAppDataPath & "\Report.html")
+            Assert.Contains("XL", html)
+            Assert.Contains("NAVY", html)
+            Assert.Contains("TWILL-20", html)
+        End Using
+        ' The report window the print opened.
+        For Each window In Application.OpenForms.Cast(Of Form)().ToList()
+            window.Close()
+        Next
+    End Sub
+
+    ' Factory Order Sheet (frmWorkOrder): a new sheet lists what the IPO's assortment holds; the
+    ' quantities entered are saved as a work order and shown again when it is opened.
+    <Fact>
+    Public Sub AFactoryOrderSheetSavedShowsAgainInTheGrid()
+        Server.Service().ExecuteQuery("insert into tblGenMst (AccId, AccName, AccType) values (51, 'UNIT ONE', 'U')")
+        Dim orderId = NewOrder("WO-1", 50)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Dim assort As New DataSet
+        assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "GREY", "ColorSlNo", 1, "Qty", 50, "OrderQty", 50, "AssortType", "S", "ColorId", 73))
+        assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "GREY", "ColorSlNo", 1, "Qty", 50, "OrderQty", 50, "ASize", "L", "SizeSlNo", 1, "ColorId", 73, "SizeId", 14))
+        Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        Using f As New Target.frmWorkOrder With {.Tag = "Normal"}, boxes As New Dialogs("Yes", "OK", "No")
+            f.Show()
+            Click(f, "Add")
+            Member(f, "txtIpoNo").Text = ipo : Member(f, "txtOrderNo").Tag = orderId
+            Member(f, "txtFactoryUnit").Tag = 51 : Member(f, "txtWoDate").Text = Today.ToShortDateString()
+            Run(f, "RetrieveForNew", CLng(ipo))
+            With Member(f, "grdDetails")
+                .Row = 1 : .Col = 3
+                Assert.Equal("50", .Text)
+                .Row = 2 : .Col = 3 : .Text = "30"
+                .Col = Member(f, "COLRATE") : .Text = "2"
+                .Col = Member(f, "COLBuyerPrice") : .Text = "2.5"
+                .Col = Member(f, "COLFactoryDelDate") : .Text = Today.AddDays(30).ToShortDateString()
+            End With
+            Click(f, "Save")
+            Assert.True(boxes.Seen.Any(Function(m) m.Contains("Record Saved")), String.Join(" / ", boxes.Seen))
+        End Using
+        Dim woNo = CLng(Tables(Server.Service().ExecuteQuery("select WoNo from tblWoHdr where Ipono = " & ipo)).Tables(0).Rows(0)(0))
+        Assert.Equal("30", Tables(Server.Service().ExecuteQuery("select WdQty from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Using f As New Target.frmWorkOrder With {.Tag = "Normal"}, boxes As New Dialogs()
+            f.Show()
+            Run(f, "Retrieve", woNo, CLng(ipo))
+            With Member(f, "grdDetails")
+                .Row = 2 : .Col = 3
+                Assert.Equal("30", .Text)
+                Dim rows = ""
+                For r = 1 To 4
+                    .Row = r : rows &= .Text & "|"
+                Next
+                Assert.Equal("50|30|0|20|", rows)
+            End With
+        End Using
+    End Sub
+
+    ' Request Prn > Order Sheet (FrmOrderSheet, Tag FORMAT2, Format 1): the print hands the report the IPO's lines with their
+    ' colours and sizes and its packing instructions.
+    <Fact>
+    Public Sub TheOrderSheetPrintsTheIposLinesAndInstructions()
+        Dim orderId = NewOrder("OS-1", 40)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Server.Service().ExecuteQuery("insert into tblInstDtl (IPONO, Inst, InsType, SlNo) values (" & ipo & ", 'ONE PER POLYBAG', 'P', 1)")
+        Dim assort As New DataSet
+        assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "WHITE", "ColorSlNo", 1, "Qty", 40, "OrderQty", 40, "AssortType", "S", "ColorId", 74))
+        assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "WHITE", "ColorSlNo", 1, "Qty", 40, "OrderQty", 40, "ASize", "XS", "SizeSlNo", 1, "ColorId", 74, "SizeId", 15))
+        Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        Using f As New Target.FrmOrderSheet With {.Tag = "FORMAT2"}, boxes As New Dialogs()
+            f.Show()
+            Member(f, "txtIpono").Text = ipo
+            Member(f, "ComboBoxFormat").SelectedIndex = 0
+            Run(f, "cmdWindows_Click", f, EventArgs.Empty)
+            Assert.True(Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Any(), String.Join(" / ", boxes.Seen))
+            Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+            Dim sources = CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources
+            Dim lines = CType(sources.First(Function(d) d.Name.EndsWith("Format1")).Value, DataTable)
+            Assert.Equal("OS-1|WHITE|XS|40", lines.Rows(0)("OrderNo") & "|" & lines.Rows(0)("Color") & "|" & lines.Rows(0)("ASize") & "|" & lines.Rows(0)("Qty"))
+            Dim packing = CType(sources.First(Function(d) d.Name.EndsWith("PackingIns")).Value, DataTable)
+            Assert.Equal("ONE PER POLYBAG", packing.Rows(0)("Instruction"))
+            viewer.Close()
+        End Using
+    End Sub
+
+    ' Request Prn > Factory Order Sheet (frmWO, Tag FBOM, Format 1): the print hands the report the
+    ' work order's colours and sizes with the factory it goes to.
+    <Fact>
+    Public Sub TheFactoryOrderSheetPrintsTheWorkOrder()
+        Server.Service().ExecuteQuery("insert into tblGenMst (AccId, AccName, AccType) values (52, 'UNIT TWO', 'U')")
+        Dim orderId = NewOrder("FO-1", 20)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Dim wo As New DataSet
+        wo.Tables.Add(Table("Table1", "WoNo", 0, "OrderId", orderId, "Ipono", ipo, "WoDt", "20261205", "UnitId", 52))
+        wo.Tables.Add(Table("Table2", "OrderId", orderId, "Color", "BLACK", "ColorId", 75, "ColorSlNo", 1, "ASize", "M", "SizeId", 16, "SizeSlNo", 1, "Qty", 20, "WoQty", 20))
+        Dim woNo = Server.Service().WorkOrderSave(Doc(wo))
+        Using f As New Target.frmWO With {.Tag = "FBOM"}, boxes As New Dialogs()
+            f.Show()
+            Member(f, "txtReqNo").Text = woNo : Member(f, "txtIpoNo").Text = ipo
+            Member(f, "ComboBoxFormat").SelectedIndex = 0
+            Run(f, "CmdPrint_Click", f, EventArgs.Empty)
+            Assert.True(Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Any(), String.Join(" / ", boxes.Seen))
+            Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+            Dim sheet = CType(CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources.First(Function(d) d.Name.EndsWith("FactoryOrderSheet_New")).Value, DataTable)
+            Assert.Equal("UNIT TWO|BLACK|M|20", sheet.Rows(0)("Factory") & "|" & sheet.Rows(0)("Color") & "|" & sheet.Rows(0)("ASize") & "|" & sheet.Rows(0)("Qty"))
+            viewer.Close()
+        End Using
+    End Sub
+
+    ' M I S > Booked Order Detail (FormBookedOrder, Tag BOR): Show hands the report the booked
+    ' order lines of the buyer chosen.
+    <Fact>
+    Public Sub TheBookedOrderReportShowsTheBuyersOrderLines()
+        Dim orderId = NewOrder("BR-1", 70)
+        Using f As New Target.FormBookedOrder With {.Tag = "BOR"}, boxes As New Dialogs()
+            f.Show()
+            Member(f, "txtBuyer").Text = "ACME" : Member(f, "txtBuyer").Tag = 1
+            Run(f, "butShow_Click", f, EventArgs.Empty)
+            Assert.True(Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Any(), String.Join(" / ", boxes.Seen))
+            Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+            Dim lines = CType(CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources(0).Value, DataTable)
+            Assert.Contains(lines.Rows.Cast(Of DataRow)(), Function(r) r("OrderNo").ToString() = "BR-1" AndAlso Val(r("Qty")) = 70)
+            viewer.Close()
+        End Using
+    End Sub
+
+    ' Trim Requisition (frmIPOReq by its Tag TRIMIPO): Print writes the IPO's trim specification
+    ' into the report it shows.
+    <Fact>
+    Public Sub TheTrimRequisitionPrintsTheIposTrims()
+        Dim orderId = NewOrder("TR-1", 60)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Dim assort As New DataSet
+        assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "RED", "ColorSlNo", 1, "Qty", 60, "OrderQty", 60, "AssortType", "S", "ColorId", 76))
+        assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "RED", "ColorSlNo", 1, "Qty", 60, "OrderQty", 60, "ASize", "S", "SizeSlNo", 1, "ColorId", 76, "SizeId", 17))
+        Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        Dim spec As New DataSet
+        spec.Tables.Add(Table("tblTrimSpec", "Ipono", ipo, "OrderId", orderId, "Spno", 0, "InsertId", 0, "ItemDesc", "ZIP 7 INCH", "Cons", 1, "Estimate", 60, "Source", "Local"))
+        Assert.Equal("", Server.Service().TrimSpecSave(Doc(spec)))
+        Using f As New Target.frmIPOReq With {.Tag = "TRIMIPO"}, boxes As New Dialogs()
+            f.Show()
+            Member(f, "txtIpoNo").Text = ipo
+            Run(f, "CmdPrint_Click", f, EventArgs.Empty)
+            Assert.True(IO.File.Exists(Application.CommonAppDataPath & "\Report.html"), String.Join(" / ", boxes.Seen))
+            Assert.Contains("ZIP 7 INCH", IO.File.ReadAllText(Application.CommonAppDataPath & "\Report.html"))
+        End Using
+        For Each window In Application.OpenForms.Cast(Of Form)().ToList()
+            window.Close()
+        Next
+    End Sub
+
+    ' The buyer order as frmBuyerOrder.Save sends it, read back as frmBuyerOrder.Retrieve reads it.
+    <Fact>
+    Public Sub ABuyerOrderSavedIsReadBackAndDeleted()
+        Dim ds As New DataSet
+        ds.Tables.Add(Table("tblBuyerHdr", "CompanyId", 1, "BuyerId", 0, "IPONO", 0, "IPODt", "20261201", "PckDt", "20261220", "UserId", 1, "TotalQty", 500, "OrderType", "B", "StyleNo", "ST-1", "OpType", "New"))
+        ds.Tables.Add(Table("tblBuyerDtl", "OrderId", 0, "CompanyId", 1, "ORderNo", "ORD-T1", "Qty", 500, "Rate", 2.5, "OrderDt", "20261201", "ShipDt", "20270115", "FacDelDt", "19000101", "OrderSLNo", 1))
+        ds.Tables.Add(Table("tblInstDtl", "IPONO", 0, "Inst", "Fold flat", "Instype", "P", "SlNO", 1))
+        Dim countries As New DataSet("CountryOrder")
+        countries.Tables.Add(Table("tblOrderCountryDtl", "IPONO", 0, "CountryID", 0, "nQty", 500, "OrderSLNO", 1, "ConSLNo", 1))
+        Dim ipo = Server.Service().tBuyerOrderSaveV2(Doc(ds), Doc(countries))
+        Assert.True(Val(ipo) > 0, ipo)
+
+        Dim back = Server.Service().tBuyerOrderRetrieve(CInt(ipo))
+        Assert.Equal("TableName1", back.Tables(1).Rows(0)(0))
+        Assert.Equal(CDate("2026-12-01"), CDate(back.Tables(0).Rows(0)("IPODt")))
+        Assert.Equal("TARGET GARMENTS|ST-1", back.Tables(0).Rows(0)("Company") & "|" & back.Tables(0).Rows(0)("StyleNo"))
+        Assert.Equal("ORD-T1|500|19000101", back.Tables(2).Rows(0)("OrderNo") & "|" & back.Tables(2).Rows(0)("Qty") & "|" & back.Tables(2).Rows(0)("DelDt"))
+        Assert.Equal("Fold flat|P", back.Tables(6).Rows(0)("Ins") & "|" & back.Tables(6).Rows(0)("InsType"))
+        ' The same order number under another IPO is refused.
+        Assert.Equal("~*~", Server.Service().tBuyerOrderSaveV2(Doc(ds), Doc(countries)))
+
+        Assert.Equal("", Server.Service().tBuyerOrderDelete(CInt(ipo)))
+        Assert.Equal(0, Server.Service().tBuyerOrderRetrieve(CInt(ipo)).Tables(0).Rows.Count)
+    End Sub
+End Class
