@@ -1,7 +1,7 @@
 -- The sample status (frmSampDetails): the samples that @StrCond picks (by the columns of
 -- tblSampleHdr), a row a fabric, with the picture where @WithImage is 1.
 select * from (
-  select H.*, H.SampsNo as SampleSNo, ifnull(B.Buyer, '') as Buyer, ifnull(D.Division, '') as Division,
+  select H.*, H.SamplesNo as SampleSNo, ifnull(B.Buyer, '') as Buyer, ifnull(D.Division, '') as Division,
          H.Purpose as ProgramRef, H.PatternType as Pattern, ifnull(K.UnitName, '') as Factory, H.Quantity as TotPcs,
          H.Instructions as Remarks, H.Style as StyleDesc, ifnull(F.Position, '') as Position,
          ifnull(M.Content, '') as Composition, ifnull(M.GSM, '') as FabricGSM,

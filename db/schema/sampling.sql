@@ -4,7 +4,7 @@
 -- send them; dates kept as yyyy-MM-dd.
 
 create table tblSampleHdr (
-  SampNo integer primary key, SampsNo integer, Finyear integer, SampDate datetime, BuyerID integer,
+  SampNo integer primary key, SamplesNo integer, Finyear integer, SampDate datetime, BuyerID integer,
   GarmentID integer, CountryID integer, CompID integer, Quantity integer, Instructions text,
   PatternType text, Purpose text, FabricWash text, GmtWash text, DelReqDate datetime, MFinished text,
   UserID integer, WashDesc text, Style text, EnqNo integer, OrderID text, Type text, SBoth text,

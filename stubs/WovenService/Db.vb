@@ -131,7 +131,8 @@ Public Module Db
             Case 105 : format = "%d-%m-%Y"
             Case 108 : format = "%H:%M:%S"
             Case 111 : format = "%Y/%m/%d"
-            Case 112 : format = "%Y%m%d"
+            ' The program compares style 112 with yyyyMMdd literals, which IsoDate keeps as yyyy-MM-dd.
+            Case 112 : format = "%Y-%m-%d"
             Case 120 : format = "%Y-%m-%d %H:%M:%S"
             Case Else : format = "%Y-%m-%d"
         End Select

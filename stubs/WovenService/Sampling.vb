@@ -9,30 +9,33 @@ Partial Public Class Operations
 
     Public Shared Function kSampleSave(ByVal c As SoapCall) As Object
         Dim photo = c.Text("Photo")
-        Return SaveDocument(c, "SampNo", "SampsNo", {"tblSampleAssort", "tblSampleFabricDtl", "tblSampleTrims", "tblProdProcess", "tblAPP"},
+        Dim ds = Document(c)
+        ' The screen sends the sample's number as SampsNo; tblSampleHdr keeps it as SamplesNo.
+        ds.Tables(0).Columns("SampsNo").ColumnName = "SamplesNo"
+        Return SaveDocument(ds, "SampNo", "SamplesNo", {"tblSampleAssort", "tblSampleFabricDtl", "tblSampleTrims", "tblProdProcess", "tblAPP"},
                             Sub(id) If photo <> "" Then Db.Run("update tblSampleHdr set SampPic = @Pic where SampNo = @Id", Values("@Pic", Convert.FromBase64String(photo), "@Id", id)))
     End Function
 
     Public Shared Function kSampleCutSlipSave(ByVal c As SoapCall) As Object
-        Return SaveDocument(c, "SCutSlipId", "SCutSlipNo", {"tblSample_CutSlipFabricDtl", "TblSample_CutSlipAssortDtl"})
+        Return SaveDocument(Document(c), "SCutSlipId", "SCutSlipNo", {"tblSample_CutSlipFabricDtl", "TblSample_CutSlipAssortDtl"})
     End Function
 
     Public Shared Function kSampleDispatchSave(ByVal c As SoapCall) As Object
-        Return SaveDocument(c, "DispatchId", "DispatchNo", {"tblSample_DispatchDtl"})
+        Return SaveDocument(Document(c), "DispatchId", "DispatchNo", {"tblSample_DispatchDtl"})
     End Function
 
     ''' <summary>
     ''' The receipt's id (FabRecid), under which FabricImageSave keeps the swatches.
     ''' </summary>
     Public Shared Function FabricReceiptSave(ByVal c As SoapCall) As Object
-        Return SaveDocument(c, "FabRecid", "Grn_no", {"tblFabricRecDtl"}, Nothing, True)
+        Return SaveDocument(Document(c), "FabRecid", "Grn_no", {"tblFabricRecDtl"}, Nothing, True)
     End Function
 
     ''' <summary>
     ''' The delivery note's id; each received line keeps what is issued of it (updateIssQty).
     ''' </summary>
     Public Shared Function FabricIssueSave(ByVal c As SoapCall) As Object
-        Dim result = SaveDocument(c, "FabricIssue_id", "Gdn_no", {"tblFabricIssueDtl"}, Nothing, True)
+        Dim result = SaveDocument(Document(c), "FabricIssue_id", "Gdn_no", {"tblFabricIssueDtl"}, Nothing, True)
         Db.Run("update tblFabricRecDtl set updateIssQty = ifnull((select sum(Issue_Qty) from tblFabricIssueDtl where FabRecDtlId = tblFabricRecDtl.FabRecDtlid), 0)", Nothing)
         Return result
     End Function
@@ -60,11 +63,7 @@ Partial Public Class Operations
     ''' replaced; answers that id.
     ''' </summary>
     Public Shared Function BSamplePictureSave(ByVal c As SoapCall) As Object
-        Dim ds As New DataSet
-        For Each n As XmlNode In c.Arg("xmlDoc").ChildNodes
-            If n.NodeType = XmlNodeType.Element Then ds.ReadXml(New XmlNodeReader(n))
-        Next
-        Dim r = ds.Tables(0).Rows(0)
+        Dim r = Document(c).Tables(0).Rows(0)
         Dim id = CLng(Val(r("MARKING_IMAGE_ID").ToString))
         If id = 0 Then id = CLng(Db.Run("select ifnull(max(MARKING_IMAGE_ID), 0) + 1 from ORDER_IMAGE_MARK", Nothing).Tables(0).Rows(0)(0))
         r("MARKING_IMAGE_ID") = id
@@ -86,7 +85,7 @@ Partial Public Class Operations
 
     Public Shared Function SampleTranRetrieve(ByVal c As SoapCall) As Object
         Return Named(Values("@Id", Val(c.Text("lngSampNo"))),
-            "SampleHeader", "select H.SampNo, H.SampsNo, H.BuyerID, H.GarmentID, H.SeasonId, H.SuppId, H.UOMId as UomId, H.UserID as UserId, H.DivId, H.Quantity, H.Style, H.ArtNo, " &
+            "SampleHeader", "select H.SampNo, H.SamplesNo, H.BuyerID, H.GarmentID, H.SeasonId, H.SuppId, H.UOMId as UomId, H.UserID as UserId, H.DivId, H.Quantity, H.Style, H.ArtNo, " &
                 "H.OrderNo, H.SampleType, H.Type, H.Instructions, H.Purpose, H.PatternType, H.WashDesc, H.Fabric, H.PackingIns, H.Reference, H.ModelNo, H.MFinished, H.AmendHis, H.SampleSize, " &
                 "H.FabricOrigin, H.EmbroideryDesc, H.PrintDesc, H.OrigSampleReq, H.WITHGSP, H.Approved, ifnull(H.DelReqDate, '1900-01-01') as DelReqDate, substr(H.ReqTime, 1, 5) as ReqTime, " &
                 "ifnull(H.CadRcdDate, '1900-01-01') as CadRcdDate, ifnull(strftime('%d/%m/%Y', H.OriginalSampleReceiptDate), '') as OriginalSampleReceiptDate, " &
@@ -144,12 +143,8 @@ Partial Public Class Operations
     ''' ones; on Delete they are removed.
     ''' Answers the document's number (its id where byId), or "Error: ..." when the SQL fails.
     ''' </summary>
-    Private Shared Function SaveDocument(ByVal c As SoapCall, ByVal idColumn As String, ByVal noColumn As String, ByVal details() As String,
+    Private Shared Function SaveDocument(ByVal ds As DataSet, ByVal idColumn As String, ByVal noColumn As String, ByVal details() As String,
                                          Optional ByVal saved As Action(Of Long) = Nothing, Optional ByVal byId As Boolean = False) As String
-        Dim ds As New DataSet
-        For Each n As XmlNode In c.Arg("xmlDoc").ChildNodes
-            If n.NodeType = XmlNodeType.Element Then ds.ReadXml(New XmlNodeReader(n))
-        Next
         Dim header = ds.Tables(0).Rows(0)
         Dim opType = header("OpType").ToString.Trim
         Dim id = CLng(Val(header(idColumn).ToString))
@@ -226,6 +221,17 @@ Partial Public Class Operations
             ds.Tables.Add(name)
         Next
         Return New Rows(ds)
+    End Function
+
+    ''' <summary>
+    ''' The DataSet a screen sends as xmlDoc (its GetXml()).
+    ''' </summary>
+    Private Shared Function Document(ByVal c As SoapCall) As DataSet
+        Dim ds As New DataSet
+        For Each n As XmlNode In c.Arg("xmlDoc").ChildNodes
+            If n.NodeType = XmlNodeType.Element Then ds.ReadXml(New XmlNodeReader(n))
+        Next
+        Return ds
     End Function
 
     Private Shared Function Values(ByVal ParamArray nameAndValue() As Object) As Dictionary(Of String, Object)

@@ -11,6 +11,8 @@ Public Class SamplingTests
 
     Public Sub New(ByVal server As WovenServiceFixture)
         Me.Server = server
+        ' The screens write and read dates as dd/MM/yyyy (OSDateFormat), the machine's own format.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
     End Sub
 
     Private Function Rows(ByVal sql As String) As DataTable
@@ -273,7 +275,8 @@ Public Class SamplingTests
 
     Private Shared Function CloseViewers() As DataTable
         Dim viewers = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().ToList()
-        Dim lines = CType(Find(viewers.Last(), "ReportViewer1").LocalReport.DataSources(0).Value, DataTable)
+        Dim report As Object = viewers.Last().Controls.Cast(Of Control)().First(Function(c) c.GetType().Name = "ReportViewer")
+        Dim lines = CType(report.LocalReport.DataSources(0).Value, DataTable)
         viewers.ForEach(Sub(v) v.Close())
         Return lines
     End Function
