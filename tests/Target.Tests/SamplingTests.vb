@@ -26,14 +26,22 @@ Public Class SamplingTests
         Return doc
     End Function
 
-    ' Calls a screen's own (private) method, answering Yes or OK to each message box it shows;
-    ' gives back the messages' texts.
+    ' Calls a screen's own (private) method, answering Yes or OK to each message box it shows and
+    ' picking the first row of each help list; gives back the messages' texts.
     Private Shared Function Run(ByVal screen As Form, ByVal method As String, ByVal ParamArray args() As Object) As List(Of String)
         Dim messages As New List(Of String)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    For Each window As Form In Application.OpenForms
                                        If window Is screen OrElse Not window.Visible OrElse Not window.Modal Then Continue For
+                                       If TypeOf window Is Target.frmHelp Then
+                                           ' A help list: its first row picked with Enter.
+                                           Dim list = CType(window.Controls.Find("lstView", True)(0), ListView)
+                                           messages.Add(window.Text & ": " & list.Items(0).Text)
+                                           list.Items(0).Selected = True
+                                           GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {New KeyEventArgs(Keys.Enter)})
+                                           Exit For
+                                       End If
                                        Dim text = window.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                        messages.Add(If(text Is Nothing, window.Text, CStr(text.GetValue(window))))
                                        For Each button In window.Controls.OfType(Of Button)()
@@ -106,6 +114,21 @@ Public Class SamplingTests
         Assert.Contains("Record Deleted", Press(screen, "Delete"))
         screen.Close()
         Assert.Equal("0|0", Rows("select count(*) from tblSample_CutSlipHdr where SCutSlipId = " & id).Rows(0)(0) & "|" & Rows("select count(*) from TblSample_CutSlipAssortDtl where SCutSlipId = " & id).Rows(0)(0))
+    End Sub
+
+    ' Cut Slip: the cut slip number's label opens the cut slip lookup, which lists the saved slip;
+    ' picking it loads its garments; Enter on the box number moves on to the buyer.
+    <Fact>
+    Public Sub TheCutSlipLookupFindsASavedSlipAndLoadsIt()
+        Dim slip = SaveCutSlip("B10", 7004)
+        Dim screen As New Target.frmCutSlips
+        screen.Show()
+        ' The newest slip comes first; a lookup of one slip picks it without a list.
+        Assert.All(Run(screen, "lblCutSlipNo_Click", screen.lblCutSlipNo, EventArgs.Empty), Sub(m) Assert.Equal("Sample Cut Slip Help: " & slip("SCutSlipNo"), m))
+        Assert.Equal("B10|NAVY|7004", screen.txtBoxNo.Text & "|" & Cell(screen.GrdAssort, 1, 2) & "|" & Cell(screen.GrdAssort, 1, 5))
+        Run(screen, "txtBoxNo_KeyDown", screen.txtBoxNo, New KeyEventArgs(Keys.Enter))
+        Assert.Same(screen.txtBuyer, screen.ActiveControl)
+        screen.Close()
     End Sub
 
     ' Dispatch: garments of a cut slip sent out; the sample stock report shows what is left.
