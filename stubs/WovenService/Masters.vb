@@ -334,11 +334,8 @@ Partial Public Class Operations
         Return SaveMaster(c, "xmlDoc", "tblUOMConvertMst", "UOMConverterId")
     End Function
 
-    ''' <summary>
-    ''' The converter screen sends the base unit's id: its conversions go.
-    ''' </summary>
     Public Shared Function rUOMConvDelete(ByVal c As SoapCall) As Object
-        Return RemoveMaster("tblUOMConvertMst", "Base_UOMId", c.Text("IntUOMConverterId"))
+        Return RemoveMaster("tblUOMConvertMst", "UOMConverterId", c.Text("IntUOMConverterId"))
     End Function
 
     Public Shared Function bColorSave(ByVal c As SoapCall) As Object
@@ -410,8 +407,18 @@ Partial Public Class Operations
         Return MasterRead("select G.GarmentId, G.Garment, G.Type, G.Gender, D.Division from tblGarmentMst G left join tblDivMst D on D.DivId = G.DivId order by G.Garment")
     End Function
 
+    ''' <summary>
+    ''' A fabric: a new one answers its number (the screen's item code), Delete removes it.
+    ''' </summary>
     Public Shared Function FabricMstSave(ByVal c As SoapCall) As Object
-        Return SaveMaster(c, "xmlDoc", "tblFabricMst", "FabId")
+        Dim t = MasterTable(MasterArg(c, "xmlDoc"), "tblFabricMst")
+        If t.Rows.Count = 0 Then Return ""
+        Dim op = MasterField(t.Rows(0), "Optype")
+        If op = "Delete" Then Return RemoveMaster("tblFabricMst", "FabId", MasterField(t.Rows(0), "FabID"))
+        Dim id As Long
+        Dim result = MasterDone(Sub() id = StoreMaster(t, "tblFabricMst", "FabId"))
+        If result = "" AndAlso op = "New" Then Return CStr(id)
+        Return result
     End Function
 
     Public Shared Function RepFabricMst(ByVal c As SoapCall) As Object

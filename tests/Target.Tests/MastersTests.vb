@@ -284,6 +284,8 @@ Public Class MastersTests
         Assert.Equal("62", String.Join(",", Rows("select BuyerId from tblBuyerLog where UserId = 1").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
         Field(form, "txtUserName").Tag = 1
         read.Invoke(form, {1L})
-        Assert.Equal({False, True}, list.Items.Cast(Of ListViewItem)().Select(Function(i) i.Checked).ToArray())
+        ' Listed by name: ALPHA KNITS first, BETA MODE second, the only one ticked.
+        Assert.True(list.Items(1).Checked)
+        Assert.Equal(1, list.Items.Cast(Of ListViewItem)().Count(Function(i) i.Checked))
     End Sub
 End Class
