@@ -288,4 +288,10 @@ Public Class MastersTests
         Assert.True(list.Items(1).Checked)
         Assert.Equal(1, list.Items.Cast(Of ListViewItem)().Count(Function(i) i.Checked))
     End Sub
+    <Fact>
+    Public Sub TheConnectionScreenShowsTheServersDatabase()
+        Dim form = Opened(Of Target.ConnectionInformations)()
+        Assert.EndsWith(".db", Field(form, "LabelServer").Text)
+        Assert.Equal("False", Field(form, "LabelPooling").Text)
+    End Sub
 End Class
