@@ -294,4 +294,19 @@ Public Class MastersTests
         Assert.EndsWith(".db", Field(form, "LabelServer").Text)
         Assert.Equal("False", Field(form, "LabelPooling").Text)
     End Sub
+    <Fact>
+    Public Sub ASizeTypedInIsSavedAndListedAgain()
+        Dim form = Opened(Of Target.FrmSizeMst)()
+        Field(form, "txtSize").Text = "XXL"
+        Click(form, "Save")
+        Assert.Equal(1, Rows("select count(*) from tblSizeMst where Sizes = 'XXL'").Rows(0)(0))
+        Dim again = Opened(Of Target.FrmSizeMst)()
+        Dim grid = CType(Field(again, "grddetails"), AxFPSpreadADO.AxfpSpread)
+        Dim shown As New List(Of String)
+        For r = 1 To grid.MaxRows
+            grid.Row = r : grid.Col = 2
+            shown.Add(grid.Text)
+        Next
+        Assert.Contains("XXL", shown)
+    End Sub
 End Class
