@@ -319,6 +319,9 @@ Partial Public Class Operations
     ''' </summary>
     Public Shared Function bTrimSave(ByVal c As SoapCall) As Object
         Dim r = XmlArg(c, "xmlDoc").Tables("tblItemMst").Rows(0)
+        ' The trim master (frmTrimMst) also edits and deletes its item; it reads "" as done.
+        If MasterField(r, "Optype") = "Edit" Then Return MasterDone(Sub() StoreMaster(r.Table, "tblTrimMst", "TrimId"))
+        If MasterField(r, "Optype") = "Delete" Then Return RemoveMaster("tblTrimMst", "TrimId", MasterField(r, "TrimId"))
         Dim same As New Dictionary(Of String, Object) From {{"@TypeId", Val(r("TypeId"))}, {"@ItemDesc", r("ItemDesc")}, {"@ItSize", r("ItSize")}, {"@ItColor", r("ItColor")}, {"@ItStyle", r("ItStyle")}}
         Dim found = Db.Run("select TrimId from tblTrimMst where TypeId = @TypeId and ItemDesc = @ItemDesc and ItSize = @ItSize and ItColor = @ItColor and ItStyle = @ItStyle", same).Tables(0)
         If found.Rows.Count > 0 Then Return "EX" & found.Rows(0)(0)
