@@ -309,4 +309,15 @@ Public Class MastersTests
         Next
         Assert.Contains("XXL", shown)
     End Sub
+    ' The process master keeps an unsaved entry for the next opening, and clears it on save.
+    <Fact>
+    Public Sub AProcessIsSavedAndTheUnsavedEntryCleared()
+        Dim form = Opened(Of Target.frmProcessMst)()
+        For Each pair In {"txtProcess=DYEING", "txtShCode=DYE", "txtPoAllow=2", "txtRecAllow=2", "txtIssueAllow=2", "txtSpecName=Dye Spec", "txtPoName=Dye PO", "txtQcName=Dye QC", "txtRecName=Dye Rec", "txtRetName=Dye Ret", "txtIssueName=Dye Iss"}
+            Field(form, pair.Split("="c)(0)).Text = pair.Split("="c)(1)
+        Next
+        Click(form, "Save")
+        Assert.Equal("DYE|2", String.Join("|", Rows("select ShCode, POAllow from tblProcessMst where Process = 'DYEING'").Rows(0).ItemArray))
+        Assert.Equal(0, Rows("select Snapshot from tblRestore where Snapshot like '%DYEING%'").Rows.Count)
+    End Sub
 End Class
