@@ -349,6 +349,11 @@ Public Class OrdersTests
             Run(f, "CmdPrint_Click", f, EventArgs.Empty)
             Assert.True(IO.File.Exists(Application.CommonAppDataPath & "\Report.html"), String.Join(" / ", boxes.Seen))
             Assert.Contains("ZIP 7 INCH", IO.File.ReadAllText(Application.CommonAppDataPath & "\Report.html"))
+            ' Filter lists the IPO's trim items in the grid.
+            Run(f, "CmdFilter_Click", f, EventArgs.Empty)
+            Dim grid = Member(f, "grdOrder")
+            grid.Row = 1 : grid.Col = 4
+            Assert.Equal("ZIP 7 INCH", grid.Text)
         End Using
         For Each window In Application.OpenForms.Cast(Of Form)().ToList()
             window.Close()
