@@ -21,7 +21,8 @@ Public Class CostingTests
                          "insert into tblGarmentMst (GarmentId, Garment) values (501, 'SHIRT')",
                          "insert into tblFabricMst (FabId, ItemCode) values (501, 'POPLIN 40S')",
                          "insert into tblTrimMst (TrimId, ItemDesc) values (501, 'BUTTON 18L')",
-                         "insert into tblSalesCountryMst (CountryId, CountryName) values (501, 'NORWAY')"}
+                         "insert into tblSalesCountryMst (CountryId, CountryName) values (501, 'NORWAY')",
+                         "update tblParameters set FinYear = '2026' where CompanyId = 1"}
             server.Service().ExecuteQuery(query)
         Next
         Target.gblCompDet.CompanyId = 1
@@ -169,8 +170,8 @@ Public Class CostingTests
         End With
     End Sub
 
-    ' Pre costing: New, the sheet filled in, Save; the costing reads back in a new screen (Edit),
-    ' and Delete removes it.
+    ' Pre costing: New, the sheet filled in, Save; the costing is found again by its number through
+    ' the screen's help and reads back in a new screen, and Delete removes it.
     <Fact>
     Public Sub APreCostingIsSavedReadBackAndDeleted()
         Dim f As New Target.FrmPreCosting With {.Tag = "precost"}
@@ -189,7 +190,9 @@ Public Class CostingTests
 
         Dim again As New Target.FrmPreCosting With {.Tag = "precost"}
         again.Show()
-        again.EditRetrive(costNo)
+        Find(Of TextBox)(again, "txtCostNo").Text = saved.Rows(0)("CostSno")
+        Answering(Sub() Click(again, "Help"), "OK")
+        Assert.Equal(costNo, CInt(Find(Of TextBox)(again, "txtCostNo").Tag))
         Assert.Equal("ST-900|NORDIC WEAR|SUMMER 27|SHIRT", Find(Of TextBox)(again, "txtStyle").Text & "|" & Find(Of TextBox)(again, "txtBuyer").Text & "|" & Find(Of TextBox)(again, "txtSeason").Text & "|" & Find(Of TextBox)(again, "txtGarment").Text)
         With Find(Of AxFPSpread.AxvaSpread)(again, "GrdFabric")
             .Row = 1 : .Col = 2
@@ -231,7 +234,7 @@ Public Class CostingTests
 
     ' Factory costing: the same sheet under the Factory Costing menu is kept as a factory costing,
     ' and an amendment keeps the costing as it stood; the factory cost review then shows the
-    ' amendment beside the current cost.
+    ' amendment beside the current cost, and the factory costing approval lists it.
     <Fact>
     Public Sub AFactoryCostingIsSavedAmendedAndReviewed()
         Dim f = SaveCosting("factory", "ST-902")
@@ -250,9 +253,41 @@ Public Class CostingTests
         Dim summary = Find(Of AxFPSpread.AxvaSpread)(review, "grdCostSummary")
         Assert.Equal(3, summary.MaxCols)
         review.Close()
+
+        Dim app As New Target.frmFactoryCostingStatusApp With {.Tag = "FC"}
+        app.Show()
+        Answering(Sub() GetType(Target.frmFactoryCostingStatusApp).GetMethod("CostStatus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing), "OK")
+        Dim grid As Object = app.Controls.Find("GrdDetails", True)(0)
+        Dim styles As New List(Of String)
+        For r = 1 To grid.MaxRows
+            grid.Row = r : grid.Col = 4
+            styles.Add(grid.Text)
+        Next
+        Assert.Contains("ST-902", styles)
+        app.Close()
     End Sub
 
-    ' Costing approval: the list shows the company's costings, and a double click opens the sheet.
+    ' Pre Costing Review: an amended pre costing shows the amendment and the current cost side by
+    ' side, four groups each.
+    <Fact>
+    Public Sub AnAmendedPreCostingShowsInTheCostReview()
+        Dim f = SaveCosting("precost", "ST-908")
+        Dim costNo = CInt(Find(Of TextBox)(f, "txtCostNo").Tag)
+        Click(f, "Edit")
+        Find(Of CheckBox)(f, "ChkAmendment").Checked = True
+        Assert.Contains("Amendment No : 1", Answering(Sub() Click(f, "Save"), "No", "OK"))
+        f.Close()
+        Dim review As New Target.frmcostreview
+        review.Show()
+        Find(Of TextBox)(review, "txtcostNo").Tag = costNo
+        Answering(Sub() CType(review.Controls.Find("cmdExecute", True)(0), Button).PerformClick(), "OK")
+        Dim summary = Find(Of AxFPSpread.AxvaSpread)(review, "grdCostSummary")
+        Assert.Equal(9, summary.MaxCols)
+        review.Close()
+    End Sub
+
+    ' Costing approval: the list shows the company's costings, and a double click opens the sheet
+    ' that the approver approves.
     <Fact>
     Public Sub TheApprovalListShowsTheSavedCosting()
         SaveCosting("precost", "ST-903").Close()
@@ -266,11 +301,24 @@ Public Class CostingTests
             styles.Add(grid.Text)
         Next
         Assert.Contains("ST-903", styles)
+
+        ' The approver opens the costing from the list, picks the approved group and saves it.
+        grid.SetActiveCell(4, styles.IndexOf("ST-903") + 1)
+        GetType(Target.frmCostingStatusApp).GetMethod("GrdDetails_DblClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, {grid, New AxFPUSpreadADO._DSpreadEvents_DblClickEvent(4, styles.IndexOf("ST-903") + 1)})
+        Dim sheet = Application.OpenForms.OfType(Of Target.FrmPreCosting)().Last()
+        Assert.Equal("ST-903", Find(Of TextBox)(sheet, "txtStyle").Text)
+        Click(sheet, "Edit")
+        Find(Of RadioButton)(sheet, "RbtnG1").Checked = True
+        Dim said = Answering(Sub() Click(sheet, "Save"), "No", "OK")
+        Assert.Contains("Record Updated", said)
+        Dim approved = Rows(Server.Service(), "select AppFlag, App_UserId, CnfGroup from tblPreCostHdr where Style = 'ST-903'")
+        Assert.Equal("Y|1|1", String.Join("|", approved.Rows(0).ItemArray))
         app.Close()
     End Sub
 
     ' Budget Input: New, a buyer's months entered (the row total is the screen's), Save; the budget
-    ' shows again through its help and prints with its rows; the Global Budget Report sums it.
+    ' shows again through its help and prints with its rows; the Global Budget Report sums it, and
+    ' Budget Vs Actual sets the orders of the month beside it.
     <Fact>
     Public Sub AGlobalBudgetIsSavedFoundAgainAndPrinted()
         Dim f As New Target.frmGlobalBudget_Mst
@@ -312,6 +360,18 @@ Public Class CostingTests
         Assert.Equal("NORDIC WEAR|Administrator|NORWAY|150.5", CType(printed, DataTable).Rows(0)("Buyer") & "|" & CType(printed, DataTable).Rows(0)("MerchandiserName") & "|" & CType(printed, DataTable).Rows(0)("SalesCountryName") & "|" & CType(printed, DataTable).Rows(0)("Total"))
         viewer.Close()
         report.Close()
+
+        Server.Service().ExecuteQuery("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, UserId, OrderType) values (908, 1, 501, 1, 'B')")
+        Server.Service().ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, Qty, ShipQty, Rate, OrderDt) values (9080, 908, 1, 501, 'PO-908', 10, 4, 3, '" & Today.Year & "0115')")
+        Dim actual As New Target.GblbudgetVvActalReport
+        actual.Show()
+        SetTag(actual, "txtCompany", "TARGET GARMENTS", 1)
+        Answering(Sub() CType(actual.Controls.Find("butShow", True)(0), Button).PerformClick(), "OK")
+        viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+        Dim compared = CType(CType(viewer.Controls(0), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources(0).Value, DataTable).Rows(0)
+        Assert.Equal("NORDIC WEAR|100|30|12|150.5", compared("Buyer") & "|" & compared("JanBudgetOrder") & "|" & compared("JanActualOrder") & "|" & compared("JanActualShipped") & "|" & compared("TotalBudgetOrder"))
+        viewer.Close()
+        actual.Close()
     End Sub
 
     ' Request Prn › Pre Costing Print: the costing picked by its number prints its sheet, and in the
@@ -379,6 +439,97 @@ Public Class CostingTests
         Next
         Assert.True(found, String.Join(" | ", Said))
         f.Close()
+    End Sub
+
+    ' Supplier Costing: an order line's costing processes come in at their average cost, the
+    ' supplier's costs are entered and saved, and the costing reads back under its number.
+    <Fact>
+    Public Sub ASupplierCostingIsSavedFromTheOrdersCosting()
+        Dim sheet = SaveCosting("precost", "ST-907")
+        Dim costNo = CInt(sheet.Controls.Find("txtCostNo", True)(0).Tag)
+        sheet.Close()
+        Dim service = Server.Service()
+        service.ExecuteQuery("insert into tblGenMst (AccId, AccName, AccType) values (507, 'STITCH WORKS', 'S')")
+        service.ExecuteQuery("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType, StyleNo, F_CostNo) values (907, 1, 501, 'B', 'ST-907', " & costNo & ")")
+        service.ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, Style, Qty, Rate) values (9070, 907, 1, 501, 'PO-907', 'ST-907', 500, 6)")
+        Dim f As New Target.frmSupplierCosting
+        f.Show()
+        Click(f, "Add")
+        SetTag(f, "txtIPoNo", "907", Nothing)
+        SetTag(f, "txtOrderNo", "PO-907", 9070)
+        SetTag(f, "txtBuyer", "NORDIC WEAR", 501)
+        SetTag(f, "txtSupplierId", "STITCH WORKS", 507)
+        Dim company = f.Controls.Find("lblCompany", True)(0)
+        company.Text = "TARGET GARMENTS" : company.Tag = 1
+        GetType(Target.frmSupplierCosting).GetMethod("RetrieveNew", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {9070L})
+        Dim grid As Object = f.Controls.Find("grdDetails", True)(0)
+        grid.Row = 1
+        grid.Col = 2 : Assert.Equal("WASHING", grid.Text)
+        grid.Col = 4 : Assert.Equal(2, Val(grid.Text))
+        grid.Col = 3 : grid.Text = "USD"
+        grid.Col = 5 : grid.Text = "1.8"
+        Dim said = Answering(Sub() Click(f, "Save"), "Print ?=>No", "OK")
+        Dim saved = Rows(service, "select D.ProcessDesc, D.AvgCost, D.SuppCost, H.SupplierId from tblSuppCostDtl D join tblSuppCostHdr H on H.SuppCostNo = D.SuppCostNo where H.Orderid = 9070")
+        Assert.True(saved.Rows.Count = 1, String.Join(" | ", said))
+        Assert.Equal("WASHING|2|1.8|507", String.Join("|", saved.Rows(0).ItemArray))
+        f.Close()
+    End Sub
+
+    ' The sheet's fabric rule: each ticked row costs its consumption times its rate, the rows add up
+    ' by group, and the allowance percent goes on top; a sheet without a buyer is not saved.
+    <Fact>
+    Public Sub TheFabricCostAddsUpByGroupWithTheAllowanceAndABuyerIsRequired()
+        Dim f As New Target.FrmPreCosting With {.Tag = "precost"}
+        f.Show()
+        Click(f, "Add")
+        With Find(Of AxFPSpread.AxvaSpread)(f, "GrdFabric")
+            For Each row In {New Object() {1, "2.5", "3", "Group1"}, New Object() {2, "1.25", "2", "Group1"}, New Object() {3, "4", "1.5", "Group2"}, New Object() {4, "9", "9", "Group3"}}
+                .Row = row(0)
+                .Col = 1 : .Text = If(row(0) = 4, "0", "1")
+                .Col = 5 : .Text = row(1)
+                .Col = 7 : .Text = row(2)
+                .Col = 12 : .Text = row(3)
+            Next
+        End With
+        Find(Of Control)(f, "txtNetPer").Text = "4"
+        GetType(Target.FrmPreCosting).GetMethod("FabricCalculation", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing)
+        Assert.Equal("10.000|6.000|0.000", Find(Of Control)(f, "txtGroup1").Text & "|" & Find(Of Control)(f, "txtGroup2").Text & "|" & Find(Of Control)(f, "txtGroup3").Text)
+        Assert.Equal("10.400|6.240", Find(Of Control)(f, "txtNet1").Text & "|" & Find(Of Control)(f, "txtNet2").Text)
+
+        SetTag(f, "txtStyle", "ST-909", Nothing)
+        Assert.Equal({"Select the Buyer"}, Answering(Sub() Click(f, "Save"), "OK"))
+        Assert.Equal(0, Rows(Server.Service(), "select CostNo from tblPreCostHdr where Style = 'ST-909'").Rows.Count)
+        f.Close()
+    End Sub
+
+    ' The sheet's picture: a picture picked and updated is kept under an id that the costing saves,
+    ' and it shows again when the costing is read back.
+    <Fact>
+    Public Sub ThePictureOfACostingIsKeptAndShownAgain()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "a10-costing-picture.jpg")
+        Using picture As New Drawing.Bitmap(40, 30)
+            picture.Save(file, Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim f As New Target.FrmPreCosting With {.Tag = "precost"}
+        f.Show()
+        FillIn(f, "ST-910")
+        ' The file as the picture dialog hands it back.
+        CType(GetType(Target.FrmPreCosting).GetProperty("OFDImage", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), OpenFileDialog).FileName = file
+        Dim box = Find(Of PictureBox)(f, "pbxPhoto")
+        box.Image = Drawing.Image.FromFile(file)
+        ' Update, on the picture's tab.
+        Assert.Contains("Image SucessFully Updated", Answering(Sub() GetType(Target.FrmPreCosting).GetMethod("BtnUpdate_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty}), "OK"))
+        Dim imageId = CInt(box.Tag)
+        Assert.True(imageId > 0)
+        Answering(Sub() Click(f, "Save"), "No", "OK")
+        f.Close()
+        Dim costNo = CInt(Rows(Server.Service(), "select CostNo from tblPreCostHdr where Style = 'ST-910' and ImageID = " & imageId).Rows(0)(0))
+        Dim again As New Target.FrmPreCosting With {.Tag = "precost"}
+        again.Show()
+        again.EditRetrive(costNo)
+        Assert.NotNull(Find(Of PictureBox)(again, "pbxPhoto").Image)
+        Assert.Equal(imageId, CInt(Find(Of PictureBox)(again, "pbxPhoto").Tag))
+        again.Close()
     End Sub
 
 End Class
