@@ -406,6 +406,29 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    ' Assortment Details refuses a save whose colour and size quantities do not add up to the order
+    ' line's quantity, and keeps nothing.
+    <Fact>
+    Public Sub AnAssortmentShortOfTheOrderQuantityIsRefused()
+        Dim orderId = NewOrder("ASR-2", 100)
+        Dim ipo = Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0)
+        Using f As New Target.frmAssortment, boxes As New Dialogs()
+            f.Show()
+            f.LoadOrders(CInt(ipo))
+            With Member(f, "grdAssort")
+                .MaxCols = 6
+                .Row = 0 : .Col = 6 : .Text = "S" : .CellTag = "11"
+                .MaxRows = 1
+                .Row = 1 : .Col = 1 : .Text = "RD-RED" : .CellTag = "71"
+                .Col = 2 : .Text = "S"
+                .Col = 6 : .Text = "90"
+            End With
+            Click(f, "Save")
+            Assert.Contains(boxes.Seen, Function(m) m.Contains("Order Qty Not Matching"))
+        End Using
+        Assert.Equal(0, Tables(Server.Service().AssortRet(orderId, "Record")).Tables.Count)
+    End Sub
+
     ' The buyer order as frmBuyerOrder.Save sends it, read back as frmBuyerOrder.Retrieve reads it.
     <Fact>
     Public Sub ABuyerOrderSavedIsReadBackAndDeleted()
