@@ -429,6 +429,30 @@ Public Class OrdersTests
         Assert.Equal(0, Tables(Server.Service().AssortRet(orderId, "Record")).Tables.Count)
     End Sub
 
+    ' The Factory Order Sheet refuses more than the IPO's assortment holds for a colour and size.
+    <Fact>
+    Public Sub AFactoryOrderSheetBeyondTheAssortmentIsRefused()
+        Dim orderId = NewOrder("WO-2", 10)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Dim assort As New DataSet
+        assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "TAN", "ColorSlNo", 1, "Qty", 10, "OrderQty", 10, "AssortType", "S", "ColorId", 78))
+        assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "TAN", "ColorSlNo", 1, "Qty", 10, "OrderQty", 10, "ASize", "S", "SizeSlNo", 1, "ColorId", 78, "SizeId", 19))
+        Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        Using f As New Target.frmWorkOrder With {.Tag = "Normal"}, boxes As New Dialogs()
+            f.Show()
+            Click(f, "Add")
+            Member(f, "txtIpoNo").Text = ipo : Member(f, "txtOrderNo").Tag = orderId
+            Member(f, "txtFactoryUnit").Tag = 51 : Member(f, "txtWoDate").Text = Today.ToShortDateString()
+            Run(f, "RetrieveForNew", CLng(ipo))
+            With Member(f, "grdDetails")
+                .Row = 2 : .Col = 3 : .Text = "11"
+            End With
+            Click(f, "Save")
+            Assert.Contains(boxes.Seen, Function(m) m.Contains("Please Enter Less the Total Qty"))
+        End Using
+        Assert.Equal(0, Tables(Server.Service().ExecuteQuery("select WoNo from tblWoHdr where Ipono = " & ipo)).Tables.Count)
+    End Sub
+
     ' The buyer order as frmBuyerOrder.Save sends it, read back as frmBuyerOrder.Retrieve reads it.
     <Fact>
     Public Sub ABuyerOrderSavedIsReadBackAndDeleted()
