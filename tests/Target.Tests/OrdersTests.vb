@@ -349,6 +349,11 @@ Public Class OrdersTests
             Run(f, "CmdPrint_Click", f, EventArgs.Empty)
             Assert.True(IO.File.Exists(Application.CommonAppDataPath & "\Report.html"), String.Join(" / ", boxes.Seen))
             Assert.Contains("ZIP 7 INCH", IO.File.ReadAllText(Application.CommonAppDataPath & "\Report.html"))
+            ' Filter lists the IPO's trim items in the grid.
+            Run(f, "CmdFilter_Click", f, EventArgs.Empty)
+            Dim grid = Member(f, "grdOrder")
+            grid.Row = 1 : grid.Col = 4
+            Assert.Equal("ZIP 7 INCH", grid.Text)
         End Using
         For Each window In Application.OpenForms.Cast(Of Form)().ToList()
             window.Close()
@@ -399,6 +404,53 @@ Public Class OrdersTests
             Assert.Equal(woNo & "|FR-9|UNIT THREE|35", rows.Rows(0)("WoNo") & "|" & rows.Rows(0)("OrderNo") & "|" & rows.Rows(0)("Factory") & "|" & rows.Rows(0)("WoQty"))
             viewer.Close()
         End Using
+    End Sub
+
+    ' Assortment Details refuses a save whose colour and size quantities do not add up to the order
+    ' line's quantity, and keeps nothing.
+    <Fact>
+    Public Sub AnAssortmentShortOfTheOrderQuantityIsRefused()
+        Dim orderId = NewOrder("ASR-2", 100)
+        Dim ipo = Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0)
+        Using f As New Target.frmAssortment, boxes As New Dialogs()
+            f.Show()
+            f.LoadOrders(CInt(ipo))
+            With Member(f, "grdAssort")
+                .MaxCols = 6
+                .Row = 0 : .Col = 6 : .Text = "S" : .CellTag = "11"
+                .MaxRows = 1
+                .Row = 1 : .Col = 1 : .Text = "RD-RED" : .CellTag = "71"
+                .Col = 2 : .Text = "S"
+                .Col = 6 : .Text = "90"
+            End With
+            Click(f, "Save")
+            Assert.Contains(boxes.Seen, Function(m) m.Contains("Order Qty Not Matching"))
+        End Using
+        Assert.Equal(0, Tables(Server.Service().AssortRet(orderId, "Record")).Tables.Count)
+    End Sub
+
+    ' The Factory Order Sheet refuses more than the IPO's assortment holds for a colour and size.
+    <Fact>
+    Public Sub AFactoryOrderSheetBeyondTheAssortmentIsRefused()
+        Dim orderId = NewOrder("WO-2", 10)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Dim assort As New DataSet
+        assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "TAN", "ColorSlNo", 1, "Qty", 10, "OrderQty", 10, "AssortType", "S", "ColorId", 78))
+        assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "TAN", "ColorSlNo", 1, "Qty", 10, "OrderQty", 10, "ASize", "S", "SizeSlNo", 1, "ColorId", 78, "SizeId", 19))
+        Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        Using f As New Target.frmWorkOrder With {.Tag = "Normal"}, boxes As New Dialogs()
+            f.Show()
+            Click(f, "Add")
+            Member(f, "txtIpoNo").Text = ipo : Member(f, "txtOrderNo").Tag = orderId
+            Member(f, "txtFactoryUnit").Tag = 51 : Member(f, "txtWoDate").Text = Today.ToShortDateString()
+            Run(f, "RetrieveForNew", CLng(ipo))
+            With Member(f, "grdDetails")
+                .Row = 2 : .Col = 3 : .Text = "11"
+            End With
+            Click(f, "Save")
+            Assert.Contains(boxes.Seen, Function(m) m.Contains("Please Enter Less the Total Qty"))
+        End Using
+        Assert.Equal(0, Tables(Server.Service().ExecuteQuery("select WoNo from tblWoHdr where Ipono = " & ipo)).Tables.Count)
     End Sub
 
     ' The buyer order as frmBuyerOrder.Save sends it, read back as frmBuyerOrder.Retrieve reads it.
