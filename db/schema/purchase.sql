@@ -91,3 +91,28 @@ create table TblSupplierPIPaymentHeader (
 create table TblSupplierPIPaymentDetail (
   PaymentID integer, PIID integer, PIAmount real default 0, AlreadyPaid real default 0, PayNow real default 0,
   Balance real default 0, PaidOn text, Remarks text default '');
+
+-- Trim purchase orders raised from the orders' trim specifications (FormTrimPurchase), with the
+-- addresses they deliver and bill to and the terms template they print.
+create table tblTrimPurchaseHdr (
+  Trim_Po_Id integer primary key, Trim_Pono text, Trim_PoDate text, Trim_DelDate text, PurType_O_G text,
+  PoType_R_A text, Vendor_Id integer, Company_Id integer, Currc text default '', Source text default '',
+  SourceType text default '', LCTerms text default '', PaymentTerms text default '', PaymentMode text default '',
+  Bank_Id integer default 0, TotalAmount real default 0, Terms_Template_Id integer default 0, DocAttachId integer default 0,
+  Approved text default 'N', ApprovedDate text, Approved_User_Id integer default 0, PoClose text default 'N',
+  Created_By text, Created_Date text, Modified_By text, Modified_Date text);
+
+create table tblTrimPurchaseDtl (
+  Trim_Po_Id integer, Trim_PoDetail_Id integer primary key, Spno integer default 0, TrimId integer, PoQty real default 0,
+  Rate real default 0, Qty_UOM_Id integer default 0, Rate_UOM_Id integer default 0, Amount real default 0,
+  Remarks text default '', Received_Qty_Upd real default 0, Qc_Qty_Upd real default 0, Return_Qty_Upd real default 0);
+
+create table tblDeliveryAddress (
+  Delivery_Address_Id integer primary key, Trim_Po_Id integer default 0, Delivery_Address1 text default '',
+  Delivery_Address2 text default '', Delivery_Address3 text default '', Delivery_Address4 text default '',
+  Bill_Address1 text default '', Bill_Address2 text default '', Bill_Address3 text default '', Bill_Address4 text default '',
+  FinFabric_Po_Id integer default 0, Yarn_Po_Id integer default 0);
+
+create table tblTermsTemplateDtl (
+  Terms_Template_Id integer, Terms_Template_Detail_Id integer primary key, Terms_Particulars text default '',
+  Terms_Detail text default '');

@@ -63,6 +63,7 @@ Public Module Db
     ''' that parameter's SQL text, translated, as a procedure that builds and runs SQL would do.
     ''' </summary>
     Public Function Procedure(ByVal name As String, ByVal parameters As Dictionary(Of String, Object)) As DataSet
+        name = name.Trim() ' some callers name "USP_TrimPurchaseStatus " with a space
         If Licence.Refuses(name) Then Throw Licence.Refusal()
         Dim file = Path.Combine(Path.Combine(Folder, "procedures"), name & ".sql")
         If Not IO.File.Exists(file) Then Throw New ArgumentException("The server stand-in has no procedure " & name)

@@ -250,6 +250,62 @@ Partial Public Class Operations
         Return id.ToString
     End Function
 
+    ' ---------------------------------------------------------------- trim purchase orders
+
+    ''' <summary>
+    ''' A trim purchase order (tblTrimPurchaseHdr, its lines and addresses) and, when the screen
+    ''' saves its terms as a new template, that template. Answers the Trim_Po_Id.
+    ''' </summary>
+    Public Shared Function Trims_HeaderAndDetail_Save(ByVal c As SoapCall) As Object
+        Dim ds = c.DataSetArg("GetDS")
+        Dim opType = c.Text("OpType")
+        Dim hdr = ds.Tables("tblTrimPurchaseHdr").Rows(0)
+        Dim id = Val(Field(hdr, "Trim_Po_Id")), no As String
+        If opType = "New" OrElse id = 0 Then
+            id = NextNumber("tblTrimPurchaseHdr", "Trim_Po_Id", "")
+            no = id.ToString
+        Else
+            no = Db.Text(Scalar("select Trim_Pono from tblTrimPurchaseHdr where Trim_Po_Id = @Id", P("@Id", id)))
+            Db.Run("delete from tblTrimPurchaseDtl where Trim_Po_Id = @Id; delete from tblDeliveryAddress where Trim_Po_Id = @Id; delete from tblTrimPurchaseHdr where Trim_Po_Id = @Id", P("@Id", id))
+        End If
+        If opType = "Delete" Then Return id.ToString
+        Dim template = Val(Field(hdr, "Terms_Template_Id"))
+        Dim terms = ds.Tables("tblTermsTemplate")
+        If terms IsNot Nothing AndAlso terms.Rows.Count > 0 AndAlso Val(Field(terms.Rows(0), "Terms_Template_Id")) = 0 AndAlso Field(terms.Rows(0), "Terms_TemplateName") <> "" Then
+            template = SaveNumbered(ds, "tblTermsTemplate", "tblTermsTemplateDtl", "Terms_Template_Id", "Terms_Template_Detail_Id")
+        End If
+        Insert("tblTrimPurchaseHdr", hdr, P("@Trim_Po_Id", id, "@Trim_Pono", no, "@Terms_Template_Id", template))
+        For Each r As DataRow In ds.Tables("tblTrimPurchaseDtl").Rows
+            Insert("tblTrimPurchaseDtl", r, P("@Trim_Po_Id", id, "@Trim_PoDetail_Id", NextNumber("tblTrimPurchaseDtl", "Trim_PoDetail_Id", "")))
+        Next
+        For Each r As DataRow In ds.Tables("tblDeliveryAddress").Rows
+            Insert("tblDeliveryAddress", r, P("@Trim_Po_Id", id, "@Delivery_Address_Id", NextNumber("tblDeliveryAddress", "Delivery_Address_Id", "")))
+        Next
+        Return id.ToString
+    End Function
+
+    ''' <summary>
+    ''' A header table and its detail table (the first two of the DataSet) under a new number in
+    ''' the column MaxIDColName; answers that number.
+    ''' </summary>
+    Public Shared Function HeaderAndDetail_Save(ByVal c As SoapCall) As Object
+        Dim ds = c.DataSetArg("GetDS")
+        Dim key = c.Text("MaxIDColName")
+        Dim detailKey = ds.Tables(1).Columns.Cast(Of DataColumn).Select(Function(col) col.ColumnName).FirstOrDefault(Function(n) n <> key AndAlso n.EndsWith("_Id", StringComparison.OrdinalIgnoreCase))
+        Return SaveNumbered(ds, ds.Tables(0).TableName, ds.Tables(1).TableName, key, detailKey).ToString
+    End Function
+
+    Private Shared Function SaveNumbered(ByVal ds As DataSet, ByVal hdrName As String, ByVal dtlName As String, ByVal key As String, ByVal detailKey As String) As Long
+        Dim id = NextNumber(hdrName, key, "")
+        Insert(hdrName, ds.Tables(hdrName).Rows(0), P("@" & key, id))
+        For Each r As DataRow In ds.Tables(dtlName).Rows
+            Dim values = P("@" & key, id)
+            If detailKey IsNot Nothing Then values("@" & detailKey) = NextNumber(dtlName, detailKey, "")
+            Insert(dtlName, r, values)
+        Next
+        Return id
+    End Function
+
     ' ---------------------------------------------------------------- LC requests
 
     ''' <summary>

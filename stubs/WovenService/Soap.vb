@@ -46,7 +46,7 @@ Public Module Soap
                     If f.LocalName = "ParameterName" Then pName = f.InnerText
                     If f.LocalName = "Value" Then value = TypedValue(f)
                 Next
-                If pName <> "" Then list("@" & pName.TrimStart("@"c)) = value
+                If pName <> "" Then list("@" & pName.Trim().TrimStart("@"c)) = value
             Next
             Return list
         End Function

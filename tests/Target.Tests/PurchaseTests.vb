@@ -243,4 +243,46 @@ Public Class PurchaseTests
         Assert.Equal("PACKING TAPE|902|ORD-2", Cells(Member(f, "SpreadDetail"), 1, 1, 2, 4))
         f.Close()
     End Sub
+    ' Trim Purchase: an order's trim specification loaded, more than its estimate refused, Save keeps
+    ' the order, its line and a new terms template, and the screen reads it back.
+    <Fact>
+    Public Sub TrimPurchaseOrdersAnOrdersTrimsWithinTheEstimate()
+        Run("insert or ignore into tblUOMMst (UOMId, UOMCode) values (1, 'NOS')")
+        Run("insert or ignore into tblOrderHdr (IPONO, CompanyId, BuyerId, StyleNo) values (903, 1, 702, 'ST-7')")
+        Run("insert or ignore into tblTrimSpec (InsertId, Spno, Ipono, OrderId, TrimId, Estimate, Qty_UOMID, Rate, Rate_UOMId, Source) values (51, 51, 903, 803, 601, 50, 1, 2, 1, 'LS')")
+        Dim f As New FormTrimPurchase
+        f.Show()
+        Click(f, "Add")
+        Member(f, "TextBoxVendor").Text = "SUPPLIER ONE" : Member(f, "TextBoxVendor").Tag = 501
+        Member(f, "TextBoxCompany").Text = "TARGET GARMENTS" : Member(f, "TextBoxCompany").Tag = 1
+        Member(f, "TextBoxCurrency").Text = "INR"
+        Dim ipos = Member(f, "GridMultipleOrder")
+        ipos.MaxRows = Math.Max(ipos.MaxRows, 1) : ipos.Row = 1 : ipos.Col = 1 : ipos.Text = "1" : ipos.Col = 2 : ipos.Text = "903"
+        Invoke(f, "GetOrderAgainstofIPONO")
+        Dim grid = Member(f, "GridTrimDetails")
+        Assert.Equal("ST-7|PACKING TAPE|50.000", Cells(grid, 1, 2, 3, 8))
+        grid.Row = 1 : grid.Col = 1 : grid.Text = "1" : grid.Col = 10 : grid.Text = "60" : grid.Col = 13 : grid.Text = "2"
+        Member(f, "TextBoxTemplate").Text = "STANDARD" : Member(f, "TextBoxTemplate").Tag = 0
+        With Member(f, "GridTemplate")
+            .MaxRows = Math.Max(.MaxRows, 1) : .Row = 1 : .Col = 1 : .Text = "1" : .Col = 2 : .Text = "Payment" : .Col = 3 : .Text = "90 days"
+        End With
+        Using d As New Dialogs("OK")
+            Click(f, "Save")
+            Assert.Contains("PoQty Exceed the Estimate Qty", String.Join("|", d.Seen))
+        End Using
+        grid.Row = 1 : grid.Col = 10 : grid.Text = "40" : grid.Col = 15 : grid.Text = "80"
+        Using d As New Dialogs("OK", "No")
+            Click(f, "Save")
+            Assert.Contains("Record Saved Successfully", String.Join("|", d.Seen))
+        End Using
+        f.Close()
+        Dim po = Run("select H.Trim_Po_Id, H.Vendor_Id, D.Spno, D.PoQty, D.Rate, M.Terms_TemplateName from tblTrimPurchaseHdr H join tblTrimPurchaseDtl D on D.Trim_Po_Id = H.Trim_Po_Id join tblTermsTemplate M on M.Terms_Template_Id = H.Terms_Template_Id").Rows(0)
+        Assert.Equal("501|51|40|2|STANDARD", String.Join("|", po.ItemArray.Skip(1)))
+        f = New FormTrimPurchase
+        f.Show()
+        Invoke(f, "Retrieve_Edit", CLng(po("Trim_Po_Id")))
+        Assert.Equal("ST-7|PACKING TAPE|40|2.000", Cells(Member(f, "GridTrimDetails"), 1, 2, 3, 10, 13))
+        Assert.Equal("STANDARD", Member(f, "TextBoxTemplate").Text)
+        f.Close()
+    End Sub
 End Class
