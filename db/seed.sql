@@ -15,3 +15,5 @@ insert into tblUserRights (UserId, MenuName, SlNo) values
   (1, 'mnuChangePass', 7),
   (1, 'MnuDelHis', 8),
   (1, 'mnuEx', 9);
+-- One division: the critical path status (frmCriticalPathrRPTs) lists the divisions and opens on the first.
+insert into tblDivMst (DivId, Division) values (1, 'GENERAL');

@@ -284,7 +284,6 @@ Public Class CriticalPathTests
         Sql("insert into tblCPhdr (TANo, Type, CompanyID, BuyerID, Ipono, Style, Qty, Template_Type) values (601, 'B', 1, 1, 9201, 'ST-20', 300, 'T60')")
         Sql("insert into tblCPdtl (TANo, TaSlno, TrackID, PlannedDt) values (601, 1, 401, '2026-04-15')")
         Sql("insert into tblCPuserdtl (TANo, TrackID, ColorID, UserID, ActualDt, Status) values (601, 401, 0, 1, '2026-04-15', 'N')")
-        Sql("insert into tblDivMst (DivId, Division) values (1, 'Woven')")
         Target.modCommon.gblUserDet.strBuyerIds = "(1)"
         Dim f As New Target.frmCriticalPathrRPTs With {.Tag = "TRACKSTATUS"}
         f.Show()
