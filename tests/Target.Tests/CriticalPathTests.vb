@@ -125,7 +125,7 @@ Public Class CriticalPathTests
     End Sub
 
     ' A critical path planned from a template: the tasks' dates skip the holiday and the company's
-    ' day off (Sunday), the path saves, shows again through the screen's lookup, and deletes.
+    ' day off (Sunday), the path saves, shows again through the screen's lookup, is edited, and deletes.
     <Fact>
     Public Sub ACriticalPathIsPlannedSavedFoundAgainAndDeleted()
         Sql("insert into tblTrackMst (TrackId, TrackName) values (201, 'Lab dips'), (202, 'Fit sample')")
@@ -162,6 +162,14 @@ Public Class CriticalPathTests
         Dim grid = Ctl(Of AxFPSpread.AxvaSpread)(again, "grdDetails")
         Assert.Equal("Lab dips|Fit sample|Lab dips|Administrator", String.Join("|", Cell(grid, 1, 2), Cell(grid, 2, 2), Cell(grid, 2, 5), Cell(grid, 1, 7)))
 
+        ' Edit: the second task takes 6 days; its planned date moves, its first planned date stays.
+        Press(again, "Edit")
+        grid.Row = 2 : grid.Col = 4 : grid.Text = "6"
+        GridEvent(again, "grdDetails_Change", 4, 2)
+        Press(again, "Save")
+        Assert.Equal("2026-01-16|2026-01-14", Rows("select PlannedDt || '|' || First_PlannedDt from tblCPdtl where TrackID = 202").Rows(0)(0))
+
+        PickingFirst(Sub() Run(again, "CriticalPathHelp", ""))
         Press(again, "Delete")
         Assert.Equal(0, Rows("select * from tblCPhdr where Ipono = 9001").Rows.Count)
         Assert.Equal("N", Rows("select TAStatus from tblOrderHdr where IPONO = 9001").Rows(0)(0))
