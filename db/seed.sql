@@ -26,3 +26,5 @@ insert into tblUserRights (UserId, MenuName, SlNo) values
   (1, 'MenuItemCat', 34), (1, 'mnuBuyerLogMst', 35), (1, 'mnuProdProc', 36), (1, 'mnuHolidayMst', 37),
   (1, 'MenuItemCountryMapping', 38), (1, 'MnuSalesCtry', 39), (1, 'MenuItemDepartmentMaster', 40),
   (1, 'MenuItemDesignationMaster', 41), (1, 'mnuForum', 42), (1, 'MenuItemConnInfo', 43);
+-- One division: the critical path status (frmCriticalPathrRPTs) lists the divisions and opens on the first.
+insert into tblDivMst (DivId, Division) values (1, 'GENERAL');
