@@ -21,7 +21,7 @@ select H.CostSno as CostNo, H.CostNo as CostActNo, ifnull(strftime('%d/%m/%Y', H
   ifnull(FC.Group1,0) as FG1, ifnull(FC.Group2,0) as FG2, ifnull(FC.Group3,0) as FG3, ifnull(FC.Group4,0) as FG4,
   ifnull(BC.Group1,0) as BG1, ifnull(BC.Group2,0) as BG2, ifnull(BC.Group3,0) as BG3, ifnull(BC.Group4,0) as BG4,
   ifnull(H.CnfGroup,'0') as CNFGroup, H.Group1_FNTotal, H.Group2_FNTotal, H.Group3_FNTotal, H.Group4_FNTotal, ifnull(H.ImageID,0) as ImageId,
-  case when @WithImage = 1 then I.ImageData end as ImageData
+  case when @WithImage = 1 and I.ImageData is not null then 1 else 0 end as Image, case when @WithImage = 1 then I.ImageData end as ImageData
 from (select C.*, ifnull((select GBuyerId from tblBuyerMst where BuyerId = C.BuyerId),0) as GBuyerId from tblPreCostHdr C) H
 left join tblPreCostBreakDownDtl T on T.CostNo = H.CostNo and T.Slno = 2
 left join tblPreCostBreakDownDtl P on P.CostNo = H.CostNo and P.Slno = 3

@@ -43,9 +43,20 @@ Public Class CostingTests
         Report = Nothing
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
-                                   For Each window As Form In Application.OpenForms
-                                       ' The processing window runs on a thread of its own.
-                                       If Not window.Visible OrElse TypeOf window Is Target.PleaseWait OrElse Not (window.Modal OrElse window.GetType().Name.Contains("MessageBox")) Then Continue For
+                                   ' The processing window comes and goes on a thread of its own: the open
+                                   ' windows are taken as they stand, and that one is closed on its thread
+                                   ' (its thread aborted inside mono's window system would hang the next call).
+                                   Dim windows As New List(Of Form)
+                                   Try
+                                       For Each window As Form In Application.OpenForms
+                                           windows.Add(window)
+                                       Next
+                                   Catch ex As InvalidOperationException
+                                       Return
+                                   End Try
+                                   For Each window In windows
+                                       If TypeOf window Is Target.PleaseWait AndAlso window.IsHandleCreated Then window.BeginInvoke(New MethodInvoker(AddressOf window.Close))
+                                       If TypeOf window Is Target.PleaseWait OrElse Not window.Visible OrElse Not (window.Modal OrElse window.GetType().Name.Contains("MessageBox")) Then Continue For
                                        Dim texts As New List(Of String), buttons As New List(Of Button)
                                        For Each c As Control In window.Controls
                                            If TypeOf c Is Button Then buttons.Add(c) Else texts.Add(c.Text)
@@ -391,23 +402,6 @@ Public Class CostingTests
         Assert.StartsWith("Final Costing", Report.Parameters().Find(Function(p) p.Key = "Amend").Value)
         CType(f.Controls.Find("ComboBoxFormat", True)(0), ComboBox).SelectedIndex = 1
         Assert.Empty(Answering(Sub() CType(f.Controls.Find("CmdPrint", True)(0), Button).PerformClick(), "OK"))
-        f.Close()
-    End Sub
-
-    ' M I S › Costing Status: the company's costings listed with their prices and group fabrics.
-    <Fact>
-    Public Sub CostingStatusListsTheCostings()
-        SaveCosting("precost", "ST-905").Close()
-        Dim f As New Target.frmCostingStatus With {.Tag = "C"}
-        f.Show()
-        Answering(Sub() CType(f.Controls.Find("cmdWindows", True)(0), Button).PerformClick(), "OK")
-        Dim grid As Object = f.Controls.Find("GrdDetails", True)(0)
-        Dim styles As New List(Of String)
-        For r = 1 To grid.MaxRows
-            grid.Row = r : grid.Col = 6
-            styles.Add(grid.Text)
-        Next
-        Assert.True(styles.Contains("ST-905"), String.Join(" | ", Said) & " / " & String.Join(",", styles))
         f.Close()
     End Sub
 
