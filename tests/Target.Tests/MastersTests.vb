@@ -320,4 +320,21 @@ Public Class MastersTests
         Assert.Equal("DYE|2", String.Join("|", Rows("select ShCode, POAllow from tblProcessMst where Process = 'DYEING'").Rows(0).ItemArray))
         Assert.Equal(0, Rows("select Snapshot from tblRestore where Snapshot like '%DYEING%'").Rows.Count)
     End Sub
+    <Fact>
+    Public Sub ACountryMappedToABuyerIsSavedAndListedAgain()
+        Server.Service().ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer, ShCode) values (63, 'GAMMA WEAR', 'GW')")
+        Dim form = Opened(Of Target.FrmCountryMapping)()
+        Click(form, "Edit")
+        CType(Field(form, "btnColorAdd"), Button).PerformClick()
+        Dim grid = CType(Field(form, "grddetails"), AxFPSpreadADO.AxfpSpread)
+        grid.Row = grid.MaxRows
+        grid.Col = 1 : grid.Text = "GAMMA WEAR" : grid.CellTag = "63"
+        grid.Col = 2 : grid.Text = "Norway"
+        Click(form, "Save")
+        Assert.Equal("Norway", Rows("select Country from TblCountryMapping where BuyerId = 63").Rows(0)(0))
+        Dim again = Opened(Of Target.FrmCountryMapping)()
+        Dim shown = CType(Field(again, "grddetails"), AxFPSpreadADO.AxfpSpread)
+        shown.Row = 1 : shown.Col = 1
+        Assert.Equal("GAMMA WEAR", shown.Text)
+    End Sub
 End Class
