@@ -6,12 +6,23 @@ Imports Xunit
 ' handlers, read back as the screen reads it; then the rules the screens compute.
 <Collection("WovenService")>
 Public Class CriticalPathTests
-    Implements IClassFixture(Of WovenServiceFixture)
+    Implements IClassFixture(Of WovenServiceFixture), IDisposable
     Private ReadOnly Server As WovenServiceFixture
+    ' The login's values that these tests set, put back for the other classes, and no lookup's pick left.
+    Private ReadOnly Login As Target.clsGblSearch.UserType = Target.modCommon.gblUserDet
+    Private ReadOnly UserId As Long = Target.modCommon.gblUserId
+    Private ReadOnly UserName As String = Target.modCommon.gblUserName
     Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
 
     Public Sub New(ByVal server As WovenServiceFixture)
         Me.Server = server
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Target.modCommon.gblUserDet = Login
+        Target.modCommon.gblUserId = UserId
+        Target.modCommon.gblUserName = UserName
+        Target.modHelp.HelpDT = New DataTable
     End Sub
 
     Private Sub Sql(ByVal statement As String)
