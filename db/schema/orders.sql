@@ -143,14 +143,17 @@ SELECT DISTINCT IPONO, Style FROM tblOrderDtl;
 
 -- The packing and special instructions of an IPO.
 create table tblInstDtl (IPONO integer, Inst text default '', InsType text default 'S', SlNo integer);
--- The assortment of an order line: a row a colour (tblAssortHdr), a row a colour and size (tblAssortDtl).
+-- The assortment of an order line (or of one country's share of it, OrderSlno and ConSlno): a row a
+-- colour (tblAssortHdr), a row a colour and size (tblAssortDtl).
 create table tblAssortHdr (
   AssortId integer primary key, OrderId integer, Color text default '', ColorSlNo integer, Qty integer default 0,
-  OrderQty integer default 0, Allow real default 0, AssortType text default 'S', Rate real default 0, ColorId integer default 0);
+  OrderQty integer default 0, Allow real default 0, AssortType text default 'S', Rate real default 0, ColorId integer default 0,
+  OrderSlno integer default 0, ConSlno integer default 0, Ipono integer default 0, CancelQty integer default 0,
+  HoldQty integer default 0, ShipQty integer default 0);
 create table tblAssortDtl (
   AssortId integer, OrderId integer, Color text default '', ColorSlNo integer, Qty integer default 0,
   OrderQty integer default 0, ASize text default '', SizeSlNo integer, Ratio integer default 0,
-  ColorId integer default 0, SizeId integer default 0);
+  ColorId integer default 0, SizeId integer default 0, OrderSlno integer default 0, ConSlno integer default 0);
 -- The fabric and trim specification of an order line, a row an item.
 create table tblFabSpec (
   InsertId integer primary key, SpNo integer, OrderId integer, Approved text default 'N', Cons real default 0,

@@ -142,6 +142,54 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
+    ''' frmAssortmentCry: the assortment of one country's share of an order line (OrderSlno,
+    ''' ConSlno), written in place of that share's. "" when done.
+    ''' </summary>
+    Public Shared Function bCAssortmentInsert(ByVal c As SoapCall) As Object
+        Dim ds = XmlArg(c, "XmlDoc")
+        If Not ds.Tables.Contains("tblAssortHdr") Then Return "No assortment to save"
+        Dim first = ds.Tables("tblAssortHdr").Rows(0)
+        Dim key As New Dictionary(Of String, Object) From {{"@OrderId", Val(first("Orderid"))}, {"@OrderSlno", Val(Field(first, "OrderSlno"))}, {"@ConSlno", Val(Field(first, "ConSlno"))}}
+        Db.Run("delete from tblAssortDtl where OrderId = @OrderId and OrderSlno = @OrderSlno and ConSlno = @ConSlno;" &
+               " delete from tblAssortHdr where OrderId = @OrderId and OrderSlno = @OrderSlno and ConSlno = @ConSlno", key)
+        Dim ids As New Dictionary(Of String, Long)
+        For Each r As DataRow In ds.Tables("tblAssortHdr").Rows
+            Dim id = NextNumber("tblAssortHdr", "AssortId")
+            ids(CStr(r("ColorSlNo"))) = id
+            InsertRow("tblAssortHdr", r, New Dictionary(Of String, Object) From {{"AssortId", id}})
+        Next
+        If ds.Tables.Contains("tblAssortDtl") Then
+            For Each r As DataRow In ds.Tables("tblAssortDtl").Rows
+                InsertRow("tblAssortDtl", r, New Dictionary(Of String, Object) From {{"AssortId", ids(CStr(r("ColorSlNo")))}})
+            Next
+        End If
+        Db.Run("update tblOrderDtl set Assorted = 'Y' where OrderId = @OrderId", key)
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' As AssortRet, for one country's share of the order line.
+    ''' </summary>
+    Public Shared Function bCAssortRet(ByVal c As SoapCall) As Object
+        Dim key As New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("lngOrderid"))}, {"@OrderSlno", Val(c.Text("LngOrderSlno"))}, {"@ConSlno", Val(c.Text("lngConSlno"))}}
+        Const Share = " OrderId = @OrderId and OrderSlno = @OrderSlno and ConSlno = @ConSlno"
+        If c.Text("Optype") = "Size" Then
+            Return New Rows(Db.Run("select ASize, SizeId from tblAssortDtl where" & Share & " group by SizeSlNo, ASize, SizeId order by SizeSlNo", key))
+        End If
+        Return New Rows(Db.Run("select h.AssortType as Type, h.Color, h.ColorId, h.Allow as HdrAllow, h.AssortId, h.Rate as HdrRate, h.OrderQty as HdrOrderQty," &
+            " h.CancelQty as HdrCancelQty, h.HoldQty as HdrHoldQty, h.ShipQty as HdrShipQty, d.OrderQty as DtlOrderQty, d.Ratio, d.ASize, d.SizeId" &
+            " from tblAssortHdr h join tblAssortDtl d on d.AssortId = h.AssortId where h." & Share.Trim().Replace(" and ", " and h.") & " order by h.ColorSlNo, d.SizeSlNo", key))
+    End Function
+
+    Public Shared Function CAssortDel(ByVal c As SoapCall) As Object
+        Dim key As New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("lngOrderid"))}, {"@OrderSlno", Val(c.Text("lngOrderSlno"))}, {"@ConSlno", Val(c.Text("lngConSlno"))}}
+        Db.Run("delete from tblAssortDtl where OrderId = @OrderId and OrderSlno = @OrderSlno and ConSlno = @ConSlno;" &
+               " delete from tblAssortHdr where OrderId = @OrderId and OrderSlno = @OrderSlno and ConSlno = @ConSlno;" &
+               " update tblOrderDtl set Assorted = case when exists (select 1 from tblAssortHdr where OrderId = @OrderId) then 'Y' else 'N' end where OrderId = @OrderId", key)
+        Return ""
+    End Function
+
+    ''' <summary>
     ''' frmFabSpec: the rows of tblFabSpec, each written under its InsertId (a new one when 0) and
     ''' the order line's spec number (SpNo, the next one when 0); Del.DelId lists the InsertIds
     ''' taken off ("Z" for none). "" when done.
