@@ -29,6 +29,10 @@ Public Class SamplingTests
     ' Calls a screen's own (private) method, answering Yes or OK to each message box it shows and
     ' picking the first row of each help list; gives back the messages' texts.
     Private Shared Function Run(ByVal screen As Form, ByVal method As String, ByVal ParamArray args() As Object) As List(Of String)
+        Return Answering(screen, Sub() screen.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(screen, args))
+    End Function
+
+    Private Shared Function Answering(ByVal screen As Form, ByVal action As Action) As List(Of String)
         Dim messages As New List(Of String)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
@@ -52,7 +56,7 @@ Public Class SamplingTests
                                End Sub
         timer.Start()
         Try
-            screen.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(screen, args)
+            action()
         Finally
             timer.Dispose()
         End Try
@@ -162,6 +166,14 @@ Public Class SamplingTests
         Dim line = Enumerable.Range(1, stock.MaxCols).Select(Function(c) Cell(stock, found(0), c)).ToList()
         Assert.Equal({"12", "5", "7"}, line.Skip(line.IndexOf("M") + 1).Take(3))
         report.Close()
+
+        ' The dispatch report's print shows the garments sent.
+        Dim dispatched As New Target.SampleDispatchReport
+        dispatched.Show()
+        Run(dispatched, "SamplreDispatchPrint")
+        dispatched.Close()
+        Dim printed = CloseViewers().Select("Colour = 'NAVY' and Qty = '5'")
+        Assert.NotEmpty(printed)
     End Sub
 
     ' Saves a cut slip of one fabric and one garment line (box, garment barcode) through the Cut
@@ -304,6 +316,33 @@ Public Class SamplingTests
         Return lines
     End Function
 
+    ' GRN Close: a receipt opened from GRN Close, closed there and saved, shows as closed in the
+    ' GRN Close list.
+    <Fact>
+    Public Sub AReceiptClosedFromGRNCloseShowsAsClosed()
+        ReceiveRoll("CH-13", "8103", 30)
+        Target.modCommon.GFabRecId = CLng(Rows("select FabRecid from tblFabricRecHdr where ChallanRef = 'CH-13'").Rows(0)(0))
+        ' As a double click on the receipt in GRN Close opens it.
+        ' As a double click on the receipt in GRN Close opens it; its load looks the receipt up.
+        Dim receipt As New Target.SamFabricReceipt With {.Tag = "GRNClose"}
+        Dim shown = Answering(receipt, Sub() receipt.Show())
+        Assert.Empty(shown)
+        Assert.Equal("CH-13", Find(receipt, "txtChellanRef").Text)
+        Press(receipt, "Edit")
+        Find(receipt, "cbClosed").Checked = True
+        Assert.Contains("Record Saved", Press(receipt, "Save"))
+        receipt.Close()
+
+        Dim close As New Target.GRNClose
+        close.Show()
+        Find(close, "rbClosed").Checked = True
+        Run(close, "View")
+        Dim grid = Find(close, "gridDetails")
+        Dim row = Enumerable.Range(1, grid.MaxRows).First(Function(r) Cell(grid, r, 1) = "CH-13")
+        Assert.Equal("Closed", Cell(grid, row, 9))
+        close.Close()
+    End Sub
+
     ' Saves one received roll through the Goods Receipt Note screen; gives its line as kept.
     Private Function ReceiveRoll(ByVal challan As String, ByVal barcode As String, ByVal quantity As Integer) As DataRow
         AddMasters()
@@ -312,8 +351,10 @@ Public Class SamplingTests
         Server.Service().ExecuteQuery("insert or replace into tblContentMst (ContentId, Content) values (76, 'COTTON 100%')")
         Server.Service().ExecuteQuery("insert or replace into tblUOMMst (UOMId, UOMCode, UOMDesc) values (77, 'MTR', 'METRES')")
         Dim screen As New Target.SamFabricReceipt
-        ' The login's date, which the receipt's date may not pass.
+        ' The login's date, which the receipt's date may not pass, and user, who prepares it.
         Target.modCommon.gDate = CStr(Today)
+        Dim user = Target.modCommon.gblUserId
+        Target.modCommon.gblUserId = 1
         screen.Show()
         Press(screen, "Add")
         Find(screen, "txtCompany").Tag = 1
@@ -335,6 +376,7 @@ Public Class SamplingTests
         SetCell(grid, 1, 20, "MTR", "77")
         SetCell(grid, 1, 26, barcode)
         Assert.Contains("Record Saved", Press(screen, "Save"))
+        Target.modCommon.gblUserId = user
         screen.Close()
         Printed = CloseViewers()
         Return Rows("select * from tblFabricRecDtl where Fbarcode = '" & barcode & "'").Rows(0)
