@@ -176,7 +176,8 @@ Partial Public Class Operations
 
     ''' <summary>
     ''' Inserts the values of a sent row whose columns the table has; a date column takes the
-    ''' program's yyyyMMdd or dd/MM/yyyy as yyyy-MM-dd, a picture column its base64 as bytes.
+    ''' program's yyyyMMdd or dd/MM/yyyy as yyyy-MM-dd (and an empty one as no date), a picture
+    ''' column its base64 as bytes.
     ''' </summary>
     Private Shared Sub Insert(ByVal table As String, ByVal r As DataRow)
         Dim known = Columns(table), names As New List(Of String), values As New Dictionary(Of String, Object)
@@ -186,6 +187,7 @@ Partial Public Class Operations
             Dim value As Object = r(col).ToString
             Dim d As Date
             If known(name) = "datetime" AndAlso Date.TryParseExact(value, {"yyyyMMdd", "dd/MM/yyyy", "d/M/yyyy", "yyyy-MM-dd", "dd-MMM-yyyy"}, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then value = d.ToString("yyyy-MM-dd")
+            If known(name) = "datetime" AndAlso value = "" Then value = DBNull.Value
             If known(name) = "blob" Then value = If(value.Length > 10, Convert.FromBase64String(value), DBNull.Value)
             names.Add("[" & col.ColumnName & "]")
             values("@p" & values.Count) = value

@@ -263,6 +263,15 @@ Public Class SamplingTests
         Assert.Equal("NORDIC WEAR|NW-200|SUMMER 27", Find(reopened, "txtBuyer").Text & "|" & Find(reopened, "txtStyle").Text & "|" & Find(reopened, "txtSeason").Text)
         Assert.Equal("FB-POPLIN", Cell(Find(reopened, "grdFabDetails"), 1, 2))
         reopened.Close()
+
+        ' M I S › Sample Status lists it, among the buyers the login gives the user.
+        Target.modCommon.gblUserDet.strBuyerIds = "(71)"
+        Dim status As New Target.frmSampDetails With {.Tag = "S"}
+        status.Show()
+        Dim said = Run(status, "cmdPrint_Click", Nothing, EventArgs.Empty)
+        Dim grid = Find(status, "grdDetails")
+        Assert.True(Enumerable.Range(1, grid.MaxRows).Any(Function(r) Cell(grid, r, 7) = "NW-200"), String.Join(";", said))
+        status.Close()
     End Sub
 
     ' Goods Receipt Note: a received roll saved from the screen is kept with its GRN number, and the
