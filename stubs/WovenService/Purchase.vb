@@ -191,6 +191,121 @@ Partial Public Class Operations
         Return New Rows(Db.Procedure("kfabGenIssPrint", P("@IssueNo", Val(c.Text("lngIssueNO")), "@Type", c.Text("Type"))))
     End Function
 
+    ' ---------------------------------------------------------------- supplier PIs
+
+    ''' <summary>
+    ''' The PI header and its lines (the screens' unnamed tables, in that order); OpType New
+    ''' numbers it, Edit rewrites it, Delete removes it. Answers the PIID; an error ends in "~".
+    ''' </summary>
+    Public Shared Function SupplierPISave(ByVal c As SoapCall) As Object
+        Dim ds = XmlDataSet(c, "XmlDoc")
+        Dim hdr = ds.Tables(0).Rows(0)
+        Dim id = Val(Field(hdr, "PIID")), no As Long, paid As Double
+        Dim opType = Field(hdr, "Optype")
+        If opType = "New" OrElse id = 0 Then
+            id = NextNumber("TblSupplierPIHeader", "PIID", "")
+            no = NextNumber("TblSupplierPIHeader", "PINO", "")
+        Else
+            Dim old = Db.Run("select PINO, PaidAmount from TblSupplierPIHeader where PIID = @Id", P("@Id", id)).Tables(0)
+            If old.Rows.Count = 0 Then Return "No such PI~"
+            no = CLng(old.Rows(0)(0)) : paid = CDbl(old.Rows(0)(1))
+            If opType = "Delete" AndAlso paid > 0 Then Return "Payments are made against this PI; it cannot be deleted~"
+            Db.Run("delete from TblSupplierPIDetail where PIID = @Id; delete from TblSupplierPIHeader where PIID = @Id", P("@Id", id))
+        End If
+        If opType = "Delete" Then Return id.ToString
+        Insert("TblSupplierPIHeader", hdr, P("@PIID", id, "@PINO", no, "@PaidAmount", paid))
+        If ds.Tables.Count > 1 Then
+            For Each r As DataRow In ds.Tables(1).Rows
+                Insert("TblSupplierPIDetail", r, P("@PIID", id))
+            Next
+        End If
+        Return id.ToString
+    End Function
+
+    ''' <summary>
+    ''' The payment header and its lines; each PI's PaidAmount follows what its payments pay.
+    ''' Answers the PaymentID; an error ends in "~".
+    ''' </summary>
+    Public Shared Function SupplierPIPaymentSave(ByVal c As SoapCall) As Object
+        Dim ds = XmlDataSet(c, "XmlDoc")
+        Dim hdr = ds.Tables(0).Rows(0)
+        Dim id = Val(Field(hdr, "PaymentID")), no As Long
+        Dim opType = Field(hdr, "Optype")
+        If opType = "New" OrElse id = 0 Then
+            id = NextNumber("TblSupplierPIPaymentHeader", "PaymentID", "")
+            no = NextNumber("TblSupplierPIPaymentHeader", "PaymentNO", "")
+        Else
+            no = Val(Db.Text(Scalar("select PaymentNO from TblSupplierPIPaymentHeader where PaymentID = @Id", P("@Id", id))))
+            Db.Run("delete from TblSupplierPIPaymentDetail where PaymentID = @Id; delete from TblSupplierPIPaymentHeader where PaymentID = @Id", P("@Id", id))
+        End If
+        If opType <> "Delete" Then
+            Insert("TblSupplierPIPaymentHeader", hdr, P("@PaymentID", id, "@PaymentNO", no))
+            If ds.Tables.Count > 1 Then
+                For Each r As DataRow In ds.Tables(1).Rows
+                    Insert("TblSupplierPIPaymentDetail", r, P("@PaymentID", id))
+                Next
+            End If
+        End If
+        Db.Run("update TblSupplierPIHeader set PaidAmount = ifnull((select sum(PayNow) from TblSupplierPIPaymentDetail D where D.PIID = TblSupplierPIHeader.PIID), 0)", Nothing)
+        Return id.ToString
+    End Function
+
+    ' ---------------------------------------------------------------- trim purchase orders
+
+    ''' <summary>
+    ''' A trim purchase order (tblTrimPurchaseHdr, its lines and addresses) and, when the screen
+    ''' saves its terms as a new template, that template. Answers the Trim_Po_Id.
+    ''' </summary>
+    Public Shared Function Trims_HeaderAndDetail_Save(ByVal c As SoapCall) As Object
+        Dim ds = c.DataSetArg("GetDS")
+        Dim opType = c.Text("OpType")
+        Dim hdr = ds.Tables("tblTrimPurchaseHdr").Rows(0)
+        Dim id = Val(Field(hdr, "Trim_Po_Id")), no As String
+        If opType = "New" OrElse id = 0 Then
+            id = NextNumber("tblTrimPurchaseHdr", "Trim_Po_Id", "")
+            no = id.ToString
+        Else
+            no = Db.Text(Scalar("select Trim_Pono from tblTrimPurchaseHdr where Trim_Po_Id = @Id", P("@Id", id)))
+            Db.Run("delete from tblTrimPurchaseDtl where Trim_Po_Id = @Id; delete from tblDeliveryAddress where Trim_Po_Id = @Id; delete from tblTrimPurchaseHdr where Trim_Po_Id = @Id", P("@Id", id))
+        End If
+        If opType = "Delete" Then Return id.ToString
+        Dim template = Val(Field(hdr, "Terms_Template_Id"))
+        Dim terms = ds.Tables("tblTermsTemplate")
+        If terms IsNot Nothing AndAlso terms.Rows.Count > 0 AndAlso Val(Field(terms.Rows(0), "Terms_Template_Id")) = 0 AndAlso Field(terms.Rows(0), "Terms_TemplateName") <> "" Then
+            template = SaveNumbered(ds, "tblTermsTemplate", "tblTermsTemplateDtl", "Terms_Template_Id", "Terms_Template_Detail_Id")
+        End If
+        Insert("tblTrimPurchaseHdr", hdr, P("@Trim_Po_Id", id, "@Trim_Pono", no, "@Terms_Template_Id", template))
+        For Each r As DataRow In ds.Tables("tblTrimPurchaseDtl").Rows
+            Insert("tblTrimPurchaseDtl", r, P("@Trim_Po_Id", id, "@Trim_PoDetail_Id", NextNumber("tblTrimPurchaseDtl", "Trim_PoDetail_Id", "")))
+        Next
+        For Each r As DataRow In ds.Tables("tblDeliveryAddress").Rows
+            Insert("tblDeliveryAddress", r, P("@Trim_Po_Id", id, "@Delivery_Address_Id", NextNumber("tblDeliveryAddress", "Delivery_Address_Id", "")))
+        Next
+        Return id.ToString
+    End Function
+
+    ''' <summary>
+    ''' A header table and its detail table (the first two of the DataSet) under a new number in
+    ''' the column MaxIDColName; answers that number.
+    ''' </summary>
+    Public Shared Function HeaderAndDetail_Save(ByVal c As SoapCall) As Object
+        Dim ds = c.DataSetArg("GetDS")
+        Dim key = c.Text("MaxIDColName")
+        Dim detailKey = ds.Tables(1).Columns.Cast(Of DataColumn).Select(Function(col) col.ColumnName).FirstOrDefault(Function(n) n <> key AndAlso n.EndsWith("_Id", StringComparison.OrdinalIgnoreCase))
+        Return SaveNumbered(ds, ds.Tables(0).TableName, ds.Tables(1).TableName, key, detailKey).ToString
+    End Function
+
+    Private Shared Function SaveNumbered(ByVal ds As DataSet, ByVal hdrName As String, ByVal dtlName As String, ByVal key As String, ByVal detailKey As String) As Long
+        Dim id = NextNumber(hdrName, key, "")
+        Insert(hdrName, ds.Tables(hdrName).Rows(0), P("@" & key, id))
+        For Each r As DataRow In ds.Tables(dtlName).Rows
+            Dim values = P("@" & key, id)
+            If detailKey IsNot Nothing Then values("@" & detailKey) = NextNumber(dtlName, detailKey, "")
+            Insert(dtlName, r, values)
+        Next
+        Return id
+    End Function
+
     ' ---------------------------------------------------------------- LC requests
 
     ''' <summary>

@@ -46,7 +46,7 @@ Public Module Soap
                     If f.LocalName = "ParameterName" Then pName = f.InnerText
                     If f.LocalName = "Value" Then value = TypedValue(f)
                 Next
-                If pName <> "" Then list("@" & pName.TrimStart("@"c)) = value
+                If pName <> "" Then list("@" & pName.Trim().TrimStart("@"c)) = value
             Next
             Return list
         End Function
@@ -77,7 +77,13 @@ Public Module Soap
         End Select
     End Function
 
+    ''' <summary>
+    ''' The address the last request came to (the service's own URL).
+    ''' </summary>
+    Public Address As String = ""
+
     Public Sub Answer(ByVal context As HttpListenerContext)
+        Address = context.Request.Url.GetLeftPart(UriPartial.Path)
         Dim doc As New XmlDocument
         doc.Load(context.Request.InputStream)
         Dim ns As New XmlNamespaceManager(doc.NameTable)

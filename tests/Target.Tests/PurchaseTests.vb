@@ -12,6 +12,8 @@ Public Class PurchaseTests
 
     Public Sub New(ByVal server As WovenServiceFixture)
         Me.Server = server
+        ' The program reads and writes dates as day/month/year, its users' regional setting.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
         gblCompDet.CompanyId = 1 : gblCompDet.Company = "TARGET GARMENTS" : gblCompId = 1
         gblUserId = 1 : gblUserName = "ADMIN" : gblUserDet.strUserName = "ADMIN" : gDate = Today.ToString("dd/MM/yyyy")
         Run("insert or ignore into tblGenMst (AccId, AccName, AccType) values (501, 'SUPPLIER ONE', 'O')")
@@ -205,6 +207,82 @@ Public Class PurchaseTests
         Invoke(f, "EditRetrive", CInt(id))
         Assert.Equal("NORD MODE|FACTORY TWO", Member(f, "TextBoxBuyer").Text & "|" & Member(f, "TextBoxFactory").Text)
         Assert.Equal("901|ST-9|ORD-1|WOVEN SHIRTS|HAMBURG|SEA|5", Cells(Member(f, "GridLCRequest"), 1, 3, 4, 5, 8, 9, 10, 13))
+        f.Close()
+    End Sub
+    ' Supplier PI: the buyer's orders listed, one ticked and inserted with its product and rate,
+    ' Save keeps the PI and its line, which the screen reads back.
+    <Fact>
+    Public Sub SupplierPISavesAPIForAnOrderOfTheBuyer()
+        Run("insert or ignore into tblBuyerMst (BuyerId, Buyer) values (702, 'SUD MODE')")
+        Run("insert or ignore into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, Style, ArtNo, Qty, Rate, Curr, OrderDt) values (802, 902, 1, 702, 'ORD-2', 'ST-8', 'A-1', 100, 5, 'USD', date('now'))")
+        Run("insert or ignore into tblWoHdr (WoNo, OrderId, Ipono, UnitId) values (1, 802, 902, 1)")
+        Dim f As New FormSupplierPI
+        f.Show()
+        Click(f, "Add")
+        Member(f, "TextBoxBuyer").Text = "SUD MODE" : Member(f, "TextBoxBuyer").Tag = 702
+        Invoke(f, "RetriveFactoryOrder")
+        Dim orders = Member(f, "SpreadOrderDetail")
+        Assert.Equal("902|ORD-2|100.00", Cells(orders, 1, 2, 6, 7))
+        orders.Row = 1 : orders.Col = 1 : orders.Text = "1"
+        Member(f, "TextBoxProduct").Text = "PACKING TAPE" : Member(f, "TextBoxProduct").Tag = 601
+        Member(f, "TextBoxRatePerPcs").Text = "3" : Member(f, "TextBoxConvertRate").Text = "1" : Member(f, "TextBoxTotalRate").Text = "3"
+        Invoke(f, "InsertRecords")
+        Member(f, "TextBoxSupplier").Text = "SUPPLIER ONE" : Member(f, "TextBoxSupplier").Tag = 501
+        Member(f, "TextBoxSupplierPINo").Text = "SP-11" : Member(f, "TextBoxBillAmount").Text = "300"
+        Using d As New Dialogs("OK")
+            Click(f, "Save")
+            Assert.Contains("Record Saved", String.Join("|", d.Seen))
+        End Using
+        f.Close()
+        Dim pi = Run("select H.PIID, H.SupplierPINO, D.OrderId, D.POQty, D.RatePerPcs, D.Amount from TblSupplierPIHeader H join TblSupplierPIDetail D on D.PIID = H.PIID where H.SupplierID = 501").Rows(0)
+        Assert.Equal("SP-11|802|100|3|300", String.Join("|", pi.ItemArray.Skip(1)))
+        f = New FormSupplierPI
+        f.Show()
+        Member(f, "TextBoxPINo").Tag = pi("PIID")
+        Invoke(f, "RetrivePIDetails", CInt(pi("PIID")))
+        Assert.Equal("PACKING TAPE|902|ORD-2", Cells(Member(f, "SpreadDetail"), 1, 1, 2, 4))
+        f.Close()
+    End Sub
+    ' Trim Purchase: an order's trim specification loaded, more than its estimate refused, Save keeps
+    ' the order, its line and a new terms template, and the screen reads it back.
+    <Fact>
+    Public Sub TrimPurchaseOrdersAnOrdersTrimsWithinTheEstimate()
+        Run("insert or ignore into tblUOMMst (UOMId, UOMCode) values (1, 'NOS')")
+        Run("insert or ignore into tblOrderHdr (IPONO, CompanyId, BuyerId, StyleNo) values (903, 1, 702, 'ST-7')")
+        Run("insert or ignore into tblTrimSpec (InsertId, Spno, Ipono, OrderId, TrimId, Estimate, Qty_UOMID, Rate, Rate_UOMId, Source) values (51, 51, 903, 803, 601, 50, 1, 2, 1, 'LS')")
+        Dim f As New FormTrimPurchase
+        f.Show()
+        Click(f, "Add")
+        Member(f, "TextBoxVendor").Text = "SUPPLIER ONE" : Member(f, "TextBoxVendor").Tag = 501
+        Member(f, "TextBoxCompany").Text = "TARGET GARMENTS" : Member(f, "TextBoxCompany").Tag = 1
+        Member(f, "TextBoxCurrency").Text = "INR"
+        Dim ipos = Member(f, "GridMultipleOrder")
+        ipos.MaxRows = Math.Max(ipos.MaxRows, 1) : ipos.Row = 1 : ipos.Col = 1 : ipos.Text = "1" : ipos.Col = 2 : ipos.Text = "903"
+        Invoke(f, "GetOrderAgainstofIPONO")
+        Dim grid = Member(f, "GridTrimDetails")
+        Assert.Equal("ST-7|PACKING TAPE|50.000", Cells(grid, 1, 2, 3, 8))
+        grid.Row = 1 : grid.Col = 1 : grid.Text = "1" : grid.Col = 10 : grid.Text = "60" : grid.Col = 13 : grid.Text = "2"
+        Member(f, "TextBoxTemplate").Text = "STANDARD" : Member(f, "TextBoxTemplate").Tag = 0
+        With Member(f, "GridTemplate")
+            .MaxRows = Math.Max(.MaxRows, 1) : .Row = 1 : .Col = 1 : .Text = "1" : .Col = 2 : .Text = "Payment" : .Col = 3 : .Text = "90 days"
+        End With
+        Using d As New Dialogs("OK")
+            Click(f, "Save")
+            Assert.Contains("PoQty Exceed the Estimate Qty", String.Join("|", d.Seen))
+        End Using
+        grid.Row = 1 : grid.Col = 10 : grid.Text = "40" : grid.Col = 15 : grid.Text = "80"
+        Using d As New Dialogs("OK", "No")
+            Click(f, "Save")
+            Assert.Contains("Record Saved Successfully", String.Join("|", d.Seen))
+        End Using
+        f.Close()
+        Dim po = Run("select H.Trim_Po_Id, H.Vendor_Id, D.Spno, D.PoQty, D.Rate, M.Terms_TemplateName from tblTrimPurchaseHdr H join tblTrimPurchaseDtl D on D.Trim_Po_Id = H.Trim_Po_Id join tblTermsTemplate M on M.Terms_Template_Id = H.Terms_Template_Id").Rows(0)
+        Assert.Equal("501|51|40|2|STANDARD", String.Join("|", po.ItemArray.Skip(1)))
+        f = New FormTrimPurchase
+        f.Show()
+        Invoke(f, "Retrieve_Edit", CLng(po("Trim_Po_Id")))
+        Assert.Equal("ST-7|PACKING TAPE|40|2.000", Cells(Member(f, "GridTrimDetails"), 1, 2, 3, 10, 13))
+        Assert.Equal("STANDARD", Member(f, "TextBoxTemplate").Text)
         f.Close()
     End Sub
 End Class
