@@ -44,8 +44,8 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
-    ''' Writes the rows into the table: a row whose key is set and whose OpType is not New
-    ''' updates that record, any other row is added (under a new key when its key is 0).
+    ''' Writes the rows into the table: a row whose key names a record updates it, any other row
+    ''' is added (under a new key when its key is 0).
     ''' Columns that the table lacks are left aside. Answers the key of the last row.
     ''' </summary>
     Private Shared Function StoreMaster(ByVal t As DataTable, ByVal table As String, ByVal key As String) As Long
@@ -61,7 +61,7 @@ Partial Public Class Operations
             Next
             values("@Id") = id
             Dim exists = id > 0 AndAlso Db.Run("select 1 from [" & table & "] where [" & key & "] = @Id", values).Tables(0).Rows.Count > 0
-            If exists AndAlso Not MasterField(r, "OpType").Equals("New", StringComparison.OrdinalIgnoreCase) Then
+            If exists Then
                 Dim sets As New List(Of String)
                 For i = 0 To names.Count - 1
                     sets.Add(names(i) & " = @p" & i)
@@ -334,11 +334,8 @@ Partial Public Class Operations
         Return SaveMaster(c, "xmlDoc", "tblUOMConvertMst", "UOMConverterId")
     End Function
 
-    ''' <summary>
-    ''' The converter screen sends the base unit's id: its conversions go.
-    ''' </summary>
     Public Shared Function rUOMConvDelete(ByVal c As SoapCall) As Object
-        Return RemoveMaster("tblUOMConvertMst", "Base_UOMId", c.Text("IntUOMConverterId"))
+        Return RemoveMaster("tblUOMConvertMst", "UOMConverterId", c.Text("IntUOMConverterId"))
     End Function
 
     Public Shared Function bColorSave(ByVal c As SoapCall) As Object
@@ -410,8 +407,18 @@ Partial Public Class Operations
         Return MasterRead("select G.GarmentId, G.Garment, G.Type, G.Gender, D.Division from tblGarmentMst G left join tblDivMst D on D.DivId = G.DivId order by G.Garment")
     End Function
 
+    ''' <summary>
+    ''' A fabric: a new one answers its number (the screen's item code), Delete removes it.
+    ''' </summary>
     Public Shared Function FabricMstSave(ByVal c As SoapCall) As Object
-        Return SaveMaster(c, "xmlDoc", "tblFabricMst", "FabId")
+        Dim t = MasterTable(MasterArg(c, "xmlDoc"), "tblFabricMst")
+        If t.Rows.Count = 0 Then Return ""
+        Dim op = MasterField(t.Rows(0), "Optype")
+        If op = "Delete" Then Return RemoveMaster("tblFabricMst", "FabId", MasterField(t.Rows(0), "FabID"))
+        Dim id As Long
+        Dim result = MasterDone(Sub() id = StoreMaster(t, "tblFabricMst", "FabId"))
+        If result = "" AndAlso op = "New" Then Return CStr(id)
+        Return result
     End Function
 
     Public Shared Function RepFabricMst(ByVal c As SoapCall) As Object
@@ -444,7 +451,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function RetParameters(ByVal c As SoapCall) As Object
-        Return MasterRead("select * from tblParameters where CompanyId = @p0", Val(c.Text("CompanyID")))
+        Return MasterRead("select P.*, ifnull(U.UOMCode, '') as UomCode from tblParameters P left join tblUOMMst U on U.UOMId = P.Pcs_UomId where P.CompanyId = @p0", Val(c.Text("CompanyID")))
     End Function
 
     ''' <summary>
@@ -502,8 +509,12 @@ Partial Public Class Operations
                     End Sub)
     End Function
 
+    ''' <summary>
+    ''' Every buyer, BuyerControl 1 where the user has it: the screen ticks those.
+    ''' </summary>
     Public Shared Function BuyerRet(ByVal c As SoapCall) As Object
-        Return MasterRead("select L.BuyerId, B.Buyer, B.ShCode from tblBuyerLog L join tblBuyerMst B on B.BuyerId = L.BuyerId where L.UserId = @p0 order by B.Buyer", Val(c.Text("lngUserID")))
+        Return MasterRead("select case when L.UserId is null then 0 else 1 end as BuyerControl, B.BuyerId, ifnull(B.ShCode, '') as BuyerCode, B.Buyer " &
+                          "from tblBuyerMst B left join tblBuyerLog L on L.BuyerId = B.BuyerId and L.UserId = @p0 order by B.Buyer", Val(c.Text("lngUserID")))
     End Function
 
     Public Shared Function RepBuyerLogMst(ByVal c As SoapCall) As Object
@@ -529,24 +540,30 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
-    ''' Four tables, fabric, trim, other and grey terms (Ind F, T, O, G followed by the type).
+    ''' Four tables, fabric, trim, other and grey terms (Ind F, T, O, G followed by the type), each
+    ''' led by a row of SLNO 0 that the screen skips: its grid rows are the table's rows, counted
+    ''' from that leading row.
     ''' </summary>
     Public Shared Function TCRet(ByVal c As SoapCall) As Object
         Dim sql = ""
         For Each kind In {"F", "T", "O", "G"}
-            sql &= "select Description as Conditions, SLNO from tblTermsAndcond where CompanyId = @p0 and Ind = '" & kind & "' || @p1 order by SLNO;"
+            sql &= "select '' as Conditions, 0 as SLNO union all select Description, SLNO from tblTermsAndcond where CompanyId = @p0 and Ind = '" & kind & "' || @p1 order by SLNO;"
         Next
         Return MasterRead(sql, Val(c.Text("lngCompID")), c.Text("Type"))
     End Function
 
     ''' <summary>
-    ''' The holidays sent (Date, Name; HolidayId 0 for a new one).
+    ''' The holidays sent (Date as yyyyMMdd, kept as yyyy-MM-dd; Name; HolidayId 0 for a new one).
     ''' </summary>
     Public Shared Function PayHolidaySave(ByVal c As SoapCall) As Object
         Dim t = MasterTable(MasterArg(c, "XmlDoc"), "Table1")
         If t.Columns.Contains("Date") Then t.Columns("Date").ColumnName = "HoliDt"
         If t.Columns.Contains("Name") Then t.Columns("Name").ColumnName = "HoliName"
         If t.Columns.Contains("HolidayId") Then t.Columns("HolidayId").ColumnName = "HoliId"
+        For Each r As DataRow In t.Rows
+            Dim d = MasterField(r, "HoliDt")
+            If d.Length = 8 AndAlso IsNumeric(d) Then r("HoliDt") = d.Substring(0, 4) & "-" & d.Substring(4, 2) & "-" & d.Substring(6, 2)
+        Next
         Return MasterDone(Sub() StoreMaster(t, "TblPayHolidayMst", "HoliId"))
     End Function
 

@@ -142,6 +142,54 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
+    ''' frmAssortmentCry: the assortment of one country's share of an order line (OrderSlno,
+    ''' ConSlno), written in place of that share's. "" when done.
+    ''' </summary>
+    Public Shared Function bCAssortmentInsert(ByVal c As SoapCall) As Object
+        Dim ds = XmlArg(c, "XmlDoc")
+        If Not ds.Tables.Contains("tblAssortHdr") Then Return "No assortment to save"
+        Dim first = ds.Tables("tblAssortHdr").Rows(0)
+        Dim key As New Dictionary(Of String, Object) From {{"@OrderId", Val(first("Orderid"))}, {"@OrderSlno", Val(Field(first, "OrderSlno"))}, {"@ConSlno", Val(Field(first, "ConSlno"))}}
+        Db.Run("delete from tblAssortDtl where OrderId = @OrderId and OrderSlno = @OrderSlno and ConSlno = @ConSlno;" &
+               " delete from tblAssortHdr where OrderId = @OrderId and OrderSlno = @OrderSlno and ConSlno = @ConSlno", key)
+        Dim ids As New Dictionary(Of String, Long)
+        For Each r As DataRow In ds.Tables("tblAssortHdr").Rows
+            Dim id = NextNumber("tblAssortHdr", "AssortId")
+            ids(CStr(r("ColorSlNo"))) = id
+            InsertRow("tblAssortHdr", r, New Dictionary(Of String, Object) From {{"AssortId", id}})
+        Next
+        If ds.Tables.Contains("tblAssortDtl") Then
+            For Each r As DataRow In ds.Tables("tblAssortDtl").Rows
+                InsertRow("tblAssortDtl", r, New Dictionary(Of String, Object) From {{"AssortId", ids(CStr(r("ColorSlNo")))}})
+            Next
+        End If
+        Db.Run("update tblOrderDtl set Assorted = 'Y' where OrderId = @OrderId", key)
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' As AssortRet, for one country's share of the order line.
+    ''' </summary>
+    Public Shared Function bCAssortRet(ByVal c As SoapCall) As Object
+        Dim key As New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("lngOrderid"))}, {"@OrderSlno", Val(c.Text("LngOrderSlno"))}, {"@ConSlno", Val(c.Text("lngConSlno"))}}
+        Const Share = " OrderId = @OrderId and OrderSlno = @OrderSlno and ConSlno = @ConSlno"
+        If c.Text("Optype") = "Size" Then
+            Return New Rows(Db.Run("select ASize, SizeId from tblAssortDtl where" & Share & " group by SizeSlNo, ASize, SizeId order by SizeSlNo", key))
+        End If
+        Return New Rows(Db.Run("select h.AssortType as Type, h.Color, h.ColorId, h.Allow as HdrAllow, h.AssortId, h.Rate as HdrRate, h.OrderQty as HdrOrderQty," &
+            " h.CancelQty as HdrCancelQty, h.HoldQty as HdrHoldQty, h.ShipQty as HdrShipQty, d.OrderQty as DtlOrderQty, d.Ratio, d.ASize, d.SizeId" &
+            " from tblAssortHdr h join tblAssortDtl d on d.AssortId = h.AssortId where h." & Share.Trim().Replace(" and ", " and h.") & " order by h.ColorSlNo, d.SizeSlNo", key))
+    End Function
+
+    Public Shared Function CAssortDel(ByVal c As SoapCall) As Object
+        Dim key As New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("lngOrderid"))}, {"@OrderSlno", Val(c.Text("lngOrderSlno"))}, {"@ConSlno", Val(c.Text("lngConSlno"))}}
+        Db.Run("delete from tblAssortDtl where OrderId = @OrderId and OrderSlno = @OrderSlno and ConSlno = @ConSlno;" &
+               " delete from tblAssortHdr where OrderId = @OrderId and OrderSlno = @OrderSlno and ConSlno = @ConSlno;" &
+               " update tblOrderDtl set Assorted = case when exists (select 1 from tblAssortHdr where OrderId = @OrderId) then 'Y' else 'N' end where OrderId = @OrderId", key)
+        Return ""
+    End Function
+
+    ''' <summary>
     ''' frmFabSpec: the rows of tblFabSpec, each written under its InsertId (a new one when 0) and
     ''' the order line's spec number (SpNo, the next one when 0); Del.DelId lists the InsertIds
     ''' taken off ("Z" for none). "" when done.
@@ -239,6 +287,30 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
+    ''' FrmTrimSpec: an order line's trim specification rows, as TrimSpecSave keeps an IPO's.
+    ''' </summary>
+    Public Shared Function bTrimSpecSave(ByVal c As SoapCall) As Object
+        Return SaveSpec(XmlArg(c, "XmlDoc"), "tblTrimSpec", "OrderId")
+    End Function
+
+    ''' <summary>
+    ''' FrmTrimSpec: "DelOpt" removes the order line's rows the caller's condition names
+    ''' (" and Spno in (...)"); "Update" keeps the order lines' spec flags. True when done.
+    ''' </summary>
+    Public Shared Function bTrimSpecUpdDel(ByVal c As SoapCall) As Object
+        Dim key As New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("lngOrderid"))}}
+        If c.Text("Optype") = "DelOpt" Then Db.Run("delete from tblTrimSpec where OrderId = @OrderId " & Db.Translate(c.Text("StrCond")), key)
+        MarkSpecs()
+        Return True
+    End Function
+
+    Public Shared Function rTrimSpecDel(ByVal c As SoapCall) As Object
+        Db.Run("delete from tblTrimSpec where OrderId = @OrderId", New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("lngOrderid"))}})
+        MarkSpecs()
+        Return ""
+    End Function
+
+    ''' <summary>
     ''' The trim specification of an IPO in the columns of FrmTrimSpecification's grid, a column a
     ''' grid column; a name ending in "_" is the cell tag of the column before it (LoadGrid).
     ''' </summary>
@@ -295,6 +367,9 @@ Partial Public Class Operations
     ''' </summary>
     Public Shared Function bTrimSave(ByVal c As SoapCall) As Object
         Dim r = XmlArg(c, "xmlDoc").Tables("tblItemMst").Rows(0)
+        ' The trim master (frmTrimMst) also edits and deletes its item; it reads "" as done.
+        If MasterField(r, "Optype") = "Edit" Then Return MasterDone(Sub() StoreMaster(r.Table, "tblTrimMst", "TrimId"))
+        If MasterField(r, "Optype") = "Delete" Then Return RemoveMaster("tblTrimMst", "TrimId", MasterField(r, "TrimId"))
         Dim same As New Dictionary(Of String, Object) From {{"@TypeId", Val(r("TypeId"))}, {"@ItemDesc", r("ItemDesc")}, {"@ItSize", r("ItSize")}, {"@ItColor", r("ItColor")}, {"@ItStyle", r("ItStyle")}}
         Dim found = Db.Run("select TrimId from tblTrimMst where TypeId = @TypeId and ItemDesc = @ItemDesc and ItSize = @ItSize and ItColor = @ItColor and ItStyle = @ItStyle", same).Tables(0)
         If found.Rows.Count > 0 Then Return "EX" & found.Rows(0)(0)
@@ -470,6 +545,23 @@ Partial Public Class Operations
         t.TableName = "Table5"
         ds.Tables.Add(t)
         Return New Rows(ds)
+    End Function
+
+    ''' <summary>
+    ''' frmBuyerOrder's order sheet print: the IPO's picture (SamplePict); the argument is the IPO.
+    ''' </summary>
+    Public Shared Function ImagePrint(ByVal c As SoapCall) As Object
+        Return Db.Run("select i.ImageData as SamplePict from tblImageMst i join tblOrderHdr h on h.F_ImageId = i.ImageId where h.IPONO = @Ipono",
+                      New Dictionary(Of String, Object) From {{"@Ipono", Val(c.Text("lngCostno"))}})
+    End Function
+
+    ''' <summary>
+    ''' frmBuyerOrder, when an IPO is booked from a costing: the costing's production processes,
+    ''' then a one-row table naming them.
+    ''' </summary>
+    Public Shared Function RetrieveProcessName(ByVal c As SoapCall) As Object
+        Return Db.Run("select p.Process, p.ProdProcessId, p.StylishId, p.FromTorsatra, p.Slno from tblPreCostProcessDtl p where p.CostNo = @CostNo order by p.Slno;" &
+                      "select 'tblOrderProcDtl'", New Dictionary(Of String, Object) From {{"@CostNo", Val(c.Text("CostNo"))}})
     End Function
 
     ''' <summary>

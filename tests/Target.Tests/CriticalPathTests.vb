@@ -6,12 +6,23 @@ Imports Xunit
 ' handlers, read back as the screen reads it; then the rules the screens compute.
 <Collection("WovenService")>
 Public Class CriticalPathTests
-    Implements IClassFixture(Of WovenServiceFixture)
+    Implements IClassFixture(Of WovenServiceFixture), IDisposable
     Private ReadOnly Server As WovenServiceFixture
+    ' The login's values that these tests set, put back for the other classes, and no lookup's pick left.
+    Private ReadOnly Login As Target.clsGblSearch.UserType = Target.modCommon.gblUserDet
+    Private ReadOnly UserId As Long = Target.modCommon.gblUserId
+    Private ReadOnly UserName As String = Target.modCommon.gblUserName
     Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
 
     Public Sub New(ByVal server As WovenServiceFixture)
         Me.Server = server
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Target.modCommon.gblUserDet = Login
+        Target.modCommon.gblUserId = UserId
+        Target.modCommon.gblUserName = UserName
+        Target.modHelp.HelpDT = New DataTable
     End Sub
 
     Private Sub Sql(ByVal statement As String)
@@ -125,7 +136,7 @@ Public Class CriticalPathTests
     End Sub
 
     ' A critical path planned from a template: the tasks' dates skip the holiday and the company's
-    ' day off (Sunday), the path saves, shows again through the screen's lookup, and deletes.
+    ' day off (Sunday), the path saves, shows again through the screen's lookup, is edited, and deletes.
     <Fact>
     Public Sub ACriticalPathIsPlannedSavedFoundAgainAndDeleted()
         Sql("insert into tblTrackMst (TrackId, TrackName) values (201, 'Lab dips'), (202, 'Fit sample')")
@@ -162,6 +173,14 @@ Public Class CriticalPathTests
         Dim grid = Ctl(Of AxFPSpread.AxvaSpread)(again, "grdDetails")
         Assert.Equal("Lab dips|Fit sample|Lab dips|Administrator", String.Join("|", Cell(grid, 1, 2), Cell(grid, 2, 2), Cell(grid, 2, 5), Cell(grid, 1, 7)))
 
+        ' Edit: the second task takes 6 days; its planned date moves, its first planned date stays.
+        Press(again, "Edit")
+        grid.Row = 2 : grid.Col = 4 : grid.Text = "6"
+        GridEvent(again, "grdDetails_Change", 4, 2)
+        Press(again, "Save")
+        Assert.Equal("2026-01-16|2026-01-14", Rows("select PlannedDt || '|' || First_PlannedDt from tblCPdtl where TrackID = 202").Rows(0)(0))
+
+        PickingFirst(Sub() Run(again, "CriticalPathHelp", ""))
         Press(again, "Delete")
         Assert.Equal(0, Rows("select * from tblCPhdr where Ipono = 9001").Rows.Count)
         Assert.Equal("N", Rows("select TAStatus from tblOrderHdr where IPONO = 9001").Rows(0)(0))
@@ -284,7 +303,6 @@ Public Class CriticalPathTests
         Sql("insert into tblCPhdr (TANo, Type, CompanyID, BuyerID, Ipono, Style, Qty, Template_Type) values (601, 'B', 1, 1, 9201, 'ST-20', 300, 'T60')")
         Sql("insert into tblCPdtl (TANo, TaSlno, TrackID, PlannedDt) values (601, 1, 401, '2026-04-15')")
         Sql("insert into tblCPuserdtl (TANo, TrackID, ColorID, UserID, ActualDt, Status) values (601, 401, 0, 1, '2026-04-15', 'N')")
-        Sql("insert into tblDivMst (DivId, Division) values (1, 'Woven')")
         Target.modCommon.gblUserDet.strBuyerIds = "(1)"
         Dim f As New Target.frmCriticalPathrRPTs With {.Tag = "TRACKSTATUS"}
         f.Show()

@@ -11,6 +11,8 @@ Public Class SamplingTests
 
     Public Sub New(ByVal server As WovenServiceFixture)
         Me.Server = server
+        ' The screens write and read dates as dd/MM/yyyy (OSDateFormat), the machine's own format.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
     End Sub
 
     Private Function Rows(ByVal sql As String) As DataTable
@@ -24,14 +26,26 @@ Public Class SamplingTests
         Return doc
     End Function
 
-    ' Calls a screen's own (private) method, answering Yes or OK to each message box it shows;
-    ' gives back the messages' texts.
+    ' Calls a screen's own (private) method, answering Yes or OK to each message box it shows and
+    ' picking the first row of each help list; gives back the messages' texts.
     Private Shared Function Run(ByVal screen As Form, ByVal method As String, ByVal ParamArray args() As Object) As List(Of String)
+        Return Answering(screen, Sub() screen.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(screen, args))
+    End Function
+
+    Private Shared Function Answering(ByVal screen As Form, ByVal action As Action) As List(Of String)
         Dim messages As New List(Of String)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    For Each window As Form In Application.OpenForms
                                        If window Is screen OrElse Not window.Visible OrElse Not window.Modal Then Continue For
+                                       If TypeOf window Is Target.frmHelp Then
+                                           ' A help list: its first row picked with Enter.
+                                           Dim list = CType(window.Controls.Find("lstView", True)(0), ListView)
+                                           messages.Add(window.Text & ": " & list.Items(0).Text)
+                                           list.Items(0).Selected = True
+                                           GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {New KeyEventArgs(Keys.Enter)})
+                                           Exit For
+                                       End If
                                        Dim text = window.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                        messages.Add(If(text Is Nothing, window.Text, CStr(text.GetValue(window))))
                                        For Each button In window.Controls.OfType(Of Button)()
@@ -42,7 +56,7 @@ Public Class SamplingTests
                                End Sub
         timer.Start()
         Try
-            screen.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(screen, args)
+            action()
         Finally
             timer.Dispose()
         End Try
@@ -106,6 +120,21 @@ Public Class SamplingTests
         Assert.Equal("0|0", Rows("select count(*) from tblSample_CutSlipHdr where SCutSlipId = " & id).Rows(0)(0) & "|" & Rows("select count(*) from TblSample_CutSlipAssortDtl where SCutSlipId = " & id).Rows(0)(0))
     End Sub
 
+    ' Cut Slip: the cut slip number's label opens the cut slip lookup, which lists the saved slip;
+    ' picking it loads its garments; Enter on the box number moves on to the buyer.
+    <Fact>
+    Public Sub TheCutSlipLookupFindsASavedSlipAndLoadsIt()
+        Dim slip = SaveCutSlip("B10", 7004)
+        Dim screen As New Target.frmCutSlips
+        screen.Show()
+        ' The newest slip comes first; a lookup of one slip picks it without a list.
+        Assert.All(Run(screen, "lblCutSlipNo_Click", screen.lblCutSlipNo, EventArgs.Empty), Sub(m) Assert.Equal("Sample Cut Slip Help: " & slip("SCutSlipNo"), m))
+        Assert.Equal("B10|NAVY|7004", screen.txtBoxNo.Text & "|" & Cell(screen.GrdAssort, 1, 2) & "|" & Cell(screen.GrdAssort, 1, 5))
+        Run(screen, "txtBoxNo_KeyDown", screen.txtBoxNo, New KeyEventArgs(Keys.Enter))
+        Assert.Same(screen.txtBuyer, screen.ActiveControl)
+        screen.Close()
+    End Sub
+
     ' Dispatch: garments of a cut slip sent out; the sample stock report shows what is left.
     <Fact>
     Public Sub ADispatchFromACutSlipLowersItsSampleStock()
@@ -137,6 +166,14 @@ Public Class SamplingTests
         Dim line = Enumerable.Range(1, stock.MaxCols).Select(Function(c) Cell(stock, found(0), c)).ToList()
         Assert.Equal({"12", "5", "7"}, line.Skip(line.IndexOf("M") + 1).Take(3))
         report.Close()
+
+        ' The dispatch report's print shows the garments sent.
+        Dim dispatched As New Target.SampleDispatchReport
+        dispatched.Show()
+        Run(dispatched, "SamplreDispatchPrint")
+        dispatched.Close()
+        Dim printed = CloseViewers().Select("Colour = 'NAVY' and Qty = '5'")
+        Assert.NotEmpty(printed)
     End Sub
 
     ' Saves a cut slip of one fabric and one garment line (box, garment barcode) through the Cut
@@ -164,6 +201,78 @@ Public Class SamplingTests
         screen.Close()
         Return Rows("select SCutSlipId, SCutSlipNo, BuyerId, BoxNo, convert(varchar(10), SCutslipDate, 103) as SCutslipDate from tblSample_CutSlipHdr where BoxNo = '" & box & "'").Rows(0)
     End Function
+
+    ' Sampling: a sample with its assortment and fabric saved from the screen is kept, and the
+    ' screen's own retrieve shows it again.
+    <Fact>
+    Public Sub ASampleSavedFromTheScreenIsKeptAndShowsAgain()
+        AddMasters()
+        Dim service = Server.Service()
+        service.ExecuteQuery("insert or replace into tblSeasonMst (SeasonId, Season) values (78, 'SUMMER 27')")
+        service.ExecuteQuery("insert or replace into tblDivMst (DivId, Division) values (79, 'MENS')")
+        service.ExecuteQuery("insert or replace into tblUOMMst (UOMId, UOMCode, UOMDesc) values (77, 'MTR', 'METRES')")
+        service.ExecuteQuery("insert or replace into tblFabricMst (FabId, ItemCode) values (9, 'FB-POPLIN')")
+        service.ExecuteQuery("insert or replace into tblOrderHdr (IPONO, Sample, Fabric, Label, F_ImageId) values (801, 'FIT SAMPLE', 'POPLIN', 'POLYBAG', 0)")
+        Dim screen As New Target.frmSample
+        screen.Show()
+        Press(screen, "Add")
+        Find(screen, "txtCompany").Tag = 1
+        Find(screen, "txtBuyer").Text = "NORDIC WEAR" : Find(screen, "txtBuyer").Tag = 71
+        Find(screen, "txtSeason").Text = "SUMMER 27" : Find(screen, "txtSeason").Tag = 78
+        Find(screen, "txtSupplier").Text = "TARGET GARMENTS" : Find(screen, "txtSupplier").Tag = 1
+        Find(screen, "txtGarDesc").Text = "SHIRT" : Find(screen, "txtGarDesc").Tag = 73
+        ' The sample type, fabric and packing of the order the sample is for.
+        screen.RetBulkHeader(801)
+        Find(screen, "txtQty").Text = "6"
+        Find(screen, "txtTotAssort").Text = "6"
+        Find(screen, "txtStyle").Text = "NW-200"
+        Find(screen, "txtMerchand").Tag = 1
+        Find(screen, "txtUOM").Text = "METRES" : Find(screen, "txtUOM").Tag = 77
+        Find(screen, "TextBoxDivision").Text = "MENS" : Find(screen, "TextBoxDivision").Tag = 79
+        ' The assortment as an order's leaves it: a caption row of sizes, a row a colour, a total.
+        Dim assort = Find(screen, "grdAssort")
+        assort.MaxRows = 2 : assort.MaxCols = 3
+        SetCell(assort, 1, 2, "M")
+        SetCell(assort, 2, 1, "NAVY", "4")
+        SetCell(assort, 2, 2, "6")
+        SetCell(assort, 2, assort.MaxCols, "6")
+        Dim fabric = Find(screen, "grdFabDetails")
+        SetCell(fabric, 1, 1, "1")
+        SetCell(fabric, 1, 2, "FB-POPLIN", "9")
+        SetCell(fabric, 1, 6, "NAVY", "4")
+        SetCell(fabric, 1, 7, "NAVY", "4")
+        SetCell(fabric, 1, 8, "6")
+        SetCell(fabric, 1, 10, "MTR", "77")
+        SetCell(fabric, 1, 16, "LOCAL")
+        Dim trims = Find(screen, "grdTrimDetails")
+        SetCell(trims, 1, 1, "1")
+        SetCell(trims, 1, 2, "BUTTON", "11")
+        SetCell(trims, 1, 5, "12")
+        SetCell(trims, 1, 7, "PCS", "77")
+        SetCell(trims, 1, 12, "LOCAL")
+        Dim messages = Press(screen, "Save")
+        Assert.Contains("Record Saved", messages)
+        screen.Close()
+        Dim sample = Rows("select SampNo, Style, Quantity from tblSampleHdr where Style = 'NW-200'")
+        Assert.Equal("6", sample.Rows(0)("Quantity"))
+        Assert.Equal("NAVY|M|6", String.Join("|", Rows("select Colour, Asize, OrdQty from tblSampleAssort where SampNo = " & sample.Rows(0)("SampNo")).Rows(0).ItemArray))
+
+        Dim reopened As New Target.frmSample
+        reopened.Show()
+        Assert.Empty(Run(reopened, "GenRetrieve", CLng(sample.Rows(0)("SampNo")), False, CLng(0)))
+        Assert.Equal("NORDIC WEAR|NW-200|SUMMER 27", Find(reopened, "txtBuyer").Text & "|" & Find(reopened, "txtStyle").Text & "|" & Find(reopened, "txtSeason").Text)
+        Assert.Equal("FB-POPLIN", Cell(Find(reopened, "grdFabDetails"), 1, 2))
+        reopened.Close()
+
+        ' M I S › Sample Status lists it, among the buyers the login gives the user.
+        Target.modCommon.gblUserDet.strBuyerIds = "(71)"
+        Dim status As New Target.frmSampDetails With {.Tag = "S"}
+        status.Show()
+        Dim said = Run(status, "cmdPrint_Click", Nothing, EventArgs.Empty)
+        Dim grid = Find(status, "grdDetails")
+        Assert.True(Enumerable.Range(1, grid.MaxRows).Any(Function(r) Cell(grid, r, 7) = "NW-200"), String.Join(";", said))
+        status.Close()
+    End Sub
 
     ' Goods Receipt Note: a received roll saved from the screen is kept with its GRN number, and the
     ' print it offers shows the roll in the report window.
@@ -210,10 +319,38 @@ Public Class SamplingTests
 
     Private Shared Function CloseViewers() As DataTable
         Dim viewers = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().ToList()
-        Dim lines = CType(Find(viewers.Last(), "ReportViewer1").LocalReport.DataSources(0).Value, DataTable)
+        Dim report As Object = viewers.Last().Controls.Cast(Of Control)().First(Function(c) c.GetType().Name = "ReportViewer")
+        Dim lines = CType(report.LocalReport.DataSources(0).Value, DataTable)
         viewers.ForEach(Sub(v) v.Close())
         Return lines
     End Function
+
+    ' GRN Close: a receipt opened from GRN Close, closed there and saved, shows as closed in the
+    ' GRN Close list.
+    <Fact>
+    Public Sub AReceiptClosedFromGRNCloseShowsAsClosed()
+        ReceiveRoll("CH-13", "8103", 30)
+        Target.modCommon.GFabRecId = CLng(Rows("select FabRecid from tblFabricRecHdr where ChallanRef = 'CH-13'").Rows(0)(0))
+        ' As a double click on the receipt in GRN Close opens it.
+        ' As a double click on the receipt in GRN Close opens it; its load looks the receipt up.
+        Dim receipt As New Target.SamFabricReceipt With {.Tag = "GRNClose"}
+        Dim shown = Answering(receipt, Sub() receipt.Show())
+        Assert.Empty(shown)
+        Assert.Equal("CH-13", Find(receipt, "txtChellanRef").Text)
+        Press(receipt, "Edit")
+        Find(receipt, "cbClosed").Checked = True
+        Assert.Contains("Record Saved", Press(receipt, "Save"))
+        receipt.Close()
+
+        Dim close As New Target.GRNClose
+        close.Show()
+        Find(close, "rbClosed").Checked = True
+        Run(close, "View")
+        Dim grid = Find(close, "gridDetails")
+        Dim row = Enumerable.Range(1, grid.MaxRows).First(Function(r) Cell(grid, r, 1) = "CH-13")
+        Assert.Equal("Closed", Cell(grid, row, 9))
+        close.Close()
+    End Sub
 
     ' Saves one received roll through the Goods Receipt Note screen; gives its line as kept.
     Private Function ReceiveRoll(ByVal challan As String, ByVal barcode As String, ByVal quantity As Integer) As DataRow
@@ -223,8 +360,10 @@ Public Class SamplingTests
         Server.Service().ExecuteQuery("insert or replace into tblContentMst (ContentId, Content) values (76, 'COTTON 100%')")
         Server.Service().ExecuteQuery("insert or replace into tblUOMMst (UOMId, UOMCode, UOMDesc) values (77, 'MTR', 'METRES')")
         Dim screen As New Target.SamFabricReceipt
-        ' The login's date, which the receipt's date may not pass.
+        ' The login's date, which the receipt's date may not pass, and user, who prepares it.
         Target.modCommon.gDate = CStr(Today)
+        Dim user = Target.modCommon.gblUserId
+        Target.modCommon.gblUserId = 1
         screen.Show()
         Press(screen, "Add")
         Find(screen, "txtCompany").Tag = 1
@@ -246,6 +385,7 @@ Public Class SamplingTests
         SetCell(grid, 1, 20, "MTR", "77")
         SetCell(grid, 1, 26, barcode)
         Assert.Contains("Record Saved", Press(screen, "Save"))
+        Target.modCommon.gblUserId = user
         screen.Close()
         Printed = CloseViewers()
         Return Rows("select * from tblFabricRecDtl where Fbarcode = '" & barcode & "'").Rows(0)
