@@ -248,6 +248,7 @@ Public Class PurchaseTests
     <Fact>
     Public Sub TrimPurchaseOrdersAnOrdersTrimsWithinTheEstimate()
         Run("insert or ignore into tblUOMMst (UOMId, UOMCode) values (1, 'NOS')")
+        Run("insert or ignore into tblBuyerMst (BuyerId, Buyer) values (702, 'SUD MODE')")
         Run("insert or ignore into tblOrderHdr (IPONO, CompanyId, BuyerId, StyleNo) values (903, 1, 702, 'ST-7')")
         Run("insert or ignore into tblTrimSpec (InsertId, Spno, Ipono, OrderId, TrimId, Estimate, Qty_UOMID, Rate, Rate_UOMId, Source) values (51, 51, 903, 803, 601, 50, 1, 2, 1, 'LS')")
         Dim f As New FormTrimPurchase
@@ -283,6 +284,13 @@ Public Class PurchaseTests
         Invoke(f, "Retrieve_Edit", CLng(po("Trim_Po_Id")))
         Assert.Equal("ST-7|PACKING TAPE|40|2.000", Cells(Member(f, "GridTrimDetails"), 1, 2, 3, 10, 13))
         Assert.Equal("STANDARD", Member(f, "TextBoxTemplate").Text)
+        Member(f, "TextBoxPONo").Tag = po("Trim_Po_Id")
+        Invoke(f, "Print")
+        Dim viewer = Application.OpenForms.OfType(Of frmRDLCReportViewer)().Last()
+        Dim report = CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport
+        Dim lines = CType(report.DataSources.First(Function(s) s.Name.EndsWith("_Details")).Value, DataTable)
+        Assert.Equal("PACKING TAPE|40", lines.Rows(0)("ItemDesc") & "|" & lines.Rows(0)("PoQty"))
+        viewer.Close()
         f.Close()
     End Sub
 End Class
