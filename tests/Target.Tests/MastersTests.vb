@@ -6,11 +6,18 @@ Imports Xunit
 ' toolbar and handlers, its result read back through the program's proxy.
 <Collection("WovenService")>
 Public Class MastersTests
-    Implements IClassFixture(Of WovenServiceFixture)
+    Implements IClassFixture(Of WovenServiceFixture), IDisposable
     Private ReadOnly Server As WovenServiceFixture
 
     Public Sub New(ByVal server As WovenServiceFixture)
         Me.Server = server
+    End Sub
+
+    ' Every window a test leaves open (a screen, a report) goes, so the next test starts alone.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each window In Application.OpenForms.Cast(Of Form)().ToList()
+            window.Dispose()
+        Next
     End Sub
 
     Private Function Rows(ByVal sql As String) As DataTable
@@ -173,5 +180,144 @@ Public Class MastersTests
                                                                                                     Return grid.Text
                                                                                                 End Function)))
         form.Close()
+    End Sub
+    <Fact>
+    Public Sub ASavedCountryShowsInTheCountryPrintAndIsDeleted()
+        Dim form = Opened(Of Target.frmCountryMst)()
+        Click(form, "Add")
+        For Each pair In {"txtCountry=Ruritania", "TxtCurr=RUR", "TxtSymbol=R", "txtExchange=2.5"}
+            Field(form, pair.Split("="c)(0)).Text = pair.Split("="c)(1)
+        Next
+        Click(form, "Save")
+        Assert.Equal("RUR|2.5", String.Join("|", Rows("select Curr, Exchange from tblCountryMst where Country = 'Ruritania'").Rows(0).ItemArray))
+        Click(form, "Print")
+        Dim report = Application.OpenForms.OfType(Of Target.frmReports)().Last()
+        Dim view = CType(GetType(Target.frmReports).GetProperty("WebControl", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(report), Control)
+        Assert.Contains("Ruritania", view.Controls(0).Text)
+        Field(form, "txtCountry").Tag = Rows("select CountryId from tblCountryMst where Country = 'Ruritania'").Rows(0)(0)
+        Click(form, "Delete")
+        Assert.Equal(0, Rows("select CountryId from tblCountryMst where Country = 'Ruritania'").Rows.Count)
+    End Sub
+    <Fact>
+    Public Sub TheParametersOfACompanyAreSavedAndShownAgain()
+        Dim form = Opened(Of Target.frmParameters)()
+        Field(form, "tbcompany").Tag = 1
+        Field(form, "tbfpod").Text = "12"
+        Field(form, "tbfc").Text = "FB"
+        Click(form, "Save")
+        Assert.Equal("12|FB", String.Join("|", Rows("select FabPoDays, FabCode from tblParameters where CompanyId = 1").Rows(0).ItemArray))
+        Dim again = Opened(Of Target.frmParameters)()
+        Field(again, "tbcompany").Tag = 1
+        again.DisplayDetails()
+        Assert.Equal("12|FB", Field(again, "tbfpod").Text & "|" & Field(again, "tbfc").Text)
+    End Sub
+    ' The small masters: a new record typed in and saved through the screen's toolbar is in its table.
+    <Theory>
+    <InlineData("Frmtaxmst", "txtTaxName=VAT 5;TxtTaxPer=5;TxtSurPer=1", "select TaxPer || '/' || SurPer from tblTaxMst where TaxName = 'VAT 5'", "5.0/1.0")>
+    <InlineData("frmTrimCategoryMaster", "txtCategory=LABELS", "select count(*) from tblCatMst where CatDesc = 'LABELS'", "1")>
+    <InlineData("frmColorMst", "txtColorCode=OLV;txtColorDesc=Olive", "select ColorDesc from tblColorMst where ColorCode = 'OLV'", "Olive")>
+    <InlineData("FrmDepartmetMst", "txtDescription=MERCHANDISING", "select count(*) from tblDepartmentMst where Description = 'MERCHANDISING'", "1")>
+    <InlineData("FrmDesignationMst", "txtDescription=MANAGER", "select count(*) from tblDesignationMst where Description = 'MANAGER'", "1")>
+    <InlineData("FrmSalesCountry_Mst", "txtSalesCountryHelp=NORWAY", "select Active from tblSalesCountryMst where CountryName = 'NORWAY'", "Y")>
+    Public Sub ASmallMasterSavesANewRecord(ByVal screen As String, ByVal fields As String, ByVal check As String, ByVal expected As String)
+        Dim form = CType(Activator.CreateInstance(GetType(Target.frmMaster).Assembly.GetType("Target." & screen, True, True)), Form)
+        form.Show()
+        Click(form, "Add")
+        For Each pair In fields.Split(";"c)
+            Field(form, pair.Split("="c)(0)).Text = pair.Split("="c)(1)
+        Next
+        Click(form, "Save")
+        Assert.Equal(expected, CStr(Rows(check).Rows(0)(0)))
+    End Sub
+    <Fact>
+    Public Sub TermsAndConditionsOfACompanyAreSavedAndLoadedAgain()
+        Dim form = Opened(Of Target.frmInstructions)("Purchase")
+        Field(form, "txtCompany").Tag = 1
+        Dim grid = CType(Field(form, "grdFabDetails"), AxFPSpread.AxvaSpread)
+        grid.Row = 1 : grid.Col = 1 : grid.Text = "Payment within 60 days"
+        grid.Row = 2 : grid.Col = 1 : grid.Text = "Shade band to be approved"
+        Click(form, "Save")
+        Assert.Equal("Payment within 60 days|Shade band to be approved", String.Join("|", Rows("select Description from tblTermsAndcond where CompanyId = 1 and Ind = 'FP' order by SLNO").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
+        Dim again = Opened(Of Target.frmInstructions)("Purchase")
+        GetType(Target.frmInstructions).GetMethod("LoadTermsAndCond", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(again, {1L})
+        Dim shown = CType(Field(again, "grdFabDetails"), AxFPSpread.AxvaSpread)
+        shown.Row = 2 : shown.Col = 1
+        Assert.Equal("Shade band to be approved", shown.Text)
+    End Sub
+    ' Dates as the program reads and writes them, day/month/year (./start runs it in en_GB).
+    <Fact>
+    Public Sub AHolidayOfThisYearIsSavedAndListedAgain()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            Dim form = Opened(Of Target.FrmHolidayMst)()
+            Click(form, "Edit")
+            CType(Field(form, "btnColorAdd"), Button).PerformClick()
+            Dim grid = CType(Field(form, "grddetails"), AxFPSpreadADO.AxfpSpread)
+            Dim day = New Date(Today.Year, 12, 25)
+            grid.Row = 1
+            grid.Col = 1 : grid.Text = day.ToShortDateString()
+            grid.Col = 3 : grid.Text = "Christmas"
+            Click(form, "Save")
+            Assert.Equal(day.ToString("yyyy-MM-dd"), Rows("select HoliDt from TblPayHolidayMst where HoliName = 'Christmas'").Rows(0)(0))
+            Dim again = Opened(Of Target.FrmHolidayMst)()
+            Dim shown = CType(Field(again, "grddetails"), AxFPSpreadADO.AxfpSpread)
+            shown.Row = 1 : shown.Col = 1
+            Assert.Equal(day.ToString("dd/MM/yyyy"), shown.Text)
+            shown.Col = 3
+            Assert.Equal("Christmas", shown.Text)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+    ' A user's buyers: the ticked ones are kept and come back ticked.
+    <Fact>
+    Public Sub TheBuyersTickedForAUserAreKeptAndTickedAgain()
+        Server.Service().ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer, ShCode) values (61, 'ALPHA KNITS', 'AK'), (62, 'BETA MODE', 'BM')")
+        Dim form = Opened(Of Target.FrmBuyerLog)()
+        Field(form, "txtUserName").Tag = 1
+        Dim read = GetType(Target.FrmBuyerLog).GetMethod("ReadRecords", BindingFlags.NonPublic Or BindingFlags.Instance)
+        read.Invoke(form, {1L})
+        Dim list = CType(Field(form, "LStBuyer"), ListView)
+        list.Items(1).Checked = True
+        Click(form, "Save")
+        Assert.Equal("62", String.Join(",", Rows("select BuyerId from tblBuyerLog where UserId = 1").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
+        Field(form, "txtUserName").Tag = 1
+        read.Invoke(form, {1L})
+        ' Listed by name: ALPHA KNITS first, BETA MODE second, the only one ticked.
+        Assert.True(list.Items(1).Checked)
+        Assert.Equal(1, list.Items.Cast(Of ListViewItem)().Count(Function(i) i.Checked))
+    End Sub
+    <Fact>
+    Public Sub TheConnectionScreenShowsTheServersDatabase()
+        Dim form = Opened(Of Target.ConnectionInformations)()
+        Assert.EndsWith(".db", Field(form, "LabelServer").Text)
+        Assert.Equal("False", Field(form, "LabelPooling").Text)
+    End Sub
+    <Fact>
+    Public Sub ASizeTypedInIsSavedAndListedAgain()
+        Dim form = Opened(Of Target.FrmSizeMst)()
+        Field(form, "txtSize").Text = "XXL"
+        Click(form, "Save")
+        Assert.Equal(1, Rows("select count(*) from tblSizeMst where Sizes = 'XXL'").Rows(0)(0))
+        Dim again = Opened(Of Target.FrmSizeMst)()
+        Dim grid = CType(Field(again, "grddetails"), AxFPSpreadADO.AxfpSpread)
+        Dim shown As New List(Of String)
+        For r = 1 To grid.MaxRows
+            grid.Row = r : grid.Col = 2
+            shown.Add(grid.Text)
+        Next
+        Assert.Contains("XXL", shown)
+    End Sub
+    ' The process master keeps an unsaved entry for the next opening, and clears it on save.
+    <Fact>
+    Public Sub AProcessIsSavedAndTheUnsavedEntryCleared()
+        Dim form = Opened(Of Target.frmProcessMst)()
+        For Each pair In {"txtProcess=DYEING", "txtShCode=DYE", "txtPoAllow=2", "txtRecAllow=2", "txtIssueAllow=2", "txtSpecName=Dye Spec", "txtPoName=Dye PO", "txtQcName=Dye QC", "txtRecName=Dye Rec", "txtRetName=Dye Ret", "txtIssueName=Dye Iss"}
+            Field(form, pair.Split("="c)(0)).Text = pair.Split("="c)(1)
+        Next
+        Click(form, "Save")
+        Assert.Equal("DYE|2", String.Join("|", Rows("select ShCode, POAllow from tblProcessMst where Process = 'DYEING'").Rows(0).ItemArray))
+        Assert.Equal(0, Rows("select Snapshot from tblRestore where Snapshot like '%DYEING%'").Rows.Count)
     End Sub
 End Class
