@@ -126,7 +126,7 @@ Partial Public Class Operations
         Insert("tblTrimRecHdr", hdr, P("@RecNo", recNo, "@RecSNo", recsNo, "@RecType", recType))
         If ds.Tables.Contains(dtlName) Then
             For Each r As DataRow In ds.Tables(dtlName).Rows
-                Insert("tblTrimRecDtl", r, P("@RecNo", recNo))
+                Insert("tblTrimRecDtl", r, P("@RecNo", recNo, "@PONo", Val(Field(hdr, "PONo"))))
             Next
             Db.Run("update tblTrimMst set StockQty = StockQty + ifnull((select sum(RecQty) from tblTrimRecDtl D where D.RecNo = @RecNo and D.TrimID = tblTrimMst.TrimId), 0)", P("@RecNo", recNo))
         End If
@@ -304,6 +304,49 @@ Partial Public Class Operations
             Insert(dtlName, r, values)
         Next
         Return id
+    End Function
+
+    ' ---------------------------------------------------------------- trim receipts
+
+    Const TrimRecLinesSql As String =
+        "select D.TrimId as TrimID, ifnull(T.ItemCode, '') as ItemCode, ifnull(T.ItemDesc, '') as ItemDesc, D.Unit, D.POSLNo as POSLNO, " &
+        "D.nQty as POQty, ifnull(H.OrderID, 0) as OrderID, D.SPNO, D.StyleNo as Style, D.StylishId as Stylish, D.Ref1, D.Ref2, " &
+        "ifnull(T.StockReq, '') as StockReq, 0 as QcPass, 0 as RetQty, 0 as AlrecMtr, " &
+        "ifnull((select sum(R.RecQty) from tblTrimRecDtl R where R.PONo = D.PoNo and R.POSLNo = D.POSLNo and R.RecNo <> @RecNo), 0) as ALRecQty, "
+
+    ''' <summary>The lines of an order still to receive (Withallow: the allowance % over the order).</summary>
+    Public Shared Function TrimRecNew(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Run(TrimRecLinesSql & "0 as Recnow, 0 as RecsLNo, 0 as ActQty, " &
+            "D.nQty * (1 + @Allow / 100.0) - ifnull((select sum(R.RecQty) from tblTrimRecDtl R where R.PONo = D.PoNo and R.POSLNo = D.POSLNo), 0) as BalQty " &
+            "from tblTrimPurDtl D join tblTrimPurHdr H on H.PoNo = D.PoNo left join tblTrimMst T on T.TrimId = D.TrimId " &
+            "where D.PoNo = @PoNo order by D.POSLNo", P("@PoNo", Val(c.Text("lngPONO")), "@Allow", Val(c.Text("Withallow")), "@RecNo", 0)))
+    End Function
+
+    ''' <summary>The lines of receipt lngRecNo with what their order still lacks beside it.</summary>
+    Public Shared Function TrimRecEdit(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Run(TrimRecLinesSql & "R0.RecQty as Recnow, R0.RecSLNO as RecsLNo, R0.ActQty, " &
+            "D.nQty - ifnull((select sum(R.RecQty) from tblTrimRecDtl R where R.PONo = D.PoNo and R.POSLNo = D.POSLNo and R.RecNo <> @RecNo), 0) as BalQty " &
+            "from tblTrimRecDtl R0 join tblTrimPurDtl D on D.PoNo = R0.PONo and D.POSLNo = R0.POSLNo join tblTrimPurHdr H on H.PoNo = D.PoNo " &
+            "left join tblTrimMst T on T.TrimId = D.TrimId where R0.RecNo = @RecNo order by R0.RecSLNO", P("@RecNo", Val(c.Text("lngRecNo")))))
+    End Function
+
+    ''' <summary>tblTrimRecHdr and tblTrimRecDtl as sent; answers the RecNo.</summary>
+    Public Shared Function kTrimRecSave(ByVal c As SoapCall) As Object
+        Dim ds = XmlDataSet(c, "xmlDoc")
+        Return SaveReceipt(ds, "tblTrimRecHdr", "tblTrimRecDtl", Field(ds.Tables("tblTrimRecHdr").Rows(0), "RecType"))
+    End Function
+
+    ''' <summary>"" when the receipt is deleted (its quantities leave the stock).</summary>
+    Public Shared Function DeleteReceipt(ByVal c As SoapCall) As Object
+        Dim recNo = P("@RecNo", Val(c.Text("lngRecNo")))
+        Db.Run("update tblTrimMst set StockQty = StockQty - ifnull((select sum(RecQty) from tblTrimRecDtl D where D.RecNo = @RecNo and D.TrimID = tblTrimMst.TrimId), 0);" &
+               "delete from tblTrimRecDtl where RecNo = @RecNo; delete from tblTrimRecHdr where RecNo = @RecNo", recNo)
+        Return ""
+    End Function
+
+    ''' <summary>The goods receipt note: the other receipt print's receipt and lines.</summary>
+    Public Shared Function FabGenRecPrint(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Procedure("SH_OtherRecieptPrint", P("@RecNO", Val(c.Text("lngGrNO")))))
     End Function
 
     ' ---------------------------------------------------------------- LC requests
