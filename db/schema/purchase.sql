@@ -116,3 +116,14 @@ create table tblDeliveryAddress (
 create table tblTermsTemplateDtl (
   Terms_Template_Id integer, Terms_Template_Detail_Id integer primary key, Terms_Particulars text default '',
   Terms_Detail text default '');
+
+-- QC passes of received trims (frmTrimQcPass): what of each receipt line passed, was rejected or
+-- came in excess.
+create table tblTrimQcHdr (
+  QcNo integer primary key, QcSNo integer, Finyear integer, RecNo integer, QcDt text, Remarks text default '');
+
+create table tblTrimQcDtl (
+  QcNo integer, SLNo integer, RecSLNO integer, QcQty real default 0, QcQTyA real default 0, QcQtyB real default 0,
+  ExcessQty real default 0, Shortage real default 0, Reject real default 0, Unit text default '', Reason text default '',
+  ActQty real default 0, ActQcQTyA real default 0, actQcQtyB real default 0, ActRejQty real default 0,
+  ActExcessQty real default 0, BinNo text default '');

@@ -349,6 +349,76 @@ Partial Public Class Operations
         Return New Rows(Db.Procedure("SH_OtherRecieptPrint", P("@RecNO", Val(c.Text("lngGrNO")))))
     End Function
 
+    ' ---------------------------------------------------------------- trim QC
+
+    Const TrimQcLinesSql As String =
+        "select R.RecSLNO, R.POSLNo as POSLNO, R.TrimID, ifnull(T.ItemCode, '') as ItemCode, ifnull(T.ItemDesc, '') as ItemDesc, R.Unit, " &
+        "ifnull(D.nQty, 0) as OrdQty, R.RecQty as TotQty, R.RecQty as ACtQty, ifnull(D.SPNO, 0) as Spno, ifnull(D.StyleNo, '') as Style, " &
+        "'' as Stylish, ifnull(D.StylishId, 0) as StylishId, ifnull(D.Ref1, '') as Ref1, ifnull(D.Ref2, '') as Ref2, ifnull(T.StockReq, '') as StockReq, '' as Purpose, " &
+        "ifnull((select sum(Q.QcQty) from tblTrimQcDtl Q join tblTrimQcHdr QH on QH.QcNo = Q.QcNo where QH.RecNo = R.RecNo and Q.RecSLNO = R.RecSLNO and Q.QcNo <> @QcNo), 0) as AlQCPass, "
+
+    ''' <summary>The lines of receipt lngRecNO still to pass QC.</summary>
+    Public Shared Function TrimQcNew(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Run(TrimQcLinesSql & "0 as QcslNo, 0 as NowQc, 0 as Reject, 0 as Damage, 0 as ExcessQty, 0 as ActQcQty, 0 as ActRejQty, 0 as ActExcessQty, " &
+            "R.RecQty - ifnull((select sum(Q.QcQty) from tblTrimQcDtl Q join tblTrimQcHdr QH on QH.QcNo = Q.QcNo where QH.RecNo = R.RecNo and Q.RecSLNO = R.RecSLNO), 0) as BalQty " &
+            "from tblTrimRecDtl R left join tblTrimPurDtl D on D.PoNo = R.PONo and D.POSLNo = R.POSLNo left join tblTrimMst T on T.TrimId = R.TrimID " &
+            "where R.RecNo = @RecNo order by R.RecSLNO", P("@RecNo", Val(c.Text("lngRecNO")), "@QcNo", 0)))
+    End Function
+
+    ''' <summary>The lines of QC pass lngQcNO.</summary>
+    Public Shared Function TrimQcEdit(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Run(TrimQcLinesSql & "Q0.SLNo as QcslNo, Q0.QcQty as NowQc, Q0.Reject, Q0.Shortage as Damage, Q0.ExcessQty, Q0.ActQty as ActQcQty, Q0.ActRejQty, Q0.ActExcessQty, " &
+            "R.RecQty - ifnull((select sum(Q.QcQty) from tblTrimQcDtl Q join tblTrimQcHdr QH on QH.QcNo = Q.QcNo where QH.RecNo = R.RecNo and Q.RecSLNO = R.RecSLNO and Q.QcNo <> @QcNo), 0) as BalQty " &
+            "from tblTrimQcDtl Q0 join tblTrimQcHdr H0 on H0.QcNo = Q0.QcNo join tblTrimRecDtl R on R.RecNo = H0.RecNo and R.RecSLNO = Q0.RecSLNO " &
+            "left join tblTrimPurDtl D on D.PoNo = R.PONo and D.POSLNo = R.POSLNo left join tblTrimMst T on T.TrimId = R.TrimID " &
+            "where Q0.QcNo = @QcNo order by Q0.SLNo", P("@QcNo", Val(c.Text("lngQcNO")))))
+    End Function
+
+    ''' <summary>tblTrimQcHdr and tblTrimQcDtl as sent; answers the QcNo.</summary>
+    Public Shared Function kTrimQcSave(ByVal c As SoapCall) As Object
+        Dim ds = XmlDataSet(c, "xmlDoc")
+        Dim hdr = ds.Tables("tblTrimQcHdr").Rows(0)
+        Dim qcNo = Val(Field(hdr, "QcNo")), qcsNo As Long
+        If Field(hdr, "Optype") = "New" OrElse qcNo = 0 Then
+            qcNo = NextNumber("tblTrimQcHdr", "QcNo", "")
+            qcsNo = NextNumber("tblTrimQcHdr", "QcSNo", "")
+        Else
+            qcsNo = Val(Db.Text(Scalar("select QcSNo from tblTrimQcHdr where QcNo = @QcNo", P("@QcNo", qcNo))))
+            Db.Run("delete from tblTrimQcDtl where QcNo = @QcNo; delete from tblTrimQcHdr where QcNo = @QcNo", P("@QcNo", qcNo))
+        End If
+        If Field(hdr, "Optype") = "Delete" Then Return qcNo.ToString
+        Insert("tblTrimQcHdr", hdr, P("@QcNo", qcNo, "@QcSNo", qcsNo))
+        If ds.Tables.Contains("tblTrimQcDtl") Then
+            For Each r As DataRow In ds.Tables("tblTrimQcDtl").Rows
+                Insert("tblTrimQcDtl", r, P("@QcNo", qcNo))
+            Next
+        End If
+        Return qcNo.ToString
+    End Function
+
+    ''' <summary>"" when the QC pass is deleted.</summary>
+    Public Shared Function DeleteQc(ByVal c As SoapCall) As Object
+        Db.Run("delete from tblTrimQcDtl where QcNo = @QcNo; delete from tblTrimQcHdr where QcNo = @QcNo", P("@QcNo", Val(c.Text("lngQCNo"))))
+        Return ""
+    End Function
+
+    Const TrimQcPrintSql As String =
+        "select H.QcSNo as QcNo, strftime('%d/%m/%Y', H.QcDt) as QcDt, R.RecSNo as RecNo, strftime('%d/%m/%Y', R.RecDt) as RecDt, R.DCNO, " &
+        "ifnull(G.AccName, '') as Vendor, ifnull(C.Company, '') as Company, H.Remarks from tblTrimQcHdr H join tblTrimRecHdr R on R.RecNo = H.RecNo " &
+        "left join tblTrimPurHdr P on P.PoNo = R.PONo left join tblGenMst G on G.AccId = P.VendorID left join tblCompanyMst C on C.CompanyId = P.CompanyID where H.QcNo = @QcNo;" &
+        "select ifnull(T.ItemCode, R.TrimID) as Item, ifnull(T.ItemDesc, '') as Description, Q.QcQty as Passed, Q.Reject, Q.ExcessQty as Excess, Q.Unit " &
+        "from tblTrimQcDtl Q join tblTrimQcHdr H on H.QcNo = Q.QcNo join tblTrimRecDtl R on R.RecNo = H.RecNo and R.RecSLNO = Q.RecSLNO " &
+        "left join tblTrimMst T on T.TrimId = R.TrimID where Q.QcNo = @QcNo order by Q.SLNo;"
+
+    ''' <summary>The QC pass: Table its receipt and vendor, Table1 its lines.</summary>
+    Public Shared Function TrimQcPrint(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Run(TrimQcPrintSql, P("@QcNo", Val(c.Text("lngQcNo")))))
+    End Function
+
+    Public Shared Function FabGenQcPrint(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Run(TrimQcPrintSql, P("@QcNo", Val(c.Text("lngQcNo")))))
+    End Function
+
     ' ---------------------------------------------------------------- LC requests
 
     ''' <summary>
