@@ -82,6 +82,11 @@ Partial Public Class Operations
             P("@PoNo", Val(c.Text("lngPoNo")))))
     End Function
 
+    ''' <summary>The taxes a purchase order can carry.</summary>
+    Public Shared Function GetAllTaxDet(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Run("select * from tblTaxMst order by TaxName", Nothing))
+    End Function
+
     ' ---------------------------------------------------------------- other receipts
 
     Const OthRecLinesSql As String =
