@@ -293,4 +293,25 @@ Public Class PurchaseTests
         viewer.Close()
         f.Close()
     End Sub
+    ' Supplier PI Payment: a payment against a PI is kept and the PI shows it as paid.
+    <Fact>
+    Public Sub SupplierPIPaymentPaysPartOfAPI()
+        Run("insert or ignore into TblSupplierPIHeader (PIID, PINO, SupplierID, CompanyID, TotalAmount) values (41, 41, 501, 1, 300)")
+        Dim f As New FormSupplierPIPayment
+        f.Show()
+        Click(f, "Add")
+        Member(f, "TextBoxSupplier").Text = "SUPPLIER ONE" : Member(f, "TextBoxSupplier").Tag = 501
+        Member(f, "TextBoxPayMode").Text = "CHEQUE" : Member(f, "TextBoxTotalAmount").Text = "120" : Member(f, "TextBoxBalance").Text = "180"
+        With Member(f, "SpreadDetail")
+            .MaxRows = 1 : .Row = 1
+            .Col = 1 : .Text = "1" : .Col = 2 : .Text = "41" : .CellTag = 41 : .Col = 5 : .Text = "300" : .Col = 6 : .Text = "0"
+            .Col = 7 : .Text = "120" : .Col = 8 : .Text = "180" : .Col = 9 : .Text = Today.ToString("dd/MM/yyyy")
+        End With
+        Using d As New Dialogs("OK")
+            Click(f, "Save")
+            Assert.Contains("Record Saved", String.Join("|", d.Seen))
+        End Using
+        f.Close()
+        Assert.Equal("120|120", String.Join("|", Run("select H.PaidAmount, D.PayNow from TblSupplierPIHeader H join TblSupplierPIPaymentDetail D on D.PIID = H.PIID where H.PIID = 41").Rows(0).ItemArray))
+    End Sub
 End Class
