@@ -72,10 +72,10 @@ Public Class FormLCStatus
     ''' </summary>
     Public Sub LoadGrid()
         Dim Params As New List(Of WovenServ.SqlParameter)
-        Dim Qry As String = "select H.LCRequestID as [LC Request No], H.LCRequestDate as [Request Date], B.Buyer, G.AccName as Factory, " &
-            "O.OrderNo as [Order No], D.OrderQty as [Order Qty], D.Amount, H.Currency, H.LCValue as [LC Value], H.ShipDate as [Ship Date], " &
-            "case when H.LCRequestRcd = 'Y' then 'Received' else 'Pending' end as [Request Status], " &
-            "case when H.LCEntryStatus = 'Y' then 'LC Opened' else 'Not Opened' end as [LC Status] " &
+        Dim Qry As String = "select H.LCRequestID as LCRequestNo, H.LCRequestDate as RequestDate, B.Buyer, G.AccName as Factory, " &
+            "O.OrderNo as OrderNo, D.OrderQty as OrderQty, D.Amount, H.Currency, H.LCValue as LCValue, H.ShipDate as ShipDate, " &
+            "case when H.LCRequestRcd = 'Y' then 'Received' else 'Pending' end as RequestStatus, " &
+            "case when H.LCEntryStatus = 'Y' then 'LC Opened' else 'Not Opened' end as LCStatus " &
             "from tblLCRequestHdr H join tblBuyerMst B on B.BuyerId = H.BuyerId join tblGenMst G on G.AccId = H.FactoryId " &
             "left join tblLCRequestDtl D on D.LCRequestID = H.LCRequestID left join tblOrderDtl O on O.OrderId = D.OrderId " &
             "where H.CompanyId = @CompanyId"

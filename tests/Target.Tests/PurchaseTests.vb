@@ -314,4 +314,21 @@ Public Class PurchaseTests
         f.Close()
         Assert.Equal("120|120", String.Join("|", Run("select H.PaidAmount, D.PayNow from TblSupplierPIHeader H join TblSupplierPIPaymentDetail D on D.PIID = H.PIID where H.PIID = 41").Rows(0).ItemArray))
     End Sub
+    ' LC Order Status (FormLCStatus, written for the menu item): a buyer's LC requests with their
+    ' orders and whether the LC is opened.
+    <Fact>
+    Public Sub LCOrderStatusListsABuyersRequestsWithTheirOrders()
+        Run("insert or ignore into tblBuyerMst (BuyerId, Buyer) values (703, 'WEST MODE')")
+        Run("insert or ignore into tblGenMst (AccId, AccName, AccType) values (503, 'FACTORY THREE', 'U')")
+        Run("insert or ignore into tblOrderDtl (OrderId, IPONO, BuyerId, OrderNo) values (804, 904, 703, 'ORD-4')")
+        Run("insert or ignore into tblLCRequestHdr (LCRequestID, LCRequestDate, CompanyId, FactoryId, BuyerId, Currency, LCValue, LCEntryStatus) values (61, date('now'), 1, 503, 703, 'USD', 500, 'Y')")
+        Run("insert or ignore into tblLCRequestDtl (LCRequestID, LCRequestDetailID, OrderId, OrderQty, Amount, Slno) values (61, 61, 804, 100, 500, 1)")
+        Dim f As New FormLCStatus
+        f.Show()
+        Member(f, "TextBoxBuyer").Tag = 703
+        f.LoadGrid()
+        Dim row = CType(Member(f, "GridLCStatus").DataSource, DataTable).Rows(0)
+        Assert.Equal("61|WEST MODE|FACTORY THREE|ORD-4|LC Opened", String.Join("|", row("LCRequestNo"), row("Buyer"), row("Factory"), row("OrderNo"), row("LCStatus")))
+        f.Close()
+    End Sub
 End Class
