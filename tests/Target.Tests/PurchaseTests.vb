@@ -248,6 +248,7 @@ Public Class PurchaseTests
     <Fact>
     Public Sub TrimPurchaseOrdersAnOrdersTrimsWithinTheEstimate()
         Run("insert or ignore into tblUOMMst (UOMId, UOMCode) values (1, 'NOS')")
+        Run("insert or ignore into tblBuyerMst (BuyerId, Buyer) values (702, 'SUD MODE')")
         Run("insert or ignore into tblOrderHdr (IPONO, CompanyId, BuyerId, StyleNo) values (903, 1, 702, 'ST-7')")
         Run("insert or ignore into tblTrimSpec (InsertId, Spno, Ipono, OrderId, TrimId, Estimate, Qty_UOMID, Rate, Rate_UOMId, Source) values (51, 51, 903, 803, 601, 50, 1, 2, 1, 'LS')")
         Dim f As New FormTrimPurchase
@@ -283,6 +284,51 @@ Public Class PurchaseTests
         Invoke(f, "Retrieve_Edit", CLng(po("Trim_Po_Id")))
         Assert.Equal("ST-7|PACKING TAPE|40|2.000", Cells(Member(f, "GridTrimDetails"), 1, 2, 3, 10, 13))
         Assert.Equal("STANDARD", Member(f, "TextBoxTemplate").Text)
+        Member(f, "TextBoxPONo").Tag = po("Trim_Po_Id")
+        Invoke(f, "Print")
+        Dim viewer = Application.OpenForms.OfType(Of frmRDLCReportViewer)().Last()
+        Dim report = CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport
+        Dim lines = CType(report.DataSources.First(Function(s) s.Name.EndsWith("_Details")).Value, DataTable)
+        Assert.Equal("PACKING TAPE|40", lines.Rows(0)("ItemDesc") & "|" & lines.Rows(0)("PoQty"))
+        viewer.Close()
+        f.Close()
+    End Sub
+    ' Supplier PI Payment: a payment against a PI is kept and the PI shows it as paid.
+    <Fact>
+    Public Sub SupplierPIPaymentPaysPartOfAPI()
+        Run("insert or ignore into TblSupplierPIHeader (PIID, PINO, SupplierID, CompanyID, TotalAmount) values (41, 41, 501, 1, 300)")
+        Dim f As New FormSupplierPIPayment
+        f.Show()
+        Click(f, "Add")
+        Member(f, "TextBoxSupplier").Text = "SUPPLIER ONE" : Member(f, "TextBoxSupplier").Tag = 501
+        Member(f, "TextBoxPayMode").Text = "CHEQUE" : Member(f, "TextBoxTotalAmount").Text = "120" : Member(f, "TextBoxBalance").Text = "180"
+        With Member(f, "SpreadDetail")
+            .MaxRows = 1 : .Row = 1
+            .Col = 1 : .Text = "1" : .Col = 2 : .Text = "41" : .CellTag = 41 : .Col = 5 : .Text = "300" : .Col = 6 : .Text = "0"
+            .Col = 7 : .Text = "120" : .Col = 8 : .Text = "180" : .Col = 9 : .Text = Today.ToString("dd/MM/yyyy")
+        End With
+        Using d As New Dialogs("OK")
+            Click(f, "Save")
+            Assert.Contains("Record Saved", String.Join("|", d.Seen))
+        End Using
+        f.Close()
+        Assert.Equal("120|120", String.Join("|", Run("select H.PaidAmount, D.PayNow from TblSupplierPIHeader H join TblSupplierPIPaymentDetail D on D.PIID = H.PIID where H.PIID = 41").Rows(0).ItemArray))
+    End Sub
+    ' LC Order Status (FormLCStatus, written for the menu item): a buyer's LC requests with their
+    ' orders and whether the LC is opened.
+    <Fact>
+    Public Sub LCOrderStatusListsABuyersRequestsWithTheirOrders()
+        Run("insert or ignore into tblBuyerMst (BuyerId, Buyer) values (703, 'WEST MODE')")
+        Run("insert or ignore into tblGenMst (AccId, AccName, AccType) values (503, 'FACTORY THREE', 'U')")
+        Run("insert or ignore into tblOrderDtl (OrderId, IPONO, BuyerId, OrderNo) values (804, 904, 703, 'ORD-4')")
+        Run("insert or ignore into tblLCRequestHdr (LCRequestID, LCRequestDate, CompanyId, FactoryId, BuyerId, Currency, LCValue, LCEntryStatus) values (61, date('now'), 1, 503, 703, 'USD', 500, 'Y')")
+        Run("insert or ignore into tblLCRequestDtl (LCRequestID, LCRequestDetailID, OrderId, OrderQty, Amount, Slno) values (61, 61, 804, 100, 500, 1)")
+        Dim f As New FormLCStatus
+        f.Show()
+        Member(f, "TextBoxBuyer").Tag = 703
+        f.LoadGrid()
+        Dim row = CType(Member(f, "GridLCStatus").DataSource, DataTable).Rows(0)
+        Assert.Equal("61|WEST MODE|FACTORY THREE|ORD-4|LC Opened", String.Join("|", row("LCRequestNo"), row("Buyer"), row("Factory"), row("OrderNo"), row("LCStatus")))
         f.Close()
     End Sub
 End Class
