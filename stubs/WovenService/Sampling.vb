@@ -72,6 +72,29 @@ Partial Public Class Operations
         Return id.ToString
     End Function
 
+    ''' <summary>
+    ''' Sample Requisition print (frmReq): the sample with its names, then its sizes in their order.
+    ''' </summary>
+    Public Shared Function SampleCrystalPrint(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Run("select H.SampNo, H.SamplesNo, strftime('%d/%m/%Y', H.SampDate) as SampDate, H.Style, H.Quantity, ifnull(B.Buyer, '') as Buyer, " &
+            "ifnull(G.Garment, '') as Garment from tblSampleHdr H left join tblBuyerMst B on B.BuyerId = H.BuyerID left join tblGarmentMst G on G.GarmentId = H.GarmentID where H.SampNo = @Id;" &
+            "select Asize as Size from tblSampleAssort where SampNo = @Id group by Asize order by min(cast(SizeSlno as integer))", Values("@Id", Val(c.Text("lngSampNo")))))
+    End Function
+
+    Public Shared Function BSampleImage(ByVal c As SoapCall) As Object
+        Return Db.Run("select SampPic from tblSampleHdr where SampNo = @Id and SampPic is not null", Values("@Id", Val(c.Text("SampNo"))))
+    End Function
+
+    ''' <summary>
+    ''' The trims of an order's trim specification (tblTrimSpec), which a sample for the order takes.
+    ''' </summary>
+    Public Shared Function bTrimSpecRetFormSampleReq(ByVal c As SoapCall) As Object
+        Return New Rows(Db.Run("select T.TrimId as TrimID, ifnull(M.ItemCode, T.ItemDesc) as ItemCode, T.Garment_ColorId, ifnull(K.ColorDesc, T.Color) as Garment, T.Cons, " &
+            "T.Cons_UOMId as UOMId, ifnull(U.UOMCode, '') as UomCode, T.Allow, T.StylishId, ifnull(Y.StylishDesc, '') as StylishDesc, T.Source as source, T.Remarks " &
+            "from tblTrimSpec T left join tblTrimMst M on M.TrimId = T.TrimId left join tblColorMst K on K.ColorId = T.Garment_ColorId " &
+            "left join tblUOMMst U on U.UOMId = T.Cons_UOMId left join tblStylishMst Y on Y.StylishId = T.StylishId where T.Ipono = @Ipono order by T.Slno", Values("@Ipono", Val(c.Text("lngIpono")))))
+    End Function
+
     Public Shared Function SampleCutSlipTranRetrieve(ByVal c As SoapCall) As Object
         Dim id = Values("@Id", Val(c.Text("lngSampCutSlipId")))
         Return Named(id, "SampleCutSlipFabric", "select SFabId, Brcode, FabricType, FabricQuaility, FabricComposition, GSM, Width, Color, HOD from tblSample_CutSlipFabricDtl where SCutSlipId = @Id",

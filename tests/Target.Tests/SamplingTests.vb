@@ -265,6 +265,7 @@ Public Class SamplingTests
         reopened.Close()
 
         ' M I S › Sample Status lists it, among the buyers the login gives the user.
+        Dim buyers = Target.modCommon.gblUserDet.strBuyerIds
         Target.modCommon.gblUserDet.strBuyerIds = "(71)"
         Dim status As New Target.frmSampDetails With {.Tag = "S"}
         status.Show()
@@ -272,6 +273,22 @@ Public Class SamplingTests
         Dim grid = Find(status, "grdDetails")
         Assert.True(Enumerable.Range(1, grid.MaxRows).Any(Function(r) Cell(grid, r, 7) = "NW-200"), String.Join(";", said))
         status.Close()
+
+        ' Request Prn › Sample Requisition: its lookup takes the sample, and its print shows the
+        ' sample's sizes.
+        Dim request As New Target.frmReq With {.Tag = "SAMPLE"}
+        request.Show()
+        Run(request, "LinkReq_LinkClicked", Nothing, Nothing)
+        Assert.Equal("NW-200", Find(request, "txtStyle").Text)
+        Run(request, "CmdPrint_Click", Nothing, EventArgs.Empty)
+        Dim printout = Application.OpenForms.OfType(Of Target.frmCryReport)().Last()
+        Dim viewer As Object = printout.Controls.Cast(Of Control)().First(Function(c) c.GetType().Name = "CrystalReportViewer")
+        Dim report As Object = viewer.ReportSource
+        Dim values = report.DataDefinition.ParameterFields("S1").CurrentValues
+        Assert.Equal("M", values(values.Count - 1).Value)
+        printout.Close()
+        request.Close()
+        Target.modCommon.gblUserDet.strBuyerIds = buyers
     End Sub
 
     ' Goods Receipt Note: a received roll saved from the screen is kept with its GRN number, and the
