@@ -393,17 +393,6 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
-    ''' An XmlNode argument that holds a DataSet's GetXml().
-    ''' </summary>
-    Private Shared Function XmlArg(ByVal c As SoapCall, ByVal name As String) As DataSet
-        Dim ds As New DataSet
-        For Each n As XmlNode In c.Arg(name).ChildNodes
-            If n.NodeType = XmlNodeType.Element Then ds.ReadXml(New XmlNodeReader(n)) : Exit For
-        Next
-        Return ds
-    End Function
-
-    ''' <summary>
     ''' The columns of a table, each read as text where it is null, so that the screens' Trim and
     ''' Val read every one; the approval date as dd/MM/yyyy.
     ''' </summary>

@@ -109,4 +109,17 @@ Partial Public Class Operations
         Return New DataSet
     End Function
 
+    ''' <summary>
+    ''' An XmlNode argument that holds a DataSet's GetXml(): its tables and rows, all as text.
+    ''' </summary>
+    Private Shared Function XmlArg(ByVal c As SoapCall, ByVal name As String) As DataSet
+        Dim ds As New DataSet
+        Dim e = c.Arg(name)
+        If e Is Nothing Then Return ds
+        For Each n As XmlNode In e.ChildNodes
+            If n.NodeType = XmlNodeType.Element Then ds.ReadXml(New XmlNodeReader(n)) : Exit For
+        Next
+        Return ds
+    End Function
+
 End Class

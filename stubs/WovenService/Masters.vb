@@ -8,22 +8,6 @@ Partial Public Class Operations
 
 #Region "Helpers"
 
-    ''' <summary>
-    ''' An XmlNode argument holding a DataSet's GetXml(): its tables and rows, all as text.
-    ''' </summary>
-    Private Shared Function MasterArg(ByVal c As SoapCall, ByVal name As String) As DataSet
-        Dim ds As New DataSet
-        Dim e = c.Arg(name)
-        If e Is Nothing Then Return ds
-        For Each n As XmlNode In e.ChildNodes
-            If n.NodeType = XmlNodeType.Element Then
-                ds.ReadXml(New XmlNodeReader(n))
-                Exit For
-            End If
-        Next
-        Return ds
-    End Function
-
     Private Shared Function MasterTable(ByVal ds As DataSet, ByVal name As String) As DataTable
         If ds.Tables.Contains(name) Then Return ds.Tables(name)
         If ds.Tables.Count > 0 Then Return ds.Tables(0)
@@ -112,7 +96,7 @@ Partial Public Class Operations
     ''' Saves the one table of the sent DataSet; "" when done, else the database's message.
     ''' </summary>
     Private Shared Function SaveMaster(ByVal c As SoapCall, ByVal arg As String, ByVal table As String, ByVal key As String) As String
-        Return MasterDone(Sub() StoreMaster(MasterTable(MasterArg(c, arg), table), table, key))
+        Return MasterDone(Sub() StoreMaster(MasterTable(XmlArg(c, arg), table), table, key))
     End Function
 
     Private Shared Function RemoveMaster(ByVal table As String, ByVal key As String, ByVal id As Object) As String
@@ -147,7 +131,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function rBuyerSave(ByVal c As SoapCall) As Object
-        Dim ds = MasterArg(c, "xmlDoc")
+        Dim ds = XmlArg(c, "xmlDoc")
         Return MasterDone(Sub()
                         Dim id = StoreMaster(MasterTable(ds, "tblBuyerMst"), "tblBuyerMst", "BuyerId")
                         If ds.Tables.Contains("tblcountryDtl") Then ReplaceDetails(ds.Tables("tblcountryDtl"), "tblcountryDtl", "BuyerId", id)
@@ -155,7 +139,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function rGenMstSave(ByVal c As SoapCall) As Object
-        Dim ds = MasterArg(c, "xmlDoc")
+        Dim ds = XmlArg(c, "xmlDoc")
         Return MasterDone(Sub()
                         Dim id = StoreMaster(MasterTable(ds, "tblGenMst"), "tblGenMst", "AccId")
                         If ds.Tables.Contains("tblCategoryAssignDtl") Then ReplaceDetails(ds.Tables("tblCategoryAssignDtl"), "tblCategoryAssignDtl", "GenId", id)
@@ -166,7 +150,7 @@ Partial Public Class Operations
     ''' The banks of a company, a buyer or an account: those of the first row's owner are replaced.
     ''' </summary>
     Public Shared Function RSaveBankAssign(ByVal c As SoapCall) As Object
-        Dim t = MasterTable(MasterArg(c, "xmlDoc"), "tblBankAssignDtl")
+        Dim t = MasterTable(XmlArg(c, "xmlDoc"), "tblBankAssignDtl")
         If t.Rows.Count = 0 Then Return ""
         Dim r = t.Rows(0)
         For Each owner In {"CompanyId", "BuyerId", "GenId"}
@@ -176,7 +160,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function RSaveRegAndVAT(ByVal c As SoapCall) As Object
-        Dim t = MasterTable(MasterArg(c, "xmlDoc"), "tblRegAndVATDtl")
+        Dim t = MasterTable(XmlArg(c, "xmlDoc"), "tblRegAndVATDtl")
         If t.Rows.Count = 0 Then Return ""
         Return MasterDone(Sub() ReplaceDetails(t, "tblRegAndVATDtl", "CompanyId", Val(MasterField(t.Rows(0), "CompanyId"))))
     End Function
@@ -257,7 +241,7 @@ Partial Public Class Operations
     ''' Item types; a new one answers its id (the Trim Description screen links its suppliers to it).
     ''' </summary>
     Public Shared Function rTypeSave(ByVal c As SoapCall) As Object
-        Dim t = MasterTable(MasterArg(c, "xmlDoc"), "tblTypeMst")
+        Dim t = MasterTable(XmlArg(c, "xmlDoc"), "tblTypeMst")
         Dim isNew = t.Rows.Count > 0 AndAlso MasterField(t.Rows(0), "OpType") = "New"
         Dim id As Long
         Dim result = MasterDone(Sub() id = StoreMaster(t, "tblTypeMst", "TypeId"))
@@ -281,7 +265,7 @@ Partial Public Class Operations
     ''' Components: the screen sends the kind as Type, the table keeps it as CType.
     ''' </summary>
     Public Shared Function rComponentSave(ByVal c As SoapCall) As Object
-        Dim t = MasterTable(MasterArg(c, "xmlDoc"), "tblComponentMst")
+        Dim t = MasterTable(XmlArg(c, "xmlDoc"), "tblComponentMst")
         If t.Columns.Contains("Type") AndAlso Not t.Columns.Contains("CType") Then t.Columns("Type").ColumnName = "CType"
         Return MasterDone(Sub() StoreMaster(t, "tblComponentMst", "ComponentId"))
     End Function
@@ -391,7 +375,7 @@ Partial Public Class Operations
 #Region "Garments, fabrics, trims and processes"
 
     Public Shared Function rGarmentSave(ByVal c As SoapCall) As Object
-        Dim ds = MasterArg(c, "xmlDoc")
+        Dim ds = XmlArg(c, "xmlDoc")
         Return MasterDone(Sub()
                         Dim id = StoreMaster(MasterTable(ds, "tblGarmentMst"), "tblGarmentMst", "GarmentId")
                         If ds.Tables.Contains("tblGarCompMst") Then ReplaceDetails(ds.Tables("tblGarCompMst"), "tblGarCompMst", "GarmentId", id)
@@ -411,7 +395,7 @@ Partial Public Class Operations
     ''' A fabric: a new one answers its number (the screen's item code), Delete removes it.
     ''' </summary>
     Public Shared Function FabricMstSave(ByVal c As SoapCall) As Object
-        Dim t = MasterTable(MasterArg(c, "xmlDoc"), "tblFabricMst")
+        Dim t = MasterTable(XmlArg(c, "xmlDoc"), "tblFabricMst")
         If t.Rows.Count = 0 Then Return ""
         Dim op = MasterField(t.Rows(0), "Optype")
         If op = "Delete" Then Return RemoveMaster("tblFabricMst", "FabId", MasterField(t.Rows(0), "FabID"))
@@ -434,7 +418,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function ProdProcessSave(ByVal c As SoapCall) As Object
-        Dim t = MasterArg(c, "xmlDoc")
+        Dim t = XmlArg(c, "xmlDoc")
         Return MasterDone(Sub()
                         For Each table As DataTable In t.Tables
                             StoreMaster(table, "tblProdProcessMst", "ProdProcessId")
@@ -459,7 +443,7 @@ Partial Public Class Operations
     ''' AdvOpts 1 yes); the table keeps them as the Y/N flags the login and UserRet read.
     ''' </summary>
     Public Shared Function rUserSave(ByVal c As SoapCall) As Object
-        Dim t = MasterTable(MasterArg(c, "xmlDoc"), "tblUserMst")
+        Dim t = MasterTable(XmlArg(c, "xmlDoc"), "tblUserMst")
         For Each name In {"SampDept", "PatDept", "BuyerLog"}
             If Not t.Columns.Contains(name) Then t.Columns.Add(name)
         Next
@@ -482,7 +466,7 @@ Partial Public Class Operations
     ''' The rights of one user for one product are replaced by those sent.
     ''' </summary>
     Public Shared Function sSaveUserRights(ByVal c As SoapCall) As Object
-        Dim t = MasterTable(MasterArg(c, "xmlDOC"), "tblUserRights")
+        Dim t = MasterTable(XmlArg(c, "xmlDOC"), "tblUserRights")
         If t.Rows.Count = 0 Then Return ""
         Return MasterDone(Sub()
                         Dim p As New Dictionary(Of String, Object)
@@ -497,7 +481,7 @@ Partial Public Class Operations
     ''' A user's buyers: the rows sent replace the user's; with OpType Delete they only go.
     ''' </summary>
     Public Shared Function BuyerLogSave(ByVal c As SoapCall) As Object
-        Dim t = MasterTable(MasterArg(c, "xmlDoc"), "LogSave")
+        Dim t = MasterTable(XmlArg(c, "xmlDoc"), "LogSave")
         If t.Rows.Count = 0 Then Return ""
         Dim user = Val(MasterField(t.Rows(0), "UserID"))
         Return MasterDone(Sub()
@@ -531,7 +515,7 @@ Partial Public Class Operations
     ''' Terms and conditions of a company and a purchase type (IndType): those sent replace them.
     ''' </summary>
     Public Shared Function PurTC(ByVal c As SoapCall) As Object
-        Dim t = MasterTable(MasterArg(c, "xmlDoc"), "tblTermsAndcond")
+        Dim t = MasterTable(XmlArg(c, "xmlDoc"), "tblTermsAndcond")
         If t.Rows.Count = 0 Then Return ""
         Return MasterDone(Sub()
                         MasterRead("delete from tblTermsAndcond where CompanyId = @p0 and IndType = @p1", Val(MasterField(t.Rows(0), "CompanyID")), MasterField(t.Rows(0), "INDType"))
@@ -556,7 +540,7 @@ Partial Public Class Operations
     ''' The holidays sent (Date as yyyyMMdd, kept as yyyy-MM-dd; Name; HolidayId 0 for a new one).
     ''' </summary>
     Public Shared Function PayHolidaySave(ByVal c As SoapCall) As Object
-        Dim t = MasterTable(MasterArg(c, "XmlDoc"), "Table1")
+        Dim t = MasterTable(XmlArg(c, "XmlDoc"), "Table1")
         If t.Columns.Contains("Date") Then t.Columns("Date").ColumnName = "HoliDt"
         If t.Columns.Contains("Name") Then t.Columns("Name").ColumnName = "HoliName"
         If t.Columns.Contains("HolidayId") Then t.Columns("HolidayId").ColumnName = "HoliId"
@@ -568,7 +552,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function PayHolidayDelete(ByVal c As SoapCall) As Object
-        Dim t = MasterTable(MasterArg(c, "XmlDoc"), "tbldel")
+        Dim t = MasterTable(XmlArg(c, "XmlDoc"), "tbldel")
         Return MasterDone(Sub()
                         For Each r As DataRow In t.Rows
                             MasterRead("delete from TblPayHolidayMst where HoliId = @p0", Val(MasterField(r, "HolidayId")))

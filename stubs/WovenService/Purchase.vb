@@ -14,7 +14,7 @@ Partial Public Class Operations
     ''' first row is blank); answers "PurNo#PoNo", the number shown and the key.
     ''' </summary>
     Public Shared Function TrimPurchaseSave(ByVal c As SoapCall) As Object
-        Dim ds = XmlDataSet(c, "xmlDoc")
+        Dim ds = XmlArg(c, "xmlDoc")
         Dim hdr = ds.Tables("tblTrimPurHdr").Rows(0)
         Dim poNo = Val(FieldText(hdr, "PoNo")), purNo As Long
         If FieldText(hdr, "Optype") = "New" OrElse poNo = 0 Then
@@ -112,7 +112,7 @@ Partial Public Class Operations
 
     ''' <summary>tblOthRecHdr/tblOthRecDtl into the receipt tables; answers the RecNo.</summary>
     Public Shared Function kOthRecSave(ByVal c As SoapCall) As Object
-        Return SaveReceipt(XmlDataSet(c, "xmlDoc"), "tblOthRecHdr", "tblOthRecDtl", "O")
+        Return SaveReceipt(XmlArg(c, "xmlDoc"), "tblOthRecHdr", "tblOthRecDtl", "O")
     End Function
 
     Private Shared Function SaveReceipt(ByVal ds As DataSet, ByVal hdrName As String, ByVal dtlName As String, ByVal recType As String) As String
@@ -150,7 +150,7 @@ Partial Public Class Operations
     ''' leave the items' stock. Answers the IssueNo.
     ''' </summary>
     Public Shared Function SaveTrimGeneralIssues(ByVal c As SoapCall) As Object
-        Dim ds = XmlDataSet(c, "XmlDoc")
+        Dim ds = XmlArg(c, "XmlDoc")
         Dim hdr = ds.Tables("tblTrimIssueHdr").Rows(0)
         Dim issueNo = Val(Field(hdr, "IssueNo")), issuesNo As Long
         If Field(hdr, "OpType") = "New" OrElse issueNo = 0 Then
@@ -203,7 +203,7 @@ Partial Public Class Operations
     ''' numbers it, Edit rewrites it, Delete removes it. Answers the PIID; an error ends in "~".
     ''' </summary>
     Public Shared Function SupplierPISave(ByVal c As SoapCall) As Object
-        Dim ds = XmlDataSet(c, "XmlDoc")
+        Dim ds = XmlArg(c, "XmlDoc")
         Dim hdr = ds.Tables(0).Rows(0)
         Dim id = Val(Field(hdr, "PIID")), no As Long, paid As Double
         Dim opType = Field(hdr, "Optype")
@@ -232,7 +232,7 @@ Partial Public Class Operations
     ''' Answers the PaymentID; an error ends in "~".
     ''' </summary>
     Public Shared Function SupplierPIPaymentSave(ByVal c As SoapCall) As Object
-        Dim ds = XmlDataSet(c, "XmlDoc")
+        Dim ds = XmlArg(c, "XmlDoc")
         Dim hdr = ds.Tables(0).Rows(0)
         Dim id = Val(Field(hdr, "PaymentID")), no As Long
         Dim opType = Field(hdr, "Optype")
@@ -337,7 +337,7 @@ Partial Public Class Operations
 
     ''' <summary>tblTrimRecHdr and tblTrimRecDtl as sent; answers the RecNo.</summary>
     Public Shared Function kTrimRecSave(ByVal c As SoapCall) As Object
-        Dim ds = XmlDataSet(c, "xmlDoc")
+        Dim ds = XmlArg(c, "xmlDoc")
         Return SaveReceipt(ds, "tblTrimRecHdr", "tblTrimRecDtl", Field(ds.Tables("tblTrimRecHdr").Rows(0), "RecType"))
     End Function
 
@@ -381,7 +381,7 @@ Partial Public Class Operations
 
     ''' <summary>tblTrimQcHdr and tblTrimQcDtl as sent; answers the QcNo.</summary>
     Public Shared Function kTrimQcSave(ByVal c As SoapCall) As Object
-        Dim ds = XmlDataSet(c, "xmlDoc")
+        Dim ds = XmlArg(c, "xmlDoc")
         Dim hdr = ds.Tables("tblTrimQcHdr").Rows(0)
         Dim qcNo = Val(Field(hdr, "QcNo")), qcsNo As Long
         If Field(hdr, "Optype") = "New" OrElse qcNo = 0 Then
@@ -431,7 +431,7 @@ Partial Public Class Operations
     ''' Delete removes it. Answers the LCRequestID.
     ''' </summary>
     Public Shared Function LCRequestSave(ByVal c As SoapCall) As Object
-        Dim ds = XmlDataSet(c, "xmlDoc")
+        Dim ds = XmlArg(c, "xmlDoc")
         Dim hdr = ds.Tables("tblLCRequestHdr").Rows(0)
         Dim id = Val(FieldText(hdr, "LCRequestID"))
         Dim opType = FieldText(hdr, "OpType")
@@ -481,15 +481,6 @@ Partial Public Class Operations
     End Function
 
     ' ---------------------------------------------------------------- helpers
-
-    ''' <summary>An XmlNode argument that holds a DataSet's GetXml (every value as text).</summary>
-    Private Shared Function XmlDataSet(ByVal c As SoapCall, ByVal name As String) As DataSet
-        Dim ds As New DataSet
-        For Each n As XmlNode In c.Arg(name).ChildNodes
-            If n.NodeType = XmlNodeType.Element Then ds.ReadXml(New XmlNodeReader(n)) : Exit For
-        Next
-        Return ds
-    End Function
 
     Private Shared Function FieldText(ByVal r As DataRow, ByVal name As String) As String
         If Not r.Table.Columns.Contains(name) Then Return ""

@@ -9,7 +9,7 @@ Partial Public Class Operations
 
     Public Shared Function kSampleSave(ByVal c As SoapCall) As Object
         Dim photo = c.Text("Photo")
-        Dim ds = Document(c)
+        Dim ds = XmlArg(c, "xmlDoc")
         ' The screen sends the sample's number as SampsNo; tblSampleHdr keeps it as SamplesNo.
         ds.Tables(0).Columns("SampsNo").ColumnName = "SamplesNo"
         Return SaveDocument(ds, "SampNo", "SamplesNo", {"tblSampleAssort", "tblSampleFabricDtl", "tblSampleTrims", "tblProdProcess", "tblAPP"},
@@ -17,25 +17,25 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function kSampleCutSlipSave(ByVal c As SoapCall) As Object
-        Return SaveDocument(Document(c), "SCutSlipId", "SCutSlipNo", {"tblSample_CutSlipFabricDtl", "TblSample_CutSlipAssortDtl"})
+        Return SaveDocument(XmlArg(c, "xmlDoc"), "SCutSlipId", "SCutSlipNo", {"tblSample_CutSlipFabricDtl", "TblSample_CutSlipAssortDtl"})
     End Function
 
     Public Shared Function kSampleDispatchSave(ByVal c As SoapCall) As Object
-        Return SaveDocument(Document(c), "DispatchId", "DispatchNo", {"tblSample_DispatchDtl"})
+        Return SaveDocument(XmlArg(c, "xmlDoc"), "DispatchId", "DispatchNo", {"tblSample_DispatchDtl"})
     End Function
 
     ''' <summary>
     ''' The receipt's id (FabRecid), under which FabricImageSave keeps the swatches.
     ''' </summary>
     Public Shared Function FabricReceiptSave(ByVal c As SoapCall) As Object
-        Return SaveDocument(Document(c), "FabRecid", "Grn_no", {"tblFabricRecDtl"}, Nothing, True)
+        Return SaveDocument(XmlArg(c, "xmlDoc"), "FabRecid", "Grn_no", {"tblFabricRecDtl"}, Nothing, True)
     End Function
 
     ''' <summary>
     ''' The delivery note's id; each received line keeps what is issued of it (updateIssQty).
     ''' </summary>
     Public Shared Function FabricIssueSave(ByVal c As SoapCall) As Object
-        Dim result = SaveDocument(Document(c), "FabricIssue_id", "Gdn_no", {"tblFabricIssueDtl"}, Nothing, True)
+        Dim result = SaveDocument(XmlArg(c, "xmlDoc"), "FabricIssue_id", "Gdn_no", {"tblFabricIssueDtl"}, Nothing, True)
         Db.Run("update tblFabricRecDtl set updateIssQty = ifnull((select sum(Issue_Qty) from tblFabricIssueDtl where FabRecDtlId = tblFabricRecDtl.FabRecDtlid), 0)", Nothing)
         Return result
     End Function
@@ -63,7 +63,7 @@ Partial Public Class Operations
     ''' replaced; answers that id.
     ''' </summary>
     Public Shared Function BSamplePictureSave(ByVal c As SoapCall) As Object
-        Dim r = Document(c).Tables(0).Rows(0)
+        Dim r = XmlArg(c, "xmlDoc").Tables(0).Rows(0)
         Dim id = CLng(Val(r("MARKING_IMAGE_ID").ToString))
         If id = 0 Then id = CLng(Db.Run("select ifnull(max(MARKING_IMAGE_ID), 0) + 1 from ORDER_IMAGE_MARK", Nothing).Tables(0).Rows(0)(0))
         r("MARKING_IMAGE_ID") = id
@@ -246,17 +246,6 @@ Partial Public Class Operations
             ds.Tables.Add(name)
         Next
         Return New Rows(ds)
-    End Function
-
-    ''' <summary>
-    ''' The DataSet a screen sends as xmlDoc (its GetXml()).
-    ''' </summary>
-    Private Shared Function Document(ByVal c As SoapCall) As DataSet
-        Dim ds As New DataSet
-        For Each n As XmlNode In c.Arg("xmlDoc").ChildNodes
-            If n.NodeType = XmlNodeType.Element Then ds.ReadXml(New XmlNodeReader(n))
-        Next
-        Return ds
     End Function
 
     Private Shared Function Values(ByVal ParamArray nameAndValue() As Object) As Dictionary(Of String, Object)
