@@ -109,7 +109,7 @@ Public Class StartTests
     ' Every menu item shows as the user's rights (tblUserRights, through sGetUserRights) say.
     <Fact>
     Public Sub TheSeedUserLogsInAndTheMainWindowShowsTheMenusOfHisRights()
-        Server.Service().ExecuteQuery("insert into tblUserRights (UserId, MenuName, SlNo, Visible) values (1, 'mnuPreOrder', 90, 'Y'), (1, 'mnuPreCosting', 91, 'N')")
+        Server.Service().ExecuteQuery("update tblUserRights set Visible = 'N' where UserId = 1 and MenuName in ('mnuPreCosting', 'Sampling')")
         Dim login = Splash()
         Assert.Equal("TARGET GARMENTS", Field(login, "CmbCompany").Text)
         LogInWith(login, "ADMIN", "admin")
