@@ -15,8 +15,23 @@ Namespace CrystalDecisions.CrystalReports.Engine
         ''' <summary>The data source handed to the report as a whole.</summary>
         Public DataSource As Object
 
+        ''' <summary>The data of a layout built on an XML file: the file the program has just written for it.</summary>
+        Public ReadOnly XmlData As New DataSet
+
+        ''' <summary>
+        ''' A layout built on an XML file reads it when it is loaded: the program writes the file in
+        ''' C:\XmlData just before, so the newest one written there within the minute is read.
+        ''' </summary>
         Public Sub Load(ByVal FileName As String, Optional ByVal OpenMethod As Object = Nothing)
             Me.FileName = FileName
+            Dim Files As FileInfo()
+            Try
+                Files = New DirectoryInfo("C:\XmlData").GetFiles() ' (mono's Directory.Exists misses it under MONO_IOMAP)
+            Catch Ex As DirectoryNotFoundException
+                Return
+            End Try
+            Dim Newest = Files.Where(Function(F) F.Extension.ToLower() = ".xml").OrderByDescending(Function(F) F.LastWriteTime).FirstOrDefault()
+            If Newest IsNot Nothing AndAlso Newest.LastWriteTime > Date.Now.AddMinutes(-1) Then XmlData.ReadXml(Newest.FullName)
         End Sub
 
         Public Sub SetDataSource(ByVal DataSource As Object)
@@ -37,7 +52,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
         ''' <summary>The tables of the data source and of each database table given one.</summary>
         Public Function Tables() As List(Of DataTable)
             Dim List As New List(Of DataTable)
-            AddTables(List, DataSource)
+            AddTables(List, If(DataSource, XmlData))
             For Each Table In Database.Tables.All
                 AddTables(List, Table.DataSource)
             Next
