@@ -102,7 +102,7 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
-    ''' Pre costing print (CostSheetDoc): table 0 the header (with the amendment asked for), 1 to 3 the fabric, trim and process
+    ''' Pre costing print (CostSheetDoc): table 0 the header (with the amendment asked for: its number, date, by and reason), 1 to 3 the fabric, trim and process
     ''' totals, 4 the group names (each group's main fabric), 5 the break down totals, 6 the
     ''' attachments, 7 who made it and when, and 8 the amendment when lngAmendNo names one.
     ''' </summary>
@@ -115,13 +115,14 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
-    ''' The factory cost sheet as the buying house (Torsatra) prints it: the same rows.
+    ''' The factory cost sheet as the buying house (Torsatra) prints it: the same rows, but table 2
+    ''' holds each trim line (TTLCost, FromTorsatra), as the sheet sums the trims the factory pays.
     ''' </summary>
     Public Shared Function TorsatraFactoryCostPrinting(ByVal c As SoapCall) As Object
-        Return FactoryCostPrinting(c)
+        Return CostingPrint("tblFactoryCost", "tblFactoryCostAmendHdr", Val(c.Text("lngCostNo")), Val(c.Text("lngAmendNo")), True)
     End Function
 
-    Private Shared Function CostingPrint(ByVal prefix As String, ByVal amends As String, ByVal costNo As Long, ByVal amendNo As Long) As Rows
+    Private Shared Function CostingPrint(ByVal prefix As String, ByVal amends As String, ByVal costNo As Long, ByVal amendNo As Long, Optional ByVal trimLines As Boolean = False) As Rows
         Dim p As New Dictionary(Of String, Object)
         p("@CostNo") = costNo
         p("@AmendNo") = amendNo
@@ -132,12 +133,15 @@ Partial Public Class Operations
         Dim sql =
             "select H.*, ifnull(B.Buyer,'') as Buyer, ifnull(G.Garment,'') as Garment, ifnull(S.Season,'') as Season, ifnull(C.Company,'') as Company," &
             " ifnull(U.UOMDesc,'') as UOMDesc, ifnull(F.AccName,'') as FactoryName, @AmendNo as AmendNo," &
-            " ifnull((select strftime('%d/%m/%Y', AmendDt) from " & amends & " where CostNo = @CostNo and AmendNo = @AmendNo),'') as AmendDt from " & prefix & "Hdr H" &
+            " ifnull((select strftime('%d/%m/%Y', AmendDt) from " & amends & " where CostNo = @CostNo and AmendNo = @AmendNo),'') as AmendDt," &
+            " ifnull((select Amendby from " & amends & " where CostNo = @CostNo and AmendNo = @AmendNo),'') as Amendby," &
+            " ifnull((select AmendReason from " & amends & " where CostNo = @CostNo and AmendNo = @AmendNo),'') as AmendReason from " & prefix & "Hdr H" &
             " left join tblBuyerMst B on B.BuyerId = H.BuyerId left join tblGarmentMst G on G.GarmentId = H.GarmentId" &
             " left join tblSeasonMst S on S.SeasonId = H.SeasonId left join tblCompanyMst C on C.CompanyId = H.CompanyId" &
             " left join tblUOMMst U on U.UOMId = H.Qty_UOMId left join tblGenMst F on F.AccId = H.FactoryNameId where H.CostNo = @CostNo;" &
             "select count(*) as FabricRows, ifnull(sum(Cost_Dzn),0) as FabricCost from " & prefix & "FabricDtl where CostNo = @CostNo;" &
-            "select count(*) as TrimRows, ifnull(sum(Cost_Dzn),0) as TrimCost from " & prefix & "TrimDtl where CostNo = @CostNo;" &
+            If(trimLines, "select T.*, ifnull(T.Cost_Dzn,0) as TTLCost from " & prefix & "TrimDtl T where T.CostNo = @CostNo order by T.Slno;",
+               "select count(*) as TrimRows, ifnull(sum(Cost_Dzn),0) as TrimCost from " & prefix & "TrimDtl where CostNo = @CostNo;") &
             "select count(*) as ProcessRows, ifnull(sum(Cost_Dzn),0) as ProcessCost from " & prefix & "ProcessDtl where CostNo = @CostNo;" &
             "select " & String.Join(", ", groups) & " from " & prefix & "FabricDtl D left join tblFabricMst F on F.FabId = D.FabId where D.CostNo = @CostNo;" &
             "select count(*) as BreakDownRows, ifnull(sum(Group1),0) as Group1, ifnull(sum(Group2),0) as Group2, ifnull(sum(Group3),0) as Group3, ifnull(sum(Group4),0) as Group4 from " & prefix & "BreakDownDtl where CostNo = @CostNo;" &
