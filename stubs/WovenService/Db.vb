@@ -104,7 +104,7 @@ Public Module Db
         ' A table rebuilt from a query: IF EXISTS (... sysobjects ...) DROP TABLE, SELECT ... INTO.
         sql = Regex.Replace(sql, "^\s*if\s+exists\s*\(\s*select\s+\*\s+from\s+sysobjects\s+where\s+name\s*=\s*\x01\d+\x01\s*\)\s*drop\s+table\s+(\w+)", "drop table if exists $1", ic)
         sql = Regex.Replace(sql, "^\s*select\s+(.*?)\s+into\s+(\w+)\s+from\s+", "create table $2 as select $1 from ", ic Or RegexOptions.Singleline)
-        Dim top = Regex.Match(sql, "^\s*select\s+(distinct\s+)?top\s+(\d+)\s+", ic)
+        Dim top = Regex.Match(sql, "^\s*select\s+(distinct\s+)?top\s+\(?(\d+)\)?\s*", ic)
         If top.Success Then sql = "select " & top.Groups(1).Value & sql.Substring(top.Length).TrimEnd().TrimEnd(";"c) & " limit " & top.Groups(2).Value
         sql = Rewrite(sql, "year", Function(a) "cast(strftime('%Y'," & a(0) & ") as integer)")
         sql = Rewrite(sql, "month", Function(a) "cast(strftime('%m'," & a(0) & ") as integer)")
