@@ -573,6 +573,11 @@ Namespace Microsoft.Office.Interop.Excel
                             Dim Values = CType(NewValue, Array)
                             Dim I = Values.GetLowerBound(0) + R - Row1, J = Values.GetLowerBound(1) + C - Column1
                             Worksheet.SetValue(R, C, If(I <= Values.GetUpperBound(0) AndAlso J <= Values.GetUpperBound(1), Values.GetValue(I, J), Nothing))
+                        ElseIf TypeOf NewValue Is Array Then
+                            ' A one-dimensional array is a row: its items go across the columns.
+                            Dim Values = CType(NewValue, Array)
+                            Dim J = Values.GetLowerBound(0) + C - Column1
+                            Worksheet.SetValue(R, C, If(J <= Values.GetUpperBound(0), Values.GetValue(J), Nothing))
                         Else
                             Worksheet.SetValue(R, C, NewValue)
                         End If
