@@ -209,10 +209,10 @@ Partial Public Class Operations
         Dim versions = " from (select *, 100 as AmendNo from {0} where CostNo = @CostNo union all select * from {1} where CostNo = @CostNo) D"
         Dim sqls As New List(Of KeyValuePair(Of String, String))
         sqls.Add(New KeyValuePair(Of String, String)("tblNoofAmends", "select count(*) + 1 as NoofAmends from " & prefix & "AmendHdr where CostNo = @CostNo"))
-        ' The factory review shows the approved group only (Groups), with its main fabric's Cons and Rate.
+        ' The reviews show the approved group (CnfGroup; Groups its value), with its main fabric's Cons and Rate.
         Dim mainFabric = "(select F.{0} from " & prefix & "FabricDtl F where F.CostNo = @CostNo and F.MainFabric = 'Y' and F.GroupList = 'Group' || max(1, ifnull(cast(H.CnfGroup as integer),1)))"
         sqls.Add(New KeyValuePair(Of String, String)("tblCostingSummary", "select D.CostBreakDown, D.Group1, D.Group2, D.Group3, D.Group4, D.Slno, D.AmendNo," &
-            " case cast(H.CnfGroup as integer) when 2 then D.Group2 when 3 then D.Group3 when 4 then D.Group4 else D.Group1 end as Groups," &
+            " case cast(H.CnfGroup as integer) when 2 then D.Group2 when 3 then D.Group3 when 4 then D.Group4 else D.Group1 end as Groups, max(1, ifnull(cast(H.CnfGroup as integer),1)) as CnfGroup," &
             " ifnull(" & String.Format(mainFabric, "Cons") & ",0) as Cons, ifnull(" & String.Format(mainFabric, "Rate") & ",0) as Rate" &
             String.Format(versions, prefix & "BreakDownDtl", prefix & "AmendBreakDownDtl") & " join " & prefix & "Hdr H on H.CostNo = @CostNo order by D.Slno, D.AmendNo"))
         sqls.Add(New KeyValuePair(Of String, String)("tblFabricDetails", "select " & String.Join(", ", groups) & " from " & prefix & "FabricDtl D left join tblFabricMst F on F.FabId = D.FabId where D.CostNo = @CostNo"))
