@@ -20,7 +20,8 @@ Public Class CostingTests
                          "insert into tblDivMst (DivId, Division) values (501, 'MENS')",
                          "insert into tblGarmentMst (GarmentId, Garment) values (501, 'SHIRT')",
                          "insert into tblFabricMst (FabId, ItemCode) values (501, 'POPLIN 40S')",
-                         "insert into tblTrimMst (TrimId, ItemDesc) values (501, 'BUTTON 18L')",
+                         "insert into tblTrimMst (TrimId, ItemCode, ItemDesc, UOMId, RateUOMId, Rate, Currency, Active, ItemType, CatId) values (501, 'BTN18', 'BUTTON 18L', 501, 501, 0.1, 'USD', 'Y', 'BUTTON', 501)",
+                         "insert into tblCatMst (CatId, CatDesc) values (501, 'ACCESSORIES')",
                          "insert into tblSalesCountryMst (CountryId, CountryName) values (501, 'NORWAY')",
                          "update tblParameters set FinYear = '2026' where CompanyId = 1"}
             server.Service().ExecuteQuery(query)
@@ -240,6 +241,8 @@ Public Class CostingTests
         Assert.True(Report IsNot Nothing, String.Join(" | ", Said))
         Assert.EndsWith("POPLIN 40S", Report.Parameters().Find(Function(p) p.Key = "Group1").Value)
         Assert.StartsWith("Administrator", Report.Parameters().Find(Function(p) p.Key = "CreatedBy").Value)
+        ' The sheet's rows, from the file the print writes for it.
+        Assert.Contains(Report.Tables(), Function(t) t.Columns.Contains("Style") AndAlso t.Rows.Count = 1 AndAlso CStr(t.Rows(0)("Style")) = "ST-901")
         f.Close()
     End Sub
 
@@ -256,11 +259,15 @@ Public Class CostingTests
         Dim said = Answering(Sub() Click(f, "Save"), "No", "OK")
         Assert.Contains("Amendment No : 1", said)
         Assert.Contains("Record Updated", said)
+        ' The sheet sent for approval names the amendment and sums the trims the factory pays.
+        Dim sent = f.CrystalForAttachment1(costNo, 1)
+        Assert.Equal("Amend By : ADMIN", sent.Parameters().Find(Function(p) p.Key = "Amendedby").Value.Split(","c).Last().Trim())
+        Assert.EndsWith("1.200", sent.Parameters().Find(Function(p) p.Key = "Trims_GTotal").Value)
         f.Close()
         Dim review As New Target.frmFactorycostreview
         review.Show()
         Find(Of TextBox)(review, "txtcostNo").Tag = costNo
-        Answering(Sub() CType(review.Controls.Find("cmdExecute", True)(0), Button).PerformClick(), "OK")
+        Assert.Empty(Answering(Sub() CType(review.Controls.Find("cmdExecute", True)(0), Button).PerformClick(), "OK"))
         Dim summary = Find(Of AxFPSpread.AxvaSpread)(review, "grdCostSummary")
         Assert.Equal(3, summary.MaxCols)
         review.Close()
@@ -291,7 +298,7 @@ Public Class CostingTests
         Dim review As New Target.frmcostreview
         review.Show()
         Find(Of TextBox)(review, "txtcostNo").Tag = costNo
-        Answering(Sub() CType(review.Controls.Find("cmdExecute", True)(0), Button).PerformClick(), "OK")
+        Assert.Empty(Answering(Sub() CType(review.Controls.Find("cmdExecute", True)(0), Button).PerformClick(), "OK"))
         Dim summary = Find(Of AxFPSpread.AxvaSpread)(review, "grdCostSummary")
         Assert.Equal(9, summary.MaxCols)
         review.Close()
@@ -429,9 +436,16 @@ Public Class CostingTests
                 grid.Col = 13 : Assert.Equal("$4.00", grid.Text)
                 grid.Col = 14 : Assert.Equal("$6.00", grid.Text)
                 grid.Col = 15 : Assert.Equal("$4000", grid.Text)
+                grid.Col = 21 : Assert.Equal("1000", grid.Text)
             End If
         Next
         Assert.True(found, String.Join(" | ", Said))
+        ' Print: the report's rows carry each IPO's order numbers.
+        Answering(Sub() CType(f.Controls.Find("ButtonPrint", True)(0), Button).PerformClick(), "OK")
+        Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+        Dim printed = CType(CType(viewer.Controls(0), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources(0).Value, DataTable)
+        Assert.Equal("PO-906", printed.Select("Ipono = 906")(0)("PONO"))
+        viewer.Close()
         f.Close()
     End Sub
 
@@ -467,6 +481,40 @@ Public Class CostingTests
         Assert.True(saved.Rows.Count = 1, String.Join(" | ", said))
         Assert.Equal("WASHING|2|1.8|507", String.Join("|", saved.Rows(0).ItemArray))
         f.Close()
+    End Sub
+
+    ' The sheet's trims help: its query goes lower-cased, and the active trim is still found.
+    <Fact>
+    Public Sub TheTrimsHelpFindsTheActiveTrim()
+        Dim found As Target.clsGblSearch.TrimCodeType
+        Answering(Sub() found = New Target.clsGblSearch().TrimITemCodee("", "", 1, True, "M"), "OK")
+        Assert.True(found.Ret)
+        Assert.Equal("501|BUTTON 18L", found.TrimID & "|" & found.TrimDesc)
+    End Sub
+
+    ' An approved costing amended: its approved prices become its cost rate, and the order line
+    ' made on it takes the buyer price when the user agrees.
+    <Fact>
+    Public Sub AnApprovedCostingAmendedGivesItsBuyerPriceToTheOrder()
+        Dim sheet = SaveCosting("precost", "ST-911")
+        Dim costNo = CInt(Find(Of TextBox)(sheet, "txtCostNo").Tag)
+        Dim costSno = Find(Of TextBox)(sheet, "txtCostNo").Text
+        sheet.Close()
+        Dim service = Server.Service()
+        service.ExecuteQuery("update tblPreCostHdr set AppFlag = 'Y', CnfGroup = '1' where CostNo = " & costNo)
+        service.ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, Style, Qty, Rate, CostNo) values (9110, 911, 1, 501, 'PO-911', 'ST-911', 100, 1, " & costNo & ")")
+        Dim f As New Target.FrmPreCosting With {.Tag = "precost"}
+        f.Show()
+        Find(Of TextBox)(f, "txtCostNo").Text = costSno
+        Answering(Sub() Click(f, "Help"), "OK")
+        Click(f, "Edit")
+        Assert.True(Find(Of CheckBox)(f, "ChkAmendment").Checked)
+        Dim said = Answering(Sub() Click(f, "Save"), "buyer price=>Yes", "No", "OK")
+        Assert.Contains("Record Updated", said)
+        f.Close()
+        Dim price = Rows(service, "select ArrivedPrice_Buyer from tblPreCostHdr where CostNo = " & costNo).Rows(0)(0)
+        Assert.True(Val(price) > 0)
+        Assert.Equal(Val(price), Val(Rows(service, "select Rate from tblOrderDtl where OrderId = 9110").Rows(0)(0)))
     End Sub
 
     ' The sheet's fabric rule: each ticked row costs its consumption times its rate, the rows add up
