@@ -573,7 +573,7 @@ Public Class frmParameters
     ''' Wired only to LostFocus of numeric boxes in Init, not to the company box. Focus goes back to
     ''' a box with a non-numeric entry, and its name is appended to the message.
     ''' </summary>
-    Private Sub tbcompany_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbcompany.TextChanged
+    Private Sub tbcompany_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim obj As TextBox
         obj = CType(sender, TextBox)
         If obj.Text = "" Then

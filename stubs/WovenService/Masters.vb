@@ -28,8 +28,8 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
-    ''' Writes the rows into the table: a row whose key names a record updates it, any other row
-    ''' is added (under a new key when its key is 0).
+    ''' Writes the rows into the table: a row whose key names a record updates it (or removes it
+    ''' when its Optype is Delete), any other row is added (under a new key when its key is 0).
     ''' Columns that the table lacks are left aside. Answers the key of the last row.
     ''' </summary>
     Private Shared Function StoreMaster(ByVal t As DataTable, ByVal table As String, ByVal key As String) As Long
@@ -44,6 +44,10 @@ Partial Public Class Operations
                 values("@p" & values.Count) = r(col)
             Next
             values("@Id") = id
+            If String.Compare(MasterField(r, "Optype"), "Delete", True) = 0 Then
+                Db.Run("delete from [" & table & "] where [" & key & "] = @Id", values)
+                Continue For
+            End If
             Dim exists = id > 0 AndAlso Db.Run("select 1 from [" & table & "] where [" & key & "] = @Id", values).Tables(0).Rows.Count > 0
             If exists Then
                 Dim sets As New List(Of String)
