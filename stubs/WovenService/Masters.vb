@@ -29,7 +29,8 @@ Partial Public Class Operations
 
     ''' <summary>
     ''' Writes the rows into the table: a row whose key names a record updates it (or removes it
-    ''' when its Optype is Delete), any other row is added (under a new key when its key is 0).
+    ''' when its Optype is Delete), any other row is added (under a new key when its key is 0 or
+    ''' its Optype is New).
     ''' Columns that the table lacks are left aside. Answers the key of the last row.
     ''' </summary>
     Private Shared Function StoreMaster(ByVal t As DataTable, ByVal table As String, ByVal key As String) As Long
@@ -49,6 +50,8 @@ Partial Public Class Operations
                 Continue For
             End If
             Dim exists = id > 0 AndAlso Db.Run("select 1 from [" & table & "] where [" & key & "] = @Id", values).Tables(0).Rows.Count > 0
+            ' A New row whose screen still holds the key of a record shown before is another record.
+            If exists AndAlso String.Compare(MasterField(r, "Optype"), "New", True) = 0 Then exists = False : id = 0
             If exists Then
                 Dim sets As New List(Of String)
                 For i = 0 To names.Count - 1
@@ -461,8 +464,9 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function UserRet(ByVal c As SoapCall) As Object
-        Return MasterRead("select U.*, ifnull(S1.UserName, '') as Supervisor1, ifnull(S2.UserName, '') as Supervisor2, U.LCRequstMailId as LCRequstMail " &
+        Return MasterRead("select U.*, ifnull(S1.UserName, '') as Supervisor1, ifnull(S2.UserName, '') as Supervisor2, ifnull(L.UserName, '') as LCRequstMail " &
                     "from tblUserMst U left join tblUserMst S1 on S1.UserId = U.Supr1UserId left join tblUserMst S2 on S2.UserId = U.Supr2UserId " &
+                    "left join tblUserMst L on L.UserId = U.LCRequstMailId " &
                     "where U.UserId = @p0", Val(c.Text("lngUserid")))
     End Function
 
