@@ -221,11 +221,12 @@ Public Module Db
 
     ''' <summary>
     ''' A string literal holding a date as the program writes them (dd/MM/yyyy or dd-MM-yyyy,
-    ''' yyyyMMdd, yyyy/MM/dd, each with or without a time) becomes yyyy-MM-dd.
+    ''' yyyyMMdd, yyyy/MM/dd, each with or without a time, and SQLDateFormat's MM/dd/yyyy with
+    ''' hours and minutes) becomes yyyy-MM-dd.
     ''' </summary>
     Private Function IsoDate(ByVal literal As String) As String
         Dim s = literal.Substring(1, literal.Length - 2).Trim()
-        Dim formats = {"dd/MM/yyyy", "d/M/yyyy", "dd-MM-yyyy", "yyyyMMdd", "yyyy/MM/dd", "dd-MMM-yyyy", "d-MMM-yyyy", "dd/MM/yyyy HH:mm:ss", "dd/MM/yyyy hh:mm:ss tt"}
+        Dim formats = {"dd/MM/yyyy", "d/M/yyyy", "dd-MM-yyyy", "yyyyMMdd", "yyyy/MM/dd", "dd-MMM-yyyy", "d-MMM-yyyy", "dd/MM/yyyy HH:mm:ss", "dd/MM/yyyy hh:mm:ss tt", "MM/dd/yyyy HH:mm"}
         Dim d As Date
         If Not Date.TryParseExact(s, formats, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Return literal
         Return "'" & d.ToString(IIf(d.TimeOfDay.Ticks = 0, "yyyy-MM-dd", "yyyy-MM-dd HH:mm:ss")) & "'"

@@ -173,7 +173,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function rCompanyDet(ByVal c As SoapCall) As Object
-        Return MasterRead("select * from tblCompanyMst where CompanyId = @p0", Val(c.Text("lngCompanyId")))
+        Return MasterRead("select C.*, ifnull(G.AccName, '') as CBankName from tblCompanyMst C left join tblGenMst G on G.AccId = C.BankId where C.CompanyId = @p0", Val(c.Text("lngCompanyId")))
     End Function
 
     Public Shared Function rBuyerDet(ByVal c As SoapCall) As Object
