@@ -68,8 +68,39 @@ Public Module Db
         Dim file = Path.Combine(Path.Combine(Folder, "procedures"), name & ".sql")
         If Not IO.File.Exists(file) Then Throw New ArgumentException("The server stand-in has no procedure " & name)
         Dim sql = Regex.Replace(IO.File.ReadAllText(file), "\{(@\w+)\}", Function(m) If(parameters IsNot Nothing AndAlso parameters.ContainsKey(m.Groups(1).Value), Translate(Text(parameters(m.Groups(1).Value))), ""))
+        If parameters IsNot Nothing Then
+            For Each p In parameters
+                XmlTables(p.Key, p.Value)
+            Next
+        End If
         Return Run(sql, parameters)
     End Function
+
+    ''' <summary>
+    ''' A parameter that holds a DataSet's XML, which a procedure reads as SQL Server's OPENXML
+    ''' does, is handed to the procedure as temp tables: the table tblX of @doc is doc_tblX, all text.
+    ''' </summary>
+    Private Sub XmlTables(ByVal name As String, ByVal value As Object)
+        If Not TypeOf value Is String OrElse Not CStr(value).TrimStart().StartsWith("<") Then Return
+        Dim ds As New DataSet
+        Try
+            ds.ReadXml(New StringReader(CStr(value)))
+        Catch ex As Xml.XmlException
+            Return
+        End Try
+        For Each t As DataTable In ds.Tables
+            Dim table = "temp.[" & name.TrimStart("@"c) & "_" & t.TableName & "]"
+            Dim columns = t.Columns.Cast(Of DataColumn).Select(Function(col) "[" & col.ColumnName & "]")
+            Run("drop table if exists " & table & "; create table " & table & " (" & String.Join(",", columns) & ")", Nothing)
+            For Each r As DataRow In t.Rows
+                Dim values As New Dictionary(Of String, Object)
+                For Each col As DataColumn In t.Columns
+                    values("@v" & values.Count) = r(col)
+                Next
+                Run("insert into " & table & " values (" & String.Join(",", values.Keys) & ")", values)
+            Next
+        Next
+    End Sub
 
     ''' <summary>
     ''' A value as the program reads it in text: null empty, dates as SQL Server gives them.
