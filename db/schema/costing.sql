@@ -57,9 +57,10 @@ create table tblFactoryCostAmendHdr as select * from tblPreCostAmendHdr where 0;
 -- The costing lists the lookups show.
 create view preCostHdr as
   select H.*, H.CostSno as CostsNo, ifnull(B.Buyer,'') as Buyer, ifnull(G.Garment,'') as Garment,
-         ifnull(F.AccName,'') as FactoryName
+         ifnull(F.AccName,'') as FactoryName, ifnull(S.Season,'') as Season, ifnull(D.Division,'') as Division
   from tblPreCostHdr H left join tblBuyerMst B on B.BuyerId = H.BuyerId
-  left join tblGarmentMst G on G.GarmentId = H.GarmentId left join tblGenMst F on F.AccId = H.FactoryNameId;
+  left join tblGarmentMst G on G.GarmentId = H.GarmentId left join tblGenMst F on F.AccId = H.FactoryNameId
+  left join tblSeasonMst S on S.SeasonId = H.SeasonId left join tblDivMst D on D.DivId = H.DivId;
 create view FactoryCostHdr as
   select H.*, H.CostSno as CostsNo, ifnull(B.Buyer,'') as Buyer, ifnull(G.Garment,'') as Garment,
          ifnull(F.AccName,'') as FactoryName

@@ -150,7 +150,7 @@ Public Module Db
                                        Return "cast(" & m.Groups(1).Value & " as " & SqliteType(m.Groups(2).Value) & ")"
                                    End Function)
         ' SQL Server compares text without regard to case (the program sends lower-cased lookups).
-        sql = Regex.Replace(sql, "(=|<>|!=)(\s*\x01\d+\x01)", "$1$2 collate nocase")
+        sql = Regex.Replace(sql, "(=|<>|!=)(\s*\x01\d+\x01)", "$1$2 collate nocase ")
         sql = SplitSelects(sql)
         Return Regex.Replace(sql, ChrW(1) & "(\d+)" & ChrW(1), Function(m) literals(CInt(m.Groups(1).Value)))
     End Function

@@ -135,6 +135,8 @@ Partial Public Class Operations
         Return MasterDone(Sub()
                         Dim id = StoreMaster(MasterTable(ds, "tblBuyerMst"), "tblBuyerMst", "BuyerId")
                         If ds.Tables.Contains("tblcountryDtl") Then ReplaceDetails(ds.Tables("tblcountryDtl"), "tblcountryDtl", "BuyerId", id)
+                        ' The buyer's countries are read back (buyer master, sales country help) from tblCountryAssignDtl.
+                        If ds.Tables.Contains("tblcountryDtl") Then ReplaceDetails(ds.Tables("tblcountryDtl"), "tblCountryAssignDtl", "BuyerId", id)
                     End Sub)
     End Function
 
