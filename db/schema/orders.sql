@@ -99,10 +99,10 @@ SELECT D.OrderId, D.IPONO, D.OrderNo, D.OrderSLNo, D.ModelNo, D.ArtNo, D.Style, 
        D.CostNo, D.FabSpec, D.TrimSpec, D.PropSpec, D.FabLockDt, D.TrimLockDt, D.Assorted,
        D.Closed, D.Cancelled, H.OrderType, H.GarmentType, H.Sample,
        ifnull((SELECT sum(A.Qty) FROM tblAssortDtl A WHERE A.OrderId = D.OrderId), 0) AS AssortQty,
-       D.CompanyId, C.Company, D.BuyerId, B.Buyer, B.ShCode AS BShCode,
-       B.GBuyerId AS BuyerGroupId, G.Buyer AS BuyerGroup,
-       D.GarmentId, GM.Garment, D.SeasonId, S.Season, D.CountryId, CO.Country,
-       H.Division_Id, DV.Division, H.SampleTypeId, ST.SampleType, H.UserId, U.UserName
+       D.CompanyId, ifnull(C.Company,'') AS Company, D.BuyerId, ifnull(B.Buyer,'') AS Buyer, ifnull(B.ShCode,'') AS BShCode,
+       B.GBuyerId AS BuyerGroupId, ifnull(G.Buyer,'') AS BuyerGroup,
+       D.GarmentId, ifnull(GM.Garment,'') AS Garment, D.SeasonId, ifnull(S.Season,'') AS Season, D.CountryId, ifnull(CO.Country,'') AS Country,
+       H.Division_Id, ifnull(DV.Division,'') AS Division, H.SampleTypeId, ifnull(ST.SampleType,'') AS SampleType, H.UserId, ifnull(U.UserName,'') AS UserName
 FROM tblOrderDtl D
 JOIN tblOrderHdr H ON H.IPONO = D.IPONO
 LEFT JOIN tblCompanyMst C ON C.CompanyId = D.CompanyId

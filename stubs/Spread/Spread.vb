@@ -704,6 +704,8 @@ Namespace AxFPSpread
                 Select Case value
                     Case FPSpread.ActionConstants.ActionActiveCell, FPSpread.ActionConstants.ActionGotoCell
                         SetActiveCell(mCol, mRow)
+                        ' A header cell made active by the program (a size typed or looked up there).
+                        If mRow = 0 Then mActiveRow = 0 : Invalidate()
                     Case FPSpread.ActionConstants.ActionSelectBlock
                         Invalidate()
                     Case FPSpread.ActionConstants.ActionClear
@@ -1205,7 +1207,8 @@ Namespace AxFPSpread
                 Case Keys.Up, Keys.Down, Keys.Left, Keys.Right, Keys.Tab, Keys.PageUp, Keys.PageDown, Keys.Home, Keys.End, Keys.Enter
                     Navigate(e.KeyCode, e.Shift) : Return True
                 Case Keys.F2
-                    BeginEdit(Nothing) : Return True
+                    If mActiveRow > 0 Then BeginEdit(Nothing)
+                    Return True
                 Case Keys.Space
                     Return ClickCell(mActiveCol, mActiveRow)
             End Select

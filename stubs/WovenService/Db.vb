@@ -9,7 +9,19 @@ Public Module Db
     Private Connection As SqliteConnection
     Private ReadOnly Folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "db")
 
+    ''' <summary>
+    ''' SQL Server's comparison of text: case and trailing spaces do not count.
+    ''' </summary>
+    <SqliteFunction(Name:="sqlserver", FuncType:=FunctionType.Collation)>
+    Public Class SqlServerCollation
+        Inherits SqliteFunction
+        Public Overrides Function Compare(ByVal x As String, ByVal y As String) As Integer
+            Return String.Compare(x.TrimEnd(" "c), y.TrimEnd(" "c), StringComparison.OrdinalIgnoreCase)
+        End Function
+    End Class
+
     Public Sub Open(ByVal file As String)
+        SqliteFunction.RegisterFunction(GetType(SqlServerCollation))
         Dim isNew = Not IO.File.Exists(file)
         Connection = New SqliteConnection("Data Source=" & file & ";Version=3")
         Connection.Open()
@@ -149,8 +161,9 @@ Public Module Db
                                        Dim m = Regex.Match(a(0), "^(.*)\s+as\s+(\w+)\s*(\([^)]*\))?\s*$", ic Or RegexOptions.Singleline)
                                        Return "cast(" & m.Groups(1).Value & " as " & SqliteType(m.Groups(2).Value) & ")"
                                    End Function)
-        ' SQL Server compares text without regard to case (the program sends lower-cased lookups).
-        sql = Regex.Replace(sql, "(=|<>|!=)(\s*\x01\d+\x01)", "$1$2 collate nocase ")
+        ' SQL Server compares text without regard to case or trailing spaces (the program sends lower-cased
+        ' lookups, and some literals end in a space).
+        sql = Regex.Replace(sql, "(=|<>|!=)(\s*\x01\d+\x01)", "$1$2 collate sqlserver ")
         sql = SplitSelects(sql)
         Return Regex.Replace(sql, ChrW(1) & "(\d+)" & ChrW(1), Function(m) literals(CInt(m.Groups(1).Value)))
     End Function

@@ -72,7 +72,7 @@ Partial Public Class Operations
             " left join tblGarmentMst g on g.GarmentId = h.F_GarmentId left join tblSalesCountryMst sc on sc.CountryId = h.SCountryId" &
             " where h.IpoNo = @IpoNo; select 'TableName1';" &
             "select o.*, ifnull(cn.Country,'') as Country, ifnull(st.StylishDesc,'') as Stylish," &
-            " case when o.FacDelDt = '19000101' then o.FacDelDt else strftime('%d/%m/%Y', o.FacDelDt) end as DelDt" &
+            " case when o.FacDelDt = '1900-01-01' then '19000101' else strftime('%d/%m/%Y', o.FacDelDt) end as DelDt" &
             " from tblOrderDtl o left join tblCountryMst cn on cn.CountryId = o.CountryId left join tblStylishMst st on st.StylishId = o.StylishId" &
             " where o.IpoNo = @IpoNo order by o.OrderSLNo; select 'TableName2';" &
             "select cd.*, ifnull(cn.Country,'') as Country from tblOrderCountryDtl cd left join tblCountryMst cn on cn.CountryId = cd.CountryID" &
@@ -212,7 +212,7 @@ Partial Public Class Operations
             " ifnull(sz.Sizes,'') as GarSize, s.Garment_SizeId as Garment_SizeId_, s.Pos, s.QtyPcs, s.Cons, s.Allow, s.Estimate," &
             " ifnull(qu.UOMCode,'') as QtyUom, s.Qty_UOMID as Qty_UOMID_, s.Rate, ifnull(ru.UOMCode,'') as RateUom, s.Rate_UOMId as Rate_UOMId_," &
             " s.Amount, s.Currc, s.Source, s.SuppliedBy, ifnull(v.AccName,'') as Vendor, s.VendorId as VendorId_, s.Remarks, s.InsertId as InsertId_," &
-            " case when s.FabReqDt in ('', '19000101') then '' else strftime('%d/%m/%Y', s.FabReqDt) end as FabReqDt, s.SpNo as SPNO" &
+            " case when s.FabReqDt in ('', '1900-01-01') then '' else strftime('%d/%m/%Y', s.FabReqDt) end as FabReqDt, s.SpNo as SPNO" &
             " from tblFabSpec s left join tblFabricMst f on f.FabId = s.FabId left join tblColorMst fc on fc.ColorId = s.Fabric_ColorId" &
             " left join tblStylishMst st on st.StylishId = s.StylishId left join QryBookedOrders o on o.OrderId = s.OrderId" &
             " left join tblColorMst cl on cl.ColorId = s.Garment_ColorId left join tblSizeMst sz on sz.SizeId = s.Garment_SizeId" &
@@ -322,7 +322,7 @@ Partial Public Class Operations
             " ifnull(cu.UOMCode,'') as ConsUom, s.Cons_UOMId as Cons_UOMId_, s.Allow, s.Estimate, ifnull(qu.UOMCode,'') as QtyUom, s.Qty_UOMID as Qty_UOMID_," &
             " s.Rate, ifnull(ru.UOMCode,'') as RateUom, s.Rate_UOMId as Rate_UOMId_, s.Amount, s.Currc, s.Source, s.ItemType as ItemType_," &
             " s.SuppliedBy, ifnull(v.AccName,'') as Vendor, s.VendorId as VendorId_, s.Remarks, s.InsertId as InsertId_," &
-            " case when s.TrimReqDt in ('', '19000101') then '' else strftime('%d/%m/%Y', s.TrimReqDt) end as TrimReqDt, s.Spno as SPNO" &
+            " case when s.TrimReqDt in ('', '1900-01-01') then '' else strftime('%d/%m/%Y', s.TrimReqDt) end as TrimReqDt, s.Spno as SPNO" &
             " from tblTrimSpec s left join tblStylishMst st on st.StylishId = s.StylishId left join QryBookedOrders o on o.OrderId = s.OrderId" &
             " left join tblColorMst cl on cl.ColorId = s.Garment_ColorId left join tblSizeMst sz on sz.SizeId = s.Garment_SizeId" &
             " left join tblUOMMst cu on cu.UOMId = s.Cons_UOMId left join tblUOMMst qu on qu.UOMId = s.Qty_UOMID" &
@@ -592,7 +592,7 @@ Partial Public Class Operations
                     If String.Equals(dc.ColumnName, name, StringComparison.OrdinalIgnoreCase) Then value = r(dc)
                 Next
                 If value Is Nothing Then Continue For
-                If (name.EndsWith("Dt") OrElse name.EndsWith("Date")) AndAlso name <> "DelDt" AndAlso Regex.IsMatch(CStr(value), "^\d{8}$") AndAlso CStr(value) <> "19000101" Then
+                If (name.EndsWith("Dt") OrElse name.EndsWith("Date")) AndAlso name <> "DelDt" AndAlso Regex.IsMatch(CStr(value), "^\d{8}$") Then
                     value = CStr(value).Substring(0, 4) & "-" & CStr(value).Substring(4, 2) & "-" & CStr(value).Substring(6, 2)
                 End If
             End If
