@@ -164,6 +164,7 @@ Public Module Db
         ' SQL Server compares text without regard to case or trailing spaces (the program sends lower-cased
         ' lookups, and some literals end in a space).
         sql = Regex.Replace(sql, "(=|<>|!=)(\s*\x01\d+\x01)", "$1$2 collate sqlserver ")
+        sql = Regex.Replace(sql, "([\w.\]]+)(\s+not)?(\s+in\s*\(\s*\x01\d+\x01(\s*,\s*\x01\d+\x01)*\s*\))", "$1 collate sqlserver$2$3", ic)
         sql = SplitSelects(sql)
         Return Regex.Replace(sql, ChrW(1) & "(\d+)" & ChrW(1), Function(m) literals(CInt(m.Groups(1).Value)))
     End Function

@@ -126,7 +126,7 @@ Partial Public Class Operations
         If c.Text("Optype") = "Size" Then
             Return New Rows(Db.Run("select ASize, SizeId from tblAssortDtl where OrderId = @OrderId group by SizeSlNo, ASize, SizeId order by SizeSlNo", key))
         End If
-        Return New Rows(Db.Run("select h.AssortType as Type, ifnull(cl.ColorCode,'') as ColorCode, h.Color as ColorDesc, h.ColorId," &
+        Return New Rows(Db.Run("select h.AssortType as Type, ifnull(cl.ColorCode,'') as ColorCode, ifnull(cl.ColorDesc, h.Color) as ColorDesc, h.ColorId," &
             " h.Allow as HdrAllow, h.AssortId, h.Rate as HdrRate, 0 as TranQty, h.OrderQty as HdrOrderQty, h.Qty as HdrQty," &
             " d.OrderQty as DtlOrderQty, d.Qty as DtlQty, d.Ratio, d.ASize, d.SizeId" &
             " from tblAssortHdr h join tblAssortDtl d on d.AssortId = h.AssortId left join tblColorMst cl on cl.ColorId = h.ColorId" &
