@@ -116,7 +116,7 @@ Public Module Db
     ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., with (nolock), ISNULL,
     ''' GETDATE, LEN, SUBSTRING, + joining strings, TOP, YEAR/MONTH/DAY, DATEPART, DATEDIFF in days, DATENAME of the weekday, CONVERT (with a date style) and CAST to SQL
     ''' Server types, a table dropped when it exists and SELECT INTO, back-to-back selects, and date strings in the program's formats (dd/MM/yyyy, yyyyMMdd) as
-    ''' yyyy-MM-dd, the form the dates are kept in.
+    ''' yyyy-MM-dd, the form the dates are kept in; text compared with a string, as SQL Server does, without regard to case.
     ''' </summary>
     Public Function Translate(ByVal sql As String) As String
         Dim literals As New List(Of String)
@@ -136,7 +136,7 @@ Public Module Db
         ' A table rebuilt from a query: IF EXISTS (... sysobjects ...) DROP TABLE, SELECT ... INTO.
         sql = Regex.Replace(sql, "^\s*if\s+exists\s*\(\s*select\s+\*\s+from\s+sysobjects\s+where\s+name\s*=\s*\x01\d+\x01\s*\)\s*drop\s+table\s+(\w+)", "drop table if exists $1", ic)
         sql = Regex.Replace(sql, "^\s*select\s+(.*?)\s+into\s+(\w+)\s+from\s+", "create table $2 as select $1 from ", ic Or RegexOptions.Singleline)
-        Dim top = Regex.Match(sql, "^\s*select\s+(distinct\s+)?top\s+(\d+)\s+", ic)
+        Dim top = Regex.Match(sql, "^\s*select\s+(distinct\s+)?top\s+\(?(\d+)\)?\s*", ic)
         If top.Success Then sql = "select " & top.Groups(1).Value & sql.Substring(top.Length).TrimEnd().TrimEnd(";"c) & " limit " & top.Groups(2).Value
         sql = Rewrite(sql, "year", Function(a) "cast(strftime('%Y'," & a(0) & ") as integer)")
         sql = Rewrite(sql, "month", Function(a) "cast(strftime('%m'," & a(0) & ") as integer)")
@@ -150,6 +150,9 @@ Public Module Db
                                        Dim m = Regex.Match(a(0), "^(.*)\s+as\s+(\w+)\s*(\([^)]*\))?\s*$", ic Or RegexOptions.Singleline)
                                        Return "cast(" & m.Groups(1).Value & " as " & SqliteType(m.Groups(2).Value) & ")"
                                    End Function)
+        ' SQL Server compares text without regard to case (its default collation); the helps send
+        ' their query lower-cased, so a string compared with a column is compared so here too.
+        sql = Regex.Replace(sql, "(<>|!=|[<>]?=)(\s*)(\x01\d+\x01)", "$1$2$3 collate nocase ")
         sql = SplitSelects(sql)
         Return Regex.Replace(sql, ChrW(1) & "(\d+)" & ChrW(1), Function(m) literals(CInt(m.Groups(1).Value)))
     End Function
