@@ -219,7 +219,7 @@ Public Class frmOthReceipt
 
         ' Set after PrintTable, so the decimal setting applies to the summary line printed next.
         PC.ColumnDecimalDigits(2) = 1
-        PC.SummaryFields = New Integer() {1}
+        PC.SummaryFields = New Integer() {2}
         PC.InsertSummary(DosPrint.Align.Right)
         PC.NewLine()
         PC.Tab(PC.LeftMargin)

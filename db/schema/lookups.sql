@@ -38,7 +38,7 @@ create table MasterType (
 );
 insert into MasterType (Type, MasterType) values
     ('A', 'Agent'), ('B', 'Bank'), ('F', 'Factory'), ('O', 'Others'), ('P', 'Processor'),
-    ('S', 'Supplier'), ('U', 'Unit');
+    ('S', 'Supplier'), ('T', 'Trim Supplier'), ('U', 'Unit');
 
 -- The trim categories a supplier (tblGenMst) deals in.
 create table tblCategoryAssignDtl (

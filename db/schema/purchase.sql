@@ -3,7 +3,7 @@
 
 -- A purchase order of any kind (PoType O other, G general trim, T trim; PurType R/A).
 create table tblTrimPurHdr (
-  PoNo integer primary key, PurNo integer, Finyear integer, PoDt text, DelDt text, PoType text,
+  PoNo integer primary key, PurNo integer, Finyear integer, PoDt datetime, DelDt datetime, PoType text,
   VendorID integer, Reference text default '', CompanyID integer, PurType text, BDetails text default '',
   MDetails text default '', PDestination text default '', POrigin text default '', FShip1 text default '',
   FShip2 text default '', FPMTBY text default '', FTerms text default '', FPTransmit text default '',
@@ -25,7 +25,7 @@ create table tblTrimPurDtl (
   SndConvQty real default 0, SndUnit text default '', SndActQty real default 0, Color text default '',
   ASize text default '', SDelDt text, Remarks text default '', StyleNo text default '',
   StylishId integer default 0, Ref1 text default '', Ref2 text default '', Qty_UomId integer default 0,
-  Rate real default 0, Rate_UomId integer default 0, Closed text default 'N');
+  Rate real default 0, Rate_UomId integer default 0, Closed text default 'N', Received real default 0);
 
 create table tblPoTaxDtl (
   PoNo integer, SlNo integer, TaxName1 text, TaxName2 text, PoType text, TaxPer1 real default 0,
@@ -33,17 +33,24 @@ create table tblPoTaxDtl (
 
 -- Receipts of purchases (trim receipts and other receipts alike; RecType tells them apart).
 create table tblTrimRecHdr (
-  RecNo integer primary key, RecSNo integer, Finyear integer, PONo integer, RecDt text, DCNO text default '',
-  DCDt text, Remarks text default '', RecType text default '');
+  RecNo integer primary key, RecSNo integer, Finyear integer, PONo integer, RecDt datetime, DCNO text default '',
+  DCDt datetime, Remarks text default '', RecType text default '');
 
 create table tblTrimRecDtl (
   RecNo integer, RecSLNO integer, PONo integer, POSLNo integer, TrimID integer, RecQty real default 0,
   Unit text default '', FstConvQty real default 0, Fstunit text default '', FstActQty real default 0,
   SndConvQty real default 0, Sndunit text default '', SndActQty real default 0, ActQty real default 0);
+-- An order line's Received follows its receipts' lines (the receipt lookups ask nQty-Received).
+create trigger tblTrimRecDtlReceived after insert on tblTrimRecDtl begin
+  update tblTrimPurDtl set Received = Received + new.RecQty where PoNo = new.PONo and POSLNo = new.POSLNo;
+end;
+create trigger tblTrimRecDtlReturned after delete on tblTrimRecDtl begin
+  update tblTrimPurDtl set Received = Received - old.RecQty where PoNo = old.PONo and POSLNo = old.POSLNo;
+end;
 
 -- LC requests (FormLCRequest) and their orders.
 create table tblLCRequestHdr (
-  LCRequestID integer primary key, LCRequestDate text, CompanyId integer, FactoryId integer,
+  LCRequestID integer primary key, LCRequestDate datetime, CompanyId integer, FactoryId integer,
   LCExpiryDateNeeded text, Currency text default '', LCValue real default 0, ShipDate text,
   PresentationPeriod text default '', BankId integer default 0, GoodsDesc text default '',
   AttnPerson text default '', Payment text default '', BuyerBankId integer default 0, Header text default '',
@@ -59,7 +66,7 @@ create table tblLCRequestDtl (
 -- Issues of trims and other items to a unit (Type G: general issues; RefType G, R order, S sample).
 create table tblTrimIssueHdr (
   IssueNo integer primary key, IssuesNo integer, Finyear integer, UnitId integer, CompanyId integer,
-  Pupose text default '', IssueDt text, Type text default 'G', RefNo integer default 0, RefType text default 'G',
+  Pupose text default '', IssueDt datetime, Type text default 'G', RefNo integer default 0, RefType text default 'G',
   CurrUnit integer default 0, CType text default '');
 
 create table tblTrimIssueDtl (
@@ -70,7 +77,7 @@ create table tblTrimIssueDtl (
 -- Supplier proforma invoices (FormSupplierPI, adjusted by FormSupplierPIAdjustment) for the
 -- orders a factory makes, and their payments (FormSupplierPIPayment).
 create table TblSupplierPIHeader (
-  PIID integer primary key, PINO integer, PIDate text, CompanyID integer, SupplierID integer,
+  PIID integer primary key, PINO integer, PIDate datetime, CompanyID integer, SupplierID integer,
   Currency text default '', DeliveryDate text, DueDate text, ETDDate text, PaymentTerms text default '',
   Remarks text default '', FactoryId integer default 0, BuyerId integer default 0, TotalAmount real default 0,
   TotalAdjustAmount real default 0, TotalPOQty real default 0, PaidAmount real default 0,
@@ -84,7 +91,7 @@ create table TblSupplierPIDetail (
   AdjustRate real default 0, AdjustAmount real default 0, Remarks text default '');
 
 create table TblSupplierPIPaymentHeader (
-  PaymentID integer primary key, PaymentNO integer, PaymentDate text, CompanyID integer, SupplierID integer,
+  PaymentID integer primary key, PaymentNO integer, PaymentDate datetime, CompanyID integer, SupplierID integer,
   Paymode text default '', Remarks text default '', TotalAmount real default 0, Balance real default 0,
   CreatedBy integer, CreatedDate text, ModifiedBy integer, ModifiedDate text);
 
@@ -120,7 +127,7 @@ create table tblTermsTemplateDtl (
 -- QC passes of received trims (frmTrimQcPass): what of each receipt line passed, was rejected or
 -- came in excess.
 create table tblTrimQcHdr (
-  QcNo integer primary key, QcSNo integer, Finyear integer, RecNo integer, QcDt text, Remarks text default '');
+  QcNo integer primary key, QcSNo integer, Finyear integer, RecNo integer, QcDt datetime, Remarks text default '');
 
 create table tblTrimQcDtl (
   QcNo integer, SLNo integer, RecSLNO integer, QcQty real default 0, QcQTyA real default 0, QcQtyB real default 0,

@@ -10,6 +10,7 @@ Public Module Db
     Private ReadOnly Folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "db")
 
     Public Sub Open(ByVal file As String)
+        SqliteFunction.RegisterFunction(GetType(TextCollation))
         Dim isNew = Not IO.File.Exists(file)
         Connection = New SqliteConnection("Data Source=" & file & ";Version=3")
         Connection.Open()
@@ -231,3 +232,17 @@ Public Module Db
     End Function
 
 End Module
+
+''' <summary>
+''' SQL Server compares text as its default collation does, without case and trailing spaces
+''' (the program's lookups lower-case their whole query); SQLite's BINARY compares so here too.
+''' </summary>
+<SqliteFunction(Name:="BINARY", FuncType:=FunctionType.Collation)>
+Public Class TextCollation
+    Inherits SqliteFunction
+
+    Public Overrides Function Compare(ByVal x As String, ByVal y As String) As Integer
+        Return String.Compare(x.TrimEnd(" "c), y.TrimEnd(" "c), StringComparison.OrdinalIgnoreCase)
+    End Function
+
+End Class
