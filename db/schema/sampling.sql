@@ -83,6 +83,11 @@ create table tblFabricIssueDtl (
   FabRecid integer, FabRecDtlId integer, Qty_Received real, Issue_Qty real, Issue_To_Ipo text,
   Issue_To_Style text, Remarks text, Fbarcode text);
 
+-- The issue note's tables under the names the program's lookups read (the saves send them as
+-- tblFabricIssueHdr/Dtl); the note's preparer is its creator.
+create view tbl_Fabric_Issue_Hdr as select *, Created_by as Prapered_by from tblFabricIssueHdr;
+create view tbl_Fabric_Issue_Dtl as select * from tblFabricIssueDtl;
+
 -- A fabric receipt's line with the names the GRN, GDN and inventory screens show: the line's own
 -- columns and ids (fd.*), no other column of its receipt, which the procedures join as fh.
 create view FabricReceiptLines as

@@ -1195,6 +1195,15 @@ Namespace AxFPSpread
             Return MyBase.IsInputKey(keyData)
         End Function
 
+        ' Keys typed into an ActiveX grid do not pass through the form's KeyPreview.
+        Protected Overrides Function ProcessKeyPreview(ByRef m As Message) As Boolean
+            Return False
+        End Function
+
+        Protected Overrides Function ProcessKeyMessage(ByRef m As Message) As Boolean
+            Return ProcessKeyEventArgs(m)
+        End Function
+
         ' Keys pressed on the grid or in its editor: the screen sees them first, then the grid moves.
         Private Function GridKeyDown(ByVal e As KeyEventArgs) As Boolean
             Dim k As New _DSpreadEvents_KeyDownEvent(CShort(e.KeyCode), ShiftCode(e.Modifiers))

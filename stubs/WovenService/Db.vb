@@ -96,6 +96,8 @@ Public Module Db
         sql = Regex.Replace(sql, "\bdbo\.", "", ic)
         sql = Regex.Replace(sql, "^\s*set\s+dateformat\s+\w+\s*;?", "", ic)
         sql = OuterJoins(sql)
+        ' A bare [Column] in a join's ON belongs to the tables joined so far, the joined one first in SQL Server.
+        sql = Regex.Replace(sql, "(\bjoin\s+\w+\s+(?:as\s+)?(\w+)\s+on\s*\()([^()]*)\)", Function(m) m.Groups(1).Value & Regex.Replace(m.Groups(3).Value, "(?<![\w.])\[(\w+)\]", m.Groups(2).Value & ".$1") & ")", ic)
         sql = Regex.Replace(sql, "\bwith\s*\(\s*nolock\s*\)", "", ic)
         sql = Regex.Replace(sql, "\bisnull\s*\(", "ifnull(", ic)
         sql = Regex.Replace(sql, "\bgetdate\s*\(\s*\)", "datetime('now','localtime')", ic)
