@@ -82,7 +82,7 @@ Public Module Db
 
     ''' <summary>
     ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., SET DATEFORMAT, the old *= and =* outer joins, text compared without case, with (nolock), ISNULL,
-    ''' GETDATE, LEN, SUBSTRING, + joining strings, TOP, YEAR/MONTH/DAY, DATEPART, DATEDIFF in days, DATENAME of the weekday, CONVERT (with a date style) and CAST to SQL
+    ''' GETDATE, LEN, SUBSTRING, + joining strings, TOP, YEAR/MONTH/DAY, DATEPART, DATEADD, DATEDIFF in days, DATENAME of the weekday, CONVERT (with a date style) and CAST to SQL
     ''' Server types, a table dropped when it exists and SELECT INTO, back-to-back selects, and date strings in the program's formats (dd/MM/yyyy, yyyyMMdd) as
     ''' yyyy-MM-dd, the form the dates are kept in.
     ''' </summary>
@@ -117,6 +117,7 @@ Public Module Db
         sql = Rewrite(sql, "month", Function(a) "cast(strftime('%m'," & a(0) & ") as integer)")
         sql = Rewrite(sql, "day", Function(a) "cast(strftime('%d'," & a(0) & ") as integer)")
         sql = Rewrite(sql, "datepart", Function(a) "cast(strftime('" & DatePartFormat(a(0)) & "'," & a(1) & ") as integer)")
+        sql = Rewrite(sql, "dateadd", Function(a) "datetime(" & a(2) & ", (" & a(1) & ") || ' " & Replace(Replace(Replace(Replace(Replace(Replace(DatePartFormat(a(0)), "%Y", "years"), "%m", "months"), "%d", "days"), "%H", "hours"), "%M", "minutes"), "%S", "seconds") & "')")
         sql = Rewrite(sql, "datediff", Function(a) "cast(julianday(" & a(2) & ") - julianday(" & a(1) & ") as integer)")
         sql = Rewrite(sql, "datename", Function(a) "(case cast(strftime('%w'," & a(1) & ") as integer) when 0 then 'Sunday' when 1 then 'Monday' when 2 then 'Tuesday' " &
                                                    "when 3 then 'Wednesday' when 4 then 'Thursday' when 5 then 'Friday' else 'Saturday' end)")
