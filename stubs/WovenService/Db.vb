@@ -113,7 +113,7 @@ Public Module Db
     End Function
 
     ''' <summary>
-    ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., SET DATEFORMAT, the old *= and =* outer joins, text compared without case, with (nolock), ISNULL,
+    ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., SET DATEFORMAT, the old *= and =* outer joins, with (nolock), ISNULL,
     ''' GETDATE, LEN, SUBSTRING, + joining strings, TOP, YEAR/MONTH/DAY, DATEPART, DATEADD, DATEDIFF in days, DATENAME of the weekday, CONVERT (with a date style) and CAST to SQL
     ''' Server types, a table dropped when it exists and SELECT INTO, back-to-back selects, and date strings in the program's formats (dd/MM/yyyy, yyyyMMdd) as
     ''' yyyy-MM-dd, the form the dates are kept in.
@@ -137,9 +137,6 @@ Public Module Db
         ' + beside a string is SQL Server's concatenation.
         sql = Regex.Replace(sql, "\s*\+\s*(?=\x01)|(?<=\x01\d+\x01)\s*\+\s*", " || ")
         sql = Regex.Replace(sql, "\bsubstring\s*\(", "substr(", ic)
-        ' SQL Server compares text without case (the help lookups send their SQL in lower case).
-        sql = Regex.Replace(sql, "(?<![<>!])(=|<>|!=)\s*(\x01\d+\x01)(?!\s*\|\|)", "$1 $2 collate nocase")
-        sql = Regex.Replace(sql, "([\w.]+)(\s+not)?\s+in\s*\((?=\s*\x01)", "$1 collate nocase$2 in (", ic)
         ' A table rebuilt from a query: IF EXISTS (... sysobjects ...) DROP TABLE, SELECT ... INTO.
         sql = Regex.Replace(sql, "^\s*if\s+exists\s*\(\s*select\s+\*\s+from\s+sysobjects\s+where\s+name\s*=\s*\x01\d+\x01\s*\)\s*drop\s+table\s+(\w+)", "drop table if exists $1", ic)
         sql = Regex.Replace(sql, "^\s*select\s+(.*?)\s+into\s+(\w+)\s+from\s+", "create table $2 as select $1 from ", ic Or RegexOptions.Singleline)
