@@ -82,7 +82,7 @@ Public Module Db
 
     ''' <summary>
     ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., with (nolock), ISNULL,
-    ''' GETDATE, LEN, SUBSTRING, + joining strings, TOP, YEAR/MONTH/DAY, DATEPART, DATEDIFF in days, DATENAME of the weekday, CONVERT (with a date style) and CAST to SQL
+    ''' GETDATE, LEN, SUBSTRING, + joining strings, text compared without regard to case, TOP, YEAR/MONTH/DAY, DATEPART, DATEDIFF in days, DATENAME of the weekday, CONVERT (with a date style) and CAST to SQL
     ''' Server types, a table dropped when it exists and SELECT INTO, back-to-back selects, and date strings in the program's formats (dd/MM/yyyy, yyyyMMdd) as
     ''' yyyy-MM-dd, the form the dates are kept in.
     ''' </summary>
@@ -118,6 +118,8 @@ Public Module Db
                                        Dim m = Regex.Match(a(0), "^(.*)\s+as\s+(\w+)\s*(\([^)]*\))?\s*$", ic Or RegexOptions.Singleline)
                                        Return "cast(" & m.Groups(1).Value & " as " & SqliteType(m.Groups(2).Value) & ")"
                                    End Function)
+        ' SQL Server compares text without regard to case (the program sends lower-cased lookups).
+        sql = Regex.Replace(sql, "(=|<>|!=)(\s*\x01\d+\x01)", "$1$2 collate nocase")
         sql = SplitSelects(sql)
         Return Regex.Replace(sql, ChrW(1) & "(\d+)" & ChrW(1), Function(m) literals(CInt(m.Groups(1).Value)))
     End Function
