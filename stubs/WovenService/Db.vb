@@ -101,6 +101,8 @@ Public Module Db
         ' + beside a string is SQL Server's concatenation.
         sql = Regex.Replace(sql, "\s*\+\s*(?=\x01)|(?<=\x01\d+\x01)\s*\+\s*", " || ")
         sql = Regex.Replace(sql, "\bsubstring\s*\(", "substr(", ic)
+        ' LEFT(text, n), which SQLite lacks.
+        sql = Rewrite(sql, "left", Function(a) "substr(" & a(0) & ",1," & a(1) & ")")
         ' A table rebuilt from a query: IF EXISTS (... sysobjects ...) DROP TABLE, SELECT ... INTO.
         sql = Regex.Replace(sql, "^\s*if\s+exists\s*\(\s*select\s+\*\s+from\s+sysobjects\s+where\s+name\s*=\s*\x01\d+\x01\s*\)\s*drop\s+table\s+(\w+)", "drop table if exists $1", ic)
         sql = Regex.Replace(sql, "^\s*select\s+(.*?)\s+into\s+(\w+)\s+from\s+", "create table $2 as select $1 from ", ic Or RegexOptions.Singleline)
