@@ -375,7 +375,9 @@ Partial Public Class Operations
         If found.Rows.Count > 0 Then Return "EX" & found.Rows(0)(0)
         Dim id = NextNumber("tblTrimMst", "TrimId")
         InsertRow("tblTrimMst", r, New Dictionary(Of String, Object) From {{"TrimId", id}})
-        Return "OK" & id
+        ' The trim master (its row carries the item's category) reads the new number alone; the
+        ' specification screens read "OK" and the number.
+        Return IIf(r.Table.Columns.Contains("CatId"), CStr(id), "OK" & id)
     End Function
 
     ''' <summary>
