@@ -29,8 +29,7 @@ Partial Public Class Operations
 
     ''' <summary>
     ''' Writes the rows into the table: a row whose key names a record updates it (or removes it
-    ''' when its Optype is Delete), any other row is added (under a new key when its key is 0 or
-    ''' its Optype is New).
+    ''' when its Optype is Delete), any other row is added (under a new key when its key is 0).
     ''' Columns that the table lacks are left aside. Answers the key of the last row.
     ''' </summary>
     Private Shared Function StoreMaster(ByVal t As DataTable, ByVal table As String, ByVal key As String) As Long
@@ -50,8 +49,6 @@ Partial Public Class Operations
                 Continue For
             End If
             Dim exists = id > 0 AndAlso Db.Run("select 1 from [" & table & "] where [" & key & "] = @Id", values).Tables(0).Rows.Count > 0
-            ' A New row whose screen still holds the key of a record shown before is another record.
-            If exists AndAlso String.Compare(MasterField(r, "Optype"), "New", True) = 0 Then exists = False : id = 0
             If exists Then
                 Dim sets As New List(Of String)
                 For i = 0 To names.Count - 1
@@ -459,6 +456,8 @@ Partial Public Class Operations
             r("PatDept") = IIf(MasterField(r, "SampOrPat") = "2", "Y", "N")
             r("BuyerLog") = IIf(MasterField(r, "Buylog") = "1", "Y", "N")
             If t.Columns.Contains("AdvOpts") Then r("AdvOpts") = IIf(MasterField(r, "AdvOpts") = "1", "Y", "N")
+            ' A new user is a new record, though the screen may still hold the id of one shown before.
+            If MasterField(r, "Optype") = "New" Then r("UserId") = 0
         Next
         Return MasterDone(Sub() StoreMaster(t, "tblUserMst", "UserId"))
     End Function
