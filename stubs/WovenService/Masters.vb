@@ -403,6 +403,8 @@ Partial Public Class Operations
         If op = "Delete" Then Return RemoveMaster("tblFabricMst", "FabId", MasterField(t.Rows(0), "FabID"))
         Dim id As Long
         Dim result = MasterDone(Sub() id = StoreMaster(t, "tblFabricMst", "FabId"))
+        ' The number is the new fabric's item code, which the lookups show and the specs keep.
+        If result = "" Then Db.Run("update tblFabricMst set ItemCode = FabId where FabId = @Id and ifnull(ItemCode,'') = ''", New Dictionary(Of String, Object) From {{"@Id", id}})
         If result = "" AndAlso op = "New" Then Return CStr(id)
         Return result
     End Function

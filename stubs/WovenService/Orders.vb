@@ -205,7 +205,7 @@ Partial Public Class Operations
     ''' FrmFabricSpec1: an IPO's fabric specification in its grid's columns (as bTrimSpecRet).
     ''' </summary>
     Public Shared Function bFabSpecRet(ByVal c As SoapCall) As Object
-        Return New Rows(Db.Run("select s.Approved, ifnull(f.ItemCode,'') as Fabric, s.FabId as FabId_, ifnull(f.GSM,'') as GSM," &
+        Return New Rows(Db.Run("select s.Approved, ifnull(ft.ItemType,'') || '/' || ifnull(fm.Content,'') as Fabric, s.FabId as FabId_, ifnull(f.GSM,'') as GSM," &
             " ifnull(fc.ColorDesc,'') as FabColor, s.Fabric_ColorId as Fabric_ColorId_, s.Ref1," &
             " ifnull(st.StylishDesc,'') as Stylish, s.StylishId as StylishId_, ifnull(o.StyleNo,'') as Style," &
             " ifnull(o.OrderNo,'') as OrderNo, s.OrderId as OrderId_, ifnull(cl.ColorDesc,'') as GarColor, s.Garment_ColorId as Garment_ColorId_," &
@@ -213,7 +213,8 @@ Partial Public Class Operations
             " ifnull(qu.UOMCode,'') as QtyUom, s.Qty_UOMID as Qty_UOMID_, s.Rate, ifnull(ru.UOMCode,'') as RateUom, s.Rate_UOMId as Rate_UOMId_," &
             " s.Amount, s.Currc, s.Source, s.SuppliedBy, ifnull(v.AccName,'') as Vendor, s.VendorId as VendorId_, s.Remarks, s.InsertId as InsertId_," &
             " case when s.FabReqDt in ('', '1900-01-01') then '' else strftime('%d/%m/%Y', s.FabReqDt) end as FabReqDt, s.SpNo as SPNO" &
-            " from tblFabSpec s left join tblFabricMst f on f.FabId = s.FabId left join tblColorMst fc on fc.ColorId = s.Fabric_ColorId" &
+            " from tblFabSpec s left join tblFabricMst f on f.FabId = s.FabId left join tblTypeMst ft on ft.TypeId = f.TypeId" &
+            " left join tblContentMst fm on fm.ContentId = f.ContentId left join tblColorMst fc on fc.ColorId = s.Fabric_ColorId" &
             " left join tblStylishMst st on st.StylishId = s.StylishId left join QryBookedOrders o on o.OrderId = s.OrderId" &
             " left join tblColorMst cl on cl.ColorId = s.Garment_ColorId left join tblSizeMst sz on sz.SizeId = s.Garment_SizeId" &
             " left join tblUOMMst qu on qu.UOMId = s.Qty_UOMID left join tblUOMMst ru on ru.UOMId = s.Rate_UOMId left join tblGenMst v on v.AccId = s.VendorId" &
@@ -221,12 +222,13 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
-    ''' The order lines' FabSpec and TrimSpec flags (read by QryBookedOrders) and their IPO's
+    ''' The order lines' FabSpec and TrimSpec flags (a spec of the line or of its whole IPO; read by
+    ''' QryBookedOrders) and their IPO's
     ''' S_FabSpec and S_TrimSpec (read by the IPO lookups) say whether a spec is held.
     ''' </summary>
     Private Shared Sub MarkSpecs()
-        Db.Run("update tblOrderDtl set FabSpec = case when exists (select 1 from tblFabSpec f where f.OrderId = tblOrderDtl.OrderId) then 'Y' else 'N' end," &
-               " TrimSpec = case when exists (select 1 from tblTrimSpec t where t.OrderId = tblOrderDtl.OrderId) then 'Y' else 'N' end;" &
+        Db.Run("update tblOrderDtl set FabSpec = case when exists (select 1 from tblFabSpec f where f.OrderId = tblOrderDtl.OrderId or f.Ipono = tblOrderDtl.IPONO) then 'Y' else 'N' end," &
+               " TrimSpec = case when exists (select 1 from tblTrimSpec t where t.OrderId = tblOrderDtl.OrderId or t.Ipono = tblOrderDtl.IPONO) then 'Y' else 'N' end;" &
                " update tblOrderHdr set S_FabSpec = case when exists (select 1 from tblOrderDtl o where o.IPONO = tblOrderHdr.IPONO and o.FabSpec = 'Y') then 'Y' else 'N' end," &
                " S_TrimSpec = case when exists (select 1 from tblOrderDtl o where o.IPONO = tblOrderHdr.IPONO and o.TrimSpec = 'Y') then 'Y' else 'N' end", Nothing)
     End Sub
@@ -339,12 +341,12 @@ Partial Public Class Operations
         Const Lines = " from tblAssortDtl d join tblOrderDtl o on o.OrderId = d.OrderId left join tblColorMst cl on cl.ColorId = d.ColorId where o.IpoNo = @Ipono"
         Return New Rows(Db.Run(
             "select 'OrderList'; select OrderId, OrderNo, Qty as OrdQty from tblOrderDtl where IpoNo = @Ipono order by OrderSLNo;" &
-            "select 'StyleColor'; select d.ColorId, ifnull(cl.ColorCode,'') as ColorCode, d.Color, sum(d.Qty) as Qty" & Lines & " group by d.ColorId, d.Color order by min(d.ColorSlNo);" &
+            "select 'StyleColor'; select d.ColorId, ifnull(cl.ColorCode,'') as ColorCode, ifnull(cl.ColorDesc, d.Color) as Color, sum(d.Qty) as Qty" & Lines & " group by d.ColorId, d.Color order by min(d.ColorSlNo);" &
             "select 'StyleSize'; select d.SizeId, d.ASize as Sizes, sum(d.Qty) as Qty" & Lines & " group by d.SizeId, d.ASize order by min(d.SizeSlNo);" &
-            "select 'StyleColorSize'; select d.ColorId, d.Color, d.SizeId, d.ASize as Sizes, sum(d.Qty) as Qty" & Lines & " group by d.ColorId, d.Color, d.SizeId, d.ASize;" &
-            "select 'OrderColor'; select d.OrderId, d.ColorId, ifnull(cl.ColorCode,'') as ColorCode, d.Color, sum(d.Qty) as Qty" & Lines & " group by d.OrderId, d.ColorId, d.Color;" &
+            "select 'StyleColorSize'; select d.ColorId, ifnull(cl.ColorDesc, d.Color) as Color, d.SizeId, d.ASize as Sizes, sum(d.Qty) as Qty" & Lines & " group by d.ColorId, d.Color, d.SizeId, d.ASize;" &
+            "select 'OrderColor'; select d.OrderId, d.ColorId, ifnull(cl.ColorCode,'') as ColorCode, ifnull(cl.ColorDesc, d.Color) as Color, sum(d.Qty) as Qty" & Lines & " group by d.OrderId, d.ColorId, d.Color;" &
             "select 'OrderSize'; select d.OrderId, d.SizeId, d.ASize as Sizes, sum(d.Qty) as Qty" & Lines & " group by d.OrderId, d.SizeId, d.ASize;" &
-            "select 'OrderColorSize'; select d.OrderId, d.ColorId, d.Color, d.SizeId, d.ASize as Sizes, d.Qty" & Lines, key))
+            "select 'OrderColorSize'; select d.OrderId, d.ColorId, ifnull(cl.ColorDesc, d.Color) as Color, d.SizeId, d.ASize as Sizes, d.Qty" & Lines, key))
     End Function
 
     ''' <summary>
