@@ -4,7 +4,7 @@ select S.Spno, ifnull(H.StyleNo, '') as Style, S.TrimId, ifnull(T.ItemDesc, S.It
        S.ITColor as Color, S.ITStyle as ItStyle, ifnull(T.OpStock, 0) + ifnull(T.StockQty, 0) as StockQty, S.Estimate,
        S.Ordered, 0 as PoQty, S.Estimate - S.Ordered as BalQty, ifnull(Q.UOMCode, '') as QtyUOMCode, S.Qty_UOMID,
        S.Rate, ifnull(R.UOMCode, '') as RateUOMCode, S.Rate_UOMId as Rate_UomId, S.Remarks
-  from (select S.*, ifnull((select sum(D.PoQty) from tblTrimPurchaseDtl D where D.Spno = S.Spno), 0) as Ordered from tblTrimSpec S) S
+  from tblTrimSpec S
   join tblOrderHdr H on H.IPONO = S.Ipono
   left join tblTrimMst T on T.TrimId = S.TrimId
   left join tblUOMMst Q on Q.UOMId = S.Qty_UOMID

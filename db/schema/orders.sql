@@ -178,7 +178,7 @@ create table tblTrimSpec (
   Currc text default '', Source text default '', SuppliedBy text default '', VendorId integer default 0,
   Remarks text default '', Type text default '', Process text default '', ProcessText text default '',
   Unit text default '', Divide real default 0, TrimReqMadeDt text default '', TrimReqDt text default '',
-  Slno integer default 0, ReqRcd text default 'N');
+  Slno integer default 0, ReqRcd text default 'N', Ordered real default 0);
 -- The factory order sheet (work order) of an IPO: its header and its colour and size quantities.
 create table tblWoHdr (
   WoNo integer primary key, OrderId integer default 0, Ipono integer default 0, WoDt text, UnitId integer default 0,

@@ -113,6 +113,14 @@ create table tblTrimPurchaseDtl (
   Trim_Po_Id integer, Trim_PoDetail_Id integer primary key, Spno integer default 0, TrimId integer, PoQty real default 0,
   Rate real default 0, Qty_UOM_Id integer default 0, Rate_UOM_Id integer default 0, Amount real default 0,
   Remarks text default '', Received_Qty_Upd real default 0, Qc_Qty_Upd real default 0, Return_Qty_Upd real default 0);
+-- A trim specification's Ordered follows the trim purchase orders' lines on it (the screens ask
+-- Estimate-Ordered).
+create trigger tblTrimPurchaseDtlOrdered after insert on tblTrimPurchaseDtl begin
+  update tblTrimSpec set Ordered = Ordered + new.PoQty where Spno = new.Spno and new.Spno <> 0;
+end;
+create trigger tblTrimPurchaseDtlUnordered after delete on tblTrimPurchaseDtl begin
+  update tblTrimSpec set Ordered = Ordered - old.PoQty where Spno = old.Spno and old.Spno <> 0;
+end;
 
 create table tblDeliveryAddress (
   Delivery_Address_Id integer primary key, Trim_Po_Id integer default 0, Delivery_Address1 text default '',

@@ -424,7 +424,9 @@ Namespace AxFPSpread
 
         Public Property CellTag As String
             Get
-                Return GetP("CellTag", "")
+                ' An empty tag reads as Nothing, as the control hands it (the screens ask "CellTag Is Nothing").
+                Dim tag As String = GetP("CellTag", Nothing)
+                Return If(tag = "", Nothing, tag)
             End Get
             Set(ByVal value As String)
                 SetP("CellTag", value)
