@@ -142,3 +142,16 @@ create table tblTrimQcDtl (
   ExcessQty real default 0, Shortage real default 0, Reject real default 0, Unit text default '', Reason text default '',
   ActQty real default 0, ActQcQTyA real default 0, actQcQtyB real default 0, ActRejQty real default 0,
   ActExcessQty real default 0, BinNo text default '');
+
+-- Trim Purchase Status (FormTrimPurchaseStatus, Tag TRIM) and its lookups: each trim purchase
+-- order line with its order, buyer, supplier and company.
+create view View_TrimPurchaseStatus as
+select H.Trim_Po_Id as TrimPOId, H.Trim_Pono as TrimPONo, strftime('%d/%m/%Y', H.Trim_PoDate) as TrimPODDdate,
+       H.Trim_PoDate, H.Trim_DelDate, H.Source, H.Company_Id as CompanyId, ifnull(C.Company, '') as Company,
+       H.Vendor_Id as VendorId, ifnull(G.AccName, '') as Supplier, ifnull(O.BuyerId, 0) as BuyerId,
+       ifnull(B.Buyer, '') as Buyer, ifnull(S.Ipono, 0) as Ipono, ifnull(O.StyleNo, '') as Style,
+       ifnull(T.ItemDesc, '') as ItemDesc
+  from tblTrimPurchaseHdr H join tblTrimPurchaseDtl D on D.Trim_Po_Id = H.Trim_Po_Id
+  left join tblTrimSpec S on S.Spno = D.Spno left join tblOrderHdr O on O.IPONO = S.Ipono
+  left join tblBuyerMst B on B.BuyerId = O.BuyerId left join tblCompanyMst C on C.CompanyId = H.Company_Id
+  left join tblGenMst G on G.AccId = H.Vendor_Id left join tblTrimMst T on T.TrimId = D.TrimId;
