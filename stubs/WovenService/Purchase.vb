@@ -519,7 +519,7 @@ Partial Public Class Operations
                 Dim sent = row.Table.Columns.Cast(Of DataColumn).FirstOrDefault(Function(k) String.Equals(k.ColumnName, name, StringComparison.OrdinalIgnoreCase))
                 If sent Is Nothing OrElse IsDBNull(row(sent)) Then Continue For
                 value = row(sent)
-                If TypeOf value Is String AndAlso Regex.IsMatch(CStr(value), "^\d{8}$") AndAlso Regex.IsMatch(name, "(Dt|Date|Needed|^ETA|^ETD)$", RegexOptions.IgnoreCase) Then
+                If TypeOf value Is String AndAlso Regex.IsMatch(CStr(value), "^\d{8}$") AndAlso Regex.IsMatch(name, "(Dt|Date|Needed|^ETA|^ETD|^PaidOn)$", RegexOptions.IgnoreCase) Then
                     value = CStr(value).Substring(0, 4) & "-" & CStr(value).Substring(4, 2) & "-" & CStr(value).Substring(6, 2)
                 End If
             End If
