@@ -114,10 +114,12 @@ Partial Public Class Operations
                 "ifnull(H.CadRcdDate, '1900-01-01') as CadRcdDate, ifnull(strftime('%d/%m/%Y', H.OriginalSampleReceiptDate), '') as OriginalSampleReceiptDate, " &
                 "ifnull(strftime('%d/%m/%Y', H.FabricRcdTargetDate), '') as FabricRcdTargetDate, ifnull(strftime('%d/%m/%Y', H.FabricRcdDate), '') as FabricRcdDate, " &
                 "ifnull(strftime('%d/%m/%Y', H.SampleSendingDate), '') as SampleSendingDate, H.CompID as CompanyID, ifnull(C.Company,'') as Company, ifnull(B.Buyer,'') as Buyer, ifnull(G.Garment,'') as Garment, ifnull(S.Season,'') as Season, " &
-                "ifnull(U.UnitName,'') as UnitName, ifnull(M.UOMDesc,'') as UomDesc, ifnull(R.UserName,'') as UserName, ifnull(D.Division,'') as Division " &
+                "ifnull(U.AccName,'') as UnitName, ifnull(M.UOMDesc,'') as UomDesc, ifnull(R.UserName,'') as UserName, ifnull(D.Division,'') as Division " &
                 "from tblSampleHdr H left join tblCompanyMst C on C.CompanyId = H.CompID left join tblBuyerMst B on B.BuyerId = H.BuyerID left join tblGarmentMst G on G.GarmentId = H.GarmentID " &
-                "left join tblSeasonMst S on S.SeasonId = H.SeasonID left join KPurchaseUnit U on U.TypeID = H.SuppId left join tblUOMMst M on M.UOMId = H.UOMId " &
+                "left join tblSeasonMst S on S.SeasonId = H.SeasonID left join tblGenMst U on U.AccId = H.SuppId left join tblUOMMst M on M.UOMId = H.UOMId " &
                 "left join tblUserMst R on R.UserId = H.UserID left join tblDivMst D on D.DivId = H.DivId where H.SampNo = @Id",
+            "SampleSize", "select Asize as ASize from tblSampleAssort where SampNo = @Id group by Asize order by min(cast(SizeSlno as integer))",
+            "SampleColor", "select Colour, ColorId, OrdQty from tblSampleAssort where SampNo = @Id order by cast(ColorSlno as integer), cast(SizeSlno as integer)",
             "SampleFabric", "select F.*, ifnull(A.AccName,'') as AccName, ifnull(K.ColorDesc,'') as ColorDesc, ifnull(M.Content,'') as Composition, ifnull(M.GSM,'') as GSM, ifnull(M.ItemCode,'') as ItemCode, " &
                 "ifnull(GC.ColorDesc,'') as Garment, ifnull(Y.StylishDesc,'') as StylishDesc, ifnull(U.UOMCode,'') as UOMCode from tblSampleFabricDtl F left join tblGenMst A on A.AccId = F.SuppId " &
                 "left join tblColorMst K on K.ColorId = F.Fabric_ColorId left join tblColorMst GC on GC.ColorId = F.Garment_ColorId left join FabricMst M on M.FabId = F.FabID " &
