@@ -262,6 +262,7 @@ Public Class SamplingTests
         Assert.Empty(Run(reopened, "GenRetrieve", CLng(sample.Rows(0)("SampNo")), False, CLng(0)))
         Assert.Equal("NORDIC WEAR|NW-200|SUMMER 27", Find(reopened, "txtBuyer").Text & "|" & Find(reopened, "txtStyle").Text & "|" & Find(reopened, "txtSeason").Text)
         Assert.Equal("FB-POPLIN", Cell(Find(reopened, "grdFabDetails"), 1, 2))
+        Assert.Equal("M|NAVY|6", Cell(Find(reopened, "grdAssort"), 1, 2) & "|" & Cell(Find(reopened, "grdAssort"), 2, 1) & "|" & Cell(Find(reopened, "grdAssort"), 2, 2))
         reopened.Close()
 
         ' M I S › Sample Status lists it, among the buyers the login gives the user.
@@ -272,6 +273,7 @@ Public Class SamplingTests
         Dim said = Run(status, "cmdPrint_Click", Nothing, EventArgs.Empty)
         Dim grid = Find(status, "grdDetails")
         Assert.True(Enumerable.Range(1, grid.MaxRows).Any(Function(r) Cell(grid, r, 7) = "NW-200"), String.Join(";", said))
+        Assert.Empty(said)
         status.Close()
 
         ' Request Prn › Sample Requisition: its lookup takes the sample, and its print shows the
@@ -326,6 +328,7 @@ Public Class SamplingTests
         Dim grid = Find(report, "GridDetails")
         Dim found = Enumerable.Range(1, grid.MaxRows).Where(Function(r) Cell(grid, r, 1) = "CH-12").ToList()
         Assert.Single(found)
+        Assert.Contains("15.00", Enumerable.Range(1, grid.MaxCols).Select(Function(c) Cell(grid, found(0), c)))
         report.Close()
         Dim stock = Rows("select Qty_Received - updateIssQty from tblFabricRecDtl where Fbarcode = '8102'")
         Assert.Equal("15", stock.Rows(0)(0))
