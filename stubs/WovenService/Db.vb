@@ -106,7 +106,7 @@ Public Module Db
         sql = Regex.Replace(sql, "\s*\+\s*(?=\x01)|(?<=\x01\d+\x01)\s*\+\s*", " || ")
         sql = Regex.Replace(sql, "\bsubstring\s*\(", "substr(", ic)
         ' SQL Server compares text without case (the help lookups send their SQL in lower case).
-        sql = Regex.Replace(sql, "(?<![<>!])(=|<>|!=)\s*(\x01\d+\x01)(?!\s*\|\|)", "$1 $2 collate nocase")
+        sql = Regex.Replace(sql, "(?<![<>!])(=|<>|!=)\s*(\x01\d+\x01)(?!\s*\|\|)", "$1 $2 collate nocase ")
         sql = Regex.Replace(sql, "([\w.]+)(\s+not)?\s+in\s*\((?=\s*\x01)", "$1 collate nocase$2 in (", ic)
         ' A table rebuilt from a query: IF EXISTS (... sysobjects ...) DROP TABLE, SELECT ... INTO.
         sql = Regex.Replace(sql, "^\s*if\s+exists\s*\(\s*select\s+\*\s+from\s+sysobjects\s+where\s+name\s*=\s*\x01\d+\x01\s*\)\s*drop\s+table\s+(\w+)", "drop table if exists $1", ic)
