@@ -10,6 +10,7 @@ Public Module Db
     Private ReadOnly Folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "db")
 
     Public Sub Open(ByVal file As String)
+        SqliteFunction.RegisterFunction(GetType(TextCollation))
         Dim isNew = Not IO.File.Exists(file)
         Connection = New SqliteConnection("Data Source=" & file & ";Version=3")
         Connection.Open()
@@ -68,8 +69,39 @@ Public Module Db
         Dim file = Path.Combine(Path.Combine(Folder, "procedures"), name & ".sql")
         If Not IO.File.Exists(file) Then Throw New ArgumentException("The server stand-in has no procedure " & name)
         Dim sql = Regex.Replace(IO.File.ReadAllText(file), "\{(@\w+)\}", Function(m) If(parameters IsNot Nothing AndAlso parameters.ContainsKey(m.Groups(1).Value), Translate(Text(parameters(m.Groups(1).Value))), ""))
+        If parameters IsNot Nothing Then
+            For Each p In parameters
+                XmlTables(p.Key, p.Value)
+            Next
+        End If
         Return Run(sql, parameters)
     End Function
+
+    ''' <summary>
+    ''' A parameter that holds a DataSet's XML, which a procedure reads as SQL Server's OPENXML
+    ''' does, is handed to the procedure as temp tables: the table tblX of @doc is doc_tblX, all text.
+    ''' </summary>
+    Private Sub XmlTables(ByVal name As String, ByVal value As Object)
+        If Not TypeOf value Is String OrElse Not CStr(value).TrimStart().StartsWith("<") Then Return
+        Dim ds As New DataSet
+        Try
+            ds.ReadXml(New StringReader(CStr(value)))
+        Catch ex As Xml.XmlException
+            Return
+        End Try
+        For Each t As DataTable In ds.Tables
+            Dim table = "temp.[" & name.TrimStart("@"c) & "_" & t.TableName & "]"
+            Dim columns = t.Columns.Cast(Of DataColumn).Select(Function(col) "[" & col.ColumnName & "]")
+            Run("drop table if exists " & table & "; create table " & table & " (" & String.Join(",", columns) & ")", Nothing)
+            For Each r As DataRow In t.Rows
+                Dim values As New Dictionary(Of String, Object)
+                For Each col As DataColumn In t.Columns
+                    values("@v" & values.Count) = r(col)
+                Next
+                Run("insert into " & table & " values (" & String.Join(",", values.Keys) & ")", values)
+            Next
+        Next
+    End Sub
 
     ''' <summary>
     ''' A value as the program reads it in text: null empty, dates as SQL Server gives them.
@@ -81,8 +113,10 @@ Public Module Db
     End Function
 
     ''' <summary>
-    ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., SET DATEFORMAT, the old *= and =* outer joins, text compared without case, with (nolock), ISNULL,
+    ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., SET DATEFORMAT, the old *= and =* outer joins, with (nolock), ISNULL,
     ''' GETDATE, LEN, SUBSTRING, + joining strings, TOP, YEAR/MONTH/DAY, DATEPART, DATEADD, DATEDIFF in days, DATENAME of the weekday, CONVERT (with a date style) and CAST to SQL
+    ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., with (nolock), ISNULL,
+    ''' GETDATE, LEN, SUBSTRING, + joining strings, TOP, YEAR/MONTH/DAY, DATEPART, DATEDIFF in days, DATENAME of the weekday, CONVERT (with a date style) and CAST to SQL
     ''' Server types, a table dropped when it exists and SELECT INTO, back-to-back selects, and date strings in the program's formats (dd/MM/yyyy, yyyyMMdd) as
     ''' yyyy-MM-dd, the form the dates are kept in.
     ''' </summary>
@@ -108,10 +142,12 @@ Public Module Db
         ' SQL Server compares text without case (the help lookups send their SQL in lower case).
         sql = Regex.Replace(sql, "(?<![<>!])(=|<>|!=)\s*(\x01\d+\x01)(?!\s*\|\|)", "$1 $2 collate nocase ")
         sql = Regex.Replace(sql, "([\w.]+)(\s+not)?\s+in\s*\((?=\s*\x01)", "$1 collate nocase$2 in (", ic)
+        ' LEFT(text, n), which SQLite lacks.
+        sql = Rewrite(sql, "left", Function(a) "substr(" & a(0) & ",1," & a(1) & ")")
         ' A table rebuilt from a query: IF EXISTS (... sysobjects ...) DROP TABLE, SELECT ... INTO.
         sql = Regex.Replace(sql, "^\s*if\s+exists\s*\(\s*select\s+\*\s+from\s+sysobjects\s+where\s+name\s*=\s*\x01\d+\x01\s*\)\s*drop\s+table\s+(\w+)", "drop table if exists $1", ic)
         sql = Regex.Replace(sql, "^\s*select\s+(.*?)\s+into\s+(\w+)\s+from\s+", "create table $2 as select $1 from ", ic Or RegexOptions.Singleline)
-        Dim top = Regex.Match(sql, "^\s*select\s+(distinct\s+)?top\s+(\d+)\s+", ic)
+        Dim top = Regex.Match(sql, "^\s*select\s+(distinct\s+)?top\s+\(?(\d+)\)?\s*", ic)
         If top.Success Then sql = "select " & top.Groups(1).Value & sql.Substring(top.Length).TrimEnd().TrimEnd(";"c) & " limit " & top.Groups(2).Value
         sql = Rewrite(sql, "year", Function(a) "cast(strftime('%Y'," & a(0) & ") as integer)")
         sql = Rewrite(sql, "month", Function(a) "cast(strftime('%m'," & a(0) & ") as integer)")
@@ -276,14 +312,29 @@ Public Module Db
 
     ''' <summary>
     ''' A string literal holding a date as the program writes them (dd/MM/yyyy or dd-MM-yyyy,
-    ''' yyyyMMdd, yyyy/MM/dd, each with or without a time) becomes yyyy-MM-dd.
+    ''' yyyyMMdd, yyyy/MM/dd, each with or without a time, and SQLDateFormat's MM/dd/yyyy with
+    ''' hours and minutes) becomes yyyy-MM-dd.
     ''' </summary>
     Private Function IsoDate(ByVal literal As String) As String
         Dim s = literal.Substring(1, literal.Length - 2).Trim()
-        Dim formats = {"dd/MM/yyyy", "d/M/yyyy", "dd-MM-yyyy", "yyyyMMdd", "yyyy/MM/dd", "dd-MMM-yyyy", "d-MMM-yyyy", "dd/MM/yyyy HH:mm:ss", "dd/MM/yyyy hh:mm:ss tt"}
+        Dim formats = {"dd/MM/yyyy", "d/M/yyyy", "dd-MM-yyyy", "yyyyMMdd", "yyyy/MM/dd", "dd-MMM-yyyy", "d-MMM-yyyy", "dd/MM/yyyy HH:mm:ss", "dd/MM/yyyy hh:mm:ss tt", "MM/dd/yyyy HH:mm"}
         Dim d As Date
         If Not Date.TryParseExact(s, formats, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then Return literal
         Return "'" & d.ToString(IIf(d.TimeOfDay.Ticks = 0, "yyyy-MM-dd", "yyyy-MM-dd HH:mm:ss")) & "'"
     End Function
 
 End Module
+
+''' <summary>
+''' SQL Server compares text as its default collation does, without case and trailing spaces
+''' (the program's lookups lower-case their whole query); SQLite's BINARY compares so here too.
+''' </summary>
+<SqliteFunction(Name:="BINARY", FuncType:=FunctionType.Collation)>
+Public Class TextCollation
+    Inherits SqliteFunction
+
+    Public Overrides Function Compare(ByVal x As String, ByVal y As String) As Integer
+        Return String.Compare(x.TrimEnd(" "c), y.TrimEnd(" "c), StringComparison.OrdinalIgnoreCase)
+    End Function
+
+End Class
