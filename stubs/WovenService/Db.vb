@@ -113,10 +113,8 @@ Public Module Db
     End Function
 
     ''' <summary>
-    ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., SET DATEFORMAT, the old *= and =* outer joins, with (nolock), ISNULL,
-    ''' GETDATE, LEN, SUBSTRING, + joining strings, TOP, YEAR/MONTH/DAY, DATEPART, DATEADD, DATEDIFF in days, DATENAME of the weekday, CONVERT (with a date style) and CAST to SQL
-    ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., with (nolock), ISNULL,
-    ''' GETDATE, LEN, SUBSTRING, + joining strings, TOP, YEAR/MONTH/DAY, DATEPART, DATEDIFF in days, DATENAME of the weekday, CONVERT (with a date style) and CAST to SQL
+    ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., SET DATEFORMAT, the old *= and =* outer joins, a bare [Column] in a join's ON, with (nolock), ISNULL,
+    ''' GETDATE, LEN, SUBSTRING, LEFT, + joining strings, text compared without case, TOP, YEAR/MONTH/DAY, DATEPART, DATEADD, DATEDIFF in days, DATENAME of the weekday, CONVERT (with a date style) and CAST to SQL
     ''' Server types, a table dropped when it exists and SELECT INTO, back-to-back selects, and date strings in the program's formats (dd/MM/yyyy, yyyyMMdd) as
     ''' yyyy-MM-dd, the form the dates are kept in.
     ''' </summary>
