@@ -114,7 +114,7 @@ Public Module Db
 
     ''' <summary>
     ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., SET DATEFORMAT, the old *= and =* outer joins, a bare [Column] in a join's ON, with (nolock), ISNULL,
-    ''' GETDATE, LEN, SUBSTRING, LEFT, + joining strings, text compared without case, TOP, YEAR/MONTH/DAY, DATEPART, DATEADD, DATEDIFF in days, DATENAME of the weekday, CONVERT (with a date style) and CAST to SQL
+    ''' GETDATE, LEN, SUBSTRING, LEFT, + joining strings, TOP, YEAR/MONTH/DAY, DATEPART, DATEADD, DATEDIFF in days, DATENAME of the weekday, CONVERT (with a date style) and CAST to SQL
     ''' Server types, a table dropped when it exists and SELECT INTO, back-to-back selects, and date strings in the program's formats (dd/MM/yyyy, yyyyMMdd) as
     ''' yyyy-MM-dd, the form the dates are kept in.
     ''' </summary>
@@ -137,9 +137,6 @@ Public Module Db
         ' + beside a string is SQL Server's concatenation.
         sql = Regex.Replace(sql, "\s*\+\s*(?=\x01)|(?<=\x01\d+\x01)\s*\+\s*", " || ")
         sql = Regex.Replace(sql, "\bsubstring\s*\(", "substr(", ic)
-        ' SQL Server compares text without case (the help lookups send their SQL in lower case).
-        sql = Regex.Replace(sql, "(?<![<>!])(=|<>|!=)\s*(\x01\d+\x01)(?!\s*\|\|)", "$1 $2 collate nocase ")
-        sql = Regex.Replace(sql, "([\w.]+)(\s+not)?\s+in\s*\((?=\s*\x01)", "$1 collate nocase$2 in (", ic)
         ' LEFT(text, n), which SQLite lacks.
         sql = Rewrite(sql, "left", Function(a) "substr(" & a(0) & ",1," & a(1) & ")")
         ' A table rebuilt from a query: IF EXISTS (... sysobjects ...) DROP TABLE, SELECT ... INTO.
