@@ -335,4 +335,33 @@ Public Class CriticalPathTests
         f.Close()
     End Sub
 
+    <Fact>
+    Public Sub TheMonthWiseScheduleShowsEachBuyersQuantityInItsShipMonth()
+        Sql("insert into tblBuyerMst (BuyerId, Buyer, ShCode) values (9401, 'ZARA 94', 'Z94')")
+        Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType) values (9401, 1, 9401, 'B')")
+        Sql("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, Style, Qty, ShipQty, ShipDt, Closed, Cancelled) values (94011, 9401, 1, 9401, 'ST-94', 1200, 0, '2026-04-15', 'N', 'N')")
+        Target.modCommon.gblUserDet.strBuyerIds = "(9401)"
+        ' The screen writes and reads its dates as dd/MM/yyyy, as the program's users' settings do.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Dim f As New Target.frmSchedule
+        f.Show()
+        Ctl(Of TextBox)(f, "TxtCompany").Text = "TARGET GARMENTS" : Ctl(Of TextBox)(f, "TxtCompany").Tag = 1
+        Ctl(Of DateTimePicker)(f, "dtpAssortYear").Value = New Date(2026, 1, 1)
+        For Each choice In {"RadOrdered", "Rad1Half", "RadioButtonBuyer"}
+            Ctl(Of RadioButton)(f, choice).Checked = True
+        Next
+        Dim report = Application.CommonAppDataPath & "\" & "Report.html"
+        If IO.File.Exists(report) Then IO.File.Delete(report)
+        Answering(Sub() Run(f, "CmdPrint_Click", f, EventArgs.Empty))
+        Dim html = IO.File.ReadAllText(report)
+        ' Jan to Mar empty, the 1200 in Apr-2026, May and Jun empty, then the row's total.
+        Assert.Matches("ZARA 94</TD>(<TD[^>]*><Font[^>]*>&nbsp;</TD>){3}<TD[^>]*><Font[^>]*>1200</TD>(<TD[^>]*><Font[^>]*>&nbsp;</TD>){2}<TD[^>]*><Font[^>]*>1200</TD>", html)
+        For Each window In Application.OpenForms.OfType(Of Target.frmReports)().ToArray()
+            window.Close()
+        Next
+        f.Close()
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+    End Sub
+
 End Class
