@@ -64,3 +64,14 @@ create table tblChatUserList (UserID integer primary key, JoinDt text, Active te
 create table tblChatMsg (
   MsgId integer primary key, UserId integer, FromUserId integer, Msg text,
   MsgDt text default (datetime('now','localtime')), Seen text default 'N');
+
+-- The factories (units) that make each order, by its work orders: one row an IPO and unit, and
+-- one an order line and unit, as the delivery schedule (frmSchedule) counts each order once a factory.
+create view ViewWorkOrderwiseView as
+  select W.Ipono as IPONO, W.UnitId, ifnull(G.AccName, '') as Factory, min(D.Factory_Delivery_Date) as Factory_Delivery_Date
+    from tblWoHdr W left join tblGenMst G on G.AccId = W.UnitId left join tblWoDtl D on D.WoNo = W.WoNo
+   group by W.Ipono, W.UnitId, G.AccName;
+create view ViewWorkOrderOrderwiseView as
+  select W.OrderId as OrderID, W.UnitId, ifnull(G.AccName, '') as Factory
+    from tblWoHdr W left join tblGenMst G on G.AccId = W.UnitId
+   group by W.OrderId, W.UnitId, G.AccName;

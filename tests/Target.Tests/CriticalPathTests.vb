@@ -357,6 +357,11 @@ Public Class CriticalPathTests
         Dim html = IO.File.ReadAllText(report)
         ' Jan to Mar empty, the 1200 in Apr-2026, May and Jun empty, then the row's total.
         Assert.Matches("ZARA 94</TD>(<TD[^>]*><Font[^>]*>&nbsp;</TD>){3}<TD[^>]*><Font[^>]*>1200</TD>(<TD[^>]*><Font[^>]*>&nbsp;</TD>){2}<TD[^>]*><Font[^>]*>1200</TD>", html)
+        ' Factory wise: the order counts for the unit of its work order.
+        Sql("insert into tblWoHdr (WoNo, OrderId, Ipono, UnitId, WoQty) values (9401, 94011, 9401, 1, 1200)")
+        Ctl(Of RadioButton)(f, "RadioButtonFactory").Checked = True
+        Answering(Sub() Run(f, "CmdPrint_Click", f, EventArgs.Empty))
+        Assert.Matches("MAIN UNIT</TD>(<TD[^>]*><Font[^>]*>&nbsp;</TD>){3}<TD[^>]*><Font[^>]*>1200</TD>", IO.File.ReadAllText(report))
         For Each window In Application.OpenForms.OfType(Of Target.frmReports)().ToArray()
             window.Close()
         Next
