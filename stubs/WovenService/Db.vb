@@ -83,8 +83,8 @@ Public Module Db
     ''' <summary>
     ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., with (nolock), ISNULL,
     ''' GETDATE, LEN, SUBSTRING, + joining strings, TOP, YEAR/MONTH/DAY, DATEPART, DATEDIFF in days, DATENAME of the weekday, CONVERT (with a date style) and CAST to SQL
-    ''' Server types, a table dropped when it exists and SELECT INTO, back-to-back selects, and date strings in the program's formats (dd/MM/yyyy, yyyyMMdd) as
-    ''' yyyy-MM-dd, the form the dates are kept in.
+    ''' Server types, a table dropped when it exists and SELECT INTO, back-to-back selects, date strings in the program's formats (dd/MM/yyyy, yyyyMMdd) as
+    ''' yyyy-MM-dd, the form the dates are kept in, and a string compared (= or <>) without regard to case.
     ''' </summary>
     Public Function Translate(ByVal sql As String) As String
         Dim literals As New List(Of String)
@@ -119,6 +119,9 @@ Public Module Db
                                        Return "cast(" & m.Groups(1).Value & " as " & SqliteType(m.Groups(2).Value) & ")"
                                    End Function)
         sql = SplitSelects(sql)
+        ' SQL Server compares strings without regard to case (the lookups send their SQL in lower
+        ' case, flags such as Closed='n' included); SQLite's = does not.
+        sql = Regex.Replace(sql, "(?<=(=|<>)\s*)\x01\d+\x01", "$0 collate nocase ")
         Return Regex.Replace(sql, ChrW(1) & "(\d+)" & ChrW(1), Function(m) literals(CInt(m.Groups(1).Value)))
     End Function
 

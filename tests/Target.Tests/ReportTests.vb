@@ -70,6 +70,32 @@ Public Class ReportTests
         Assert.Equal("N,Y", Column("select Closed from tblOrderDtl where IPONO = 701 order by OrderId"))
     End Sub
 
+    ' Order Closing's IpoNo lookup (F2): the lookup sends its SQL in lower case, flags included
+    ' (closed='n'), and finds the buyer's open order line alone, whose IPO and style fill the
+    ' screen.
+    <Fact>
+    Public Sub OrderClosingsIpoLookupFindsTheOpenLineAlone()
+        AddOrder(707, 78, 40, 60)
+        Server.Service().ExecuteQuery("update tblOrderDtl set Closed = 'Y' where OrderId = 7070")
+        ' The lookup reads every name of the order line: its garment, season, country, division,
+        ' sample type and buyer group.
+        Server.Service().ExecuteQuery("insert into tblGarmentMst (GarmentId, Garment) values (78, 'SHIRT 78'); insert into tblSeasonMst (SeasonId, Season) values (78, 'SUMMER 78'); " &
+                                      "insert into tblCountryMst (CountryId, Country) values (78, 'KENYA 78'); insert into tblDivMst (DivId, Division) values (78, 'MENS 78'); " &
+                                      "insert into tblSampleTypeMst (STypeId, SampleType) values (78, 'PROTO 78'); update tblBuyerMst set GBuyerId = 78 where BuyerId = 78")
+        Server.Service().ExecuteQuery("update tblOrderDtl set GarmentId = 78, SeasonId = 78, CountryId = 78, ArtNo = '', ModelNo = '', Curr = '', FabLockDt = ShipDt, TrimLockDt = ShipDt where IPONO = 707")
+        Server.Service().ExecuteQuery("update tblOrderHdr set GarmentType = 'W', Sample = 'N', StyleNo = 'STY', UserId = 1, Division_Id = 78, SampleTypeId = 78, IPODt = '" & Format(Today, "yyyyMMdd") & "' where IPONO = 707")
+        Dim screen As New Target.FrmReportSelNew With {.Tag = "OC"}
+        screen.Show()
+        Find(screen, "txtBuyerName").Tag = 78
+        Find(screen, "ComboBoxClosed").SelectedIndex = 1
+        Using dialogs As New Dialogs()
+            screen.GetType().GetMethod("TextBoxIpoNo_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(screen, {Find(screen, "TextBoxIpoNo"), New KeyEventArgs(Keys.F2)})
+            Assert.Empty(dialogs.Seen)
+        End Using
+        Assert.Equal("707|7071|STY", Find(screen, "TextBoxIpoNo").Text & "|" & Find(screen, "TextBoxIpoNo").Tag & "|" & Find(screen, "TextBoxStyle").Text)
+        screen.Close()
+    End Sub
+
     ' Order Transfer (FrmReportSel, Tag OT): the IPO and its lines move to the new company and
     ' buyer once the user confirms and gives a reason, which the deletion log keeps.
     <Fact>
