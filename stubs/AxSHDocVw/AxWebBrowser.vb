@@ -57,7 +57,7 @@ Namespace AxSHDocVw
             Dim text = Regex.Replace(html, "<(script|style)[^>]*>.*?</\1>", "", RegexOptions.IgnoreCase Or RegexOptions.Singleline)
             text = Regex.Replace(text, "\s+", " ")
             text = Regex.Replace(text, "</t[dh]>", vbTab, RegexOptions.IgnoreCase)
-            text = Regex.Replace(text, "<(br|/tr|/p|/div|/h[1-6]|/table)[^>]*>", vbCrLf, RegexOptions.IgnoreCase)
+            text = Regex.Replace(text, "<(br|tr|/p|/div|/h[1-6]|/table)[^>]*>", vbCrLf, RegexOptions.IgnoreCase)
             text = Regex.Replace(text, "<[^>]*>", "")
             Return WebUtility.HtmlDecode(text)
         End Function
