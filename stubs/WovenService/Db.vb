@@ -117,10 +117,6 @@ Public Module Db
     ''' GETDATE, LEN, SUBSTRING, LEFT, + joining strings, TOP, YEAR/MONTH/DAY, DATEPART, DATEADD, DATEDIFF in days, DATENAME of the weekday, CONVERT (with a date style) and CAST to SQL
     ''' Server types, a table dropped when it exists and SELECT INTO, back-to-back selects, and date strings in the program's formats (dd/MM/yyyy, yyyyMMdd) as
     ''' yyyy-MM-dd, the form the dates are kept in.
-    ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., with (nolock), ISNULL,
-    ''' GETDATE, LEN, SUBSTRING, + joining strings, TOP, YEAR/MONTH/DAY, DATEPART, DATEDIFF in days, DATENAME of the weekday, CONVERT (with a date style) and CAST to SQL
-    ''' Server types, a table dropped when it exists and SELECT INTO, back-to-back selects, date strings in the program's formats (dd/MM/yyyy, yyyyMMdd) as
-    ''' yyyy-MM-dd, the form the dates are kept in, and a string compared (= or <>) without regard to case.
     ''' </summary>
     Public Function Translate(ByVal sql As String) As String
         Dim literals As New List(Of String)
