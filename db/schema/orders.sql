@@ -99,10 +99,10 @@ SELECT D.OrderId, D.IPONO, D.OrderNo, D.OrderSLNo, D.ModelNo, D.ArtNo, D.Style, 
        D.CostNo, D.FabSpec, D.TrimSpec, D.PropSpec, D.FabLockDt, D.TrimLockDt, D.Assorted,
        D.Closed, D.Cancelled, H.OrderType, H.GarmentType, H.Sample,
        ifnull((SELECT sum(A.Qty) FROM tblAssortDtl A WHERE A.OrderId = D.OrderId), 0) AS AssortQty,
-       D.CompanyId, C.Company, D.BuyerId, B.Buyer, B.ShCode AS BShCode,
-       B.GBuyerId AS BuyerGroupId, G.Buyer AS BuyerGroup,
-       D.GarmentId, GM.Garment, D.SeasonId, S.Season, D.CountryId, CO.Country,
-       H.Division_Id, DV.Division, H.SampleTypeId, ST.SampleType, H.UserId, U.UserName
+       D.CompanyId, ifnull(C.Company,'') AS Company, D.BuyerId, ifnull(B.Buyer,'') AS Buyer, ifnull(B.ShCode,'') AS BShCode,
+       B.GBuyerId AS BuyerGroupId, ifnull(G.Buyer,'') AS BuyerGroup,
+       D.GarmentId, ifnull(GM.Garment,'') AS Garment, D.SeasonId, ifnull(S.Season,'') AS Season, D.CountryId, ifnull(CO.Country,'') AS Country,
+       H.Division_Id, ifnull(DV.Division,'') AS Division, H.SampleTypeId, ifnull(ST.SampleType,'') AS SampleType, H.UserId, ifnull(U.UserName,'') AS UserName
 FROM tblOrderDtl D
 JOIN tblOrderHdr H ON H.IPONO = D.IPONO
 LEFT JOIN tblCompanyMst C ON C.CompanyId = D.CompanyId
@@ -178,7 +178,7 @@ create table tblTrimSpec (
   Currc text default '', Source text default '', SuppliedBy text default '', VendorId integer default 0,
   Remarks text default '', Type text default '', Process text default '', ProcessText text default '',
   Unit text default '', Divide real default 0, TrimReqMadeDt text default '', TrimReqDt text default '',
-  Slno integer default 0, ReqRcd text default 'N');
+  Slno integer default 0, ReqRcd text default 'N', Ordered real default 0);
 -- The factory order sheet (work order) of an IPO: its header and its colour and size quantities.
 create table tblWoHdr (
   WoNo integer primary key, OrderId integer default 0, Ipono integer default 0, WoDt text, UnitId integer default 0,

@@ -28,8 +28,8 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
-    ''' Writes the rows into the table: a row whose key names a record updates it, any other row
-    ''' is added (under a new key when its key is 0).
+    ''' Writes the rows into the table: a row whose key names a record updates it (or removes it
+    ''' when its Optype is Delete), any other row is added (under a new key when its key is 0).
     ''' Columns that the table lacks are left aside. Answers the key of the last row.
     ''' </summary>
     Private Shared Function StoreMaster(ByVal t As DataTable, ByVal table As String, ByVal key As String) As Long
@@ -44,6 +44,10 @@ Partial Public Class Operations
                 values("@p" & values.Count) = r(col)
             Next
             values("@Id") = id
+            If String.Compare(MasterField(r, "Optype"), "Delete", True) = 0 Then
+                Db.Run("delete from [" & table & "] where [" & key & "] = @Id", values)
+                Continue For
+            End If
             Dim exists = id > 0 AndAlso Db.Run("select 1 from [" & table & "] where [" & key & "] = @Id", values).Tables(0).Rows.Count > 0
             If exists Then
                 Dim sets As New List(Of String)
@@ -135,6 +139,8 @@ Partial Public Class Operations
         Return MasterDone(Sub()
                         Dim id = StoreMaster(MasterTable(ds, "tblBuyerMst"), "tblBuyerMst", "BuyerId")
                         If ds.Tables.Contains("tblcountryDtl") Then ReplaceDetails(ds.Tables("tblcountryDtl"), "tblcountryDtl", "BuyerId", id)
+                        ' The buyer's countries are read back (buyer master, sales country help) from tblCountryAssignDtl.
+                        If ds.Tables.Contains("tblcountryDtl") Then ReplaceDetails(ds.Tables("tblcountryDtl"), "tblCountryAssignDtl", "BuyerId", id)
                     End Sub)
     End Function
 
@@ -166,7 +172,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function rCompanyDet(ByVal c As SoapCall) As Object
-        Return MasterRead("select * from tblCompanyMst where CompanyId = @p0", Val(c.Text("lngCompanyId")))
+        Return MasterRead("select C.*, ifnull(G.AccName, '') as CBankName from tblCompanyMst C left join tblGenMst G on G.AccId = C.BankId where C.CompanyId = @p0", Val(c.Text("lngCompanyId")))
     End Function
 
     Public Shared Function rBuyerDet(ByVal c As SoapCall) As Object
@@ -401,6 +407,8 @@ Partial Public Class Operations
         If op = "Delete" Then Return RemoveMaster("tblFabricMst", "FabId", MasterField(t.Rows(0), "FabID"))
         Dim id As Long
         Dim result = MasterDone(Sub() id = StoreMaster(t, "tblFabricMst", "FabId"))
+        ' The number is the new fabric's item code, which the lookups show and the specs keep.
+        If result = "" Then Db.Run("update tblFabricMst set ItemCode = FabId where FabId = @Id and ifnull(ItemCode,'') = ''", New Dictionary(Of String, Object) From {{"@Id", id}})
         If result = "" AndAlso op = "New" Then Return CStr(id)
         Return result
     End Function
@@ -430,8 +438,13 @@ Partial Public Class Operations
 
 #Region "Admin: parameters, users, rights, buyer log, terms, holidays"
 
+    ''' <summary>
+    ''' A company's one row of parameters, keyed by the company: the screen sends it as New each time.
+    ''' </summary>
     Public Shared Function SaveParameters(ByVal c As SoapCall) As Object
-        Return SaveMaster(c, "xmlDOC", "tblParameters", "CompanyId")
+        Dim t = MasterTable(XmlArg(c, "xmlDOC"), "tblParameters")
+        If t.Columns.Contains("Optype") Then t.Columns.Remove("Optype")
+        Return MasterDone(Sub() StoreMaster(t, "tblParameters", "CompanyId"))
     End Function
 
     Public Shared Function RetParameters(ByVal c As SoapCall) As Object
@@ -452,13 +465,16 @@ Partial Public Class Operations
             r("PatDept") = IIf(MasterField(r, "SampOrPat") = "2", "Y", "N")
             r("BuyerLog") = IIf(MasterField(r, "Buylog") = "1", "Y", "N")
             If t.Columns.Contains("AdvOpts") Then r("AdvOpts") = IIf(MasterField(r, "AdvOpts") = "1", "Y", "N")
+            ' A new user is a new record, though the screen may still hold the id of one shown before.
+            If MasterField(r, "Optype") = "New" Then r("UserId") = 0
         Next
         Return MasterDone(Sub() StoreMaster(t, "tblUserMst", "UserId"))
     End Function
 
     Public Shared Function UserRet(ByVal c As SoapCall) As Object
-        Return MasterRead("select U.*, ifnull(S1.UserName, '') as Supervisor1, ifnull(S2.UserName, '') as Supervisor2, U.LCRequstMailId as LCRequstMail " &
+        Return MasterRead("select U.*, ifnull(S1.UserName, '') as Supervisor1, ifnull(S2.UserName, '') as Supervisor2, ifnull(L.UserName, '') as LCRequstMail " &
                     "from tblUserMst U left join tblUserMst S1 on S1.UserId = U.Supr1UserId left join tblUserMst S2 on S2.UserId = U.Supr2UserId " &
+                    "left join tblUserMst L on L.UserId = U.LCRequstMailId " &
                     "where U.UserId = @p0", Val(c.Text("lngUserid")))
     End Function
 
