@@ -75,3 +75,17 @@ create view ViewWorkOrderOrderwiseView as
   select W.OrderId as OrderID, W.UnitId, ifnull(G.AccName, '') as Factory
     from tblWoHdr W left join tblGenMst G on G.AccId = W.UnitId
    group by W.OrderId, W.UnitId, G.AccName;
+
+-- A T&A schedule (frmShedTA): its header, its tasks (TASlNo in the screen's order) and the users
+-- of each task with their days, as the screen sends them in its Root document.
+create table tblTAhdr (
+  TANo integer primary key, TADt text, CompanyId integer default 0, BuyerId integer default 0, OrderNo text default '',
+  Style text default '', Type text, Reference text default '', RefId integer default 0, RefDt text, GarmentId integer default 0,
+  SeasonId integer default 0, UserId integer default 0, CountryId integer default 0, Closed text default 'N',
+  ExcludeSun text default 'N', TemplateDays integer default 0, PlanType text default 'O');
+create table tbltadtl (
+  TANo integer, TASlNo integer, TrackId integer, PlannedDt text, Purpose text default '', LeadDays integer default 0,
+  DependentId integer default 0, Description text default '', Remarks text default '', MarkRow text default 'N');
+create table tblTAUserDtl (
+  TANo integer, TASlNo integer, SlNo integer, UserId integer, ActualDt text, Remarks text default '', Status text default '',
+  Days integer default 0, Snoozeallowed integer default 0, CancelAll integer default 0, Completed integer default 0);

@@ -243,6 +243,34 @@ Partial Public Class Operations
         Return ds
     End Function
 
+    ''' <summary>
+    ''' A T&A schedule (frmShedTA): Data is its Root document (tblTAhdr, tbltadtl, tblTAUserDtl), which replaces
+    ''' the schedule TaNO, or makes a new one; Mode Delete removes it. Answers the schedule's number.
+    ''' </summary>
+    Public Shared Function SheduleTA(ByVal c As SoapCall) As Object
+        Dim mode = c.Text("Mode"), no = CInt(Val(c.Text("TaNO")))
+        Dim v = Named("@TANo", no)
+        If mode = "New" Then v("@TANo") = CInt(Db.Run("select ifnull(max(TANo), 0) + 1 from tblTAhdr", Nothing).Tables(0).Rows(0)(0))
+        Return Statement(Function()
+                             Db.Run("delete from tblTAUserDtl where TANo = @TANo; delete from tbltadtl where TANo = @TANo; delete from tblTAhdr where TANo = @TANo", v)
+                             If mode = "Delete" Then Return New DataSet
+                             Dim ds = XmlTables(c.Text("Data"))
+                             For Each t As DataTable In ds.Tables
+                                 For Each r As DataRow In t.Rows
+                                     r("TANo") = v("@TANo")
+                                     ' Dates come month first (MM/dd/yyyy, with a time for TADt); they are kept as yyyy-MM-dd.
+                                     For Each col In {"TADt", "RefDt", "PlannedDt", "ActualDt"}
+                                         If t.Columns.Contains(col) AndAlso Not IsDBNull(r(col)) Then r(col) = Date.Parse(CStr(r(col)), Globalization.CultureInfo.InvariantCulture).ToString("yyyy-MM-dd")
+                                     Next
+                                 Next
+                             Next
+                             InsertRows(ds, "tblTAhdr", "tblTAhdr")
+                             InsertRows(ds, "tbltadtl", "tbltadtl")
+                             InsertRows(ds, "tblTAUserDtl", "tblTAUserDtl")
+                             Return Db.Run("select @TANo", v)
+                         End Function)
+    End Function
+
     Private Shared Function Named(ByVal name As String, ByVal value As Object) As Dictionary(Of String, Object)
         Dim v As New Dictionary(Of String, Object)
         v(name) = value

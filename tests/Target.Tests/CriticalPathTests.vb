@@ -369,4 +369,56 @@ Public Class CriticalPathTests
         Threading.Thread.CurrentThread.CurrentCulture = culture
     End Sub
 
+    <Fact>
+    Public Sub ATAScheduleIsSavedShownAgainAndDeleted()
+        Sql("insert into tblTrackMst (TrackId, TrackName) values (601, 'Trims in-house'), (602, 'Cutting start')")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        ' The screen keeps a copy of what it saves in c:\tbltahdr.xml, on the drive the program's machines have;
+        ' under mono that path is the folder c: of the current one.
+        IO.Directory.CreateDirectory(IO.Path.Combine(Environment.CurrentDirectory, "c:"))
+        Dim f As New Target.frmShedTA
+        f.Show()
+        Press(f, "Add")
+        For Each box In {"txtBuyer", "txtSeason", "txtCountry", "txtGarDesc", "txtCompany"}
+            Ctl(Of TextBox)(f, box).Tag = 1
+        Next
+        Ctl(Of TextBox)(f, "txtStyle").Text = "ST-6"
+        Ctl(Of RadioButton)(f, "OptOthers").Checked = True
+        Dim grid = Ctl(Of AxFPSpread.AxvaSpread)(f, "grdUser")
+        grid.MaxRows = 2
+        grid.Row = 1 : grid.Col = 2 : grid.Text = "Trims in-house" : grid.CellTag = "601"
+        grid.Col = 3 : grid.Text = "12/03/2026" : grid.Col = 4 : grid.Text = "5"
+        grid.Col = 6 : grid.CellTag = "1," : grid.Col = 13 : grid.Text = "2,"
+        grid.Row = 2 : grid.Col = 2 : grid.Text = "Cutting start" : grid.CellTag = "602"
+        grid.Col = 3 : grid.Text = "20/03/2026" : grid.Col = 5 : grid.CellTag = "601"
+        ' The snooze, cancel and completed check boxes (columns 11, 12, 14) unticked, as the designer's grid holds them.
+        For Each row In {1, 2}
+            For Each col In {11, 12, 14}
+                grid.Row = row : grid.Col = col : grid.Value = "0"
+            Next
+        Next
+        Press(f, "Save")
+        Dim no = Rows("select TANo from tblTAhdr where Style = 'ST-6'").Rows(0)(0).ToString
+        f.Close()
+
+        ' Read back as Display reads it (its own grid cannot show it here: the Spread stand-in does not
+        ' keep the grid's design-time check box columns that Display reads).
+        Dim key As New Target.WovenServ.SqlParameter With {.ParameterName = "@TANO", .DbType = Target.WovenServ.DbType.Int32, .Value = CInt(no)}
+        Dim ds As New DataSet
+        ds.ReadXml(New Xml.XmlNodeReader(Server.Service().FillDatasetFromProcedure("sgetSheduleTA", {key})))
+        Assert.Equal("ST-6|Trims in-house|5|Cutting start|Trims in-house|Administrator|2",
+                     String.Join("|", ds.Tables("Table").Rows(0)("Style"), ds.Tables("Table1").Rows(0)("TrackName"), ds.Tables("Table1").Rows(0)("Days"),
+                                 ds.Tables("Table1").Rows(1)("TrackName"), ds.Tables("Table1").Rows(1)("Depend"), ds.Tables("Table2").Rows(0)("UserName"), ds.Tables("Table2").Rows(0)("Days")))
+        Assert.Equal("2026-03-20", Rows("select PlannedDt from tbltadtl where TANo = " & no & " and TrackId = 602").Rows(0)(0))
+
+        Dim again As New Target.frmShedTA
+        again.Show()
+        Ctl(Of TextBox)(again, "txtSampNo").Text = no
+        Press(again, "Delete")
+        Assert.Equal(0, Rows("select * from tblTAhdr where TANo = " & no).Rows.Count)
+        again.Close()
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+    End Sub
+
 End Class
