@@ -421,4 +421,28 @@ Public Class CriticalPathTests
         Threading.Thread.CurrentThread.CurrentCulture = culture
     End Sub
 
+    <Fact>
+    Public Sub AUserMarksATaskOfTheScheduleDoneInTheUpdateScreen()
+        Sql("insert into tblTrackMst (TrackId, TrackName) values (701, 'Sewing start')")
+        Sql("insert into tblTAhdr (TANo, TADt, CompanyId, BuyerId, Style, Type, RefDt, UserId) values (701, '2026-03-01', 1, 1, 'ST-7', 'O', '2026-03-01', 1)")
+        Sql("insert into tbltadtl (TANo, TASlNo, TrackId, PlannedDt, LeadDays) values (701, 1, 701, '2026-03-10', 9)")
+        Sql("insert into tblTAUserDtl (TANo, TASlNo, SlNo, UserId, ActualDt, Status) values (701, 1, 1, 1, '2026-03-01', '')")
+        Target.modCommon.gblUserDet.intUserId = 1
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Dim f As New Target.frmUpdateTA
+        f.Show()
+        Ctl(Of TextBox)(f, "txtSampNo").Text = "701"
+        Answering(Sub() f.Display())
+        Dim grid = Ctl(Of AxFPSpread.AxvaSpread)(f, "grduser")
+        Assert.Equal("Sewing start|Administrator", Cell(grid, 1, 1) & "|" & Cell(grid, 1, 6))
+        grid.Row = 1 : grid.Col = 3 : grid.Text = "12/03/2026"
+        grid.Col = 5 : grid.Text = "1"
+        grid.Col = 7 : grid.Text = "Line 4 started"
+        Press(f, "Save")
+        Assert.Equal("Y|2026-03-12|Line 4 started", Rows("select Status || '|' || ActualDt || '|' || Remarks from tblTAUserDtl where TANo = 701").Rows(0)(0))
+        f.Close()
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+    End Sub
+
 End Class
