@@ -89,3 +89,39 @@ create table tbltadtl (
 create table tblTAUserDtl (
   TANo integer, TASlNo integer, SlNo integer, UserId integer, ActualDt text, Remarks text default '', Status text default '',
   Days integer default 0, Snoozeallowed integer default 0, CancelAll integer default 0, Completed integer default 0);
+
+-- Daily production entries (formStyleProdEntry): a header a process and day, its colours (each of
+-- one work order) and their sizes, by the colour's place (ColorSlNo), and the day's headcount.
+create table tblDlyProdHdr (
+  ProdNo integer primary key, ProdDt datetime, Remarks text default '', WoNo integer default 0, Type text default 'D',
+  VendorId integer default 0, DelDt text default '19000101', ProdProcessId integer default 0, EntryType integer default 0,
+  CurrUnitID integer default 0, IssuedTo integer default 0, ProdType text default '', Shift integer default 0,
+  LineId integer default 0);
+create table tblDlyProdColorDtl (
+  ProdNo integer, Color text, ColorSlNo integer, TotQty integer default 0, nRate real default 0, Amount real default 0,
+  RetQty integer default 0, Wono integer, Wrkd integer default 0, LineId integer default 0);
+create table tblDlyProdSizeDtl (
+  ProdNo integer, Color text, ColorSlNo integer, SizeSlNo integer, ASize text, nQty integer default 0);
+create table tbldlyProdworkerdtl (
+  ProdNo integer, ProdProcessId integer, WoNo integer, CurrUnitID integer, WDate datetime, Preworker integer default 0,
+  Absworker integer default 0);
+-- A unit's sewing lines.
+create table tbllinehdr (LineId integer primary key, LineName text not null, UnitId integer default 0);
+-- The units that have work orders, with the orders' buyers and seasons.
+create view ProcessView as
+select distinct H.UnitId, ifnull(G.AccName, '') as UnitName, D.BuyerId, D.SeasonId
+  from tblWoHdr H join tblOrderDtl D on D.OrderId = H.OrderId left join tblGenMst G on G.AccId = H.UnitId;
+-- The production entries with their process and the style (IPO style no.) of their first work order.
+create view MultiProdView as
+select H.ProdNo, H.ProdDt, H.DelDt, '' as Vendor, H.Remarks, H.EntryType, H.Type, H.WoNo, H.ProdProcessId,
+       ifnull(P.ProdName, '') as ProdName, ifnull(O.StyleNo, '') as Style
+  from tblDlyProdHdr H left join tblProdProcessMst P on P.ProdProcessId = H.ProdProcessId
+  left join tblWoHdr W on W.WoNo = (select min(C.Wono) from tblDlyProdColorDtl C where C.ProdNo = H.ProdNo)
+  left join tblOrderDtl D on D.OrderId = W.OrderId left join tblOrderHdr O on O.IPONO = D.IPONO;
+create view rDlyProdHelp as
+select ProdNo, ProdDt, DelDt, Vendor, Remarks, EntryType, Type, WoNo, ProdProcessId from MultiProdView;
+-- Each production entry's quantities a work order, colour and size, with its process.
+create view DlyProdSizeView as
+select S.ProdNo, H.ProdProcessId, C.Wono, S.Color, S.ASize, S.nQty
+  from tblDlyProdSizeDtl S join tblDlyProdColorDtl C on C.ProdNo = S.ProdNo and C.ColorSlNo = S.ColorSlNo
+  join tblDlyProdHdr H on H.ProdNo = S.ProdNo;
