@@ -445,49 +445,86 @@ Public Class CriticalPathTests
         Threading.Thread.CurrentThread.CurrentCulture = culture
     End Sub
 
-    ' A day's production entry: New lays out the style's work order at the unit, the day's sizes
-    ' are entered and saved, the screen's lookup shows the entry again, and it deletes.
-    <Fact>
-    Public Sub ADaysProductionIsSavedFoundAgainAndDeleted()
-        Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, StyleNo) values (9501, 1, 1, 'ST-PE')")
-        Sql("insert into tblOrderDtl (OrderId, IPONO, BuyerId, OrderNo, ArtNo) values (9501, 9501, 1, 'PO-PE', 'ART-PE')")
-        Sql("insert into tblWoHdr (WoNo, OrderId, Ipono, WoDt, UnitId) values (9501, 9501, 9501, '2026-01-10', 1)")
-        Sql("insert into tblWoDtl (WoNo, OrderId, ColorSlNo, SizeSlNo, Color, ASize, WoQty) values (9501, 9501, 1, 1, 'Blue', 'M', 300), (9501, 9501, 1, 2, 'Blue', 'L', 300)")
-        Sql("insert into tblProdProcessMst (ProdProcessId, ProdName, Type) values (951, 'Cutting', 'C')")
-        ' The screen reads its picker's date as the program's users write it, day first.
-        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+    ' New production entry no (IPO, order, work order and process all numbered no) laid out by the
+    ' screen's Execute, with the day's issue entered: M 100, L 50, colour total 150, 20 of 25 present.
+    Private Function LaidOutProduction(ByVal no As Integer) As Form
+        Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, StyleNo) values (" & no & ", 1, 1, 'ST-" & no & "')")
+        Sql("insert into tblOrderDtl (OrderId, IPONO, BuyerId, OrderNo, ArtNo) values (" & no & ", " & no & ", 1, 'PO-PE', 'ART-PE')")
+        Sql("insert into tblWoHdr (WoNo, OrderId, Ipono, WoDt, UnitId) values (" & no & ", " & no & ", " & no & ", '2026-01-10', 1)")
+        Sql("insert into tblWoDtl (WoNo, OrderId, ColorSlNo, SizeSlNo, Color, ASize, WoQty) values (" & no & ", " & no & ", 1, 1, 'Blue', 'M', 300), (" & no & ", " & no & ", 1, 2, 'Blue', 'L', 300)")
+        Sql("insert into tblProdProcessMst (ProdProcessId, ProdName, Type) values (" & no & ", 'Cutting', 'C')")
         Target.modCommon.gDate = CStr(Today)
         Dim f As New Target.formStyleProdEntry
         f.Show()
         Press(f, "Add")
-        Ctl(Of TextBox)(f, "TxtProcess").Tag = 951
-        Ctl(Of TextBox)(f, "TxtStyleh").Text = "ST-PE"
+        Ctl(Of TextBox)(f, "TxtProcess").Tag = no
+        Ctl(Of TextBox)(f, "TxtStyleh").Text = "ST-" & no
         Ctl(Of TextBox)(f, "txtProdUnit").Text = "MAIN UNIT"
         Ctl(Of TextBox)(f, "txtProdUnit").Tag = 1
         Answering(Sub() Run(f, "BtnExecute_Click", f, EventArgs.Empty))
         Dim grid = Ctl(Of AxFPSpread.AxvaSpread)(f, "grdDetails")
-        Assert.Equal("9501|300|300", String.Join("|", Cell(grid, 1, 1), Cell(grid, 1, 5), Cell(grid, 1, 6)))
+        Assert.Equal(no & "|300|300", String.Join("|", Cell(grid, 1, 1), Cell(grid, 1, 5), Cell(grid, 1, 6)))
         ' The issue row: M, L and the colour's total (column 8).
         grid.Row = 2 : grid.Col = 5 : grid.Text = "100"
         grid.Col = 6 : grid.Text = "50"
         grid.Col = 8 : grid.Text = "150"
         Ctl(Of TextBox)(f, "TxtPresent").Text = "20"
         Ctl(Of TextBox)(f, "Txtabsent").Text = "25"
+        Return f
+    End Function
+
+    ' A day's production entry: New lays out the style's work order at the unit, the day's sizes
+    ' are entered and saved, the screen's lookup shows the entry again, and it deletes.
+    <Fact>
+    Public Sub ADaysProductionIsSavedFoundAgainAndDeleted()
+        ' The screen reads its picker's date as the program's users write it, day first.
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Dim f = LaidOutProduction(9501)
         Press(f, "Save")
-        Assert.Equal("M 100|L 50", String.Join("|", Rows("select S.ASize || ' ' || S.nQty from tblDlyProdSizeDtl S join tblDlyProdHdr H on H.ProdNo = S.ProdNo where H.ProdProcessId = 951 order by S.SizeSlNo").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
+        Assert.Equal("M 100|L 50", String.Join("|", Rows("select S.ASize || ' ' || S.nQty from tblDlyProdSizeDtl S join tblDlyProdHdr H on H.ProdNo = S.ProdNo where H.ProdProcessId = 9501 order by S.SizeSlNo").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
         f.Close()
 
         Dim again As New Target.formStyleProdEntry
         again.Show()
-        Ctl(Of TextBox)(again, "TxtProcess").Tag = 951
+        Ctl(Of TextBox)(again, "TxtProcess").Tag = 9501
         PickingFirst(Sub() Run(again, "MultiProdHelp"))
-        grid = Ctl(Of AxFPSpread.AxvaSpread)(again, "grdDetails")
+        Dim grid = Ctl(Of AxFPSpread.AxvaSpread)(again, "grdDetails")
         Assert.Equal("9501|100|50|150|20", String.Join("|", Cell(grid, 1, 1), Cell(grid, 2, 5), Cell(grid, 2, 6), Cell(grid, 2, 8), Ctl(Of TextBox)(again, "TxtPresent").Text))
 
         Press(again, "Delete")
-        Assert.Equal(0, Rows("select * from tblDlyProdHdr where ProdProcessId = 951").Rows.Count)
+        Assert.Equal(0, Rows("select * from tblDlyProdHdr where ProdProcessId = 9501").Rows.Count)
         again.Close()
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+    End Sub
+
+    ' A production entry is refused for a day after today, for more present than the total
+    ' headcount, and (Regular) for a colour total above the colour's pending quantity; it saves
+    ' once all three are right.
+    <Fact>
+    Public Sub AProductionEntryIsRefusedForAFutureDayMorePresentThanTotalOrMoreThanPending()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Dim f = LaidOutProduction(9502)
+        Dim saved = Function() Rows("select * from tblDlyProdHdr where ProdProcessId = 9502").Rows.Count
+        Dim picker = Ctl(Of DateTimePicker)(f, "dtpProdDt")
+        picker.Value = Today.AddDays(1)
+        Press(f, "Save")
+        Assert.Equal(0, saved())
+        picker.Value = Today
+        Ctl(Of TextBox)(f, "TxtPresent").Text = "30"
+        Press(f, "Save")
+        Assert.Equal(0, saved())
+        Ctl(Of TextBox)(f, "TxtPresent").Text = "20"
+        Ctl(Of RadioButton)(f, "optRegular").Checked = True
+        Dim grid = Ctl(Of AxFPSpread.AxvaSpread)(f, "grdDetails")
+        grid.Row = 2 : grid.Col = 8 : grid.Text = "700"
+        Press(f, "Save")
+        Assert.Equal(0, saved())
+        grid.Row = 2 : grid.Col = 8 : grid.Text = "150"
+        Press(f, "Save")
+        Assert.Equal(1, saved())
+        f.Close()
         Threading.Thread.CurrentThread.CurrentCulture = culture
     End Sub
 
