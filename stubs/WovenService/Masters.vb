@@ -204,7 +204,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function RepBuyerMst(ByVal c As SoapCall) As Object
-        Return MasterRead("select * from BuyAgent order by Buyer")
+        Return MasterRead("select * from tblBuyerMst order by Buyer")
     End Function
 
 #End Region
