@@ -522,9 +522,13 @@ Partial Public Class Operations
                     "where @p0 = 0 or L.UserId = @p0 order by U.UserCode, B.Buyer", Val(c.Text("Cond")))
     End Function
 
+    ''' <summary>
+    ''' The print of every user (UserId 0) or one: the users that have buyers, then their buyers.
+    ''' </summary>
     Public Shared Function RepBuyerLogMst_Multi(ByVal c As SoapCall) As Object
-        Return MasterRead("select U.UserCode, U.UserName, B.Buyer from tblBuyerLog L join tblUserMst U on U.UserId = L.UserId join tblBuyerMst B on B.BuyerId = L.BuyerId " &
-                    "where L.UserId = @p0 order by B.Buyer", Val(c.Text("UserId")))
+        Return MasterRead("select distinct U.UserId, U.UserCode, U.UserName from tblBuyerLog L join tblUserMst U on U.UserId = L.UserId " &
+                    "where @p0 = 0 or L.UserId = @p0 order by U.UserName; " &
+                    "select L.UserId, B.Buyer from tblBuyerLog L join tblBuyerMst B on B.BuyerId = L.BuyerId where @p0 = 0 or L.UserId = @p0 order by B.Buyer", Val(c.Text("UserId")))
     End Function
 
     ''' <summary>
