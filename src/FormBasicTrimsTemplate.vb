@@ -221,7 +221,7 @@ Public Class FormBasicTrimsTemplate
         If e.keyCode <> Keys.F1 Then Exit Sub
         Select Case grdTrims.ActiveCol
             Case COLITEM
-                Dim Ret As clsGblSearch.TrimCodeType = New clsGblSearch().TrimITemCode(Cell(r, COLITEM))
+                Dim Ret As clsGblSearch.TrimCodeType = New clsGblSearch().TrimITemCodee(Cell(r, COLITEM))
                 If Not Ret.Ret Then Exit Sub
                 SetCell(r, COLITEM, Ret.TrimDesc, Ret.TrimID)
                 SetCell(r, COLCONSUOM, Ret.UOM, Ret.UOMID)
