@@ -248,7 +248,9 @@ Partial Public Class Operations
     ''' </summary>
     Public Shared Function rTypeSave(ByVal c As SoapCall) As Object
         Dim t = MasterTable(XmlArg(c, "xmlDoc"), "tblTypeMst")
-        Dim isNew = t.Rows.Count > 0 AndAlso MasterField(t.Rows(0), "OpType") = "New"
+        ' Only the trim description (Type T, P or O) reads a new record's number; the yarn, fabric
+        ' and weave types read "" as saved.
+        Dim isNew = t.Rows.Count > 0 AndAlso MasterField(t.Rows(0), "OpType") = "New" AndAlso {"T", "P", "O"}.Contains(MasterField(t.Rows(0), "Type"))
         Dim id As Long
         Dim result = MasterDone(Sub() id = StoreMaster(t, "tblTypeMst", "TypeId"))
         If result = "" AndAlso isNew Then Return CStr(id)
