@@ -46,6 +46,8 @@ alter table tblProdProcessMst add column Defal text default 'N';
 alter table tblProdProcessMst add column Active text default 'Y';
 alter table tblSalesCountryMst add column CreatedOn text default '';
 alter table tblSalesCountryMst add column ModifiedOn text default '';
+-- The account type a category was given for (the general master saves and reads it).
+alter table tblCategoryAssignDtl add column AccType text default '';
 
 -- A buyer's countries, the banks of a company, buyer or account, a company's registration and
 -- VAT numbers (an account's categories, tblCategoryAssignDtl, stand in lookups.sql).

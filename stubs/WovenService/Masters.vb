@@ -180,7 +180,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function rGeneralDet(ByVal c As SoapCall) As Object
-        Return MasterRead("select *, AccType as MasterType from tblGenMst where AccId = @p0", Val(c.Text("lngAccId")))
+        Return MasterRead("select G.*, ifnull(M.MasterType, G.AccType) as MasterType from tblGenMst G left join MasterType M on M.Type = G.AccType where G.AccId = @p0", Val(c.Text("lngAccId")))
     End Function
 
     Public Shared Function rCompanyMstDelete(ByVal c As SoapCall) As Object
