@@ -337,4 +337,26 @@ Public Class MastersTests
         shown.Row = 1 : shown.Col = 1
         Assert.Equal("GAMMA WEAR", shown.Text)
     End Sub
+    ' The trim master reads the new item's number from bTrimSave; any other answer it shows as an
+    ' error instead of "Record Saved".
+    <Fact>
+    Public Sub ANewTrimIsSavedAndGetsItsItemNumber()
+        Server.Service().ExecuteQuery("insert into tblUOMMst (UOMId, UOMCode, UOMDesc) values (76, 'GRS', 'Gross')")
+        Dim form = Opened(Of Target.frmTrimMst)()
+        Field(form, "txtitemdesc").Text = "COLLAR STAY"
+        Field(form, "txtUOM").Text = "GRS" : Field(form, "txtUOM").Tag = 76
+        Field(form, "txtRateUOM").Text = "GRS" : Field(form, "txtRateUOM").Tag = 76
+        Using boxes As New Dialogs("OK", "No")
+            Click(form, "Save")
+            Assert.Contains(boxes.Seen, Function(m) m.EndsWith("Record Saved"))
+        End Using
+        Assert.Equal(1, Rows("select TrimId from tblTrimMst where ItemDesc = 'COLLAR STAY'").Rows.Count)
+    End Sub
+    ' The lookups lower-case their whole query; text still compares as SQL Server's does.
+    <Fact>
+    Public Sub ALookupsLowerCasedQueryStillFindsTheActiveUser()
+        Dim sql = Target.modHelp.QueryValidator("Select UserId, UserCode From tblUserMst Where Active='Y' Order by UserCode", "ADM", "UserCode", 1)
+        Dim found = Server.Service().ReturnDatasetFromQuery(sql).Tables(0)
+        Assert.Equal("ADMIN", found.Rows(0)("UserCode"))
+    End Sub
 End Class
