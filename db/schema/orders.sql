@@ -75,7 +75,8 @@ create table tblOrderDtl (
     Assorted TEXT DEFAULT 'N',
     BudgetFlag TEXT DEFAULT 'N',
     Closed TEXT DEFAULT 'N',
-    Cancelled TEXT DEFAULT 'N'
+    Cancelled TEXT DEFAULT 'N',
+    LCRequestStatus TEXT DEFAULT 'N'
 );
 
 -- The quantity of an order line that goes to each country.
@@ -97,7 +98,7 @@ create view QryBookedOrders AS
 SELECT D.OrderId, D.IPONO, D.OrderNo, D.OrderSLNo, D.ModelNo, D.ArtNo, D.Style, H.StyleNo, H.IPODt, D.OrderDt,
        D.ShipDt, D.FacDelDt, D.Qty, D.ShipQty, D.WdQty, D.Rate, D.Curr, D.Exchange_Rate AS Exchange,
        D.CostNo, D.FabSpec, D.TrimSpec, D.PropSpec, D.FabLockDt, D.TrimLockDt, D.Assorted,
-       D.Closed, D.Cancelled, H.OrderType, H.GarmentType, H.Sample,
+       D.Closed, D.Cancelled, D.LCRequestStatus, H.OrderType, H.GarmentType, H.Sample,
        ifnull((SELECT sum(A.Qty) FROM tblAssortDtl A WHERE A.OrderId = D.OrderId), 0) AS AssortQty,
        D.CompanyId, C.Company, D.BuyerId, B.Buyer, B.ShCode AS BShCode,
        B.GBuyerId AS BuyerGroupId, G.Buyer AS BuyerGroup,

@@ -428,7 +428,7 @@ Partial Public Class Operations
 
     ''' <summary>
     ''' tblLCRequestHdr and tblLCRequestDtl; OpType New numbers the request, Edit rewrites it,
-    ''' Delete removes it. Answers the LCRequestID.
+    ''' Delete removes it; its orders' LCRequestStatus follows. Answers the LCRequestID.
     ''' </summary>
     Public Shared Function LCRequestSave(ByVal c As SoapCall) As Object
         Dim ds = XmlArg(c, "xmlDoc")
@@ -438,7 +438,8 @@ Partial Public Class Operations
         If opType = "New" OrElse id = 0 Then
             id = NextNumber("tblLCRequestHdr", "LCRequestID", "")
         Else
-            Db.Run("delete from tblLCRequestDtl where LCRequestID = @Id; delete from tblLCRequestHdr where LCRequestID = @Id", P("@Id", id))
+            Db.Run("update tblOrderDtl set LCRequestStatus = 'N' where OrderId in (select OrderId from tblLCRequestDtl where LCRequestID = @Id);" &
+                   "delete from tblLCRequestDtl where LCRequestID = @Id; delete from tblLCRequestHdr where LCRequestID = @Id", P("@Id", id))
         End If
         If opType = "Delete" Then Return id.ToString
         Insert("tblLCRequestHdr", hdr, P("@LCRequestID", id))
@@ -448,6 +449,8 @@ Partial Public Class Operations
                 If detailId = 0 Then detailId = NextNumber("tblLCRequestDtl", "LCRequestDetailID", "")
                 Insert("tblLCRequestDtl", r, P("@LCRequestID", id, "@LCRequestDetailID", detailId))
             Next
+            ' An order on a request is no longer offered to another (the order lookup asks LCRequestStatus 'N').
+            Db.Run("update tblOrderDtl set LCRequestStatus = 'Y' where OrderId in (select OrderId from tblLCRequestDtl where LCRequestID = @Id)", P("@Id", id))
         End If
         Return id.ToString
     End Function
