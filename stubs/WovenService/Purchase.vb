@@ -479,8 +479,14 @@ Partial Public Class Operations
                       P("@Id", Val(c.Text("lngLcRequestNo"))))
     End Function
 
+    ''' <summary>
+    ''' Table: the request's orders with the request's payment and ship date and each order's
+    ''' factory value, buyer value and profit; Table1: those three summed (the prints' totals).
+    ''' </summary>
     Public Shared Function LCRequestOrderPrint(ByVal c As SoapCall) As Object
-        Return Db.Run(LCHeaderSql & LCLinesSql, P("@Id", Val(c.Text("lngLcRequestNo"))))
+        Return Db.Run(LCLinesSql.Replace("select D.*,", "select D.*, H.Payment, H.ShipDate, H.LCValue, D.FactoryAmount as FactoryValue, D.Amount as BuyerValue, D.Amount - D.FactoryAmount as ProfitValue,") &
+                      "select ifnull(sum(FactoryAmount), 0) as FactoryValue, ifnull(sum(Amount), 0) as BuyerValue, ifnull(sum(Amount - FactoryAmount), 0) as ProfitValue from tblLCRequestDtl where LCRequestID = @Id;",
+                      P("@Id", Val(c.Text("lngLcRequestNo"))))
     End Function
 
     ' ---------------------------------------------------------------- helpers
