@@ -647,7 +647,7 @@ Partial Public Class frmMain : Inherits System.Windows.Forms.Form
         AuthenticateToolbars(Ofrm, sender.TAG)
     End Sub
 
-    Private Sub mnuTrimReceipt_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuTrimReceipt_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBOMTrimRec.Click
         Dim oFRM As New frmTrimReceipt
         oFRM.MdiParent = Me
         oFRM.Tag = "TRIMRECEIPT"
