@@ -706,6 +706,8 @@ Namespace AxFPSpread
                 Select Case value
                     Case FPSpread.ActionConstants.ActionActiveCell, FPSpread.ActionConstants.ActionGotoCell
                         SetActiveCell(mCol, mRow)
+                        ' A header cell made active by the program (a size typed or looked up there).
+                        If mRow = 0 Then mActiveRow = 0 : Invalidate()
                     Case FPSpread.ActionConstants.ActionSelectBlock
                         Invalidate()
                     Case FPSpread.ActionConstants.ActionClear
@@ -1197,6 +1199,15 @@ Namespace AxFPSpread
             Return MyBase.IsInputKey(keyData)
         End Function
 
+        ' Keys typed into an ActiveX grid do not pass through the form's KeyPreview.
+        Protected Overrides Function ProcessKeyPreview(ByRef m As Message) As Boolean
+            Return False
+        End Function
+
+        Protected Overrides Function ProcessKeyMessage(ByRef m As Message) As Boolean
+            Return ProcessKeyEventArgs(m)
+        End Function
+
         ' Keys pressed on the grid or in its editor: the screen sees them first, then the grid moves.
         Private Function GridKeyDown(ByVal e As KeyEventArgs) As Boolean
             Dim k As New _DSpreadEvents_KeyDownEvent(CShort(e.KeyCode), ShiftCode(e.Modifiers))
@@ -1207,7 +1218,8 @@ Namespace AxFPSpread
                 Case Keys.Up, Keys.Down, Keys.Left, Keys.Right, Keys.Tab, Keys.PageUp, Keys.PageDown, Keys.Home, Keys.End, Keys.Enter
                     Navigate(e.KeyCode, e.Shift) : Return True
                 Case Keys.F2
-                    BeginEdit(Nothing) : Return True
+                    If mActiveRow > 0 Then BeginEdit(Nothing)
+                    Return True
                 Case Keys.Space
                     Return ClickCell(mActiveCol, mActiveRow)
             End Select

@@ -102,7 +102,7 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
-    ''' Pre costing print (CostSheetDoc): table 0 the header (with the amendment asked for), 1 to 3 the fabric, trim and process
+    ''' Pre costing print (CostSheetDoc): table 0 the header (with the amendment asked for: its number, date, by and reason), 1 to 3 the fabric, trim and process
     ''' totals, 4 the group names (each group's main fabric), 5 the break down totals, 6 the
     ''' attachments, 7 who made it and when, and 8 the amendment when lngAmendNo names one.
     ''' </summary>
@@ -115,13 +115,14 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
-    ''' The factory cost sheet as the buying house (Torsatra) prints it: the same rows.
+    ''' The factory cost sheet as the buying house (Torsatra) prints it: the same rows, but table 2
+    ''' holds each trim line (TTLCost, FromTorsatra), as the sheet sums the trims the factory pays.
     ''' </summary>
     Public Shared Function TorsatraFactoryCostPrinting(ByVal c As SoapCall) As Object
-        Return FactoryCostPrinting(c)
+        Return CostingPrint("tblFactoryCost", "tblFactoryCostAmendHdr", Val(c.Text("lngCostNo")), Val(c.Text("lngAmendNo")), True)
     End Function
 
-    Private Shared Function CostingPrint(ByVal prefix As String, ByVal amends As String, ByVal costNo As Long, ByVal amendNo As Long) As Rows
+    Private Shared Function CostingPrint(ByVal prefix As String, ByVal amends As String, ByVal costNo As Long, ByVal amendNo As Long, Optional ByVal trimLines As Boolean = False) As Rows
         Dim p As New Dictionary(Of String, Object)
         p("@CostNo") = costNo
         p("@AmendNo") = amendNo
@@ -132,12 +133,15 @@ Partial Public Class Operations
         Dim sql =
             "select H.*, ifnull(B.Buyer,'') as Buyer, ifnull(G.Garment,'') as Garment, ifnull(S.Season,'') as Season, ifnull(C.Company,'') as Company," &
             " ifnull(U.UOMDesc,'') as UOMDesc, ifnull(F.AccName,'') as FactoryName, @AmendNo as AmendNo," &
-            " ifnull((select strftime('%d/%m/%Y', AmendDt) from " & amends & " where CostNo = @CostNo and AmendNo = @AmendNo),'') as AmendDt from " & prefix & "Hdr H" &
+            " ifnull((select strftime('%d/%m/%Y', AmendDt) from " & amends & " where CostNo = @CostNo and AmendNo = @AmendNo),'') as AmendDt," &
+            " ifnull((select Amendby from " & amends & " where CostNo = @CostNo and AmendNo = @AmendNo),'') as Amendby," &
+            " ifnull((select AmendReason from " & amends & " where CostNo = @CostNo and AmendNo = @AmendNo),'') as AmendReason from " & prefix & "Hdr H" &
             " left join tblBuyerMst B on B.BuyerId = H.BuyerId left join tblGarmentMst G on G.GarmentId = H.GarmentId" &
             " left join tblSeasonMst S on S.SeasonId = H.SeasonId left join tblCompanyMst C on C.CompanyId = H.CompanyId" &
             " left join tblUOMMst U on U.UOMId = H.Qty_UOMId left join tblGenMst F on F.AccId = H.FactoryNameId where H.CostNo = @CostNo;" &
             "select count(*) as FabricRows, ifnull(sum(Cost_Dzn),0) as FabricCost from " & prefix & "FabricDtl where CostNo = @CostNo;" &
-            "select count(*) as TrimRows, ifnull(sum(Cost_Dzn),0) as TrimCost from " & prefix & "TrimDtl where CostNo = @CostNo;" &
+            If(trimLines, "select T.*, ifnull(T.Cost_Dzn,0) as TTLCost from " & prefix & "TrimDtl T where T.CostNo = @CostNo order by T.Slno;",
+               "select count(*) as TrimRows, ifnull(sum(Cost_Dzn),0) as TrimCost from " & prefix & "TrimDtl where CostNo = @CostNo;") &
             "select count(*) as ProcessRows, ifnull(sum(Cost_Dzn),0) as ProcessCost from " & prefix & "ProcessDtl where CostNo = @CostNo;" &
             "select " & String.Join(", ", groups) & " from " & prefix & "FabricDtl D left join tblFabricMst F on F.FabId = D.FabId where D.CostNo = @CostNo;" &
             "select count(*) as BreakDownRows, ifnull(sum(Group1),0) as Group1, ifnull(sum(Group2),0) as Group2, ifnull(sum(Group3),0) as Group3, ifnull(sum(Group4),0) as Group4 from " & prefix & "BreakDownDtl where CostNo = @CostNo;" &
@@ -205,10 +209,14 @@ Partial Public Class Operations
         Dim versions = " from (select *, 100 as AmendNo from {0} where CostNo = @CostNo union all select * from {1} where CostNo = @CostNo) D"
         Dim sqls As New List(Of KeyValuePair(Of String, String))
         sqls.Add(New KeyValuePair(Of String, String)("tblNoofAmends", "select count(*) + 1 as NoofAmends from " & prefix & "AmendHdr where CostNo = @CostNo"))
-        sqls.Add(New KeyValuePair(Of String, String)("tblCostingSummary", "select D.CostBreakDown, D.Group1, D.Group2, D.Group3, D.Group4, D.Slno, D.AmendNo" &
-            String.Format(versions, prefix & "BreakDownDtl", prefix & "AmendBreakDownDtl") & " order by D.Slno, D.AmendNo"))
+        ' The reviews show the approved group (CnfGroup; Groups its value), with its main fabric's Cons and Rate.
+        Dim mainFabric = "(select F.{0} from " & prefix & "FabricDtl F where F.CostNo = @CostNo and F.MainFabric = 'Y' and F.GroupList = 'Group' || max(1, ifnull(cast(H.CnfGroup as integer),1)))"
+        sqls.Add(New KeyValuePair(Of String, String)("tblCostingSummary", "select D.CostBreakDown, D.Group1, D.Group2, D.Group3, D.Group4, D.Slno, D.AmendNo," &
+            " case cast(H.CnfGroup as integer) when 2 then D.Group2 when 3 then D.Group3 when 4 then D.Group4 else D.Group1 end as Groups, max(1, ifnull(cast(H.CnfGroup as integer),1)) as CnfGroup," &
+            " ifnull(" & String.Format(mainFabric, "Cons") & ",0) as Cons, ifnull(" & String.Format(mainFabric, "Rate") & ",0) as Rate" &
+            String.Format(versions, prefix & "BreakDownDtl", prefix & "AmendBreakDownDtl") & " join " & prefix & "Hdr H on H.CostNo = @CostNo order by D.Slno, D.AmendNo"))
         sqls.Add(New KeyValuePair(Of String, String)("tblFabricDetails", "select " & String.Join(", ", groups) & " from " & prefix & "FabricDtl D left join tblFabricMst F on F.FabId = D.FabId where D.CostNo = @CostNo"))
-        sqls.Add(New KeyValuePair(Of String, String)("tblTrimsDetailsValues", "select D.Slno, ifnull(I.ItemDesc,'') as ItemDesc, D.Cost_Dzn, D.AmendNo" &
+        sqls.Add(New KeyValuePair(Of String, String)("tblTrimsDetailsValues", "select D.Slno, ifnull(I.ItemDesc,'') as ItemDesc, D.Cons, D.Rate, D.Cost_Dzn, D.AmendNo" &
             String.Format(versions, prefix & "TrimDtl", prefix & "AmendTrimDtl") & " left join tblTrimMst I on I.TrimId = D.TrimId order by D.Slno, D.AmendNo"))
         sqls.Add(New KeyValuePair(Of String, String)(processName, "select D.Slno, ifnull(D.Process,'') as Process, D.Cost_Dzn, D.AmendNo" &
             String.Format(versions, prefix & "ProcessDtl", prefix & "AmendProcessDtl") & " order by D.Slno, D.AmendNo"))
