@@ -202,6 +202,8 @@ Public Class PurchaseTests
         Dim id = Run("select max(LCRequestID) from tblLCRequestHdr").Rows(0)(0)
         Dim line = Run("select OrderId, FOB, FactoryFOB, OrderQty, Dest from tblLCRequestDtl where LCRequestID = " & id).Rows(0)
         Assert.Equal("801|5|4|100|HAMBURG", String.Join("|", line.ItemArray))
+        ' An order on a request is no longer offered to another (the order lookup asks LCRequestStatus 'N').
+        Assert.Equal("Y", CStr(Run("select LCRequestStatus from tblOrderDtl where OrderId = 801").Rows(0)(0)))
         f = New FormLCRequest
         f.Show()
         Invoke(f, "EditRetrive", CInt(id))
@@ -291,6 +293,26 @@ Public Class PurchaseTests
         Dim lines = CType(report.DataSources.First(Function(s) s.Name.EndsWith("_Details")).Value, DataTable)
         Assert.Equal("PACKING TAPE|40", lines.Rows(0)("ItemDesc") & "|" & lines.Rows(0)("PoQty"))
         viewer.Close()
+        ' The specification counts what its orders order (Estimate-Ordered is what the filters offer);
+        ' Delete gives it back.
+        Assert.Equal(40.0, CDbl(Run("select Ordered from tblTrimSpec where Spno = 51").Rows(0)(0)))
+        Using d As New Dialogs("Yes", "OK")
+            Click(f, "Delete")
+        End Using
+        Assert.Equal(0.0, CDbl(Run("select Ordered from tblTrimSpec where Spno = 51").Rows(0)(0)))
+        f.Close()
+    End Sub
+    ' Trim Purchase Status: Filter lists the company's trim purchase orders (View_TrimPurchaseStatus).
+    <Fact>
+    Public Sub TrimPurchaseStatusListsTheTrimPurchaseOrders()
+        Run("insert or ignore into tblTrimPurchaseHdr (Trim_Po_Id, Trim_Pono, Trim_PoDate, Vendor_Id, Company_Id, Source) values (71, '71', date('now'), 501, 1, 'Local')")
+        Run("insert or ignore into tblTrimPurchaseDtl (Trim_Po_Id, Trim_PoDetail_Id, Spno, TrimId, PoQty) values (71, 71, 0, 601, 30)")
+        Dim f As New FormTrimPurchaseStatus With {.Tag = "TRIM"}
+        f.Show()
+        Invoke(f, "ButtonFilter_Click", Nothing, EventArgs.Empty)
+        Dim grid = Member(f, "GridHeader")
+        Dim rows = Enumerable.Range(1, CInt(grid.MaxRows)).Select(Function(r) Cells(grid, r, 2, 4))
+        Assert.Contains("71|SUPPLIER ONE", rows)
         f.Close()
     End Sub
     ' Supplier PI Payment: a payment against a PI is kept and the PI shows it as paid.
