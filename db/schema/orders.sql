@@ -52,6 +52,7 @@ create table tblOrderDtl (
     Qty INTEGER DEFAULT 0,
     ShipQty INTEGER DEFAULT 0,
     WdQty INTEGER DEFAULT 0,
+    AssortQty INTEGER DEFAULT 0,
     Rate REAL DEFAULT 0,
     CostNo INTEGER DEFAULT 0,
     SampleNo INTEGER DEFAULT 0,
@@ -194,3 +195,5 @@ create table tblWoDtl (
 create view ViewFabricTypeContentGSM as
 select distinct trim(ifnull(T.ItemType,'') || ' ' || ifnull(C.Content,'') || ' ' || ifnull(F.GSM,'')) as Fabric
   from tblFabricMst F left join tblTypeMst T on T.TypeId = F.TypeId left join tblContentMst C on C.ContentId = F.ContentId;
+-- The trim specifications (SpNo) that a trim purchase has drawn on: such a spec cannot be deleted.
+create view TransactionVTrimSpec as select SPNO as id from tblTrimPurDtl where SPNO <> 0;

@@ -113,7 +113,7 @@ Partial Public Class Operations
                 InsertRow("tblAssortDtl", r, New Dictionary(Of String, Object) From {{"AssortId", ids(CStr(r("ColorSlNo")))}})
             Next
         End If
-        Db.Run("update tblOrderDtl set Assorted = 'Y' where OrderId = @OrderId", key)
+        Db.Run("update tblOrderDtl set Assorted = 'Y', AssortQty = (select ifnull(sum(Qty),0) from tblAssortDtl where OrderId = @OrderId) where OrderId = @OrderId", key)
         Return ""
     End Function
 
@@ -137,7 +137,7 @@ Partial Public Class Operations
         Dim key As New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("lngOrderid"))}}
         If Db.Run("select 1 from tblFabSpec where OrderId = @OrderId union select 1 from tblTrimSpec where OrderId = @OrderId", key).Tables(0).Rows.Count > 0 Then Return "Spec has been raised, cannot be deleted"
         Db.Run("delete from tblAssortDtl where OrderId = @OrderId; delete from tblAssortHdr where OrderId = @OrderId;" &
-               " update tblOrderDtl set Assorted = 'N' where OrderId = @OrderId", key)
+               " update tblOrderDtl set Assorted = 'N', AssortQty = 0 where OrderId = @OrderId", key)
         Return ""
     End Function
 
@@ -163,7 +163,7 @@ Partial Public Class Operations
                 InsertRow("tblAssortDtl", r, New Dictionary(Of String, Object) From {{"AssortId", ids(CStr(r("ColorSlNo")))}})
             Next
         End If
-        Db.Run("update tblOrderDtl set Assorted = 'Y' where OrderId = @OrderId", key)
+        Db.Run("update tblOrderDtl set Assorted = 'Y', AssortQty = (select ifnull(sum(Qty),0) from tblAssortDtl where OrderId = @OrderId) where OrderId = @OrderId", key)
         Return ""
     End Function
 
@@ -185,7 +185,7 @@ Partial Public Class Operations
         Dim key As New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("lngOrderid"))}, {"@OrderSlno", Val(c.Text("lngOrderSlno"))}, {"@ConSlno", Val(c.Text("lngConSlno"))}}
         Db.Run("delete from tblAssortDtl where OrderId = @OrderId and OrderSlno = @OrderSlno and ConSlno = @ConSlno;" &
                " delete from tblAssortHdr where OrderId = @OrderId and OrderSlno = @OrderSlno and ConSlno = @ConSlno;" &
-               " update tblOrderDtl set Assorted = case when exists (select 1 from tblAssortHdr where OrderId = @OrderId) then 'Y' else 'N' end where OrderId = @OrderId", key)
+               " update tblOrderDtl set Assorted = case when exists (select 1 from tblAssortHdr where OrderId = @OrderId) then 'Y' else 'N' end, AssortQty = (select ifnull(sum(Qty),0) from tblAssortDtl where OrderId = @OrderId) where OrderId = @OrderId", key)
         Return ""
     End Function
 
@@ -376,7 +376,9 @@ Partial Public Class Operations
         Dim found = Db.Run("select TrimId from tblTrimMst where TypeId = @TypeId and ItemDesc = @ItemDesc and ItSize = @ItSize and ItColor = @ItColor and ItStyle = @ItStyle", same).Tables(0)
         If found.Rows.Count > 0 Then Return "EX" & found.Rows(0)(0)
         Dim id = NextNumber("tblTrimMst", "TrimId")
-        InsertRow("tblTrimMst", r, New Dictionary(Of String, Object) From {{"TrimId", id}})
+        ' The number is also the item code of an item given none, as the lookups show it.
+        Dim code = If(Trim(MasterField(r, "ItemCode")) = "", CStr(id), MasterField(r, "ItemCode"))
+        InsertRow("tblTrimMst", r, New Dictionary(Of String, Object) From {{"TrimId", id}, {"ItemCode", code}})
         Return "OK" & id
     End Function
 
@@ -418,14 +420,16 @@ Partial Public Class Operations
 
     ''' <summary>
     ''' A new factory order sheet of an IPO: a row a line and colour (OrderId, OrderNo, Color,
-    ''' ColorId, FactoryPrice (the rate the line last went to a factory at), Buyer_Price, FacDelDt,
+    ''' ColorId, FactoryPrice (the rate the line last went to a factory at, else the final price of its costing's factory costing), Buyer_Price, FacDelDt,
     ''' ShipDt) then a column a size holding what is assorted and not yet on a sheet; tblSizeDtl
     ''' the sizes.
     ''' </summary>
     Public Shared Function WorkOrderDetNew(ByVal c As SoapCall) As Object
         Dim key As New Dictionary(Of String, Object) From {{"@Ipono", Val(c.Text("lngIpono"))}}
         Dim sizes = IpoSizes(key)
-        Dim ds = Db.Run("select a.OrderId, o.OrderNo, a.Color, a.ColorId, ifnull((select max(w.Rate) from tblWoDtl w where w.OrderId = a.OrderId), 0) as FactoryPrice," &
+        Dim ds = Db.Run("select a.OrderId, o.OrderNo, a.Color, a.ColorId, coalesce((select max(w.Rate) from tblWoDtl w where w.OrderId = a.OrderId)," &
+            " (select f.FinFactoryPrice from tblOrderHdr h join tblPreCostHdr p on p.CostNo = h.F_CostNo join tblFactoryCostHdr f on f.Ref_CostNo = p.CostSno" &
+            " where h.IPONO = o.IPONO order by f.CostNo desc limit 1), 0) as FactoryPrice," &
             " o.Rate as Buyer_Price, o.FacDelDt, o.ShipDt" & SizeColumns(sizes, "a.Qty - ifnull((select sum(w.Qty) from tblWoDtl w where w.OrderId = a.OrderId and w.ColorId = a.ColorId and w.SizeId = a.SizeId), 0)") &
             " from tblAssortDtl a join tblOrderDtl o on o.OrderId = a.OrderId where o.IpoNo = @Ipono group by a.OrderId, o.OrderNo, a.Color, a.ColorId order by o.OrderSLNo, min(a.ColorSlNo)", key)
         ds.Tables.Add(sizes)

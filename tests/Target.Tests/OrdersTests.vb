@@ -107,7 +107,9 @@ Public Class OrdersTests
     ' its IPO marked as specified.
     <Fact>
     Public Sub AFabricSpecificationSavedIsReadBackIntoTheGrid()
-        Server.Service().ExecuteQuery("insert into tblFabricMst (FabId, ItemCode) values (81, 'POPLIN-40')")
+        Server.Service().ExecuteQuery("insert into tblTypeMst (TypeId, ItemType, Type) values (81, 'POPLIN', 'F')")
+        Server.Service().ExecuteQuery("insert into tblContentMst (ContentId, Content) values (81, 'COTTON')")
+        Server.Service().ExecuteQuery("insert into tblFabricMst (FabId, ItemCode, TypeId, ContentId) values (81, 'POPLIN-40', 81, 81)")
         Dim orderId = NewOrder("FS-1", 200)
         Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
         Using f As New Target.FrmFabricSpec1, boxes As New Dialogs()
@@ -134,7 +136,7 @@ Public Class OrdersTests
             Dim grid = Member(f, "grdFabricDetails")
             Assert.True(Target.modCommon.LoadGrid(Target.modCommon.cnvtToDs(x), grid, ""))
             grid.Row = 1 : grid.Col = 2
-            Assert.Equal("POPLIN-40|81", grid.Text & "|" & grid.CellTag)
+            Assert.Equal("POPLIN/COTTON|81", grid.Text & "|" & grid.CellTag)
             grid.Col = 13
             Assert.Equal(1.25, Val(grid.Text))
             grid.Col = 24
