@@ -120,11 +120,16 @@ LEFT JOIN tblUserMst U ON U.UserId = H.UserId;
 -- booked from.
 create view QryBookedOrderHeader AS
 SELECT H.IPONO, H.CompanyId, C.Company, H.F_CostNo AS CostNo, H.F_CostNo AS CostsNo,
-       H.F_SampleNo, H.F_SampleNo AS SampleSNo, DV.Division, U.UserName AS Merchandiser
+       H.F_SampleNo, H.F_SampleNo AS SampleSNo, DV.Division, U.UserName AS Merchandiser,
+       H.StyleNo AS Style, ifnull(GM.Garment,'') AS Garment, ifnull(S.Season,'') AS Season, ifnull(B.Buyer,'') AS Buyer,
+       H.BuyerId, H.UserId
 FROM tblOrderHdr H
 LEFT JOIN tblCompanyMst C ON C.CompanyId = H.CompanyId
 LEFT JOIN tblDivMst DV ON DV.DivId = H.Division_Id
-LEFT JOIN tblUserMst U ON U.UserId = H.UserId;
+LEFT JOIN tblUserMst U ON U.UserId = H.UserId
+LEFT JOIN tblGarmentMst GM ON GM.GarmentId = H.F_GarmentId
+LEFT JOIN tblSeasonMst S ON S.SeasonId = H.F_SeasonId
+LEFT JOIN tblBuyerMst B ON B.BuyerId = H.BuyerId;
 
 -- Each country's share of an order line.
 create view QryCountryOrders AS
@@ -185,7 +190,8 @@ create table tblWoHdr (
   WoNo integer primary key, OrderId integer default 0, Ipono integer default 0, WoDt text, UnitId integer default 0,
   DelDt text default '19000101', WoQty integer default 0, DeliverId integer default 0, Type text default '',
   DeliverIDT integer default 0, TypeT text default '', Mode text default '', SuppCostNo integer default 0,
-  ConfimCost real default 0);
+  ConfimCost real default 0, LotClose text default 'N', Started text default 'N', LCMade text default 'N',
+  ConfirmCost real default 0);
 create table tblWoDtl (
   WoNo integer, OrderId integer, ColorSlNo integer, SizeSlNo integer, Allow real default 0, Rate real default 0,
   Color text default '', ColorId integer default 0, RowType integer default 0, Qty integer default 0,
@@ -197,3 +203,8 @@ select distinct trim(ifnull(T.ItemType,'') || ' ' || ifnull(C.Content,'') || ' '
   from tblFabricMst F left join tblTypeMst T on T.TypeId = F.TypeId left join tblContentMst C on C.ContentId = F.ContentId;
 -- The trim specifications (SpNo) that a trim purchase has drawn on: such a spec cannot be deleted.
 create view TransactionVTrimSpec as select SPNO as id from tblTrimPurDtl where SPNO <> 0;
+-- A factory order sheet's IPO, factory and the latest delivery date of its lines.
+create view ViewWorkOrderwiseView as
+select W.IPONO, W.WoNo, W.UnitId, ifnull(G.AccName,'') as Factory,
+       (select max(D.Factory_Delivery_Date) from tblWoDtl D where D.WoNo = W.WoNo) as Factory_Delivery_Date
+from tblWoHdr W left join tblGenMst G on G.AccId = W.UnitId;

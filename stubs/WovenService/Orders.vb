@@ -528,8 +528,8 @@ Partial Public Class Operations
     Public Shared Function FabricReqPrinting(ByVal c As SoapCall) As Object
         Return IpoRequisition(c, "select ifnull(f.ItemCode,'') as fabric, ifnull(f.GSM,'') as Gsm, s.Color, ifnull(cl.ColorDesc,'') as Gar_Color, s.Cons, s.Estimate as Qty," &
             " s.Source, s.Allow, s.Amount, ifnull(u.UOMCode, s.Unit) as UOMCode, s.FabReqDt as RequiredDate" &
-            " from tblFabSpec s join tblOrderDtl o on o.OrderId = s.OrderId left join tblFabricMst f on f.FabId = s.FabId" &
-            " left join tblColorMst cl on cl.ColorId = s.Garment_ColorId left join tblUOMMst u on u.UOMId = s.Qty_UOMID where o.IPONO = @Ipono order by s.InsertId")
+            " from tblFabSpec s left join tblOrderDtl o on o.OrderId = s.OrderId left join tblFabricMst f on f.FabId = s.FabId" &
+            " left join tblColorMst cl on cl.ColorId = s.Garment_ColorId left join tblUOMMst u on u.UOMId = s.Qty_UOMID where s.Ipono = @Ipono or o.IPONO = @Ipono order by s.InsertId")
     End Function
 
     ''' <summary>
