@@ -1,5 +1,5 @@
 -- Monthly Ordered and Shipped (FormOrderStatus): the order lines (OD) by buyer, factory (G, the
--- unit of their work orders) and shipment month. 0 the buyers, 1 the months, 2 a row a buyer,
+-- unit of their work orders) and shipment month. 0 the buyers, 1 the factories' months, 2 a row a buyer,
 -- factory and month with the quantities and values ordered and shipped, 3 the factories, 4 the
 -- buyers' factories. @StrCond is the screen's condition on OD, H and G.
 drop view if exists temp.OrderShipSummary;
@@ -13,7 +13,7 @@ select OD.BuyerId, ifnull(B.Buyer,'') as buyer, ifnull(G.AccId,0) as FactoryId, 
  where 1 = 1 {@StrCond}
  group by OD.BuyerId, B.Buyer, G.AccId, G.AccName, strftime('%Y', OD.ShipDt), strftime('%m', OD.ShipDt);
 select distinct BuyerId, buyer from OrderShipSummary order by buyer;
-select distinct Month, Year from OrderShipSummary order by Year, Month;
+select distinct FactoryId, Month, Year from OrderShipSummary order by Year, Month;
 select * from OrderShipSummary order by buyer, Factory, Year, Month;
 select distinct FactoryId, Factory from OrderShipSummary order by Factory;
 select distinct BuyerId, FactoryId from OrderShipSummary;
