@@ -64,3 +64,28 @@ create table tblChatUserList (UserID integer primary key, JoinDt text, Active te
 create table tblChatMsg (
   MsgId integer primary key, UserId integer, FromUserId integer, Msg text,
   MsgDt text default (datetime('now','localtime')), Seen text default 'N');
+
+-- The factories (units) that make each order, by its work orders: one row an IPO and unit, and
+-- one an order line and unit, as the delivery schedule (frmSchedule) counts each order once a factory.
+create view ViewWorkOrderwiseView as
+  select W.Ipono as IPONO, W.UnitId, ifnull(G.AccName, '') as Factory, min(D.Factory_Delivery_Date) as Factory_Delivery_Date
+    from tblWoHdr W left join tblGenMst G on G.AccId = W.UnitId left join tblWoDtl D on D.WoNo = W.WoNo
+   group by W.Ipono, W.UnitId, G.AccName;
+create view ViewWorkOrderOrderwiseView as
+  select W.OrderId as OrderID, W.UnitId, ifnull(G.AccName, '') as Factory
+    from tblWoHdr W left join tblGenMst G on G.AccId = W.UnitId
+   group by W.OrderId, W.UnitId, G.AccName;
+
+-- A T&A schedule (frmShedTA): its header, its tasks (TASlNo in the screen's order) and the users
+-- of each task with their days, as the screen sends them in its Root document.
+create table tblTAhdr (
+  TANo integer primary key, TADt text, CompanyId integer default 0, BuyerId integer default 0, OrderNo text default '',
+  Style text default '', Type text, Reference text default '', RefId integer default 0, RefDt text, GarmentId integer default 0,
+  SeasonId integer default 0, UserId integer default 0, CountryId integer default 0, Closed text default 'N',
+  ExcludeSun text default 'N', TemplateDays integer default 0, PlanType text default 'O');
+create table tbltadtl (
+  TANo integer, TASlNo integer, TrackId integer, PlannedDt text, Purpose text default '', LeadDays integer default 0,
+  DependentId integer default 0, Description text default '', Remarks text default '', MarkRow text default 'N');
+create table tblTAUserDtl (
+  TANo integer, TASlNo integer, SlNo integer, UserId integer, ActualDt text, Remarks text default '', Status text default '',
+  Days integer default 0, Snoozeallowed integer default 0, CancelAll integer default 0, Completed integer default 0);

@@ -424,7 +424,9 @@ Namespace AxFPSpread
 
         Public Property CellTag As String
             Get
-                Return GetP("CellTag", "")
+                ' An empty tag reads as Nothing, as the control hands it (the screens ask "CellTag Is Nothing").
+                Dim tag As String = GetP("CellTag", Nothing)
+                Return If(tag = "", Nothing, tag)
             End Get
             Set(ByVal value As String)
                 SetP("CellTag", value)
@@ -1195,6 +1197,15 @@ Namespace AxFPSpread
                     Return True
             End Select
             Return MyBase.IsInputKey(keyData)
+        End Function
+
+        ' Keys typed into an ActiveX grid do not pass through the form's KeyPreview.
+        Protected Overrides Function ProcessKeyPreview(ByRef m As Message) As Boolean
+            Return False
+        End Function
+
+        Protected Overrides Function ProcessKeyMessage(ByRef m As Message) As Boolean
+            Return ProcessKeyEventArgs(m)
         End Function
 
         ' Keys pressed on the grid or in its editor: the screen sees them first, then the grid moves.

@@ -379,7 +379,9 @@ Partial Public Class Operations
         ' The number is also the item code of an item given none, as the lookups show it.
         Dim code = If(Trim(MasterField(r, "ItemCode")) = "", CStr(id), MasterField(r, "ItemCode"))
         InsertRow("tblTrimMst", r, New Dictionary(Of String, Object) From {{"TrimId", id}, {"ItemCode", code}})
-        Return "OK" & id
+        ' The trim master (its row carries the item's category) reads the new number alone; the
+        ' specification screens read "OK" and the number.
+        Return IIf(r.Table.Columns.Contains("CatId"), CStr(id), "OK" & id)
     End Function
 
     ''' <summary>
