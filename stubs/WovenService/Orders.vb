@@ -32,8 +32,14 @@ Partial Public Class Operations
                 For Each r As DataRow In ds.Tables("tblBuyerDtl").Rows
                     Dim id = CLng(Val(r("OrderId")))
                     If id = 0 Then id = NextNumber("tblOrderDtl", "OrderId")
+                    Dim values As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {{"OrderId", id}, {"IpoNo", ipo}, {"GarmentId", Field(hdr, "F_GarmentId")}, {"SeasonId", Field(hdr, "F_SeasonId")}, {"Style", Field(hdr, "StyleNo")}}
+                    ' An edited line keeps what the screen does not send (assorted, issued, specified, shipped).
+                    Dim before = Db.Run("select * from tblOrderDtl where OrderId = " & id, Nothing).Tables(0)
+                    For Each col As DataColumn In before.Columns
+                        If before.Rows.Count > 0 AndAlso Not r.Table.Columns.Contains(col.ColumnName) AndAlso Not values.ContainsKey(col.ColumnName) Then values(col.ColumnName) = before.Rows(0)(col)
+                    Next
                     Db.Run("delete from tblOrderDtl where OrderId = " & id, Nothing)
-                    InsertRow("tblOrderDtl", r, New Dictionary(Of String, Object) From {{"OrderId", id}, {"IpoNo", ipo}, {"GarmentId", Field(hdr, "F_GarmentId")}, {"SeasonId", Field(hdr, "F_SeasonId")}, {"Style", Field(hdr, "StyleNo")}})
+                    InsertRow("tblOrderDtl", r, values)
                     kept.Add(id.ToString)
                 Next
             End If
