@@ -203,8 +203,3 @@ select distinct trim(ifnull(T.ItemType,'') || ' ' || ifnull(C.Content,'') || ' '
   from tblFabricMst F left join tblTypeMst T on T.TypeId = F.TypeId left join tblContentMst C on C.ContentId = F.ContentId;
 -- The trim specifications (SpNo) that a trim purchase has drawn on: such a spec cannot be deleted.
 create view TransactionVTrimSpec as select SPNO as id from tblTrimPurDtl where SPNO <> 0;
--- A factory order sheet's IPO, factory and the latest delivery date of its lines.
-create view ViewWorkOrderwiseView as
-select W.IPONO, W.WoNo, W.UnitId, ifnull(G.AccName,'') as Factory,
-       (select max(D.Factory_Delivery_Date) from tblWoDtl D where D.WoNo = W.WoNo) as Factory_Delivery_Date
-from tblWoHdr W left join tblGenMst G on G.AccId = W.UnitId;

@@ -230,6 +230,10 @@ Public Class OrdersTests
         assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "GREY", "ColorSlNo", 1, "Qty", 50, "OrderQty", 50, "AssortType", "S", "ColorId", 73))
         assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "GREY", "ColorSlNo", 1, "Qty", 50, "OrderQty", 50, "ASize", "L", "SizeSlNo", 1, "ColorId", 73, "SizeId", 14))
         Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        ' The order's costing has an approved factory costing: a first sheet offers its price.
+        Server.Service().ExecuteQuery("insert into tblPreCostHdr (CostNo, CostSno) values (91, 91)")
+        Server.Service().ExecuteQuery("insert into tblFactoryCostHdr (CostNo, Ref_CostNo, Approved, FinFactoryPrice) values (91, 91, 'Y', 1.75)")
+        Server.Service().ExecuteQuery("update tblOrderHdr set F_CostNo = 91 where IPONO = " & ipo)
         Using f As New Target.frmWorkOrder With {.Tag = "Normal"}, boxes As New Dialogs("Yes", "OK", "No")
             f.Show()
             Click(f, "Add")
@@ -237,6 +241,8 @@ Public Class OrdersTests
             Member(f, "txtFactoryUnit").Tag = 51 : Member(f, "txtWoDate").Text = Today.ToShortDateString()
             Run(f, "RetrieveForNew", CLng(ipo))
             With Member(f, "grdDetails")
+                .Row = 2 : .Col = Member(f, "COLRATE")
+                Assert.Equal("1.75", .Text)
                 .Row = 1 : .Col = 3
                 Assert.Equal("50", .Text)
                 .Row = 2 : .Col = 3 : .Text = "30"
@@ -475,6 +481,12 @@ Public Class OrdersTests
         Assert.Equal("Fold flat|P", back.Tables(6).Rows(0)("Ins") & "|" & back.Tables(6).Rows(0)("InsType"))
         ' The same order number under another IPO is refused.
         Assert.Equal("~*~", Server.Service().tBuyerOrderSaveV2(Doc(ds), Doc(countries)))
+        ' Saved again as edited, the line keeps what the screen does not send (its issued quantity).
+        Dim orderId = back.Tables(2).Rows(0)("OrderId")
+        Server.Service().ExecuteQuery("update tblOrderDtl set WdQty = 7 where OrderId = " & orderId)
+        ds.Tables("tblBuyerHdr").Rows(0)("IPONO") = ipo : ds.Tables("tblBuyerDtl").Rows(0)("OrderId") = orderId
+        Assert.Equal(ipo, Server.Service().tBuyerOrderSaveV2(Doc(ds), Doc(countries)))
+        Assert.Equal("7", Tables(Server.Service().ExecuteQuery("select WdQty from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
 
         Assert.Equal("", Server.Service().tBuyerOrderDelete(CInt(ipo)))
         Assert.Equal(0, Server.Service().tBuyerOrderRetrieve(CInt(ipo)).Tables(0).Rows.Count)
