@@ -32,8 +32,14 @@ Partial Public Class Operations
                 For Each r As DataRow In ds.Tables("tblBuyerDtl").Rows
                     Dim id = CLng(Val(r("OrderId")))
                     If id = 0 Then id = NextNumber("tblOrderDtl", "OrderId")
+                    Dim values As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase) From {{"OrderId", id}, {"IpoNo", ipo}, {"GarmentId", Field(hdr, "F_GarmentId")}, {"SeasonId", Field(hdr, "F_SeasonId")}, {"Style", Field(hdr, "StyleNo")}}
+                    ' An edited line keeps what the screen does not send (assorted, issued, specified, shipped).
+                    Dim before = Db.Run("select * from tblOrderDtl where OrderId = " & id, Nothing).Tables(0)
+                    For Each col As DataColumn In before.Columns
+                        If before.Rows.Count > 0 AndAlso Not r.Table.Columns.Contains(col.ColumnName) AndAlso Not values.ContainsKey(col.ColumnName) Then values(col.ColumnName) = before.Rows(0)(col)
+                    Next
                     Db.Run("delete from tblOrderDtl where OrderId = " & id, Nothing)
-                    InsertRow("tblOrderDtl", r, New Dictionary(Of String, Object) From {{"OrderId", id}, {"IpoNo", ipo}, {"GarmentId", Field(hdr, "F_GarmentId")}, {"SeasonId", Field(hdr, "F_SeasonId")}, {"Style", Field(hdr, "StyleNo")}})
+                    InsertRow("tblOrderDtl", r, values)
                     kept.Add(id.ToString)
                 Next
             End If
@@ -113,7 +119,7 @@ Partial Public Class Operations
                 InsertRow("tblAssortDtl", r, New Dictionary(Of String, Object) From {{"AssortId", ids(CStr(r("ColorSlNo")))}})
             Next
         End If
-        Db.Run("update tblOrderDtl set Assorted = 'Y' where OrderId = @OrderId", key)
+        Db.Run("update tblOrderDtl set Assorted = 'Y', AssortQty = (select ifnull(sum(Qty),0) from tblAssortDtl where OrderId = @OrderId) where OrderId = @OrderId", key)
         Return ""
     End Function
 
@@ -137,7 +143,7 @@ Partial Public Class Operations
         Dim key As New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("lngOrderid"))}}
         If Db.Run("select 1 from tblFabSpec where OrderId = @OrderId union select 1 from tblTrimSpec where OrderId = @OrderId", key).Tables(0).Rows.Count > 0 Then Return "Spec has been raised, cannot be deleted"
         Db.Run("delete from tblAssortDtl where OrderId = @OrderId; delete from tblAssortHdr where OrderId = @OrderId;" &
-               " update tblOrderDtl set Assorted = 'N' where OrderId = @OrderId", key)
+               " update tblOrderDtl set Assorted = 'N', AssortQty = 0 where OrderId = @OrderId", key)
         Return ""
     End Function
 
@@ -163,7 +169,7 @@ Partial Public Class Operations
                 InsertRow("tblAssortDtl", r, New Dictionary(Of String, Object) From {{"AssortId", ids(CStr(r("ColorSlNo")))}})
             Next
         End If
-        Db.Run("update tblOrderDtl set Assorted = 'Y' where OrderId = @OrderId", key)
+        Db.Run("update tblOrderDtl set Assorted = 'Y', AssortQty = (select ifnull(sum(Qty),0) from tblAssortDtl where OrderId = @OrderId) where OrderId = @OrderId", key)
         Return ""
     End Function
 
@@ -185,7 +191,7 @@ Partial Public Class Operations
         Dim key As New Dictionary(Of String, Object) From {{"@OrderId", Val(c.Text("lngOrderid"))}, {"@OrderSlno", Val(c.Text("lngOrderSlno"))}, {"@ConSlno", Val(c.Text("lngConSlno"))}}
         Db.Run("delete from tblAssortDtl where OrderId = @OrderId and OrderSlno = @OrderSlno and ConSlno = @ConSlno;" &
                " delete from tblAssortHdr where OrderId = @OrderId and OrderSlno = @OrderSlno and ConSlno = @ConSlno;" &
-               " update tblOrderDtl set Assorted = case when exists (select 1 from tblAssortHdr where OrderId = @OrderId) then 'Y' else 'N' end where OrderId = @OrderId", key)
+               " update tblOrderDtl set Assorted = case when exists (select 1 from tblAssortHdr where OrderId = @OrderId) then 'Y' else 'N' end, AssortQty = (select ifnull(sum(Qty),0) from tblAssortDtl where OrderId = @OrderId) where OrderId = @OrderId", key)
         Return ""
     End Function
 
@@ -376,7 +382,9 @@ Partial Public Class Operations
         Dim found = Db.Run("select TrimId from tblTrimMst where TypeId = @TypeId and ItemDesc = @ItemDesc and ItSize = @ItSize and ItColor = @ItColor and ItStyle = @ItStyle", same).Tables(0)
         If found.Rows.Count > 0 Then Return "EX" & found.Rows(0)(0)
         Dim id = NextNumber("tblTrimMst", "TrimId")
-        InsertRow("tblTrimMst", r, New Dictionary(Of String, Object) From {{"TrimId", id}})
+        ' The number is also the item code of an item given none, as the lookups show it.
+        Dim code = If(Trim(MasterField(r, "ItemCode")) = "", CStr(id), MasterField(r, "ItemCode"))
+        InsertRow("tblTrimMst", r, New Dictionary(Of String, Object) From {{"TrimId", id}, {"ItemCode", code}})
         ' The trim master (its row carries the item's category) reads the new number alone; the
         ' specification screens read "OK" and the number.
         Return IIf(r.Table.Columns.Contains("CatId"), CStr(id), "OK" & id)
@@ -420,14 +428,16 @@ Partial Public Class Operations
 
     ''' <summary>
     ''' A new factory order sheet of an IPO: a row a line and colour (OrderId, OrderNo, Color,
-    ''' ColorId, FactoryPrice (the rate the line last went to a factory at), Buyer_Price, FacDelDt,
+    ''' ColorId, FactoryPrice (the rate the line last went to a factory at, else the final price of its costing's factory costing), Buyer_Price, FacDelDt,
     ''' ShipDt) then a column a size holding what is assorted and not yet on a sheet; tblSizeDtl
     ''' the sizes.
     ''' </summary>
     Public Shared Function WorkOrderDetNew(ByVal c As SoapCall) As Object
         Dim key As New Dictionary(Of String, Object) From {{"@Ipono", Val(c.Text("lngIpono"))}}
         Dim sizes = IpoSizes(key)
-        Dim ds = Db.Run("select a.OrderId, o.OrderNo, a.Color, a.ColorId, ifnull((select max(w.Rate) from tblWoDtl w where w.OrderId = a.OrderId), 0) as FactoryPrice," &
+        Dim ds = Db.Run("select a.OrderId, o.OrderNo, a.Color, a.ColorId, coalesce((select max(w.Rate) from tblWoDtl w where w.OrderId = a.OrderId)," &
+            " (select f.FinFactoryPrice from tblOrderHdr h join tblPreCostHdr p on p.CostNo = h.F_CostNo join tblFactoryCostHdr f on f.Ref_CostNo = p.CostSno" &
+            " where h.IPONO = o.IPONO order by f.CostNo desc limit 1), 0) as FactoryPrice," &
             " o.Rate as Buyer_Price, o.FacDelDt, o.ShipDt" & SizeColumns(sizes, "a.Qty - ifnull((select sum(w.Qty) from tblWoDtl w where w.OrderId = a.OrderId and w.ColorId = a.ColorId and w.SizeId = a.SizeId), 0)") &
             " from tblAssortDtl a join tblOrderDtl o on o.OrderId = a.OrderId where o.IpoNo = @Ipono group by a.OrderId, o.OrderNo, a.Color, a.ColorId order by o.OrderSLNo, min(a.ColorSlNo)", key)
         ds.Tables.Add(sizes)
@@ -526,8 +536,8 @@ Partial Public Class Operations
     Public Shared Function FabricReqPrinting(ByVal c As SoapCall) As Object
         Return IpoRequisition(c, "select ifnull(f.ItemCode,'') as fabric, ifnull(f.GSM,'') as Gsm, s.Color, ifnull(cl.ColorDesc,'') as Gar_Color, s.Cons, s.Estimate as Qty," &
             " s.Source, s.Allow, s.Amount, ifnull(u.UOMCode, s.Unit) as UOMCode, s.FabReqDt as RequiredDate" &
-            " from tblFabSpec s join tblOrderDtl o on o.OrderId = s.OrderId left join tblFabricMst f on f.FabId = s.FabId" &
-            " left join tblColorMst cl on cl.ColorId = s.Garment_ColorId left join tblUOMMst u on u.UOMId = s.Qty_UOMID where o.IPONO = @Ipono order by s.InsertId")
+            " from tblFabSpec s left join tblOrderDtl o on o.OrderId = s.OrderId left join tblFabricMst f on f.FabId = s.FabId" &
+            " left join tblColorMst cl on cl.ColorId = s.Garment_ColorId left join tblUOMMst u on u.UOMId = s.Qty_UOMID where s.Ipono = @Ipono or o.IPONO = @Ipono order by s.InsertId")
     End Function
 
     ''' <summary>
