@@ -149,6 +149,16 @@ Namespace UltimateMenus
         Public Property SideBarGradientStyle As LinearGradientMode
         Public Property PreDefinedSideBarGradientColour As PreDefinedSideBarGradientColors
 
+        ' While a child window is maximized, Mono shows a merged copy of the main menu made with
+        ' CloneMenu, and a click on the copy reaches the handler with the copy as sender. The
+        ' copy keeps the Tag (the user's rights that the handlers read from sender.TAG).
+        Public Overrides Function CloneMenu() As MenuItem
+            Dim copy As New ZAKMenuItem()
+            copy.CloneMenu(Me)
+            copy.Tag = Tag
+            Return copy
+        End Function
+
     End Class
 
 End Namespace
