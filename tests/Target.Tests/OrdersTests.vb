@@ -414,6 +414,21 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    ' M I S > Order Summary Report (FormOrderSummaryReport) reads sales invoices, which no screen
+    ' records: Load with a buyer and a date range runs the procedure and says so, with an empty grid.
+    <Fact>
+    Public Sub TheOrderSummaryReportFindsNoInvoices()
+        NewOrder("SR-1", 20)
+        Using f As New Target.FormOrderSummaryReport, boxes As New Dialogs()
+            f.Show()
+            Member(f, "TextBoxBuyer").Tag = 1
+            Member(f, "checkBoxDate").Checked = True
+            Run(f, "ButtonLoad_Click", f, EventArgs.Empty)
+            Assert.True(boxes.Seen.Count = 1 AndAlso boxes.Seen(0).EndsWith("Records not Found!"), String.Join(" / ", boxes.Seen))
+            Assert.Equal(0, CInt(Member(f, "GridDetails").MaxRows))
+        End Using
+    End Sub
+
     ' Assortment Details refuses a save whose colour and size quantities do not add up to the order
     ' line's quantity, and keeps nothing.
     <Fact>
