@@ -52,6 +52,7 @@ create table tblOrderDtl (
     Qty INTEGER DEFAULT 0,
     ShipQty INTEGER DEFAULT 0,
     WdQty INTEGER DEFAULT 0,
+    AssortQty INTEGER DEFAULT 0,
     Rate REAL DEFAULT 0,
     CostNo INTEGER DEFAULT 0,
     SampleNo INTEGER DEFAULT 0,
@@ -75,7 +76,8 @@ create table tblOrderDtl (
     Assorted TEXT DEFAULT 'N',
     BudgetFlag TEXT DEFAULT 'N',
     Closed TEXT DEFAULT 'N',
-    Cancelled TEXT DEFAULT 'N'
+    Cancelled TEXT DEFAULT 'N',
+    LCRequestStatus TEXT DEFAULT 'N'
 );
 
 -- The quantity of an order line that goes to each country.
@@ -97,7 +99,7 @@ create view QryBookedOrders AS
 SELECT D.OrderId, D.IPONO, D.OrderNo, D.OrderSLNo, D.ModelNo, D.ArtNo, D.Style, H.StyleNo, H.IPODt, D.OrderDt,
        D.ShipDt, D.FacDelDt, D.Qty, D.ShipQty, D.WdQty, D.Rate, D.Curr, D.Exchange_Rate AS Exchange,
        D.CostNo, D.FabSpec, D.TrimSpec, D.PropSpec, D.FabLockDt, D.TrimLockDt, D.Assorted,
-       D.Closed, D.Cancelled, H.OrderType, H.GarmentType, H.Sample,
+       D.Closed, D.Cancelled, D.LCRequestStatus, H.OrderType, H.GarmentType, H.Sample,
        ifnull((SELECT sum(A.Qty) FROM tblAssortDtl A WHERE A.OrderId = D.OrderId), 0) AS AssortQty,
        D.CompanyId, ifnull(C.Company,'') AS Company, D.BuyerId, ifnull(B.Buyer,'') AS Buyer, ifnull(B.ShCode,'') AS BShCode,
        B.GBuyerId AS BuyerGroupId, ifnull(G.Buyer,'') AS BuyerGroup,
@@ -119,11 +121,16 @@ LEFT JOIN tblUserMst U ON U.UserId = H.UserId;
 -- booked from.
 create view QryBookedOrderHeader AS
 SELECT H.IPONO, H.CompanyId, C.Company, H.F_CostNo AS CostNo, H.F_CostNo AS CostsNo,
-       H.F_SampleNo, H.F_SampleNo AS SampleSNo, DV.Division, U.UserName AS Merchandiser
+       H.F_SampleNo, H.F_SampleNo AS SampleSNo, DV.Division, U.UserName AS Merchandiser,
+       H.StyleNo AS Style, ifnull(GM.Garment,'') AS Garment, ifnull(S.Season,'') AS Season, ifnull(B.Buyer,'') AS Buyer,
+       H.BuyerId, H.UserId
 FROM tblOrderHdr H
 LEFT JOIN tblCompanyMst C ON C.CompanyId = H.CompanyId
 LEFT JOIN tblDivMst DV ON DV.DivId = H.Division_Id
-LEFT JOIN tblUserMst U ON U.UserId = H.UserId;
+LEFT JOIN tblUserMst U ON U.UserId = H.UserId
+LEFT JOIN tblGarmentMst GM ON GM.GarmentId = H.F_GarmentId
+LEFT JOIN tblSeasonMst S ON S.SeasonId = H.F_SeasonId
+LEFT JOIN tblBuyerMst B ON B.BuyerId = H.BuyerId;
 
 -- Each country's share of an order line.
 create view QryCountryOrders AS
@@ -184,7 +191,8 @@ create table tblWoHdr (
   WoNo integer primary key, OrderId integer default 0, Ipono integer default 0, WoDt text, UnitId integer default 0,
   DelDt text default '19000101', WoQty integer default 0, DeliverId integer default 0, Type text default '',
   DeliverIDT integer default 0, TypeT text default '', Mode text default '', SuppCostNo integer default 0,
-  ConfimCost real default 0);
+  ConfimCost real default 0, LotClose text default 'N', Started text default 'N', LCMade text default 'N',
+  ConfirmCost real default 0);
 create table tblWoDtl (
   WoNo integer, OrderId integer, ColorSlNo integer, SizeSlNo integer, Allow real default 0, Rate real default 0,
   Color text default '', ColorId integer default 0, RowType integer default 0, Qty integer default 0,
@@ -194,3 +202,5 @@ create table tblWoDtl (
 create view ViewFabricTypeContentGSM as
 select distinct trim(ifnull(T.ItemType,'') || ' ' || ifnull(C.Content,'') || ' ' || ifnull(F.GSM,'')) as Fabric
   from tblFabricMst F left join tblTypeMst T on T.TypeId = F.TypeId left join tblContentMst C on C.ContentId = F.ContentId;
+-- The trim specifications (SpNo) that a trim purchase has drawn on: such a spec cannot be deleted.
+create view TransactionVTrimSpec as select SPNO as id from tblTrimPurDtl where SPNO <> 0;

@@ -107,7 +107,9 @@ Public Class OrdersTests
     ' its IPO marked as specified.
     <Fact>
     Public Sub AFabricSpecificationSavedIsReadBackIntoTheGrid()
-        Server.Service().ExecuteQuery("insert into tblFabricMst (FabId, ItemCode) values (81, 'POPLIN-40')")
+        Server.Service().ExecuteQuery("insert into tblTypeMst (TypeId, ItemType, Type) values (81, 'POPLIN', 'F')")
+        Server.Service().ExecuteQuery("insert into tblContentMst (ContentId, Content) values (81, 'COTTON')")
+        Server.Service().ExecuteQuery("insert into tblFabricMst (FabId, ItemCode, TypeId, ContentId) values (81, 'POPLIN-40', 81, 81)")
         Dim orderId = NewOrder("FS-1", 200)
         Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
         Using f As New Target.FrmFabricSpec1, boxes As New Dialogs()
@@ -134,7 +136,7 @@ Public Class OrdersTests
             Dim grid = Member(f, "grdFabricDetails")
             Assert.True(Target.modCommon.LoadGrid(Target.modCommon.cnvtToDs(x), grid, ""))
             grid.Row = 1 : grid.Col = 2
-            Assert.Equal("POPLIN-40|81", grid.Text & "|" & grid.CellTag)
+            Assert.Equal("POPLIN/COTTON|81", grid.Text & "|" & grid.CellTag)
             grid.Col = 13
             Assert.Equal(1.25, Val(grid.Text))
             grid.Col = 24
@@ -228,6 +230,10 @@ Public Class OrdersTests
         assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "GREY", "ColorSlNo", 1, "Qty", 50, "OrderQty", 50, "AssortType", "S", "ColorId", 73))
         assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "GREY", "ColorSlNo", 1, "Qty", 50, "OrderQty", 50, "ASize", "L", "SizeSlNo", 1, "ColorId", 73, "SizeId", 14))
         Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        ' The order's costing has an approved factory costing: a first sheet offers its price.
+        Server.Service().ExecuteQuery("insert into tblPreCostHdr (CostNo, CostSno) values (91, 91)")
+        Server.Service().ExecuteQuery("insert into tblFactoryCostHdr (CostNo, Ref_CostNo, Approved, FinFactoryPrice) values (91, 91, 'Y', 1.75)")
+        Server.Service().ExecuteQuery("update tblOrderHdr set F_CostNo = 91 where IPONO = " & ipo)
         Using f As New Target.frmWorkOrder With {.Tag = "Normal"}, boxes As New Dialogs("Yes", "OK", "No")
             f.Show()
             Click(f, "Add")
@@ -235,6 +241,8 @@ Public Class OrdersTests
             Member(f, "txtFactoryUnit").Tag = 51 : Member(f, "txtWoDate").Text = Today.ToShortDateString()
             Run(f, "RetrieveForNew", CLng(ipo))
             With Member(f, "grdDetails")
+                .Row = 2 : .Col = Member(f, "COLRATE")
+                Assert.Equal("1.75", .Text)
                 .Row = 1 : .Col = 3
                 Assert.Equal("50", .Text)
                 .Row = 2 : .Col = 3 : .Text = "30"
@@ -406,6 +414,21 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    ' M I S > Order Summary Report (FormOrderSummaryReport) reads sales invoices, which no screen
+    ' records: Load with a buyer and a date range runs the procedure and says so, with an empty grid.
+    <Fact>
+    Public Sub TheOrderSummaryReportFindsNoInvoices()
+        NewOrder("SR-1", 20)
+        Using f As New Target.FormOrderSummaryReport, boxes As New Dialogs()
+            f.Show()
+            Member(f, "TextBoxBuyer").Tag = 1
+            Member(f, "checkBoxDate").Checked = True
+            Run(f, "ButtonLoad_Click", f, EventArgs.Empty)
+            Assert.True(boxes.Seen.Count = 1 AndAlso boxes.Seen(0).EndsWith("Records not Found!"), String.Join(" / ", boxes.Seen))
+            Assert.Equal(0, CInt(Member(f, "GridDetails").MaxRows))
+        End Using
+    End Sub
+
     ' Assortment Details refuses a save whose colour and size quantities do not add up to the order
     ' line's quantity, and keeps nothing.
     <Fact>
@@ -473,6 +496,12 @@ Public Class OrdersTests
         Assert.Equal("Fold flat|P", back.Tables(6).Rows(0)("Ins") & "|" & back.Tables(6).Rows(0)("InsType"))
         ' The same order number under another IPO is refused.
         Assert.Equal("~*~", Server.Service().tBuyerOrderSaveV2(Doc(ds), Doc(countries)))
+        ' Saved again as edited, the line keeps what the screen does not send (its issued quantity).
+        Dim orderId = back.Tables(2).Rows(0)("OrderId")
+        Server.Service().ExecuteQuery("update tblOrderDtl set WdQty = 7 where OrderId = " & orderId)
+        ds.Tables("tblBuyerHdr").Rows(0)("IPONO") = ipo : ds.Tables("tblBuyerDtl").Rows(0)("OrderId") = orderId
+        Assert.Equal(ipo, Server.Service().tBuyerOrderSaveV2(Doc(ds), Doc(countries)))
+        Assert.Equal("7", Tables(Server.Service().ExecuteQuery("select WdQty from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
 
         Assert.Equal("", Server.Service().tBuyerOrderDelete(CInt(ipo)))
         Assert.Equal(0, Server.Service().tBuyerOrderRetrieve(CInt(ipo)).Tables(0).Rows.Count)
