@@ -180,7 +180,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function rGeneralDet(ByVal c As SoapCall) As Object
-        Return MasterRead("select *, AccType as MasterType from tblGenMst where AccId = @p0", Val(c.Text("lngAccId")))
+        Return MasterRead("select G.*, ifnull(M.MasterType, G.AccType) as MasterType from tblGenMst G left join MasterType M on M.Type = G.AccType where G.AccId = @p0", Val(c.Text("lngAccId")))
     End Function
 
     Public Shared Function rCompanyMstDelete(ByVal c As SoapCall) As Object
@@ -204,7 +204,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function RepBuyerMst(ByVal c As SoapCall) As Object
-        Return MasterRead("select * from BuyAgent order by Buyer")
+        Return MasterRead("select * from tblBuyerMst order by Buyer")
     End Function
 
 #End Region
@@ -248,7 +248,9 @@ Partial Public Class Operations
     ''' </summary>
     Public Shared Function rTypeSave(ByVal c As SoapCall) As Object
         Dim t = MasterTable(XmlArg(c, "xmlDoc"), "tblTypeMst")
-        Dim isNew = t.Rows.Count > 0 AndAlso MasterField(t.Rows(0), "OpType") = "New"
+        ' Only the trim description (Type T, P or O) reads a new record's number; the yarn, fabric
+        ' and weave types read "" as saved.
+        Dim isNew = t.Rows.Count > 0 AndAlso MasterField(t.Rows(0), "OpType") = "New" AndAlso {"T", "P", "O"}.Contains(MasterField(t.Rows(0), "Type"))
         Dim id As Long
         Dim result = MasterDone(Sub() id = StoreMaster(t, "tblTypeMst", "TypeId"))
         If result = "" AndAlso isNew Then Return CStr(id)
@@ -522,9 +524,13 @@ Partial Public Class Operations
                     "where @p0 = 0 or L.UserId = @p0 order by U.UserCode, B.Buyer", Val(c.Text("Cond")))
     End Function
 
+    ''' <summary>
+    ''' The print of every user (UserId 0) or one: the users that have buyers, then their buyers.
+    ''' </summary>
     Public Shared Function RepBuyerLogMst_Multi(ByVal c As SoapCall) As Object
-        Return MasterRead("select U.UserCode, U.UserName, B.Buyer from tblBuyerLog L join tblUserMst U on U.UserId = L.UserId join tblBuyerMst B on B.BuyerId = L.BuyerId " &
-                    "where L.UserId = @p0 order by B.Buyer", Val(c.Text("UserId")))
+        Return MasterRead("select distinct U.UserId, U.UserCode, U.UserName from tblBuyerLog L join tblUserMst U on U.UserId = L.UserId " &
+                    "where @p0 = 0 or L.UserId = @p0 order by U.UserName; " &
+                    "select L.UserId, B.Buyer from tblBuyerLog L join tblBuyerMst B on B.BuyerId = L.BuyerId where @p0 = 0 or L.UserId = @p0 order by B.Buyer", Val(c.Text("UserId")))
     End Function
 
     ''' <summary>
