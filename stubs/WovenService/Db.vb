@@ -113,7 +113,7 @@ Public Module Db
     End Function
 
     ''' <summary>
-    ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., SET DATEFORMAT, the old *= and =* outer joins, a bare [Column] in a join's ON, with (nolock), ISNULL,
+    ''' Turns the SQL Server SQL that the program sends into SQLite's: dbo., SET DATEFORMAT, a bare [Column] in a join's ON, with (nolock), ISNULL,
     ''' GETDATE, LEN, SUBSTRING, LEFT, + joining strings, TOP, YEAR/MONTH/DAY, DATEPART, DATEADD, DATEDIFF in days, DATENAME of the weekday, CONVERT (with a date style) and CAST to SQL
     ''' Server types, a table dropped when it exists and SELECT INTO, back-to-back selects, and date strings in the program's formats (dd/MM/yyyy, yyyyMMdd) as
     ''' yyyy-MM-dd, the form the dates are kept in.
@@ -127,7 +127,6 @@ Public Module Db
         Dim ic = RegexOptions.IgnoreCase
         sql = Regex.Replace(sql, "\bdbo\.", "", ic)
         sql = Regex.Replace(sql, "^\s*set\s+dateformat\s+\w+\s*;?", "", ic)
-        sql = OuterJoins(sql)
         ' A bare [Column] in a join's ON belongs to the tables joined so far, the joined one first in SQL Server.
         sql = Regex.Replace(sql, "(\bjoin\s+\w+\s+(?:as\s+)?(\w+)\s+on\s*\()([^()]*)\)", Function(m) m.Groups(1).Value & Regex.Replace(m.Groups(3).Value, "(?<![\w.])\[(\w+)\]", m.Groups(2).Value & ".$1") & ")", ic)
         sql = Regex.Replace(sql, "\bwith\s*\(\s*nolock\s*\)", "", ic)
@@ -159,54 +158,6 @@ Public Module Db
                                    End Function)
         sql = SplitSelects(sql)
         Return Regex.Replace(sql, ChrW(1) & "(\d+)" & ChrW(1), Function(m) literals(CInt(m.Groups(1).Value)))
-    End Function
-
-    ''' <summary>
-    ''' SQL Server's old outer joins in the where clause: a.x *= b.y keeps every row of a, a.x =* b.y
-    ''' every row of b. The table on the optional side leaves the from list and is joined after it
-    ''' with LEFT JOIN on those conditions.
-    ''' </summary>
-    Private Function OuterJoins(ByVal sql As String) As String
-        Dim condition = "([\w.]+)\s*(\*=|=\*)\s*([\w.]+)"
-        If Not Regex.IsMatch(sql, condition) Then Return sql
-        Dim joins As New Dictionary(Of String, List(Of String))(StringComparer.OrdinalIgnoreCase)
-        sql = Regex.Replace(sql, "(\band\s+)?" & condition & "(\s+and\b)?", Function(m)
-                                                                                  Dim side = If(m.Groups(3).Value = "*=", m.Groups(4).Value, m.Groups(2).Value).Split("."c)(0)
-                                                                                  If Not joins.ContainsKey(side) Then joins(side) = New List(Of String)
-                                                                                  joins(side).Add(m.Groups(2).Value & " = " & m.Groups(4).Value)
-                                                                                  Return If(m.Groups(5).Success, m.Groups(1).Value, "")
-                                                                              End Function, RegexOptions.IgnoreCase)
-        ' The from list of the outer select: from ... where, its tables split at commas outside parentheses.
-        Dim depth = 0, fromAt = -1, whereAt = -1
-        For Each m As Match In Regex.Matches(sql, "\(|\)|\bfrom\b|\bwhere\b", RegexOptions.IgnoreCase)
-            If m.Value = "(" Then
-                depth += 1
-            ElseIf m.Value = ")" Then
-                depth -= 1
-            ElseIf depth = 0 AndAlso fromAt < 0 AndAlso m.Value.Equals("from", StringComparison.OrdinalIgnoreCase) Then
-                fromAt = m.Index + m.Length
-            ElseIf depth = 0 AndAlso fromAt >= 0 Then
-                whereAt = m.Index
-                Exit For
-            End If
-        Next
-        If whereAt < 0 Then Return sql
-        Dim tables As New List(Of String), start = fromAt
-        depth = 0
-        For i = fromAt To whereAt - 1
-            If sql(i) = "("c Then depth += 1
-            If sql(i) = ")"c Then depth -= 1
-            If sql(i) = ","c AndAlso depth = 0 Then tables.Add(sql.Substring(start, i - start).Trim()) : start = i + 1
-        Next
-        tables.Add(sql.Substring(start, whereAt - start).Trim())
-        Dim leftJoins = ""
-        For Each outer In joins
-            Dim table = tables.Find(Function(t) Regex.IsMatch(t, "\b" & Regex.Escape(outer.Key) & "$", RegexOptions.IgnoreCase))
-            If table Is Nothing Then Continue For
-            tables.Remove(table)
-            leftJoins &= " left join " & table & " on " & String.Join(" and ", outer.Value)
-        Next
-        Return sql.Substring(0, fromAt) & " " & String.Join(", ", tables) & leftJoins & " " & sql.Substring(whereAt)
     End Function
 
     ''' <summary>

@@ -440,13 +440,8 @@ Partial Public Class Operations
 
 #Region "Admin: parameters, users, rights, buyer log, terms, holidays"
 
-    ''' <summary>
-    ''' A company's one row of parameters, keyed by the company: the screen sends it as New each time.
-    ''' </summary>
     Public Shared Function SaveParameters(ByVal c As SoapCall) As Object
-        Dim t = MasterTable(XmlArg(c, "xmlDOC"), "tblParameters")
-        If t.Columns.Contains("Optype") Then t.Columns.Remove("Optype")
-        Return MasterDone(Sub() StoreMaster(t, "tblParameters", "CompanyId"))
+        Return SaveMaster(c, "xmlDOC", "tblParameters", "CompanyId")
     End Function
 
     Public Shared Function RetParameters(ByVal c As SoapCall) As Object
