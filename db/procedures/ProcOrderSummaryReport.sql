@@ -1,19 +1,38 @@
--- Order Summary Report (FormOrderSummaryReport): a row per sales invoice of @StrCond (on V: CompanyId,
--- InvYear, BuyerId, FactoryId, InvDate, InvoiceId), with its lines, customers, costs and trims.
--- No screen of the program records a sales invoice and no schema holds one, so the invoices read
--- here are none: the report is empty (the screen says "Records not Found!") until invoices exist.
-drop view if exists temp.OrderSummaryInvoices;
-create temp view OrderSummaryInvoices as
-select 0 as InvoiceId, '' as InvNo, 0 as CompanyId, 0 as InvYear, '' as InvDate, 0 as BuyerId, 0 as FactoryId,
-       '' as Customer, '' as ContractNo, 0 as OrderQty, '' as Factory, '' as StyleNo, '' as Description, '' as Fabric,
-       0 as Finalfactoryprice, 0 as FactoryInvoiceprice, 0 as BUYERPRICE, 0 as ExRate, 0 as BUYERPRICEINUSD,
-       0 as MARGIN, 0 as NETMARGINPER, 0 as FACTORYVALUE, 0 as FINALFACTORYVALUE, 0 as TorsatraInvValueInUSD,
-       0 as TorsatraInvValueInEuro, 0 as TorsatraInvValueInGBP, '' as BUYERDELIVERYDATE, '' as SHIPMENTMODE,
-       '' as TorsatraInvoiceNo, '' as REMARKS
- where 0;
-select distinct V.InvoiceId from OrderSummaryInvoices V where {@StrCond};
-select V.* from OrderSummaryInvoices V where {@StrCond};
-select distinct V.Customer from OrderSummaryInvoices V where {@StrCond};
-select V.InvNo, '' as ProcessType, 0 as PerPcsRate, 0 as TotalAmount from OrderSummaryInvoices V where {@StrCond};
-select V.InvNo from OrderSummaryInvoices V where {@StrCond};
-select V.InvNo, '' as TrimType, 0 as PerPcsRate, 0 as TotalAmount from OrderSummaryInvoices V where {@StrCond};
+-- Order Summary Report (FormOrderSummaryReport): the commercial invoices that @StrCond picks (on
+-- V, QryCommercialInvoices: CompanyId, InvYear, BuyerId, FactoryId, InvDate, InvoiceId), a row
+-- an invoiced order line. 0 the invoices, 1 the lines with their prices a piece (the factory
+-- order sheet's, the factory's invoiced, the buyer's and in US dollars), the margin a piece in
+-- US dollars and in per cent of the buyer's price, and the values, 2 the buyers, 3 each invoice's
+-- costs a piece and in all (Factory: the invoiced factory price; the others: the process costs of
+-- the orders' costings, by process), 4 the invoice numbers, 5 each invoice's trims (Acessories:
+-- the trims of the orders' costings). A costing's rates are a dozen's.
+drop table if exists temp.OrderSummaryLines;
+create temp table OrderSummaryLines as
+select V.InvoiceId, V.InvNo, V.Customer, V.Factory, V.Currency, V.ExRate, V.Mode_of_Shipment, V.Remarks,
+       L.OrderNo, L.Shipped_Qty, L.Style, L.Description, L.Fabric, L.OrderSheetPrice, L.Factory_Price, L.Buyer_Price, L.ShipDt, L.CostNo
+  from QryCommercialInvoices V join QryCommercialInvoiceLines L on L.InvoiceId = V.InvoiceId
+ where {@StrCond};
+select distinct InvoiceId from OrderSummaryLines order by InvoiceId;
+select InvoiceId, InvNo, Customer, OrderNo as ContractNo, Shipped_Qty as OrderQty, Factory, Style as StyleNo, Description, Fabric,
+       OrderSheetPrice as Finalfactoryprice, Factory_Price as FactoryInvoiceprice, Buyer_Price as BUYERPRICE, ExRate,
+       Buyer_Price * ExRate as BUYERPRICEINUSD, (Buyer_Price - Factory_Price) * ExRate as MARGIN,
+       case when Buyer_Price = 0 then 0 else (Buyer_Price - Factory_Price) * 100.0 / Buyer_Price end as NETMARGINPER,
+       Shipped_Qty * Factory_Price as FACTORYVALUE, Shipped_Qty * OrderSheetPrice as FINALFACTORYVALUE,
+       case Currency when 'USD' then Shipped_Qty * Buyer_Price else 0 end as TorsatraInvValueInUSD,
+       case Currency when 'EURO' then Shipped_Qty * Buyer_Price else 0 end as TorsatraInvValueInEuro,
+       case Currency when 'GBP' then Shipped_Qty * Buyer_Price else 0 end as TorsatraInvValueInGBP,
+       ifnull(strftime('%d/%m/%Y', ShipDt),'') as BUYERDELIVERYDATE, Mode_of_Shipment as SHIPMENTMODE, InvNo as TorsatraInvoiceNo,
+       Remarks as REMARKS
+  from OrderSummaryLines order by InvoiceId, OrderNo;
+select distinct Customer from OrderSummaryLines order by Customer;
+select InvNo, 'Factory' as ProcessType, sum(Shipped_Qty * Factory_Price) / sum(Shipped_Qty) as PerPcsRate,
+       sum(Shipped_Qty * Factory_Price) as TotalAmount
+  from OrderSummaryLines group by InvoiceId, InvNo
+union all
+select S.InvNo, P.Process, sum(S.Shipped_Qty * P.Cost_Dzn / 12.0) / sum(S.Shipped_Qty), sum(S.Shipped_Qty * P.Cost_Dzn / 12.0)
+  from OrderSummaryLines S join tblPreCostProcessDtl P on P.CostNo = S.CostNo group by S.InvoiceId, S.InvNo, P.Process;
+select distinct InvNo from OrderSummaryLines;
+select S.InvNo, 'Acessories' as TrimType, sum(S.Shipped_Qty * ifnull(T.Rate,0)) / sum(S.Shipped_Qty) as PerPcsRate,
+       sum(S.Shipped_Qty * ifnull(T.Rate,0)) as TotalAmount
+  from OrderSummaryLines S left join (select CostNo, sum(Cost_Dzn) / 12.0 as Rate from tblPreCostTrimDtl group by CostNo) T on T.CostNo = S.CostNo
+ group by S.InvoiceId, S.InvNo;

@@ -126,7 +126,7 @@ create view mstvdivision as select DivId as id from tblGarmentMst union all sele
 
 -- What frmMaster looks at before an account goes: the LCs of a bank, the purchases of a fabric
 -- or yarn supplier.
-create table tblLcHdr (LcId integer primary key, LcNo text, BankId integer, CompanyId integer);
+create table tblLcHdr (LcId integer primary key, LcNo text, BankId integer, CompanyId integer, LCMasterId integer default 0);
 create table tblFabPurHdr (FabPurId integer primary key, PurNo text, VendorId integer, CompanyId integer);
 create table tblYarnPurHdr (YarnPurId integer primary key, PurNo text, VendorId integer, CompanyId integer);
 

@@ -87,8 +87,37 @@ Namespace AxFPSpread
         Public Property BackColorStyle As FPSpread.BackColorStyleConstants
         Public Property ColsFrozen As Integer
         Public Property RowsFrozen As Integer
-        Public Property Sheet As Integer = 1
         Public Property ActiveSheet As Integer = 1
+        Private mSheet As Integer = 1
+        Private mSheets As New Dictionary(Of Integer, Object())
+
+        ' The sheet that the calls address and the grid shows: each sheet keeps its own cells, a new one
+        ' has 500 rows and 500 columns.
+        Public Property Sheet As Integer
+            Get
+                Return mSheet
+            End Get
+            Set(ByVal value As Integer)
+                If value = mSheet Then Return
+                EndEdit(True)
+                mSheets(mSheet) = New Object() {mRows, mCols, mAll, mSpans, mMaxRows, mMaxCols, mActiveRow, mActiveCol, mTopRow, mLeftCol}
+                mSheet = value
+                If mSheets.ContainsKey(value) Then
+                    Dim s = mSheets(value)
+                    mRows = s(0) : mCols = s(1) : mAll = s(2) : mSpans = s(3) : mMaxRows = s(4) : mMaxCols = s(5)
+                    mActiveRow = s(6) : mActiveCol = s(7) : mTopRow = s(8) : mLeftCol = s(9)
+                    Relayout()
+                Else
+                    mRows = New List(Of Dictionary(Of Integer, Dictionary(Of String, Object)))
+                    mCols = New List(Of Dictionary(Of String, Object))
+                    mAll = New Dictionary(Of String, Object) From {{"GridColor", mAll("GridColor")}}
+                    mSpans = New List(Of Integer())
+                    mMaxRows = 0 : mMaxCols = 0 : mActiveRow = 1 : mActiveCol = 1 : mTopRow = 1 : mLeftCol = 1
+                    MaxCols = 500 : MaxRows = 500
+                End If
+                Invalidate()
+            End Set
+        End Property
         Public Property SelLength As Integer
 
         Public Property GridColor As Color

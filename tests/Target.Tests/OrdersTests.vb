@@ -414,18 +414,111 @@ Public Class OrdersTests
         End Using
     End Sub
 
-    ' M I S > Order Summary Report (FormOrderSummaryReport) reads sales invoices, which no screen
-    ' records: Load with a buyer and a date range runs the procedure and says so, with an empty grid.
+    ' Two commercial invoices of a new order line of 1000 pieces (its IPO's costing: printing 6.00
+    ' and trims 2.40 a dozen; its factory order sheet at the factory id: 3.50 a piece), put in as the
+    ' shipping side writes them (README): INV-id of 600 pieces on 10/02/2026 by sea and INV-(id + 1)
+    ' of 400 on 05/03/2026 by air, 5.00 EURO a piece to the buyer at 1.10 to the dollar, 4.00 and
+    ' 4.20 from the factory, under the master LC LC-id.
+    Private Sub TwoInvoices(ByVal id As Integer)
+        ' The company logged in, whose invoices the reports read.
+        Target.modCommon.gblCompId = 1 : Target.modCommon.gblCompDet.CompanyId = 1
+        Dim orderId = NewOrder("CI-" & id, 1000)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Dim wo As New DataSet
+        wo.Tables.Add(Table("Table1", "WoNo", 0, "OrderId", orderId, "Ipono", ipo, "WoDt", "20260105", "UnitId", id, "ConfimCost", 3.5))
+        Server.Service().WorkOrderSave(Doc(wo))
+        Server.Service().ExecuteQuery("insert into tblGenMst (AccId, AccName, AccType) values (" & id & ", 'FACTORY " & id & "', 'U'); " &
+            "update tblOrderHdr set F_CostNo = " & id & " where IPONO = " & ipo & "; " &
+            "insert into tblPreCostProcessDtl (CostNo, Process, Cost_Dzn) values (" & id & ", 'Printing', 6); insert into tblPreCostTrimDtl (CostNo, Cost_Dzn) values (" & id & ", 2.4); " &
+            "insert into tblLCMaster (LCMasterId, LCNo, LcDate, LCExpiryDate) values (" & id & ", 'LC-" & id & "', '2026-01-10', '2026-12-31'); " &
+            "insert into tblLcHdr (LcId, LcNo, LCMasterId) values (" & id & ", 'L-" & id & "', " & id & "); " &
+            "insert into tblCommercialInvoiceHdr (InvoiceId, InvoiceNo, InvoiceDate, CompanyId, BuyerId, FactoryId, LcId, Currency, ExRate, Mode_of_Shipment) values " &
+            "(" & id & ", 'INV-" & id & "', '2026-02-10', 1, 1, " & id & ", " & id & ", 'EURO', 1.1, 'Sea'), (" & id + 1 & ", 'INV-" & id + 1 & "', '2026-03-05', 1, 1, " & id & ", " & id & ", 'EURO', 1.1, 'Air'); " &
+            "insert into tblCommercialInvoiceDtl (InvoiceId, OrderId, Shipped_Qty, Buyer_Price, Factory_Price) values (" & id & ", " & orderId & ", 600, 5, 4), (" & id + 1 & ", " & orderId & ", 400, 5, 4.2)")
+    End Sub
+
+    ' The trimmed texts of a grid row's cells, joined with |.
+    Private Shared Function Cells(ByVal grid As Object, ByVal row As Integer, ByVal ParamArray cols() As Integer) As String
+        grid.Row = row
+        Return String.Join("|", cols.Select(Function(c)
+                                               grid.Col = c
+                                               Return Trim(grid.Text)
+                                           End Function))
+    End Function
+
+    ' A report screen over two new invoices (TwoInvoices) shown with the year 2026 and their factory
+    ' id picked, and loaded without a message; its grid.
+    Private Function Loaded(ByVal f As Form, ByVal grid As String, ByVal factoryId As Integer, ByVal boxes As Dialogs) As Object
+        TwoInvoices(factoryId)
+        f.Show()
+        Member(f, "DateTimePickerYear").Value = New Date(2026, 6, 1)
+        Member(f, "TextBoxFactory").Tag = factoryId
+        Run(f, "ButtonLoad_Click", f, EventArgs.Empty)
+        Assert.Empty(boxes.Seen)
+        Return Member(f, grid)
+    End Function
+
+    ' Load again with the invoice dates of April 2026, which leave both invoices out.
+    Private Shared Sub AprilFindsNone(ByVal f As Form, ByVal boxes As Dialogs)
+        Member(f, "checkBoxDate").Checked = True
+        Member(f, "DateTimePickerFrom").Value = New Date(2026, 4, 1) : Member(f, "DateTimePickerTo").Value = New Date(2026, 4, 30)
+        Run(f, "ButtonLoad_Click", f, EventArgs.Empty)
+        Assert.True(boxes.Seen.Count = 1 AndAlso boxes.Seen(0).EndsWith("Records not Found!"), String.Join(" / ", boxes.Seen))
+    End Sub
+
+    ' M I S > Order Summary Report (FormOrderSummaryReport): Load with the year and a factory shows a
+    ' row an invoiced order line, with the prices a piece (the factory order sheet's, the costing's
+    ' printing and trims, the factory's, the buyer's and in dollars), the margin and the values; a
+    ' date range that leaves the invoices out finds none.
     <Fact>
-    Public Sub TheOrderSummaryReportFindsNoInvoices()
-        NewOrder("SR-1", 20)
+    Public Sub TheOrderSummaryReportShowsTheInvoicedLinesFigures()
         Using f As New Target.FormOrderSummaryReport, boxes As New Dialogs()
-            f.Show()
-            Member(f, "TextBoxBuyer").Tag = 1
-            Member(f, "checkBoxDate").Checked = True
+            Dim grid = Loaded(f, "GridDetails", 61, boxes)
+            Assert.Equal(2, CInt(grid.MaxRows))
+            Assert.Equal("CI-61|600|FACTORY 61|3.50|0.50|0.20|4.00|5.00|5.50|1.10|20.00|2400.00|2100.00|3000.00|Sea|INV-61", Cells(grid, 1, 1, 2, 3, 7, 8, 9, 15, 18, 20, 21, 22, 23, 24, 26, 29, 30))
+            Assert.Equal("CI-61|400|FACTORY 61|3.50|0.50|0.20|4.20|5.00|5.50|0.88|16.00|1680.00|1400.00|2000.00|Air|INV-62", Cells(grid, 2, 1, 2, 3, 7, 8, 9, 15, 18, 20, 21, 22, 23, 24, 26, 29, 30))
+            AprilFindsNone(f, boxes)
+            Assert.Equal(0, CInt(grid.MaxRows))
+        End Using
+    End Sub
+
+    ' Logistics > Shipment Tracker Status (FormShipmentTracker): Load with the year and a factory lists
+    ' the invoices with their master LC, pieces, the factory's and the buyer's values, the orders and
+    ' the factory values, and their totals; another year finds none.
+    <Fact>
+    Public Sub TheShipmentTrackerListsTheInvoicesWithTheirTotals()
+        Using f As New Target.FormShipmentTracker, boxes As New Dialogs()
+            Dim grid = Loaded(f, "GridShipmentTracker", 63, boxes)
+            Assert.Equal(3, CInt(grid.MaxRows))
+            Assert.Equal("LC-63|10/01/2026|INV-63|10/02/2026|600|2400|3000|FACTORY 63|CI-63,|Sea|2100|2400", Cells(grid, 1, 2, 3, 6, 7, 8, 11, 14, 16, 18, 19, 28, 29))
+            Assert.Equal("INV-64|400|1680|2000|Air|1400|1680", Cells(grid, 2, 6, 8, 11, 14, 19, 28, 29))
+            Assert.Equal("Total|1000|4080.00|5000.00|3500.00|4080.00", Cells(grid, 3, 1, 8, 11, 14, 28, 29))
+            Member(f, "DateTimePickerYear").Value = New Date(2025, 6, 1)
             Run(f, "ButtonLoad_Click", f, EventArgs.Empty)
             Assert.True(boxes.Seen.Count = 1 AndAlso boxes.Seen(0).EndsWith("Records not Found!"), String.Join(" / ", boxes.Seen))
-            Assert.Equal(0, CInt(Member(f, "GridDetails").MaxRows))
+        End Using
+    End Sub
+
+    ' Logistics > Sales Register (FormSalesTrackerReport): Load with the year and a factory lists the
+    ' invoices (sheet 1) with their totals and all their shipped lines (sheet 3); a double click on an
+    ' invoice shows its own lines (sheet 2); a date range that leaves the invoices out finds none.
+    <Fact>
+    Public Sub TheSalesRegisterListsTheInvoicesAndTheirShippedLines()
+        Using f As New Target.FormSalesTrackerReport, boxes As New Dialogs()
+            Dim grid = Loaded(f, "GridShipmentTracker", 65, boxes)
+            Assert.Equal("1|3", grid.Sheet & "|" & grid.MaxRows)
+            Assert.Equal("INV-65|10/02/2026|ACME|600|EURO|3,000.00|FACTORY 65|LC-65", Cells(grid, 1, 1, 2, 3, 4, 5, 7, 10, 11))
+            Assert.Equal("INV-66|400|2,000.00", Cells(grid, 2, 1, 4, 7))
+            Assert.Equal("Total|1,000|5,000.00", Cells(grid, 3, 1, 4, 7))
+            grid.Sheet = 3
+            Assert.Equal("INV-65 / 10/02/2026|ACME|CI-65|600|5|EURO|3,000.00|1.100|3,300.00", Cells(grid, 1, 1, 2, 4, 8, 9, 10, 11, 12, 13))
+            Assert.Equal("Total|1,000|5,500.00", Cells(grid, 3, 1, 8, 13))
+            grid.Sheet = 1
+            grid.SetActiveCell(1, 2)
+            Run(f, "GridShipmentTracker_DblClick", grid, New AxFPUSpreadADO._DSpreadEvents_DblClickEvent(1, 2))
+            Assert.Equal("2|2", grid.Sheet & "|" & grid.MaxRows)
+            Assert.Equal("INV-66|CI-65|400|2,000.00", Cells(grid, 1, 1, 3, 6, 9))
+            AprilFindsNone(f, boxes)
         End Using
     End Sub
 
