@@ -148,6 +148,8 @@ Public Class FrmDaySchedule
             First = True
             pnlDtlOpened = False
             sp.Visible = False
+            ' Seven weekdays by six weeks, the size that check wraps its weeks at.
+            sp.MaxCols = 7 : sp.MaxRows = 6
             SpMth.TopRow = 1
             Application.DoEvents()
             Call loadDS()

@@ -91,8 +91,8 @@ Public Class frmCriticalPathrRPTs
         txtstyle.Text = ""
         txtipono.Text = ""
         txtipono.Tag = ""
-        txtCompany.Text = ""
-        txtCompany.Tag = ""
+        txtCompany.Text = Trim(gblCompDet.Company)
+        txtCompany.Tag = Val(gblCompDet.CompanyId)
         DtpFrom.Value = Date.Parse("1/1/1900")
         DtpTo.Value = Today
         cmbdate.SelectedIndex = 2

@@ -233,6 +233,7 @@ Public Class frmTrackAssignment
 
     Private Sub frmTrackAssignment_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Me.Tag = "T&A-Templates" Then
+            tctask.SelectedTab = General
             tctask.TabPages.Remove(tpEnquiry)
             tctask.TabPages.Remove(tpregular)
             tctask.TabPages.Remove(tpSample)

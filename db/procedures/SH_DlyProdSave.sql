@@ -1,6 +1,6 @@
 -- Saves a new daily production entry (formStyleProdEntry): its header from @HeaderDoc (the date
 -- sent month first, MM/dd/yyyy hh:mm:ss tt), its colours from @SubDetailColor, their sizes from
--- @SubDetailSize, and the day's headcount (@PreWorker, @AbsWorker); answers the entry's number.
+-- @SubDetailSize, and the day's headcount (@PreWorker, @AbsWorker); answers the entry's number as @ProdNo.
 insert into tblDlyProdHdr (ProdNo, ProdDt, Remarks, WoNo, Type, VendorId, DelDt, ProdProcessId, EntryType, CurrUnitID, IssuedTo, ProdType, Shift, LineId)
 select (select ifnull(max(ProdNo), 0) + 1 from tblDlyProdHdr),
        substr(ProdDt, 7, 4) || '-' || substr(ProdDt, 1, 2) || '-' || substr(ProdDt, 4, 2), ifnull(Remarks, ''), WoNo, Type, VendorId,
@@ -15,4 +15,4 @@ select (select max(ProdNo) from tblDlyProdHdr), Color, ColorSlNo, SizeSlNo, ASiz
 insert into tbldlyProdworkerdtl (ProdNo, ProdProcessId, WoNo, CurrUnitID, WDate, Preworker, Absworker)
 select ProdNo, ProdProcessId, WoNo, CurrUnitID, ProdDt, @PreWorker, @AbsWorker
   from tblDlyProdHdr where ProdNo = (select max(ProdNo) from tblDlyProdHdr);
-select max(ProdNo) from tblDlyProdHdr;
+select max(ProdNo) as ProdNo from tblDlyProdHdr;

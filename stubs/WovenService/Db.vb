@@ -148,7 +148,7 @@ Public Module Db
         sql = Rewrite(sql, "day", Function(a) "cast(strftime('%d'," & a(0) & ") as integer)")
         sql = Rewrite(sql, "datepart", Function(a) "cast(strftime('" & DatePartFormat(a(0)) & "'," & a(1) & ") as integer)")
         sql = Rewrite(sql, "dateadd", Function(a) "datetime(" & a(2) & ", (" & a(1) & ") || ' " & Replace(Replace(Replace(Replace(Replace(Replace(DatePartFormat(a(0)), "%Y", "years"), "%m", "months"), "%d", "days"), "%H", "hours"), "%M", "minutes"), "%S", "seconds") & "')")
-        sql = Rewrite(sql, "datediff", Function(a) "cast(julianday(" & a(2) & ") - julianday(" & a(1) & ") as integer)")
+        sql = Rewrite(sql, "datediff", Function(a) "cast(julianday(date(" & a(2) & ")) - julianday(date(" & a(1) & ")) as integer)")
         sql = Rewrite(sql, "datename", Function(a) "(case cast(strftime('%w'," & a(1) & ") as integer) when 0 then 'Sunday' when 1 then 'Monday' when 2 then 'Tuesday' " &
                                                    "when 3 then 'Wednesday' when 4 then 'Thursday' when 5 then 'Friday' else 'Saturday' end)")
         sql = Rewrite(sql, "convert", AddressOf ConvertCall)

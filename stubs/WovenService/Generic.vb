@@ -45,7 +45,7 @@ Partial Public Class Operations
 
     Public Shared Function ExecuteProcedure(ByVal c As SoapCall) As Object
         Dim name = c.Text("ProcedureName"), parameters = c.SqlParameters("Parameters")
-        Return Statement(Function() Db.Procedure(name, parameters))
+        Return Statement(Function() c.HandBack(Db.Procedure(name, parameters)))
     End Function
 
     Public Shared Function EcecuteProcedure(ByVal c As SoapCall) As Object

@@ -32,7 +32,7 @@ Public Module Soap
         End Function
 
         ''' <summary>
-        ''' A SqlParameter() argument as name and value pairs, and it goes back unchanged as ByRef.
+        ''' A SqlParameter() argument as name and value pairs, and it goes back as ByRef, changed only by HandBack.
         ''' </summary>
         Public Function SqlParameters(ByVal name As String) As Dictionary(Of String, Object)
             Dim list As New Dictionary(Of String, Object)
@@ -49,6 +49,21 @@ Public Module Soap
                 If pName <> "" Then list("@" & pName.Trim().TrimStart("@"c)) = value
             Next
             Return list
+        End Function
+
+        ''' <summary>
+        ''' An InputOutput parameter goes back with the value the procedure gives it, as SQL Server's does: the
+        ''' column of its name in the last of the procedure's results that answers one.
+        ''' </summary>
+        Public Function HandBack(ByVal result As DataSet) As DataSet
+            For Each p As XmlNode In Outs.SelectMany(Function(e) e.ChildNodes.Cast(Of XmlNode)())
+                Dim name = Trim(p.SelectSingleNode("*[local-name()='ParameterName']")?.InnerText).TrimStart("@"c)
+                If p.SelectSingleNode("*[local-name()='Direction']")?.InnerText <> "InputOutput" Then Continue For
+                For Each t As DataTable In result.Tables
+                    If t.Rows.Count > 0 AndAlso t.Columns.Contains(name) Then p.SelectSingleNode("*[local-name()='Value']").InnerText = Db.Text(t.Rows(0)(name))
+                Next
+            Next
+            Return result
         End Function
 
         ''' <summary>

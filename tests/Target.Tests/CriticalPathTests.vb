@@ -89,6 +89,7 @@ Public Class CriticalPathTests
         Ctl(Of TextBox)(f, "txtdays").Text = "T45"
         Ctl(Of TextBox)(f, "txtCPGroup").Text = "Woven"
         Dim grid = Ctl(Of AxFPSpreadADO.AxfpSpread)(f, "grdGeneral")
+        Assert.True(grid.Visible)
         SetCell(grid, 1, 1, "Fabric booking", "101")
         SetCell(grid, 1, 2, "5")
         SetCell(grid, 1, 3, "", "0")
@@ -194,15 +195,16 @@ Public Class CriticalPathTests
         Answering(Sub() method.Invoke(form, {form, args}))
     End Sub
 
-    ' The user loads the orders that have a critical path, opens one, ticks a task done with its
-    ' date, updates, and adds a work-in-progress note to it.
+    ' The user loads the orders that have a critical path, opens one (its pending task 25 days off),
+    ' ticks the task done with its date, updates, and adds a work-in-progress note to it.
     <Fact>
     Public Sub ATaskIsMarkedDoneAndGetsANoteInTheUpdateScreen()
         Sql("insert into tblTrackMst (TrackId, TrackName) values (301, 'Cutting')")
         Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType) values (9101, 1, 1, 'B')")
         Sql("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, GarmentId, Style, Qty) values (91011, 9101, 1, 1, 1, 'ST-9', 100)")
         Sql("insert into tblCPhdr (TANo, Type, CompanyID, BuyerID, Ipono, Style) values (501, 'B', 1, 1, 9101, 'ST-9')")
-        Sql("insert into tblCPdtl (TANo, TaSlno, TrackID, PlannedDt, LeadDays) values (501, 1, 301, '2026-03-02', 5)")
+        Dim planned = Today.AddDays(25)
+        Sql("insert into tblCPdtl (TANo, TaSlno, TrackID, PlannedDt, LeadDays) values (501, 1, 301, '" & planned.ToString("yyyy-MM-dd") & "', 5)")
         Sql("insert into tblCPuserdtl (TANo, TrackID, ColorID, UserID, ActualDt, Status) values (501, 301, 0, 1, '2026-03-02', 'N')")
         ' As the login leaves them.
         Target.modCommon.gblUserDet.strBuyerIds = "(1)"
@@ -215,15 +217,15 @@ Public Class CriticalPathTests
         Assert.Equal("ST-9|9101", Cell(orders, 1, 1) & "|" & Cell(orders, 1, 2))
         GridEvent(f, "grdIPO_DblClick", 1, 1)
         Dim tasks = Ctl(Of AxFPSpread.AxvaSpread)(f, "grdTask")
-        Assert.Equal("Cutting", Cell(tasks, 1, 2))
-        tasks.Row = 1 : tasks.Col = 6 : tasks.Text = New Date(2026, 3, 5).ToShortDateString()
+        Assert.Equal("Cutting|25", Cell(tasks, 1, 2) & "|" & Cell(tasks, 1, 7))
+        tasks.Row = 1 : tasks.Col = 6 : tasks.Text = planned.AddDays(3).ToShortDateString()
         tasks.Col = 8 : tasks.Text = "1"
         GridEvent(f, "grdTask_Change", 8, 1)
         tasks.Col = 9 : tasks.Text = "Cut in two lots"
         GridEvent(f, "grdTask_Change", 9, 1)
         Assert.Equal("3", Cell(tasks, 1, 7))
         Answering(Sub() Run(f, "btnUpdate_Click", f, EventArgs.Empty))
-        Assert.Equal("Y|2026-03-05|Cut in two lots", Rows("select Status || '|' || ActualDt || '|' || Remarks from tblCPuserdtl where TANo = 501").Rows(0)(0))
+        Assert.Equal("Y|" & planned.AddDays(3).ToString("yyyy-MM-dd") & "|Cut in two lots", Rows("select Status || '|' || ActualDt || '|' || Remarks from tblCPuserdtl where TANo = 501").Rows(0)(0))
 
         GridEvent(f, "grdTask_ButtonClicked", 5, 1, CShort(0))
         Dim notes = Ctl(Of AxFPSpread.AxvaSpread)(f, "grdWIP")
@@ -304,11 +306,9 @@ Public Class CriticalPathTests
         Sql("insert into tblCPdtl (TANo, TaSlno, TrackID, PlannedDt) values (601, 1, 401, '2026-04-15')")
         Sql("insert into tblCPuserdtl (TANo, TrackID, ColorID, UserID, ActualDt, Status) values (601, 401, 0, 1, '2026-04-15', 'N')")
         Target.modCommon.gblUserDet.strBuyerIds = "(1)"
+        Target.modCommon.gblCompDet.Company = "TARGET GARMENTS" : Target.modCommon.gblCompDet.CompanyId = 1
         Dim f As New Target.frmCriticalPathrRPTs With {.Tag = "TRACKSTATUS"}
         f.Show()
-        Dim company = Ctl(Of TextBox)(f, "txtCompany")
-        company.Text = "TARGET GARMENTS"
-        company.Tag = 1
         Ctl(Of TextBox)(f, "TxtTATemplate").Text = "T60"
         Answering(Sub() Run(f, "cmdWindows_Click", f, EventArgs.Empty))
         Dim status = Application.OpenForms.OfType(Of Target.frmTandATracking)().Single()
@@ -320,7 +320,7 @@ Public Class CriticalPathTests
     End Sub
 
     ' The delivery schedule on the calendar loads the open bulk orders with their ship dates, and
-    ' the holidays, from its own queries.
+    ' the holidays, from its own queries, and lays the month out in weeks of seven days.
     <Fact>
     Public Sub TheCalendarScheduleLoadsTheOpenOrdersAndHolidays()
         Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType) values (9301, 1, 1, 'B')")
@@ -332,6 +332,10 @@ Public Class CriticalPathTests
         Assert.Equal("ST-93/A1|12/06/2026|250", orders(0)("Sty_ArtNo") & "|" & orders(0)("ShipDt") & "|" & orders(0)("OrderQty"))
         Dim holidays = CType(f.GetType().GetField("HDS", Flags).GetValue(f), DataSet).Tables(0).Select("HoliName = 'Bakrid'")
         Assert.Equal("27/05/2026", holidays(0)("HoliDt"))
+        ' June 2026 starts on a Monday: the 12th, a Friday, is the second week's sixth day, marked for its order.
+        Run(f, "check", 6, 2026)
+        Dim calendar = Ctl(Of AxFPSpread.AxvaSpread)(f, "sp")
+        Assert.Equal("12|S", Cell(calendar, 2, 6) & "|" & calendar.CellTag)
         f.Close()
     End Sub
 
@@ -474,14 +478,18 @@ Public Class CriticalPathTests
     End Function
 
     ' A day's production entry: New lays out the style's work order at the unit, the day's sizes
-    ' are entered and saved, the screen's lookup shows the entry again, and it deletes.
+    ' are entered and saved under the number the screen shows, its lookup shows the entry again, and it deletes.
     <Fact>
     Public Sub ADaysProductionIsSavedFoundAgainAndDeleted()
         ' The screen reads its picker's date as the program's users write it, day first.
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
         Dim f = LaidOutProduction(9501)
+        ' The entry's number shows in its box while "Saved!" is up, before the screen clears.
+        Dim box = Ctl(Of TextBox)(f, "txtProdNo"), shown = ""
+        AddHandler box.TextChanged, Sub() If box.Text <> "" Then shown = box.Text
         Press(f, "Save")
+        Assert.Equal(Rows("select ProdNo from tblDlyProdHdr where ProdProcessId = 9501").Rows(0)(0).ToString, shown)
         Assert.Equal("M 100|L 50", String.Join("|", Rows("select S.ASize || ' ' || S.nQty from tblDlyProdSizeDtl S join tblDlyProdHdr H on H.ProdNo = S.ProdNo where H.ProdProcessId = 9501 order by S.SizeSlNo").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
         f.Close()
 
