@@ -191,8 +191,8 @@ Module Common
     Public Sub CloseProcessingWindow(ByVal sender As Form)
         If th Is Nothing Then
         Else
-            If th.ThreadState = ThreadState.Running Then
-                th.Abort()
+            If th.IsAlive Then
+                PleaseWait.CloseOn(th)
             End If
         End If
         sender.Focus()
