@@ -30,3 +30,11 @@ select * from (
     left join FabricMst M on M.FabId = F.FabID) S
  where 1=1 {@StrCond}
  order by SampNo desc;
+-- Table 1, for "With Fabric": the fabric lines of the same samples, each with its fabric's code,
+-- composition and GSM.
+select F.SampNo, ifnull(M.ItemCode, '') as Fabric, ifnull(M.Content, '') as Composition, ifnull(M.GSM, '') as GSM,
+       ifnull(F.Position, '') as Position
+  from tblSampleFabricDtl F
+  left join FabricMst M on M.FabId = F.FabID
+ where F.SampNo in (select SampNo from tblSampleHdr where 1=1 {@StrCond})
+ order by F.SampNo desc, F.SLNo;

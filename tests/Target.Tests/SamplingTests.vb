@@ -293,6 +293,42 @@ Public Class SamplingTests
         Target.modCommon.gblUserDet.strBuyerIds = buyers
     End Sub
 
+    ' M I S › Sample Status with "With Fabric": View lists the sample's fabric line and Print
+    ' exports it to the sheet; the "Please Wait" box shown meanwhile has gone when Print is done,
+    ' giving the screen back.
+    <Fact>
+    Public Sub TheSampleStatusWithFabricShowsAndExportsTheFabricLinesAndGivesTheScreenBack()
+        AddMasters()
+        Dim service = Server.Service()
+        service.ExecuteQuery("insert or replace into tblFabricMst (FabId, ItemCode, GSM) values (19, 'FB-TWILL', 180)")
+        service.ExecuteQuery("insert into tblSampleHdr (SampNo, SamplesNo, SampDate, BuyerID, CompID, Quantity, Instructions, PatternType, Purpose, Style, SampleType, SampleSize, CadRcdDate, OrigSampleReq, FabricOrigin, WashDesc, EmbroideryDesc, PrintDesc, Approved) " &
+                             "values (819, 819, '2027-03-04', 71, 1, 4, 'RUSH', 'BASIC', 'FIT', 'NW-819', 'FIT SAMPLE', 'M', '2027-03-10', 'N', 'LOCAL', '', '', '', 'N')")
+        service.ExecuteQuery("insert into tblSampleFabricDtl (SampNo, FabID, Position, SLNo) values (819, 19, 'BODY', 1)")
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "SampleStatus" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        SaveSetting("Mail", "Path", "CopyFolder", folder)
+        Dim buyers = Target.modCommon.gblUserDet.strBuyerIds
+        Target.modCommon.gblUserDet.strBuyerIds = "(71)"
+        Dim status As New Target.frmSampDetails With {.Tag = "S"}
+        Try
+            status.Show()
+            Find(status, "ChkColor").Checked = True
+            Find(status, "txtStyle").Text = "NW-819" : Find(status, "txtStyle").Tag = "'NW-819'"
+            Assert.Empty(Run(status, "cmdPrint_Click", Nothing, EventArgs.Empty))
+            Dim grid = Find(status, "grdDetails")
+            Assert.Equal("NW-819|FB-TWILL|180|BODY", Cell(grid, 1, 7) & "|" & Cell(grid, 1, 12) & "|" & Cell(grid, 1, 14) & "|" & Cell(grid, 1, 24))
+            Run(status, "ButtonPrint_Click", Nothing, EventArgs.Empty)
+            Assert.Empty(Application.OpenForms.OfType(Of Target.PleaseWait)())
+            Dim xplat = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
+            Assert.True(CBool(xplat.GetMethod("IsEnabled", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {status.Handle})))
+        Finally
+            DeleteSetting("Mail", "Path")
+            Target.modCommon.gblUserDet.strBuyerIds = buyers
+            status.Close()
+        End Try
+        Assert.Contains(IO.File.ReadAllLines(folder & "\SampleStatusReport.Xls"), Function(line) line.StartsWith("1,819,NORDIC WEAR,FIT,FIT SAMPLE,NW-819,") AndAlso line.Contains(",FB-TWILL,,180,BODY"))
+    End Sub
+
     ' Goods Receipt Note: a received roll saved from the screen is kept with its GRN number, and the
     ' print it offers shows the roll in the report window.
     <Fact>
