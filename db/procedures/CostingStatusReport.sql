@@ -11,7 +11,7 @@ select H.CostSno as CostNo, H.CostNo as CostActNo, ifnull(strftime('%d/%m/%Y', H
   case when H.WithGSP = 'Y' then 'Yes' else 'No' end as WithGSP, case when H.AppFlag = 'Y' then 'Yes' else 'No' end as Approved,
   case when H.App_UserId > 0 then ifnull((select UserName from tblUserMst where UserId = H.App_UserId),'') else '' end as ApprovedBy,
   case when H.App_UserId > 0 then ifnull(strftime('%d/%m/%Y', H.AppDt),'') else '' end as AppDt,
-  case H.Status when 'Y' then 'Confirmed' when 'P' then 'Pipeline' else 'Not Confirmed' end as ConfirmStatus,
+  ifnull(H.Status,'') as ConfirmStatus,
   (select ifnull(max(case when D.GroupList = 'Group1' and D.MainFabric = 'Y' then F.ItemCode end),'') from tblPreCostFabricDtl D left join tblFabricMst F on F.FabId = D.FabId where D.CostNo = H.CostNo) as Group1,
   (select ifnull(max(case when D.GroupList = 'Group2' and D.MainFabric = 'Y' then F.ItemCode end),'') from tblPreCostFabricDtl D left join tblFabricMst F on F.FabId = D.FabId where D.CostNo = H.CostNo) as Group2,
   (select ifnull(max(case when D.GroupList = 'Group3' and D.MainFabric = 'Y' then F.ItemCode end),'') from tblPreCostFabricDtl D left join tblFabricMst F on F.FabId = D.FabId where D.CostNo = H.CostNo) as Group3,
