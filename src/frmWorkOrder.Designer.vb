@@ -27,52 +27,6 @@ Partial Public Class frmWorkOrder
     Public WithEvents lblGoodsT As System.Windows.Forms.Label
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
-        Me.LblCaption = New System.Windows.Forms.Label
-        Me.txtCostPerPcs = New System.Windows.Forms.TextBox
-        Me.Label1 = New System.Windows.Forms.Label
-        Me.Label12 = New System.Windows.Forms.Label
-        Me.ChkStyle = New System.Windows.Forms.CheckBox
-        Me.Label9 = New System.Windows.Forms.Label
-        Me.txtCostFactPerPcs = New System.Windows.Forms.TextBox
-        Me.LabelTrackChanges = New System.Windows.Forms.Label
-        Me.Label10 = New System.Windows.Forms.Label
-        Me.txtCostBuyerPerPcs = New System.Windows.Forms.TextBox
-        Me.Label5 = New System.Windows.Forms.Label
-        Me.DateTimePickerShipdate = New System.Windows.Forms.DateTimePicker
-        Me.LabelCostBuyerPerPcs_Curr = New System.Windows.Forms.Label
-        Me.LabelCostPerPcs_Curr = New System.Windows.Forms.Label
-        Me.LabelCostFactPerPcs_Curr = New System.Windows.Forms.Label
-        Me.txtBuyer = New System.Windows.Forms.TextBox
-        Me._lblBuyer_0 = New System.Windows.Forms.Label
-        Me.txtIpoNo = New System.Windows.Forms.TextBox
-        Me.lblIpoNo = New System.Windows.Forms.Label
-        Me.txtOrderNo = New System.Windows.Forms.TextBox
-        Me.lblOrderNo = New System.Windows.Forms.Label
-        Me.txtArtNo = New System.Windows.Forms.TextBox
-        Me.txtStyle = New System.Windows.Forms.TextBox
-        Me.lblArtNo = New System.Windows.Forms.Label
-        Me.lblStyle = New System.Windows.Forms.Label
-        Me.Label3 = New System.Windows.Forms.Label
-        Me.txtSeason = New System.Windows.Forms.TextBox
-        Me.Label4 = New System.Windows.Forms.Label
-        Me.Label2 = New System.Windows.Forms.Label
-        Me.Label6 = New System.Windows.Forms.Label
-        Me.Label7 = New System.Windows.Forms.Label
-        Me.grdWdDetails = New System.Windows.Forms.Panel
-        Me.chkSetAutomatic = New System.Windows.Forms.CheckBox
-        Me.Label8 = New System.Windows.Forms.Label
-        Me.txtWoNo = New System.Windows.Forms.TextBox
-        Me.txtCompany = New System.Windows.Forms.TextBox
-        Me.txtGarment = New System.Windows.Forms.TextBox
-        Me.txtWoDate = New System.Windows.Forms.DateTimePicker
-        Me.txtFactoryUnit = New System.Windows.Forms.TextBox
-        Me.txtDelDate = New System.Windows.Forms.DateTimePicker
-        Me.txtTotal = New System.Windows.Forms.TextBox
-        Me.lblTrimSpec = New System.Windows.Forms.Label
-        Me.lblFabricSpec = New System.Windows.Forms.Label
-        Me.fraWDDetails = New System.Windows.Forms.GroupBox
-        Me.grdDetails = New AxFPSpread.AxvaSpread
-        Me.tbrGeneral = New System.Windows.Forms.ToolBar
         Me.ToolBarButton1 = New System.Windows.Forms.ToolBarButton
         Me.ToolBarButton2 = New System.Windows.Forms.ToolBarButton
         Me.ToolBarButton3 = New System.Windows.Forms.ToolBarButton
@@ -82,546 +36,650 @@ Partial Public Class frmWorkOrder
         Me.ToolBarButton7 = New System.Windows.Forms.ToolBarButton
         Me.ToolBarButton8 = New System.Windows.Forms.ToolBarButton
         Me.ToolBarButton9 = New System.Windows.Forms.ToolBarButton
+        Me.tbrGeneral = New System.Windows.Forms.ToolBar
         Me.Panel2 = New System.Windows.Forms.Panel
-        Me.lblCompany = New System.Windows.Forms.Label
-        Me.txtGoodsFrom = New System.Windows.Forms.TextBox
-        Me.lblGoods = New System.Windows.Forms.Label
+        Me.LblCaption = New System.Windows.Forms.Label
         Me.lblStatus = New System.Windows.Forms.Label
-        Me.txtGoodFromT = New System.Windows.Forms.TextBox
+        Me.LabelTrackChanges = New System.Windows.Forms.Label
+        Me.grdWdDetails = New System.Windows.Forms.Panel
+        Me.lblCompany = New System.Windows.Forms.Label
+        Me.txtCompany = New System.Windows.Forms.TextBox
+        Me._lblBuyer_0 = New System.Windows.Forms.Label
+        Me.txtBuyer = New System.Windows.Forms.TextBox
+        Me.lblIpoNo = New System.Windows.Forms.Label
+        Me.txtIpoNo = New System.Windows.Forms.TextBox
+        Me.ChkStyle = New System.Windows.Forms.CheckBox
+        Me.lblOrderNo = New System.Windows.Forms.Label
+        Me.txtOrderNo = New System.Windows.Forms.TextBox
+        Me.lblArtNo = New System.Windows.Forms.Label
+        Me.txtArtNo = New System.Windows.Forms.TextBox
+        Me.lblStyle = New System.Windows.Forms.Label
+        Me.txtStyle = New System.Windows.Forms.TextBox
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.txtSeason = New System.Windows.Forms.TextBox
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.txtGarment = New System.Windows.Forms.TextBox
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.txtWoNo = New System.Windows.Forms.TextBox
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.txtWoDate = New System.Windows.Forms.DateTimePicker
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.txtFactoryUnit = New System.Windows.Forms.TextBox
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.txtDelDate = New System.Windows.Forms.DateTimePicker
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.DateTimePickerShipdate = New System.Windows.Forms.DateTimePicker
+        Me.Label12 = New System.Windows.Forms.Label
+        Me.txtTotal = New System.Windows.Forms.TextBox
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.txtCostPerPcs = New System.Windows.Forms.TextBox
+        Me.LabelCostPerPcs_Curr = New System.Windows.Forms.Label
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.txtCostFactPerPcs = New System.Windows.Forms.TextBox
+        Me.LabelCostFactPerPcs_Curr = New System.Windows.Forms.Label
+        Me.Label10 = New System.Windows.Forms.Label
+        Me.txtCostBuyerPerPcs = New System.Windows.Forms.TextBox
+        Me.LabelCostBuyerPerPcs_Curr = New System.Windows.Forms.Label
+        Me.lblFabricSpec = New System.Windows.Forms.Label
+        Me.lblGoods = New System.Windows.Forms.Label
+        Me.txtGoodsFrom = New System.Windows.Forms.TextBox
+        Me.lblTrimSpec = New System.Windows.Forms.Label
         Me.lblGoodsT = New System.Windows.Forms.Label
+        Me.txtGoodFromT = New System.Windows.Forms.TextBox
+        Me.fraWDDetails = New System.Windows.Forms.GroupBox
+        Me.chkSetAutomatic = New System.Windows.Forms.CheckBox
+        Me.grdDetails = New AxFPSpread.AxvaSpread
+        Me.Panel2.SuspendLayout()
+        Me.grdWdDetails.SuspendLayout()
+        Me.fraWDDetails.SuspendLayout()
         CType(Me.grdDetails, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'ToolBarButton1
         '
-        Me.ToolBarButton1.Name = "ToolBarButton1"
         Me.ToolBarButton1.ImageIndex = 0
-        Me.ToolBarButton1.Tag = "Add"
+        Me.ToolBarButton1.Name = "ToolBarButton1"
         Me.ToolBarButton1.Text = "New"
+        Me.ToolBarButton1.Tag = "Add"
+        Me.ToolBarButton1.ToolTipText = "Add New Record"
         '
         'ToolBarButton2
         '
-        Me.ToolBarButton2.Name = "ToolBarButton2"
         Me.ToolBarButton2.ImageIndex = 1
-        Me.ToolBarButton2.Tag = "Edit"
+        Me.ToolBarButton2.Name = "ToolBarButton2"
         Me.ToolBarButton2.Text = "Edit"
+        Me.ToolBarButton2.Tag = "Edit"
+        Me.ToolBarButton2.ToolTipText = "Modify"
         '
         'ToolBarButton3
         '
-        Me.ToolBarButton3.Name = "ToolBarButton3"
         Me.ToolBarButton3.ImageIndex = 2
-        Me.ToolBarButton3.Tag = "Delete"
+        Me.ToolBarButton3.Name = "ToolBarButton3"
         Me.ToolBarButton3.Text = "Delete"
+        Me.ToolBarButton3.Tag = "Delete"
+        Me.ToolBarButton3.ToolTipText = "Delete"
         '
         'ToolBarButton4
         '
-        Me.ToolBarButton4.Name = "ToolBarButton4"
         Me.ToolBarButton4.Style = System.Windows.Forms.ToolBarButtonStyle.Separator
+        Me.ToolBarButton4.Name = "ToolBarButton4"
         Me.ToolBarButton4.Tag = ""
         '
         'ToolBarButton5
         '
-        Me.ToolBarButton5.Name = "ToolBarButton5"
         Me.ToolBarButton5.ImageIndex = 3
-        Me.ToolBarButton5.Tag = "Save"
+        Me.ToolBarButton5.Name = "ToolBarButton5"
         Me.ToolBarButton5.Text = "Save"
+        Me.ToolBarButton5.Tag = "Save"
+        Me.ToolBarButton5.ToolTipText = "Save Record"
         '
         'ToolBarButton6
         '
-        Me.ToolBarButton6.Name = "ToolBarButton6"
         Me.ToolBarButton6.ImageIndex = 4
-        Me.ToolBarButton6.Tag = "Mode"
+        Me.ToolBarButton6.Name = "ToolBarButton6"
         Me.ToolBarButton6.Text = "Cancel"
+        Me.ToolBarButton6.Tag = "Mode"
+        Me.ToolBarButton6.ToolTipText = "Cancel"
         '
         'ToolBarButton7
         '
-        Me.ToolBarButton7.Name = "ToolBarButton7"
         Me.ToolBarButton7.Style = System.Windows.Forms.ToolBarButtonStyle.Separator
+        Me.ToolBarButton7.Name = "ToolBarButton7"
         Me.ToolBarButton7.Tag = ""
         '
         'ToolBarButton8
         '
-        Me.ToolBarButton8.Name = "ToolBarButton8"
         Me.ToolBarButton8.ImageIndex = 5
-        Me.ToolBarButton8.Tag = "Exit"
+        Me.ToolBarButton8.Name = "ToolBarButton8"
         Me.ToolBarButton8.Text = "Close"
+        Me.ToolBarButton8.Tag = "Exit"
+        Me.ToolBarButton8.ToolTipText = "Exit"
         '
         'ToolBarButton9
         '
-        Me.ToolBarButton9.Name = "ToolBarButton9"
         Me.ToolBarButton9.ImageIndex = 6
-        Me.ToolBarButton9.Tag = "Print"
+        Me.ToolBarButton9.Name = "ToolBarButton9"
         Me.ToolBarButton9.Text = "Print"
+        Me.ToolBarButton9.Tag = "Print"
+        Me.ToolBarButton9.ToolTipText = "Print"
         '
         'tbrGeneral
         '
         Me.tbrGeneral.Appearance = System.Windows.Forms.ToolBarAppearance.Flat
         Me.tbrGeneral.Buttons.AddRange(New System.Windows.Forms.ToolBarButton() {Me.ToolBarButton1, Me.ToolBarButton2, Me.ToolBarButton3, Me.ToolBarButton4, Me.ToolBarButton5, Me.ToolBarButton6, Me.ToolBarButton7, Me.ToolBarButton8, Me.ToolBarButton9})
+        Me.tbrGeneral.ButtonSize = New System.Drawing.Size(44, 35)
         Me.tbrGeneral.Dock = System.Windows.Forms.DockStyle.Top
+        Me.tbrGeneral.DropDownArrows = True
+        Me.tbrGeneral.Location = New System.Drawing.Point(0, 0)
         Me.tbrGeneral.Name = "tbrGeneral"
+        Me.tbrGeneral.Size = New System.Drawing.Size(940, 42)
+        Me.tbrGeneral.TabIndex = 0
         Me.tbrGeneral.ShowToolTips = True
-        Me.tbrGeneral.Size = New System.Drawing.Size(1000, 42)
-        '
-        'LblCaption
-        '
-        Me.LblCaption.Name = "LblCaption"
-        Me.LblCaption.TabIndex = 0
-        Me.LblCaption.Location = New System.Drawing.Point(8, 49)
-        Me.LblCaption.Size = New System.Drawing.Size(98, 20)
-        Me.LblCaption.Text = "Caption"
-        '
-        'txtCostPerPcs
-        '
-        Me.txtCostPerPcs.Name = "txtCostPerPcs"
-        Me.txtCostPerPcs.TabIndex = 1
-        Me.txtCostPerPcs.Location = New System.Drawing.Point(108, 46)
-        Me.txtCostPerPcs.Size = New System.Drawing.Size(135, 22)
-        '
-        'Label1
-        '
-        Me.Label1.Name = "Label1"
-        Me.Label1.TabIndex = 2
-        Me.Label1.Location = New System.Drawing.Point(253, 49)
-        Me.Label1.Size = New System.Drawing.Size(98, 20)
-        Me.Label1.Text = ""
-        '
-        'Label12
-        '
-        Me.Label12.Name = "Label12"
-        Me.Label12.TabIndex = 3
-        Me.Label12.Location = New System.Drawing.Point(498, 49)
-        Me.Label12.Size = New System.Drawing.Size(98, 20)
-        Me.Label12.Text = ""
-        '
-        'ChkStyle
-        '
-        Me.ChkStyle.Name = "ChkStyle"
-        Me.ChkStyle.TabIndex = 4
-        Me.ChkStyle.Location = New System.Drawing.Point(598, 46)
-        Me.ChkStyle.Size = New System.Drawing.Size(135, 22)
-        Me.ChkStyle.Text = "Style"
-        '
-        'Label9
-        '
-        Me.Label9.Name = "Label9"
-        Me.Label9.TabIndex = 5
-        Me.Label9.Location = New System.Drawing.Point(743, 49)
-        Me.Label9.Size = New System.Drawing.Size(98, 20)
-        Me.Label9.Text = ""
-        '
-        'txtCostFactPerPcs
-        '
-        Me.txtCostFactPerPcs.Name = "txtCostFactPerPcs"
-        Me.txtCostFactPerPcs.TabIndex = 6
-        Me.txtCostFactPerPcs.Location = New System.Drawing.Point(843, 46)
-        Me.txtCostFactPerPcs.Size = New System.Drawing.Size(135, 22)
-        '
-        'LabelTrackChanges
-        '
-        Me.LabelTrackChanges.Name = "LabelTrackChanges"
-        Me.LabelTrackChanges.TabIndex = 7
-        Me.LabelTrackChanges.Location = New System.Drawing.Point(8, 77)
-        Me.LabelTrackChanges.Size = New System.Drawing.Size(98, 20)
-        Me.LabelTrackChanges.Text = "Track Changes"
-        '
-        'Label10
-        '
-        Me.Label10.Name = "Label10"
-        Me.Label10.TabIndex = 8
-        Me.Label10.Location = New System.Drawing.Point(253, 77)
-        Me.Label10.Size = New System.Drawing.Size(98, 20)
-        Me.Label10.Text = ""
-        '
-        'txtCostBuyerPerPcs
-        '
-        Me.txtCostBuyerPerPcs.Name = "txtCostBuyerPerPcs"
-        Me.txtCostBuyerPerPcs.TabIndex = 9
-        Me.txtCostBuyerPerPcs.Location = New System.Drawing.Point(353, 74)
-        Me.txtCostBuyerPerPcs.Size = New System.Drawing.Size(135, 22)
-        '
-        'Label5
-        '
-        Me.Label5.Name = "Label5"
-        Me.Label5.TabIndex = 10
-        Me.Label5.Location = New System.Drawing.Point(498, 77)
-        Me.Label5.Size = New System.Drawing.Size(98, 20)
-        Me.Label5.Text = ""
-        '
-        'DateTimePickerShipdate
-        '
-        Me.DateTimePickerShipdate.Name = "DateTimePickerShipdate"
-        Me.DateTimePickerShipdate.TabIndex = 11
-        Me.DateTimePickerShipdate.Location = New System.Drawing.Point(598, 74)
-        Me.DateTimePickerShipdate.Size = New System.Drawing.Size(135, 22)
-        Me.DateTimePickerShipdate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        '
-        'LabelCostBuyerPerPcs_Curr
-        '
-        Me.LabelCostBuyerPerPcs_Curr.Name = "LabelCostBuyerPerPcs_Curr"
-        Me.LabelCostBuyerPerPcs_Curr.TabIndex = 12
-        Me.LabelCostBuyerPerPcs_Curr.Location = New System.Drawing.Point(743, 77)
-        Me.LabelCostBuyerPerPcs_Curr.Size = New System.Drawing.Size(98, 20)
-        Me.LabelCostBuyerPerPcs_Curr.Text = "Cost Buyer Per Pcs Curr"
-        '
-        'LabelCostPerPcs_Curr
-        '
-        Me.LabelCostPerPcs_Curr.Name = "LabelCostPerPcs_Curr"
-        Me.LabelCostPerPcs_Curr.TabIndex = 13
-        Me.LabelCostPerPcs_Curr.Location = New System.Drawing.Point(8, 105)
-        Me.LabelCostPerPcs_Curr.Size = New System.Drawing.Size(98, 20)
-        Me.LabelCostPerPcs_Curr.Text = "Cost Per Pcs Curr"
-        '
-        'LabelCostFactPerPcs_Curr
-        '
-        Me.LabelCostFactPerPcs_Curr.Name = "LabelCostFactPerPcs_Curr"
-        Me.LabelCostFactPerPcs_Curr.TabIndex = 14
-        Me.LabelCostFactPerPcs_Curr.Location = New System.Drawing.Point(253, 105)
-        Me.LabelCostFactPerPcs_Curr.Size = New System.Drawing.Size(98, 20)
-        Me.LabelCostFactPerPcs_Curr.Text = "Cost Fact Per Pcs Curr"
-        '
-        'txtBuyer
-        '
-        Me.txtBuyer.Name = "txtBuyer"
-        Me.txtBuyer.TabIndex = 15
-        Me.txtBuyer.Location = New System.Drawing.Point(353, 102)
-        Me.txtBuyer.Size = New System.Drawing.Size(135, 22)
-        '
-        '_lblBuyer_0
-        '
-        Me._lblBuyer_0.Name = "_lblBuyer_0"
-        Me._lblBuyer_0.TabIndex = 16
-        Me._lblBuyer_0.Location = New System.Drawing.Point(498, 105)
-        Me._lblBuyer_0.Size = New System.Drawing.Size(98, 20)
-        Me._lblBuyer_0.Text = "lbl Buyer 0"
-        '
-        'txtIpoNo
-        '
-        Me.txtIpoNo.Name = "txtIpoNo"
-        Me.txtIpoNo.TabIndex = 17
-        Me.txtIpoNo.Location = New System.Drawing.Point(598, 102)
-        Me.txtIpoNo.Size = New System.Drawing.Size(135, 22)
-        '
-        'lblIpoNo
-        '
-        Me.lblIpoNo.Name = "lblIpoNo"
-        Me.lblIpoNo.TabIndex = 18
-        Me.lblIpoNo.Location = New System.Drawing.Point(743, 105)
-        Me.lblIpoNo.Size = New System.Drawing.Size(98, 20)
-        Me.lblIpoNo.Text = "Ipo No"
-        '
-        'txtOrderNo
-        '
-        Me.txtOrderNo.Name = "txtOrderNo"
-        Me.txtOrderNo.TabIndex = 19
-        Me.txtOrderNo.Location = New System.Drawing.Point(843, 102)
-        Me.txtOrderNo.Size = New System.Drawing.Size(135, 22)
-        '
-        'lblOrderNo
-        '
-        Me.lblOrderNo.Name = "lblOrderNo"
-        Me.lblOrderNo.TabIndex = 20
-        Me.lblOrderNo.Location = New System.Drawing.Point(8, 133)
-        Me.lblOrderNo.Size = New System.Drawing.Size(98, 20)
-        Me.lblOrderNo.Text = "Order No"
-        '
-        'txtArtNo
-        '
-        Me.txtArtNo.Name = "txtArtNo"
-        Me.txtArtNo.TabIndex = 21
-        Me.txtArtNo.Location = New System.Drawing.Point(108, 130)
-        Me.txtArtNo.Size = New System.Drawing.Size(135, 22)
-        '
-        'txtStyle
-        '
-        Me.txtStyle.Name = "txtStyle"
-        Me.txtStyle.TabIndex = 22
-        Me.txtStyle.Location = New System.Drawing.Point(253, 130)
-        Me.txtStyle.Size = New System.Drawing.Size(235, 22)
-        '
-        'lblArtNo
-        '
-        Me.lblArtNo.Name = "lblArtNo"
-        Me.lblArtNo.TabIndex = 23
-        Me.lblArtNo.Location = New System.Drawing.Point(498, 133)
-        Me.lblArtNo.Size = New System.Drawing.Size(98, 20)
-        Me.lblArtNo.Text = "Art No"
-        '
-        'lblStyle
-        '
-        Me.lblStyle.Name = "lblStyle"
-        Me.lblStyle.TabIndex = 24
-        Me.lblStyle.Location = New System.Drawing.Point(743, 133)
-        Me.lblStyle.Size = New System.Drawing.Size(98, 20)
-        Me.lblStyle.Text = "Style"
-        '
-        'Label3
-        '
-        Me.Label3.Name = "Label3"
-        Me.Label3.TabIndex = 25
-        Me.Label3.Location = New System.Drawing.Point(8, 161)
-        Me.Label3.Size = New System.Drawing.Size(98, 20)
-        Me.Label3.Text = ""
-        '
-        'txtSeason
-        '
-        Me.txtSeason.Name = "txtSeason"
-        Me.txtSeason.TabIndex = 26
-        Me.txtSeason.Location = New System.Drawing.Point(108, 158)
-        Me.txtSeason.Size = New System.Drawing.Size(135, 22)
-        '
-        'Label4
-        '
-        Me.Label4.Name = "Label4"
-        Me.Label4.TabIndex = 27
-        Me.Label4.Location = New System.Drawing.Point(253, 161)
-        Me.Label4.Size = New System.Drawing.Size(98, 20)
-        Me.Label4.Text = ""
-        '
-        'Label2
-        '
-        Me.Label2.Name = "Label2"
-        Me.Label2.TabIndex = 28
-        Me.Label2.Location = New System.Drawing.Point(498, 161)
-        Me.Label2.Size = New System.Drawing.Size(98, 20)
-        Me.Label2.Text = ""
-        '
-        'Label6
-        '
-        Me.Label6.Name = "Label6"
-        Me.Label6.TabIndex = 29
-        Me.Label6.Location = New System.Drawing.Point(743, 161)
-        Me.Label6.Size = New System.Drawing.Size(98, 20)
-        Me.Label6.Text = ""
-        '
-        'Label7
-        '
-        Me.Label7.Name = "Label7"
-        Me.Label7.TabIndex = 30
-        Me.Label7.Location = New System.Drawing.Point(8, 189)
-        Me.Label7.Size = New System.Drawing.Size(98, 20)
-        Me.Label7.Text = ""
-        '
-        'grdWdDetails
-        '
-        Me.grdWdDetails.Name = "grdWdDetails"
-        Me.grdWdDetails.TabIndex = 31
-        Me.grdWdDetails.Location = New System.Drawing.Point(253, 186)
-        Me.grdWdDetails.Size = New System.Drawing.Size(235, 22)
-        '
-        'chkSetAutomatic
-        '
-        Me.chkSetAutomatic.Name = "chkSetAutomatic"
-        Me.chkSetAutomatic.TabIndex = 32
-        Me.chkSetAutomatic.Location = New System.Drawing.Point(498, 186)
-        Me.chkSetAutomatic.Size = New System.Drawing.Size(235, 22)
-        Me.chkSetAutomatic.Text = "Set Automatic"
-        '
-        'Label8
-        '
-        Me.Label8.Name = "Label8"
-        Me.Label8.TabIndex = 33
-        Me.Label8.Location = New System.Drawing.Point(743, 189)
-        Me.Label8.Size = New System.Drawing.Size(98, 20)
-        Me.Label8.Text = ""
-        '
-        'txtWoNo
-        '
-        Me.txtWoNo.Name = "txtWoNo"
-        Me.txtWoNo.TabIndex = 34
-        Me.txtWoNo.Location = New System.Drawing.Point(843, 186)
-        Me.txtWoNo.Size = New System.Drawing.Size(135, 22)
-        '
-        'txtCompany
-        '
-        Me.txtCompany.Name = "txtCompany"
-        Me.txtCompany.TabIndex = 35
-        Me.txtCompany.Location = New System.Drawing.Point(8, 214)
-        Me.txtCompany.Size = New System.Drawing.Size(235, 22)
-        '
-        'txtGarment
-        '
-        Me.txtGarment.Name = "txtGarment"
-        Me.txtGarment.TabIndex = 36
-        Me.txtGarment.Location = New System.Drawing.Point(253, 214)
-        Me.txtGarment.Size = New System.Drawing.Size(235, 22)
-        '
-        'txtWoDate
-        '
-        Me.txtWoDate.Name = "txtWoDate"
-        Me.txtWoDate.TabIndex = 37
-        Me.txtWoDate.Location = New System.Drawing.Point(498, 214)
-        Me.txtWoDate.Size = New System.Drawing.Size(235, 22)
-        Me.txtWoDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        '
-        'txtFactoryUnit
-        '
-        Me.txtFactoryUnit.Name = "txtFactoryUnit"
-        Me.txtFactoryUnit.TabIndex = 38
-        Me.txtFactoryUnit.Location = New System.Drawing.Point(743, 214)
-        Me.txtFactoryUnit.Size = New System.Drawing.Size(235, 22)
-        '
-        'txtDelDate
-        '
-        Me.txtDelDate.Name = "txtDelDate"
-        Me.txtDelDate.TabIndex = 39
-        Me.txtDelDate.Location = New System.Drawing.Point(8, 242)
-        Me.txtDelDate.Size = New System.Drawing.Size(235, 22)
-        Me.txtDelDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        '
-        'txtTotal
-        '
-        Me.txtTotal.Name = "txtTotal"
-        Me.txtTotal.TabIndex = 40
-        Me.txtTotal.Location = New System.Drawing.Point(253, 242)
-        Me.txtTotal.Size = New System.Drawing.Size(235, 22)
-        '
-        'lblTrimSpec
-        '
-        Me.lblTrimSpec.Name = "lblTrimSpec"
-        Me.lblTrimSpec.TabIndex = 41
-        Me.lblTrimSpec.Location = New System.Drawing.Point(498, 245)
-        Me.lblTrimSpec.Size = New System.Drawing.Size(98, 20)
-        Me.lblTrimSpec.Text = "Trim Spec"
-        '
-        'lblFabricSpec
-        '
-        Me.lblFabricSpec.Name = "lblFabricSpec"
-        Me.lblFabricSpec.TabIndex = 42
-        Me.lblFabricSpec.Location = New System.Drawing.Point(743, 245)
-        Me.lblFabricSpec.Size = New System.Drawing.Size(98, 20)
-        Me.lblFabricSpec.Text = "Fabric Spec"
-        '
-        'fraWDDetails
-        '
-        Me.fraWDDetails.Name = "fraWDDetails"
-        Me.fraWDDetails.TabIndex = 43
-        Me.fraWDDetails.Location = New System.Drawing.Point(8, 270)
-        Me.fraWDDetails.Size = New System.Drawing.Size(235, 22)
-        Me.fraWDDetails.Text = "fra WDDetails"
         '
         'Panel2
         '
+        Me.Panel2.BackColor = System.Drawing.Color.FromArgb(CType(CType(49, Byte), Integer), CType(CType(109, Byte), Integer), CType(CType(198, Byte), Integer))
+        Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel2.Controls.Add(Me.LabelTrackChanges)
+        Me.Panel2.Controls.Add(Me.lblStatus)
+        Me.Panel2.Controls.Add(Me.LblCaption)
+        Me.Panel2.Location = New System.Drawing.Point(0, 44)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.TabIndex = 44
-        Me.Panel2.Location = New System.Drawing.Point(253, 270)
-        Me.Panel2.Size = New System.Drawing.Size(235, 22)
+        Me.Panel2.Size = New System.Drawing.Size(940, 26)
+        Me.Panel2.TabIndex = 3
         '
-        'lblCompany
+        'LblCaption
         '
-        Me.lblCompany.Name = "lblCompany"
-        Me.lblCompany.TabIndex = 45
-        Me.lblCompany.Location = New System.Drawing.Point(498, 273)
-        Me.lblCompany.Size = New System.Drawing.Size(98, 20)
-        Me.lblCompany.Text = "Company"
-        '
-        'txtGoodsFrom
-        '
-        Me.txtGoodsFrom.Name = "txtGoodsFrom"
-        Me.txtGoodsFrom.TabIndex = 46
-        Me.txtGoodsFrom.Location = New System.Drawing.Point(598, 270)
-        Me.txtGoodsFrom.Size = New System.Drawing.Size(135, 22)
-        '
-        'lblGoods
-        '
-        Me.lblGoods.Name = "lblGoods"
-        Me.lblGoods.TabIndex = 47
-        Me.lblGoods.Location = New System.Drawing.Point(743, 273)
-        Me.lblGoods.Size = New System.Drawing.Size(98, 20)
-        Me.lblGoods.Text = "Goods"
+        Me.LblCaption.Font = New System.Drawing.Font("Trebuchet MS", 11.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblCaption.ForeColor = System.Drawing.Color.Yellow
+        Me.LblCaption.Location = New System.Drawing.Point(6, 1)
+        Me.LblCaption.Name = "LblCaption"
+        Me.LblCaption.Size = New System.Drawing.Size(360, 22)
+        Me.LblCaption.TabIndex = 0
+        Me.LblCaption.Text = "Factory Order Sheet"
         '
         'lblStatus
         '
+        Me.lblStatus.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblStatus.ForeColor = System.Drawing.Color.Yellow
+        Me.lblStatus.Location = New System.Drawing.Point(330, 4)
         Me.lblStatus.Name = "lblStatus"
-        Me.lblStatus.TabIndex = 48
-        Me.lblStatus.Location = New System.Drawing.Point(8, 301)
-        Me.lblStatus.Size = New System.Drawing.Size(98, 20)
-        Me.lblStatus.Text = "Status"
+        Me.lblStatus.Size = New System.Drawing.Size(480, 16)
+        Me.lblStatus.TabIndex = 1
+        Me.lblStatus.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'txtGoodFromT
+        'LabelTrackChanges
         '
-        Me.txtGoodFromT.Name = "txtGoodFromT"
-        Me.txtGoodFromT.TabIndex = 49
-        Me.txtGoodFromT.Location = New System.Drawing.Point(108, 298)
-        Me.txtGoodFromT.Size = New System.Drawing.Size(135, 22)
+        Me.LabelTrackChanges.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.LabelTrackChanges.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Underline, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelTrackChanges.ForeColor = System.Drawing.Color.White
+        Me.LabelTrackChanges.Location = New System.Drawing.Point(830, 4)
+        Me.LabelTrackChanges.Name = "LabelTrackChanges"
+        Me.LabelTrackChanges.Size = New System.Drawing.Size(100, 16)
+        Me.LabelTrackChanges.TabIndex = 2
+        Me.LabelTrackChanges.Text = "Track Changes"
+        '
+        'grdWdDetails
+        '
+        Me.grdWdDetails.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.grdWdDetails.Controls.Add(Me.txtGoodFromT)
+        Me.grdWdDetails.Controls.Add(Me.lblGoodsT)
+        Me.grdWdDetails.Controls.Add(Me.lblTrimSpec)
+        Me.grdWdDetails.Controls.Add(Me.txtGoodsFrom)
+        Me.grdWdDetails.Controls.Add(Me.lblGoods)
+        Me.grdWdDetails.Controls.Add(Me.lblFabricSpec)
+        Me.grdWdDetails.Controls.Add(Me.LabelCostBuyerPerPcs_Curr)
+        Me.grdWdDetails.Controls.Add(Me.txtCostBuyerPerPcs)
+        Me.grdWdDetails.Controls.Add(Me.Label10)
+        Me.grdWdDetails.Controls.Add(Me.LabelCostFactPerPcs_Curr)
+        Me.grdWdDetails.Controls.Add(Me.txtCostFactPerPcs)
+        Me.grdWdDetails.Controls.Add(Me.Label9)
+        Me.grdWdDetails.Controls.Add(Me.LabelCostPerPcs_Curr)
+        Me.grdWdDetails.Controls.Add(Me.txtCostPerPcs)
+        Me.grdWdDetails.Controls.Add(Me.Label1)
+        Me.grdWdDetails.Controls.Add(Me.txtTotal)
+        Me.grdWdDetails.Controls.Add(Me.Label12)
+        Me.grdWdDetails.Controls.Add(Me.DateTimePickerShipdate)
+        Me.grdWdDetails.Controls.Add(Me.Label5)
+        Me.grdWdDetails.Controls.Add(Me.txtDelDate)
+        Me.grdWdDetails.Controls.Add(Me.Label8)
+        Me.grdWdDetails.Controls.Add(Me.txtFactoryUnit)
+        Me.grdWdDetails.Controls.Add(Me.Label6)
+        Me.grdWdDetails.Controls.Add(Me.txtWoDate)
+        Me.grdWdDetails.Controls.Add(Me.Label7)
+        Me.grdWdDetails.Controls.Add(Me.txtWoNo)
+        Me.grdWdDetails.Controls.Add(Me.Label3)
+        Me.grdWdDetails.Controls.Add(Me.txtGarment)
+        Me.grdWdDetails.Controls.Add(Me.Label2)
+        Me.grdWdDetails.Controls.Add(Me.txtSeason)
+        Me.grdWdDetails.Controls.Add(Me.Label4)
+        Me.grdWdDetails.Controls.Add(Me.txtStyle)
+        Me.grdWdDetails.Controls.Add(Me.lblStyle)
+        Me.grdWdDetails.Controls.Add(Me.txtArtNo)
+        Me.grdWdDetails.Controls.Add(Me.lblArtNo)
+        Me.grdWdDetails.Controls.Add(Me.txtOrderNo)
+        Me.grdWdDetails.Controls.Add(Me.lblOrderNo)
+        Me.grdWdDetails.Controls.Add(Me.ChkStyle)
+        Me.grdWdDetails.Controls.Add(Me.txtIpoNo)
+        Me.grdWdDetails.Controls.Add(Me.lblIpoNo)
+        Me.grdWdDetails.Controls.Add(Me.txtBuyer)
+        Me.grdWdDetails.Controls.Add(Me._lblBuyer_0)
+        Me.grdWdDetails.Controls.Add(Me.txtCompany)
+        Me.grdWdDetails.Controls.Add(Me.lblCompany)
+        Me.grdWdDetails.Location = New System.Drawing.Point(8, 76)
+        Me.grdWdDetails.Name = "grdWdDetails"
+        Me.grdWdDetails.Size = New System.Drawing.Size(924, 212)
+        Me.grdWdDetails.TabIndex = 1
+        '
+        'lblCompany
+        '
+        Me.lblCompany.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.lblCompany.Location = New System.Drawing.Point(8, 10)
+        Me.lblCompany.Name = "lblCompany"
+        Me.lblCompany.Size = New System.Drawing.Size(96, 16)
+        Me.lblCompany.TabIndex = 0
+        Me.lblCompany.Text = "Company"
+        '
+        'txtCompany
+        '
+        Me.txtCompany.Location = New System.Drawing.Point(106, 7)
+        Me.txtCompany.Name = "txtCompany"
+        Me.txtCompany.Size = New System.Drawing.Size(200, 20)
+        Me.txtCompany.TabIndex = 1
+        '
+        '_lblBuyer_0
+        '
+        Me._lblBuyer_0.Cursor = System.Windows.Forms.Cursors.Hand
+        Me._lblBuyer_0.Location = New System.Drawing.Point(8, 35)
+        Me._lblBuyer_0.Name = "_lblBuyer_0"
+        Me._lblBuyer_0.Size = New System.Drawing.Size(96, 16)
+        Me._lblBuyer_0.TabIndex = 2
+        Me._lblBuyer_0.Text = "Buyer"
+        '
+        'txtBuyer
+        '
+        Me.txtBuyer.Location = New System.Drawing.Point(106, 32)
+        Me.txtBuyer.Name = "txtBuyer"
+        Me.txtBuyer.Size = New System.Drawing.Size(200, 20)
+        Me.txtBuyer.TabIndex = 3
+        '
+        'lblIpoNo
+        '
+        Me.lblIpoNo.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.lblIpoNo.Location = New System.Drawing.Point(8, 60)
+        Me.lblIpoNo.Name = "lblIpoNo"
+        Me.lblIpoNo.Size = New System.Drawing.Size(96, 16)
+        Me.lblIpoNo.TabIndex = 4
+        Me.lblIpoNo.Text = "IPO No"
+        '
+        'txtIpoNo
+        '
+        Me.txtIpoNo.Location = New System.Drawing.Point(106, 57)
+        Me.txtIpoNo.Name = "txtIpoNo"
+        Me.txtIpoNo.Size = New System.Drawing.Size(100, 20)
+        Me.txtIpoNo.TabIndex = 5
+        '
+        'ChkStyle
+        '
+        Me.ChkStyle.Location = New System.Drawing.Point(214, 57)
+        Me.ChkStyle.Name = "ChkStyle"
+        Me.ChkStyle.Size = New System.Drawing.Size(100, 20)
+        Me.ChkStyle.TabIndex = 6
+        Me.ChkStyle.Text = "Style"
+        '
+        'lblOrderNo
+        '
+        Me.lblOrderNo.Location = New System.Drawing.Point(8, 85)
+        Me.lblOrderNo.Name = "lblOrderNo"
+        Me.lblOrderNo.Size = New System.Drawing.Size(96, 16)
+        Me.lblOrderNo.TabIndex = 7
+        Me.lblOrderNo.Text = "Order No"
+        '
+        'txtOrderNo
+        '
+        Me.txtOrderNo.ReadOnly = True
+        Me.txtOrderNo.TabStop = False
+        Me.txtOrderNo.Location = New System.Drawing.Point(106, 82)
+        Me.txtOrderNo.Name = "txtOrderNo"
+        Me.txtOrderNo.Size = New System.Drawing.Size(200, 20)
+        Me.txtOrderNo.TabIndex = 8
+        '
+        'lblArtNo
+        '
+        Me.lblArtNo.Location = New System.Drawing.Point(8, 110)
+        Me.lblArtNo.Name = "lblArtNo"
+        Me.lblArtNo.Size = New System.Drawing.Size(96, 16)
+        Me.lblArtNo.TabIndex = 9
+        Me.lblArtNo.Text = "Art No"
+        '
+        'txtArtNo
+        '
+        Me.txtArtNo.ReadOnly = True
+        Me.txtArtNo.TabStop = False
+        Me.txtArtNo.Location = New System.Drawing.Point(106, 107)
+        Me.txtArtNo.Name = "txtArtNo"
+        Me.txtArtNo.Size = New System.Drawing.Size(200, 20)
+        Me.txtArtNo.TabIndex = 10
+        '
+        'lblStyle
+        '
+        Me.lblStyle.Location = New System.Drawing.Point(8, 135)
+        Me.lblStyle.Name = "lblStyle"
+        Me.lblStyle.Size = New System.Drawing.Size(96, 16)
+        Me.lblStyle.TabIndex = 11
+        Me.lblStyle.Text = "Style"
+        '
+        'txtStyle
+        '
+        Me.txtStyle.ReadOnly = True
+        Me.txtStyle.TabStop = False
+        Me.txtStyle.Location = New System.Drawing.Point(106, 132)
+        Me.txtStyle.Name = "txtStyle"
+        Me.txtStyle.Size = New System.Drawing.Size(200, 20)
+        Me.txtStyle.TabIndex = 12
+        '
+        'Label4
+        '
+        Me.Label4.Location = New System.Drawing.Point(8, 160)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(96, 16)
+        Me.Label4.TabIndex = 13
+        Me.Label4.Text = "Season"
+        '
+        'txtSeason
+        '
+        Me.txtSeason.ReadOnly = True
+        Me.txtSeason.TabStop = False
+        Me.txtSeason.Location = New System.Drawing.Point(106, 157)
+        Me.txtSeason.Name = "txtSeason"
+        Me.txtSeason.Size = New System.Drawing.Size(200, 20)
+        Me.txtSeason.TabIndex = 14
+        '
+        'Label2
+        '
+        Me.Label2.Location = New System.Drawing.Point(8, 185)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(96, 16)
+        Me.Label2.TabIndex = 15
+        Me.Label2.Text = "Garment"
+        '
+        'txtGarment
+        '
+        Me.txtGarment.ReadOnly = True
+        Me.txtGarment.TabStop = False
+        Me.txtGarment.Location = New System.Drawing.Point(106, 182)
+        Me.txtGarment.Name = "txtGarment"
+        Me.txtGarment.Size = New System.Drawing.Size(200, 20)
+        Me.txtGarment.TabIndex = 16
+        '
+        'Label3
+        '
+        Me.Label3.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.Label3.Location = New System.Drawing.Point(318, 10)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(100, 16)
+        Me.Label3.TabIndex = 17
+        Me.Label3.Text = "FOS No"
+        '
+        'txtWoNo
+        '
+        Me.txtWoNo.Location = New System.Drawing.Point(420, 7)
+        Me.txtWoNo.Name = "txtWoNo"
+        Me.txtWoNo.Size = New System.Drawing.Size(100, 20)
+        Me.txtWoNo.TabIndex = 18
+        '
+        'Label7
+        '
+        Me.Label7.Location = New System.Drawing.Point(318, 35)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(100, 16)
+        Me.Label7.TabIndex = 19
+        Me.Label7.Text = "FOS Date"
+        '
+        'txtWoDate
+        '
+        Me.txtWoDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.txtWoDate.Location = New System.Drawing.Point(420, 32)
+        Me.txtWoDate.Name = "txtWoDate"
+        Me.txtWoDate.Size = New System.Drawing.Size(100, 20)
+        Me.txtWoDate.TabIndex = 20
+        '
+        'Label6
+        '
+        Me.Label6.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.Label6.Location = New System.Drawing.Point(318, 60)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(100, 16)
+        Me.Label6.TabIndex = 21
+        Me.Label6.Text = "Factory Unit"
+        '
+        'txtFactoryUnit
+        '
+        Me.txtFactoryUnit.Location = New System.Drawing.Point(420, 57)
+        Me.txtFactoryUnit.Name = "txtFactoryUnit"
+        Me.txtFactoryUnit.Size = New System.Drawing.Size(180, 20)
+        Me.txtFactoryUnit.TabIndex = 22
+        '
+        'Label8
+        '
+        Me.Label8.Location = New System.Drawing.Point(318, 85)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(100, 16)
+        Me.Label8.TabIndex = 23
+        Me.Label8.Text = "Delivery Date"
+        '
+        'txtDelDate
+        '
+        Me.txtDelDate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.txtDelDate.Location = New System.Drawing.Point(420, 82)
+        Me.txtDelDate.Name = "txtDelDate"
+        Me.txtDelDate.Size = New System.Drawing.Size(100, 20)
+        Me.txtDelDate.TabIndex = 24
+        '
+        'Label5
+        '
+        Me.Label5.Location = New System.Drawing.Point(318, 110)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(100, 16)
+        Me.Label5.TabIndex = 25
+        Me.Label5.Text = "Ship Date"
+        '
+        'DateTimePickerShipdate
+        '
+        Me.DateTimePickerShipdate.Enabled = False
+        Me.DateTimePickerShipdate.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.DateTimePickerShipdate.Location = New System.Drawing.Point(420, 107)
+        Me.DateTimePickerShipdate.Name = "DateTimePickerShipdate"
+        Me.DateTimePickerShipdate.Size = New System.Drawing.Size(100, 20)
+        Me.DateTimePickerShipdate.TabIndex = 26
+        '
+        'Label12
+        '
+        Me.Label12.Location = New System.Drawing.Point(318, 135)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(100, 16)
+        Me.Label12.TabIndex = 27
+        Me.Label12.Text = "Total Qty"
+        '
+        'txtTotal
+        '
+        Me.txtTotal.ReadOnly = True
+        Me.txtTotal.TabStop = False
+        Me.txtTotal.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtTotal.Location = New System.Drawing.Point(420, 132)
+        Me.txtTotal.Name = "txtTotal"
+        Me.txtTotal.Size = New System.Drawing.Size(100, 20)
+        Me.txtTotal.TabIndex = 28
+        '
+        'Label1
+        '
+        Me.Label1.Location = New System.Drawing.Point(612, 10)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(110, 16)
+        Me.Label1.TabIndex = 29
+        Me.Label1.Text = "FOS Cost / Pcs"
+        '
+        'txtCostPerPcs
+        '
+        Me.txtCostPerPcs.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtCostPerPcs.Location = New System.Drawing.Point(724, 7)
+        Me.txtCostPerPcs.Name = "txtCostPerPcs"
+        Me.txtCostPerPcs.Size = New System.Drawing.Size(110, 20)
+        Me.txtCostPerPcs.TabIndex = 30
+        '
+        'LabelCostPerPcs_Curr
+        '
+        Me.LabelCostPerPcs_Curr.Location = New System.Drawing.Point(838, 10)
+        Me.LabelCostPerPcs_Curr.Name = "LabelCostPerPcs_Curr"
+        Me.LabelCostPerPcs_Curr.Size = New System.Drawing.Size(60, 16)
+        Me.LabelCostPerPcs_Curr.TabIndex = 31
+        '
+        'Label9
+        '
+        Me.Label9.Location = New System.Drawing.Point(612, 35)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(110, 16)
+        Me.Label9.TabIndex = 32
+        Me.Label9.Text = "Factory Cost / Pcs"
+        '
+        'txtCostFactPerPcs
+        '
+        Me.txtCostFactPerPcs.ReadOnly = True
+        Me.txtCostFactPerPcs.TabStop = False
+        Me.txtCostFactPerPcs.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtCostFactPerPcs.Location = New System.Drawing.Point(724, 32)
+        Me.txtCostFactPerPcs.Name = "txtCostFactPerPcs"
+        Me.txtCostFactPerPcs.Size = New System.Drawing.Size(110, 20)
+        Me.txtCostFactPerPcs.TabIndex = 33
+        '
+        'LabelCostFactPerPcs_Curr
+        '
+        Me.LabelCostFactPerPcs_Curr.Location = New System.Drawing.Point(838, 35)
+        Me.LabelCostFactPerPcs_Curr.Name = "LabelCostFactPerPcs_Curr"
+        Me.LabelCostFactPerPcs_Curr.Size = New System.Drawing.Size(60, 16)
+        Me.LabelCostFactPerPcs_Curr.TabIndex = 34
+        '
+        'Label10
+        '
+        Me.Label10.Location = New System.Drawing.Point(612, 60)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(110, 16)
+        Me.Label10.TabIndex = 35
+        Me.Label10.Text = "Buyer Price / Pcs"
+        '
+        'txtCostBuyerPerPcs
+        '
+        Me.txtCostBuyerPerPcs.ReadOnly = True
+        Me.txtCostBuyerPerPcs.TabStop = False
+        Me.txtCostBuyerPerPcs.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtCostBuyerPerPcs.Location = New System.Drawing.Point(724, 57)
+        Me.txtCostBuyerPerPcs.Name = "txtCostBuyerPerPcs"
+        Me.txtCostBuyerPerPcs.Size = New System.Drawing.Size(110, 20)
+        Me.txtCostBuyerPerPcs.TabIndex = 36
+        '
+        'LabelCostBuyerPerPcs_Curr
+        '
+        Me.LabelCostBuyerPerPcs_Curr.Location = New System.Drawing.Point(838, 60)
+        Me.LabelCostBuyerPerPcs_Curr.Name = "LabelCostBuyerPerPcs_Curr"
+        Me.LabelCostBuyerPerPcs_Curr.Size = New System.Drawing.Size(60, 16)
+        Me.LabelCostBuyerPerPcs_Curr.TabIndex = 37
+        '
+        'lblFabricSpec
+        '
+        Me.lblFabricSpec.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblFabricSpec.Location = New System.Drawing.Point(612, 110)
+        Me.lblFabricSpec.Name = "lblFabricSpec"
+        Me.lblFabricSpec.Size = New System.Drawing.Size(200, 16)
+        Me.lblFabricSpec.TabIndex = 38
+        Me.lblFabricSpec.Text = "Fabric Spec"
+        '
+        'lblGoods
+        '
+        Me.lblGoods.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.lblGoods.Location = New System.Drawing.Point(612, 135)
+        Me.lblGoods.Name = "lblGoods"
+        Me.lblGoods.Size = New System.Drawing.Size(110, 16)
+        Me.lblGoods.TabIndex = 39
+        Me.lblGoods.Text = "Goods From"
+        '
+        'txtGoodsFrom
+        '
+        Me.txtGoodsFrom.Location = New System.Drawing.Point(724, 132)
+        Me.txtGoodsFrom.Name = "txtGoodsFrom"
+        Me.txtGoodsFrom.Size = New System.Drawing.Size(190, 20)
+        Me.txtGoodsFrom.TabIndex = 40
+        '
+        'lblTrimSpec
+        '
+        Me.lblTrimSpec.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTrimSpec.Location = New System.Drawing.Point(612, 160)
+        Me.lblTrimSpec.Name = "lblTrimSpec"
+        Me.lblTrimSpec.Size = New System.Drawing.Size(200, 16)
+        Me.lblTrimSpec.TabIndex = 41
+        Me.lblTrimSpec.Text = "Trim Spec"
         '
         'lblGoodsT
         '
+        Me.lblGoodsT.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.lblGoodsT.Location = New System.Drawing.Point(612, 185)
         Me.lblGoodsT.Name = "lblGoodsT"
-        Me.lblGoodsT.TabIndex = 50
-        Me.lblGoodsT.Location = New System.Drawing.Point(253, 301)
-        Me.lblGoodsT.Size = New System.Drawing.Size(98, 20)
-        Me.lblGoodsT.Text = "Goods T"
+        Me.lblGoodsT.Size = New System.Drawing.Size(110, 16)
+        Me.lblGoodsT.TabIndex = 42
+        Me.lblGoodsT.Text = "Goods From"
+        '
+        'txtGoodFromT
+        '
+        Me.txtGoodFromT.Location = New System.Drawing.Point(724, 182)
+        Me.txtGoodFromT.Name = "txtGoodFromT"
+        Me.txtGoodFromT.Size = New System.Drawing.Size(190, 20)
+        Me.txtGoodFromT.TabIndex = 43
+        '
+        'fraWDDetails
+        '
+        Me.fraWDDetails.Controls.Add(Me.grdDetails)
+        Me.fraWDDetails.Controls.Add(Me.chkSetAutomatic)
+        Me.fraWDDetails.Location = New System.Drawing.Point(8, 292)
+        Me.fraWDDetails.Name = "fraWDDetails"
+        Me.fraWDDetails.Size = New System.Drawing.Size(924, 360)
+        Me.fraWDDetails.TabIndex = 2
+        Me.fraWDDetails.Text = "Work Order Details"
+        '
+        'chkSetAutomatic
+        '
+        Me.chkSetAutomatic.Location = New System.Drawing.Point(770, 0)
+        Me.chkSetAutomatic.Name = "chkSetAutomatic"
+        Me.chkSetAutomatic.Size = New System.Drawing.Size(146, 16)
+        Me.chkSetAutomatic.TabIndex = 0
+        Me.chkSetAutomatic.Visible = False
+        Me.chkSetAutomatic.Text = "Set Automatic"
         '
         'grdDetails
         '
+        Me.grdDetails.Location = New System.Drawing.Point(8, 18)
         Me.grdDetails.Name = "grdDetails"
-        Me.grdDetails.TabIndex = 51
-        Me.grdDetails.Location = New System.Drawing.Point(8, 330)
-        Me.grdDetails.Size = New System.Drawing.Size(980, 260)
+        Me.grdDetails.Size = New System.Drawing.Size(908, 334)
+        Me.grdDetails.TabIndex = 1
         '
         'frmWorkOrder
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
-        Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(1000, 608)
-        Me.Controls.Add(Me.grdDetails)
-        Me.Controls.Add(Me.lblGoodsT)
-        Me.Controls.Add(Me.txtGoodFromT)
-        Me.Controls.Add(Me.lblStatus)
-        Me.Controls.Add(Me.lblGoods)
-        Me.Controls.Add(Me.txtGoodsFrom)
-        Me.Controls.Add(Me.lblCompany)
-        Me.Controls.Add(Me.Panel2)
+        Me.ClientSize = New System.Drawing.Size(940, 660)
         Me.Controls.Add(Me.fraWDDetails)
-        Me.Controls.Add(Me.lblFabricSpec)
-        Me.Controls.Add(Me.lblTrimSpec)
-        Me.Controls.Add(Me.txtTotal)
-        Me.Controls.Add(Me.txtDelDate)
-        Me.Controls.Add(Me.txtFactoryUnit)
-        Me.Controls.Add(Me.txtWoDate)
-        Me.Controls.Add(Me.txtGarment)
-        Me.Controls.Add(Me.txtCompany)
-        Me.Controls.Add(Me.txtWoNo)
-        Me.Controls.Add(Me.Label8)
-        Me.Controls.Add(Me.chkSetAutomatic)
         Me.Controls.Add(Me.grdWdDetails)
-        Me.Controls.Add(Me.Label7)
-        Me.Controls.Add(Me.Label6)
-        Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.Label4)
-        Me.Controls.Add(Me.txtSeason)
-        Me.Controls.Add(Me.Label3)
-        Me.Controls.Add(Me.lblStyle)
-        Me.Controls.Add(Me.lblArtNo)
-        Me.Controls.Add(Me.txtStyle)
-        Me.Controls.Add(Me.txtArtNo)
-        Me.Controls.Add(Me.lblOrderNo)
-        Me.Controls.Add(Me.txtOrderNo)
-        Me.Controls.Add(Me.lblIpoNo)
-        Me.Controls.Add(Me.txtIpoNo)
-        Me.Controls.Add(Me._lblBuyer_0)
-        Me.Controls.Add(Me.txtBuyer)
-        Me.Controls.Add(Me.LabelCostFactPerPcs_Curr)
-        Me.Controls.Add(Me.LabelCostPerPcs_Curr)
-        Me.Controls.Add(Me.LabelCostBuyerPerPcs_Curr)
-        Me.Controls.Add(Me.DateTimePickerShipdate)
-        Me.Controls.Add(Me.Label5)
-        Me.Controls.Add(Me.txtCostBuyerPerPcs)
-        Me.Controls.Add(Me.Label10)
-        Me.Controls.Add(Me.LabelTrackChanges)
-        Me.Controls.Add(Me.txtCostFactPerPcs)
-        Me.Controls.Add(Me.Label9)
-        Me.Controls.Add(Me.ChkStyle)
-        Me.Controls.Add(Me.Label12)
-        Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.txtCostPerPcs)
-        Me.Controls.Add(Me.LblCaption)
+        Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.tbrGeneral)
         Me.KeyPreview = True
         Me.Name = "frmWorkOrder"
         Me.Text = "Factory Order Sheet"
         CType(Me.grdDetails, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel2.ResumeLayout(False)
+        Me.Panel2.PerformLayout()
+        Me.grdWdDetails.ResumeLayout(False)
+        Me.grdWdDetails.PerformLayout()
+        Me.fraWDDetails.ResumeLayout(False)
+        Me.fraWDDetails.PerformLayout()
         Me.ResumeLayout(False)
+        Me.PerformLayout()
 
     End Sub
 End Class
