@@ -403,7 +403,8 @@ Partial Public Class Operations
             If woNo = 0 Then woNo = NextNumber("tblWoHdr", "WoNo")
             Dim key As New Dictionary(Of String, Object) From {{"@WoNo", woNo}}
             Db.Run("delete from tblWoDtl where WoNo = @WoNo; delete from tblWoHdr where WoNo = @WoNo", key)
-            InsertRow("tblWoHdr", hdr, New Dictionary(Of String, Object) From {{"WoNo", woNo}})
+            ' The sheet sends its confirmed cost as ConfimCost; the lookup reads it back as ConfirmCost.
+            InsertRow("tblWoHdr", hdr, New Dictionary(Of String, Object) From {{"WoNo", woNo}, {"ConfirmCost", Val(Field(hdr, "ConfimCost").ToString)}})
             If ds.Tables.Count > 1 Then
                 For Each r As DataRow In ds.Tables(1).Rows
                     InsertRow("tblWoDtl", r, New Dictionary(Of String, Object) From {{"WoNo", woNo}})

@@ -239,6 +239,7 @@ Public Class OrdersTests
             Click(f, "Add")
             Member(f, "txtIpoNo").Text = ipo : Member(f, "txtOrderNo").Tag = orderId
             Member(f, "txtFactoryUnit").Tag = 51 : Member(f, "txtWoDate").Text = Today.ToShortDateString()
+            Member(f, "txtCostPerPcs").Text = "1.80"
             Run(f, "RetrieveForNew", CLng(ipo))
             With Member(f, "grdDetails")
                 .Row = 2 : .Col = Member(f, "COLRATE")
@@ -255,6 +256,8 @@ Public Class OrdersTests
         End Using
         Dim woNo = CLng(Tables(Server.Service().ExecuteQuery("select WoNo from tblWoHdr where Ipono = " & ipo)).Tables(0).Rows(0)(0))
         Assert.Equal("30", Tables(Server.Service().ExecuteQuery("select WdQty from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        ' The sheet's confirmed cost a piece, as the sheet's lookup reads it back.
+        Assert.Equal(1.8, CDbl(Tables(Server.Service().ExecuteQuery("select ConfirmCost from tblWoHdr where WoNo = " & woNo)).Tables(0).Rows(0)(0)))
         Using f As New Target.frmWorkOrder With {.Tag = "Normal"}, boxes As New Dialogs()
             f.Show()
             Run(f, "Retrieve", woNo, CLng(ipo))
