@@ -105,7 +105,7 @@ insert into tblFormdtl (Form_id, Form_Name) values
 
 -- The records that others use, which the master screens may not delete (modCommon.Check4Del
 -- reads "select count from MstV... where id = N"): one view a master, its ids as used.
-create view MstVCountry as select CountryId as id from tblcountryDtl union all select CountryId from tblOrderDtl union all select CountryId from tblSampleHdr;
+create view MstVCountry as select CountryId as id from tblOrderDtl union all select CountryId from tblOrderCountryDtl union all select CountryId from tblSampleHdr union all select CountryId from tblPatternHdr union all select CountryId from tblTAhdr;
 create view MStVHoliday as select HoliId as id from TblPayHolidayMst where 0;
 create view MstVColor as select ColorId as id from tblColor_Template_Detail union all select ColorId from tblAssortDtl union all select ColorId from tblWoDtl;
 create view MStvComponent as select ComponentId as id from tblGarCompMst;

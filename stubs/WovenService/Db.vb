@@ -126,6 +126,8 @@ Public Module Db
                                                   End Function)
         Dim ic = RegexOptions.IgnoreCase
         sql = Regex.Replace(sql, "\bdbo\.", "", ic)
+        ' A number run into a word (1 = 1and ...) ends where the word begins, as SQL Server reads it.
+        sql = Regex.Replace(sql, "(?<![\w.\[@#])(\d+(?:\.\d+)?)(?=[a-z_])(?!e[+-]?\d)", "$1 ", ic)
         sql = Regex.Replace(sql, "^\s*set\s+dateformat\s+\w+\s*;?", "", ic)
         ' A bare [Column] in a join's ON belongs to the tables joined so far, the joined one first in SQL Server.
         sql = Regex.Replace(sql, "(\bjoin\s+\w+\s+(?:as\s+)?(\w+)\s+on\s*\()([^()]*)\)", Function(m) m.Groups(1).Value & Regex.Replace(m.Groups(3).Value, "(?<![\w.])\[(\w+)\]", m.Groups(2).Value & ".$1") & ")", ic)

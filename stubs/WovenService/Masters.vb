@@ -29,7 +29,8 @@ Partial Public Class Operations
 
     ''' <summary>
     ''' Writes the rows into the table: a row whose key names a record updates it (or removes it
-    ''' when its Optype is Delete), any other row is added (under a new key when its key is 0).
+    ''' when its Optype is Delete), any other row is added (under a new key when its key is 0 or
+    ''' its Optype is New).
     ''' Columns that the table lacks are left aside. Answers the key of the last row.
     ''' </summary>
     Private Shared Function StoreMaster(ByVal t As DataTable, ByVal table As String, ByVal key As String) As Long
@@ -37,6 +38,8 @@ Partial Public Class Operations
         Dim id As Long
         For Each r As DataRow In t.Rows
             id = CLng(Val(MasterField(r, key)))
+            ' A New row whose screen still holds the key of a record shown before is another record.
+            If String.Compare(MasterField(r, "Optype"), "New", True) = 0 Then id = 0
             Dim values As New Dictionary(Of String, Object), names As New List(Of String)
             For Each col As DataColumn In t.Columns
                 If String.Compare(col.ColumnName, key, True) = 0 OrElse Not columns.Contains(col.ColumnName) Then Continue For
@@ -176,7 +179,9 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function rBuyerDet(ByVal c As SoapCall) As Object
-        Return MasterRead("select * from tblBuyerMst where BuyerId = @p0", Val(c.Text("lngBuyerId")))
+        Return MasterRead("select B.*, ifnull(A.AccName, '') as Agent, ifnull(I.Buyer, '') as Importer, ifnull(G.Buyer, '') as GBuyer from tblBuyerMst B " &
+                    "left join tblGenMst A on A.AccId = B.AgentId left join tblBuyerMst I on I.BuyerId = B.ImporterId left join tblBuyerMst G on G.BuyerId = B.GBuyerId " &
+                    "where B.BuyerId = @p0", Val(c.Text("lngBuyerId")))
     End Function
 
     Public Shared Function rGeneralDet(ByVal c As SoapCall) As Object
@@ -396,7 +401,7 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function RepGarmentMst(ByVal c As SoapCall) As Object
-        Return MasterRead("select G.GarmentId, G.Garment, G.Type, G.Gender, D.Division from tblGarmentMst G left join tblDivMst D on D.DivId = G.DivId order by G.Garment")
+        Return MasterRead("select G.GarmentId, G.Garment, G.Type, G.Gender, D.Division from tblGarmentMst G left join tblDivMst D on D.DivId = G.DivId where G.Type = @p0 order by G.Garment", c.Text("Cond"))
     End Function
 
     ''' <summary>
@@ -409,10 +414,10 @@ Partial Public Class Operations
         If op = "Delete" Then Return RemoveMaster("tblFabricMst", "FabId", MasterField(t.Rows(0), "FabID"))
         Dim id As Long
         Dim result = MasterDone(Sub() id = StoreMaster(t, "tblFabricMst", "FabId"))
+        If result <> "" OrElse op <> "New" Then Return result
         ' The number is the new fabric's item code, which the lookups show and the specs keep.
-        If result = "" Then Db.Run("update tblFabricMst set ItemCode = FabId where FabId = @Id and ifnull(ItemCode,'') = ''", New Dictionary(Of String, Object) From {{"@Id", id}})
-        If result = "" AndAlso op = "New" Then Return CStr(id)
-        Return result
+        Db.Run("update tblFabricMst set ItemCode = FabId where FabId = @Id", New Dictionary(Of String, Object) From {{"@Id", id}})
+        Return CStr(id)
     End Function
 
     Public Shared Function RepFabricMst(ByVal c As SoapCall) As Object
@@ -440,8 +445,13 @@ Partial Public Class Operations
 
 #Region "Admin: parameters, users, rights, buyer log, terms, holidays"
 
+    ''' <summary>
+    ''' A company's one row of parameters, keyed by the company: the screen sends it as New each time.
+    ''' </summary>
     Public Shared Function SaveParameters(ByVal c As SoapCall) As Object
-        Return SaveMaster(c, "xmlDOC", "tblParameters", "CompanyId")
+        Dim t = MasterTable(XmlArg(c, "xmlDOC"), "tblParameters")
+        If t.Columns.Contains("Optype") Then t.Columns.Remove("Optype")
+        Return MasterDone(Sub() StoreMaster(t, "tblParameters", "CompanyId"))
     End Function
 
     Public Shared Function RetParameters(ByVal c As SoapCall) As Object
@@ -462,8 +472,6 @@ Partial Public Class Operations
             r("PatDept") = IIf(MasterField(r, "SampOrPat") = "2", "Y", "N")
             r("BuyerLog") = IIf(MasterField(r, "Buylog") = "1", "Y", "N")
             If t.Columns.Contains("AdvOpts") Then r("AdvOpts") = IIf(MasterField(r, "AdvOpts") = "1", "Y", "N")
-            ' A new user is a new record, though the screen may still hold the id of one shown before.
-            If MasterField(r, "Optype") = "New" Then r("UserId") = 0
         Next
         Return MasterDone(Sub() StoreMaster(t, "tblUserMst", "UserId"))
     End Function
@@ -598,7 +606,10 @@ Partial Public Class Operations
     End Function
 
     Public Shared Function ProdProcessRet(ByVal c As SoapCall) As Object
-        Return MasterRead("select * from tblProdProcessMst order by Slno, ProdProcessId")
+        ' Status Y: the process is in use (in a costing or a day's production), and the screen locks its row.
+        Return MasterRead("select P.*, ifnull(D.ProdName, '') as depdprocname, case when exists (select 1 from tblPreCostProcessDtl C where C.ProdProcessId = P.ProdProcessId) " &
+                    "or exists (select 1 from tblDlyProdHdr H where H.ProdProcessId = P.ProdProcessId) then 'Y' else 'N' end as Status " &
+                    "from tblProdProcessMst P left join tblProdProcessMst D on D.ProdProcessId = P.DepdProcessid order by P.Slno, P.ProdProcessId")
     End Function
 
     ''' <summary>

@@ -26,12 +26,19 @@ Public Class MastersTests
         Return If(ds.Tables.Count = 0, New DataTable, ds.Tables(0))
     End Function
 
-    ' Runs the job while a timer answers each message box it shows: Yes where it asks, else OK.
+    ' Runs the job while a timer answers each message box it shows: Yes where it asks, else OK;
+    ' in a help list it picks the first row.
     Private Shared Sub Answering(ByVal owner As Form, ByVal job As Action)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    For Each window As Form In Application.OpenForms
                                        If window Is owner OrElse Not window.Visible OrElse Not window.Modal Then Continue For
+                                       If TypeOf window Is Target.frmHelp Then
+                                           Dim list = CType(Field(window, "lstView"), ListView)
+                                           list.Items(0).Selected = True
+                                           GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {New KeyEventArgs(Keys.Enter)})
+                                           Exit For
+                                       End If
                                        Dim buttons = window.Controls.OfType(Of Button)().ToList()
                                        Dim yes = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
                                        If yes Is Nothing Then yes = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "OK")
@@ -47,12 +54,37 @@ Public Class MastersTests
         End Try
     End Sub
 
-    ' A toolbar button clicked as the user clicks it, found by its Tag.
+    ' A toolbar button clicked as the user clicks it, found by its Tag; Press leaves the boxes it
+    ' shows to the caller (Dialogs).
     Private Shared Sub Click(ByVal form As Form, ByVal tag As String)
-        Dim bar = CType(form.Controls.Find("tbrGeneral", True)(0), ToolBar)
-        Dim button = bar.Buttons.Cast(Of ToolBarButton)().First(Function(b) CStr(b.Tag) = tag)
-        Answering(form, Sub() GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(bar, {New ToolBarButtonClickEventArgs(button)}))
+        Answering(form, Sub() Press(form, tag))
     End Sub
+
+    Private Shared Sub Press(ByVal form As Form, ByVal tag As String)
+        Dim bar = CType(form.Controls.Find("tbrGeneral", True)(0), ToolBar)
+        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(bar, {New ToolBarButtonClickEventArgs(ToolButton(form, tag))})
+    End Sub
+
+    Private Shared Function ToolButton(ByVal form As Form, ByVal tag As String) As ToolBarButton
+        Return CType(form.Controls.Find("tbrGeneral", True)(0), ToolBar).Buttons.Cast(Of ToolBarButton)().First(Function(b) CStr(b.Tag) = tag)
+    End Function
+
+    ' The screen opened on the records that the SQL adds, and Search clicked.
+    Private Function Searched(Of T As {Form, New})(ByVal tag As String, ByVal ParamArray seeds() As String) As T
+        For Each statement In seeds
+            Server.Service().ExecuteQuery(statement)
+        Next
+        Dim form = Opened(Of T)(tag)
+        Click(form, "Help")
+        Return form
+    End Function
+
+    ' The text of the HTML report the last print opened.
+    Private Shared Function Printed() As String
+        Dim report = Application.OpenForms.OfType(Of Target.frmReports)().Last()
+        Dim view = CType(GetType(Target.frmReports).GetProperty("WebControl", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(report), Control)
+        Return view.Controls(0).Text
+    End Function
 
     Private Shared Function Field(ByVal form As Form, ByVal name As String) As Control
         Return form.Controls.Find(name, True)(0)
@@ -191,9 +223,7 @@ Public Class MastersTests
         Click(form, "Save")
         Assert.Equal("RUR|2.5", String.Join("|", Rows("select Curr, Exchange from tblCountryMst where Country = 'Ruritania'").Rows(0).ItemArray))
         Click(form, "Print")
-        Dim report = Application.OpenForms.OfType(Of Target.frmReports)().Last()
-        Dim view = CType(GetType(Target.frmReports).GetProperty("WebControl", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(report), Control)
-        Assert.Contains("Ruritania", view.Controls(0).Text)
+        Assert.Contains("Ruritania", Printed())
         Field(form, "txtCountry").Tag = Rows("select CountryId from tblCountryMst where Country = 'Ruritania'").Rows(0)(0)
         Click(form, "Delete")
         Assert.Equal(0, Rows("select CountryId from tblCountryMst where Country = 'Ruritania'").Rows.Count)
@@ -347,10 +377,96 @@ Public Class MastersTests
         Field(form, "txtUOM").Text = "GRS" : Field(form, "txtUOM").Tag = 76
         Field(form, "txtRateUOM").Text = "GRS" : Field(form, "txtRateUOM").Tag = 76
         Using boxes As New Dialogs("OK", "No")
-            Click(form, "Save")
+            Press(form, "Save")
             Assert.Contains(boxes.Seen, Function(m) m.EndsWith("Record Saved"))
         End Using
         Assert.Equal(1, Rows("select TrimId from tblTrimMst where ItemDesc = 'COLLAR STAY'").Rows.Count)
+    End Sub
+    ' Search (the help list) finds what the screens saved; each record comes back whole.
+    <Fact>
+    Public Sub ASalesCountryFoundBySearchIsEdited()
+        Dim form = Searched(Of Target.FrmSalesCountry_Mst)(Nothing, "insert into tblSalesCountryMst (CountryId, CountryName, Active) values (52, 'AUSTRIA', 'Y')")
+        Assert.Equal("AUSTRIA", Field(form, "txtSalesCountryHelp").Text)
+        Click(form, "Edit")
+        Field(form, "txtSalesCountryHelp").Text = "AUSTRIA (AT)"
+        Click(form, "Save")
+        Assert.Equal("AUSTRIA (AT)", Rows("select CountryName from tblSalesCountryMst where CountryId = 52").Rows(0)(0))
+    End Sub
+    <Fact>
+    Public Sub ABuyerFoundBySearchShowsItsAgentGroupDaysAndCountries()
+        Target.modCommon.gblUserDet.strBuyerIds = "(91)"
+        Dim form = Searched(Of Target.frmMaster)("B", "insert into tblGenMst (AccId, AccName, AccType, ShCode) values (93, 'SEA AGENTS', 'A', 'SA')",
+                                                 "insert into tblBuyerMst (BuyerId, Buyer, ShCode, AgentId, GBuyerId, LeadDays) values (91, 'DELTA WEAR', 'DW', 93, 91, 7)",
+                                                 "insert into tblSalesCountryMst (CountryId, CountryName) values (94, 'BELGIUM')",
+                                                 "insert into tblCountryAssignDtl (BuyerId, CountryId) values (91, 94)")
+        Assert.Equal("SEA AGENTS|DELTA WEAR|7", Field(form, "txtType").Text & "|" & Field(form, "TxtBuyerGrp").Text & "|" & Field(form, "TxtLeadDays").Text)
+        Dim grid = CType(Field(form, "GridDetails"), AxFPSpreadADO.AxfpSpread)
+        grid.Row = 1 : grid.Col = 1
+        Assert.Equal("BELGIUM", grid.Text)
+        Assert.True(ToolButton(form, "Delete").Visible)
+    End Sub
+    ' Delete shows for a country that nothing refers to, though a buyer's sales country has its number.
+    <Fact>
+    Public Sub ACountryNothingUsesCanBeDeleted()
+        Dim form = Searched(Of Target.frmCountryMst)(Nothing, "insert into tblCountryMst (CountryId, Country, Curr) values (51, 'Andorra', 'EUR')",
+                                                     "insert into tblcountryDtl (BuyerId, CountryId) values (1, 51)")
+        Assert.Equal("Andorra", Field(form, "txtCountry").Text)
+        Assert.True(ToolButton(form, "Delete").Visible)
+    End Sub
+    <Fact>
+    Public Sub TheWovenGarmentPrintListsOnlyWovenGarments()
+        Server.Service().ExecuteQuery("insert into tblGarmentMst (GarmentId, Garment, Type) values (95, 'OXFORD SHIRT', 'W'), (96, 'POLO TEE', 'K')")
+        Dim form = Opened(Of Target.frmGarmentMst)()
+        CType(Field(form, "OptWov"), RadioButton).Checked = True
+        Click(form, "Print")
+        Assert.Contains("OXFORD SHIRT", Printed())
+        Assert.DoesNotContain("POLO TEE", Printed())
+    End Sub
+    ' A save in New mode is another record, though the screen still holds the one shown before.
+    <Fact>
+    Public Sub ANewConverterAfterASearchIsAnotherRecord()
+        Dim form = Searched(Of Target.FrmUOMConvert)(Nothing, "insert into tblUOMMst (UOMId, UOMCode, UOMDesc) values (97, 'MTR', 'Metre'), (98, 'YDS', 'Yard')",
+                                                     "insert into tblUOMConvertMst (UOMConverterId, Base_UOMId, Target_UOMId, ToConvertOpr, ToConvertValue) values (99, 97, 98, '*', 1.0936)")
+        Assert.Equal("MTR", Field(form, "TxtBaseUOM").Text)
+        Click(form, "Add")
+        Field(form, "TxtBaseUOM").Text = "YDS" : Field(form, "TxtBaseUOM").Tag = 98
+        Field(form, "txtTargetUOM").Text = "MTR" : Field(form, "txtTargetUOM").Tag = 97
+        Field(form, "txtValue").Text = "0.9144"
+        Click(form, "Save")
+        Assert.Equal("97>98,98>97", String.Join(",", Rows("select Base_UOMId || '>' || Target_UOMId from tblUOMConvertMst order by UOMConverterId").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
+    End Sub
+    ' Yes to "Continue in Same Mode?" keeps the saved fabric's fields; the next save is another fabric, with its own item code.
+    <Fact>
+    Public Sub ASecondFabricInTheSameModeIsAnotherRecord()
+        Dim form = Opened(Of Target.frmFabricMst)()
+        Click(form, "Add")
+        For Each name In {"txtFabricType", "txtContent", "txtUOM"}
+            Field(form, name).Tag = 1
+        Next
+        Click(form, "Save")
+        Click(form, "Save")
+        Assert.Equal("2|2|2", String.Join("|", Rows("select count(*), count(distinct ItemCode), sum(ItemCode = FabId) from tblFabricMst").Rows(0).ItemArray))
+    End Sub
+    ' After Save the grid shows every process again, with its days, its dependent process by name,
+    ' and a process in use (here in a costing) closed.
+    <Fact>
+    Public Sub SavedProcessesAreShownAgainWithTheirDaysAndDependents()
+        Server.Service().ExecuteQuery("insert into tblProdProcessMst (ProdProcessId, ProdName, Type, LeadDays, ProdPurchase, PaidByTorsatra, Slno) values (87, 'CUTTING', 'N', 2, 'N', 'N', 1)")
+        Server.Service().ExecuteQuery("insert into tblPreCostProcessDtl (CostNo, ProdProcessId) values (1, 87)")
+        Dim form = Opened(Of Target.frmProdPurchase)()
+        CType(Field(form, "btnColorAdd"), Button).PerformClick()
+        Dim grid = CType(Field(form, "grdDetails"), AxFPSpread.AxvaSpread)
+        grid.Row = 2
+        grid.Col = 1 : grid.Text = "1"
+        grid.Col = 2 : grid.Text = "STITCHING"
+        grid.Col = 6 : grid.Text = "5"
+        grid.Col = 7 : grid.Text = "CUTTING" : grid.CellTag = "87"
+        Click(form, "Save")
+        Dim shown = Enumerable.Range(1, 2).Select(Function(r) String.Join("|", {1, 2, 6, 7}.Select(Function(c)
+                                                                                                  grid.Row = r : grid.Col = c
+                                                                                                  Return grid.Text
+                                                                                              End Function)))
+        Assert.Equal({"Closed|CUTTING|2|", "1|STITCHING|5|CUTTING"}, shown.ToArray())
     End Sub
     ' The lookups lower-case their whole query; text still compares as SQL Server's does.
     <Fact>
