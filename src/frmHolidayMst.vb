@@ -184,7 +184,7 @@ Public Class FrmHolidayMst
                 .Col = COLDATE
                 .Text = Trim(rowData.Item("HoliDt"))
                 .Col = COLDAY
-                .Text = WeekdayName(DatePart(DateInterval.Weekday, rowData.Item("HoliDt")))
+                .Text = WeekdayName(DatePart(DateInterval.Weekday, rowData.Item("HoliDt")), False, FirstDayOfWeek.Sunday)
                 .Col = COLDESC
                 .Text = Trim(rowData.Item("HoliName"))
                 ' The stored id is kept on the name cell. btColorSub and Save read it from that
@@ -298,7 +298,7 @@ Private Function GridValid() As Boolean
             Select Case .ActiveCol
                 Case COLDATE
                     .Col = COLDAY
-                    .Text = WeekdayName(DatePart(DateInterval.Weekday, holiDate))
+                    .Text = WeekdayName(DatePart(DateInterval.Weekday, holiDate), False, FirstDayOfWeek.Sunday)
             End Select
         End With
     End Sub

@@ -274,7 +274,8 @@ Public Class MastersTests
         shown.Row = 2 : shown.Col = 1
         Assert.Equal("Shade band to be approved", shown.Text)
     End Sub
-    ' Dates as the program reads and writes them, day/month/year (./start runs it in en_GB).
+    ' Dates as the program reads and writes them, day/month/year (./start runs it in en_GB, whose
+    ' week starts on Monday), and the day's own weekday.
     <Fact>
     Public Sub AHolidayOfThisYearIsSavedAndListedAgain()
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
@@ -294,6 +295,8 @@ Public Class MastersTests
             Dim shown = CType(Field(again, "grddetails"), AxFPSpreadADO.AxfpSpread)
             shown.Row = 1 : shown.Col = 1
             Assert.Equal(day.ToString("dd/MM/yyyy"), shown.Text)
+            shown.Col = 2
+            Assert.Equal(day.ToString("dddd"), shown.Text)
             shown.Col = 3
             Assert.Equal("Christmas", shown.Text)
         Finally
