@@ -55,8 +55,14 @@ Public Class frmChangePass
                 MsgBox(StrRet, MsgBoxStyle.Critical, Me.Text)
                 Exit Sub
             End If
-            ' After Log Off the login compares the password typed with this value.
-            If Me.Tag <> "F" Then SplashScreen.log.txtPassword.Tag = Trim(txtNewPass.Text)
+            ' After Log Off the login compares the password typed with this value, which leaving
+            ' the User Code box reads again from the login's user list: both hold the new one.
+            If Me.Tag <> "F" Then
+                SplashScreen.log.txtPassword.Tag = Trim(txtNewPass.Text)
+                For Each user As DataRow In SplashScreen.log.ds.Tables("tblUserMst").Rows
+                    If Val(user("UserId")) = gblUserId Then user("Password") = Trim(txtNewPass.Text)
+                Next
+            End If
             MsgBox("Password Changed....", MsgBoxStyle.Information, Me.Text)
             Me.Close()
         Catch ex As Exception

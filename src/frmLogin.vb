@@ -1,7 +1,7 @@
 Imports Microsoft.VisualBasic.Compatibility.VB6
 
 Public Class frmLogin
-    Private ds As DataSet
+    Friend ds As DataSet
     Private BlnPatDept As Boolean
     Private blnSampleDept As Boolean
     Private blnBuyerlog As Boolean

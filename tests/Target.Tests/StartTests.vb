@@ -40,10 +40,12 @@ Public Module Start
         Return CType(GetType(Target.WovenServ.WovenService).Assembly.GetType("Target.My.MySettings").GetProperty("Default").GetValue(Nothing), Global.System.Configuration.SettingsBase)
     End Function
 
-    ' The user code typed and left with Enter, the password typed, then Login clicked.
+    ' The user code typed and left with Enter (its box loses the focus), the password typed, then
+    ' Login clicked.
     Public Sub LogInWith(ByVal login As Form, ByVal code As String, ByVal password As String)
         Field(login, "txtUserCode").Text = code
         Raise(Field(login, "txtUserCode"), "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Raise(Field(login, "txtUserCode"), "OnLostFocus", EventArgs.Empty)
         Field(login, "txtPassword").Text = password
         Raise(Field(login, "BtnLogin"), "OnClick", EventArgs.Empty)
     End Sub
