@@ -141,6 +141,8 @@ Partial Public Class Operations
         Dim ds = XmlArg(c, "xmlDoc")
         Return MasterDone(Sub()
                         Dim id = StoreMaster(MasterTable(ds, "tblBuyerMst"), "tblBuyerMst", "BuyerId")
+                        ' Same as Buyer: a new buyer is its own group, whose number the screen doesn't know yet.
+                        MasterRead("update tblBuyerMst set GBuyerId = BuyerId where BuyerId = @p0 and SameAs = 'Y'", id)
                         If ds.Tables.Contains("tblcountryDtl") Then ReplaceDetails(ds.Tables("tblcountryDtl"), "tblcountryDtl", "BuyerId", id)
                         ' The buyer's countries are read back (buyer master, sales country help) from tblCountryAssignDtl.
                         If ds.Tables.Contains("tblcountryDtl") Then ReplaceDetails(ds.Tables("tblcountryDtl"), "tblCountryAssignDtl", "BuyerId", id)

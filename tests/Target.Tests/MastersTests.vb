@@ -395,15 +395,24 @@ Public Class MastersTests
         Click(form, "Save")
         Assert.Equal("AUSTRIA (AT)", Rows("select CountryName from tblSalesCountryMst where CountryId = 52").Rows(0)(0))
     End Sub
+    ' A buyer saved as its own group (Same as Buyer), though the screen doesn't know its number yet.
     <Fact>
-    Public Sub ABuyerFoundBySearchShowsItsAgentGroupDaysAndCountries()
-        Target.modCommon.gblUserDet.strBuyerIds = "(91)"
-        Dim form = Searched(Of Target.frmMaster)("B", "insert into tblGenMst (AccId, AccName, AccType, ShCode) values (93, 'SEA AGENTS', 'A', 'SA')",
-                                                 "insert into tblBuyerMst (BuyerId, Buyer, ShCode, AgentId, GBuyerId, LeadDays) values (91, 'DELTA WEAR', 'DW', 93, 91, 7)",
-                                                 "insert into tblSalesCountryMst (CountryId, CountryName) values (94, 'BELGIUM')",
-                                                 "insert into tblCountryAssignDtl (BuyerId, CountryId) values (91, 94)")
-        Assert.Equal("SEA AGENTS|DELTA WEAR|7", Field(form, "txtType").Text & "|" & Field(form, "TxtBuyerGrp").Text & "|" & Field(form, "TxtLeadDays").Text)
+    Public Sub ABuyerSavedAsItsOwnGroupIsFoundWithItsAgentGroupDaysAndCountries()
+        Server.Service().ExecuteQuery("insert into tblGenMst (AccId, AccName, AccType, ShCode) values (93, 'SEA AGENTS', 'A', 'SA')")
+        Server.Service().ExecuteQuery("insert into tblSalesCountryMst (CountryId, CountryName) values (94, 'BELGIUM')")
+        Dim form = Opened(Of Target.frmMaster)("B")
+        Click(form, "Add")
+        For Each pair In {"txtName=DELTA WEAR", "txtShortCode=DW", "txtAddr1=1 Rue de Lille", "txtAddr2=Nord", "txtAddr3=Lille", "txtCity=Lille", "txtCountry=France", "TxtLeadDays=7"}
+            Field(form, pair.Split("="c)(0)).Text = pair.Split("="c)(1)
+        Next
+        Field(form, "txtType").Tag = 93
+        CType(Field(form, "ChkBuyerGrp"), CheckBox).Checked = True
         Dim grid = CType(Field(form, "GridDetails"), AxFPSpreadADO.AxfpSpread)
+        grid.MaxRows = 1 : grid.Row = 1 : grid.Col = 1 : grid.Text = "BELGIUM" : grid.CellTag = "94"
+        Click(form, "Save")
+        Target.modCommon.gblUserDet.strBuyerIds = "(" & Rows("select BuyerId from tblBuyerMst where Buyer = 'DELTA WEAR'").Rows(0)(0) & ")"
+        Click(form, "Help")
+        Assert.Equal("SEA AGENTS|DELTA WEAR|7", Field(form, "txtType").Text & "|" & Field(form, "TxtBuyerGrp").Text & "|" & Field(form, "TxtLeadDays").Text)
         grid.Row = 1 : grid.Col = 1
         Assert.Equal("BELGIUM", grid.Text)
         Assert.True(ToolButton(form, "Delete").Visible)
