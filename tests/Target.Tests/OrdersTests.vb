@@ -506,4 +506,17 @@ Public Class OrdersTests
         Assert.Equal("", Server.Service().tBuyerOrderDelete(CInt(ipo)))
         Assert.Equal(0, Server.Service().tBuyerOrderRetrieve(CInt(ipo)).Tables(0).Rows.Count)
     End Sub
+
+    ' A buyer order repeated from another (Repeat IPO: its lines still carry the OrderIds they were
+    ' copied from) is saved as a new IPO with lines of its own; the first IPO keeps its line.
+    <Fact>
+    Public Sub ARepeatedBuyerOrderLeavesTheFirstOrdersLines()
+        Dim first = NewOrder("RP-1", 50)
+        Dim ds As New DataSet
+        ds.Tables.Add(Table("tblBuyerHdr", "CompanyId", 1, "BuyerId", 1, "IPONO", 0, "IPODt", "20261201", "PckDt", "20261220", "UserId", 1, "TotalQty", 50, "OrderType", "B", "StyleNo", "ST-RP", "OpType", "New"))
+        ds.Tables.Add(Table("tblBuyerDtl", "OrderId", first, "CompanyId", 1, "BuyerId", 1, "ORderNo", "RP-2", "Qty", 50, "Rate", 2.5, "OrderDt", "20261201", "ShipDt", "20270115", "FacDelDt", "19000101", "OrderSLNo", 1))
+        Dim ipo = Server.Service().tBuyerOrderSaveV2(Doc(ds), Doc(New DataSet))
+        Assert.Equal("RP-1", Tables(Server.Service().ExecuteQuery("select OrderNo from tblOrderDtl where OrderId = " & first)).Tables(0).Rows(0)(0))
+        Assert.NotEqual(CStr(first), CStr(Tables(Server.Service().ExecuteQuery("select OrderId from tblOrderDtl where IpoNo = " & Val(ipo))).Tables(0).Rows(0)(0)))
+    End Sub
 End Class
