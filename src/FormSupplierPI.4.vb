@@ -327,6 +327,7 @@ Partial Public Class FormSupplierPI
             TextBoxConvertRate.Text = (Convert.ToDouble(SRet.ConvertRate)).ToString()
             TextBoxTotalRate.Text = (Convert.ToDouble(SRet.TotalRate)).ToString("F4")
             TextBoxBillAmount.Text = (Convert.ToDouble(SRet.BillAmount)).ToString("F4")
+            TextBoxBuyer.Text = Trim(SRet.buyer)
             TextBoxBuyer.Tag = Val(SRet.buyerId)
 
             ' RetrivePIDetails reads the id from TextBoxPINo.Tag, not from its argument, so the

@@ -189,7 +189,7 @@ Partial Public Class FormTrimPurchase
         ' another screen does not see this form's attachments.
         AttachmentDs = New DataSet
         AttachmentDs = DataAttach
-        Dim objForm As New frmFileAttachment
+        Dim objForm As New FormFileAttachment
         objForm.ShowDialog()
         DataAttach = AttachmentDs
         AttachmentDs = New DataSet

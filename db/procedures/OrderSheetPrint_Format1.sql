@@ -5,7 +5,7 @@ select h.IPONO as Jwpno, strftime('%d/%m/%Y', h.IPODt) as JwpDate, o.OrderNo as 
        ifnull(s.Season,'') as Season, ifnull(o.Curr,'') as Curr, ifnull(h.Fabric,'') as Fabric, ifnull(g.Garment,'') as Garment,
        ifnull(h.StyleNo,'') as StyleNo, ifnull(c.Addr1,'') as Addr1, ifnull(c.Addr2,'') as Addr2, ifnull(c.Addr3,'') as Addr3,
        ifnull(c.Area,'') as Area, ifnull(c.City,'') as City, ifnull(c.State,'') as State, o.OrderNo, o.ModelNo, o.ArtNo,
-       a.Color, a.ASize, a.Qty, a.Ratio as RatioQty, o.Rate, strftime('%d/%m/%Y', o.ShipDt) as ShipDt
+       a.Color, a.ASize, ifnull(a.Qty, 0) as Qty, ifnull(a.Ratio, 0) as RatioQty, o.Rate, strftime('%d/%m/%Y', o.ShipDt) as ShipDt
   from tblOrderHdr h join tblOrderDtl o on o.IPONO = h.IPONO
   left join tblAssortDtl a on a.OrderId = o.OrderId
   left join tblBuyerMst b on b.BuyerId = h.BuyerId left join tblSeasonMst s on s.SeasonId = h.F_SeasonId

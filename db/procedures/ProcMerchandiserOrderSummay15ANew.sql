@@ -11,7 +11,7 @@ drop view if exists temp.MerchandiserLines;
 create temp view MerchandiserLines as
 select OD.OrderId, ifnull(B.Buyer,'') as Customer, ifnull(G.AccName,'') as Factory, ifnull(OD.ArtNo,'') as ArtNo, OH.StyleNo,
        OD.OrderNo, ifnull(A.Color,'') as Color, ifnull(A.ColorId,0) as ColorId, ifnull(A.Qty, OD.Qty) as OrderQty,
-       OD.ShipQty, ifnull(A.Qty, OD.Qty) - OD.ShipQty as BalanceQty, strftime('%d/%m/%Y', OD.ShipDt) as ShipDt,
+       ifnull(A.ShipQty, OD.ShipQty) as ShipQty, ifnull(A.Qty, OD.Qty) - ifnull(A.ShipQty, OD.ShipQty) as BalanceQty, strftime('%d/%m/%Y', OD.ShipDt) as ShipDt,
        ifnull(strftime('%d/%m/%Y', OD.FacDelDt), '') as FactoryDeliveryDate, strftime('%m/%Y', OD.ShipDt) as MonthofBuyerShipment,
        ifnull(OD.ShipMode,'') as ModeofShipment, ifnull(OH.Term1,'') as IncoTrems, ifnull(GM.Garment,'') as DescriptionofGoods,
        ifnull(OH.Fabric,'') as FabricsComposition,
@@ -23,7 +23,16 @@ select OD.OrderId, ifnull(B.Buyer,'') as Customer, ifnull(G.AccName,'') as Facto
        0 as TotalFactoryInvValueinTotalUSD, 0 as TotalFactoryInvValueinTotalEURO, 0 as TotalFactoryInvValueinTotalGBP
   from tblOrderDtl OD join tblOrderHdr OH on OH.IPONO = OD.IPONO left join tblBuyerMst B on B.BuyerId = OD.BuyerId
   left join tblGarmentMst GM on GM.GarmentId = OD.GarmentId
-  left join (select OrderId, ColorId, Color, sum(Qty) as Qty from tblAssortHdr group by OrderId, ColorId, Color) A on A.OrderId = OD.OrderId
+  -- A colour's shipped quantity is its own (tblAssortHdr) or, when no colour of the line has one,
+  -- its share of the line's, the colours filled in their order and the last taking what is over.
+  left join (select OrderId, ColorId, Color, Qty,
+                    case when LineShip > 0 then ColorShip when Last then max(OrderShip - Before, 0)
+                         else min(max(OrderShip - Before, 0), Qty) end as ShipQty
+               from (select h.OrderId, h.ColorId, h.Color, sum(h.Qty) as Qty, sum(h.ShipQty) as ColorShip, max(d.ShipQty) as OrderShip,
+                            sum(sum(h.ShipQty)) over (partition by h.OrderId) as LineShip,
+                            ifnull(sum(sum(h.Qty)) over (partition by h.OrderId order by min(h.AssortId) rows between unbounded preceding and 1 preceding), 0) as Before,
+                            row_number() over (partition by h.OrderId order by min(h.AssortId) desc) = 1 as Last
+                       from tblAssortHdr h join tblOrderDtl d on d.OrderId = h.OrderId group by h.OrderId, h.ColorId, h.Color)) A on A.OrderId = OD.OrderId
   left join (select x.OrderId, x.ColorId, max(x.Rate) as Rate, max(x.WoNo) as WoNo from tblWoDtl x group by x.OrderId, x.ColorId) WD
          on WD.OrderId = OD.OrderId and WD.ColorId = ifnull(A.ColorId, WD.ColorId)
   left join tblWoHdr WH on WH.WoNo = WD.WoNo left join tblGenMst G on G.AccId = WH.UnitId

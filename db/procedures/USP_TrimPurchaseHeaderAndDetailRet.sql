@@ -1,5 +1,6 @@
 -- Trim purchase order @Trim_Po_ID: Table its header, Table1 its lines with their specification,
--- Table2 its addresses, Table3 its terms template and Table4 the template's terms.
+-- Table2 its addresses, Table3 its terms template, Table4 the template's terms, Table5 its
+-- attachment and Table6 the attachment's files.
 select H.*, ifnull(B.AccName, '') as BankName from tblTrimPurchaseHdr H left join tblGenMst B on B.AccId = H.Bank_Id
  where H.Trim_Po_Id = @Trim_Po_ID;
 select D.*, ifnull(O.StyleNo, '') as Style, ifnull(T.ItemDesc, '') as ItemDesc, ifnull(S.ITSize, '') as Sizes,
@@ -19,3 +20,6 @@ select * from tblDeliveryAddress where Trim_Po_Id = @Trim_Po_ID;
 select M.* from tblTermsTemplate M join tblTrimPurchaseHdr H on H.Terms_Template_Id = M.Terms_Template_Id where H.Trim_Po_Id = @Trim_Po_ID;
 select D.* from tblTermsTemplateDtl D join tblTrimPurchaseHdr H on H.Terms_Template_Id = D.Terms_Template_Id
  where H.Trim_Po_Id = @Trim_Po_ID order by D.Terms_Template_Detail_Id;
+select A.* from tbldocattach A join tblTrimPurchaseHdr H on H.DocAttachId = A.DocAttachId where H.Trim_Po_Id = @Trim_Po_ID;
+select D.* from tbldocattachDtl D join tblTrimPurchaseHdr H on H.DocAttachId = D.DocAttachId
+ where H.Trim_Po_Id = @Trim_Po_ID order by D.SlNo;

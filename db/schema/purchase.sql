@@ -128,6 +128,11 @@ create table tblDeliveryAddress (
   Bill_Address1 text default '', Bill_Address2 text default '', Bill_Address3 text default '', Bill_Address4 text default '',
   FinFabric_Po_Id integer default 0, Yarn_Po_Id integer default 0);
 
+-- The files attached to a trim purchase order (FormFileAttachment): the attachment, which the
+-- order's DocAttachId names, and its files.
+create table tbldocattach (DocAttachId integer primary key, Trim_Po_Id integer default 0);
+create table tbldocattachDtl (DocAttachId integer, SlNo integer, DocName text default '', DocPath text default '');
+
 create table tblTermsTemplateDtl (
   Terms_Template_Id integer, Terms_Template_Detail_Id integer primary key, Terms_Particulars text default '',
   Terms_Detail text default '');

@@ -56,6 +56,14 @@ Public Module Db
             Next
             Return Procedure(exec.Groups(1).Value, values)
         End If
+        ' A date given as a parameter is kept as yyyy-MM-dd too, as Translate keeps those in the text.
+        If parameters IsNot Nothing Then
+            parameters = parameters.ToDictionary(Function(p) p.Key, Function(p)
+                                                                       If Not TypeOf p.Value Is String Then Return p.Value
+                                                                       Dim literal = IsoDate("'" & CStr(p.Value) & "'")
+                                                                       Return literal.Substring(1, literal.Length - 2)
+                                                                   End Function)
+        End If
         Return Run(Translate(sql), parameters)
     End Function
 

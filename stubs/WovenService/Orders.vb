@@ -534,9 +534,9 @@ Partial Public Class Operations
     ''' frmIPOReq's fabric requisition: IpoSheet, then 5 the IPO's fabric specification.
     ''' </summary>
     Public Shared Function FabricReqPrinting(ByVal c As SoapCall) As Object
-        Return IpoRequisition(c, "select ifnull(f.ItemCode,'') as fabric, ifnull(f.GSM,'') as Gsm, s.Color, ifnull(cl.ColorDesc,'') as Gar_Color, s.Cons, s.Estimate as Qty," &
+        Return IpoRequisition(c, "select ifnull(f.ItemCode,'') as fabric, ifnull(f.GSM,'') as Gsm, ifnull(fc.ColorDesc, s.Color) as Color, ifnull(cl.ColorDesc,'') as Gar_Color, s.Cons, s.Estimate as Qty," &
             " s.Source, s.Allow, s.Amount, ifnull(u.UOMCode, s.Unit) as UOMCode, s.FabReqDt as RequiredDate" &
-            " from tblFabSpec s left join tblOrderDtl o on o.OrderId = s.OrderId left join tblFabricMst f on f.FabId = s.FabId" &
+            " from tblFabSpec s left join tblOrderDtl o on o.OrderId = s.OrderId left join tblFabricMst f on f.FabId = s.FabId left join tblColorMst fc on fc.ColorId = s.Fabric_ColorId" &
             " left join tblColorMst cl on cl.ColorId = s.Garment_ColorId left join tblUOMMst u on u.UOMId = s.Qty_UOMID where s.Ipono = @Ipono or o.IPONO = @Ipono order by s.InsertId")
     End Function
 

@@ -53,11 +53,20 @@ Partial Public Class Operations
         "ifnull((select sum(R.RecQty) from tblTrimRecDtl R where R.PONo = D.PoNo and R.POSLNo = D.POSLNo), 0) as Received " &
         "from tblTrimPurDtl D left join tblTrimMst T on T.TrimId = D.TrimId where D.PoNo = @PoNo order by D.POSLNo;"
 
-    ''' <summary>Table: the order; Table1: its lines; Table2: the unit it goes to.</summary>
+    ''' <summary>
+    ''' Table: the order, its ETA and ETD as dd/MM/yyyy (the screen's date pickers take the text they
+    ''' show); Table1: its lines; Table2: the unit it goes to.
+    ''' </summary>
     Public Shared Function KTrimGenPurRet(ByVal c As SoapCall) As Object
-        Return New Rows(Db.Run("select * from tblTrimPurHdr where PoNo = @PoNo;" & PurLinesSql &
+        Dim ds = Db.Run("select * from tblTrimPurHdr where PoNo = @PoNo;" & PurLinesSql &
             "select U.UnitName, H.ToUnit, H.Type from tblTrimPurHdr H join KPurchaseUnit U on U.TypeID = H.ToUnit and U.Type = H.Type where H.PoNo = @PoNo;",
-            P("@PoNo", Val(c.Text("lngPono")))))
+            P("@PoNo", Val(c.Text("lngPono"))))
+        For Each r As DataRow In ds.Tables(0).Rows
+            For Each name In {"ETA", "ETD"}
+                r(name) = Regex.Replace(Db.Text(r(name)), "^(\d{4})-(\d{2})-(\d{2}).*$", "$3/$2/$1")
+            Next
+        Next
+        Return New Rows(ds)
     End Function
 
     Public Shared Function TrimPurchaseRet(ByVal c As SoapCall) As Object
@@ -181,11 +190,14 @@ Partial Public Class Operations
         Return ""
     End Function
 
-    ''' <summary>One row per line, each with the issue's header fields.</summary>
+    ''' <summary>
+    ''' One row per line, each with the issue's header fields; a line issued in the item's own
+    ''' unit (no Qty_UomId, the unit text saved empty) gives back the item's unit.
+    ''' </summary>
     Public Shared Function RetTrimGeneralIssue(ByVal c As SoapCall) As Object
         Return New Rows(Db.Run(
             "select H.*, C.Company, G.AccName as UnitName, D.StyleNo, D.TrimId as TrimID, ifnull(T.ItemDesc, '') as ItemDesc, ifnull(T.ItemCode, '') as ItemCode, D.StylishId as STYLIShId, ifnull(S.StylishDesc, '') as STYLIShDesc, D.Ref1, D.Ref2, " &
-            "ifnull(T.OpStock, 0) + ifnull(T.StockQty, 0) as StockQTy, D.nQty as nqty, ifnull(U.UOMCode, D.Unit) as UOMDesc, D.Qty_UomId " &
+            "ifnull(T.OpStock, 0) + ifnull(T.StockQty, 0) as StockQTy, D.nQty as nqty, ifnull(U.UOMCode, ifnull(T.Unit, D.Unit)) as UOMDesc, D.Qty_UomId " &
             "from tblTrimIssueHdr H join tblTrimIssueDtl D on D.IssueNo = H.IssueNo left join tblCompanyMst C on C.CompanyId = H.CompanyId " &
             "left join tblGenMst G on G.AccId = H.UnitId left join tblTrimMst T on T.TrimId = D.TrimId left join tblUOMMst U on U.UOMId = D.Qty_UomId left join tblStylishMst S on S.StylishId = D.StylishId " &
             "where H.IssueNo = @IssueNo order by D.SlNo", P("@IssueNo", Val(c.Text("IssueNo")))))
@@ -258,7 +270,8 @@ Partial Public Class Operations
     ' ---------------------------------------------------------------- trim purchase orders
 
     ''' <summary>
-    ''' A trim purchase order (tblTrimPurchaseHdr, its lines and addresses) and, when the screen
+    ''' A trim purchase order (tblTrimPurchaseHdr, its lines and addresses), its attachments when
+    ''' the screen sends them (tbldocattach and its files, tbldocattachDtl) and, when the screen
     ''' saves its terms as a new template, that template. Answers the Trim_Po_Id.
     ''' </summary>
     Public Shared Function Trims_HeaderAndDetail_Save(ByVal c As SoapCall) As Object
@@ -266,6 +279,7 @@ Partial Public Class Operations
         Dim opType = c.Text("OpType")
         Dim hdr = ds.Tables("tblTrimPurchaseHdr").Rows(0)
         Dim id = Val(Field(hdr, "Trim_Po_Id")), no As String
+        Dim attach = Val(Db.Text(Scalar("select DocAttachId from tblTrimPurchaseHdr where Trim_Po_Id = @Id", P("@Id", id))))
         If opType = "New" OrElse id = 0 Then
             id = NextNumber("tblTrimPurchaseHdr", "Trim_Po_Id", "")
             no = id.ToString
@@ -273,13 +287,24 @@ Partial Public Class Operations
             no = Db.Text(Scalar("select Trim_Pono from tblTrimPurchaseHdr where Trim_Po_Id = @Id", P("@Id", id)))
             Db.Run("delete from tblTrimPurchaseDtl where Trim_Po_Id = @Id; delete from tblDeliveryAddress where Trim_Po_Id = @Id; delete from tblTrimPurchaseHdr where Trim_Po_Id = @Id", P("@Id", id))
         End If
+        If opType = "Delete" OrElse ds.Tables.Contains("tbldocattachDtl") Then
+            Db.Run("delete from tbldocattachDtl where DocAttachId = @Attach; delete from tbldocattach where DocAttachId = @Attach", P("@Attach", attach))
+        End If
         If opType = "Delete" Then Return id.ToString
+        ' An order saved without its attachments keeps those it had.
+        If ds.Tables.Contains("tbldocattachDtl") Then
+            If attach = 0 Then attach = NextNumber("tbldocattach", "DocAttachId", "")
+            Insert("tbldocattach", ds.Tables("tbldocattach").Rows(0), P("@DocAttachId", attach, "@Trim_Po_Id", id))
+            For Each r As DataRow In ds.Tables("tbldocattachDtl").Rows
+                Insert("tbldocattachDtl", r, P("@DocAttachId", attach))
+            Next
+        End If
         Dim template = Val(Field(hdr, "Terms_Template_Id"))
         Dim terms = ds.Tables("tblTermsTemplate")
         If terms IsNot Nothing AndAlso terms.Rows.Count > 0 AndAlso Val(Field(terms.Rows(0), "Terms_Template_Id")) = 0 AndAlso Field(terms.Rows(0), "Terms_TemplateName") <> "" Then
             template = SaveNumbered(ds, "tblTermsTemplate", "tblTermsTemplateDtl", "Terms_Template_Id", "Terms_Template_Detail_Id")
         End If
-        Insert("tblTrimPurchaseHdr", hdr, P("@Trim_Po_Id", id, "@Trim_Pono", no, "@Terms_Template_Id", template))
+        Insert("tblTrimPurchaseHdr", hdr, P("@Trim_Po_Id", id, "@Trim_Pono", no, "@Terms_Template_Id", template, "@DocAttachId", attach))
         For Each r As DataRow In ds.Tables("tblTrimPurchaseDtl").Rows
             Insert("tblTrimPurchaseDtl", r, P("@Trim_Po_Id", id, "@Trim_PoDetail_Id", NextNumber("tblTrimPurchaseDtl", "Trim_PoDetail_Id", "")))
         Next

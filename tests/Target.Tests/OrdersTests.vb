@@ -190,10 +190,12 @@ Public Class OrdersTests
     End Sub
 
     ' Fabric Requisition (frmIPOReq by its Tag FABIPO): Print writes the IPO's sizes, its order
-    ' lines' colour quantities and its fabric specification into the report it shows.
+    ' lines' colour quantities and its fabric specification, each fabric in its colour, into the
+    ' report it shows.
     <Fact>
     Public Sub TheFabricRequisitionPrintsTheIposAssortmentAndFabrics()
         Server.Service().ExecuteQuery("insert into tblFabricMst (FabId, ItemCode) values (82, 'TWILL-20')")
+        Server.Service().ExecuteQuery("insert into tblColorMst (ColorId, ColorCode, ColorDesc) values (75, 'IN', 'INDIGO')")
         Dim orderId = NewOrder("FR-1", 90)
         Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
         Dim assort As New DataSet
@@ -201,7 +203,7 @@ Public Class OrdersTests
         assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "NAVY", "ColorSlNo", 1, "Qty", 90, "OrderQty", 90, "ASize", "XL", "SizeSlNo", 1, "ColorId", 72, "SizeId", 13))
         Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
         Dim spec As New DataSet
-        spec.Tables.Add(Table("tblFabSpec", "OrderId", orderId, "SpNo", 0, "InsertId", 0, "FabId", 82, "Cons", 1.4, "Estimate", 126, "Source", "Local"))
+        spec.Tables.Add(Table("tblFabSpec", "OrderId", orderId, "SpNo", 0, "InsertId", 0, "FabId", 82, "Fabric_ColorId", 75, "Cons", 1.4, "Estimate", 126, "Source", "Local"))
         Assert.Equal("", Server.Service().FabricSpecSave(Doc(spec)))
         Using f As New Target.frmIPOReq With {.Tag = "FABIPO"}, boxes As New Dialogs()
             f.Show()
@@ -212,6 +214,7 @@ Public Class OrdersTests
             Assert.Contains("XL", html)
             Assert.Contains("NAVY", html)
             Assert.Contains("TWILL-20", html)
+            Assert.Contains("INDIGO", html)
         End Using
         ' The report window the print opened.
         For Each window In Application.OpenForms.Cast(Of Form)().ToList()
@@ -271,7 +274,7 @@ Public Class OrdersTests
     End Sub
 
     ' Request Prn > Order Sheet (FrmOrderSheet, Tag FORMAT2, Format 1): the print hands the report the IPO's lines with their
-    ' colours and sizes and its packing instructions.
+    ' colours and sizes (a line not yet assorted with none) and its packing instructions.
     <Fact>
     Public Sub TheOrderSheetPrintsTheIposLinesAndInstructions()
         Dim orderId = NewOrder("OS-1", 40)
@@ -281,6 +284,7 @@ Public Class OrdersTests
         assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "WHITE", "ColorSlNo", 1, "Qty", 40, "OrderQty", 40, "AssortType", "S", "ColorId", 74))
         assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "WHITE", "ColorSlNo", 1, "Qty", 40, "OrderQty", 40, "ASize", "XS", "SizeSlNo", 1, "ColorId", 74, "SizeId", 15))
         Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        Server.Service().ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, Qty, OrderSLNo) values (" & orderId + 1000 & ", " & ipo & ", 1, 1, 'OS-2', 20, 2)")
         Using f As New Target.FrmOrderSheet With {.Tag = "FORMAT2"}, boxes As New Dialogs()
             f.Show()
             Member(f, "txtIpono").Text = ipo
@@ -291,6 +295,7 @@ Public Class OrdersTests
             Dim sources = CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources
             Dim lines = CType(sources.First(Function(d) d.Name.EndsWith("Format1")).Value, DataTable)
             Assert.Equal("OS-1|WHITE|XS|40", lines.Rows(0)("OrderNo") & "|" & lines.Rows(0)("Color") & "|" & lines.Rows(0)("ASize") & "|" & lines.Rows(0)("Qty"))
+            Assert.Equal("OS-2|0", lines.Rows(1)("OrderNo") & "|" & lines.Rows(1)("Qty"))
             Dim packing = CType(sources.First(Function(d) d.Name.EndsWith("PackingIns")).Value, DataTable)
             Assert.Equal("ONE PER POLYBAG", packing.Rows(0)("Instruction"))
             viewer.Close()

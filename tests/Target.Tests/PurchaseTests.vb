@@ -64,6 +64,7 @@ Public Class PurchaseTests
                 .SetText(1, 1, 1) : .SetText(2, 1, 601) : .SetText(3, 1, "PACKING TAPE")
                 .SetText(5, 1, 10) : .SetText(6, 1, "NOS") : .SetText(7, 1, 2.5) : .SetText(8, 1, 25)
             End With
+            Member(f, "txtSupp").Text = "FACTORY TWO"
             Click(f, "Save")
             Assert.Contains("Records Saved", String.Join("|", d.Seen))
         End Using
@@ -78,6 +79,7 @@ Public Class PurchaseTests
         Member(f, "txtPoNo").Tag = hdr("PoNo")
         Invoke(f, "RetrieveEdit", CLng(hdr("PoNo")))
         Assert.Equal("601|PACKING TAPE|10|25.0000", Cells(Member(f, "grdDetails"), 1, 2, 3, 5, 8))
+        Assert.Equal("FACTORY TWO", Member(f, "txtSupp").Text)
         Using d As New Dialogs("Yes", "=wrong supplier", "OK")
             Click(f, "Delete")
             Assert.Contains("Records Deleted", String.Join("|", d.Seen))
@@ -127,11 +129,10 @@ Public Class PurchaseTests
         again.Close()
     End Sub
     ' Other Issues (frmTrimGeneralIssues as the menu opens it): Add, Save takes the quantity out of
-    ' stock, the saved issue shows again, Delete puts it back.
+    ' stock, the saved issue shows again with the unit the item is issued in, Delete puts it back.
     <Fact>
     Public Sub OtherIssuesSavesAnIssueOutOfStockAndDeleteReturnsIt()
-        Run("insert or ignore into tblUOMMst (UOMId, UOMCode) values (1, 'NOS')")
-        Run("update tblTrimMst set StockQty = 20 where TrimId = 601")
+        Run("update tblTrimMst set StockQty = 20, Unit = 'NOS' where TrimId = 601")
         Dim f As New frmTrimGeneralIssues With {.Tag = "Other"}
         f.Show()
         Click(f, "Add")
@@ -143,7 +144,7 @@ Public Class PurchaseTests
             .Col = 3 : .Text = "PACKING TAPE" : .CellTag = 601
             .Col = 8 : .Text = "20"
             .Col = 9 : .Text = "3"
-            .Col = 11 : .Text = "NOS" : .CellTag = 1
+            .Col = 11 : .Text = "NOS"
         End With
         Using d As New Dialogs("OK", "Cancel")
             Click(f, "Save")
@@ -212,7 +213,7 @@ Public Class PurchaseTests
         f.Close()
     End Sub
     ' Supplier PI: the buyer's orders listed, one ticked and inserted with its product and rate,
-    ' Save keeps the PI and its line, which the screen reads back.
+    ' Save keeps the PI and its line, which the screen finds again by its number (F2) with its buyer.
     <Fact>
     Public Sub SupplierPISavesAPIForAnOrderOfTheBuyer()
         Run("insert or ignore into tblBuyerMst (BuyerId, Buyer) values (702, 'SUD MODE')")
@@ -240,13 +241,15 @@ Public Class PurchaseTests
         Assert.Equal("SP-11|802|100|3|300", String.Join("|", pi.ItemArray.Skip(1)))
         f = New FormSupplierPI
         f.Show()
-        Member(f, "TextBoxPINo").Tag = pi("PIID")
-        Invoke(f, "RetrivePIDetails", CInt(pi("PIID")))
+        Member(f, "TextBoxPINo").Text = Run("select PINO from TblSupplierPIHeader where PIID = " & pi("PIID")).Rows(0)(0)
+        Invoke(f, "RetriveHelp")
+        Assert.Equal("SUD MODE", Member(f, "TextBoxBuyer").Text)
         Assert.Equal("PACKING TAPE|902|ORD-2", Cells(Member(f, "SpreadDetail"), 1, 1, 2, 4))
         f.Close()
     End Sub
     ' Trim Purchase: an order's trim specification loaded, more than its estimate refused, Save keeps
-    ' the order, its line and a new terms template, and the screen reads it back.
+    ' the order, its line, its two attached files and a new terms template, and the screen reads it
+    ' back; a file removed stays removed once saved.
     <Fact>
     Public Sub TrimPurchaseOrdersAnOrdersTrimsWithinTheEstimate()
         Run("insert or ignore into tblUOMMst (UOMId, UOMCode) values (1, 'NOS')")
@@ -274,6 +277,10 @@ Public Class PurchaseTests
             Assert.Contains("PoQty Exceed the Estimate Qty", String.Join("|", d.Seen))
         End Using
         grid.Row = 1 : grid.Col = 10 : grid.Text = "40" : grid.Col = 15 : grid.Text = "80"
+        Attachments(f, Sub(files)
+                           files.Rows.Add(0, 1, "quote.pdf", "/tmp/quote.pdf")
+                           files.Rows.Add(0, 2, "spec.txt", "/tmp/spec.txt")
+                       End Sub)
         Using d As New Dialogs("OK", "No")
             Click(f, "Save")
             Assert.Contains("Record Saved Successfully", String.Join("|", d.Seen))
@@ -283,10 +290,17 @@ Public Class PurchaseTests
         Assert.Equal("501|51|40|2|STANDARD", String.Join("|", po.ItemArray.Skip(1)))
         f = New FormTrimPurchase
         f.Show()
-        Invoke(f, "Retrieve_Edit", CLng(po("Trim_Po_Id")))
+        Member(f, "TextBoxPONo").Text = po("Trim_Po_Id") : Invoke(f, "TrimPOHelp")
         Assert.Equal("ST-7|PACKING TAPE|40|2.000", Cells(Member(f, "GridTrimDetails"), 1, 2, 3, 10, 13))
         Assert.Equal("STANDARD", Member(f, "TextBoxTemplate").Text)
-        Member(f, "TextBoxPONo").Tag = po("Trim_Po_Id")
+        Click(f, "Edit")
+        Assert.Equal("quote.pdf,spec.txt", Attachments(f, Sub(files) files.Rows.RemoveAt(0)))
+        Using d As New Dialogs("OK", "No")
+            Click(f, "Save")
+        End Using
+        Dim attached = "select D.DocName from tbldocattachDtl D join tblTrimPurchaseHdr H on H.DocAttachId = D.DocAttachId where H.Trim_Po_Id = " & po("Trim_Po_Id")
+        Assert.Equal("spec.txt", Run(attached).Rows(0)(0))
+        Member(f, "TextBoxPONo").Text = po("Trim_Po_Id") : Invoke(f, "TrimPOHelp")
         Invoke(f, "Print")
         Dim viewer = Application.OpenForms.OfType(Of frmRDLCReportViewer)().Last()
         Dim report = CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport
@@ -300,8 +314,29 @@ Public Class PurchaseTests
             Click(f, "Delete")
         End Using
         Assert.Equal(0.0, CDbl(Run("select Ordered from tblTrimSpec where Spno = 51").Rows(0)(0)))
+        Assert.Equal(0, Run(attached).Rows.Count)
         f.Close()
     End Sub
+
+    ' Attachments (FormFileAttachment, modal): the files it lists, then OK with the list as edit
+    ' leaves it (a file picked is a row added). Another dialog is closed.
+    Private Shared Function Attachments(ByVal f As Form, ByVal edit As Action(Of DataTable)) As String
+        Dim listed = "", ticker As New Timer With {.Interval = 50}
+        AddHandler ticker.Tick, Sub()
+                                    Dim d = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal AndAlso x.Visible)
+                                    If d Is Nothing Then Return
+                                    ticker.Stop()
+                                    If Not TypeOf d Is FormFileAttachment Then d.Close() : Return
+                                    Dim files = CType(CType(Member(d, "GridFiles"), DataGridView).DataSource, DataTable)
+                                    listed = String.Join(",", files.Rows.Cast(Of DataRow).Select(Function(r) r("DocName")))
+                                    edit(files)
+                                    CType(Member(d, "ButtonOK"), Button).PerformClick()
+                                End Sub
+        ticker.Start()
+        Invoke(f, "LabelAttachment_Click", f, EventArgs.Empty)
+        ticker.Dispose()
+        Return listed
+    End Function
     ' Trim Purchase Status: Filter lists the company's trim purchase orders (View_TrimPurchaseStatus).
     <Fact>
     Public Sub TrimPurchaseStatusListsTheTrimPurchaseOrders()
@@ -336,8 +371,8 @@ Public Class PurchaseTests
         f.Close()
         Assert.Equal("120|120", String.Join("|", Run("select H.PaidAmount, D.PayNow from TblSupplierPIHeader H join TblSupplierPIPaymentDetail D on D.PIID = H.PIID where H.PIID = 41").Rows(0).ItemArray))
     End Sub
-    ' LC Order Status (FormLCStatus, written for the menu item): a buyer's LC requests with their
-    ' orders and whether the LC is opened.
+    ' LC Order Status (FormLCStatus, written for the menu item): a buyer's LC requests of the days
+    ' asked with their orders and whether the LC is opened.
     <Fact>
     Public Sub LCOrderStatusListsABuyersRequestsWithTheirOrders()
         Run("insert or ignore into tblBuyerMst (BuyerId, Buyer) values (703, 'WEST MODE')")
@@ -348,7 +383,11 @@ Public Class PurchaseTests
         Dim f As New FormLCStatus
         f.Show()
         Member(f, "TextBoxBuyer").Tag = 703
-        f.LoadGrid()
+        Member(f, "CheckBoxDate").Checked = True
+        Member(f, "DateTimePickerFrom").Value = Today.AddDays(-1) : Member(f, "DateTimePickerTo").Value = Today.AddDays(1)
+        Using d As New Dialogs()
+            f.LoadGrid()
+        End Using
         Dim row = CType(Member(f, "GridLCStatus").DataSource, DataTable).Rows(0)
         Assert.Equal("61|WEST MODE|FACTORY THREE|ORD-4|LC Opened", String.Join("|", row("LCRequestNo"), row("Buyer"), row("Factory"), row("OrderNo"), row("LCStatus")))
         f.Close()

@@ -139,6 +139,29 @@ Public Class ReportTests
         Assert.Equal("MIDNIGHT,MIDNIGHT", Column("select Color from tblAssortHdr where OrderId = 7040 union all select Color from tblAssortDtl where OrderId = 7040"))
     End Sub
 
+    ' M I S › Merchandiser Order Summary: an order line of two colours, 10 of it shipped, counts the
+    ' 10 once over its colour rows.
+    <Fact>
+    Public Sub TheMerchandiserOrderSummaryCountsALinesShipmentOnce()
+        AddOrder(708, 79, 100)
+        Dim service = Server.Service()
+        service.ExecuteQuery("insert into tblAssortHdr (AssortId, OrderId, Color, ColorSlNo, Qty, AssortType, ColorId) values (7081, 7080, 'RED', 1, 60, 'S', 1), (7082, 7080, 'BLUE', 2, 40, 'S', 2)")
+        ' The summary reads the costing's process costs and the IPO's trims as well.
+        service.ExecuteQuery("insert into tblPreCostProcessDtl (CostNo, Process, Cost_Dzn) values (708, 'WASHING', 12)")
+        service.ExecuteQuery("update tblOrderHdr set F_CostNo = 708 where IPONO = 708")
+        service.ExecuteQuery("insert into tblTrimSpec (InsertId, Spno, Ipono, OrderId, TrimId, Estimate, Amount) values (7081, 7081, 708, 7080, 1, 100, 50)")
+        Target.modCommon.gblCompId = 1
+        Using screen As New Target.FormMerchandiserSummaryReport, dialogs As New Dialogs()
+            screen.Show()
+            Find(screen, "TextBoxBuyer").Tag = 79
+            Click(screen, "ButtonLoad")
+            Dim grid = Find(screen, "GridMerchandiserOrderSummay15A")
+            grid.Row = grid.MaxRows
+            grid.Col = 13
+            Assert.Equal("10", grid.Text)
+        End Using
+    End Sub
+
     ' The Excel order sheet (Excel_Reports.OrderSheetPrint) of an IPO: a line a colour with its
     ' quantity in each size, the factory of its work order, and the packing instructions, saved in
     ' the folder the report window's Change Path set.
