@@ -349,8 +349,8 @@ Partial Public Class FrmPreCosting
                         .Col = 8 : CostDr("Rate_UOMId") = Val(.CellTag)
                         .Col = 9 : CostDr("Currc") = Trim(.Text)
                         .Col = 10 : CostDr("Cost_Dzn") = Val(.Text)
-                        ' MainFabric is "Y" only when the cell value equals 1.
-                        .Col = 11 : CostDr("MainFabric") = IIf(.Value = 1, "Y", "N")
+                        ' MainFabric is "Y" only when the cell value equals 1; an unticked cell reads "".
+                        .Col = 11 : CostDr("MainFabric") = IIf(Val(.Value) = 1, "Y", "N")
                         .Col = 12 : CostDr("GroupList") = Trim(.Text)
                         .Col = 13 : CostDr("Source") = Trim(.Text)
                         .Col = 14 : CostDr("SupplierId") = Val(.CellTag)

@@ -48,11 +48,17 @@ create table tblFactoryCostProcessDtl as select * from tblPreCostProcessDtl wher
 create table tblFactoryCostBreakDownDtl as select * from tblPreCostBreakDownDtl where 0;
 create table tblFactoryCostDocAttachDtl as select * from tblPreCostDocAttachDtl where 0;
 
--- An amendment keeps the reason, who and when, and the header as it stood before.
+-- An amendment keeps the reason, who and when, and the header as it stood before (with the
+-- costing's number, date, style, order, buyer and flags that the Amend No lookups list).
 create table tblPreCostAmendHdr (
   CostNo integer, AmendNo integer, AmendDt text, AmendReason text, Amendby text,
-  FabricCost real, TrimCost real, ProcessCost real, ArrivedPrice_Buyer real, ArrivedPrice_Factory real);
+  FabricCost real, TrimCost real, ProcessCost real, ArrivedPrice_Buyer real, ArrivedPrice_Factory real,
+  CostsNo integer, CostDt text, Style text, OrderNo text, BuyerID integer, Amended text, AppFlag text, ImageId integer);
 create table tblFactoryCostAmendHdr as select * from tblPreCostAmendHdr where 0;
+create view preCostAmendHdr as
+  select A.*, ifnull(B.Buyer,'') as Buyer, ifnull(G.Garment,'') as Garment
+  from tblPreCostAmendHdr A left join tblBuyerMst B on B.BuyerId = A.BuyerID
+  left join tblPreCostHdr H on H.CostNo = A.CostNo left join tblGarmentMst G on G.GarmentId = H.GarmentId;
 
 -- The costing lists the lookups show.
 create view preCostHdr as

@@ -8,10 +8,23 @@ Partial Public Class Operations
     ''' <summary>
     ''' Pre costing save (FrmPreCosting): the DataSet's XML holds tblPreCostHdr and its detail
     ''' tables; the header's OpType says New, Edit or Delete. Answers the costing's number and its
-    ''' key, or "0" and the error.
+    ''' key, or "0" and the error. A pre costing saved approved (AppFlag Y, as Pre Costing Approval
+    ''' sends it) begins its factory costing, which the Factory Costing screen cannot start: the same
+    ''' sheet kept as a new factory costing whose Ref_CostNo (the screen's P.CostNo) is the pre
+    ''' costing's number, once for each pre costing.
     ''' </summary>
     Public Shared Function bPreCostingSave(ByVal c As SoapCall) As Object
-        Return SaveCosting(XmlArg(c, "xmlDoc"), IIf(c.Text("BoolFactory") = "true", "tblFactoryCost", "tblPreCost"))
+        Dim ds = XmlArg(c, "xmlDoc"), factory = c.Text("BoolFactory") = "true"
+        Dim hdr = ds.Tables("tblPreCostHdr").Rows(0), begins = Not factory AndAlso Db.Text(hdr("OpType")) <> "Delete" AndAlso Db.Text(hdr("AppFlag")) = "Y"
+        Dim saved = SaveCosting(ds, IIf(factory, "tblFactoryCost", "tblPreCost"))
+        Dim p As New Dictionary(Of String, Object)
+        p("@Sno") = Val(saved(0))
+        If begins AndAlso Val(saved(0)) <> 0 AndAlso Db.Run("select CostNo from tblFactoryCostHdr where Ref_CostNo = @Sno", p).Tables(0).Rows.Count = 0 Then
+            hdr("OpType") = "New"
+            hdr("Ref_CostNo") = saved(0)
+            SaveCosting(ds, "tblFactoryCost")
+        End If
+        Return saved
     End Function
 
     ''' <summary>
@@ -30,7 +43,8 @@ Partial Public Class Operations
             Dim p As New Dictionary(Of String, Object)
             Select Case Db.Text(hdr("OpType"))
                 Case "New"
-                    key = Val(Db.Text(Db.Run("select ifnull(max(CostNo),0) + 1 from " & prefix & "Hdr", Nothing).Tables(0).Rows(0)(0)))
+                    ' One numbering for pre and factory costings: a costing's key names one of them.
+                    key = Val(Db.Text(Db.Run("select max((select ifnull(max(CostNo),0) from tblPreCostHdr), (select ifnull(max(CostNo),0) from tblFactoryCostHdr)) + 1", Nothing).Tables(0).Rows(0)(0)))
                     sno = Val(Db.Text(Db.Run("select ifnull(max(CostSno),0) + 1 from " & prefix & "Hdr", Nothing).Tables(0).Rows(0)(0)))
                 Case Else
                     p("@CostNo") = key
@@ -178,7 +192,7 @@ Partial Public Class Operations
                              p("@AmendNo") = Val(Db.Text(Db.Run("select ifnull(max(AmendNo),0) + 1 from " & prefix & "AmendHdr where CostNo = @CostNo", p).Tables(0).Rows(0)(0)))
                              Return Db.Run(
                                  "insert into " & prefix & "AmendHdr select CostNo, @AmendNo, date('now','localtime'), @Reason, @By, FabricCost, TrimCost," &
-                                 " ProcessCost, ArrivedPrice_Buyer, ArrivedPrice_Factory from " & prefix & "Hdr where CostNo = @CostNo;" & kept.ToString() &
+                                 " ProcessCost, ArrivedPrice_Buyer, ArrivedPrice_Factory, CostSno, CostDt, Style, Orderno, BuyerId, Amended, AppFlag, ImageID from " & prefix & "Hdr where CostNo = @CostNo;" & kept.ToString() &
                                  "update " & prefix & "Hdr set Amended = 'Y', Amendedcount = ifnull(Amendedcount,0) + 1 where CostNo = @CostNo;" &
                                  "select @AmendNo", p)
                          End Function)
@@ -187,7 +201,8 @@ Partial Public Class Operations
     ''' <summary>
     ''' The cost review (frmcostreview): each table followed by a one-row table that names it:
     ''' tblNoofAmends (the amendments and the current cost), tblCostingSummary (the break down
-    ''' rows of each, by row then amendment, the current one as amendment 100), tblFabricDetails
+    ''' rows of each, by row then amendment, the current one as amendment 100; the reviews read them
+    ''' by place, laid out without the sheet's Paid By Torsatra row, so that row is left out), tblFabricDetails
     ''' (the groups' main fabrics), tblTrimsDetailsValues and the process rows the same way, and
     ''' the header.
     ''' </summary>
@@ -214,7 +229,7 @@ Partial Public Class Operations
         sqls.Add(New KeyValuePair(Of String, String)("tblCostingSummary", "select D.CostBreakDown, D.Group1, D.Group2, D.Group3, D.Group4, D.Slno, D.AmendNo," &
             " case cast(H.CnfGroup as integer) when 2 then D.Group2 when 3 then D.Group3 when 4 then D.Group4 else D.Group1 end as Groups, max(1, ifnull(cast(H.CnfGroup as integer),1)) as CnfGroup," &
             " ifnull(" & String.Format(mainFabric, "Cons") & ",0) as Cons, ifnull(" & String.Format(mainFabric, "Rate") & ",0) as Rate" &
-            String.Format(versions, prefix & "BreakDownDtl", prefix & "AmendBreakDownDtl") & " join " & prefix & "Hdr H on H.CostNo = @CostNo order by D.Slno, D.AmendNo"))
+            String.Format(versions, prefix & "BreakDownDtl", prefix & "AmendBreakDownDtl") & " join " & prefix & "Hdr H on H.CostNo = @CostNo where D.CostBreakDown <> 'Paid By Torsatra(Pcs)' order by D.Slno, D.AmendNo"))
         sqls.Add(New KeyValuePair(Of String, String)("tblFabricDetails", "select " & String.Join(", ", groups) & " from " & prefix & "FabricDtl D left join tblFabricMst F on F.FabId = D.FabId where D.CostNo = @CostNo"))
         sqls.Add(New KeyValuePair(Of String, String)("tblTrimsDetailsValues", "select D.Slno, ifnull(I.ItemDesc,'') as ItemDesc, D.Cons, D.Rate, D.Cost_Dzn, D.AmendNo" &
             String.Format(versions, prefix & "TrimDtl", prefix & "AmendTrimDtl") & " left join tblTrimMst I on I.TrimId = D.TrimId order by D.Slno, D.AmendNo"))

@@ -27,6 +27,7 @@ Public Class CostingTests
             server.Service().ExecuteQuery(query)
         Next
         Target.gblCompDet.CompanyId = 1
+        Target.gblCompId = 1
         Target.gblCompDet.Company = "TARGET GARMENTS"
         Target.gblUserId = 1
         Target.gblUserName = "ADMIN"
@@ -182,13 +183,22 @@ Public Class CostingTests
         End With
     End Sub
 
-    ' Pre costing: New, the sheet filled in, Save; the costing is found again by its number through
-    ' the screen's help and reads back in a new screen, and Delete removes it.
+    ' Pre costing: New, the sheet filled in with a second fabric like the first, its main-fabric box
+    ' left unticked, Save; the costing is found again by its number through the screen's help and reads
+    ' back in a new screen, and Delete removes it.
     <Fact>
     Public Sub APreCostingIsSavedReadBackAndDeleted()
         Dim f As New Target.FrmPreCosting With {.Tag = "precost"}
         f.Show()
         FillIn(f, "ST-900")
+        With Find(Of AxFPSpread.AxvaSpread)(f, "GrdFabric")
+            For col = 1 To 13
+                .Row = 1 : .Col = col
+                Dim text = .Text, tag = .CellTag
+                .Row = 2
+                If col <> 11 Then .Text = text : .CellTag = tag
+            Next
+        End With
         Dim said = Answering(Sub() Click(f, "Save"), "No", "OK")
         Dim service = Server.Service()
         Dim saved = Rows(service, "select CostNo, CostSno, Style, BuyerId, CostDt from tblPreCostHdr where Style = 'ST-900'")
@@ -196,8 +206,9 @@ Public Class CostingTests
         Assert.Contains("Record Added", said)
         Assert.Equal(Today.ToString("yyyy-MM-dd"), saved.Rows(0)("CostDt"))
         Dim costNo = CInt(saved.Rows(0)("CostNo"))
-        Dim fabric = Rows(service, "select FabId, Cons, Cost_Dzn, GroupList from tblPreCostFabricDtl where CostNo = " & costNo)
-        Assert.Equal("501|2.5|7.5|Group1", String.Join("|", fabric.Rows(0).ItemArray))
+        Dim fabric = Rows(service, "select FabId, Cons, Cost_Dzn, GroupList, MainFabric from tblPreCostFabricDtl where CostNo = " & costNo & " order by Slno")
+        Assert.Equal("501|2.5|7.5|Group1|Y", String.Join("|", fabric.Rows(0).ItemArray))
+        Assert.Equal("N", fabric.Rows(1)("MainFabric"))
         f.Close()
 
         Dim again As New Target.FrmPreCosting With {.Tag = "precost"}
@@ -225,8 +236,7 @@ Public Class CostingTests
         f.Close()
         Dim again As New Target.FrmPreCosting With {.Tag = tag}
         again.Show()
-        Dim table = IIf(tag = "factory", "tblFactoryCostHdr", "tblPreCostHdr")
-        again.EditRetrive(CInt(Rows(Server.Service(), "select CostNo from " & table & " where Style = '" & style & "'").Rows(0)(0)))
+        again.EditRetrive(CInt(Rows(Server.Service(), "select CostNo from tblPreCostHdr where Style = '" & style & "'").Rows(0)(0)))
         Return again
     End Function
 
@@ -246,47 +256,123 @@ Public Class CostingTests
         f.Close()
     End Sub
 
-    ' Factory costing: the same sheet under the Factory Costing menu is kept as a factory costing,
-    ' and an amendment keeps the costing as it stood; the factory cost review then shows the
-    ' amendment beside the current cost, and the factory costing approval lists it.
-    <Fact>
-    Public Sub AFactoryCostingIsSavedAmendedAndReviewed()
-        Dim f = SaveCosting("factory", "ST-902")
-        Dim costNo = CInt(Find(Of TextBox)(f, "txtCostNo").Tag)
-        Assert.Equal("ST-902", Find(Of TextBox)(f, "txtStyle").Text)
-        Click(f, "Edit")
-        Find(Of CheckBox)(f, "ChkAmendment").Checked = True
-        Dim said = Answering(Sub() Click(f, "Save"), "No", "OK")
-        Assert.Contains("Amendment No : 1", said)
-        Assert.Contains("Record Updated", said)
-        ' The sheet sent for approval names the amendment and sums the trims the factory pays.
-        Dim sent = f.CrystalForAttachment1(costNo, 1)
-        Assert.Equal("Amend By : ADMIN", sent.Parameters().Find(Function(p) p.Key = "Amendedby").Value.Split(","c).Last().Trim())
-        Assert.EndsWith("1.200", sent.Parameters().Find(Function(p) p.Key = "Trims_GTotal").Value)
-        f.Close()
-        Dim review As New Target.frmFactorycostreview
-        review.Show()
-        Find(Of TextBox)(review, "txtcostNo").Tag = costNo
-        Assert.Empty(Answering(Sub() CType(review.Controls.Find("cmdExecute", True)(0), Button).PerformClick(), "OK"))
-        Dim summary = Find(Of AxFPSpread.AxvaSpread)(review, "grdCostSummary")
-        Assert.Equal(3, summary.MaxCols)
-        review.Close()
-
-        Dim app As New Target.frmFactoryCostingStatusApp With {.Tag = "FC"}
+    ' An approval list (PreCosting or FactoryCosting Approval) shows the costing of the style, and a
+    ' double click opens its sheet for the approver.
+    Private Function OpenFromApprovalList(ByVal app As Form, ByVal style As String) As Target.FrmPreCosting
         app.Show()
-        Answering(Sub() GetType(Target.frmFactoryCostingStatusApp).GetMethod("CostStatus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing), "OK")
+        Answering(Sub() app.GetType().GetMethod("CostStatus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing), "OK")
         Dim grid As Object = app.Controls.Find("GrdDetails", True)(0)
         Dim styles As New List(Of String)
         For r = 1 To grid.MaxRows
             grid.Row = r : grid.Col = 4
             styles.Add(grid.Text)
         Next
-        Assert.Contains("ST-902", styles)
+        Assert.Contains(style, styles)
+        grid.SetActiveCell(4, styles.IndexOf(style) + 1)
+        app.GetType().GetMethod("GrdDetails_DblClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, {grid, New AxFPUSpreadADO._DSpreadEvents_DblClickEvent(4, styles.IndexOf(style) + 1)})
+        Dim sheet = Application.OpenForms.OfType(Of Target.FrmPreCosting)().Last()
+        Assert.Equal(style, Find(Of TextBox)(sheet, "txtStyle").Text)
+        Return sheet
+    End Function
+
+    ' Factory costing: PreCosting Approval lists the pre costing and the approver approves its group
+    ' on the sheet, which begins its factory costing; under Factory Costing, Search finds it, showing
+    ' the pre costing's number (P.CostNo), and it is saved, approved under FactoryCosting Approval
+    ' and amended, which leaves the pre costing's approved prices as they were. The Factory Order
+    ' Sheet of an order made on the pre costing finds the approved factory costing; the factory cost
+    ' review shows the amendment beside the current cost, with the sheet's own markup and buyer
+    ' prices, and the Factory Costing Print's Amend No lookup lists it.
+    <Fact>
+    Public Sub AFactoryCostingBeginsFromTheApprovedPreCosting()
+        Dim service = Server.Service()
+        Dim pre = SaveCosting("precost", "ST-902")
+        Dim preNo = pre.Controls.Find("txtCostNo", True)(0).Tag, preSno = pre.Controls.Find("txtCostNo", True)(0).Text
+        pre.Close()
+        Dim app As New Target.frmCostingStatusApp With {.Tag = "C"}
+        Dim sheet = OpenFromApprovalList(app, "ST-902")
+        Click(sheet, "Edit")
+        Find(Of RadioButton)(sheet, "RbtnG1").Checked = True
+        Assert.Contains("Record Updated", Answering(Sub() Click(sheet, "Save"), "No", "OK"))
         app.Close()
+        Dim approved = Rows(service, "select AppFlag, App_UserId, CnfGroup, ArrivedPrice_Buyer, ArrivedPrice_Factory from tblPreCostHdr where CostNo = " & preNo)
+        Assert.Equal("Y|1|1", String.Join("|", approved.Rows(0).ItemArray.Take(3)))
+
+        Dim f As Target.FrmPreCosting = Nothing
+        Dim search = Sub()
+                         f = New Target.FrmPreCosting With {.Tag = "factory"}
+                         f.Show()
+                         Find(Of TextBox)(f, "txtCostNo").Text = Rows(service, "select CostSno from tblFactoryCostHdr where Ref_CostNo = " & preSno).Rows(0)(0)
+                         Answering(Sub() Click(f, "Help"), "OK")
+                     End Sub
+        search()
+        Assert.Equal(preSno & "|ST-902", Find(Of TextBox)(f, "TextBoxRefNo").Text & "|" & Find(Of TextBox)(f, "txtStyle").Text)
+        Dim costNo = CInt(Find(Of TextBox)(f, "txtCostNo").Tag)
+        Click(f, "Edit")
+        Assert.Contains("Record Updated", Answering(Sub() Click(f, "Save"), "No", "OK"))
+        f.Close()
+        Dim factoryApp As New Target.frmFactoryCostingStatusApp With {.Tag = "FC"}
+        sheet = OpenFromApprovalList(factoryApp, "ST-902")
+        Click(sheet, "Edit")
+        Find(Of CheckBox)(sheet, "ChckApp").Checked = True
+        Assert.Contains("Record Updated", Answering(Sub() Click(sheet, "Save"), "No", "OK"))
+        factoryApp.Close()
+        Assert.Equal("Y", Rows(service, "select Approved from tblFactoryCostHdr where CostNo = " & costNo).Rows(0)(0))
+
+        service.ExecuteQuery("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType, F_CostNo) values (902, 1, 501, 'B', " & preNo & ")")
+        service.ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, Qty, Rate) values (9020, 902, 1, 501, 'PO-902', 100, 3)")
+        Dim order As New Target.frmWorkOrder With {.Tag = "Normal"}
+        order.Show()
+        order.Controls.Find("txtIpoNo", True)(0).Text = "902"
+        Assert.True(GetType(Target.frmWorkOrder).GetMethod("ReteriveFactoryPriceValidation", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(order, Nothing))
+        order.Close()
+
+        search()
+        Click(f, "Edit")
+        Assert.True(Find(Of CheckBox)(f, "ChkAmendment").Checked)
+        Dim said = Answering(Sub() Click(f, "Save"), "No", "OK")
+        Assert.Contains("Amendment No : 1", said)
+        Assert.Contains("Record Updated", said)
+        Assert.Equal(String.Join("|", approved.Rows(0).ItemArray), String.Join("|", Rows(service, "select AppFlag, App_UserId, CnfGroup, ArrivedPrice_Buyer, ArrivedPrice_Factory from tblPreCostHdr where CostNo = " & preNo).Rows(0).ItemArray))
+        Assert.Equal(0, Rows(service, "select CostNo from tblPreCostHdr where CostNo = " & costNo).Rows.Count)
+        ' The sheet sent for approval names the amendment and sums the trims the factory pays.
+        Dim sent = f.CrystalForAttachment1(costNo, 1)
+        Assert.Equal("Amend By : ADMIN", sent.Parameters().Find(Function(p) p.Key = "Amendedby").Value.Split(","c).Last().Trim())
+        Assert.EndsWith("1.200", sent.Parameters().Find(Function(p) p.Key = "Trims_GTotal").Value)
+        f.Close()
+
+        Dim review As New Target.frmFactorycostreview
+        review.Show()
+        Find(Of TextBox)(review, "txtcostNo").Tag = costNo
+        Assert.Empty(Answering(Sub() CType(review.Controls.Find("cmdExecute", True)(0), Button).PerformClick(), "OK"))
+        Dim summary = Find(Of AxFPSpread.AxvaSpread)(review, "grdCostSummary")
+        Assert.Equal(3, summary.MaxCols)
+        Assert.Equal(SheetRows("tblFactoryCostBreakDownDtl", costNo), ReviewRows(summary, 3))
+        review.Close()
+
+        ' Factory Costing Print's Amend No lookup (F2), for the costing picked.
+        Dim amendment As Target.clsGblSearch.Costtype
+        Answering(Sub() amendment = New Target.clsGblSearch().FactryCostingAmendHelp("", " And CostNo = " & costNo), "OK")
+        Assert.Equal("1|ST-902", amendment.AmendNo & "|" & amendment.Style)
     End Sub
 
+    ' The sheet's Markup %, Buyer Price(Dzn) and (Pcs) rows as saved, and as a cost review's column
+    ' shows them (its Markup %, Buyer Cost(Dzn) and (Pcs) rows).
+    Private Function SheetRows(ByVal table As String, ByVal costNo As Integer) As String
+        Return String.Join("|", Rows(Server.Service(), "select Group1 from " & table & " where CostNo = " & costNo & " and Slno in (9, 10, 12) order by Slno").Rows.Cast(Of DataRow).Select(Function(r) Val(r(0)).ToString("0.000")))
+    End Function
+
+    Private Shared Function ReviewRows(ByVal summary As AxFPSpread.AxvaSpread, ByVal col As Integer) As String
+        Dim shown As New List(Of String)
+        For Each row In {9, 10, 11}
+            summary.Row = row : summary.Col = col
+            shown.Add(Val(summary.Text).ToString("0.000"))
+        Next
+        Return String.Join("|", shown)
+    End Function
+
     ' Pre Costing Review: an amended pre costing shows the amendment and the current cost side by
-    ' side, four groups each.
+    ' side, four groups each, with the sheet's own markup and buyer prices; Pre Costing Print's Amend
+    ' No lookup lists the amendment.
     <Fact>
     Public Sub AnAmendedPreCostingShowsInTheCostReview()
         Dim f = SaveCosting("precost", "ST-908")
@@ -301,37 +387,11 @@ Public Class CostingTests
         Assert.Empty(Answering(Sub() CType(review.Controls.Find("cmdExecute", True)(0), Button).PerformClick(), "OK"))
         Dim summary = Find(Of AxFPSpread.AxvaSpread)(review, "grdCostSummary")
         Assert.Equal(9, summary.MaxCols)
+        Assert.Equal(SheetRows("tblPreCostBreakDownDtl", costNo), ReviewRows(summary, 6))
         review.Close()
-    End Sub
-
-    ' Costing approval: the list shows the company's costings, and a double click opens the sheet
-    ' that the approver approves.
-    <Fact>
-    Public Sub TheApprovalListShowsTheSavedCosting()
-        SaveCosting("precost", "ST-903").Close()
-        Dim app As New Target.frmCostingStatusApp With {.Tag = "C"}
-        app.Show()
-        Answering(Sub() GetType(Target.frmCostingStatusApp).GetMethod("CostStatus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing), "OK")
-        Dim grid As Object = app.Controls.Find("GrdDetails", True)(0)
-        Dim styles As New List(Of String)
-        For r = 1 To grid.MaxRows
-            grid.Row = r : grid.Col = 4
-            styles.Add(grid.Text)
-        Next
-        Assert.Contains("ST-903", styles)
-
-        ' The approver opens the costing from the list, picks the approved group and saves it.
-        grid.SetActiveCell(4, styles.IndexOf("ST-903") + 1)
-        GetType(Target.frmCostingStatusApp).GetMethod("GrdDetails_DblClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, {grid, New AxFPUSpreadADO._DSpreadEvents_DblClickEvent(4, styles.IndexOf("ST-903") + 1)})
-        Dim sheet = Application.OpenForms.OfType(Of Target.FrmPreCosting)().Last()
-        Assert.Equal("ST-903", Find(Of TextBox)(sheet, "txtStyle").Text)
-        Click(sheet, "Edit")
-        Find(Of RadioButton)(sheet, "RbtnG1").Checked = True
-        Dim said = Answering(Sub() Click(sheet, "Save"), "No", "OK")
-        Assert.Contains("Record Updated", said)
-        Dim approved = Rows(Server.Service(), "select AppFlag, App_UserId, CnfGroup from tblPreCostHdr where Style = 'ST-903'")
-        Assert.Equal("Y|1|1", String.Join("|", approved.Rows(0).ItemArray))
-        app.Close()
+        Dim amendment As Target.clsGblSearch.Costtype
+        Answering(Sub() amendment = New Target.clsGblSearch().preCostingAmendHelp("", " And CostNo = " & costNo), "OK")
+        Assert.Equal("1|ST-908|NORDIC WEAR", amendment.AmendNo & "|" & amendment.Style & "|" & amendment.Buyer)
     End Sub
 
     ' Budget Input: New, a buyer's months entered (the row total is the screen's), Save; the budget
