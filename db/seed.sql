@@ -1,11 +1,12 @@
--- The least data a start needs: one company, one unit, one user to log in with (ADMIN, password
--- admin) and that user's rights to every menu item
+-- The least data a start needs: one company with its financial year (which the costings keep and
+-- their Search lists by), one unit, one user to log in with (ADMIN, password admin) and that
+-- user's rights to every menu item
 -- that has a name of its own (the items named "X" stay hidden).
 insert into tblCompanyMst (CompanyId, Company, ShCode, Addr1, City, State, Country)
   values (1, 'TARGET GARMENTS', 'TG', 'No. 1, Main Road', 'Tiruppur', 'Tamil Nadu', 'India');
 insert into tblGenMst (AccId, AccName, AccType, ShCode) values (1, 'MAIN UNIT', 'U', 'MU');
 insert into tblUserMst (UserId, UserCode, UserName, Password, Dept) values (1, 'ADMIN', 'Administrator', 'admin', 'ADMIN');
-insert into tblParameters (CompanyId) values (1);
+insert into tblParameters (CompanyId, FinYear) values (1, '2026');
 insert into tblUserRights (UserId, MenuName, SlNo) values
   (1, 'mnuAdmin', 1), (1, 'mnuUserrights', 2), (1, 'MenuItemTermsAndConditions', 3),
   (1, 'mnuParamConfig', 4), (1, 'mnuSepAd1', 5), (1, 'mnuUser', 6), (1, 'mnuLogOff', 7),

@@ -22,8 +22,7 @@ Public Class CostingTests
                          "insert into tblFabricMst (FabId, ItemCode) values (501, 'POPLIN 40S')",
                          "insert into tblTrimMst (TrimId, ItemCode, ItemDesc, UOMId, RateUOMId, Rate, Currency, Active, ItemType, CatId) values (501, 'BTN18', 'BUTTON 18L', 501, 501, 0.1, 'USD', 'Y', 'BUTTON', 501)",
                          "insert into tblCatMst (CatId, CatDesc) values (501, 'ACCESSORIES')",
-                         "insert into tblSalesCountryMst (CountryId, CountryName) values (501, 'NORWAY')",
-                         "update tblParameters set FinYear = '2026' where CompanyId = 1"}
+                         "insert into tblSalesCountryMst (CountryId, CountryName) values (501, 'NORWAY')"}
             server.Service().ExecuteQuery(query)
         Next
         Target.gblCompDet.CompanyId = 1
