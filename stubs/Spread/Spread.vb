@@ -753,7 +753,15 @@ Namespace AxFPSpread
             End Set
         End Property
 
+        ' A move the program makes raises LeaveCell as the user's does (and may be cancelled by it).
         Public Sub SetActiveCell(ByVal col As Integer, ByVal row As Integer)
+            EndEdit(True)
+            Dim lc As New _DSpreadEvents_LeaveCellEvent(mActiveCol, mActiveRow, col, row, False)
+            If col <> mActiveCol OrElse row <> mActiveRow Then RaiseEvent LeaveCell(Me, lc)
+            If Not lc.cancel Then MakeActive(col, row)
+        End Sub
+
+        Private Sub MakeActive(ByVal col As Integer, ByVal row As Integer)
             EndEdit(True)
             mActiveCol = Math.Max(1, Math.Min(col, Math.Max(1, mMaxCols)))
             mActiveRow = Math.Max(1, Math.Min(row, Math.Max(1, mMaxRows)))
@@ -1174,7 +1182,7 @@ Namespace AxFPSpread
                 RaiseEvent LeaveRow(Me, lr)
                 If lr.cancel Then Return
             End If
-            SetActiveCell(col, row)
+            MakeActive(col, row)
             RaiseEvent SelChange(Me, New _DSpreadEvents_SelChangeEvent(mActiveCol, mActiveRow, mActiveCol, mActiveRow, mActiveCol, mActiveRow))
         End Sub
 
@@ -1323,6 +1331,10 @@ Namespace AxFPSpread
         End Sub
 
         Private Sub mEdit_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles mEdit.Leave, mCombo.Leave
+            ' Mono leaves the focused control of an MDI child when the child is made active again (a
+            ' dialog or message box closed) and then focuses it again: the editor stays open for that.
+            Dim f = FindForm()
+            If f IsNot Nothing AndAlso f.ActiveControl Is sender AndAlso f.MdiParent IsNot Nothing AndAlso f.MdiParent.ActiveControl Is f Then Return
             If mEditing Is sender Then EndEdit(True, False)
         End Sub
 #End Region

@@ -603,6 +603,23 @@ Public Class OrdersTests
         Assert.Equal(0, Server.Service().tBuyerOrderRetrieve(CInt(ipo)).Tables(0).Rows.Count)
     End Sub
 
+    ' Buyer Order: an order line's Qty left by the arrow key (the screen moves the cell itself) gets
+    ' the costing's rate in its blank Rate.
+    <Fact>
+    Public Sub LeavingAnOrderLinesQuantityFillsItsRateFromTheCosting()
+        Using f As New Target.frmBuyerOrder, boxes As New Dialogs()
+            f.Show()
+            Member(f, "txtCostNo").Tag = 1
+            Member(f, "txtCostRate").Text = "12.5"
+            Dim grid = Member(f, "fpDetail")
+            grid.SetActiveCell(6, 2)
+            grid.Row = 2 : grid.Col = 6 : grid.Text = "200"
+            Run(f, "fpDetail_KeyDownEvent", grid, New AxFPSpreadADO._DSpreadEvents_KeyDownEvent(Keys.Right, 0))
+            grid.Row = 2 : grid.Col = 8
+            Assert.Equal(12.5, Val(grid.Text))
+        End Using
+    End Sub
+
     ' A buyer order repeated from another (Repeat IPO: its lines still carry the OrderIds they were
     ' copied from) is saved as a new IPO with lines of its own; the first IPO keeps its line.
     <Fact>
