@@ -15,12 +15,12 @@ select H.WoNo as Wono, D.IPONO as IpoNO, ifnull(D.OrderNo, '') as OrderNo, strft
  where H.WoNo in (select C.Wono from tblDlyProdColorDtl C join ProdHdr P on P.ProdNo = C.ProdNo);
 drop table if exists temp.ProdQty;
 create temp table ProdQty as
-select W.WoNo, W.Color, W.ColorSlNo, W.ASize, W.SizeSlNo,
-       W.WoQty - ifnull((select sum(V.nQty) from DlyProdSizeView V where V.ProdProcessId = @ProdProcessId and V.ProdNo <> @ProdNo
+select W.WoNo, W.Color, min(W.ColorSlNo) as ColorSlNo, W.ASize, min(W.SizeSlNo) as SizeSlNo,
+       sum(W.WoQty) - ifnull((select sum(V.nQty) from DlyProdSizeView V where V.ProdProcessId = @ProdProcessId and V.ProdNo <> @ProdNo
                             and V.Wono = W.WoNo and V.Color = W.Color and V.ASize = W.ASize), 0) as TotalQty,
        ifnull((select sum(V.nQty) from DlyProdSizeView V where V.ProdNo = @ProdNo and V.Wono = W.WoNo and V.Color = W.Color
                   and V.ASize = W.ASize), 0) as EnterQty
-  from tblWoDtl W where W.WoNo in (select Wono from ProdWo);
+  from tblWoDtl W where W.WoNo in (select Wono from ProdWo) group by W.WoNo, W.Color, W.ASize;
 select 'Wono' where exists (select 1 from ProdHdr);
 select * from ProdWo order by Wono;
 select 'Size' where exists (select 1 from ProdHdr);

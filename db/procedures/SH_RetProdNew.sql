@@ -14,10 +14,10 @@ select H.WoNo as Wono, D.IPONO as IpoNO, ifnull(D.OrderNo, '') as OrderNo, strft
    and (@UnitId = 0 or H.UnitId = @UnitId);
 drop table if exists temp.ProdQty;
 create temp table ProdQty as
-select W.WoNo, W.Color, W.ColorSlNo, W.ASize, W.SizeSlNo,
-       W.WoQty - ifnull((select sum(V.nQty) from DlyProdSizeView V where V.ProdProcessId = @ProcessId and V.Wono = W.WoNo
+select W.WoNo, W.Color, min(W.ColorSlNo) as ColorSlNo, W.ASize, min(W.SizeSlNo) as SizeSlNo,
+       sum(W.WoQty) - ifnull((select sum(V.nQty) from DlyProdSizeView V where V.ProdProcessId = @ProcessId and V.Wono = W.WoNo
                                                                    and V.Color = W.Color and V.ASize = W.ASize), 0) as WoQty
-  from tblWoDtl W where W.WoNo in (select Wono from ProdWo);
+  from tblWoDtl W where W.WoNo in (select Wono from ProdWo) group by W.WoNo, W.Color, W.ASize;
 select 'Wono' where exists (select 1 from ProdWo);
 select * from ProdWo order by Wono;
 select 'Size' where exists (select 1 from ProdWo);

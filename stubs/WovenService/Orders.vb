@@ -404,7 +404,11 @@ Partial Public Class Operations
             Dim key As New Dictionary(Of String, Object) From {{"@WoNo", woNo}}
             Db.Run("delete from tblWoDtl where WoNo = @WoNo; delete from tblWoHdr where WoNo = @WoNo", key)
             ' The sheet sends its confirmed cost as ConfimCost; the lookup reads it back as ConfirmCost.
-            InsertRow("tblWoHdr", hdr, New Dictionary(Of String, Object) From {{"WoNo", woNo}, {"ConfirmCost", Val(Field(hdr, "ConfimCost").ToString)}})
+            ' A sheet made from the IPO list, or found again, sends no OrderId: it keeps its first
+            ' line's order, which the production entry's lookups join on.
+            Dim orderId = Val(Field(hdr, "OrderId").ToString)
+            If orderId = 0 AndAlso ds.Tables.Count > 1 AndAlso ds.Tables(1).Rows.Count > 0 Then orderId = Val(Field(ds.Tables(1).Rows(0), "OrderId").ToString)
+            InsertRow("tblWoHdr", hdr, New Dictionary(Of String, Object) From {{"WoNo", woNo}, {"ConfirmCost", Val(Field(hdr, "ConfimCost").ToString)}, {"OrderId", orderId}})
             If ds.Tables.Count > 1 Then
                 For Each r As DataRow In ds.Tables(1).Rows
                     InsertRow("tblWoDtl", r, New Dictionary(Of String, Object) From {{"WoNo", woNo}})

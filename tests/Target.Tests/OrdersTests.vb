@@ -273,6 +273,52 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    ' A Factory Order Sheet made from the IPO list (Style unticked, no order picked) of an IPO of two
+    ' lines in one colour: Logistics > Production Entry lays it out with its order and both lines'
+    ' quantities of the colour.
+    <Fact>
+    Public Sub AnIpoListFactoryOrderSheetLaysOutInProductionEntry()
+        Dim orderId = NewOrder("WOP-1", 30)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Server.Service().ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, Qty, Rate, OrderDt, ShipDt, FacDelDt, OrderSLNo, Style) select OrderId + 1, IPONO, CompanyId, BuyerId, 'WOP-2', 20, Rate, OrderDt, ShipDt, FacDelDt, 2, Style from tblOrderDtl where OrderId = " & orderId)
+        For Each line In {orderId, orderId + 1}
+            Dim qty = If(line = orderId, 30, 20)
+            Dim assort As New DataSet
+            assort.Tables.Add(Table("tblAssortHdr", "Orderid", line, "Color", "TEAL", "ColorSlNo", 1, "Qty", qty, "OrderQty", qty, "AssortType", "S", "ColorId", 75))
+            assort.Tables.Add(Table("tblAssortDtl", "Orderid", line, "Color", "TEAL", "ColorSlNo", 1, "Qty", qty, "OrderQty", qty, "ASize", "M", "SizeSlNo", 1, "ColorId", 75, "SizeId", 16))
+            Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        Next
+        Using f As New Target.frmWorkOrder With {.Tag = "Normal"}, boxes As New Dialogs("Yes", "OK", "No")
+            f.Show()
+            Click(f, "Add")
+            Member(f, "txtIpoNo").Text = ipo
+            Member(f, "txtFactoryUnit").Tag = 1 : Member(f, "txtWoDate").Text = Today.ToShortDateString()
+            Run(f, "RetrieveForNew", CLng(ipo))
+            With Member(f, "grdDetails")
+                For Each row In {2, 6}
+                    .Row = row : .Col = Member(f, "COLRATE") : .Text = "2"
+                    .Col = Member(f, "COLBuyerPrice") : .Text = "2.5"
+                    .Col = Member(f, "COLFactoryDelDate") : .Text = Today.AddDays(30).ToShortDateString()
+                Next
+            End With
+            Click(f, "Save")
+            Assert.True(boxes.Seen.Any(Function(m) m.Contains("Record Saved")), String.Join(" / ", boxes.Seen))
+        End Using
+        Server.Service().ExecuteQuery("insert into tblProdProcessMst (ProdProcessId, ProdName, Type) values (9601, 'Stitching', 'S')")
+        Target.modCommon.gDate = CStr(Today)
+        Using f As New Target.formStyleProdEntry, boxes As New Dialogs()
+            f.Show()
+            Click(f, "Add")
+            Member(f, "TxtProcess").Tag = 9601 : Member(f, "TxtStyleh").Text = "ST-WOP-1"
+            Member(f, "txtProdUnit").Text = "MAIN UNIT" : Member(f, "txtProdUnit").Tag = 1
+            Run(f, "BtnExecute_Click", f, EventArgs.Empty)
+            With Member(f, "grdDetails")
+                .Row = 1 : .Col = 5
+                Assert.Equal("WOP-1|50", Member(f, "txtOrderNo").Text & "|" & .Text)
+            End With
+        End Using
+    End Sub
+
     ' Request Prn > Order Sheet (FrmOrderSheet, Tag FORMAT2, Format 1): the print hands the report the IPO's lines with their
     ' colours and sizes and its packing instructions.
     <Fact>
