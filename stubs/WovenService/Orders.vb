@@ -65,7 +65,8 @@ Partial Public Class Operations
     ''' <summary>
     ''' Pairs of tables: the data, then a one-row table naming it (TableName1 the header with the
     ''' names of its masters, TableName2 the order lines, TableName3 the country split, TableName4
-    ''' the instructions, tblImage the order's picture), as frmBuyerOrder renames them.
+    ''' the instructions, tblImage the order's picture), as frmBuyerOrder renames them. A split's
+    ''' DelDt goes back as MM/dd/yyyy, which the split grid shows as dd/MM/yyyy.
     ''' </summary>
     Public Shared Function tBuyerOrderRetrieve(ByVal c As SoapCall) As Object
         Dim key As New Dictionary(Of String, Object) From {{"@IpoNo", Val(c.Text("IPONO"))}}
@@ -73,17 +74,19 @@ Partial Public Class Operations
             "select h.*, ifnull(cm.Company,'') as Company, ifnull(b.Buyer,'') as Buyer, ifnull(u.UserName,'') as UserName," &
             " ifnull(ct.Content,'') as Composition, ifnull(d.Division,'') as Division, ifnull(s.Season,'') as Season," &
             " h.F_SeasonId as SeasonId, ifnull(g.Garment,'') as Garment, h.F_GarmentId as GarmentId, ifnull(b.LeadDays,0) as BufferDays," &
-            " h.F_SampleNo as Samplesno, h.F_SampleNo as SampNo, ifnull(pc.CostSno,'') as Costsno, ifnull(pc.ArrivedPrice_Buyer,'') as CostRate, ifnull(sc.CountryName,'') as CountryName" &
+            " ifnull(sn.SamplesNo,0) as Samplesno, h.F_SampleNo as SampNo, ifnull(pc.CostSno,'') as Costsno, ifnull(pc.ArrivedPrice_Buyer,'') as CostRate, ifnull(sc.CountryName,'') as CountryName" &
             " from tblOrderHdr h left join tblCompanyMst cm on cm.CompanyId = h.CompanyId left join tblBuyerMst b on b.BuyerId = h.BuyerId" &
             " left join tblUserMst u on u.UserId = h.UserId left join tblContentMst ct on ct.ContentId = h.Composition_Id" &
             " left join tblDivMst d on d.DivId = h.Division_Id left join tblSeasonMst s on s.SeasonId = h.F_SeasonId" &
             " left join tblGarmentMst g on g.GarmentId = h.F_GarmentId left join tblSalesCountryMst sc on sc.CountryId = h.SCountryId" &
-            " left join tblPreCostHdr pc on pc.CostNo = h.F_CostNo where h.IpoNo = @IpoNo; select 'TableName1';" &
+            " left join tblPreCostHdr pc on pc.CostNo = h.F_CostNo left join tblSampleHdr sn on sn.SampNo = h.F_SampleNo where h.IpoNo = @IpoNo; select 'TableName1';" &
             "select o.*, ifnull(cn.Country,'') as Country, ifnull(st.StylishDesc,'') as Stylish," &
             " case when o.FacDelDt = '1900-01-01' then '19000101' else strftime('%d/%m/%Y', o.FacDelDt) end as DelDt" &
             " from tblOrderDtl o left join tblCountryMst cn on cn.CountryId = o.CountryId left join tblStylishMst st on st.StylishId = o.StylishId" &
             " where o.IpoNo = @IpoNo order by o.OrderSLNo; select 'TableName2';" &
-            "select cd.*, ifnull(cn.Country,'') as Country, ifnull(o.Assorted,'N') as Assorted from tblOrderCountryDtl cd left join tblCountryMst cn on cn.CountryId = cd.CountryID" &
+            "select cd.IPONO, cd.OrderSLNo, cd.ConSLNo, cd.CountryId, cd.Dest, cd.Rate, cd.nQty, cd.Remarks, ifnull(cn.Country,'') as Country," &
+            " case when length(cd.DelDt) = 8 then substr(cd.DelDt,5,2) || '/' || substr(cd.DelDt,7,2) || '/' || substr(cd.DelDt,1,4) else cd.DelDt end as DelDt," &
+            " ifnull(o.Assorted,'N') as Assorted from tblOrderCountryDtl cd left join tblCountryMst cn on cn.CountryId = cd.CountryID" &
             " left join tblOrderDtl o on o.IpoNo = cd.IPONO and o.OrderSLNo = cd.OrderSLNO where cd.IPONO = @IpoNo order by cd.OrderSLNO, cd.ConSLNo; select 'TableName3';" &
             "select IPONO, Inst as Ins, InsType, SlNo from tblInstDtl where IPONO = @IpoNo order by SlNo; select 'TableName4';" &
             "select i.ImageData as Image from tblOrderHdr h join tblImageMst i on i.ImageId = h.F_ImageId where h.IpoNo = @IpoNo; select 'tblImage'", key)

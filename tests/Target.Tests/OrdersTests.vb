@@ -580,12 +580,13 @@ Public Class OrdersTests
     ' The buyer order as frmBuyerOrder.Save sends it, read back as frmBuyerOrder.Retrieve reads it.
     <Fact>
     Public Sub ABuyerOrderSavedIsReadBackAndDeleted()
+        Server.Service().ExecuteQuery("insert into tblSampleHdr (SampNo, SamplesNo) values (41, 6)")
         Dim ds As New DataSet
-        ds.Tables.Add(Table("tblBuyerHdr", "CompanyId", 1, "BuyerId", 0, "IPONO", 0, "IPODt", "20261201", "PckDt", "20261220", "UserId", 1, "TotalQty", 500, "OrderType", "B", "StyleNo", "ST-1", "OpType", "New"))
+        ds.Tables.Add(Table("tblBuyerHdr", "CompanyId", 1, "BuyerId", 0, "IPONO", 0, "IPODt", "20261201", "PckDt", "20261220", "UserId", 1, "TotalQty", 500, "OrderType", "B", "StyleNo", "ST-1", "OpType", "New", "F_SampleNo", 41))
         ds.Tables.Add(Table("tblBuyerDtl", "OrderId", 0, "CompanyId", 1, "ORderNo", "ORD-T1", "Qty", 500, "Rate", 2.5, "OrderDt", "20261201", "ShipDt", "20270115", "FacDelDt", "19000101", "OrderSLNo", 1))
         ds.Tables.Add(Table("tblInstDtl", "IPONO", 0, "Inst", "Fold flat", "Instype", "P", "SlNO", 1))
         Dim countries As New DataSet("CountryOrder")
-        countries.Tables.Add(Table("tblOrderCountryDtl", "IPONO", 0, "CountryID", 0, "nQty", 500, "OrderSLNO", 1, "ConSLNo", 1))
+        countries.Tables.Add(Table("tblOrderCountryDtl", "IPONO", 0, "CountryID", 0, "nQty", 500, "OrderSLNO", 1, "ConSLNo", 1, "DelDt", "20270115"))
         Dim ipo = Server.Service().tBuyerOrderSaveV2(Doc(ds), Doc(countries))
         Assert.True(Val(ipo) > 0, ipo)
 
@@ -595,6 +596,8 @@ Public Class OrdersTests
         Assert.Equal("TARGET GARMENTS|ST-1", back.Tables(0).Rows(0)("Company") & "|" & back.Tables(0).Rows(0)("StyleNo"))
         Assert.Equal("ORD-T1|500|19000101", back.Tables(2).Rows(0)("OrderNo") & "|" & back.Tables(2).Rows(0)("Qty") & "|" & back.Tables(2).Rows(0)("DelDt"))
         Assert.Equal("Fold flat|P", back.Tables(6).Rows(0)("Ins") & "|" & back.Tables(6).Rows(0)("InsType"))
+        ' The sample's own number as the screen shows it; the split's date as the split grid swaps it.
+        Assert.Equal("6|01/15/2027", back.Tables(0).Rows(0)("Samplesno") & "|" & back.Tables(4).Rows(0)("DelDt"))
         ' The same order number under another IPO is refused.
         Assert.Equal("~*~", Server.Service().tBuyerOrderSaveV2(Doc(ds), Doc(countries)))
         ' Saved again as edited, the line keeps what the screen does not send (its issued quantity).
