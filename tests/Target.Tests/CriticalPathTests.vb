@@ -115,7 +115,7 @@ Public Class CriticalPathTests
         again.Close()
     End Sub
 
-    ' Picks the first row of the help list that the action opens.
+    ' Picks the first row of the help list that the action opens; a message instead ("Records Not Found") is closed.
     Private Shared Sub PickingFirst(ByVal action As Action)
         Dim timer As New Timer With {.Interval = 150}
         AddHandler timer.Tick, Sub()
@@ -125,6 +125,8 @@ Public Class CriticalPathTests
                                            timer.Stop()
                                            CType(found(0), ListView).Items(0).Selected = True
                                            GetType(Control).GetMethod("OnKeyDown", Flags).Invoke(found(0), {New KeyEventArgs(Keys.Enter)})
+                                       ElseIf window.Modal AndAlso found.Length = 0 Then
+                                           window.DialogResult = DialogResult.OK
                                        End If
                                    Next
                                End Sub
@@ -136,26 +138,28 @@ Public Class CriticalPathTests
         End Try
     End Sub
 
-    ' A critical path planned from a template: the tasks' dates skip the holiday and the company's
-    ' day off (Sunday), the path saves, shows again through the screen's lookup, is edited, and deletes.
+    ' A critical path planned from a template for an assorted order picked in the screen's IPO
+    ' lookup: the tasks' dates skip the holiday and the company's day off (Sunday), the path saves,
+    ' shows again through the screen's lookup, is edited, and deletes.
     <Fact>
     Public Sub ACriticalPathIsPlannedSavedFoundAgainAndDeleted()
         Sql("insert into tblTrackMst (TrackId, TrackName) values (201, 'Lab dips'), (202, 'Fit sample')")
         Sql("insert into tblTrackAssign (TrackID, Slno, Type, Days, DependID, TaskGroup, UserList) values (201, 1, 'T30', 3, 0, 'D', '1'), (202, 2, 'T30', 4, 201, 'D', '')")
         Sql("insert into tblpayholidaymst (HoliId, HoliName, HoliDt) values (1, 'Pongal', '2026-01-07')")
-        Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId) values (9001, 1, 1)")
-        Target.modCommon.gblUserDet.strBuyerIds = "(1)"
+        Sql("insert into tblBuyerMst (BuyerId, Buyer) values (9001, 'ACME')")
+        Sql("insert into tblGarmentMst (GarmentId, Garment) values (9001, 'SHIRT')")
+        Sql("insert into tblSeasonMst (SeasonId, Season) values (9001, 'SUMMER')")
+        Sql("insert into tblSalesCountryMst (CountryId, CountryName) values (9001, 'UK')")
+        Sql("insert into tblOrderHdr (IPONO, IPODt, CompanyId, BuyerId, UserId, F_GarmentId, F_SeasonId, StyleNo, Fabric, TotalQty, Division_Id, Sample) values (9001, '2026-01-02', 1, 9001, 1, 9001, 9001, 'ST-1', 'POPLIN', 500, 1, '')")
+        Sql("insert into tblOrderDtl (OrderId, IPONO, OrderNo, OrderDt, ShipDt, Assorted) values (90011, 9001, 'PO-1', '2026-01-05', '2026-02-20', 'Y')")
+        Target.modCommon.gblUserDet.strBuyerIds = "(9001)"
         Dim f As New Target.Form1
         f.Show()
         Press(f, "Add")
+        PickingFirst(Sub() Run(f, "IPOHelp", ""))
+        Assert.Equal("9001|PO-1|ACME|500", String.Join("|", Ctl(Of TextBox)(f, "txtIpono").Text, Ctl(Of TextBox)(f, "txtOrderNo").Text, Ctl(Of TextBox)(f, "txtBuyer").Text, Ctl(Of TextBox)(f, "txtOrderQty").Text))
         Dim cp = CType(f.GetType().GetField("CriticalPathS", Flags).GetValue(f), DataSet)
-        With cp.Tables("Header").Rows(0)
-            .Item("CompanyID") = 1 : .Item("Company") = "TARGET GARMENTS" : .Item("BuyerID") = 1 : .Item("Buyer") = "ACME"
-            .Item("Style") = "ST-1" : .Item("OrderTypeIsBulk") = True : .Item("Ipono") = 9001 : .Item("OrderQty") = 500
-            .Item("OrderNo") = "PO-1" : .Item("OrderDate") = #1/5/2026# : .Item("ShipDate") = #2/20/2026# : .Item("Template") = "T30"
-        End With
-        Run(f, "ResetHeaderBindings")
-        f.GetType().GetField("WeekDay", Flags).SetValue(f, Run(f, "GetWeekDay", 1))
+        cp.Tables("Header").Rows(0).Item("Template") = "T30"
         Ctl(Of TextBox)(f, "txtTemplate").Text = "T30"
         Run(f, "LoadTemplate", "T30")
         Press(f, "Save")
