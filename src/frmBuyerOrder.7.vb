@@ -354,8 +354,8 @@ Partial Public Class frmBuyerOrder
                 ' below.
                 ObjVal = GetColumnValue("Select OrderType,GarmentId,Garment,Season,SeasonId,Orderno as Packing,Fabric,style,Division from PreCosthdr Where CostNo=" & Val(txtCostNo.Tag) & "")
                 If ObjVal(0) = "Y" Then
-                    ' An OrderType of "S" selects sample type 1. Anything else selects 0.
-                    cboSampType.SelectedIndex = IIf(ObjVal(1) = "S", 1, 0)
+                    ' The costing's OrderType "S" selects the order type Sample (1), anything else Bulk (0).
+                    cboOrderType.SelectedIndex = IIf(ObjVal(1) = "S", 1, 0)
                     TxtGarment.Text = ObjVal(3)
                     TxtGarment.Tag = ObjVal(2)
                     txtSeason.Tag = ObjVal(5)
