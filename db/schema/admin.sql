@@ -13,7 +13,7 @@ create table tblGenMst (
   Tel text default '', Cell text default '', Fax text default '', Person text default '',
   MailId text default '', WebSite text default '', STaxNo text default '', CTaxNo text default '',
   IACNo text default '', AreaCode text default '', SBINo text default '', RegNo text default '',
-  STINNo text default '', SwiftCode text default '', UnitPerProd real default 0, UnitPassword text default '');
+  STINNo text default '', SwiftCode text default '', UnitPerProd float default 0, UnitPassword text default '');
 
 -- The companies (Type C) and the units (tblGenMst, AccType U) that purchases go to.
 create view KPurchaseUnit as
@@ -42,16 +42,16 @@ create table tblParameters (
   FabSndDays integer default 0, TrimPoDays integer default 0, TrimFstDays integer default 0,
   TrimSndDays integer default 0, FabCode text default 'FAB', TrimCode text default 'TRIM',
   PackCode text default 'PACK', OtherCode text default 'OTH', FabApp text default 'N', TrimApp text default 'N',
-  FabPoAllow real default 0, TrimPoAllow real default 0, FabRecAllow real default 0, TrimRecAllow real default 0,
-  FabIssAllow real default 0, TrimIssAllow real default 0, OtherIssAllow real default 0,
+  FabPoAllow float default 0, TrimPoAllow float default 0, FabRecAllow float default 0, TrimRecAllow float default 0,
+  FabIssAllow float default 0, TrimIssAllow float default 0, OtherIssAllow float default 0,
   FabBuyCode text default '', TrimBuyCode text default '', InvCode text default '', ProCode text default '',
   SampCode text default '', FabLockDays integer default 0, TrimLockDays integer default 0,
   FabPoLockDays integer default 0, TrimPoLockDays integer default 0, TAutoT text default 'N',
-  FAutoT text default 'N', FSecStock real default 0, TSecStock real default 0, ProcApp text default 'N',
+  FAutoT text default 'N', FSecStock float default 0, TSecStock float default 0, ProcApp text default 'N',
   PreCostApp text default 'N', BudgetApp text default 'N', ProdSeq text default '', FinYear text default '',
   FRecDays integer default 0, TRecDays integer default 0, Pcs_UomId integer default 0,
   FabPoNoPrefix text default '', TrimPoNoPrefix text default '', FabPoCode text default '',
-  TrimPoCode text default '', proEfficiency real default 0);
+  TrimPoCode text default '', proEfficiency float default 0);
 
 create table TblHistory (
   UserId integer, Form_Id integer, Transaction_Type text, Transaction_Comments text, TrackChanges text,

@@ -3,37 +3,37 @@
 create table tblPreCostHdr (
   CostNo integer primary key, CostSno integer, CostDt text, EnqNo text, EnqDt text, CostSize text,
   OrderType text, GarmentId integer, SeasonId integer, BuyerId integer, CompanyId integer, Curr text,
-  ArrivedPrice_Factory real default 0, TargetPrice_Factory real default 0, ArrivedPrice_Buyer real default 0,
-  TargetPrice_Buyer real default 0, ArrivedPrice_PaidByTorsatra real default 0, Orderno text, Style text,
-  FabricCost real default 0, TrimCost real default 0, ProcessCost real default 0, ProfitPer real default 0,
-  Profit real default 0, Qty real default 0, Qty_UOMId integer, Fabric text, Status text, WithGSP text,
+  ArrivedPrice_Factory float default 0, TargetPrice_Factory float default 0, ArrivedPrice_Buyer float default 0,
+  TargetPrice_Buyer float default 0, ArrivedPrice_PaidByTorsatra float default 0, Orderno text, Style text,
+  FabricCost float default 0, TrimCost float default 0, ProcessCost float default 0, ProfitPer float default 0,
+  Profit float default 0, Qty float default 0, Qty_UOMId integer, Fabric text, Status text, WithGSP text,
   Merch_UserId integer, App_UserId integer, AppFlag text default 'N', AppDt text, AppMode integer default 0,
-  FinYear integer, Fabric_AllowPer real default 0, Group1_FGTotal real default 0, Group2_FGTotal real default 0,
-  Group3_FGTotal real default 0, Group4_FGTotal real default 0, Group1_FNTotal real default 0,
-  Group2_FNTotal real default 0, Group3_FNTotal real default 0, Group4_FNTotal real default 0,
-  Trims_GTotal real default 0, Trims_NTotal real default 0, Trims_AllowPer real default 0,
-  Process_GTotal real default 0, Process_NTotal real default 0, Process_AllowPer real default 0,
+  FinYear integer, Fabric_AllowPer float default 0, Group1_FGTotal float default 0, Group2_FGTotal float default 0,
+  Group3_FGTotal float default 0, Group4_FGTotal float default 0, Group1_FNTotal float default 0,
+  Group2_FNTotal float default 0, Group3_FNTotal float default 0, Group4_FNTotal float default 0,
+  Trims_GTotal float default 0, Trims_NTotal float default 0, Trims_AllowPer float default 0,
+  Process_GTotal float default 0, Process_NTotal float default 0, Process_AllowPer float default 0,
   Created_UserId integer, Created_Date text, Modify_UserId integer, Modify_Date text, AdjOper text,
-  AdjValue real default 0, Amended text default 'N', CnfGroup text default '0', ImageID integer default 0,
-  DivId integer, Approved text default 'N', FinFactoryPrice real default 0, FactoryNameId integer,
+  AdjValue float default 0, Amended text default 'N', CnfGroup text default '0', ImageID integer default 0,
+  DivId integer, Approved text default 'N', FinFactoryPrice float default 0, FactoryNameId integer,
   Ref_CostNo integer default 0, Amendedcount integer default 0);
 
 create table tblPreCostFabricDtl (
-  CostNo integer, FabId integer, Cons real, Cons_UOMId integer, Rate real, Rate_UOMId integer, Currc text,
-  Cost_Dzn real, MainFabric text, GroupList text, Source text, SupplierId integer, Remarks text,
+  CostNo integer, FabId integer, Cons float, Cons_UOMId integer, Rate float, Rate_UOMId integer, Currc text,
+  Cost_Dzn float, MainFabric text, GroupList text, Source text, SupplierId integer, Remarks text,
   FromTorsatra text, StylishId integer, Slno integer);
 
 create table tblPreCostTrimDtl (
-  CostNo integer, TrimId integer, Cons real, Cons_UOMId integer, Rate real, Rate_UOMId integer, Currc text,
-  Cost_Dzn real, Source text, SupplierId integer, Remarks text, FromTorsatra text, StylishId integer,
+  CostNo integer, TrimId integer, Cons float, Cons_UOMId integer, Rate float, Rate_UOMId integer, Currc text,
+  Cost_Dzn float, Source text, SupplierId integer, Remarks text, FromTorsatra text, StylishId integer,
   Slno integer, GroupList text);
 
 create table tblPreCostProcessDtl (
-  CostNo integer, Process text, ProdProcessId integer, Currc text, Cost_Dzn real, SupplierId integer,
+  CostNo integer, Process text, ProdProcessId integer, Currc text, Cost_Dzn float, SupplierId integer,
   Remarks text, FromTorsatra text, StylishId integer, Slno integer, GroupList text);
 
 create table tblPreCostBreakDownDtl (
-  CostNo integer, CostBreakDown text, Currc text, Group1 real, Group2 real, Group3 real, Group4 real,
+  CostNo integer, CostBreakDown text, Currc text, Group1 float, Group2 float, Group3 float, Group4 float,
   Cost_Break_Type text, Slno integer);
 
 create table tblPreCostDocAttachDtl (
@@ -52,7 +52,7 @@ create table tblFactoryCostDocAttachDtl as select * from tblPreCostDocAttachDtl 
 -- costing's number, date, style, order, buyer and flags that the Amend No lookups list).
 create table tblPreCostAmendHdr (
   CostNo integer, AmendNo integer, AmendDt text, AmendReason text, Amendby text,
-  FabricCost real, TrimCost real, ProcessCost real, ArrivedPrice_Buyer real, ArrivedPrice_Factory real,
+  FabricCost float, TrimCost float, ProcessCost float, ArrivedPrice_Buyer float, ArrivedPrice_Factory float,
   CostsNo integer, CostDt text, Style text, OrderNo text, BuyerID integer, Amended text, AppFlag text, ImageId integer);
 create table tblFactoryCostAmendHdr as select * from tblPreCostAmendHdr where 0;
 create view preCostAmendHdr as
@@ -81,17 +81,17 @@ create table tblGblBudgetHdr (
   BudgetId integer primary key, BudgetDate text, CompanyId integer, Year text, CreatedBy integer,
   CreatedOn text, ModifiedBy integer, ModifiedOn text);
 create table tblGblBudgetDtl (
-  BudgetDtlId integer primary key, BudgetId integer, Jan real default 0, Feb real default 0, Mar real default 0,
-  Apr real default 0, May real default 0, Jun real default 0, Jul real default 0, Aug real default 0,
-  Sep real default 0, Oct real default 0, Nov real default 0, Dec real default 0, Total real default 0,
+  BudgetDtlId integer primary key, BudgetId integer, Jan float default 0, Feb float default 0, Mar float default 0,
+  Apr float default 0, May float default 0, Jun float default 0, Jul float default 0, Aug float default 0,
+  Sep float default 0, Oct float default 0, Nov float default 0, Dec float default 0, Total float default 0,
   BuyerId integer, MerchandiserId integer, SalesCountryId integer);
 
 -- Supplier costing of an order's processes.
 create table tblSuppCostHdr (
-  SuppCostNo integer primary key, CostDt text, DelDt text, Orderid integer, AvgCost real, SuppCost real,
-  ConfimCost real, Confimby integer, ConfirmDt text, Unit text, SupplierId integer, Approved text);
+  SuppCostNo integer primary key, CostDt text, DelDt text, Orderid integer, AvgCost float, SuppCost float,
+  ConfimCost float, Confimby integer, ConfirmDt text, Unit text, SupplierId integer, Approved text);
 create table tblSuppCostDtl (
-  SuppCostNo integer, ProcessDesc text, AvgCost real, SuppCost real, Currc text, Slno integer);
+  SuppCostNo integer, ProcessDesc text, AvgCost float, SuppCost float, Currc text, Slno integer);
 
 -- What an amendment kept of the costing's break down, trims and processes (the cost reviews).
 create table tblPreCostAmendBreakDownDtl as select *, 0 as AmendNo from tblPreCostBreakDownDtl where 0;

@@ -98,7 +98,7 @@ create table tblDlyProdHdr (
   CurrUnitID integer default 0, IssuedTo integer default 0, ProdType text default '', Shift integer default 0,
   LineId integer default 0);
 create table tblDlyProdColorDtl (
-  ProdNo integer, Color text, ColorSlNo integer, TotQty integer default 0, nRate real default 0, Amount real default 0,
+  ProdNo integer, Color text, ColorSlNo integer, TotQty integer default 0, nRate float default 0, Amount float default 0,
   RetQty integer default 0, Wono integer, Wrkd integer default 0, LineId integer default 0);
 create table tblDlyProdSizeDtl (
   ProdNo integer, Color text, ColorSlNo integer, SizeSlNo integer, ASize text, nQty integer default 0);

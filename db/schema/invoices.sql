@@ -13,15 +13,15 @@ create table tblLCMaster (LCMasterId integer primary key, LCNo text default '', 
 create table tblCommercialInvoiceHdr (
   InvoiceId integer primary key, InvoiceNo text not null, InvoiceDate text not null, CompanyId integer not null,
   BuyerId integer not null, FactoryId integer not null, LcId integer default 0, Factory_InvoiceNo text default '',
-  Mode_of_Shipment text default '', Currency text default 'USD', ExRate real default 1, Total_Ctn integer default 0,
+  Mode_of_Shipment text default '', Currency text default 'USD', ExRate float default 1, Total_Ctn integer default 0,
   PaymentMode text default '', VesselorFlight text default '', ETD text, ETA text, ETDLocation text default '',
   ETALocation text default '', MotherVesselName text default '', ETDMLocation text default '', ETDM text,
   ETAMLocation text default '', ETAM text, MAWB_No text default '', MAWB_Date text, HAWB_No text default '', HAWB_Date text,
   Air_Flight_Detail text default '', BLNo_AWBNo text default '', ContainerNo text default '', ContainerMode text default '',
   ContainerSeal text default '', ContainerGrossWt text default '', ContainerTotalCBM text default '',
   ContainerIncoTerm text default '', ContainerDest text default '', Forwarder text default '', ICNo text default '',
-  ICIssueDate text, DocSendtoBuyer text default '', BanktoBankDoc text default '', Sea_Freight_Value real default 0,
-  SeaFreight real default 0, Commission_Value real default 0, Delivery_Cost real default 0, Realiz_Value real default 0,
+  ICIssueDate text, DocSendtoBuyer text default '', BanktoBankDoc text default '', Sea_Freight_Value float default 0,
+  SeaFreight float default 0, Commission_Value float default 0, Delivery_Cost float default 0, Realiz_Value float default 0,
   Realiz_Date text, Exp_No text default '', Exp_Date text, Report_To_Bank_Month text default '',
   DocToBuyerStatus text default 'N', DocToBuyerDate text, FactoryInvtoUKStatus text default 'N', FactoryInvtoUKDate text,
   Gsp_Courier text default '', FBP_NO text default '', Remarks text default '');
@@ -30,7 +30,7 @@ create table tblCommercialInvoiceHdr (
 -- price a piece, both in the invoice's currency.
 create table tblCommercialInvoiceDtl (
   InvoiceId integer not null, OrderId integer not null, Shipped_Qty integer not null,
-  Buyer_Price real default 0, Factory_Price real default 0);
+  Buyer_Price float default 0, Factory_Price float default 0);
 
 -- Each invoiced line with its order line (the IPO's fabric and costing, F_CostNo) and the price
 -- a piece of the factory order sheets of that order line at the invoice's factory (ConfimCost).

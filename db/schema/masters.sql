@@ -68,9 +68,9 @@ create table TblCountryMapping (MapId integer primary key, BuyerId integer, Coun
 
 -- The trims of a basic trim template (tblBasicTrim_Template_Detail of lookups.sql) with what
 -- FormBasicTrimsTemplate keeps of each and USP_BasicTrim_Template_Edit reads back.
-alter table tblBasicTrim_Template_Detail add column Consumption real default 0;
+alter table tblBasicTrim_Template_Detail add column Consumption float default 0;
 alter table tblBasicTrim_Template_Detail add column Consumption_UomId integer default 0;
-alter table tblBasicTrim_Template_Detail add column Rate real default 0;
+alter table tblBasicTrim_Template_Detail add column Rate float default 0;
 alter table tblBasicTrim_Template_Detail add column Rate_UomId integer default 0;
 alter table tblBasicTrim_Template_Detail add column Currency text default '';
 alter table tblBasicTrim_Template_Detail add column Source text default '';
@@ -135,4 +135,4 @@ create table TblSupType (TypeId integer, SuppId integer);
 
 -- The reports whose columns frmReportSetting lays out (Sh_ReportMaster).
 create table tblReportMst (ReportId integer primary key, ReportName text, ReportCode text);
-create table tblReportDtl (ReportId integer, ColumnName text, Selected text default 'T', Alignment integer default 0, ColWidth real default 10, Slno integer);
+create table tblReportDtl (ReportId integer, ColumnName text, Selected text default 'T', Alignment integer default 0, ColWidth float default 10, Slno integer);

@@ -154,7 +154,7 @@ create table tblInstDtl (IPONO integer, Inst text default '', InsType text defau
 -- colour (tblAssortHdr), a row a colour and size (tblAssortDtl).
 create table tblAssortHdr (
   AssortId integer primary key, OrderId integer, Color text default '', ColorSlNo integer, Qty integer default 0,
-  OrderQty integer default 0, Allow real default 0, AssortType text default 'S', Rate real default 0, ColorId integer default 0,
+  OrderQty integer default 0, Allow float default 0, AssortType text default 'S', Rate float default 0, ColorId integer default 0,
   OrderSlno integer default 0, ConSlno integer default 0, Ipono integer default 0, CancelQty integer default 0,
   HoldQty integer default 0, ShipQty integer default 0);
 create table tblAssortDtl (
@@ -163,38 +163,38 @@ create table tblAssortDtl (
   ColorId integer default 0, SizeId integer default 0, OrderSlno integer default 0, ConSlno integer default 0);
 -- The fabric and trim specification of an order line, a row an item.
 create table tblFabSpec (
-  InsertId integer primary key, SpNo integer, OrderId integer, Approved text default 'N', Cons real default 0,
-  FabId integer default 0, Color text default '', Pos text default '', QtyPcs integer default 0, Estimate real default 0,
+  InsertId integer primary key, SpNo integer, OrderId integer, Approved text default 'N', Cons float default 0,
+  FabId integer default 0, Color text default '', Pos text default '', QtyPcs integer default 0, Estimate float default 0,
   VendorId integer default 0, Remarks text default '', ProcessText text default '', Process text default '',
-  Source text default '', Allow real default 0, Emb text default '', EmbText text default '', Printing text default '',
+  Source text default '', Allow float default 0, Emb text default '', EmbText text default '', Printing text default '',
   PrintingText text default '', Bleach text default '', BleachText text default '', FabReqDt text default '',
   TypeId integer default 0, ContentId integer default 0, Width text default '', WidthUnit text default '',
   CountId integer default 0, Reference text default '', Design text default '', Unit text default '',
   UserCode text default '', WeavenId integer default 0, SpecType text default 'F', ReqRcd text default 'N',
   Ipono integer default 0, Fabric_ColorId integer default 0, Ref1 text default '', StylishId integer default 0,
-  Garment_ColorId integer default 0, Garment_SizeId integer default 0, Qty_UOMID integer default 0, Rate real default 0,
-  Rate_UOMId integer default 0, Amount real default 0, Currc text default '', SuppliedBy text default '',
+  Garment_ColorId integer default 0, Garment_SizeId integer default 0, Qty_UOMID integer default 0, Rate float default 0,
+  Rate_UOMId integer default 0, Amount float default 0, Currc text default '', SuppliedBy text default '',
   FabReqMadeDt text default '');
 create table tblTrimSpec (
   InsertId integer primary key, Spno integer, Ipono integer default 0, OrderId integer, Approved text default 'N',
   TrimId integer default 0, ItemDesc text default '', ITSize text default '', ITColor text default '',
   ItemType text default '', ITStyle text default '', StylishId integer default 0, Garment_ColorId integer default 0,
   Garment_SizeId integer default 0, Color text default '', ASize text default '', QtyPcs integer default 0,
-  Cons real default 0, Cons_UOMId integer default 0, Allow real default 0, Estimate real default 0,
-  Qty_UOMID integer default 0, Rate real default 0, Rate_UOMId integer default 0, Amount real default 0,
+  Cons float default 0, Cons_UOMId integer default 0, Allow float default 0, Estimate float default 0,
+  Qty_UOMID integer default 0, Rate float default 0, Rate_UOMId integer default 0, Amount float default 0,
   Currc text default '', Source text default '', SuppliedBy text default '', VendorId integer default 0,
   Remarks text default '', Type text default '', Process text default '', ProcessText text default '',
-  Unit text default '', Divide real default 0, TrimReqMadeDt text default '', TrimReqDt text default '',
-  Slno integer default 0, ReqRcd text default 'N', Ordered real default 0);
+  Unit text default '', Divide float default 0, TrimReqMadeDt text default '', TrimReqDt text default '',
+  Slno integer default 0, ReqRcd text default 'N', Ordered float default 0);
 -- The factory order sheet (work order) of an IPO: its header and its colour and size quantities.
 create table tblWoHdr (
   WoNo integer primary key, OrderId integer default 0, Ipono integer default 0, WoDt text, UnitId integer default 0,
   DelDt text default '19000101', WoQty integer default 0, DeliverId integer default 0, Type text default '',
   DeliverIDT integer default 0, TypeT text default '', Mode text default '', SuppCostNo integer default 0,
-  ConfimCost real default 0, LotClose text default 'N', Started text default 'N', LCMade text default 'N',
-  ConfirmCost real default 0);
+  ConfimCost float default 0, LotClose text default 'N', Started text default 'N', LCMade text default 'N',
+  ConfirmCost float default 0);
 create table tblWoDtl (
-  WoNo integer, OrderId integer, ColorSlNo integer, SizeSlNo integer, Allow real default 0, Rate real default 0,
+  WoNo integer, OrderId integer, ColorSlNo integer, SizeSlNo integer, Allow float default 0, Rate float default 0,
   Color text default '', ColorId integer default 0, RowType integer default 0, Qty integer default 0,
   AllowQty integer default 0, ASize text default '', SizeId integer default 0, WoQty integer default 0,
   Factory_Delivery_Date text default '');

@@ -9,9 +9,9 @@ create table tblSampleHdr (
   PatternType text, Purpose text, FabricWash text, GmtWash text, DelReqDate datetime, MFinished text,
   UserID integer, WashDesc text, Style text, EnqNo integer, OrderID text, Type text, SBoth text,
   Others text, OrderNo text, IpoNo integer, OrderDt datetime, SampleType text, GarmentType text,
-  FabType text, GSM real, Wgt real, ArtNo text, Reference text, ReqTime text, ImporterID integer,
+  FabType text, GSM float, Wgt float, ArtNo text, Reference text, ReqTime text, ImporterID integer,
   AmendHis text, Label text, SeasonID integer, SuppId integer, ModelNo text, UOMId integer,
-  WITHGSP text, CostNo real, Fabric text, PackingIns text, SampleSize text, FabricOrigin text,
+  WITHGSP text, CostNo float, Fabric text, PackingIns text, SampleSize text, FabricOrigin text,
   CadRcdDate datetime, OriginalSampleReceiptDate datetime, FabricRcdTargetDate datetime,
   FabricRcdDate datetime, SampleSendingDate datetime, EmbroideryDesc text, PrintDesc text,
   DivId integer, OrigSampleReq text, Approved text default 'N', App_UserId integer default 0,
@@ -23,12 +23,12 @@ create table tblSampleAssort (
 
 create table tblSampleFabricDtl (
   SampNo integer, FabID integer, Position text, Fabric_ColorId integer, Garment_ColorId integer,
-  Qty integer, Cons real, UOMId integer, Allow real, TotCons real, StylishId integer,
+  Qty integer, Cons float, UOMId integer, Allow float, TotCons float, StylishId integer,
   FromTorsatra text, MainFabric text, Source text, SuppId integer, Remarks text, SLNo integer);
 
 create table tblSampleTrims (
-  SampNo integer, TrimID integer, Garment_ColorId integer, GrSize text, Qty integer, Cons real,
-  UOMId integer, Allow real, TotCons real, StylishId integer, FromTorsatra text, source text,
+  SampNo integer, TrimID integer, Garment_ColorId integer, GrSize text, Qty integer, Cons float,
+  UOMId integer, Allow float, TotCons float, StylishId integer, FromTorsatra text, source text,
   suppId integer, Remarks text, TSLNO integer);
 
 create table tblProdProcess (SampNo integer, ProdProcessID integer, SLNo integer);
@@ -57,7 +57,7 @@ create table tblSample_DispatchHdr (
 
 create table tblSample_DispatchDtl (
   DispatchId integer, SAssortDtlId integer, GBarCode integer, Colour text, Size text,
-  TotalQty real, BalanceQty real, IssueQty real);
+  TotalQty float, BalanceQty float, IssueQty float);
 
 create table tblFabricRecHdr (
   FabRecid integer primary key, ChallanRef text, SupplierId integer, Company_id integer,
@@ -69,9 +69,9 @@ create table tblFabricRecDtl (
   FabRecDtlid integer primary key, FabRecid integer, BuyerId integer, BuyerGrp integer,
   Style text, Ipo_No text, OrderId integer, Orderref text, ModelRef text, DivisionId integer,
   SeasonId integer, HOD text, Sample_Type text, Fabric_Type integer, FabComp integer, GSM integer,
-  Width integer, Color text, NoofRoll real, Qty_Received real, Rate real, Uomid integer,
+  Width integer, Color text, NoofRoll float, Qty_Received float, Rate float, Uomid integer,
   Store_No text, SwatImage blob, Remarks text, Sno integer, FabricTypeNew text, Fbarcode text,
-  updateIssQty real default 0);
+  updateIssQty float default 0);
 
 create table tblFabricIssueHdr (
   FabricIssue_id integer primary key, Company_id integer, Issue_to text, Remarks text,
@@ -80,7 +80,7 @@ create table tblFabricIssueHdr (
 
 create table tblFabricIssueDtl (
   FabricIssueDtl_id integer primary key, FabricIssue_id integer, Challan_Ref text,
-  FabRecid integer, FabRecDtlId integer, Qty_Received real, Issue_Qty real, Issue_To_Ipo text,
+  FabRecid integer, FabRecDtlId integer, Qty_Received float, Issue_Qty float, Issue_To_Ipo text,
   Issue_To_Style text, Remarks text, Fbarcode text);
 
 -- The issue note's tables under the names the program's lookups read (the saves send them as
@@ -127,7 +127,7 @@ left join tblSample_CutSlipFabricDtl F on F.rowid = (select min(rowid) from tblS
 -- The garments of the cut slips that USPSampleCutSlipHelp last picked, with what is left to
 -- dispatch of each; the dispatch's garment lookup reads it.
 create table TempSampleCutSlipAssortDtl (
-  SAssortDtlId integer, SCutSlipId integer, BarCode integer, Colour text, Size text, Qty real, BalQty real);
+  SAssortDtlId integer, SCutSlipId integer, BarCode integer, Colour text, Size text, Qty float, BalQty float);
 
 -- The pictures kept for an order (IPONO) or a sample (SAMPLENO) in the Sample Viewer
 -- (frmSamplePicView); MARKING_IMAGE_ID names the picture.
@@ -140,7 +140,7 @@ create table ORDER_IMAGE_MARK (
 -- and the patterns.
 create table tblSampleSizeDtl (
   SampNo integer, Progid integer, slno integer, Color text, ASize text, ColorSlNo integer,
-  SizeSlNo integer, FinQty real, CompleteOn datetime, CompleteTime text);
+  SizeSlNo integer, FinQty float, CompleteOn datetime, CompleteTime text);
 create table tbljobProcdtl (
   SampNo integer, slNo integer, Process text, StartDate datetime, StartTime text, EndDate datetime,
   EndTime text);

@@ -296,12 +296,14 @@ Public Class CostingTests
         Dim approved = Rows(service, "select AppFlag, App_UserId, CnfGroup, ArrivedPrice_Buyer, ArrivedPrice_Factory from tblPreCostHdr where CostNo = " & preNo)
         Assert.Equal("Y|1|1", String.Join("|", approved.Rows(0).ItemArray.Take(3)))
         ' Buyer Order's Cost No search finds the approved costing (saved with no picture or factory)
-        ' and takes its order type.
+        ' and takes its order type,
         Using buyerOrder As New Target.frmBuyerOrder
             buyerOrder.Show()
             buyerOrder.Controls.Find("txtBuyer", True)(0).Tag = 501 : buyerOrder.Controls.Find("txtCostNo", True)(0).Text = preSno
             Answering(Sub() GetType(Target.frmBuyerOrder).GetMethod("CostingHelp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(buyerOrder, Nothing), "OK")
             Assert.Equal(preSno & "|Sample|ST-902", buyerOrder.Controls.Find("txtCostNo", True)(0).Text & "|" & buyerOrder.Controls.Find("cboOrderType", True)(0).Text & "|" & buyerOrder.Controls.Find("txtstyle", True)(0).Text)
+            ' and its approved buyer price, as the database keeps it.
+            Assert.Equal(CStr(approved.Rows(0)(3)), buyerOrder.Controls.Find("txtCostRate", True)(0).Text)
         End Using
 
         Dim f As Target.FrmPreCosting = Nothing
