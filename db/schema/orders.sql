@@ -150,6 +150,8 @@ SELECT DISTINCT IPONO, Style FROM tblOrderDtl;
 
 -- The packing and special instructions of an IPO.
 create table tblInstDtl (IPONO integer, Inst text default '', InsType text default 'S', SlNo integer);
+-- The production processes of an IPO that frmBuyerOrder's Process picks, a row a process.
+create table tblOrderProcMst (Ipono integer, ProdProcessId integer, StylishId integer default 0, FromTorsatra text default 'N', Slno integer);
 -- The assortment of an order line (or of one country's share of it, OrderSlno and ConSlno): a row a
 -- colour (tblAssortHdr), a row a colour and size (tblAssortDtl).
 create table tblAssortHdr (

@@ -1,13 +1,15 @@
 ' Server stand-in operations of the merchandising and order screens (issue 11): the buyer order
-' (frmBuyerOrder) saved, read back and deleted in tblOrderHdr, tblOrderDtl, tblOrderCountryDtl and
-' tblInstDtl; the assortment of an order line (frmAssortment); the fabric specification (frmFabSpec).
+' (frmBuyerOrder) saved, read back and deleted in tblOrderHdr, tblOrderDtl, tblOrderCountryDtl,
+' tblInstDtl and tblOrderProcMst; the assortment of an order line (frmAssortment); the fabric
+' specification (frmFabSpec).
 Imports System.Xml
 Imports System.Text.RegularExpressions
 
 Partial Public Class Operations
 
     ''' <summary>
-    ''' xmlDoc holds tblBuyerHdr (one row), tblBuyerDtl (the order lines) and tblInstDtl;
+    ''' xmlDoc holds tblBuyerHdr (one row), tblBuyerDtl (the order lines), tblInstDtl and
+    ''' tblOrderProcMst (the processes);
     ''' xmlDoc1 holds tblOrderCountryDtl. A new order gets the next IpoNo; an edited one is
     ''' written again under its own. Answers the IpoNo, "~*~" when an order number belongs to
     ''' another IPO, and "~" with the message when the save fails.
@@ -25,7 +27,7 @@ Partial Public Class Operations
                 Next
             End If
             Dim key As New Dictionary(Of String, Object) From {{"@IpoNo", ipo}}
-            Db.Run("delete from tblOrderHdr where IpoNo = @IpoNo; delete from tblOrderCountryDtl where IPONO = @IpoNo; delete from tblInstDtl where IPONO = @IpoNo", key)
+            Db.Run("delete from tblOrderHdr where IpoNo = @IpoNo; delete from tblOrderCountryDtl where IPONO = @IpoNo; delete from tblInstDtl where IPONO = @IpoNo; delete from tblOrderProcMst where Ipono = @IpoNo", key)
             InsertRow("tblOrderHdr", hdr, New Dictionary(Of String, Object) From {{"IpoNo", ipo}})
             Dim kept As New List(Of String)
             If ds.Tables.Contains("tblBuyerDtl") Then
@@ -56,6 +58,11 @@ Partial Public Class Operations
                     InsertRow("tblInstDtl", r, New Dictionary(Of String, Object) From {{"IPONO", ipo}})
                 Next
             End If
+            If ds.Tables.Contains("tblOrderProcMst") Then
+                For Each r As DataRow In ds.Tables("tblOrderProcMst").Rows
+                    InsertRow("tblOrderProcMst", r, New Dictionary(Of String, Object) From {{"Ipono", ipo}})
+                Next
+            End If
             Return ipo.ToString
         Catch ex As Exception
             Return "~" & ex.Message
@@ -65,8 +72,9 @@ Partial Public Class Operations
     ''' <summary>
     ''' Pairs of tables: the data, then a one-row table naming it (TableName1 the header with the
     ''' names of its masters, TableName2 the order lines, TableName3 the country split, TableName4
-    ''' the instructions, tblImage the order's picture), as frmBuyerOrder renames them. A split's
-    ''' DelDt goes back as MM/dd/yyyy, which the split grid shows as dd/MM/yyyy.
+    ''' the instructions, tblImage the order's picture, tblOrderProcMst its processes), as
+    ''' frmBuyerOrder renames them. A split's DelDt goes back as MM/dd/yyyy, which the split grid
+    ''' shows as dd/MM/yyyy.
     ''' </summary>
     Public Shared Function tBuyerOrderRetrieve(ByVal c As SoapCall) As Object
         Dim key As New Dictionary(Of String, Object) From {{"@IpoNo", Val(c.Text("IPONO"))}}
@@ -89,7 +97,10 @@ Partial Public Class Operations
             " ifnull(o.Assorted,'N') as Assorted from tblOrderCountryDtl cd left join tblCountryMst cn on cn.CountryId = cd.CountryID" &
             " left join tblOrderDtl o on o.IpoNo = cd.IPONO and o.OrderSLNo = cd.OrderSLNO where cd.IPONO = @IpoNo order by cd.OrderSLNO, cd.ConSLNo; select 'TableName3';" &
             "select IPONO, Inst as Ins, InsType, SlNo from tblInstDtl where IPONO = @IpoNo order by SlNo; select 'TableName4';" &
-            "select i.ImageData as Image from tblOrderHdr h join tblImageMst i on i.ImageId = h.F_ImageId where h.IpoNo = @IpoNo; select 'tblImage'", key)
+            "select i.ImageData as Image from tblOrderHdr h join tblImageMst i on i.ImageId = h.F_ImageId where h.IpoNo = @IpoNo; select 'tblImage';" &
+            "select p.Ipono, p.ProdProcessId, ifnull(m.ProdName,'') as ProdName, p.StylishId, ifnull(st.StylishDesc,'') as StylishDesc, p.FromTorsatra, p.Slno" &
+            " from tblOrderProcMst p left join tblProdProcessMst m on m.ProdProcessId = p.ProdProcessId left join tblStylishMst st on st.StylishId = p.StylishId" &
+            " where p.Ipono = @IpoNo order by p.Slno; select 'tblOrderProcMst'", key)
         Return ds
     End Function
 
@@ -99,7 +110,7 @@ Partial Public Class Operations
     Public Shared Function tBuyerOrderDelete(ByVal c As SoapCall) As Object
         Dim key As New Dictionary(Of String, Object) From {{"@IpoNo", Val(c.Text("IPONO"))}}
         If Db.Run("select 1 from tblOrderDtl where IpoNo = @IpoNo and Assorted = 'Y'", key).Tables(0).Rows.Count > 0 Then Return "Assortment has been made, cannot be deleted"
-        Db.Run("delete from tblInstDtl where IPONO = @IpoNo; delete from tblOrderCountryDtl where IPONO = @IpoNo;" &
+        Db.Run("delete from tblInstDtl where IPONO = @IpoNo; delete from tblOrderProcMst where Ipono = @IpoNo; delete from tblOrderCountryDtl where IPONO = @IpoNo;" &
                " delete from tblOrderDtl where IpoNo = @IpoNo; delete from tblOrderHdr where IpoNo = @IpoNo", key)
         Return ""
     End Function
@@ -582,11 +593,13 @@ Partial Public Class Operations
 
     ''' <summary>
     ''' frmBuyerOrder, when an IPO is booked from a costing: the costing's production processes,
-    ''' then a one-row table naming them.
+    ''' then a one-row table naming them as the order's process list (tblOrderProcMst) that its
+    ''' Process button shows and its save sends.
     ''' </summary>
     Public Shared Function RetrieveProcessName(ByVal c As SoapCall) As Object
-        Return Db.Run("select p.Process, p.ProdProcessId, p.StylishId, p.FromTorsatra, p.Slno from tblPreCostProcessDtl p where p.CostNo = @CostNo order by p.Slno;" &
-                      "select 'tblOrderProcDtl'", New Dictionary(Of String, Object) From {{"@CostNo", Val(c.Text("CostNo"))}})
+        Return Db.Run("select p.ProdProcessId, p.Process as ProdName, p.StylishId, ifnull(st.StylishDesc,'') as StylishDesc, p.FromTorsatra, p.Slno" &
+                      " from tblPreCostProcessDtl p left join tblStylishMst st on st.StylishId = p.StylishId where p.CostNo = @CostNo order by p.Slno;" &
+                      "select 'tblOrderProcMst'", New Dictionary(Of String, Object) From {{"@CostNo", Val(c.Text("CostNo"))}})
     End Function
 
     ''' <summary>

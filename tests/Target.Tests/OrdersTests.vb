@@ -626,11 +626,14 @@ Public Class OrdersTests
     ' The buyer order as frmBuyerOrder.Save sends it, read back as frmBuyerOrder.Retrieve reads it.
     <Fact>
     Public Sub ABuyerOrderSavedIsReadBackAndDeleted()
-        Server.Service().ExecuteQuery("insert into tblSampleHdr (SampNo, SamplesNo) values (41, 6)")
+        Server.Service().ExecuteQuery("insert into tblSampleHdr (SampNo, SamplesNo) values (41, 6); insert into tblProdProcessMst (ProdProcessId, ProdName) values (9611, 'Washing');" &
+                                      " insert into tblPreCostProcessDtl (CostNo, Process, ProdProcessId, StylishId, FromTorsatra, Slno) values (9611, 'Washing', 9611, 0, 'Y', 1)")
         Dim ds As New DataSet
         ds.Tables.Add(Table("tblBuyerHdr", "CompanyId", 1, "BuyerId", 0, "IPONO", 0, "IPODt", "20261201", "PckDt", "20261220", "UserId", 1, "TotalQty", 500, "OrderType", "B", "StyleNo", "ST-1", "OpType", "New", "F_SampleNo", 41))
         ds.Tables.Add(Table("tblBuyerDtl", "OrderId", 0, "CompanyId", 1, "ORderNo", "ORD-T1", "Qty", 500, "Rate", 2.5, "OrderDt", "20261201", "ShipDt", "20270115", "FacDelDt", "19000101", "OrderSLNo", 1))
         ds.Tables.Add(Table("tblInstDtl", "IPONO", 0, "Inst", "Fold flat", "Instype", "P", "SlNO", 1))
+        ' The costing's processes as the screen names them when the order is booked from it (its Process list).
+        Dim processes = Server.Service().RetrieveProcessName(9611) : processes.Tables(0).TableName = processes.Tables(1).Rows(0)(0) : ds.Tables.Add(processes.Tables(0).Copy)
         Dim countries As New DataSet("CountryOrder")
         countries.Tables.Add(Table("tblOrderCountryDtl", "IPONO", 0, "CountryID", 0, "nQty", 500, "OrderSLNO", 1, "ConSLNo", 1, "DelDt", "20270115"))
         Dim ipo = Server.Service().tBuyerOrderSaveV2(Doc(ds), Doc(countries))
@@ -644,6 +647,8 @@ Public Class OrdersTests
         Assert.Equal("Fold flat|P", back.Tables(6).Rows(0)("Ins") & "|" & back.Tables(6).Rows(0)("InsType"))
         ' The sample's own number as the screen shows it; the split's date as the split grid swaps it.
         Assert.Equal("6|01/15/2027", back.Tables(0).Rows(0)("Samplesno") & "|" & back.Tables(4).Rows(0)("DelDt"))
+        ' The processes come back under the name the Process button reads.
+        Assert.Equal("tblOrderProcMst|Washing|Y", back.Tables(11).Rows(0)(0) & "|" & back.Tables(10).Rows(0)("ProdName") & "|" & back.Tables(10).Rows(0)("FromTorsatra"))
         ' The same order number under another IPO is refused.
         Assert.Equal("~*~", Server.Service().tBuyerOrderSaveV2(Doc(ds), Doc(countries)))
         ' Saved again as edited, the line keeps what the screen does not send (its issued quantity).
