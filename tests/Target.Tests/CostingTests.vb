@@ -471,6 +471,46 @@ Public Class CostingTests
         f.Close()
     End Sub
 
+    ' M I S › Costing Status › View: a costing saved as Confirmed shows "Yes" in its row's Confirm
+    ' Status, and the "Please Wait" box shown meanwhile has gone, giving the screen back.
+    <Fact>
+    Public Sub TheCostingStatusShowsAConfirmedCostingAndGivesTheScreenBack()
+        Dim sheet As New Target.FrmPreCosting With {.Tag = "precost"}
+        sheet.Show()
+        FillIn(sheet, "ST-912")
+        Find(Of RadioButton)(sheet, "RbtnConfirm").Checked = True
+        Answering(Sub() Click(sheet, "Save"), "No", "OK")
+        sheet.Close()
+        ' A child of the main window, as its menu opens it (a child's Activated, which clears the screen,
+        ' comes when it is shown, not when the box goes).
+        Dim main As New Form With {.IsMdiContainer = True}
+        main.Show()
+        Dim f As New Target.frmCostingStatus With {.Tag = "C", .MdiParent = main}
+        f.Show()
+        SetTag(f, "txtstyle", "ST-912", "'ST-912'")
+        Using boxes As New Dialogs()
+            CType(f.Controls.Find("cmdWindows", True)(0), Button).PerformClick()
+            Assert.Empty(boxes.Seen)
+        End Using
+        Dim grid As Object = f.Controls.Find("GrdDetails", True)(0)
+        Dim headers As New List(Of String), confirmed As New List(Of String)
+        For c = 1 To grid.MaxCols
+            grid.Row = 0 : grid.Col = c
+            headers.Add(grid.Text)
+        Next
+        For r = 1 To grid.MaxRows
+            grid.Row = r : grid.Col = headers.IndexOf("Style No") + 1
+            If grid.Text <> "ST-912" Then Continue For
+            grid.Col = headers.IndexOf("Confirm Status") + 1
+            confirmed.Add(grid.Text)
+        Next
+        Assert.Equal({"Yes"}, confirmed)
+        Assert.Empty(Application.OpenForms.OfType(Of Target.PleaseWait)())
+        Dim xplat = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
+        Assert.True(CBool(xplat.GetMethod("IsEnabled", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {f.Handle})))
+        main.Close()
+    End Sub
+
     ' M I S › Projected Profit Report: an order booked on a costing shows its buyer value, its
     ' factory value at the costing's factory price, and the profit between them.
     <Fact>
