@@ -276,6 +276,52 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    ' A Factory Order Sheet made from the IPO list (Style unticked, no order picked) of an IPO of two
+    ' lines in one colour: Logistics > Production Entry lays it out with its order and both lines'
+    ' quantities of the colour.
+    <Fact>
+    Public Sub AnIpoListFactoryOrderSheetLaysOutInProductionEntry()
+        Dim orderId = NewOrder("WOP-1", 30)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Server.Service().ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, Qty, Rate, OrderDt, ShipDt, FacDelDt, OrderSLNo, Style) select OrderId + 1, IPONO, CompanyId, BuyerId, 'WOP-2', 20, Rate, OrderDt, ShipDt, FacDelDt, 2, Style from tblOrderDtl where OrderId = " & orderId)
+        For Each line In {orderId, orderId + 1}
+            Dim qty = If(line = orderId, 30, 20)
+            Dim assort As New DataSet
+            assort.Tables.Add(Table("tblAssortHdr", "Orderid", line, "Color", "TEAL", "ColorSlNo", 1, "Qty", qty, "OrderQty", qty, "AssortType", "S", "ColorId", 75))
+            assort.Tables.Add(Table("tblAssortDtl", "Orderid", line, "Color", "TEAL", "ColorSlNo", 1, "Qty", qty, "OrderQty", qty, "ASize", "M", "SizeSlNo", 1, "ColorId", 75, "SizeId", 16))
+            Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        Next
+        Using f As New Target.frmWorkOrder With {.Tag = "Normal"}, boxes As New Dialogs("Yes", "OK", "No")
+            f.Show()
+            Click(f, "Add")
+            Member(f, "txtIpoNo").Text = ipo
+            Member(f, "txtFactoryUnit").Tag = 1 : Member(f, "txtWoDate").Text = Today.ToShortDateString()
+            Run(f, "RetrieveForNew", CLng(ipo))
+            With Member(f, "grdDetails")
+                For Each row In {2, 6}
+                    .Row = row : .Col = Member(f, "COLRATE") : .Text = "2"
+                    .Col = Member(f, "COLBuyerPrice") : .Text = "2.5"
+                    .Col = Member(f, "COLFactoryDelDate") : .Text = Today.AddDays(30).ToShortDateString()
+                Next
+            End With
+            Click(f, "Save")
+            Assert.True(boxes.Seen.Any(Function(m) m.Contains("Record Saved")), String.Join(" / ", boxes.Seen))
+        End Using
+        Server.Service().ExecuteQuery("insert into tblProdProcessMst (ProdProcessId, ProdName, Type) values (9601, 'Stitching', 'S')")
+        Target.modCommon.gDate = CStr(Today)
+        Using f As New Target.formStyleProdEntry, boxes As New Dialogs()
+            f.Show()
+            Click(f, "Add")
+            Member(f, "TxtProcess").Tag = 9601 : Member(f, "TxtStyleh").Text = "ST-WOP-1"
+            Member(f, "txtProdUnit").Text = "MAIN UNIT" : Member(f, "txtProdUnit").Tag = 1
+            Run(f, "BtnExecute_Click", f, EventArgs.Empty)
+            With Member(f, "grdDetails")
+                .Row = 1 : .Col = 5
+                Assert.Equal("WOP-1|50", Member(f, "txtOrderNo").Text & "|" & .Text)
+            End With
+        End Using
+    End Sub
+
     ' Request Prn > Order Sheet (FrmOrderSheet, Tag FORMAT2, Format 1): the print hands the report the IPO's lines with their
     ' colours and sizes (a line not yet assorted with none) and its packing instructions.
     <Fact>
@@ -580,12 +626,13 @@ Public Class OrdersTests
     ' The buyer order as frmBuyerOrder.Save sends it, read back as frmBuyerOrder.Retrieve reads it.
     <Fact>
     Public Sub ABuyerOrderSavedIsReadBackAndDeleted()
+        Server.Service().ExecuteQuery("insert into tblSampleHdr (SampNo, SamplesNo) values (41, 6)")
         Dim ds As New DataSet
-        ds.Tables.Add(Table("tblBuyerHdr", "CompanyId", 1, "BuyerId", 0, "IPONO", 0, "IPODt", "20261201", "PckDt", "20261220", "UserId", 1, "TotalQty", 500, "OrderType", "B", "StyleNo", "ST-1", "OpType", "New"))
+        ds.Tables.Add(Table("tblBuyerHdr", "CompanyId", 1, "BuyerId", 0, "IPONO", 0, "IPODt", "20261201", "PckDt", "20261220", "UserId", 1, "TotalQty", 500, "OrderType", "B", "StyleNo", "ST-1", "OpType", "New", "F_SampleNo", 41))
         ds.Tables.Add(Table("tblBuyerDtl", "OrderId", 0, "CompanyId", 1, "ORderNo", "ORD-T1", "Qty", 500, "Rate", 2.5, "OrderDt", "20261201", "ShipDt", "20270115", "FacDelDt", "19000101", "OrderSLNo", 1))
         ds.Tables.Add(Table("tblInstDtl", "IPONO", 0, "Inst", "Fold flat", "Instype", "P", "SlNO", 1))
         Dim countries As New DataSet("CountryOrder")
-        countries.Tables.Add(Table("tblOrderCountryDtl", "IPONO", 0, "CountryID", 0, "nQty", 500, "OrderSLNO", 1, "ConSLNo", 1))
+        countries.Tables.Add(Table("tblOrderCountryDtl", "IPONO", 0, "CountryID", 0, "nQty", 500, "OrderSLNO", 1, "ConSLNo", 1, "DelDt", "20270115"))
         Dim ipo = Server.Service().tBuyerOrderSaveV2(Doc(ds), Doc(countries))
         Assert.True(Val(ipo) > 0, ipo)
 
@@ -595,6 +642,8 @@ Public Class OrdersTests
         Assert.Equal("TARGET GARMENTS|ST-1", back.Tables(0).Rows(0)("Company") & "|" & back.Tables(0).Rows(0)("StyleNo"))
         Assert.Equal("ORD-T1|500|19000101", back.Tables(2).Rows(0)("OrderNo") & "|" & back.Tables(2).Rows(0)("Qty") & "|" & back.Tables(2).Rows(0)("DelDt"))
         Assert.Equal("Fold flat|P", back.Tables(6).Rows(0)("Ins") & "|" & back.Tables(6).Rows(0)("InsType"))
+        ' The sample's own number as the screen shows it; the split's date as the split grid swaps it.
+        Assert.Equal("6|01/15/2027", back.Tables(0).Rows(0)("Samplesno") & "|" & back.Tables(4).Rows(0)("DelDt"))
         ' The same order number under another IPO is refused.
         Assert.Equal("~*~", Server.Service().tBuyerOrderSaveV2(Doc(ds), Doc(countries)))
         ' Saved again as edited, the line keeps what the screen does not send (its issued quantity).
@@ -606,6 +655,23 @@ Public Class OrdersTests
 
         Assert.Equal("", Server.Service().tBuyerOrderDelete(CInt(ipo)))
         Assert.Equal(0, Server.Service().tBuyerOrderRetrieve(CInt(ipo)).Tables(0).Rows.Count)
+    End Sub
+
+    ' Buyer Order: an order line's Qty left by the arrow key (the screen moves the cell itself) gets
+    ' the costing's rate in its blank Rate.
+    <Fact>
+    Public Sub LeavingAnOrderLinesQuantityFillsItsRateFromTheCosting()
+        Using f As New Target.frmBuyerOrder, boxes As New Dialogs()
+            f.Show()
+            Member(f, "txtCostNo").Tag = 1
+            Member(f, "txtCostRate").Text = "12.5"
+            Dim grid = Member(f, "fpDetail")
+            grid.SetActiveCell(6, 2)
+            grid.Row = 2 : grid.Col = 6 : grid.Text = "200"
+            Run(f, "fpDetail_KeyDownEvent", grid, New AxFPSpreadADO._DSpreadEvents_KeyDownEvent(Keys.Right, 0))
+            grid.Row = 2 : grid.Col = 8
+            Assert.Equal(12.5, Val(grid.Text))
+        End Using
     End Sub
 
     ' A buyer order repeated from another (Repeat IPO: its lines still carry the OrderIds they were
