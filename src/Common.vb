@@ -13,6 +13,7 @@ Module Common
 
 
     Private th As Thread
+    Private PWfrm As PleaseWait
     Public Sub Connect()
         Dim Conn As New ADODB.Connection
         Dim DbPath As String
@@ -184,16 +185,15 @@ Module Common
 
 
     Public Sub ShowProcessingWindow()
-        th = New Thread(AddressOf ShowForm)
-        th.Start()
+        PWfrm = New PleaseWait
+        PWfrm.Show()
+        PWfrm.Refresh()
     End Sub
 
     Public Sub CloseProcessingWindow(ByVal sender As Form)
-        If th Is Nothing Then
+        If PWfrm Is Nothing Then
         Else
-            If th.IsAlive Then
-                PleaseWait.CloseOn(th)
-            End If
+            PWfrm.Close()
         End If
         sender.Focus()
     End Sub

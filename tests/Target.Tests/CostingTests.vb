@@ -471,23 +471,27 @@ Public Class CostingTests
         f.Close()
     End Sub
 
-    ' M I S › Costing Status › View: a costing saved as Confirmed shows "Yes" in its row's Confirm
-    ' Status, and the "Please Wait" box shown meanwhile has gone, giving the screen back.
+    ' M I S › Costing Status › View: costings saved as Confirmed, PipeLine and Cancelled show "Yes",
+    ' "Pipeline" and "No" in their rows' Confirm Status, and the "Please Wait" box shown meanwhile
+    ' has gone, giving the screen back.
     <Fact>
     Public Sub TheCostingStatusShowsAConfirmedCostingAndGivesTheScreenBack()
-        Dim sheet As New Target.FrmPreCosting With {.Tag = "precost"}
-        sheet.Show()
-        FillIn(sheet, "ST-912")
-        Find(Of RadioButton)(sheet, "RbtnConfirm").Checked = True
-        Answering(Sub() Click(sheet, "Save"), "No", "OK")
-        sheet.Close()
+        Dim styles = {"ST-912", "ST-913", "ST-914"}, statuses = {"RbtnConfirm", "RptPipeline", "RptnCancelled"}
+        For i = 0 To 2
+            Dim sheet As New Target.FrmPreCosting With {.Tag = "precost"}
+            sheet.Show()
+            FillIn(sheet, styles(i))
+            Find(Of RadioButton)(sheet, statuses(i)).Checked = True
+            Answering(Sub() Click(sheet, "Save"), "No", "OK")
+            sheet.Close()
+        Next
         ' A child of the main window, as its menu opens it (a child's Activated, which clears the screen,
         ' comes when it is shown, not when the box goes).
         Dim main As New Form With {.IsMdiContainer = True}
         main.Show()
         Dim f As New Target.frmCostingStatus With {.Tag = "C", .MdiParent = main}
         f.Show()
-        SetTag(f, "txtstyle", "ST-912", "'ST-912'")
+        SetTag(f, "txtstyle", "ST-912,ST-913,ST-914", "'ST-912','ST-913','ST-914'")
         Using boxes As New Dialogs()
             CType(f.Controls.Find("cmdWindows", True)(0), Button).PerformClick()
             Assert.Empty(boxes.Seen)
@@ -500,11 +504,12 @@ Public Class CostingTests
         Next
         For r = 1 To grid.MaxRows
             grid.Row = r : grid.Col = headers.IndexOf("Style No") + 1
-            If grid.Text <> "ST-912" Then Continue For
+            Dim style As String = grid.Text
             grid.Col = headers.IndexOf("Confirm Status") + 1
-            confirmed.Add(grid.Text)
+            confirmed.Add(style & " " & grid.Text)
         Next
-        Assert.Equal({"Yes"}, confirmed)
+        confirmed.Sort()
+        Assert.Equal({"ST-912 Yes", "ST-913 Pipeline", "ST-914 No"}, confirmed)
         Assert.Empty(Application.OpenForms.OfType(Of Target.PleaseWait)())
         Dim xplat = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
         Assert.True(CBool(xplat.GetMethod("IsEnabled", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {f.Handle})))
