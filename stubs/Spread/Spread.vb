@@ -1015,7 +1015,7 @@ Namespace AxFPSpread
             Dim rows = ViewRows(), cols = ViewCols()
             For Each r In rows
                 For Each c In cols
-                    If ColPx(c) = 0 OrElse Covered(c, r) Then Continue For
+                    If ColPx(c) = 0 OrElse RowPx(r) = 0 OrElse Covered(c, r) Then Continue For
                     Dim rc = CellRect(c, r)
                     Dim header = (r = 0 OrElse c = 0)
                     Using br As New SolidBrush(If(header, SystemColors.Control, CType(CellValue(c, r, "BackColor", Color.White), Color)))
@@ -1209,6 +1209,9 @@ Namespace AxFPSpread
             End Select
             Do While c >= 1 AndAlso c <= mMaxCols AndAlso c <> mActiveCol AndAlso ColPx(c) = 0
                 c += If(c < mActiveCol, -1, 1)
+            Loop
+            Do While r >= 1 AndAlso r <= mMaxRows AndAlso r <> mActiveRow AndAlso RowPx(r) = 0
+                r += If(r < mActiveRow, -1, 1)
             Loop
             If c < 1 OrElse r < 1 Then
                 RaiseEvent Advance(Me, New _DSpreadEvents_AdvanceEvent(False))

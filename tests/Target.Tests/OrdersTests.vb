@@ -222,6 +222,24 @@ Public Class OrdersTests
         Next
     End Sub
 
+    ' A new Factory Order Sheet (frmWorkOrder) laid out for an IPO of one line, assorted in one
+    ' colour and size.
+    Private Function NewSheet(ByVal orderNo As String, ByVal qty As Integer) As Form
+        Dim orderId = NewOrder(orderNo, qty)
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Dim assort As New DataSet
+        assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "TAN", "ColorSlNo", 1, "Qty", qty, "OrderQty", qty, "AssortType", "S", "ColorId", 78))
+        assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "TAN", "ColorSlNo", 1, "Qty", qty, "OrderQty", qty, "ASize", "S", "SizeSlNo", 1, "ColorId", 78, "SizeId", 19))
+        Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        Dim f As New Target.frmWorkOrder With {.Tag = "Normal"}
+        f.Show()
+        Click(f, "Add")
+        Member(f, "txtIpoNo").Text = ipo : Member(f, "txtOrderNo").Tag = orderId
+        Member(f, "txtFactoryUnit").Tag = 51 : Member(f, "txtWoDate").Text = Today.ToShortDateString()
+        Run(f, "RetrieveForNew", CLng(ipo))
+        Return f
+    End Function
+
     ' Factory Order Sheet (frmWorkOrder): a new sheet lists what the IPO's assortment holds; the
     ' quantities entered are saved as a work order and shown again when it is opened.
     <Fact>
@@ -273,6 +291,30 @@ Public Class OrdersTests
                 Next
                 Assert.Equal("50|30|0|20|", rows)
             End With
+        End Using
+    End Sub
+
+    ' The Factory Order Sheet hides each colour's Allow row (height 0): what that row holds draws
+    ' nothing, so no strip of it shows under the Entered row.
+    <Fact>
+    Public Sub TheFactoryOrderSheetsHiddenAllowRowDrawsNothing()
+        Using boxes As New Dialogs(), f = NewSheet("WO-3", 20)
+            Dim grid As Control = Member(f, "grdDetails")
+            Dim drawn = Function()
+                            Using b As New Drawing.Bitmap(grid.Width, grid.Height), s As New IO.MemoryStream
+                                grid.DrawToBitmap(b, New Drawing.Rectangle(0, 0, grid.Width, grid.Height))
+                                b.Save(s, Drawing.Imaging.ImageFormat.Bmp)
+                                Return Convert.ToBase64String(s.ToArray)
+                            End Using
+                        End Function
+            Dim shown = drawn()
+            With CObj(grid)
+                .Row = 3
+                For c = 0 To .MaxCols
+                    .Col = c : .Text = ""
+                Next
+            End With
+            Assert.True(shown = drawn(), "the hidden Allow row's text shows in the drawn grid")
         End Using
     End Sub
 
@@ -602,18 +644,9 @@ Public Class OrdersTests
     ' The Factory Order Sheet refuses more than the IPO's assortment holds for a colour and size.
     <Fact>
     Public Sub AFactoryOrderSheetBeyondTheAssortmentIsRefused()
-        Dim orderId = NewOrder("WO-2", 10)
-        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
-        Dim assort As New DataSet
-        assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "TAN", "ColorSlNo", 1, "Qty", 10, "OrderQty", 10, "AssortType", "S", "ColorId", 78))
-        assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "TAN", "ColorSlNo", 1, "Qty", 10, "OrderQty", 10, "ASize", "S", "SizeSlNo", 1, "ColorId", 78, "SizeId", 19))
-        Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
-        Using f As New Target.frmWorkOrder With {.Tag = "Normal"}, boxes As New Dialogs()
-            f.Show()
-            Click(f, "Add")
-            Member(f, "txtIpoNo").Text = ipo : Member(f, "txtOrderNo").Tag = orderId
-            Member(f, "txtFactoryUnit").Tag = 51 : Member(f, "txtWoDate").Text = Today.ToShortDateString()
-            Run(f, "RetrieveForNew", CLng(ipo))
+        Dim ipo As String
+        Using boxes As New Dialogs(), f = NewSheet("WO-2", 10)
+            ipo = Member(f, "txtIpoNo").Text
             With Member(f, "grdDetails")
                 .Row = 2 : .Col = 3 : .Text = "11"
             End With
