@@ -33,13 +33,15 @@ create table tblCommercialInvoiceDtl (
   Buyer_Price float default 0, Factory_Price float default 0);
 
 -- Each invoiced line with its order line (the IPO's fabric and costing, F_CostNo) and the price
--- a piece of the factory order sheets of that order line at the invoice's factory (ConfimCost).
+-- a piece of the factory order sheets at the invoice's factory that hold that order line among
+-- their lines (ConfimCost; a sheet's header keeps only its first line's order).
 create view QryCommercialInvoiceLines as
 select L.InvoiceId, L.OrderId, L.Shipped_Qty, L.Buyer_Price, L.Factory_Price, ifnull(D.IPONO,0) as IPONO,
        ifnull(D.OrderNo,'') as OrderNo, ifnull(D.Style,'') as Style, ifnull(D.ArtNo,'') as ArtNo, ifnull(D.ModelNo,'') as ModelNo,
        D.OrderDt, D.ShipDt, ifnull(nullif(D.GarmentDesc,''), ifnull(G.Garment,'')) as Description, ifnull(O.Fabric,'') as Fabric,
        ifnull(O.F_CostNo,0) as CostNo,
-       ifnull((select max(W.ConfimCost) from tblWoHdr W where W.OrderId = L.OrderId and W.UnitId = H.FactoryId), 0) as OrderSheetPrice
+       ifnull((select max(W.ConfimCost) from tblWoHdr W
+               where W.WoNo in (select X.WoNo from tblWoDtl X where X.OrderId = L.OrderId) and W.UnitId = H.FactoryId), 0) as OrderSheetPrice
 from tblCommercialInvoiceDtl L join tblCommercialInvoiceHdr H on H.InvoiceId = L.InvoiceId
 left join tblOrderDtl D on D.OrderId = L.OrderId left join tblOrderHdr O on O.IPONO = D.IPONO
 left join tblGarmentMst G on G.GarmentId = D.GarmentId;

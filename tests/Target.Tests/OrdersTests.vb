@@ -469,17 +469,21 @@ Public Class OrdersTests
     End Sub
 
     ' Two commercial invoices of a new order line of 1000 pieces (its IPO's costing: printing 6.00
-    ' and trims 2.40 a dozen; its factory order sheet at the factory id: 3.50 a piece), put in as the
-    ' shipping side writes them (README): INV-id of 600 pieces on 10/02/2026 by sea and INV-(id + 1)
-    ' of 400 on 05/03/2026 by air, 5.00 EURO a piece to the buyer at 1.10 to the dollar, 4.00 and
-    ' 4.20 from the factory, under the master LC LC-id.
+    ' and trims 2.40 a dozen; its factory order sheet at the factory id: 3.50 a piece, sent as the
+    ' IPO list sends it, with no order in its header and a line of another order first), put in as
+    ' the shipping side writes them (README): INV-id of 600 pieces on 10/02/2026 by sea and
+    ' INV-(id + 1) of 400 on 05/03/2026 by air, 5.00 EURO a piece to the buyer at 1.10 to the
+    ' dollar, 4.00 and 4.20 from the factory, under the master LC LC-id.
     Private Sub TwoInvoices(ByVal id As Integer)
         ' The company logged in, whose invoices the reports read.
         Target.modCommon.gblCompId = 1 : Target.modCommon.gblCompDet.CompanyId = 1
         Dim orderId = NewOrder("CI-" & id, 1000)
         Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Dim firstLine = NewOrder("CH-" & id, 500)
         Dim wo As New DataSet
-        wo.Tables.Add(Table("Table1", "WoNo", 0, "OrderId", orderId, "Ipono", ipo, "WoDt", "20260105", "UnitId", id, "ConfimCost", 3.5))
+        wo.Tables.Add(Table("Table1", "WoNo", 0, "Ipono", ipo, "WoDt", "20260105", "UnitId", id, "ConfimCost", 3.5))
+        wo.Tables.Add(Table("Table2", "OrderId", firstLine, "Qty", 500))
+        wo.Tables(1).Rows.Add(orderId, 1000)
         Server.Service().WorkOrderSave(Doc(wo))
         Server.Service().ExecuteQuery("insert into tblGenMst (AccId, AccName, AccType) values (" & id & ", 'FACTORY " & id & "', 'U'); " &
             "update tblOrderHdr set F_CostNo = " & id & " where IPONO = " & ipo & "; " &
