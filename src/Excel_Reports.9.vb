@@ -993,7 +993,7 @@ Partial Public Class Excel_Reports
                     End If
 
 
-                    If Val(dsMain.Tables(0).Rows(iRow).Item("CNFGroup")) <> 3 And Val(dsMain.Tables(0).Rows(iRow).Item("Group3_FNTotal")) > 0 Then
+                    If Val(dsMain.Tables(0).Rows(iRow).Item("CNFGroup")) <> 4 And Val(dsMain.Tables(0).Rows(iRow).Item("Group4_FNTotal")) > 0 Then
                         If ValYes = False Then
                             WithAmmendCounter += 1
                             XLWS.Range(XLWS.Cells(8 + iRow + WithAmmendCounter, 1), XLWS.Cells(8 + iRow + WithAmmendCounter, 16)).Merge()
@@ -1169,12 +1169,12 @@ Partial Public Class Excel_Reports
                         End With
 
                         With XLWS.Cells(8 + iRow + WithAmmendCounter, Amend_5_1)
-                            .Value = dsMain.Tables(0).Rows(iRow).Item("Amend4FPriceCnf")
+                            .Value = dsMain.Tables(0).Rows(iRow).Item("Amend5FPriceCnf")
                             .HorizontalAlignment = Excel.Constants.xlRight
                         End With
 
                         With XLWS.Cells(8 + iRow + WithAmmendCounter, Amend_5_2)
-                            .Value = dsMain.Tables(0).Rows(iRow).Item("Amend4BPriceCnf")
+                            .Value = dsMain.Tables(0).Rows(iRow).Item("Amend5BPriceCnf")
                             .HorizontalAlignment = Excel.Constants.xlRight
                         End With
                     End If

@@ -488,42 +488,42 @@ Partial Public Class frmCostingStatus
                             .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
                             If strHeader(11) = True Then
                                 .Col = Amend1FPriceCol
-                                .Text = DS.Tables(0).Rows(I).Item("Amend1FPrice" & DS.Tables(0).Rows(I).Item("CNFGroup")) 'amount
+                                .Text = DS.Tables(0).Rows(I).Item("Amend1FPrice1") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
                                 .Col = Amend1BPriceCol
-                                .Text = DS.Tables(0).Rows(I).Item("Amend1BPrice" & DS.Tables(0).Rows(I).Item("CNFGroup")) 'amount
+                                .Text = DS.Tables(0).Rows(I).Item("Amend1BPrice1") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
                                 .Col = Amend2FPriceCol
-                                .Text = DS.Tables(0).Rows(I).Item("Amend2FPrice" & DS.Tables(0).Rows(I).Item("CNFGroup")) 'amount
+                                .Text = DS.Tables(0).Rows(I).Item("Amend1FPrice2") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
                                 .Col = Amend2BPriceCol
-                                .Text = DS.Tables(0).Rows(I).Item("Amend2BPrice" & DS.Tables(0).Rows(I).Item("CNFGroup")) 'amount
+                                .Text = DS.Tables(0).Rows(I).Item("Amend1BPrice2") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
                                 .Col = Amend3FPriceCol
-                                .Text = DS.Tables(0).Rows(I).Item("Amend3FPrice" & DS.Tables(0).Rows(I).Item("CNFGroup")) 'amount
+                                .Text = DS.Tables(0).Rows(I).Item("Amend1FPrice3") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
                                 .Col = Amend3BPriceCol
-                                .Text = DS.Tables(0).Rows(I).Item("Amend3BPrice" & DS.Tables(0).Rows(I).Item("CNFGroup")) 'amount
+                                .Text = DS.Tables(0).Rows(I).Item("Amend1BPrice3") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
                                 .Col = Amend4FPriceCol
-                                .Text = DS.Tables(0).Rows(I).Item("Amend4FPrice" & DS.Tables(0).Rows(I).Item("CNFGroup")) 'amount
+                                .Text = DS.Tables(0).Rows(I).Item("Amend1FPrice4") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
                                 .Col = Amend4BPriceCol
-                                .Text = DS.Tables(0).Rows(I).Item("Amend4BPrice" & DS.Tables(0).Rows(I).Item("CNFGroup")) 'amount
+                                .Text = DS.Tables(0).Rows(I).Item("Amend1BPrice4") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
                             End If
@@ -587,11 +587,11 @@ Partial Public Class frmCostingStatus
                             .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                             .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
                             If strHeader(11) = True Then
-                                .Col = Amend1FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend1FPrice2") 'amount
+                                .Col = Amend1FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend2FPrice1") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend1BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend1BPrice2") 'amount
+                                .Col = Amend1BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend2BPrice1") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
@@ -603,19 +603,19 @@ Partial Public Class frmCostingStatus
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend3FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend3FPrice2") 'amount
+                                .Col = Amend3FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend2FPrice3") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend3BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend3BPrice2") 'amount
+                                .Col = Amend3BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend2BPrice3") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend4FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend4FPrice2") 'amount
+                                .Col = Amend4FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend2FPrice4") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend4BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend4BPrice2") 'amount
+                                .Col = Amend4BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend2BPrice4") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
                             End If
@@ -675,19 +675,19 @@ Partial Public Class frmCostingStatus
                             .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                             .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
                             If strHeader(11) = True Then
-                                .Col = Amend1FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend1FPrice3") 'amount
+                                .Col = Amend1FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend3FPrice1") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend1BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend1BPrice3") 'amount
+                                .Col = Amend1BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend3BPrice1") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend2FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend2FPrice3") 'amount
+                                .Col = Amend2FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend3FPrice2") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend2BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend2BPrice3") 'amount
+                                .Col = Amend2BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend3BPrice2") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
@@ -699,11 +699,11 @@ Partial Public Class frmCostingStatus
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend4FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend4FPrice3") 'amount
+                                .Col = Amend4FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend3FPrice4") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend4BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend4BPrice3") 'amount
+                                .Col = Amend4BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend3BPrice4") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
                             End If
@@ -762,27 +762,27 @@ Partial Public Class frmCostingStatus
                             .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                             .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
                             If strHeader(11) = True Then
-                                .Col = Amend1FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend1FPrice4") 'amount
+                                .Col = Amend1FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend4FPrice1") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend1BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend1BPrice4") 'amount
+                                .Col = Amend1BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend4BPrice1") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend2FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend2FPrice4") 'amount
+                                .Col = Amend2FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend4FPrice2") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend2BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend2BPrice4") 'amount
+                                .Col = Amend2BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend4BPrice2") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend3FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend3FPrice4") 'amount
+                                .Col = Amend3FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend4FPrice3") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend3BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend3BPrice4") 'amount
+                                .Col = Amend3BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend4BPrice3") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
@@ -850,35 +850,35 @@ Partial Public Class frmCostingStatus
 
                             If strHeader(11) = True Then
 
-                                .Col = Amend1FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend1FPrice5") 'amount
+                                .Col = Amend1FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend5FPrice1") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend1BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend1BPrice5") 'amount
+                                .Col = Amend1BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend5BPrice1") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend2FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend2FPrice5") 'amount
+                                .Col = Amend2FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend5FPrice2") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend2BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend2BPrice5") 'amount
+                                .Col = Amend2BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend5BPrice2") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend3FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend3FPrice5") 'amount
+                                .Col = Amend3FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend5FPrice3") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend3BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend3BPrice5") 'amount
+                                .Col = Amend3BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend5BPrice3") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend4FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend4FPrice5") 'amount
+                                .Col = Amend4FPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend5FPrice4") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
 
-                                .Col = Amend4BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend4BPrice5") 'amount
+                                .Col = Amend4BPriceCol : .Text = DS.Tables(0).Rows(I).Item("Amend5BPrice4") 'amount
                                 .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText 'cell type
                                 .TypeHAlign = FPUSpreadADO.TypeHAlignConstants.TypeHAlignRight
                             End If

@@ -526,6 +526,93 @@ Public Class CostingTests
         main.Close()
     End Sub
 
+    ' M I S › Costing Status, "With Ammend.", View: a costing approved on group 1, with a fabric in
+    ' group 2 too, amended twice in Pre Costing with a new fabric rate each time, shows under Amend-1
+    ' and Amend-2 the factory and buyer prices it had before each amendment, and a costing never
+    ' amended 0; with "Fabric wise", the same on its confirmed group's line, and its group 2 line
+    ' shows that group's prices as each amendment kept them.
+    <Fact>
+    Public Sub TheCostingStatusShowsThePricesEachAmendmentKept()
+        Dim service = Server.Service()
+        Dim fabricCalculation = GetType(Target.FrmPreCosting).GetMethod("FabricCalculation", BindingFlags.NonPublic Or BindingFlags.Instance)
+        For Each style In {"ST-915", "ST-916"}
+            Dim sheet As New Target.FrmPreCosting With {.Tag = "precost"}
+            sheet.Show()
+            FillIn(sheet, style)
+            With Find(Of AxFPSpread.AxvaSpread)(sheet, "GrdFabric")
+                For col = 1 To 13
+                    .Row = 1 : .Col = col
+                    Dim text = .Text, tag = .CellTag
+                    .Row = 2
+                    .Text = If(col = 12, "Group2", If(col = 7, "4", text)) : .CellTag = tag
+                Next
+            End With
+            fabricCalculation.Invoke(sheet, Nothing)
+            Find(Of RadioButton)(sheet, "RbtnG1").Checked = True
+            Answering(Sub() Click(sheet, "Save"), "No", "OK")
+            sheet.Close()
+        Next
+        Dim costNo = CInt(Rows(service, "select CostNo from tblPreCostHdr where Style = 'ST-915'").Rows(0)(0))
+        ' The costing's factory and buyer price, then group 2's, as each amendment finds them.
+        Dim kept As New List(Of String())
+        For Each price In {"3.5", "4"}
+            kept.Add(Rows(service, "select H.ArrivedPrice_Factory, H.ArrivedPrice_Buyer, F.Group2, B.Group2 from tblPreCostHdr H join tblPreCostBreakDownDtl F on F.CostNo = H.CostNo and F.Slno = 7 join tblPreCostBreakDownDtl B on B.CostNo = H.CostNo and B.Slno = 12 where H.CostNo = " & costNo).Rows(0).ItemArray.Select(Function(v) Format(Val(v), "0.00")).ToArray())
+            Dim f As New Target.FrmPreCosting With {.Tag = "precost"}
+            f.Show()
+            f.EditRetrive(costNo)
+            Click(f, "Edit")
+            Find(Of CheckBox)(f, "ChkAmendment").Checked = True
+            With Find(Of AxFPSpread.AxvaSpread)(f, "GrdFabric")
+                .Row = 1 : .Col = 7 : .Text = price
+            End With
+            fabricCalculation.Invoke(f, Nothing)
+            Assert.Contains("Record Updated", Answering(Sub() Click(f, "Save"), "No", "OK"))
+            f.Close()
+        Next
+        Assert.NotEqual(kept(0)(0), kept(1)(0))
+        Assert.True(Val(kept(0)(2)) > 0)
+        Dim main As New Form With {.IsMdiContainer = True}
+        main.Show()
+        For Each fabricWise In {False, True}
+            Dim status As New Target.frmCostingStatus With {.Tag = "C", .MdiParent = main}
+            status.Show()
+            SetTag(status, "txtstyle", "ST-915,ST-916", "'ST-915','ST-916'")
+            Find(Of CheckBox)(status, "CheckBoxWithAmmend").Checked = True
+            Find(Of CheckBox)(status, "ChkSummary").Checked = fabricWise
+            Using boxes As New Dialogs()
+                CType(status.Controls.Find("cmdWindows", True)(0), Button).PerformClick()
+                Assert.Empty(boxes.Seen)
+            End Using
+            ' Row 0 names Amend-1 over its factory and buyer columns, row 1 those two; each line from
+            ' row 2 on: its style (blank on a costing's further lines) and its Amend-1 and Amend-2
+            ' factory and buyer prices.
+            Dim grid As Object = status.Controls.Find("GrdDetails", True)(0)
+            Dim headers As New List(Of String)
+            For c = 1 To grid.MaxCols
+                grid.Row = 0 : grid.Col = c
+                headers.Add(grid.Text)
+            Next
+            Dim amend = headers.IndexOf("Amend-1") + 1, lines As New List(Of String)
+            For r = 2 To grid.MaxRows
+                grid.Row = r : grid.Col = headers.IndexOf("Style No") + 1
+                Dim line As New List(Of String) From {grid.Text}
+                For c = amend To amend + 3
+                    grid.Col = c
+                    line.Add(Format(Val(grid.Text), "0.00"))
+                Next
+                lines.Add(String.Join(" ", line))
+            Next
+            Dim amended = "ST-915 " & String.Join(" ", kept(0)(0), kept(0)(1), kept(1)(0), kept(1)(1))
+            If fabricWise Then
+                Assert.Equal({"ST-916 0.00 0.00 0.00 0.00", " 0.00 0.00 0.00 0.00", amended, " " & String.Join(" ", kept(0)(2), kept(0)(3), kept(1)(2), kept(1)(3))}, lines)
+            Else
+                Assert.Equal({"ST-916 0.00 0.00 0.00 0.00", amended}, lines)
+            End If
+            status.Close()
+        Next
+        main.Close()
+    End Sub
+
     ' M I S › Projected Profit Report: an order booked on a costing shows its buyer value, its
     ' factory value at the costing's factory price, and the profit between them.
     <Fact>
