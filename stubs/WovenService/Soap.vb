@@ -105,11 +105,7 @@ Public Module Soap
         ns.AddNamespace("soap", SoapNs)
         Dim request = CType(doc.SelectSingleNode("/soap:Envelope/soap:Body/*", ns), XmlElement)
         Dim output As New MemoryStream
-        Dim w = XmlWriter.Create(output, New XmlWriterSettings With {.Encoding = New Text.UTF8Encoding(False)})
-        w.WriteStartElement("soap", "Envelope", SoapNs)
-        w.WriteAttributeString("xmlns", "xsi", Nothing, XsiNs)
-        w.WriteAttributeString("xmlns", "xsd", Nothing, "http://www.w3.org/2001/XMLSchema")
-        w.WriteStartElement("Body", SoapNs)
+        Dim w = Envelope(output)
         Dim status = 200
         Try
             Dim op = request.LocalName
@@ -134,9 +130,13 @@ Public Module Soap
             w.WriteEndElement()
         Catch ex As Exception
             status = 500
+            ' The fault goes in an envelope of its own, as the reply's writer may have failed part way (on a
+            ' character that XML cannot hold, which the message then quotes and leaves out here).
+            output = New MemoryStream
+            w = Envelope(output)
             w.WriteStartElement("Fault", SoapNs)
             w.WriteElementString("faultcode", "soap:Server")
-            w.WriteElementString("faultstring", ex.Message)
+            w.WriteElementString("faultstring", New String(ex.Message.Where(AddressOf XmlConvert.IsXmlChar).ToArray()))
             ' With a detail element the fault is the body's, not a header's.
             w.WriteElementString("detail", "")
             w.WriteEndElement()
@@ -152,6 +152,18 @@ Public Module Soap
     End Sub
 
     ''' <summary>
+    ''' A reply's soap:Envelope and soap:Body, opened.
+    ''' </summary>
+    Private Function Envelope(ByVal output As Stream) As XmlWriter
+        Dim w = XmlWriter.Create(output, New XmlWriterSettings With {.Encoding = New Text.UTF8Encoding(False)})
+        w.WriteStartElement("soap", "Envelope", SoapNs)
+        w.WriteAttributeString("xmlns", "xsi", Nothing, XsiNs)
+        w.WriteAttributeString("xmlns", "xsd", Nothing, "http://www.w3.org/2001/XMLSchema")
+        w.WriteStartElement("Body", SoapNs)
+        Return w
+    End Function
+
+    ''' <summary>
     ''' A String() result goes as its string elements, a DataSet as a proper DataSet, Rows as the DataSet.GetXml() shape that
     ''' cnvtToDs reads, and a plain value with its xsi type, so that Object results read back too.
     ''' </summary>
@@ -161,8 +173,9 @@ Public Module Soap
                 w.WriteElementString("string", ns, item)
             Next
         ElseIf TypeOf result Is DataSet Then
-            CType(result, DataSet).WriteXmlSchema(w)
-            CType(result, DataSet).WriteXml(w, XmlWriteMode.DiffGram)
+            Dim ds = Typed(CType(result, DataSet))
+            ds.WriteXmlSchema(w)
+            ds.WriteXml(w, XmlWriteMode.DiffGram)
         ElseIf TypeOf result Is Rows Then
             CType(result, Rows).Write(w)
         ElseIf TypeOf result Is String() Then
@@ -184,6 +197,29 @@ Public Module Soap
             End If
         End If
     End Sub
+
+    ''' <summary>
+    ''' A column that SQLite gives no type (a CASE, or null in its first row, as a picture column) is read as Object,
+    ''' and Mono's WriteXml fails on a value in one: it goes as the type of its values (String where they differ).
+    ''' </summary>
+    Private Function Typed(ByVal result As DataSet) As DataSet
+        Dim ds = result.Clone(), retyped = False
+        For Each t As DataTable In ds.Tables
+            For Each c As DataColumn In t.Columns
+                If c.DataType IsNot GetType(Object) Then Continue For
+                Dim types = result.Tables(t.TableName).Rows.Cast(Of DataRow).Select(Function(r) r(c.Ordinal)).Where(Function(v) Not IsDBNull(v)).Select(Function(v) v.GetType()).Distinct().ToList()
+                If types.Count > 0 Then c.DataType = If(types.Count = 1, types(0), GetType(String)) : retyped = True
+            Next
+        Next
+        If Not retyped Then Return result
+        For Each t As DataTable In ds.Tables
+            For Each r As DataRow In result.Tables(t.TableName).Rows
+                t.Rows.Add(r.ItemArray)
+            Next
+        Next
+        ds.AcceptChanges()
+        Return ds
+    End Function
 
     ''' <summary>
     ''' Rows for an XmlNode result: NewDataSet with one element per row named after its table

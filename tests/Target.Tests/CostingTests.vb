@@ -659,7 +659,8 @@ Public Class CostingTests
     End Sub
 
     ' The sheet's picture: a picture picked and updated is kept under an id that the costing saves,
-    ' and it shows again when the costing is read back.
+    ' and it shows again when the costing is read back, and in M I S › Costing Status "With Image",
+    ' beside a costing saved later without one (the first row, no picture: the column's first value null).
     <Fact>
     Public Sub ThePictureOfACostingIsKeptAndShownAgain()
         Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "a10-costing-picture.jpg")
@@ -686,6 +687,27 @@ Public Class CostingTests
         Assert.NotNull(Find(Of PictureBox)(again, "pbxPhoto").Image)
         Assert.Equal(imageId, CInt(Find(Of PictureBox)(again, "pbxPhoto").Tag))
         again.Close()
+        SaveCosting("precost", "ST-911").Close()
+        Dim main As New Form With {.IsMdiContainer = True}
+        main.Show()
+        Dim status As New Target.frmCostingStatus With {.Tag = "C", .MdiParent = main}
+        status.Show()
+        SetTag(status, "txtstyle", "ST-910,ST-911", "'ST-910','ST-911'")
+        Find(Of CheckBox)(status, "CheckBoxImage").Checked = True
+        Using boxes As New Dialogs()
+            Find(Of Button)(status, "cmdWindows").PerformClick()
+            Assert.Empty(boxes.Seen)
+        End Using
+        Dim grid As Object = status.Controls.Find("GrdDetails", True)(0)
+        Dim pictures As New List(Of String)
+        For r = 1 To grid.MaxRows
+            grid.Row = r : grid.Col = 6
+            Dim style As String = grid.Text
+            grid.Col = 3
+            pictures.Add(style & " " & If(grid.TypePictPicture Is Nothing, "none", grid.TypePictPicture.Width & "x" & grid.TypePictPicture.Height))
+        Next
+        Assert.Equal({"ST-911 none", "ST-910 40x30"}, pictures)
+        main.Close()
     End Sub
 
 End Class

@@ -81,4 +81,12 @@ Public Class ServerTests
         Assert.Contains("Licence refused", Assert.Throws(Of SoapException)(Function() service.FillDatasetFromProcedure("Authentication", Nothing)).Message)
         Assert.Contains("Licence refused", Assert.Throws(Of SoapException)(Function() service.FindMACAddress()).Message)
     End Sub
+
+    ' A reply that fails part way, on a text that XML cannot hold, is a fault that says so, not a wait.
+    <Fact>
+    Public Sub AReplyThatCannotBeWrittenIsAFault()
+        Dim service = Server.Service()
+        service.Timeout = 10000
+        Assert.Contains("invalid character", Assert.Throws(Of SoapException)(Function() service.ExecuteQuery("select 'A' || char(1) as Name")).Message)
+    End Sub
 End Class
