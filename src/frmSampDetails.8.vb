@@ -9,8 +9,8 @@ Partial Public Class frmSampDetails
 
     ''' <summary>
     ''' Fills the grid from NewDS. Table 0 holds the sample rows, repeated per colour and grouped by
-    ''' SampNo, and Table 1 holds the fabric lines. When withfabric is set, the grid gets one extra
-    ''' row per fabric line.
+    ''' SampNo, and Table 1 holds the fabric lines. When withfabric is set, each sample gets one row
+    ''' per fabric line (one row where it has none), and the grid keeps one empty row at its end.
     ''' </summary>
     Public Sub SampleStatusReport(ByVal NewDS As DataSet, ByVal withfabric As Boolean)
         Dim flag As Integer = 0
@@ -22,7 +22,7 @@ Partial Public Class frmSampDetails
 
 
         If withfabric Then
-            ' The fabric view starts with a single row and grows as fabric lines are written.
+            ' The fabric view starts with a single row and grows as each sample's rows are written.
             grdDetails.MaxRows = 1
         Else
             grdDetails.MaxRows = Ds.Tables(0).Rows.Count
@@ -160,10 +160,9 @@ Partial Public Class frmSampDetails
                     If i > 0 Then
                         If Ds.Tables(0).Rows(i - 1).Item("SampNo") = Ds.Tables(0).Rows(i).Item("SampNo") Then Continue For
                         intCnt = intCnt + 1
-                        grdDetails.Row = grdDetails.MaxRows + 1
-                    Else
-                        grdDetails.Row = grdDetails.MaxRows
                     End If
+                    ' Each sample starts on row MaxRows, the grid's first free row.
+                    grdDetails.Row = grdDetails.MaxRows
                     ' Fabric lines are looked up in Table 1 by the same SampNo.
                     If Ds.Tables.Count > 1 Then
                         drFabric = Ds.Tables(1).Select("SampNo='" & Ds.Tables(0).Rows(i).Item("SampNo") & "'")
@@ -213,7 +212,7 @@ Partial Public Class frmSampDetails
                         Indx = .Row
                         ' Each fabric line is written on row MaxRows and the grid then grows by
                         ' one. Starting at MaxRows 1 with two fabric lines, rows 1 and 2 are
-                        ' filled and MaxRows ends at 3. A sample with no fabric lines adds no row.
+                        ' filled and MaxRows ends at 3. A sample with no fabric lines adds its one row.
                         For j = 0 To drFabric.Length - 1
                             .Row = .MaxRows
                             .Col = 12 : .Text = drFabric(j).Item("Fabric") : .CellType = 5 : .TypeTextWordWrap = True
@@ -222,12 +221,10 @@ Partial Public Class frmSampDetails
                             .Col = 24 : .Text = drFabric(j).Item("Position") : .CellType = 5
                             .MaxRows = .MaxRows + 1
                         Next
+                        If drFabric.Length = 0 Then .MaxRows = .MaxRows + 1
 
-                        If Indx <> 1 Then
-                            .Row = Indx - 1
-                        Else
-                            .Row = Indx
-                        End If
+                        ' The other columns go on the sample's first row.
+                        .Row = Indx
                         .Col = 15 : .Text = Ds.Tables(0).Rows(i).Item("FabricOrigin") : .CellType = 5 : .TypeTextWordWrap = True
                         .Col = 16 : .Text = Ds.Tables(0).Rows(i).Item("Factory") : .CellType = 5 : .TypeTextWordWrap = True
                         .Col = 17 : .Text = Ds.Tables(0).Rows(i).Item("FabricRcdTargetDate") : .CellType = 5

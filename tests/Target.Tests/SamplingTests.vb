@@ -293,17 +293,27 @@ Public Class SamplingTests
         Target.modCommon.gblUserDet.strBuyerIds = buyers
     End Sub
 
-    ' M I S › Sample Status with "With Fabric": View lists the sample's fabric line and Print
-    ' exports it to the sheet; the "Please Wait" box shown meanwhile has gone when Print is done,
-    ' giving the screen back.
+    ' M I S › Sample Status with "With Fabric" and "With Image": View lists each sample on rows of
+    ' its own, its fabric lines one a row from its first, where its picture, origin and factory
+    ' stand, a sample without fabric keeping its row; Print exports the fabric line to the sheet;
+    ' the "Please Wait" box shown meanwhile has gone when Print is done, giving the screen back.
     <Fact>
     Public Sub TheSampleStatusWithFabricShowsAndExportsTheFabricLinesAndGivesTheScreenBack()
         AddMasters()
         Dim service = Server.Service()
         service.ExecuteQuery("insert or replace into tblFabricMst (FabId, ItemCode, GSM) values (19, 'FB-TWILL', 180)")
+        service.ExecuteQuery("insert or replace into tblFabricMst (FabId, ItemCode, GSM) values (20, 'FB-LINING', 90)")
+        ' The sample without fabric is the newest, so listed first: after one with a GSM the stand-in's
+        ' FabricGSM column, typed by its first row, refuses its blank.
         service.ExecuteQuery("insert into tblSampleHdr (SampNo, SamplesNo, SampDate, BuyerID, CompID, Quantity, Instructions, PatternType, Purpose, Style, SampleType, SampleSize, CadRcdDate, OrigSampleReq, FabricOrigin, WashDesc, EmbroideryDesc, PrintDesc, Approved) " &
-                             "values (819, 819, '2027-03-04', 71, 1, 4, 'RUSH', 'BASIC', 'FIT', 'NW-819', 'FIT SAMPLE', 'M', '2027-03-10', 'N', 'LOCAL', '', '', '', 'N')")
-        service.ExecuteQuery("insert into tblSampleFabricDtl (SampNo, FabID, Position, SLNo) values (819, 19, 'BODY', 1)")
+                             "values (820, 820, '2027-03-04', 71, 1, 2, '', 'BASIC', 'FIT', 'NW-820', 'FIT SAMPLE', 'M', '2027-03-10', 'N', 'OWN', '', '', '', 'N'), " &
+                             "(819, 819, '2027-03-04', 71, 1, 4, 'RUSH', 'BASIC', 'FIT', 'NW-819', 'FIT SAMPLE', 'M', '2027-03-10', 'N', 'LOCAL', '', '', '', 'N'), " &
+                             "(818, 818, '2027-03-04', 71, 1, 3, '', 'BASIC', 'FIT', 'NW-818', 'FIT SAMPLE', 'M', '2027-03-10', 'N', 'IMPORT', '', '', '', 'N')")
+        Using picture As New Drawing.Bitmap(4, 3), bytes As New IO.MemoryStream
+            picture.Save(bytes, Drawing.Imaging.ImageFormat.Png)
+            service.ExecuteQuery("update tblSampleHdr set SuppId = 1, SampPic = X'" & BitConverter.ToString(bytes.ToArray()).Replace("-", "") & "' where SampNo = 818")
+        End Using
+        service.ExecuteQuery("insert into tblSampleFabricDtl (SampNo, FabID, Position, SLNo) values (819, 19, 'BODY', 1), (818, 19, 'BODY', 1), (818, 20, 'POCKET', 2)")
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "SampleStatus" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
         SaveSetting("Mail", "Path", "CopyFolder", folder)
@@ -313,10 +323,21 @@ Public Class SamplingTests
         Try
             status.Show()
             Find(status, "ChkColor").Checked = True
-            Find(status, "txtStyle").Text = "NW-819" : Find(status, "txtStyle").Tag = "'NW-819'"
+            Find(status, "CheckBoxWithImage").Checked = True
+            Find(status, "txtStyle").Text = "NW-820,NW-819,NW-818" : Find(status, "txtStyle").Tag = "'NW-820','NW-819','NW-818'"
             Assert.Empty(Run(status, "cmdPrint_Click", Nothing, EventArgs.Empty))
             Dim grid = Find(status, "grdDetails")
-            Assert.Equal("NW-819|FB-TWILL|180|BODY", Cell(grid, 1, 7) & "|" & Cell(grid, 1, 12) & "|" & Cell(grid, 1, 14) & "|" & Cell(grid, 1, 24))
+            Dim lines As New List(Of String)
+            For r = 1 To grid.MaxRows
+                Dim line = String.Join("|", {1, 2, 3, 7, 12, 14, 24, 15, 16}.Select(Function(c) Cell(grid, r, c)))
+                grid.Col = 8
+                lines.Add(line & "|" & If(grid.TypePictPicture Is Nothing, "none", grid.TypePictPicture.Width & "x" & grid.TypePictPicture.Height))
+            Next
+            Assert.Equal({"1|820|NORDIC WEAR|NW-820||||OWN||none",
+                          "2|819|NORDIC WEAR|NW-819|FB-TWILL|180|BODY|LOCAL||none",
+                          "3|818|NORDIC WEAR|NW-818|FB-TWILL|180|BODY|IMPORT|MAIN UNIT|4x3",
+                          "||||FB-LINING|90|POCKET|||none",
+                          "|||||||||none"}, lines)
             Run(status, "ButtonPrint_Click", Nothing, EventArgs.Empty)
             Assert.Empty(Application.OpenForms.OfType(Of Target.PleaseWait)())
             Dim xplat = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
@@ -326,7 +347,7 @@ Public Class SamplingTests
             Target.modCommon.gblUserDet.strBuyerIds = buyers
             status.Close()
         End Try
-        Assert.Contains(IO.File.ReadAllLines(folder & "\SampleStatusReport.Xls"), Function(line) line.StartsWith("1,819,NORDIC WEAR,FIT,FIT SAMPLE,NW-819,") AndAlso line.Contains(",FB-TWILL,,180,BODY"))
+        Assert.Contains(IO.File.ReadAllLines(folder & "\SampleStatusReport.Xls"), Function(line) line.StartsWith("2,819,NORDIC WEAR,FIT,FIT SAMPLE,NW-819,") AndAlso line.Contains(",FB-TWILL,,180,BODY"))
     End Sub
 
     ' Goods Receipt Note: a received roll saved from the screen is kept with its GRN number, and the
