@@ -451,8 +451,8 @@ Partial Public Class Operations
     ''' <summary>
     ''' A new factory order sheet of an IPO: a row a line and colour (OrderId, OrderNo, Color,
     ''' ColorId, FactoryPrice (the rate the line last went to a factory at, else the final price of its costing's factory costing), Buyer_Price, FacDelDt,
-    ''' ShipDt) then a column a size holding what is assorted and not yet on a sheet; tblSizeDtl
-    ''' the sizes.
+    ''' ShipDt, both dd/MM/yyyy) then a column a size holding what is assorted and not yet on a
+    ''' sheet; tblSizeDtl the sizes.
     ''' </summary>
     Public Shared Function WorkOrderDetNew(ByVal c As SoapCall) As Object
         Dim key As New Dictionary(Of String, Object) From {{"@Ipono", Val(c.Text("lngIpono"))}}
@@ -460,7 +460,7 @@ Partial Public Class Operations
         Dim ds = Db.Run("select a.OrderId, o.OrderNo, a.Color, a.ColorId, coalesce((select max(w.Rate) from tblWoDtl w where w.OrderId = a.OrderId)," &
             " (select f.FinFactoryPrice from tblOrderHdr h join tblPreCostHdr p on p.CostNo = h.F_CostNo join tblFactoryCostHdr f on f.Ref_CostNo = p.CostSno" &
             " where h.IPONO = o.IPONO order by f.CostNo desc limit 1), 0) as FactoryPrice," &
-            " o.Rate as Buyer_Price, o.FacDelDt, o.ShipDt" & SizeColumns(sizes, "a.Qty - ifnull((select sum(w.Qty) from tblWoDtl w where w.OrderId = a.OrderId and w.ColorId = a.ColorId and w.SizeId = a.SizeId), 0)") &
+            " o.Rate as Buyer_Price, ifnull(strftime('%d/%m/%Y', o.FacDelDt), '') as FacDelDt, ifnull(strftime('%d/%m/%Y', o.ShipDt), '') as ShipDt" & SizeColumns(sizes, "a.Qty - ifnull((select sum(w.Qty) from tblWoDtl w where w.OrderId = a.OrderId and w.ColorId = a.ColorId and w.SizeId = a.SizeId), 0)") &
             " from tblAssortDtl a join tblOrderDtl o on o.OrderId = a.OrderId where o.IpoNo = @Ipono group by a.OrderId, o.OrderNo, a.Color, a.ColorId order by o.OrderSLNo, min(a.ColorSlNo)", key)
         ds.Tables.Add(sizes)
         Return New Rows(ds)
@@ -469,7 +469,8 @@ Partial Public Class Operations
     ''' <summary>
     ''' A factory order sheet in its grid's rows: four a line and colour (1 what is assorted, 2 on
     ''' this sheet, 3 its allowance, 4 still to put on a sheet), each OrderId, OrderNo, Color,
-    ''' ColorId, Rate, Allow, FacDelDt, then a column a size, then ShipDt and Buyer_Price; tblSizeDtl the sizes;
+    ''' ColorId, Rate, Allow, FacDelDt, then a column a size, then ShipDt and Buyer_Price (the dates
+    ''' dd/MM/yyyy, "" where none); tblSizeDtl the sizes;
     ''' WoValidation what has been issued against the sheet.
     ''' </summary>
     Public Shared Function WorkOrderRet(ByVal c As SoapCall) As Object
@@ -479,7 +480,7 @@ Partial Public Class Operations
         Dim parts As New List(Of String)
         For i = 0 To 3
             parts.Add("select a.OrderId, case when " & i & " = 0 then o.OrderNo else '' end as OrderNo, a.Color, a.ColorId, max(ifnull(w.Rate, o.Rate)) as Rate, max(ifnull(w.Allow, 0)) as Allow," &
-                " max(ifnull(w.Factory_Delivery_Date, '')) as FacDelDt" & SizeColumns(sizes, rows(i)) & ", o.ShipDt, o.Rate as Buyer_Price, o.OrderSLNo as Sort1, min(a.ColorSlNo) as Sort2, " & i & " as Sort3" &
+                " ifnull(strftime('%d/%m/%Y', max(w.Factory_Delivery_Date)), '') as FacDelDt" & SizeColumns(sizes, rows(i)) & ", ifnull(strftime('%d/%m/%Y', o.ShipDt), '') as ShipDt, o.Rate as Buyer_Price, o.OrderSLNo as Sort1, min(a.ColorSlNo) as Sort2, " & i & " as Sort3" &
                 " from tblAssortDtl a join tblOrderDtl o on o.OrderId = a.OrderId left join tblWoDtl w on w.WoNo = @WoNo and w.OrderId = a.OrderId and w.ColorId = a.ColorId and w.SizeId = a.SizeId" &
                 " where o.IpoNo = @Ipono group by a.OrderId, o.OrderNo, a.Color, a.ColorId")
         Next

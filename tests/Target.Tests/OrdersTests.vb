@@ -10,6 +10,8 @@ Public Class OrdersTests
 
     Public Sub New(ByVal server As WovenServiceFixture)
         Me.Server = server
+        ' The program reads and writes dates as day/month/year, its users' regional setting.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
     End Sub
 
     Private Shared Function Table(ByVal name As String, ByVal ParamArray columnsAndValues() As Object) As DataTable
@@ -241,7 +243,8 @@ Public Class OrdersTests
     End Function
 
     ' Factory Order Sheet (frmWorkOrder): a new sheet lists what the IPO's assortment holds; the
-    ' quantities entered are saved as a work order and shown again when it is opened.
+    ' quantities entered are saved as a work order and shown again when it is opened, its grid's
+    ' dates day/month/year.
     <Fact>
     Public Sub AFactoryOrderSheetSavedShowsAgainInTheGrid()
         Server.Service().ExecuteQuery("insert into tblGenMst (AccId, AccName, AccType) values (51, 'UNIT ONE', 'U')")
@@ -265,6 +268,8 @@ Public Class OrdersTests
             With Member(f, "grdDetails")
                 .Row = 2 : .Col = Member(f, "COLRATE")
                 Assert.Equal("1.75", .Text)
+                .Col = Member(f, "COLBuyerShipDate")
+                Assert.Equal("15/01/2027", .Text)
                 .Row = 1 : .Col = 3
                 Assert.Equal("50", .Text)
                 .Row = 2 : .Col = 3 : .Text = "30"
@@ -279,12 +284,17 @@ Public Class OrdersTests
         Assert.Equal("30", Tables(Server.Service().ExecuteQuery("select WdQty from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
         ' The sheet's confirmed cost a piece, as the sheet's lookup reads it back.
         Assert.Equal(1.8, CDbl(Tables(Server.Service().ExecuteQuery("select ConfirmCost from tblWoHdr where WoNo = " & woNo)).Tables(0).Rows(0)(0)))
+        Assert.Equal(Today.AddDays(30).ToString("yyyy-MM-dd"), Tables(Server.Service().ExecuteQuery("select max(Factory_Delivery_Date) from tblWoDtl where WoNo = " & woNo)).Tables(0).Rows(0)(0))
         Using f As New Target.frmWorkOrder With {.Tag = "Normal"}, boxes As New Dialogs()
             f.Show()
             Run(f, "Retrieve", woNo, CLng(ipo))
             With Member(f, "grdDetails")
                 .Row = 2 : .Col = 3
                 Assert.Equal("30", .Text)
+                .Col = Member(f, "COLFactoryDelDate") : Dim dates = .Text
+                .Col = Member(f, "COLBuyerShipDate")
+                Assert.Equal(Today.AddDays(30).ToString("dd/MM/yyyy") & " 15/01/2027", dates & " " & .Text)
+                .Col = 3
                 Dim rows = ""
                 For r = 1 To 4
                     .Row = r : rows &= .Text & "|"
