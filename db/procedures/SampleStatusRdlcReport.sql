@@ -17,7 +17,7 @@ select * from (
          H.SamplesNo as SampleSNo, ifnull(B.Buyer, '') as Buyer, ifnull(D.Division, '') as Division,
          H.Purpose as ProgramRef, H.PatternType as Pattern, ifnull(K.AccName, '') as Factory, H.Quantity as TotPcs,
          H.Instructions as Remarks, H.Style as StyleDesc, ifnull(F.Position, '') as Position, ifnull(GC.ColorDesc, '') as Color, '' as SpecChart,
-         ifnull(M.Content, '') as Composition, ifnull(M.GSM, '') as FabricGSM,
+         ifnull(M.Content, '') as Composition, ifnull(M.GSM, 0) as FabricGSM,
          trim(ifnull(M.ItemType, '') || ' ' || ifnull(M.Content, '')) as FabricDescription,
          case when @WithImage = 1 and length(H.SampPic) > 10 then 1 else 0 end as Image,
          case when @WithImage = 1 then H.SampPic end as SamplePict

@@ -303,17 +303,16 @@ Public Class SamplingTests
         Dim service = Server.Service()
         service.ExecuteQuery("insert or replace into tblFabricMst (FabId, ItemCode, GSM) values (19, 'FB-TWILL', 180)")
         service.ExecuteQuery("insert or replace into tblFabricMst (FabId, ItemCode, GSM) values (20, 'FB-LINING', 90)")
-        ' The sample without fabric is the newest, so listed first: after one with a GSM the stand-in's
-        ' FabricGSM column, typed by its first row, refuses its blank.
+        ' The sample without fabric is listed last, after those with a fabric of a GSM.
         service.ExecuteQuery("insert into tblSampleHdr (SampNo, SamplesNo, SampDate, BuyerID, CompID, Quantity, Instructions, PatternType, Purpose, Style, SampleType, SampleSize, CadRcdDate, OrigSampleReq, FabricOrigin, WashDesc, EmbroideryDesc, PrintDesc, Approved) " &
-                             "values (820, 820, '2027-03-04', 71, 1, 2, '', 'BASIC', 'FIT', 'NW-820', 'FIT SAMPLE', 'M', '2027-03-10', 'N', 'OWN', '', '', '', 'N'), " &
+                             "values (818, 818, '2027-03-04', 71, 1, 2, '', 'BASIC', 'FIT', 'NW-818', 'FIT SAMPLE', 'M', '2027-03-10', 'N', 'OWN', '', '', '', 'N'), " &
                              "(819, 819, '2027-03-04', 71, 1, 4, 'RUSH', 'BASIC', 'FIT', 'NW-819', 'FIT SAMPLE', 'M', '2027-03-10', 'N', 'LOCAL', '', '', '', 'N'), " &
-                             "(818, 818, '2027-03-04', 71, 1, 3, '', 'BASIC', 'FIT', 'NW-818', 'FIT SAMPLE', 'M', '2027-03-10', 'N', 'IMPORT', '', '', '', 'N')")
+                             "(820, 820, '2027-03-04', 71, 1, 3, '', 'BASIC', 'FIT', 'NW-820', 'FIT SAMPLE', 'M', '2027-03-10', 'N', 'IMPORT', '', '', '', 'N')")
         Using picture As New Drawing.Bitmap(4, 3), bytes As New IO.MemoryStream
             picture.Save(bytes, Drawing.Imaging.ImageFormat.Png)
-            service.ExecuteQuery("update tblSampleHdr set SuppId = 1, SampPic = X'" & BitConverter.ToString(bytes.ToArray()).Replace("-", "") & "' where SampNo = 818")
+            service.ExecuteQuery("update tblSampleHdr set SuppId = 1, SampPic = X'" & BitConverter.ToString(bytes.ToArray()).Replace("-", "") & "' where SampNo = 820")
         End Using
-        service.ExecuteQuery("insert into tblSampleFabricDtl (SampNo, FabID, Position, SLNo) values (819, 19, 'BODY', 1), (818, 19, 'BODY', 1), (818, 20, 'POCKET', 2)")
+        service.ExecuteQuery("insert into tblSampleFabricDtl (SampNo, FabID, Position, SLNo) values (819, 19, 'BODY', 1), (820, 19, 'BODY', 1), (820, 20, 'POCKET', 2)")
         Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "SampleStatus" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
         SaveSetting("Mail", "Path", "CopyFolder", folder)
@@ -333,10 +332,10 @@ Public Class SamplingTests
                 grid.Col = 8
                 lines.Add(line & "|" & If(grid.TypePictPicture Is Nothing, "none", grid.TypePictPicture.Width & "x" & grid.TypePictPicture.Height))
             Next
-            Assert.Equal({"1|820|NORDIC WEAR|NW-820||||OWN||none",
-                          "2|819|NORDIC WEAR|NW-819|FB-TWILL|180|BODY|LOCAL||none",
-                          "3|818|NORDIC WEAR|NW-818|FB-TWILL|180|BODY|IMPORT|MAIN UNIT|4x3",
+            Assert.Equal({"1|820|NORDIC WEAR|NW-820|FB-TWILL|180|BODY|IMPORT|MAIN UNIT|4x3",
                           "||||FB-LINING|90|POCKET|||none",
+                          "2|819|NORDIC WEAR|NW-819|FB-TWILL|180|BODY|LOCAL||none",
+                          "3|818|NORDIC WEAR|NW-818||||OWN||none",
                           "|||||||||none"}, lines)
             Run(status, "ButtonPrint_Click", Nothing, EventArgs.Empty)
             Assert.Empty(Application.OpenForms.OfType(Of Target.PleaseWait)())
