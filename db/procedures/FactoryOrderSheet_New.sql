@@ -7,7 +7,7 @@ select h.IPONO as Jwpno, strftime('%d/%m/%Y', w.WoDt) as JwpDate, ifnull(b.Buyer
        ifnull(f.City,'') as City, ifnull(f.State,'') as State, ifnull(f.Country,'') as Country, ifnull(f.Tel,'') as Tel,
        ifnull(h.Fabric,'') as Fabric, ifnull(g.Garment,'') as Garment, ifnull(o.ShipMode,'') as ShipMode, ifnull(h.Term1,'') as Terms,
        ifnull(h.StyleNo,'') as StyleNo, o.OrderNo, d.Color, d.ASize, d.Qty, d.AllowQty, d.WoQty, d.Rate,
-       0 as RatioQty, d.Factory_Delivery_Date as DelDt
+       0 as RatioQty, ifnull(strftime('%d/%m/%Y', d.Factory_Delivery_Date), '') as DelDt
   from tblWoHdr w join tblWoDtl d on d.WoNo = w.WoNo join tblOrderDtl o on o.OrderId = d.OrderId
   join tblOrderHdr h on h.IPONO = o.IPONO left join tblBuyerMst b on b.BuyerId = h.BuyerId
   left join tblSeasonMst s on s.SeasonId = h.F_SeasonId left join tblGarmentMst g on g.GarmentId = h.F_GarmentId

@@ -404,7 +404,7 @@ Public Class OrdersTests
     End Sub
 
     ' Request Prn > Factory Order Sheet (frmWO, Tag FBOM, Format 1): the print hands the report the
-    ' work order's colours and sizes with the factory it goes to.
+    ' work order's colours and sizes with the factory it goes to and its delivery date, day/month/year.
     <Fact>
     Public Sub TheFactoryOrderSheetPrintsTheWorkOrder()
         Server.Service().ExecuteQuery("insert into tblGenMst (AccId, AccName, AccType) values (52, 'UNIT TWO', 'U')")
@@ -412,7 +412,7 @@ Public Class OrdersTests
         Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
         Dim wo As New DataSet
         wo.Tables.Add(Table("Table1", "WoNo", 0, "OrderId", orderId, "Ipono", ipo, "WoDt", "20261205", "UnitId", 52))
-        wo.Tables.Add(Table("Table2", "OrderId", orderId, "Color", "BLACK", "ColorId", 75, "ColorSlNo", 1, "ASize", "M", "SizeId", 16, "SizeSlNo", 1, "Qty", 20, "WoQty", 20))
+        wo.Tables.Add(Table("Table2", "OrderId", orderId, "Color", "BLACK", "ColorId", 75, "ColorSlNo", 1, "ASize", "M", "SizeId", 16, "SizeSlNo", 1, "Qty", 20, "WoQty", 20, "Factory_Delivery_Date", "2027-01-28"))
         Dim woNo = Server.Service().WorkOrderSave(Doc(wo))
         Using f As New Target.frmWO With {.Tag = "FBOM"}, boxes As New Dialogs()
             f.Show()
@@ -422,7 +422,7 @@ Public Class OrdersTests
             Assert.True(Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Any(), String.Join(" / ", boxes.Seen))
             Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
             Dim sheet = CType(CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources.First(Function(d) d.Name.EndsWith("FactoryOrderSheet_New")).Value, DataTable)
-            Assert.Equal("UNIT TWO|BLACK|M|20", sheet.Rows(0)("Factory") & "|" & sheet.Rows(0)("Color") & "|" & sheet.Rows(0)("ASize") & "|" & sheet.Rows(0)("Qty"))
+            Assert.Equal("UNIT TWO|BLACK|M|20|28/01/2027", sheet.Rows(0)("Factory") & "|" & sheet.Rows(0)("Color") & "|" & sheet.Rows(0)("ASize") & "|" & sheet.Rows(0)("Qty") & "|" & sheet.Rows(0)("DelDt"))
             viewer.Close()
         End Using
     End Sub
