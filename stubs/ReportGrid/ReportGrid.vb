@@ -6,13 +6,13 @@ Imports System.Windows.Forms
 Public Class ReportGrid
     Inherits UserControl
     Private ReadOnly TableList As New ComboBox With {.Dock = DockStyle.Top, .DropDownStyle = ComboBoxStyle.DropDownList}
-    Private ReadOnly Grid As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False}
+    Private ReadOnly Grid As New TableGrid With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False}
     Private Shown As DataSet
 
     Public Sub New()
         Controls.Add(Grid)
         Controls.Add(TableList)
-        AddHandler TableList.SelectedIndexChanged, Sub() If TableList.SelectedIndex >= 0 Then Grid.DataSource = Shown.Tables(TableList.SelectedIndex)
+        AddHandler TableList.SelectedIndexChanged, Sub() If TableList.SelectedIndex >= 0 Then Grid.ShowTable(Shown.Tables(TableList.SelectedIndex))
     End Sub
 
     ''' <summary>Shows a table named Parameters (name and value of each parameter) and then each data table.</summary>
@@ -52,4 +52,19 @@ Public Class ReportGrid
         Next
         Return Text.ToString()
     End Function
+
+    ''' <summary>
+    ''' A grid that scrolls back to its first column before it takes another table: Mono's grid
+    ''' paints the new table from the column the last one was scrolled to, fails past the end of a
+    ''' table with fewer columns, and then paints nothing more.
+    ''' </summary>
+    Private Class TableGrid
+        Inherits DataGridView
+
+        Friend Sub ShowTable(ByVal Table As DataTable)
+            HorizontalScrollBar.Value = 0
+            OnResize(EventArgs.Empty) ' (Mono takes the first column to paint from the scroll bar here)
+            DataSource = Table
+        End Sub
+    End Class
 End Class
