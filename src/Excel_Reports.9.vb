@@ -82,11 +82,9 @@ Partial Public Class Excel_Reports
             ColApproved = ColGroupFNTotal + 1
             ColApprovedBy = ColApproved + 1
             ColApprovedDt = ColApprovedBy + 1
-            ColPFgc = ColApprovedDt
+            ColPFgc = ColApprovedDt + 1
             If WithAmmend = True Then
-                ' Without fabric-wise grouping, the amendment pairs start right after the
-                ' profit-per-piece column instead of after the approval columns.
-                Amend_1_1 = ColBG + 1
+                Amend_1_1 = ColPFgc + 1
                 Amend_1_2 = Amend_1_1 + 1
                 Amend_2_1 = Amend_1_2 + 1
                 Amend_2_2 = Amend_2_1 + 1

@@ -530,7 +530,8 @@ Public Class CostingTests
     ' group 2 too, amended twice in Pre Costing with a new fabric rate each time, shows under Amend-1
     ' and Amend-2 the factory and buyer prices it had before each amendment, and a costing never
     ' amended 0; with "Fabric wise", the same on its confirmed group's line, and its group 2 line
-    ' shows that group's prices as each amendment kept them.
+    ' shows that group's prices as each amendment kept them. Print without "Fabric wise" gives the
+    ' approval, Confirm Status and amendment columns each its own.
     <Fact>
     Public Sub TheCostingStatusShowsThePricesEachAmendmentKept()
         Dim service = Server.Service()
@@ -607,6 +608,30 @@ Public Class CostingTests
                 Assert.Equal({"ST-916 0.00 0.00 0.00 0.00", " 0.00 0.00 0.00 0.00", amended, " " & String.Join(" ", kept(0)(2), kept(0)(3), kept(1)(2), kept(1)(3))}, lines)
             Else
                 Assert.Equal({"ST-916 0.00 0.00 0.00 0.00", amended}, lines)
+                ' Print, with "With Ammend." and without, the costing approved: on its row each value
+                ' under its own heading (row 6 names the amendment, row 7 the column) from With GSP on.
+                service.ExecuteQuery("update tblPreCostHdr set AppFlag = 'Y', App_UserId = 1, AppDt = '2027-02-01' where CostNo = " & costNo)
+                Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "CostingStatus" & Guid.NewGuid().ToString("N"))
+                IO.Directory.CreateDirectory(folder)
+                SaveSetting("Mail", "Path", "CopyFolder", folder)
+                Dim costSno = CStr(Rows(service, "select CostSno from tblPreCostHdr where CostNo = " & costNo).Rows(0)(0))
+                Dim approval = {"With GSP=No", "Approved=Yes", "Approved_By=Administrator", "Approved_Dt=01/02/2027", "Confirm Status=PipeLine"}
+                Try
+                    For Each withAmmend In {True, False}
+                        Find(Of CheckBox)(status, "CheckBoxWithAmmend").Checked = withAmmend
+                        Using New Dialogs()
+                            Find(Of Button)(status, "cmdWindows").PerformClick()
+                            Find(Of Button)(status, "ButtonPrint").PerformClick()
+                        End Using
+                        Dim sheet = IO.File.ReadAllLines(folder & "\CostingStatusReport.Xls").Select(Function(l) l.Split(","c)).ToList()
+                        Dim row = sheet.First(Function(f) f(0) = costSno)
+                        Dim printed = Enumerable.Range(17, row.Length - 17).Select(Function(c) Trim(sheet(5)(c) & " " & sheet(6)(c)) & "=" & If(c > 21, Format(Val(row(c)), "0.00"), row(c)))
+                        Dim amends = {kept(0)(0), kept(0)(1), kept(1)(0), kept(1)(1), "0.00", "0.00", "0.00", "0.00", "0.00", "0.00"}.Select(Function(v, i) "Amend-" & (i \ 2 + 1) & If(i Mod 2 = 0, " Factory Price=", " Buyer Price=") & v)
+                        Assert.Equal(If(withAmmend, approval.Concat(amends), approval), printed)
+                    Next
+                Finally
+                    DeleteSetting("Mail", "Path")
+                End Try
             End If
             status.Close()
         Next
