@@ -22,7 +22,7 @@ Partial Public Class Excel_Reports
         XLWB = Xl.Workbooks.Add
         XLWS = XLWB.ActiveSheet
         XLWS.Name = "Costing Status Report"
-        ' Sets the column spacing for the chain below: 3 when fabric lines are shown, 0 otherwise.
+        ' The room for the fabric columns in the chain below: 3 with fabric lines, 0 otherwise.
         Dim TempColCountry As Integer = 0
         If BoolWithFab = True Then
             TempColCountry = 3
@@ -31,26 +31,26 @@ Partial Public Class Excel_Reports
         End If
 
         Dim ColHalf, ColFull, ColFabTarget, ColFabRcd, ColSent, ColWash, ColStyleDesc, ColEmb, ColPrint, ColCont, ColCont1, ColSize, ColGSM, ColOriginalSample, ColSpecChrt, ColPattern, ColApprov, ColRmks As Integer
-        ' Each column sits TempColCountry to the right of the one before, so the chain must keep
-        ' this order. With fabric lines, ColHalf is ColDest + 3 and ColRmks is ColDest + 54.
+        ' ColHalf leaves TempColCountry columns from ColDest on for Composition, GSM and Position, and
+        ' each column after it sits one to the right of the one before, so the chain keeps this order.
         ColHalf = ColDest + TempColCountry
-        ColFull = ColHalf + TempColCountry
-        ColFabTarget = ColFull + TempColCountry
-        ColFabRcd = ColFabTarget + TempColCountry
-        ColSent = ColFabRcd + TempColCountry
-        ColWash = ColSent + TempColCountry
-        ColStyleDesc = ColWash + TempColCountry
-        ColEmb = ColStyleDesc + TempColCountry
-        ColPrint = ColEmb + TempColCountry
-        ColCont = ColPrint + TempColCountry
-        ColCont1 = ColCont + TempColCountry
-        ColSize = ColCont1 + TempColCountry
-        ColGSM = ColSize + TempColCountry
-        ColOriginalSample = ColGSM + TempColCountry
-        ColSpecChrt = ColOriginalSample + TempColCountry
-        ColPattern = ColSpecChrt + TempColCountry
-        ColApprov = ColPattern + TempColCountry
-        ColRmks = ColApprov + TempColCountry
+        ColFull = ColHalf + 1
+        ColFabTarget = ColFull + 1
+        ColFabRcd = ColFabTarget + 1
+        ColSent = ColFabRcd + 1
+        ColWash = ColSent + 1
+        ColStyleDesc = ColWash + 1
+        ColEmb = ColStyleDesc + 1
+        ColPrint = ColEmb + 1
+        ColCont = ColPrint + 1
+        ColCont1 = ColCont + 1
+        ColSize = ColCont1 + 1
+        ColGSM = ColSize + 1
+        ColOriginalSample = ColGSM + 1
+        ColSpecChrt = ColOriginalSample + 1
+        ColPattern = ColSpecChrt + 1
+        ColApprov = ColPattern + 1
+        ColRmks = ColApprov + 1
 
         Dim StrArr(0) As String
 
@@ -453,16 +453,17 @@ jump:
                     Next
 
 
-                    ' These per-sample details go on the row after the last fabric line (row 13 in
-                    ' the example above), not on the sample's first row.
-                    XLWS.Cells(8 + I, ColHalf).Value = DS.Tables(0).Rows(ArrI).Item("FabricOrigin")
-                    XLWS.Cells(8 + I, ColFull).Value = DS.Tables(0).Rows(ArrI).Item("Factory")
-                    XLWS.Cells(8 + I, ColFabTarget).Value = DS.Tables(0).Rows(ArrI).Item("FabricRcdTargetDate")
-                    XLWS.Cells(8 + I, ColFabRcd).Value = DS.Tables(0).Rows(ArrI).Item("FabricRcdDate")
-                    XLWS.Cells(8 + I, ColSent).Value = DS.Tables(0).Rows(ArrI).Item("SampleSendingDate")
-                    XLWS.Cells(8 + I, ColWash).Value = DS.Tables(0).Rows(ArrI).Item("WashDesc")
-                    XLWS.Cells(8 + I, ColStyleDesc).Value = DS.Tables(0).Rows(ArrI).Item("StyleDesc")
-                    XLWS.Cells(8 + I, ColEmb).Value = DS.Tables(0).Rows(ArrI).Item("EmbroideryDesc")
+                    ' A sample without fabric lines keeps its one row, and its other details go on
+                    ' its first row.
+                    If RowArr.Length = 0 Then I = I + 1
+                    XLWS.Cells(8 + FabricOrigin1, ColHalf).Value = DS.Tables(0).Rows(ArrI).Item("FabricOrigin")
+                    XLWS.Cells(8 + FabricOrigin1, ColFull).Value = DS.Tables(0).Rows(ArrI).Item("Factory")
+                    XLWS.Cells(8 + FabricOrigin1, ColFabTarget).Value = DS.Tables(0).Rows(ArrI).Item("FabricRcdTargetDate")
+                    XLWS.Cells(8 + FabricOrigin1, ColFabRcd).Value = DS.Tables(0).Rows(ArrI).Item("FabricRcdDate")
+                    XLWS.Cells(8 + FabricOrigin1, ColSent).Value = DS.Tables(0).Rows(ArrI).Item("SampleSendingDate")
+                    XLWS.Cells(8 + FabricOrigin1, ColWash).Value = DS.Tables(0).Rows(ArrI).Item("WashDesc")
+                    XLWS.Cells(8 + FabricOrigin1, ColStyleDesc).Value = DS.Tables(0).Rows(ArrI).Item("StyleDesc")
+                    XLWS.Cells(8 + FabricOrigin1, ColEmb).Value = DS.Tables(0).Rows(ArrI).Item("EmbroideryDesc")
 
                     Dim str As String = ""
                     Dim str1() As DataRow
@@ -472,25 +473,25 @@ jump:
                     For StrLoop = 0 To str1.Length - 1
                         str = str & str1(StrLoop).Item("Color") & " "
                     Next
-                    XLWS.Cells(8 + I, ColCont).Value = str
-                    XLWS.Cells(8 + I, ColCont1).Value = ""
-                    XLWS.Cells(8 + I, ColSize).Value = DS.Tables(0).Rows(ArrI).Item("SampleSize")
-                    XLWS.Cells(8 + I, ColGSM).Value = DS.Tables(0).Rows(ArrI).Item("TotPcs")
-                    XLWS.Cells(8 + I, ColGSM).HorizontalAlignment = Excel.Constants.xlRight
+                    XLWS.Cells(8 + FabricOrigin1, ColCont).Value = str
+                    XLWS.Cells(8 + FabricOrigin1, ColCont1).Value = ""
+                    XLWS.Cells(8 + FabricOrigin1, ColSize).Value = DS.Tables(0).Rows(ArrI).Item("SampleSize")
+                    XLWS.Cells(8 + FabricOrigin1, ColGSM).Value = DS.Tables(0).Rows(ArrI).Item("TotPcs")
+                    XLWS.Cells(8 + FabricOrigin1, ColGSM).HorizontalAlignment = Excel.Constants.xlRight
                     If LCase(DS.Tables(0).Rows(ArrI).Item("OrigSampleReq")) = "y" Then
-                        XLWS.Cells(8 + I, ColOriginalSample).Value = "Available"
+                        XLWS.Cells(8 + FabricOrigin1, ColOriginalSample).Value = "Available"
                     Else
-                        XLWS.Cells(8 + I, ColOriginalSample).Value = "Not Available"
+                        XLWS.Cells(8 + FabricOrigin1, ColOriginalSample).Value = "Not Available"
                     End If
 
-                    XLWS.Cells(8 + I, ColSpecChrt).Value = DS.Tables(0).Rows(ArrI).Item("SpecChart")
-                    XLWS.Cells(8 + I, ColPattern).Value = DS.Tables(0).Rows(ArrI).Item("Pattern")
-                    XLWS.Cells(8 + I, ColApprov).Value = DS.Tables(0).Rows(ArrI).Item("Approved")
+                    XLWS.Cells(8 + FabricOrigin1, ColSpecChrt).Value = DS.Tables(0).Rows(ArrI).Item("SpecChart")
+                    XLWS.Cells(8 + FabricOrigin1, ColPattern).Value = DS.Tables(0).Rows(ArrI).Item("Pattern")
+                    XLWS.Cells(8 + FabricOrigin1, ColApprov).Value = DS.Tables(0).Rows(ArrI).Item("Approved")
 
-                    XLWS.Cells(8 + I, ColRmks).Value = DS.Tables(0).Rows(ArrI).Item("Remarks")
-                    XLWS.Cells(8 + I, ColRmks).Font.Name = "Arial"
-                    XLWS.Cells(8 + I, ColRmks).Font.Size = 9
-                    XLWS.Cells(8 + I, ColRmks).WrapText = True
+                    XLWS.Cells(8 + FabricOrigin1, ColRmks).Value = DS.Tables(0).Rows(ArrI).Item("Remarks")
+                    XLWS.Cells(8 + FabricOrigin1, ColRmks).Font.Name = "Arial"
+                    XLWS.Cells(8 + FabricOrigin1, ColRmks).Font.Size = 9
+                    XLWS.Cells(8 + FabricOrigin1, ColRmks).WrapText = True
 ' This is the jump target for repeated SampNo rows in fabric mode.
 jump1:
 

@@ -295,7 +295,8 @@ Public Class SamplingTests
 
     ' M I S › Sample Status with "With Fabric" and "With Image": View lists each sample on rows of
     ' its own, its fabric lines one a row from its first, where its picture, origin and factory
-    ' stand, a sample without fabric keeping its row; Print exports the fabric line to the sheet;
+    ' stand, a sample without fabric keeping its row; Print gives the sheet the same rows, each
+    ' heading in a column of its own, and so does Print without "With Fabric", a row a sample;
     ' the "Please Wait" box shown meanwhile has gone when Print is done, giving the screen back.
     <Fact>
     Public Sub TheSampleStatusWithFabricShowsAndExportsTheFabricLinesAndGivesTheScreenBack()
@@ -341,12 +342,31 @@ Public Class SamplingTests
             Assert.Empty(Application.OpenForms.OfType(Of Target.PleaseWait)())
             Dim xplat = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
             Assert.True(CBool(xplat.GetMethod("IsEnabled", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {status.Handle})))
+            ' The sheet from its headings (row 7) on, and each row's values under some of them.
+            Dim sheet = Function(headings As String())
+                            Dim cells = IO.File.ReadAllLines(folder & "\SampleStatusReport.Xls").Skip(6).Select(Function(l) l.Split(","c)).ToList()
+                            Return {String.Join(",", cells(0))}.Concat(cells.Skip(1).Select(Function(r) String.Join("|", headings.Select(Function(h) r.ElementAtOrDefault(Array.IndexOf(cells(0), h)))))).ToArray()
+                        End Function
+            Dim heads = "Sl No,Samp No,Buyer,Program Ref.,SampleType,Style No,Style,CAD Recd Dt.,Original Sample ReceiptDt,Fabric Description,Composition,GSM,Position,Fabric Origin,Fabric Factory,Fabric Recd TargetDt,Fabric RecdDt.,Sample Sending Date,Wash,Style Description,Embroidery,Print Desc.,Color,Cont 1,Size,Total Pcs,Original Sample,Spec Chart,Pattern,Approved,Remarks"
+            Assert.Equal({heads,
+                          "1|820|NW-820|FB-TWILL|180|BODY|IMPORT|MAIN UNIT|NW-820|3|",
+                          "|||FB-LINING|90|POCKET|||||",
+                          "2|819|NW-819|FB-TWILL|180|BODY|LOCAL||NW-819|4|RUSH",
+                          "3|818|NW-818||||OWN||NW-818|2|"},
+                         sheet({"Sl No", "Samp No", "Style No", "Fabric Description", "GSM", "Position", "Fabric Origin", "Fabric Factory", "Style Description", "Total Pcs", "Remarks"}))
+            Find(status, "ChkColor").Checked = False
+            Assert.Empty(Run(status, "cmdPrint_Click", Nothing, EventArgs.Empty))
+            Run(status, "ButtonPrint_Click", Nothing, EventArgs.Empty)
+            Assert.Equal({heads.Replace("Composition,GSM,Position,", ""),
+                          "1|820|NW-820||IMPORT|MAIN UNIT|NW-820|3|",
+                          "2|819|NW-819||LOCAL||NW-819|4|RUSH",
+                          "3|818|NW-818||OWN||NW-818|2|"},
+                         sheet({"Sl No", "Samp No", "Style No", "Fabric Description", "Fabric Origin", "Fabric Factory", "Style Description", "Total Pcs", "Remarks"}))
         Finally
             DeleteSetting("Mail", "Path")
             Target.modCommon.gblUserDet.strBuyerIds = buyers
             status.Close()
         End Try
-        Assert.Contains(IO.File.ReadAllLines(folder & "\SampleStatusReport.Xls"), Function(line) line.StartsWith("2,819,NORDIC WEAR,FIT,FIT SAMPLE,NW-819,") AndAlso line.Contains(",FB-TWILL,,180,BODY"))
     End Sub
 
     ' Goods Receipt Note: a received roll saved from the screen is kept with its GRN number, and the
