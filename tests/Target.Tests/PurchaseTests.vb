@@ -87,6 +87,39 @@ Public Class PurchaseTests
         f.Close()
         Assert.Equal(0, Run("select * from tblTrimPurDtl where PoNo = " & hdr("PoNo")).Rows.Count)
     End Sub
+    ' Print, Format2, of an approved order of two lines, one bought for IPO 903's trim
+    ' specification: the report is handed the order, its lines, its supplier, where it goes, the
+    ' IPO and style, the company's prefix and code and the user who prepared it.
+    <Fact>
+    Public Sub OtherPurchaseFormat2PrintsTheOrderWithItsLinesSupplierIposAndPrefix()
+        Run("insert or ignore into tblOrderHdr (IPONO, CompanyId, BuyerId, StyleNo) values (903, 1, 702, 'ST-7')")
+        Run("insert or ignore into tblTrimSpec (InsertId, Spno, Ipono, OrderId, TrimId, Estimate, Qty_UOMID, Rate, Rate_UOMId, Source) values (51, 51, 903, 803, 601, 50, 1, 2, 1, 'LS')")
+        Run("insert or ignore into tblTrimMst (TrimId, ItemCode, ItemDesc, Rate, UOMId) values (602, 'OTH2', 'CARTON BOX', 4, 1)")
+        Run("update tblParameters set TrimPoNoPrefix = 'Y', TrimPoCode = 'OPO' where CompanyId = 1")
+        Dim poNo = NewOrder()
+        Run("update tblTrimPurHdr set Approved = 'Y', EntryId = 1, TotAmt = 65, NetAmt = 65 where PoNo = " & poNo)
+        Run("update tblTrimPurDtl set SPNO = 51 where PoNo = " & poNo)
+        Run("insert into tblTrimPurDtl (PoNo, POSLNo, TrimId, nQty, nRate, Amount, Unit) values (" & poNo & ", 2, 602, 10, 4, 40, 'NOS')")
+        Dim f As New frmOthPurchase
+        f.Show()
+        Member(f, "txtPoNo").Tag = poNo
+        Invoke(f, "RetrieveEdit", poNo)
+        Member(f, "RADCry").Checked = True
+        Using d As New Dialogs("Yes")
+            Click(f, "Print")
+            Assert.True(d.Seen.Count = 1, String.Join("|", d.Seen))
+        End Using
+        f.Close()
+        Dim viewer = Application.OpenForms.OfType(Of frmCryReport)().Last()
+        Dim report = CType(Member(viewer, "crv"), CrystalDecisions.Windows.Forms.CrystalReportViewer).ReportSource
+        Dim data As DataSet = report.XmlData
+        Assert.Equal("O|65|TARGET GARMENTS", data.Tables(0).Rows(0)("PoType") & "|" & data.Tables(0).Rows(0)("NetAmt") & "|" & data.Tables(0).Rows(0)("Company"))
+        Assert.Equal("PACKING TAPE|10|25;CARTON BOX|10|40", String.Join(";", data.Tables(1).Rows.Cast(Of DataRow).Select(Function(r) r("ItemDesc") & "|" & r("nQty") & "|" & r("Amount"))))
+        Assert.Equal("SUPPLIER ONE|TARGET GARMENTS", data.Tables(2).Rows(0)("AccName") & "|" & data.Tables(3).Rows(0)("DeliveryTo"))
+        Dim given = CType(report.Parameters(), List(Of KeyValuePair(Of String, String))).ToDictionary(Function(p) p.Key, Function(p) p.Value)
+        Assert.Equal("903|ST-7|Y|OPO|Administrator", String.Join("|", {"IPONO", "STYLE", "Prefix", "PoCode", "preparedby"}.Select(Function(k) given(k))))
+        viewer.Close()
+    End Sub
     ' An order of 10 tapes to receive against.
     Private Function NewOrder() As Long
         Dim poNo = CLng(Run("select ifnull(max(PoNo), 0) + 1 from tblTrimPurHdr").Rows(0)(0))

@@ -20,6 +20,10 @@ Public Class WovenServiceFixture
         ' The screens write copies of what they send under C:\ (C:\FabSpec27.xml, C:\XmlData\...);
         ' with MONO_IOMAP that is a folder C: in the working directory.
         Directory.CreateDirectory("C:/XmlData")
+        ' The files name it in three cases; ./start links the other two to it.
+        For Each name In {"xmldata", "XMLData"}
+            If Not Directory.Exists("C:/" & name) Then Process.Start("ln", "-s XmlData C:/" & name).WaitForExit()
+        Next
         Dim configuration = New DirectoryInfo(here).Parent.Name
         Dim exe = Path.GetFullPath(Path.Combine(here, "..", "..", "..", "..", "..", "stubs", "WovenService", "bin", configuration, "net48", "WovenService.exe"))
         Dim probe As New TcpListener(IPAddress.Loopback, 0)
