@@ -211,7 +211,7 @@ Partial Public Class Operations
             If Not known.ContainsKey(name) OrElse IsDBNull(r(col)) Then Continue For
             Dim value As Object = r(col).ToString
             Dim d As Date
-            If known(name) = "datetime" AndAlso Date.TryParseExact(value, {"yyyyMMdd", "dd/MM/yyyy", "d/M/yyyy", "yyyy-MM-dd", "dd-MMM-yyyy"}, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then value = d.ToString("yyyy-MM-dd")
+            If known(name) = "datetime" AndAlso Date.TryParseExact(value, {"yyyyMMdd", "dd/MM/yyyy", "d/M/yyyy", "yyyy-MM-dd", "dd-MMM-yyyy", "d-MMM-yyyy"}, CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then value = d.ToString("yyyy-MM-dd")
             If known(name) = "datetime" AndAlso value = "" Then value = DBNull.Value
             If known(name) = "blob" Then value = If(value.Length > 10, Convert.FromBase64String(value), DBNull.Value)
             names.Add("[" & col.ColumnName & "]")
