@@ -403,6 +403,33 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    ' Request Prn > Order Sheet (FrmOrderSheet, Tag FORMAT2, Format3): "Size Order" lists the IPO's
+    ' sizes in their size order, and Up and Dn move the one chosen.
+    <Fact>
+    Public Sub TheOrderSheetsSizeOrderListsTheIposSizesInOrder()
+        Dim orderId = NewOrder("SZ-1", 30)
+        Dim assort As New DataSet
+        assort.Tables.Add(Table("tblAssortHdr", "Orderid", orderId, "Color", "NAVY", "ColorSlNo", 1, "Qty", 30, "OrderQty", 30, "AssortType", "S", "ColorId", 76))
+        assort.Tables.Add(Table("tblAssortDtl", "Orderid", orderId, "Color", "NAVY", "ColorSlNo", 1, "Qty", 10, "OrderQty", 10, "ASize", "L", "SizeSlNo", 3, "ColorId", 76, "SizeId", 19))
+        assort.Tables(1).Rows.Add(orderId, "NAVY", 1, 10, 10, "S", 1, 76, 17)
+        assort.Tables(1).Rows.Add(orderId, "NAVY", 1, 10, 10, "M", 2, 76, 18)
+        Assert.Equal("", Server.Service().rAssortmentInsert(Doc(assort)))
+        Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Using f As New Target.FrmOrderSheet With {.Tag = "FORMAT2"}, boxes As New Dialogs()
+            f.Show()
+            Member(f, "txtIpono").Text = ipo
+            Run(f, "llblOptions_LinkClicked", f, Nothing)
+            Dim sizes = CType(Member(f, "lstSizes"), ListView)
+            Dim shown = Function() String.Join("|", sizes.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+            Assert.Equal("S|M|L", shown() & String.Join(" / ", boxes.Seen))
+            sizes.Items(1).Selected = True
+            Run(f, "btnUp_Click", f, EventArgs.Empty)
+            Assert.Equal("M|S|L", shown())
+            Run(f, "btnDown_Click", f, EventArgs.Empty)
+            Assert.Equal("S|M|L", shown())
+        End Using
+    End Sub
+
     ' Request Prn > Factory Order Sheet (frmWO, Tag FBOM, Format 1): the print hands the report the
     ' work order's colours and sizes with the factory it goes to and its delivery date, day/month/year.
     <Fact>
