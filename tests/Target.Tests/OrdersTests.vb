@@ -444,6 +444,41 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    ' M I S > Pending Order Detail, Format 2 (FormBookedOrder, Tag POR): the company's booked orders
+    ' by the month they ship, what is shipped of them (an invoice of 100 of April's 300) and what is
+    ' left, the balance carried month to month, and with "With Openning Bal." from before the From date
+    ' but for what is left of a closed line.
+    <Fact>
+    Public Sub ThePendingOrderFormat2CarriesEachMonthsBalance()
+        Dim april = NewOrder("PO2-4", 300), may = NewOrder("PO2-5", 200)
+        Server.Service().ExecuteQuery("update tblOrderDtl set CompanyId = 37, ShipDt = '2029-04-10' where OrderId = " & april & "; " &
+            "update tblOrderDtl set CompanyId = 37, ShipDt = '2029-05-20' where OrderId = " & may & "; " &
+            "insert into tblCommercialInvoiceHdr (InvoiceNo, InvoiceDate, CompanyId, BuyerId, FactoryId) values ('INV-PO2', '2029-04-12', 37, 1, 1); " &
+            "insert into tblCommercialInvoiceDtl (InvoiceId, OrderId, Shipped_Qty, Buyer_Price) values (last_insert_rowid(), " & april & ", 100, 2.5)")
+        Using f As New Target.FormBookedOrder With {.Tag = "POR"}, boxes As New Dialogs()
+            f.Show()
+            Member(f, "txtCompany").Tag = 37
+            Member(f, "ComboBoxFormat").SelectedIndex = 1
+            ' Each month: ordered, its value, shipped, its value, left, its value, opening, closing, their values.
+            Dim report = Function()
+                             Run(f, "butShow_Click", f, EventArgs.Empty)
+                             Assert.True(Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Any(), String.Join(" / ", boxes.Seen))
+                             Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+                             Dim months = CType(CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources(0).Value, DataTable)
+                             viewer.Close()
+                             Return months.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", {"Shipped_Year", "Shipped_Month", "Order_Qty", "Ordervalue", "ShippedQty", "Shippedvalue", "Current_BalanceQty", "PendingValue", "Openning_BalanceQty", "Closing_BalanceQty", "opening_balancevalue", "closing_balancevalue"}.Select(Function(c) r(c).ToString()))).ToArray()
+                         End Function
+            Member(f, "dtShipFrom").Value = New Date(2029, 4, 1) : Member(f, "dtShipTo").Value = New Date(2029, 5, 31)
+            Assert.Equal({"2029 Apr 300 750 100 250 200 500 0 200 0 500", "2029 May 200 500 0 0 200 500 200 400 500 1000"}, report())
+            Member(f, "dtShipFrom").Value = New Date(2029, 5, 1)
+            Member(f, "CheckBoxWithOpenning").Checked = True
+            Assert.Equal({"2029 May 200 500 0 0 200 500 200 400 500 1000"}, report())
+            ' What is left of a closed line is not carried on.
+            Server.Service().ExecuteQuery("update tblOrderDtl set Closed = 'Y' where OrderId = " & april)
+            Assert.Equal({"2029 May 200 500 0 0 200 500 0 200 0 500"}, report())
+        End Using
+    End Sub
+
     ' Trim Requisition (frmIPOReq by its Tag TRIMIPO): Print writes the IPO's trim specification
     ' into the report it shows.
     <Fact>
