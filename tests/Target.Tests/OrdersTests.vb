@@ -427,6 +427,42 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    ' Request Prn > Factory Order Sheet, Format2 (Excel2.FactoryOrderSheet): the work order's
+    ' colours in each size, and the production processes of the costing the IPO was booked from.
+    <Fact>
+    Public Sub TheFactoryOrderSheetFormat2ListsTheSizesAndTheProcesses()
+        Dim service = Server.Service()
+        service.ExecuteQuery("insert into tblGenMst (AccId, AccName, ShCode, AccType) values (537, 'UNIT FOS', 'UF', 'U')")
+        Dim orderId = NewOrder("FO-2", 60)
+        Dim ipo = CInt(Tables(service.ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        service.ExecuteQuery("insert into tblWoHdr (WoNo, OrderId, Ipono, UnitId) values (537, " & orderId & ", " & ipo & ", 537)")
+        service.ExecuteQuery("insert into tblAssortHdr (OrderId, Color, ColorId, ColorSlNo, Qty, AssortType) values (" & orderId & ", 'RED', 537, 1, 30, 'S'), (" & orderId & ", 'BLUE', 538, 2, 30, 'S')")
+        service.ExecuteQuery("insert into tblAssortDtl (OrderId, Color, ColorId, ColorSlNo, Qty, ASize, SizeSlNo) values (" & orderId & ", 'RED', 537, 1, 5, 'S', 1), (" & orderId & ", 'RED', 537, 1, 10, 'M', 2), (" & orderId & ", 'RED', 537, 1, 15, 'L', 3), " &
+                             "(" & orderId & ", 'BLUE', 538, 2, 12, 'S', 1), (" & orderId & ", 'BLUE', 538, 2, 8, 'M', 2), (" & orderId & ", 'BLUE', 538, 2, 10, 'L', 3)")
+        service.ExecuteQuery("insert into tblPreCostProcessDtl (CostNo, Process, Slno) values (537, 'WASHING', 1), (537, 'EMBROIDERY', 2)")
+        service.ExecuteQuery("update tblOrderHdr set F_CostNo = 537 where IPONO = " & ipo)
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "FactoryOrderSheet" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        SaveSetting("Mail", "Path", "CopyFolder", folder)
+        Try
+            Using f As New Target.frmWO With {.Tag = "FBOM"}, boxes As New Dialogs()
+                f.Show()
+                Member(f, "txtReqNo").Text = 537 : Member(f, "txtIpoNo").Text = ipo
+                Member(f, "ComboBoxFormat").SelectedIndex = 1
+                Run(f, "CmdPrint_Click", f, EventArgs.Empty)
+                Assert.True(IO.File.Exists(folder & "\FactoryOrderSheet - 537.Xls"), String.Join(" / ", boxes.Seen))
+            End Using
+        Finally
+            DeleteSetting("Mail", "Path")
+        End Try
+        Dim sheet = IO.File.ReadAllLines(folder & "\FactoryOrderSheet - 537.Xls")
+        Assert.Contains(sheet, Function(line) line.Contains(",-RED,,Solid,5,10,15,30,60,"))
+        Assert.Contains(sheet, Function(line) line.Contains(",-BLUE,,Solid,12,8,10,30,"))
+        Dim process = Array.FindIndex(sheet, Function(line) line.StartsWith(",Process,"))
+        Assert.True(process > 0, String.Join(vbLf, sheet))
+        Assert.Equal({",WASHING,", ",EMBROIDERY,"}, sheet.Skip(process + 2).Take(2).Select(Function(line) line.Substring(0, line.IndexOf(","c, 1) + 1)))
+    End Sub
+
     ' M I S > Booked Order Detail (FormBookedOrder, Tag BOR): Show hands the report the booked
     ' order lines of the buyer chosen.
     <Fact>
