@@ -100,16 +100,7 @@ Public Class PurchaseTests
         Run("update tblTrimPurHdr set Approved = 'Y', EntryId = 1, TotAmt = 65, NetAmt = 65 where PoNo = " & poNo)
         Run("update tblTrimPurDtl set SPNO = 51 where PoNo = " & poNo)
         Run("insert into tblTrimPurDtl (PoNo, POSLNo, TrimId, nQty, nRate, Amount, Unit) values (" & poNo & ", 2, 602, 10, 4, 40, 'NOS')")
-        Dim f As New frmOthPurchase
-        f.Show()
-        Member(f, "txtPoNo").Tag = poNo
-        Invoke(f, "RetrieveEdit", poNo)
-        Member(f, "RADCry").Checked = True
-        Using d As New Dialogs("Yes")
-            Click(f, "Print")
-            Assert.True(d.Seen.Count = 1, String.Join("|", d.Seen))
-        End Using
-        f.Close()
+        PrintOrder(poNo, "RADCry")
         Dim viewer = Application.OpenForms.OfType(Of frmCryReport)().Last()
         Dim report = CType(Member(viewer, "crv"), CrystalDecisions.Windows.Forms.CrystalReportViewer).ReportSource
         Dim data As DataSet = report.XmlData
@@ -119,6 +110,35 @@ Public Class PurchaseTests
         Dim given = CType(report.Parameters(), List(Of KeyValuePair(Of String, String))).ToDictionary(Function(p) p.Key, Function(p) p.Value)
         Assert.Equal("903|ST-7|Y|OPO|Administrator", String.Join("|", {"IPONO", "STYLE", "Prefix", "PoCode", "preparedby"}.Select(Function(k) given(k))))
         viewer.Close()
+    End Sub
+    ' Print with Format1 (the HTML order) of an order whose goods go to a unit: its lines, its total
+    ' and, under "Goods to be Delivered", the unit's name.
+    <Fact>
+    Public Sub OtherPurchaseFormat1PrintsTheOrderWithTheUnitItGoesTo()
+        Run("insert or ignore into tblGenMst (AccId, AccName, AccType) values (502, 'FACTORY TWO', 'U')")
+        Dim poNo = NewOrder()
+        Run("update tblTrimPurHdr set Approved = 'Y', Curr = 'INR', TotAmt = 25, NetAmt = 25, ToUnit = 502, Type = 'U' where PoNo = " & poNo)
+        PrintOrder(poNo, "RdBtnHTML")
+        Application.OpenForms.OfType(Of frmReports)().Last().Close()
+        Dim page = IO.File.ReadAllText(Application.CommonAppDataPath & "\Report.html")
+        Assert.Contains("PACKING TAPE", page)
+        Assert.Contains("INR 25.00", page)
+        Assert.Contains("Goods to be Delivered : </FONT> </TD></TR><TR><TD><Font Face=Verdana size=1 color=Black>FACTORY TWO</FONT>", page)
+    End Sub
+    ' The order opened as its lookup opens it (number and vendor), printed in the format of the
+    ' option named, "Do U Want Print ?" answered Yes.
+    Private Sub PrintOrder(ByVal poNo As Long, ByVal format As String)
+        Dim f As New frmOthPurchase
+        f.Show()
+        Member(f, "txtPoNo").Tag = poNo
+        Invoke(f, "RetrieveEdit", poNo)
+        Member(f, "txtVendor").Tag = 501
+        Member(f, format).Checked = True
+        Using d As New Dialogs("Yes")
+            Click(f, "Print")
+            Assert.True(d.Seen.Count = 1, String.Join("|", d.Seen))
+        End Using
+        f.Close()
     End Sub
     ' An order of 10 tapes to receive against.
     Private Function NewOrder() As Long
