@@ -366,7 +366,7 @@ Partial Public Class formStyleProdEntry
 
         If Trim(TxtStyleh.Text).Length = 0 Then TxtStyleh.Text = Trim(rs.Rows(0)("Style"))
         txtRemarks.Text = Trim(rs.Rows(0)("Remarks"))
-        dtpProdDt.Text = rs.Rows(0)("PoDt")
+        dtpProdDt.Value = CDate(rs.Rows(0)("PoDt"))
         EntryType = Val(rs.Rows(0)("EntryType"))
         ' EntryType 0 selects size entry and 1 selects colour entry. Any other value leaves the
         ' options as they were.
