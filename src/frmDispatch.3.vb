@@ -347,7 +347,7 @@ Partial Public Class frmDispatch
             txtDispatchNo.Tag = Val(typDispHdr.DispatchId)
             lngSampDispHdrId = Val(txtDispatchNo.Tag)
             txtDispatchNo.Text = typDispHdr.DispatchNo
-            txtDispatchDt.Text = typDispHdr.DispatchDate
+            txtDispatchDt.Value = CDate(typDispHdr.DispatchDate)
             txtDispatchTo.Tag = Val(typDispHdr.DispatchToId)
             txtDispatchTo.Text = typDispHdr.DispatchTo
             txtCutNo.Tag = Val(typDispHdr.SCutSlipId)
