@@ -402,9 +402,9 @@ Partial Public Class frmOthPurchase
             If trimgenpur.Ret Then
                 txtPoNo.Text = Trim(trimgenpur.PurNo)
                 txtPoNo.Tag = Val(trimgenpur.Pono)
-                txtPoDT.Text = Trim(trimgenpur.Podt)
+                txtPoDT.Value = CDate(Trim(trimgenpur.Podt))
                 txtPoDT.Tag = Trim(trimgenpur.Podt)
-                txtDelDt.Text = Trim(trimgenpur.DelDt)
+                txtDelDt.Value = CDate(Trim(trimgenpur.DelDt))
                 txtVendor.Text = Trim(trimgenpur.Vendor)
                 txtVendor.Tag = Val(trimgenpur.Vendorid)
                 lblCompany.Text = Trim(trimgenpur.Company)

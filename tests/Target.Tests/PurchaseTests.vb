@@ -87,6 +87,43 @@ Public Class PurchaseTests
         f.Close()
         Assert.Equal(0, Run("select * from tblTrimPurDtl where PoNo = " & hdr("PoNo")).Rows.Count)
     End Sub
+    ' Two orders saved through the screen, Search, and the second row of its list (the older order)
+    ' picked: that order opens with its own number, dates and line.
+    <Fact>
+    Public Sub OtherPurchaseSearchReopensTheOrderPickedFromTheList()
+        Dim f As New frmOthPurchase
+        f.Show()
+        For Each qty In {10, 20}
+            Using d As New Dialogs("OK", "No")
+                Click(f, "Add")
+                Member(f, "txtVendor").Text = "SUPPLIER ONE" : Member(f, "txtVendor").Tag = 501
+                Member(f, "txtPoDT").Value = Today.AddDays(-qty) : Member(f, "txtDelDt").Value = Today.AddDays(qty)
+                With Member(f, "grdDetails")
+                    .SetText(1, 1, 1) : .SetText(2, 1, 601) : .SetText(3, 1, "PACKING TAPE")
+                    .SetText(5, 1, qty) : .SetText(6, 1, "NOS") : .SetText(7, 1, 2.5) : .SetText(8, 1, qty * 2.5)
+                End With
+                Click(f, "Save")
+                Assert.Contains("Records Saved", String.Join("|", d.Seen))
+            End Using
+        Next
+        Dim older = Run("select PurNo from tblTrimPurHdr order by PoNo desc").Rows(1)
+        Dim timer As New Timer With {.Interval = 200}
+        AddHandler timer.Tick, Sub()
+                                   Dim help = Application.OpenForms.OfType(Of frmHelp)().FirstOrDefault(Function(h) h.Visible)
+                                   If help Is Nothing Then Return
+                                   timer.Stop()
+                                   Dim list = CType(Member(help, "lstView"), ListView)
+                                   list.Items(1).Selected = True
+                                   GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {New KeyEventArgs(Keys.Enter)})
+                               End Sub
+        timer.Start()
+        Click(f, "Help")
+        timer.Dispose()
+        Assert.Equal(Trim(older("PurNo")), Member(f, "txtPoNo").Text)
+        Assert.Equal(Today.AddDays(-10) & "|" & Today.AddDays(10), Member(f, "txtPoDT").Value.Date & "|" & Member(f, "txtDelDt").Value.Date)
+        Assert.Equal("601|PACKING TAPE|10|25.0000", Cells(Member(f, "grdDetails"), 1, 2, 3, 5, 8))
+        f.Close()
+    End Sub
     ' Print, Format2, of an approved order of two lines, one bought for IPO 903's trim
     ' specification: the report is handed the order, its lines, its supplier, where it goes, the
     ' IPO and style, the company's prefix and code and the user who prepared it.
