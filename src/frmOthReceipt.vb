@@ -642,7 +642,7 @@ Public Class frmOthReceipt
         If result.Ret = True Then
             txtPoNo.Text = Trim(result.PurNo)
             txtPoNo.Tag = Val(result.Pono)
-            DateTimePickerPoDt.Text = Trim(result.Podt)
+            DateTimePickerPoDt.Value = CDate(Trim(result.Podt))
             txtVendor.Text = Trim(result.Vendor)
             txtVendor.Tag = Val(result.Vendorid)
             obj = Nothing
