@@ -139,7 +139,7 @@ Partial Public Class frmSample
                 txtBuyer.Tag = Val(Ipo.BuyerID)
                 txtSeason.Text = Trim(Ipo.Season)
                 txtSeason.Tag = Val(Ipo.SeasonID)
-                txtOrderDT.Text = Ipo.OrderDt
+                txtOrderDT.Value = CDate(Ipo.OrderDt)
                 txtArtNo.Text = Trim(Ipo.Article)
                 txtReference.Text = " IpoNo - " & Val(txtIpoNo.Text) & "," & Trim(txtOrderDT.Text)
                 RetBulkHeader(CLng(txtIpoNo.Text))

@@ -293,6 +293,24 @@ Public Class SamplingTests
         Target.modCommon.gblUserDet.strBuyerIds = buyers
     End Sub
 
+    ' Sampling, Regular: Enter in IPO No lists the assorted orders of the company, newest first;
+    ' picking one shows its order date, and the reference names the IPO with that date.
+    <Fact>
+    Public Sub AnIpoPickedInSamplingShowsItsOrderDate()
+        AddMasters()
+        Dim service = Server.Service()
+        service.ExecuteQuery("insert into tblOrderHdr (IPONO, IPODt, CompanyId, BuyerId, Sample) values (861, '2026-12-01', 1, 71, ''), (862, '2027-01-05', 1, 71, '')")
+        service.ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, CountryId, GarmentId, OrderNo, Style, OrderDt, Assorted) values (8610, 861, 1, 71, 0, 73, 'NW-861', 'NW-861', '2026-11-03', 'Y'), (8620, 862, 1, 71, 0, 73, 'NW-862', 'NW-862', '2027-01-20', 'Y')")
+        Dim screen As New Target.frmSample
+        screen.Show()
+        Press(screen, "Add")
+        Find(screen, "txtCompany").Tag = 1
+        Assert.Equal({"IPO Selection: 8620"}, Run(screen, "txtIpoNo_KeyDown", Find(screen, "txtIpoNo"), New KeyEventArgs(Keys.Enter)))
+        Assert.Equal(#1/20/2027#, Find(screen, "txtOrderDT").Value.Date)
+        Assert.Equal(" IpoNo - 862,20/01/2027", Find(screen, "txtReference").Text)
+        screen.Close()
+    End Sub
+
     ' M I S › Sample Status with "With Fabric" and "With Image": View lists each sample on rows of
     ' its own, its fabric lines one a row from its first, where its picture, origin and factory
     ' stand, a sample without fabric keeping its row; Print gives the sheet the same rows, each
