@@ -79,14 +79,14 @@ Partial Public Class Operations
     End Function
 
     ''' <summary>
-    ''' Table: the order with the unit's address, its tax numbers when it goes to a unit and, as
+    ''' Table: the order with, when it goes to a unit, the unit's address and tax numbers and, as
     ''' DeliveryTo, the company or unit it goes to; Table1: the vendor; Table2: the lines.
     ''' </summary>
     Public Shared Function OthPurPrint(ByVal c As SoapCall) As Object
         Return New Rows(Db.Run(
             "select H.*, H.FShip1 as Fship, strftime('%d/%m/%Y', H.ETD) as ExpTD, strftime('%d/%m/%Y', H.ETA) as ExpTA, " &
-            "U.AccName as UnitName, T.Fax, T.STaxNo, T.CTaxNo, T.AreaCode, '' as PanNo, T.STINNo, ifnull(K.UnitName, '') as DeliveryTo " &
-            "from tblTrimPurHdr H left join tblGenMst U on U.AccId = H.ToUnit left join tblGenMst T on T.AccId = H.ToUnit and H.Type = 'U' left join KPurchaseUnit K on K.TypeID = H.ToUnit and K.Type = H.Type where H.PoNo = @PoNo;" &
+            "U.AccName as UnitName, U.Fax, U.STaxNo, U.CTaxNo, U.AreaCode, '' as PanNo, U.STINNo, ifnull(K.UnitName, '') as DeliveryTo " &
+            "from tblTrimPurHdr H left join tblGenMst U on U.AccId = H.ToUnit and H.Type = 'U' left join KPurchaseUnit K on K.TypeID = H.ToUnit and K.Type = H.Type where H.PoNo = @PoNo;" &
             "select G.* from tblTrimPurHdr H join tblGenMst G on G.AccId = H.VendorID where H.PoNo = @PoNo;" & PurLinesSql,
             P("@PoNo", Val(c.Text("lngPoNo")))))
     End Function
