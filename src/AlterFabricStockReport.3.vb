@@ -92,7 +92,7 @@ Partial Public Class AlterFabricStockReport
 
             End If
             Param.ParameterName = "@Strcond"
-            Param.DbType = WovenServ.DbType.Int64
+            Param.DbType = WovenServ.DbType.String
             Param.Value = ssql
 
             Param1.ParameterName = "@Having"

@@ -54,7 +54,7 @@ Partial Public Class AlterFabricStockReport
             End If
 
             objParamWSr.ParameterName = "@Strcond"
-            objParamWSr.DbType = DbType.Int64
+            objParamWSr.DbType = DbType.String
             objParamWSr.Value = strcond
 
             objHavingParamWSr.ParameterName = "@Having"
