@@ -3,7 +3,7 @@ Partial Public Class AlterFabricStockReport
 
     ''' <summary>
     ''' Loads the issue history for one received lot into the issue panel. It never shows the panel
-    ''' itself; it only hides it when the service returns nothing to list.
+    ''' itself; it only hides it when the service returns nothing to list or the load fails.
     ''' </summary>
     Private Sub RetriveIssue_Edit(ByVal RecDtlId As Long, ByVal recId As Long)
         Try
@@ -99,6 +99,9 @@ Partial Public Class AlterFabricStockReport
                 Next
             End With
         Catch ex As System.Exception
+            GridIssueDtl.MaxRows = 0
+            pnlIssueQty.Visible = False
+            MessageBox.Show(ex.Message, [Text], MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
     Private Sub FabricInventoryReport_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -236,7 +239,7 @@ Partial Public Class AlterFabricStockReport
                                 Dim imageData As Byte() = CType(DS.Tables(0).Rows(0).Item("SwatImage"), Byte())
                                 Dim stream As New System.IO.MemoryStream(imageData)
                                 TempImg = Image.FromStream(stream)
-                                TempImg.Save("C:\TempPhoto.jpeg")
+                                TempImg.Save(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                                 ' TempImg keeps the full image, while the picture box gets a
                                 ' resized copy built by Compress.
                                 Compress(TempImg)

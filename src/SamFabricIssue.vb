@@ -1179,7 +1179,7 @@ Public Class SamFabricIssue
                                     ' The image is kept in TempImg so it stays alive while the
                                     ' thumbnail is drawn from it.
                                     TempImg = Image.FromStream(ms)
-                                    TempImg.Save("C:\TempPhoto.jpeg")
+                                    TempImg.Save(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                                     Compress(TempImg)
                                     With pbImage
                                         .SizeMode = PictureBoxSizeMode.CenterImage

@@ -362,7 +362,7 @@ Partial Public Class SamFabricReceipt
                             Dim img1 As Byte() = CfDocGrid.Tables(0).Rows(0)("SwatImage")
                             Dim stream As New System.IO.MemoryStream(img1)
                             TempImg = System.Drawing.Image.FromStream(stream)
-                            TempImg.Save("C:\TempPhoto.jpeg")
+                            TempImg.Save(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
 
                             Compress(TempImg)
                             With pbImage

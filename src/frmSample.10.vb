@@ -32,7 +32,7 @@ Partial Public Class frmSample
                     TempImg = Image.FromStream(aFullFileName)
                     ' Each load writes the decoded photo to the same fixed file path, replacing
                     ' the copy from the previous sample.
-                    TempImg.Save("C:\TempPhoto.jpeg")
+                    TempImg.Save(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                     With pbxPhoto
                         .Image = TempImg
                         .SizeMode = PictureBoxSizeMode.StretchImage
