@@ -120,8 +120,8 @@ Partial Public Class Authentication
         If M.GetType Is GetType(CallavelMenu) Then
             If dsMenu IsNot Nothing Then
                 Dim j As Integer
-                For j = 0 To dsMenu.Tables(0).Rows.Count - 1
-                    If dsMenu.Tables(0).Rows(j)(strColName) = CType(M, CallavelMenu).MenuName Then
+                For j = 0 To dsMenu.Tables(CInt(intTableIndex)).Rows.Count - 1
+                    If dsMenu.Tables(CInt(intTableIndex)).Rows(j)(strColName) = CType(M, CallavelMenu).MenuName Then
                         M.Visible = True
                     End If
                 Next
@@ -155,33 +155,33 @@ Partial Public Class Authentication
             If dsMenu IsNot Nothing Then
                 Dim j As Integer
 
-                For j = 0 To dsMenu.Tables(0).Rows.Count - 1
-                    If dsMenu.Tables(0).Rows(j)(intColIndex) = CType(M, CallavelMenu).MenuName Then
+                For j = 0 To dsMenu.Tables(CInt(intTableIndex)).Rows.Count - 1
+                    If dsMenu.Tables(CInt(intTableIndex)).Rows(j)(intColIndex) = CType(M, CallavelMenu).MenuName Then
                         boII = True
                         ' Only "Y" in any letter case enables or shows the item. Any other value
                         ' disables or hides it.
-                        If dsMenu.Tables(0).Rows(j).Item("Enable").toupper = "Y" Then
+                        If dsMenu.Tables(CInt(intTableIndex)).Rows(j).Item("Enable").toupper = "Y" Then
                             M.Enabled = True
                         Else
                             M.Enabled = False
                         End If
-                        If dsMenu.Tables(0).Rows(j).Item("Visible").toupper = "Y" Then
+                        If dsMenu.Tables(CInt(intTableIndex)).Rows(j).Item("Visible").toupper = "Y" Then
                             M.Visible = True
                         Else
                             M.Visible = False
                         End If
 
 
-                        Dim oTmp(dsMenu.Tables(0).Rows(j).ItemArray.Length + 1) As Object
+                        Dim oTmp(dsMenu.Tables(CInt(intTableIndex)).Rows(j).ItemArray.Length + 1) As Object
                         ' ItemArray returns an array exactly as long as the column count, so the
                         ' buffer must be enlarged again.
-                        oTmp = dsMenu.Tables(0).Rows(j).ItemArray()
+                        oTmp = dsMenu.Tables(CInt(intTableIndex)).Rows(j).ItemArray()
 
                         ' This leaves two extra slots: the MenuName goes right after the last
                         ' column. For example, 20 columns give indices 0 to 21, with the name at
                         ' 20.
-                        ReDim Preserve oTmp(dsMenu.Tables(0).Rows(j).ItemArray.Length + 1)
-                        oTmp.SetValue(CType(M, CallavelMenu).MenuName, dsMenu.Tables(0).Rows(j).ItemArray.Length)
+                        ReDim Preserve oTmp(dsMenu.Tables(CInt(intTableIndex)).Rows(j).ItemArray.Length + 1)
+                        oTmp.SetValue(CType(M, CallavelMenu).MenuName, dsMenu.Tables(CInt(intTableIndex)).Rows(j).ItemArray.Length)
 
                         CType(M, CallavelMenu).Tag = oTmp
                         ' Only the first matching row is applied.
