@@ -120,8 +120,8 @@ Module Common
             End If
 
         Catch ex As Exception
-            MsgBox(strError, MsgBoxStyle.Critical, "Error")
             strError = ex.Message
+            MsgBox(strError, MsgBoxStyle.Critical, "Error")
             Return strError
         End Try
         Return strError
@@ -210,7 +210,7 @@ Module Common
             Dim img As Image = src
             If img.Width > w Then
                 Dim ratio As Double = CDbl(img.Width / w)
-                Dim thumbImage As Image = New Bitmap(w, h)
+                Dim thumbImage As Image = New Bitmap(w, Math.Max(1, CInt(img.Height / ratio)))
                 Dim targetRegion As New Rectangle(0, 0, w, thumbImage.Height)
                 Dim g As Graphics = Graphics.FromImage(thumbImage)
                 g.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighQuality
@@ -218,6 +218,7 @@ Module Common
                 g.InterpolationMode = System.Drawing.Drawing2D.InterpolationMode.High
 
                 g.DrawImage(img, targetRegion, 0, 0, img.Width, img.Height, GraphicsUnit.Pixel)
+                g.Dispose()
                 img = thumbImage
             End If
             Dim encoders As ImageCodecInfo() = ImageCodecInfo.GetImageEncoders()
@@ -243,10 +244,10 @@ Module Common
     Public Function ConvertByteArrayToImage(ByVal imgbytes() As Byte) As Image
         Dim newimage As Image = Nothing
         Try
-            Using s As New MemoryStream(imgbytes, 0, imgbytes.Length)
-                s.Write(imgbytes, 0, imgbytes.Length)
-                newimage = Image.FromStream(s, True)
-            End Using
+            Dim s As New MemoryStream(imgbytes, 0, imgbytes.Length)
+            s.Write(imgbytes, 0, imgbytes.Length)
+            s.Position = 0
+            newimage = Image.FromStream(s, True)
         Catch ex As Exception
             newimage = Nothing
         End Try
@@ -270,7 +271,7 @@ Module Common
             Return False
         End If
         Try
-            Dim fs As New FileStream(FilePath, FileMode.OpenOrCreate, FileAccess.Write)
+            Dim fs As New FileStream(FilePath, FileMode.Create, FileAccess.Write)
             Dim writer As New BinaryWriter(fs)
             writer.Write(ImageData)
             writer.Flush()
@@ -355,8 +356,8 @@ Module Common
 
         Catch ex As Exception
 
-            MsgBox(strError, MsgBoxStyle.Critical, "Error")
             strError = ex.Message
+            MsgBox(strError, MsgBoxStyle.Critical, "Error")
             SaveHistory = strError
             Exit Function
         End Try
