@@ -201,7 +201,6 @@ Public Class DosPrint
                 End With
                 XLCol = 1
                 XLRow = 1
-                WSHT = New Excel.Worksheet
                 WSHT = Me.Excel.Worksheets(1)
             End If
         End Set
@@ -450,6 +449,10 @@ Public Class DosPrint
             For dc = 0 To Table.Columns.Count - 1
                 Tprop.Header(dc) = Table.Columns(dc).ColumnName
             Next
+        Else
+            For dc = 0 To Table.Columns.Count - 1
+                Tprop.Header(dc) = " "
+            Next
         End If
 
         FormatValues(Tprop.Table)
@@ -525,7 +528,7 @@ Public Class DosPrint
         Dim str() As String
         If Table Is Nothing Then
             If Tprop.Table Is Nothing Then Exit Sub Else : Table = Tprop.Table
-            If Tprop.MasterTable Is Nothing Then
+            If Tprop.MasterTable Is Nothing OrElse Tprop.MasterTable.Rows.Count = 0 Then
                 Tprop.MasterTable = Tprop.Table
             End If
         Else
@@ -535,11 +538,14 @@ Public Class DosPrint
             ReDim Tprop.ColumnWidth(Table.Columns.Count)
             ReDim Tprop.Alignment(Table.Columns.Count)
             ReDim Tprop.WordWrap(Table.Columns.Count)
+            Dim oldDigits As Integer = UBound(Tprop.DecimalDigits)
+            ReDim Preserve Tprop.DecimalDigits(Table.Columns.Count)
             Tprop.TableWidth = 10 * Table.Columns.Count
             For dc = 0 To Table.Columns.Count - 1
                 Tprop.Header(dc) = Table.Columns(dc).ColumnName
                 Tprop.ColumnWidth(dc) = 10
                 Tprop.Alignment(dc) = Align.Left
+                If dc >= oldDigits Then Tprop.DecimalDigits(dc) = -1
             Next
         End If
 
@@ -564,6 +570,7 @@ Public Class DosPrint
 
         ' Holds the last row index, not the count: 9 for a 10-row table.
         TotalRecords = Table.Rows.Count - 1
+        LastRow = 0
 
         For dr = 0 To Table.Rows.Count - 1
 
@@ -1147,8 +1154,8 @@ Public Class DosPrint
         If AllowPageNo And CanPrintPageHeader Then
             ' The title takes PageWidth - 12 columns and the page number 15 right-aligned after
             ' it, so with PageWidth 75 the line is 78 characters.
-            PrintString(Me.PageHeader, PageWidth - 12, Align.Centre)
             If PageHeader IsNot Nothing Then
+                PrintString(Me.PageHeader, PageWidth - 12, Align.Centre)
                 nPageWidth = 0
             Else
                 nPageWidth = PageWidth - 12
@@ -1218,7 +1225,7 @@ Public Class DosPrint
                 bs(bas) = 10
                 bas += 1
                 Me.Tab(LeftMargin)
-                InsertPageSummary(FromRow, ToRow, Align.Right, True, PageSummaryCaption, PageSummaryCaptionPos)
+                InsertPageSummary(FromRow, ToRow + 1, Align.Right, True, PageSummaryCaption, PageSummaryCaptionPos)
                 bs(bas) = 10
                 bas += 1
                 Me.Tab(LeftMargin)
@@ -1778,7 +1785,7 @@ Public Class DosPrint
         Set(ByVal Value As String)
             Dim sstr As String = Value, fdat() As String, cc As Integer
             fdat = sstr.Split(",")
-            ReDim Tprop.SummaryFields(fdat.Length)
+            ReDim Tprop.SummaryFields(fdat.Length - 1)
             For cc = 0 To fdat.Length - 1
                 Tprop.SummaryFields(cc) = Val(fdat(cc))
             Next
@@ -1799,9 +1806,8 @@ Public Class DosPrint
     Public Sub InsertSubSummary(ByVal FromRow As Long, ByVal ToRow As Long, Optional ByVal Alignment As Align = Align.Right, Optional ByVal Bold As Boolean = True, Optional ByVal DisplayName As String = "", Optional ByVal DispPos As Integer = 0)
         ' Bold output is only used in special mode.
         If SplPrint = False Then Bold = False
-        ' An Integer compared with Nothing is compared with 0, so a group field of 0 prints no
-        ' subtotal.
-        If Tprop.SubTotalField = Nothing Then Exit Sub
+        ' Without summary fields no subtotal is printed.
+        If Tprop.SummaryFields Is Nothing Then Exit Sub
         With Tprop
             bs(bas) = CharCons.Vertical
             bas += 1
