@@ -114,12 +114,12 @@ Partial Public Class Excel_Reports
             XLWS.Cells(4, 6).WrapText = True
 
             XLWS.Range(XLWS.Cells(4, 7), XLWS.Cells(4, 10)).Merge()
-            XLWS.Cells(4, 8).Value = StrBuyer
-            XLWS.Cells(4, 8).HorizontalAlignment = Excel.Constants.xlLeft
-            XLWS.Cells(4, 8).VerticalAlignment = Excel.Constants.xlCenter
-            XLWS.Cells(4, 8).Font.Name = "Arial"
-            XLWS.Cells(4, 8).Font.Size = 10
-            XLWS.Cells(4, 8).WrapText = True
+            XLWS.Cells(4, 7).Value = StrBuyer
+            XLWS.Cells(4, 7).HorizontalAlignment = Excel.Constants.xlLeft
+            XLWS.Cells(4, 7).VerticalAlignment = Excel.Constants.xlCenter
+            XLWS.Cells(4, 7).Font.Name = "Arial"
+            XLWS.Cells(4, 7).Font.Size = 10
+            XLWS.Cells(4, 7).WrapText = True
 
 
             XLWS.Cells(4, 11).Value = "Buyer Group"
@@ -165,12 +165,12 @@ Partial Public Class Excel_Reports
             XLWS.Cells(5, 6).WrapText = True
 
             XLWS.Range(XLWS.Cells(5, 7), XLWS.Cells(5, 10)).Merge()
-            XLWS.Cells(5, 8).Value = StrStyle
-            XLWS.Cells(5, 8).HorizontalAlignment = Excel.Constants.xlLeft
-            XLWS.Cells(5, 8).VerticalAlignment = Excel.Constants.xlCenter
-            XLWS.Cells(5, 8).Font.Name = "Arial"
-            XLWS.Cells(5, 8).Font.Size = 10
-            XLWS.Cells(5, 8).WrapText = True
+            XLWS.Cells(5, 7).Value = StrStyle
+            XLWS.Cells(5, 7).HorizontalAlignment = Excel.Constants.xlLeft
+            XLWS.Cells(5, 7).VerticalAlignment = Excel.Constants.xlCenter
+            XLWS.Cells(5, 7).Font.Name = "Arial"
+            XLWS.Cells(5, 7).Font.Size = 10
+            XLWS.Cells(5, 7).WrapText = True
 
 
             XLWS.Cells(5, 11).Value = "Garment"
@@ -182,13 +182,13 @@ Partial Public Class Excel_Reports
             XLWS.Cells(5, 11).WrapText = True
 
             XLWS.Range(XLWS.Cells(5, 12), XLWS.Cells(5, 15)).Merge()
-            XLWS.Cells(5, 13).Value = StrGarment
-            XLWS.Cells(5, 13).HorizontalAlignment = Excel.Constants.xlLeft
-            XLWS.Cells(5, 13).VerticalAlignment = Excel.Constants.xlCenter
-            XLWS.Cells(5, 13).Font.Name = "Arial"
-            XLWS.Cells(5, 13).Font.Size = 10
-            XLWS.Cells(5, 13).Font.Bold = True
-            XLWS.Cells(5, 13).WrapText = True
+            XLWS.Cells(5, 12).Value = StrGarment
+            XLWS.Cells(5, 12).HorizontalAlignment = Excel.Constants.xlLeft
+            XLWS.Cells(5, 12).VerticalAlignment = Excel.Constants.xlCenter
+            XLWS.Cells(5, 12).Font.Name = "Arial"
+            XLWS.Cells(5, 12).Font.Size = 10
+            XLWS.Cells(5, 12).Font.Bold = True
+            XLWS.Cells(5, 12).WrapText = True
 
 
             XLWS.Cells(7, 1).Value = "Slno"
@@ -767,16 +767,14 @@ Partial Public Class Excel_Reports
 
                 If DrOrdNo.Length > 0 Then
                     For Loop1 = 0 To DrOrdNo.Length - 1
-                        ' A value is skipped when it already occurs anywhere in the list built so
-                        ' far, compared without case. An entry that is a substring of an earlier
-                        ' one is therefore also left out: with "A123," already collected, "a12" is
-                        ' not added. The test uses the untrimmed value, while the list stores the
-                        ' trimmed one.
-                        If InStr(StrOrderNo, DrOrdNo(Loop1)("OrderNo").ToString(), CompareMethod.Text) = 0 Then
+                        ' A value is skipped when it already occurs as a whole entry in the list
+                        ' built so far, compared without case. With "A123," already collected,
+                        ' "a12" is still added. The test and the list both use the trimmed value.
+                        If InStr("," & StrOrderNo, "," & Trim(DrOrdNo(Loop1)("OrderNo").ToString()) & ",", CompareMethod.Text) = 0 Then
                             StrOrderNo = StrOrderNo & Trim(DrOrdNo(Loop1)("OrderNo").ToString()) & ","
                         End If
 
-                        If InStr(StrModel, DrOrdNo(Loop1)("ModelNo").ToString(), CompareMethod.Text) = 0 Then
+                        If InStr("," & StrModel, "," & Trim(DrOrdNo(Loop1)("ModelNo").ToString()) & ",", CompareMethod.Text) = 0 Then
                             StrModel = StrModel & Trim(DrOrdNo(Loop1)("ModelNo").ToString()) & ","
                         End If
 
@@ -791,8 +789,8 @@ Partial Public Class Excel_Reports
                 ' stays blank, while tables 0, 1 and 3 are still read for every order.
                 If ds.Tables.Count >= 3 Then
 
-                    ' Uses the same Val-converted key as for table 1, and keeps each factory once
-                    ' under the same substring rule.
+                    ' Uses the same Val-converted key as for table 1, and keeps each factory once,
+                    ' skipping a value that occurs anywhere in the list so far.
                     DrFact = ds.Tables(2).Select(" Ipono='" & Val(ds.Tables(0).Rows(LoopI)("Ipono")) & "'")
 
                     If DrFact.Length > 0 Then
@@ -1028,26 +1026,39 @@ Partial Public Class Excel_Reports
             ' Any failure while building the sheet ends the method here, before the save and open
             ' steps.
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Projected Profit Report")
+            Try
+                Xl.DisplayAlerts = False
+                Xl.Quit()
+            Catch
+            End Try
+            Xl = Nothing
             Exit Sub
         End Try
 
         Try
             ' The folder comes from the registry setting Mail/Path/CopyFolder, falling back to
             ' HtmlFilePath_For_Write when the setting is absent. The file name is fixed, so every
-            ' run writes to the same path.
+            ' run first tries the same path.
             FirstCellValue = GetSetting("Mail", "Path", "CopyFolder", (HtmlFilePath_For_Write))
             FirstCellValue = FirstCellValue & "\ProjectedProfitReport.Xls"
             XLWB.SaveAs(FirstCellValue)
         Catch ex As Exception
             Try
                 FirstCellValue = GetSetting("Mail", "Path", "CopyFolder", (HtmlFilePath_For_Write))
-                FirstCellValue = FirstCellValue & "\ProjectedProfitReport.Xls"
+                FirstCellValue = FirstCellValue & "\ProjectedProfitReport_" & Format(Now, "yyyyMMddHHmmss") & ".Xls"
                 XLWB.SaveAs(FirstCellValue)
                 MsgBox("File Already open in Same Name,Currently Stored in another File " & Chr(13) & Chr(10) & Chr(13) & Chr(10) & FirstCellValue, MsgBoxStyle.Information)
 
 
             Catch ex1 As Exception
-                MsgBox((ex.ToString), MsgBoxStyle.Information, "Projected Profit Report Sheet Saving")
+                MsgBox((ex1.ToString), MsgBoxStyle.Information, "Projected Profit Report Sheet Saving")
+                Try
+                    XLWB.Close(False)
+                    Xl.Quit()
+                Catch
+                End Try
+                Xl = Nothing
+                Exit Sub
             End Try
         End Try
 

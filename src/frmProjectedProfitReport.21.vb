@@ -222,13 +222,12 @@ Partial Public Class frmProjectedProfitReport
                         Dim K As Integer
 
                         For K = 0 To dr.Length - 1
-                            ' A value is added only if it does not already appear,
-                            ' case-insensitively, anywhere in the list built so far. A value found
-                            ' inside one already listed is therefore not added again.
-                            If InStr(Str1, dr(K)("OrderNo").ToString, CompareMethod.Text) = 0 Then
+                            ' A value is added only if it is not already a whole entry of the
+                            ' list built so far, compared case-insensitively.
+                            If InStr("," & Str1, "," & Trim(dr(K)("OrderNo").ToString) & ",", CompareMethod.Text) = 0 Then
                                 Str1 = Str1 & Trim(dr(K)("OrderNo").ToString) & ","
                             End If
-                            If InStr(Str2, dr(K)("ModelNo").ToString, CompareMethod.Text) = 0 Then
+                            If InStr("," & Str2, "," & Trim(dr(K)("ModelNo").ToString) & ",", CompareMethod.Text) = 0 Then
                                 Str2 = Str2 & Trim(dr(K)("ModelNo").ToString) & ","
                             End If
                         Next

@@ -136,11 +136,10 @@ Partial Public Class frmProjectedProfitReport
                                 If dt1.Length > 0 Then
                                     Dim K1 As Integer, j As Integer
                                     For K1 = 0 To dt1.Length - 1
-                                        ' Duplicates are detected by a case-insensitive substring
-                                        ' test against the list built so far. A value that already
-                                        ' appears inside the list is therefore not appended again.
-                                        If InStr(PoNo, dt1(K1).Item("OrderNo").ToString, CompareMethod.Text) = 0 Then PoNo = PoNo & Trim(dt1(K1).Item("OrderNo").ToString) & ","
-                                        If InStr(ModelNo, dt1(K1).Item("ModelNo").ToString, CompareMethod.Text) = 0 Then ModelNo = ModelNo & Trim(dt1(K1).Item("ModelNo").ToString) & ","
+                                        ' A value already a whole entry of the list built so far,
+                                        ' compared case-insensitively, is not appended again.
+                                        If InStr("," & PoNo, "," & Trim(dt1(K1).Item("OrderNo").ToString) & ",", CompareMethod.Text) = 0 Then PoNo = PoNo & Trim(dt1(K1).Item("OrderNo").ToString) & ","
+                                        If InStr("," & ModelNo, "," & Trim(dt1(K1).Item("ModelNo").ToString) & ",", CompareMethod.Text) = 0 Then ModelNo = ModelNo & Trim(dt1(K1).Item("ModelNo").ToString) & ","
                                     Next
                                     ' This drops the trailing comma left by the loop above.
                                     PoNo = PoNo.Remove(PoNo.Length - 1, 1)

@@ -152,9 +152,9 @@ Partial Public Class frmProjectedProfitReport
             DRs = MainDS.Tables(1).Select(" IPONo='" & Val(MainDS.Tables(0).Rows(i)("Ipono")) & "'")
 
             For j = 0 To DRs.Length - 1
-                ' Skips order numbers already present, ignoring case. The test is a substring
-                ' search, so "12" is skipped once "123," is in the list.
-                If InStr(strPONO, DRs(j)("OrderNo").ToString, CompareMethod.Text) = 0 Then
+                ' Skips order numbers already a whole entry of the list, ignoring case, so "12"
+                ' is still added once "123," is in the list.
+                If InStr("," & strPONO, "," & Trim(DRs(j)("OrderNo").ToString()) & ",", CompareMethod.Text) = 0 Then
                     strPONO = strPONO & Trim(DRs(j)("OrderNo").ToString()) & ","
                 End If
             Next j

@@ -68,6 +68,7 @@ Namespace Microsoft.Office.Interop.Excel
     Public Class Application
         Public ReadOnly Workbooks As Workbooks
         Public Visible As Boolean
+        Public DisplayAlerts As Boolean = True
         Public SheetsInNewWorkbook As Integer = 3
 
         Public Sub New()
