@@ -39,8 +39,8 @@ Partial Public Class Excel2
             Exit Sub
         End Try
 
-        ' Fewer than five tables is treated as "no record".
-        If objds.Tables.Count < 5 Then
+        ' Fewer than nine tables is treated as "no record".
+        If objds.Tables.Count < 9 Then
             MsgBox("Record not Found")
             Exit Sub
 
@@ -63,12 +63,15 @@ Partial Public Class Excel2
         objds.Tables(6).TableName = "ImageDate"
         objds.Tables(7).TableName = "TermsAndCond"
         objds.Tables(8).TableName = "Process"
-        If objds.Tables.Count > 8 Then
+        If objds.Tables.Count > 9 Then
             objds.Tables(9).TableName = "RatioColor"
+        End If
+        If objds.Tables.Count > ColDest Then
             objds.Tables(ColDest).TableName = "RatioColorSizeQty"
         End If
 
         'Start OF Excel ObjecT
+        Try
         Xl = New Excel.ApplicationClass
         XLWB = Xl.Workbooks.Add
         XLWS = XLWB.ActiveSheet
@@ -651,6 +654,10 @@ Partial Public Class Excel2
 
                     Catch ex As Exception
 
+                    Finally
+                        If img IsNot Nothing Then img.Dispose()
+                        img = Nothing
+                        ims.Dispose()
                     End Try
 
                 End If
@@ -833,7 +840,7 @@ Partial Public Class Excel2
 
         ''------------For Ratio Case------------
 
-        If Len(str1) > 0 And objds.Tables.Count >= 9 Then
+        If Len(str1) > 0 And objds.Tables.Count > 10 Then
             introw = FactoryOrderSheetRatioPrinting(temp, objds, str1)
 
         Else
@@ -1043,6 +1050,16 @@ Partial Public Class Excel2
 
         End Try
 
+        Catch
+            If Xl IsNot Nothing Then
+                Xl.DisplayAlerts = False
+                Xl.Quit()
+            End If
+            Xl = Nothing
+            System.GC.Collect()
+            System.GC.WaitForPendingFinalizers()
+            Throw
+        End Try
 
     End Sub
 #End Region
