@@ -264,11 +264,11 @@ Partial Public Class Excel2
             ' sheet is finished without the picture.
             ImageData = CType(Ds.Tables("ImageDate").Rows(0).Item("ImageData"), Byte())
             If ImageData.Length > 1 Then
-                Dim Ms As MemoryStream = New MemoryStream(ImageData)
+                Using Ms As MemoryStream = New MemoryStream(ImageData)
                 Try
 
 
-                    Dim image As System.Drawing.Image = System.Drawing.Bitmap.FromStream(Ms)
+                    Using image As System.Drawing.Image = System.Drawing.Bitmap.FromStream(Ms)
                     ' AddPicture takes a file path, so the image goes through this fixed file,
                     ' which is replaced on each call. The picture is placed in column 3 at the
                     ' first data row, as wide as that column and 50 points high.
@@ -277,8 +277,10 @@ Partial Public Class Excel2
                     With XLWS
                         .Shapes.AddPicture("C:\XmlData\1.jpg", Microsoft.Office.Core.MsoTriState.msoTrue, Microsoft.Office.Core.MsoTriState.msoTrue, XLWS.Range(XLWS.Cells(TotRowind1, 3), XLWS.Cells(TotRowind1 + 4, 3)).Left, XLWS.Range(XLWS.Cells(TotRowind1, 3), XLWS.Cells(TotRowind1 + 4, 3)).Top, XLWS.Range(XLWS.Cells(TotRowind1, 3), XLWS.Cells(TotRowind1 + 4, 3)).Width, 50)
                     End With
+                    End Using
                 Catch ex As Exception
                 End Try
+                End Using
             End If
         Catch ex As Exception
         End Try
@@ -383,7 +385,7 @@ Partial Public Class Excel2
                                 .Borders.LineStyle = 1
                             End With
                             With XLWS.Cells(TotRowind1, PackQty)
-                                .Value = Int(Val(Findcolor(colorrowIt).Item("OrderQty")) / Val(RowCount))
+                                If RowCount > 0 Then .Value = Int(Val(Findcolor(colorrowIt).Item("OrderQty")) / Val(RowCount))
                                 .HorizontalAlignment = Constants.xlRight
                                 .VerticalAlignment = Constants.xlCenter
                                 .Font.Name = "Arial"
