@@ -658,11 +658,11 @@ Partial Public Class Excel2
 
                         If photoByte.Length > 1 Then
                             Dim photoStream As MemoryStream
+                            Dim samplePhoto As System.Drawing.Image = Nothing
 
                             photoStream = New MemoryStream(photoByte)
 
                             Try
-                                Dim samplePhoto As System.Drawing.Image
                                 samplePhoto = System.Drawing.Image.FromStream(photoStream)
                                 ' AddPicture takes a file path, not a stream, so the bytes go
                                 ' through one fixed temp file. The file is removed first, so each
@@ -671,17 +671,20 @@ Partial Public Class Excel2
                                     File.Delete("C:\XmlData\1.jpg")
                                 End If
                                 samplePhoto.Save("C:\XmlData\1.jpg")
-                                ' The two msoTrue arguments are LinkToFile and SaveWithDocument,
-                                ' so a copy of the picture is kept in the workbook. The picture is
+                                ' LinkToFile is msoFalse and SaveWithDocument is msoTrue, so a
+                                ' copy of the picture is kept in the workbook. The picture is
                                 ' placed at the cell's left and top and takes the cell's width.
                                 ' Its height is fixed at 50 points.
-                                XLWS.Shapes.AddPicture("C:\XmlData\1.jpg", Microsoft.Office.Core.MsoTriState.msoTrue, Microsoft.Office.Core.MsoTriState.msoTrue, XLWS.Range(XLWS.Cells(8 + rs, 6), XLWS.Cells(8 + rs, 6)).Left, XLWS.Range(XLWS.Cells(8 + rs, 6), XLWS.Cells(8 + rs, 6)).Top, XLWS.Range(XLWS.Cells(8 + rs, 6), XLWS.Cells(8 + rs, 6)).Width, 50)
+                                XLWS.Shapes.AddPicture("C:\XmlData\1.jpg", Microsoft.Office.Core.MsoTriState.msoFalse, Microsoft.Office.Core.MsoTriState.msoTrue, XLWS.Range(XLWS.Cells(8 + rs, 6), XLWS.Cells(8 + rs, 6)).Left, XLWS.Range(XLWS.Cells(8 + rs, 6), XLWS.Cells(8 + rs, 6)).Top, XLWS.Range(XLWS.Cells(8 + rs, 6), XLWS.Cells(8 + rs, 6)).Width, 50)
                                 ' The row is raised to 50 points to match the picture height. Rows
                                 ' without a picture keep their default height.
                                 XLWS.Cells(8 + rs, 6).Cells.RowHeight = 50
 
                             Catch ex As Exception
 
+                            Finally
+                                If samplePhoto IsNot Nothing Then samplePhoto.Dispose()
+                                photoStream.Dispose()
                             End Try
 
                         End If
@@ -981,11 +984,11 @@ Skip:
             xmlpath = xmlpath + "\SampleStatusReport.Xls"
             XLWB.SaveAs(xmlpath)
         Catch exs As Exception
-            ' Saving is tried once more with the same path. If that also fails, the first save
-            ' error, exs, is shown rather than the second.
+            ' Saving is tried once more under a name that carries the current time. If that also
+            ' fails, the first save error, exs, is shown rather than the second.
             Try
                 xmlpath = GetSetting("Mail", "Path", "CopyFolder", HtmlFilePath_For_Write)
-                xmlpath = xmlpath + "\SampleStatusReport.Xls"
+                xmlpath = xmlpath + "\SampleStatusReport" + Now.ToString("yyyyMMddHHmmss") + ".Xls"
                 XLWB.SaveAs(xmlpath)
                 MsgBox("File Already open in Same Name,Currently Stored in another File " & vbCrLf & vbCrLf & xmlpath, MsgBoxStyle.Information)
             Catch ex As Exception

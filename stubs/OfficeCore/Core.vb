@@ -4,5 +4,6 @@ Namespace Microsoft.Office.Core
 
     Public Enum MsoTriState
         msoTrue = -1
+        msoFalse = 0
     End Enum
 End Namespace
