@@ -15,8 +15,8 @@ Partial Public Class Excel2
             Exit Sub
         End Try
 
-        ' Fewer than five tables counts as no order, and nothing is opened in Excel.
-        If ds.Tables.Count < 5 Then
+        ' Fewer than eight tables counts as no order, and nothing is opened in Excel.
+        If ds.Tables.Count < 8 Then
             MsgBox("Record not Found")
             Exit Sub
         End If
@@ -33,7 +33,7 @@ Partial Public Class Excel2
             .Tables(7).TableName = "TermsAndCond"
 
             ' The two ratio tables sit at positions 8 and 9 when the service sends them.
-            If .Tables.Count > 7 Then
+            If .Tables.Count > 9 Then
                 .Tables(8).TableName = "RatioColor"
                 .Tables(9).TableName = "RatioColorSizeQty"
             End If
@@ -64,6 +64,7 @@ Partial Public Class Excel2
         ' Each call starts its own Excel instance and a new workbook, and fills only the first
         ' sheet.
         Xl = New Excel.Application
+        Try
         XLWB = Xl.Workbooks.Add
         XLWS = XLWB.ActiveSheet
         XLWS.Name = "FINAL QUANTITY PO WISE"
@@ -215,7 +216,7 @@ Partial Public Class Excel2
         End With
 
         With XLWS.Cells(6, 4)
-            .Value = "Style"
+            .Value = "Image"
             .HorizontalAlignment = Excel.Constants.xlCenter
             .VerticalAlignment = Excel.Constants.xlCenter
             .Font.Name = "Arial"
@@ -426,7 +427,7 @@ Partial Public Class Excel2
         Dim ImgData() As Byte = ds.Tables("ImageDate").Rows(0).Item("ImageData")
         If ImgData.Length > 1 Then
             Dim ms As New IO.MemoryStream(ImgData)
-            Dim myImg As Image
+            Dim myImg As Image = Nothing
 
             Try
                 myImg = Image.FromStream(ms)
@@ -442,6 +443,9 @@ Partial Public Class Excel2
                     XLWS.Range(XLWS.Cells(xlRow, 4), XLWS.Cells(xlRow + 4, 4)).Width, 50)
 
             Catch Exp As Exception
+            Finally
+                If myImg IsNot Nothing Then myImg.Dispose()
+                ms.Dispose()
             End Try
 
         End If
@@ -598,6 +602,7 @@ Partial Public Class Excel2
             ' Color table's Orderid column.
             Dim drv() As DataRow = ds.Tables("Color").Select("Orderid=" & Val(ds.Tables("Header").Rows(i).Item("OrderId").ToString))
             intStTot = 0
+            Dim intOrdRow As Integer = xlRow
             If drv.Length > 0 Then
                 For P As Integer = 0 To drv.Length - 1
                     ' Reset for each colour, so the Total column holds that colour's row sum, not
@@ -725,11 +730,11 @@ Partial Public Class Excel2
                     xlRow = xlRow + 1
                 Next
 
-                ' The merges run from row 7 down to the row after the last colour, which is the
+                ' The merges run from the order's first row down to the row after the last colour, which is the
                 ' blank separator row.
-                XLWS.Range(XLWS.Cells(7, 5), XLWS.Cells(xlRow, 5)).Merge()
-                XLWS.Range(XLWS.Cells(7, 8), XLWS.Cells(xlRow, 8)).Merge()
-                XLWS.Range(XLWS.Cells(7, 9), XLWS.Cells(xlRow, 9)).Merge()
+                XLWS.Range(XLWS.Cells(intOrdRow, 5), XLWS.Cells(xlRow, 5)).Merge()
+                XLWS.Range(XLWS.Cells(intOrdRow, 8), XLWS.Cells(xlRow, 8)).Merge()
+                XLWS.Range(XLWS.Cells(intOrdRow, 9), XLWS.Cells(xlRow, 9)).Merge()
 
             End If
             ' Skips one row so a blank row separates consecutive orders. An order with no colours
@@ -896,10 +901,10 @@ Partial Public Class Excel2
 
         End Try
 
-        ' The ratio section runs only when an assorted colour was seen and exactly nine tables
+        ' The ratio section runs only when an assorted colour was seen and both ratio tables
         ' came back. Its return value becomes the row to continue from. Otherwise writing
         ' continues after the last used row.
-        If Len(s) > 0 And ds.Tables.Count = 9 Then
+        If Len(s) > 0 And ds.Tables.Count > 9 Then
             intColCount = OrderSheetRatioPrinting(intMaxX, ds, s)
         Else
             intColCount = intMaxX
@@ -1061,6 +1066,13 @@ Partial Public Class Excel2
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Factory Order Sheet Opening...")
             Exit Sub
+        End Try
+        Finally
+            If Xl IsNot Nothing Then
+                Xl.DisplayAlerts = False
+                Xl.Quit()
+                Xl = Nothing
+            End If
         End Try
     End Sub
 
