@@ -228,9 +228,9 @@ Partial Public Class Excel2
         Try
             Dim img As Byte() = CType(Ds.Tables("ImageDate").Rows(0)("ImageData"), Byte())
             If img.Length > 1 Then
-                Dim ms As New MemoryStream(img)
+                Using ms As New MemoryStream(img)
                 Try
-                    Dim returnImage As Image = Image.FromStream(ms)
+                    Using returnImage As Image = Image.FromStream(ms)
                     If File.Exists("C:\XmlData\1.jpg") Then File.Delete("C:\XmlData\1.jpg")
                     ' The image passes through a fixed file path that is replaced on every run,
                     ' because AddPicture takes a file name rather than a stream.
@@ -239,8 +239,10 @@ Partial Public Class Excel2
                     ' 50 points high. Passing msoTrue twice both links it to the file and stores a
                     ' copy in the workbook.
                     XLWS.Shapes.AddPicture("C:\XmlData\1.jpg", Microsoft.Office.Core.MsoTriState.msoTrue, Microsoft.Office.Core.MsoTriState.msoTrue, XLWS.Range(XLWS.Cells(StartColor, 3), XLWS.Cells(StartColor + 4, 3)).Left, XLWS.Range(XLWS.Cells(StartColor, 3), XLWS.Cells(StartColor + 4, 3)).Top, XLWS.Range(XLWS.Cells(StartColor, 3), XLWS.Cells(StartColor + 4, 3)).Width, 50)
+                    End Using
                 Catch ex As Exception
                 End Try
+                End Using
             End If
         Catch ex As Exception
         End Try
@@ -503,7 +505,7 @@ Partial Public Class Excel2
                                 ' ratios, with the fraction dropped. For example, 1000 pieces at
                                 ' ratios 2,3,3,2 (sum 10) gives 100 packs, and 1005 pieces still
                                 ' gives 100.
-                                .Value = Int(Val(DR1(J).Item("OrderQty")) / Val(n))
+                                If n <> 0 Then .Value = Int(Val(DR1(J).Item("OrderQty")) / Val(n))
                                 .HorizontalAlignment = xlRight
                                 .VerticalAlignment = xlCenter
                                 .Font.Name = "Arial"
