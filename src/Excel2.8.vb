@@ -239,9 +239,9 @@ Partial Public Class Excel2
                     If DS.Tables(0).Rows(rowPO).Item("Image") = 1 Then
                         Dim gfg As Byte() = DS.Tables(0).Rows(rowPO).Item("SamplePict")
                         If gfg.Length > 1 Then
-                            Dim stmThumb As New MemoryStream(gfg)
+                            Using stmThumb As New MemoryStream(gfg)
                             Try
-                                Dim bmpThumb As System.Drawing.Image = Bitmap.FromStream(stmThumb)
+                                Using bmpThumb As System.Drawing.Image = Bitmap.FromStream(stmThumb)
                                 ' Every picture goes through the same file. It is removed first so
                                 ' each row saves its own image rather than meeting the previous
                                 ' one.
@@ -249,13 +249,15 @@ Partial Public Class Excel2
                                     IO.File.Delete("C:\XmlData\1.jpg")
                                 End If
                                 bmpThumb.Save("C:\XmlData\1.jpg")
+                                End Using
                                 ' The picture is placed at the cell's left and top edges, matches
                                 ' the cell width and is fixed at 50 points high. The row is then
                                 ' raised to 50 points so the image fits inside it.
-                                XLWS.Shapes.AddPicture("C:\XmlData\1.jpg", MsoTriState.msoTrue, MsoTriState.msoTrue, XLWS.Range(XLWS.Cells(8 + iRow, 6), XLWS.Cells(8 + iRow, 6)).Left, XLWS.Range(XLWS.Cells(8 + iRow, 6), XLWS.Cells(8 + iRow, 6)).Top, XLWS.Range(XLWS.Cells(8 + iRow, 6), XLWS.Cells(8 + iRow, 6)).Width, 50)
+                                XLWS.Shapes.AddPicture("C:\XmlData\1.jpg", MsoTriState.msoFalse, MsoTriState.msoTrue, XLWS.Range(XLWS.Cells(8 + iRow, 6), XLWS.Cells(8 + iRow, 6)).Left, XLWS.Range(XLWS.Cells(8 + iRow, 6), XLWS.Cells(8 + iRow, 6)).Top, XLWS.Range(XLWS.Cells(8 + iRow, 6), XLWS.Cells(8 + iRow, 6)).Width, 50)
                                 XLWS.Cells(8 + iRow, 6).Cells.RowHeight = 50
                             Catch ex As Exception
                             End Try
+                            End Using
                         End If
                     End If
                 End With
@@ -377,7 +379,7 @@ AAA:
         Catch exp As Exception
             Try
                 mySaveFolderLocation = GetSetting("Mail", "Path", "CopyFolder", HtmlFilePath_For_Write)
-                mySaveFolderLocation = mySaveFolderLocation + "\SampleStatusReport.Xls"
+                mySaveFolderLocation = mySaveFolderLocation + "\SampleStatusReport_" + Format(Now, "yyyyMMddHHmmss") + ".Xls"
                 XLWB.SaveAs(mySaveFolderLocation, , , , , , XlSaveAsAccessMode.xlNoChange)
                 MsgBox("File Already open in Same Name,Currently Stored in another File " + vbCrLf + vbCrLf + mySaveFolderLocation, MsgBoxStyle.Information)
             Catch exp1 As Exception
