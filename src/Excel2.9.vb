@@ -81,7 +81,7 @@ Partial Public Class Excel2
         ' factory price goes in column 18 (R) and the buyer price in column 19 (S).
         If BoolFabricWise = True Then
             ColLimit = 22
-            ColEndBuyerPrice = 22
+            ColEndBuyerPrice = 23
         Else
             ColLimit = 18
             ColEndBuyerPrice = 19
@@ -154,17 +154,17 @@ Partial Public Class Excel2
             XLWS.Cells(4, 5).Value = "Buyer"
 
             XLWS.Range(XLWS.Cells(4, 6), XLWS.Cells(4, 8)).Merge()
-            XLWS.Cells(4, 7).Value = StrBuyerCap
+            XLWS.Cells(4, 6).Value = StrBuyerCap
 
             XLWS.Cells(4, 9).Value = "Season"
 
 
             XLWS.Range(XLWS.Cells(4, ColDest), XLWS.Cells(4, ColFabric)).Merge()
-            XLWS.Cells(4, ColColor).Value = StrSeasonCap
+            XLWS.Cells(4, ColDest).Value = StrSeasonCap
 
             XLWS.Cells(4, ColPackType).Value = "Style"
             XLWS.Range(XLWS.Cells(4, 14), XLWS.Cells(4, ColLimit)).Merge()
-            XLWS.Cells(4, 15).Value = StrStyleCap
+            XLWS.Cells(4, 14).Value = StrStyleCap
 
             '********************************************************
 
@@ -372,13 +372,15 @@ Partial Public Class Excel2
 
 
                                 bmpnew.Save("C:\XmlData\1.jpg")
+                                bmpnew.Dispose()
                                 ' The picture is placed at the cell's left, top and width, with a
                                 ' height of 50. This matches the row height set below, so the
                                 ' picture fills the cell.
-                                XLWS.Shapes.AddPicture("C:\XmlData\1.jpg", Microsoft.Office.Core.MsoTriState.msoTrue, Microsoft.Office.Core.MsoTriState.msoTrue, CSng(XLWS.Range(XLWS.Cells(8 + i + Add, 3), XLWS.Cells(8 + i + Add, 3)).Left), CSng(XLWS.Range(XLWS.Cells(8 + i + Add, 3), XLWS.Cells(8 + i + Add, 3)).Top), CSng(XLWS.Range(XLWS.Cells(8 + i + Add, 3), XLWS.Cells(8 + i + Add, 3)).Width), 50)
+                                XLWS.Shapes.AddPicture("C:\XmlData\1.jpg", Microsoft.Office.Core.MsoTriState.msoFalse, Microsoft.Office.Core.MsoTriState.msoTrue, CSng(XLWS.Range(XLWS.Cells(8 + i + Add, 3), XLWS.Cells(8 + i + Add, 3)).Left), CSng(XLWS.Range(XLWS.Cells(8 + i + Add, 3), XLWS.Cells(8 + i + Add, 3)).Top), CSng(XLWS.Range(XLWS.Cells(8 + i + Add, 3), XLWS.Cells(8 + i + Add, 3)).Width), 50)
                             Catch ex As Exception
 
                             End Try
+                            ms.Dispose()
                             ' The row is set to 50 even when the image fails to decode. Decode
                             ' errors are swallowed, and the report carries on without a picture.
                             XLWS.Cells(8 + i + Add, 3).Cells.RowHeight = 50
@@ -772,7 +774,7 @@ Partial Public Class Excel2
         Catch ex As Exception
             Try
                 strFileSave = GetSetting("Mail", "Path", "CopyFolder", modCommon.HtmlFilePath_For_Write)
-                strFileSave = strFileSave & "\CostingStatusReport.Xls"
+                strFileSave = strFileSave & "\CostingStatusReport_" & Now.ToString("yyyyMMddHHmmss") & ".Xls"
 
                 XLWB.SaveAs(strFileSave)
 
