@@ -25,7 +25,6 @@ Partial Public Class Excel2
 
     Public Sub New()
         ' Run this subroutine when instantiated
-        XLWS = New Excel.WorksheetClass
     End Sub
 
     Public Sub CreateSimplerExcelReport() 'all source code is not always flexible enough you can change it 
@@ -73,12 +72,16 @@ Partial Public Class Excel2
             ' Create an instance of Excel.
             Dim excelApp As New Excel.ApplicationClass
             Dim excelAppReports As New Excel.ApplicationClass
+            Dim newWorkbook As Excel.Workbook = Nothing
+            Dim xlWorkSheetNew As Excel.Worksheet = Nothing
+            Dim DisplayRange As Excel.Range = Nothing
+            Try
 
             ' Add a new workbook.
             excelApp.SheetsInNewWorkbook = dataSet.Tables.Count
             ' SheetsInNewWorkbook is set first, so this workbook starts with one sheet per
             ' table.
-            Dim newWorkbook As Excel.Workbook = excelApp.Workbooks.Add()
+            newWorkbook = excelApp.Workbooks.Add()
 
             Dim k As Integer
 
@@ -90,7 +93,7 @@ Partial Public Class Excel2
                 Dim objTemp(dataTable.Rows.Count, dataTable.Columns.Count) As String
 
                 ' Excel sheet indexes start at 1, while table indexes start at 0.
-                Dim xlWorkSheetNew As Excel.Worksheet = CType(newWorkbook.Sheets(k + 1), Excel.Worksheet)
+                xlWorkSheetNew = CType(newWorkbook.Sheets(k + 1), Excel.Worksheet)
                 xlWorkSheetNew.Name = dataTable.TableName.ToString
 
                 Try
@@ -115,22 +118,37 @@ Partial Public Class Excel2
                 ' The array is (rows + 1) by (columns + 1) because VB bounds are inclusive, so
                 ' this range takes only the used columns. For example, 3 rows and 2 columns
                 ' give a 4 by 3 array and the range A1:B4.
-                Dim DisplayRange As Excel.Range = xlWorkSheetNew.Range("A1", xlWorkSheetNew.Cells(dataTable.Rows.Count + 1, dataTable.Columns.Count)) ' this is the range you're going to type it on
+                DisplayRange = xlWorkSheetNew.Range("A1", xlWorkSheetNew.Cells(dataTable.Rows.Count + 1, dataTable.Columns.Count)) ' this is the range you're going to type it on
                 Try
                     ' One assignment of the whole array writes every cell in a single call
                     ' instead of one call per cell.
                     DisplayRange.Value2 = objTemp
                 Catch excelException As System.Runtime.InteropServices.COMException
+                    Throw
                 End Try
 
+                releaseObject(DisplayRange)
+                DisplayRange = Nothing
+                releaseObject(xlWorkSheetNew)
+                xlWorkSheetNew = Nothing
             Next
 
             ' Save the workbook.
             newWorkbook.SaveAs(OutputFileName, , , , , , _
                 Excel.XlSaveAsAccessMode.xlNoChange)
-            newWorkbook.Close()
+            Finally
+            If DisplayRange IsNot Nothing Then releaseObject(DisplayRange)
+            If xlWorkSheetNew IsNot Nothing Then releaseObject(xlWorkSheetNew)
+            If newWorkbook IsNot Nothing Then
+                newWorkbook.Close(False)
+                releaseObject(newWorkbook)
+            End If
             excelApp.Quit()
+            releaseObject(excelApp)
             excelApp = Nothing
+            excelAppReports.Quit()
+            releaseObject(excelAppReports)
+            End Try
 
             ' The saved file opens in the application associated with its extension.
             Process.Start(OutputFileName)
