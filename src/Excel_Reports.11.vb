@@ -52,9 +52,9 @@ Partial Public Class Excel_Reports
             Exit Sub
         End Try
 
-        ' With fewer than five tables the sheet cannot be built, so the method stops before Excel
+        ' With fewer than eight tables the sheet cannot be built, so the method stops before Excel
         ' is started.
-        If ds.Tables.Count < 5 Then
+        If ds.Tables.Count < 8 Then
             MsgBox("Record not Found")
             Exit Sub
         End If
@@ -68,7 +68,7 @@ Partial Public Class Excel_Reports
         ds.Tables(6).TableName = "ImageDate"
         ds.Tables(7).TableName = "TermsAndCond"
 
-        If ds.Tables.Count > 7 Then
+        If ds.Tables.Count > 9 Then
 
             ds.Tables(8).TableName = "RatioColor"
 
@@ -77,6 +77,7 @@ Partial Public Class Excel_Reports
         End If
 
         Xl = New Excel.ApplicationClass()
+        Try
         XLWB = Xl.Workbooks.Add
         XLWS = XLWB.ActiveSheet
         XLWS.Name = "FINAL QUANTITY PO WISE"
@@ -178,9 +179,6 @@ Partial Public Class Excel_Reports
         XLWS.Cells(6, 4).Value = "Image"
         XLWS.Cells(6, 4).ColumnWidth = ColCountry
 
-        XLWS.Cells(6, 4).Value = "Style"
-        XLWS.Cells(6, 4).ColumnWidth = ColCountry
-
         XLWS.Cells(6, 5).Value = "Factory"
         XLWS.Cells(6, 5).ColumnWidth = ColCountry
 
@@ -274,10 +272,10 @@ Partial Public Class Excel_Reports
         ' A byte array of length 0 or 1 is treated as having no image. Any decode, file or insert
         ' error is swallowed so the sheet is still produced without a picture.
         If arrByt.Length > 1 Then
-            Dim ms As New System.IO.MemoryStream(arrByt)
+            Using ms As New System.IO.MemoryStream(arrByt)
 
             Try
-                Dim imgTest As Image = Image.FromStream(ms)
+                Using imgTest As Image = Image.FromStream(ms)
 
                 ' A fixed file name is reused on every run, so the previous image is deleted
                 ' before saving.
@@ -288,10 +286,12 @@ Partial Public Class Excel_Reports
                 ' The picture is anchored at column 4 of the first data row, taking that column's
                 ' width and a height of 50 points.
                 XLWS.Shapes.AddPicture("C:\XmlData\1.jpg", MsoTriState.msoTrue, MsoTriState.msoTrue, CSng(XLWS.Range(XLWS.Cells(intRowS, 4), XLWS.Cells(intRowS + 4, 4)).Left), CSng(XLWS.Range(XLWS.Cells(intRowS, 4), XLWS.Cells(intRowS + 4, 4)).Top), CSng(XLWS.Range(XLWS.Cells(intRowS, 4), XLWS.Cells(intRowS + 4, 4)).Width), 50)
+                End Using
 
             Catch ex As Exception
 
             End Try
+            End Using
 
 
         End If
@@ -585,9 +585,9 @@ Partial Public Class Excel_Reports
 
 
         ' The ratio section is printed only when at least one colour was not "S" and the dataset
-        ' has exactly nine tables. Its return value is the row that the instructions continue
+        ' has the two ratio tables. Its return value is the row that the instructions continue
         ' from.
-        If Len(strAssort) > 0 And ds.Tables.Count = 9 Then
+        If Len(strAssort) > 0 And ds.Tables.Count > 9 Then
             intTotalRow = OrderSheetRatioPrinting(strExcTyp1, ds, strAssort)
         Else
             intTotalRow = strExcTyp1
@@ -595,8 +595,8 @@ Partial Public Class Excel_Reports
 
         intRowS = intTotalRow
         ' Each section is printed only when the first cell of its first row is not blank. A table
-        ' with no rows would fail here rather than be skipped.
-        If Len(microsoftVB.Trim(ds.Tables("Packing").Rows(0).Item(0).ToString)) > 0 Then
+        ' with no rows is skipped.
+        If ds.Tables("Packing").Rows.Count > 0 AndAlso Len(microsoftVB.Trim(ds.Tables("Packing").Rows(0).Item(0).ToString)) > 0 Then
             intRowS = intRowS + 2
             With XLWS.Cells(intRowS, 2)
                 .Value = "Packing Instruction"
@@ -628,7 +628,7 @@ Partial Public Class Excel_Reports
             Next
         End If
 
-        If Len(microsoftVB.Trim(ds.Tables("SplIns").Rows(0).Item(0).ToString)) > 0 Then
+        If ds.Tables("SplIns").Rows.Count > 0 AndAlso Len(microsoftVB.Trim(ds.Tables("SplIns").Rows(0).Item(0).ToString)) > 0 Then
 
             intRowS = intRowS + 1
             With XLWS.Cells(intRowS, 2)
@@ -707,7 +707,7 @@ Partial Public Class Excel_Reports
                 XLWB.saveas(strSysPath)
                 MsgBox("File Already open in Same Name,Currently Stored in another File " & vbNewLine & vbNewLine & strSysPath, MsgBoxStyle.Information)
             Catch ex1 As Exception
-                MsgBox(ex.ToString, MsgBoxStyle.Information, "Order Sheet Saving")
+                MsgBox(ex1.ToString, MsgBoxStyle.Information, "Order Sheet Saving")
             End Try
         End Try
         ' The workbook is closed before the saved file is started, so this Excel instance does not
@@ -715,9 +715,6 @@ Partial Public Class Excel_Reports
         Try
             XLWB.Close()
             Xl.Workbooks.Close()
-            System.Diagnostics.Process.Start(strSysPath)
-
-            System.Windows.Forms.Application.DoEvents()
             Xl = Nothing
 
             KillAllExcelApps()
@@ -727,9 +724,19 @@ Partial Public Class Excel_Reports
             System.GC.Collect()
             System.GC.WaitForPendingFinalizers()
             System.GC.Collect()
+            System.Diagnostics.Process.Start(strSysPath)
+
+            System.Windows.Forms.Application.DoEvents()
 
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Factory Order Sheet Opening...")
+        End Try
+        Catch
+            Xl.DisplayAlerts = False
+            Xl.Quit()
+            releaseObject(Xl)
+            Xl = Nothing
+            Throw
         End Try
     End Sub
 
