@@ -80,14 +80,17 @@ Partial Public Class Excel_Reports
         dsFos.Tables(5).TableName = "SplIns"
         dsFos.Tables(6).TableName = "ImageDate"
         dsFos.Tables(7).TableName = "TermsAndCond"
-        ' The ratio tables are named only when the service returns more than seven tables.
-        If dsFos.Tables.Count > 7 Then
+        ' Each ratio table is named only when the service returns it.
+        If dsFos.Tables.Count > 8 Then
             dsFos.Tables(8).TableName = "RatioColor"
+        End If
+        If dsFos.Tables.Count > 9 Then
             dsFos.Tables(9).TableName = "RatioColorSizeQty"
         End If
         ' The workbook lives in Xl, XLWB and XLWS rather than the locals declared above, and the
         ' rest of the method writes through these.
         Xl = New Excel.Application
+        Try
         XLWB = Xl.Workbooks.Add
         XLWS = XLWB.ActiveSheet
 
@@ -440,9 +443,9 @@ Partial Public Class Excel_Reports
         'Fill Image
         imgData = dsFos.Tables("ImageDate").Rows(0).Item("ImageData")
         If imgData.Length > 1 Then
-            Dim ms As New IO.MemoryStream(imgData)
+            Using ms As New IO.MemoryStream(imgData)
             Try
-                Dim returnImage As System.Drawing.Image = System.Drawing.Image.FromStream(ms)
+                Using returnImage As System.Drawing.Image = System.Drawing.Image.FromStream(ms)
                 ' The fixed file is removed first so Save can write it again. The catch below
                 ' swallows any image failure, so the sheet is still produced without a picture.
                 If System.IO.File.Exists("C:\XmlData\1.jpg") Then
@@ -453,8 +456,10 @@ Partial Public Class Excel_Reports
                 ' is as wide as column D and 50 points tall, and is both linked and saved with the
                 ' workbook.
                 XLWS.Shapes.AddPicture("C:\XmlData\1.jpg", Microsoft.Office.Core.MsoTriState.msoTrue, Microsoft.Office.Core.MsoTriState.msoTrue, CSng(XLWS.Range(XLWS.Cells(intStartRowPo, 4), XLWS.Cells(intStartRowPo + 4, 4)).Left), CSng(XLWS.Range(XLWS.Cells(intStartRowPo, 4), XLWS.Cells(intStartRowPo + 4, 4)).Top), CSng(XLWS.Range(XLWS.Cells(intStartRowPo, 4), XLWS.Cells(intStartRowPo + 4, 4)).Width), 50)
+                End Using
             Catch ex As Exception
             End Try
+            End Using
         End If
 
         blnNewPo = False
@@ -929,10 +934,10 @@ Partial Public Class Excel_Reports
 
         End Try
 
-        ' The ratio section runs only when at least one colour was not solid and exactly nine
+        ' The ratio section runs only when at least one colour was not solid and both ratio
         ' tables came back. It returns the row to continue from. Otherwise the sections below
         ' start from the last used row.
-        If Len(arrFileID) > 0 And dsFos.Tables.Count = 9 Then
+        If Len(arrFileID) > 0 And dsFos.Tables.Count > 9 Then
             intStartRowPo = FactoryOrderSheetRatioPrinting(intLastRow, dsFos, arrFileID)
         Else
             intStartRowPo = intLastRow
@@ -940,7 +945,7 @@ Partial Public Class Excel_Reports
 
 
         'Packing
-        If Len(Trim(dsFos.Tables("Packing").Rows(0).Item(0).ToString)) > 0 Then
+        If dsFos.Tables("Packing").Rows.Count > 0 AndAlso Len(Trim(dsFos.Tables("Packing").Rows(0).Item(0).ToString)) > 0 Then
             intStartRowPo += 2
             With XLWS.Cells(intStartRowPo, 2)
                 .Value = "Packing Instruction"
@@ -970,7 +975,7 @@ Partial Public Class Excel_Reports
 
         ' Special instructions use the same first-row test as packing. The heading is preceded by
         ' one blank row instead of two.
-        intInsCnt = Len(Trim(dsFos.Tables("SplIns").Rows(0).Item(0).ToString))
+        If dsFos.Tables("SplIns").Rows.Count > 0 Then intInsCnt = Len(Trim(dsFos.Tables("SplIns").Rows(0).Item(0).ToString))
 
         If intInsCnt > 0 Then
             intStartRowPo += 1
@@ -1081,7 +1086,8 @@ Partial Public Class Excel_Reports
                 XLWB.SaveAs(strPath)
                 MsgBox("File Already open in Same Name,Currently Stored in another File " & vbCrLf & vbCrLf & strPath, MsgBoxStyle.Information)
             Catch ex1 As Exception
-                MsgBox(ex.ToString, MsgBoxStyle.Information, "Factory Order Sheet Saving")
+                MsgBox(ex1.ToString, MsgBoxStyle.Information, "Factory Order Sheet Saving")
+                Exit Sub
             End Try
 
         End Try
@@ -1091,6 +1097,8 @@ Partial Public Class Excel_Reports
             ' not blocked by this instance.
             XLWB.Close()
             Xl.Workbooks.Close()
+            Xl.Quit()
+            Xl = Nothing
             System.Diagnostics.Process.Start(strPath)
             System.Windows.Forms.Application.DoEvents()
 
@@ -1104,6 +1112,14 @@ Partial Public Class Excel_Reports
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Factory Order Sheet Opening...")
             Exit Sub
+        End Try
+
+        Finally
+            If Xl IsNot Nothing Then
+                Xl.DisplayAlerts = False
+                Xl.Quit()
+                Xl = Nothing
+            End If
         End Try
 
     End Sub
