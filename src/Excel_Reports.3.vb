@@ -264,10 +264,11 @@ Partial Public Class Excel_Reports
             If BytImage.Length > 1 Then
                 Try
                     ' This inner Try means a bad image or a file error skips only the picture.
-                    Dim MStream As New MemoryStream(BytImage)
+                    Using MStream As New MemoryStream(BytImage)
                     Dim Image As Image
 
                     Image = Image.FromStream(MStream)
+                    Using Image
                     ' AddPicture takes a file path, so the bytes go through a fixed file that is
                     ' deleted first and then rewritten on every call. The picture spans five rows
                     ' of column 4, matches that column's width and is 50 points high. It is linked
@@ -280,6 +281,8 @@ Partial Public Class Excel_Reports
                     ''-----------Wordsheet Image adding Autofit-----------------------
 
                     XLWS.Shapes.AddPicture("C:\XmlData\1.jpg", Microsoft.Office.Core.MsoTriState.msoTrue, Microsoft.Office.Core.MsoTriState.msoTrue, XLWS.Range(XLWS.Cells(IntImageClPosRow, 4), XLWS.Cells(IntImageClPosRow + 4, 4)).Left, XLWS.Range(XLWS.Cells(IntImageClPosRow, 4), XLWS.Cells(IntImageClPosRow + 4, 4)).Top, XLWS.Range(XLWS.Cells(IntImageClPosRow, 4), XLWS.Cells(IntImageClPosRow + 4, 4)).Width, 50)
+                    End Using
+                    End Using
                 Catch ex As Exception
 
                 End Try
@@ -597,9 +600,8 @@ Partial Public Class Excel_Reports
                     With XLWS.Cells(IntImageClPosRow, IntMergerCol)
                         ' Packs are the order quantity divided by the ratio sum, with the fraction
                         ' dropped. For example, 1005 with ratios 2, 3, 3 and 2 gives 1005 / 10 =
-                        ' 100. With a sum of 0 this / works on Double, so it yields an infinity or
-                        ' NaN rather than raising an exception.
-                        .Value = Int(Val(StrFilterOrder(IntC)("OrderQty")) / Val(IntTotalPacks))
+                        ' 100. With a sum of 0 the cell stays blank.
+                        If IntTotalPacks <> 0 Then .Value = Int(Val(StrFilterOrder(IntC)("OrderQty")) / Val(IntTotalPacks))
                         .HorizontalAlignment = Excel.Constants.xlRight
                         .VerticalAlignment = Excel.Constants.xlCenter
                         .Font.Name = "Arial"
@@ -671,9 +673,9 @@ Partial Public Class Excel_Reports
 
             XLWSFedOrDetailBorder = XLWS.Range(XLWS.Cells(IntClPosRow, 2), XLWS.Cells(IntRows, IntCols)).Borders(Excel.XlBordersIndex.xlDiagonalUp)
             With XLWSFedOrDetailBorder
-                .LineStyle = Excel.XlLineStyle.xlContinuous
                 .Weight = Excel.XlBorderWeight.xlThin
                 .ColorIndex = Excel.Constants.xlAutomatic
+                .LineStyle = Excel.XlLineStyle.xlLineStyleNone
             End With
             XLWSFedOrDetailBorder = Nothing
 
@@ -681,9 +683,9 @@ Partial Public Class Excel_Reports
             XLWSFedOrDetailBorder = XLWS.Range(XLWS.Cells(IntClPosRow, 2), XLWS.Cells(IntRows, IntCols)).Borders(Excel.XlBordersIndex.xlDiagonalDown)
             With XLWSFedOrDetailBorder
 
-                .LineStyle = Excel.XlLineStyle.xlContinuous
                 .Weight = Excel.XlBorderWeight.xlThin
                 .ColorIndex = Excel.Constants.xlAutomatic
+                .LineStyle = Excel.XlLineStyle.xlLineStyleNone
             End With
             XLWSFedOrDetailBorder = Nothing
 

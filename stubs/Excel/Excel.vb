@@ -17,6 +17,7 @@ Namespace Microsoft.Office.Interop.Excel
 
     Public Enum XlLineStyle
         xlContinuous = 1
+        xlLineStyleNone = -4142
     End Enum
 
     Public Enum XlVAlign
