@@ -580,25 +580,27 @@ Partial Public Class Excel_Reports
                         Dim picbyte As Byte()
                         picbyte = DS.Tables(0).Rows(Rowcounter)("SamplePict")
                         If picbyte.Length > 1 Then
-                            Dim stmBLOBData As New System.IO.MemoryStream(picbyte)
+                            Using stmBLOBData As New System.IO.MemoryStream(picbyte)
                             Try
-                                Dim imgTest As Image = Image.FromStream(stmBLOBData)
+                                Using imgTest As Image = Image.FromStream(stmBLOBData)
                                 ' Every picture goes through this one path, so the previous
                                 ' sample's file is removed before this one is written.
                                 If (System.IO.File.Exists("C:\XmlData\1.jpg")) Then : System.IO.File.Delete("C:\XmlData\1.jpg") : End If
                                 imgTest.Save("C:\XmlData\1.jpg")
-                                ' LinkToFile and SaveWithDocument are both true, so the picture is
-                                ' also stored in the workbook. This matters because 1.jpg is
+                                ' LinkToFile is false and SaveWithDocument true, so the picture is
+                                ' stored in the workbook and not linked to 1.jpg, which is
                                 ' replaced for the next sample. The picture sits at the cell's
                                 ' left and top, takes the cell's width and is 50 points high.
-                                XLWS.Shapes.AddPicture("C:\XmlData\1.jpg", Microsoft.Office.Core.MsoTriState.msoTrue, Microsoft.Office.Core.MsoTriState.msoTrue, XLWS.Range(XLWS.Cells(8 + Colcounter, 6), XLWS.Cells(8 + Colcounter, 6)).Left, XLWS.Range(XLWS.Cells(8 + Colcounter, 6), XLWS.Cells(8 + Colcounter, 6)).Top, XLWS.Range(XLWS.Cells(8 + Colcounter, 6), XLWS.Cells(8 + Colcounter, 6)).Width, 50)
+                                XLWS.Shapes.AddPicture("C:\XmlData\1.jpg", Microsoft.Office.Core.MsoTriState.msoFalse, Microsoft.Office.Core.MsoTriState.msoTrue, XLWS.Range(XLWS.Cells(8 + Colcounter, 6), XLWS.Cells(8 + Colcounter, 6)).Left, XLWS.Range(XLWS.Cells(8 + Colcounter, 6), XLWS.Cells(8 + Colcounter, 6)).Top, XLWS.Range(XLWS.Cells(8 + Colcounter, 6), XLWS.Cells(8 + Colcounter, 6)).Width, 50)
 
                                 ' The row height matches the 50-point picture height, so the
                                 ' picture stays inside its row. Rows without a picture keep the
                                 ' default height.
                                 XLWS.Cells(8 + Colcounter, 6).Cells.RowHeight = 50
+                                End Using
                             Catch ex As Exception
                             End Try
+                            End Using
                         End If
                     End If
                     ' These settings apply whether or not a picture was inserted, so column 6
@@ -851,12 +853,11 @@ Samesamp:
         Catch ex As Exception
             Try
                 FlName = GetSetting("Mail", "Path", "CopyFolder", HtmlFilePath_For_Write)
-                FlName = FlName & "\" & "SampleStatusReport" & ".Xls"
+                FlName = FlName & "\" & "SampleStatusReport_" & Format(Now, "yyyyMMddHHmmss") & ".Xls"
                 XLWB.SaveAs(FlName)
                 MsgBox("File Already open in Same Name,Currently Stored in another File " & vbCrLf & vbCrLf & FlName, MsgBoxStyle.Information)
             Catch ex1 As Exception
-                ' The message shows the first exception, ex, not ex1 from the second attempt.
-                MsgBox(ex.ToString, MsgBoxStyle.Information, "Sample Status Report Sheet Saving")
+                MsgBox(ex1.ToString, MsgBoxStyle.Information, "Sample Status Report Sheet Saving")
             End Try
         End Try
         Try
@@ -864,10 +865,6 @@ Samesamp:
             ' the copy opened below is not held open here.
             XLWB.Close()
             Xl.Workbooks.Close()
-            ' Process.Start opens the path through the shell's file association. If neither SaveAs
-            ' succeeded, the file may not exist, and the error is reported by the Catch below.
-            System.Diagnostics.Process.Start(FlName)
-            System.Windows.Forms.Application.DoEvents()
             ' Dropping the reference and then running Collect, WaitForPendingFinalizers and
             ' Collect again lets the runtime release its COM wrappers around Excel objects. The
             ' second Collect picks up objects freed by the finalizers.
@@ -876,6 +873,10 @@ Samesamp:
             GC.Collect()
             GC.WaitForPendingFinalizers()
             GC.Collect()
+            ' Process.Start opens the path through the shell's file association. If neither SaveAs
+            ' succeeded, the file may not exist, and the error is reported by the Catch below.
+            System.Diagnostics.Process.Start(FlName)
+            System.Windows.Forms.Application.DoEvents()
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Sample Status Report Sheet Opening...")
         End Try

@@ -269,11 +269,11 @@ Partial Public Class Excel_Reports
                         ' A picture is drawn only when the Image flag is 1 and SamplePict holds
                         ' more than one byte.
                         If ImageData.Length > 1 Then
-                            Dim ms As New IO.MemoryStream(ImageData)
+                            Using ms As New IO.MemoryStream(ImageData)
                             ' A failure to decode, save or insert the picture is ignored, so the
                             ' rest of the row is still written.
                             Try
-                                Dim image As System.Drawing.Image = System.Drawing.Image.FromStream(ms)
+                                Using image As System.Drawing.Image = System.Drawing.Image.FromStream(ms)
                                 ' The file is named after the row index, so pictures from
                                 ' different rows never share a file. A file left under the same
                                 ' name by an earlier run is removed first.
@@ -281,15 +281,17 @@ Partial Public Class Excel_Reports
                                     System.IO.File.Delete("C:\XmlData\" & Val(ArrI) & ".jpg")
                                 End If
                                 image.Save("C:\XmlData\" & Val(ArrI) & ".jpg")
-                                ' LinkToFile and SaveWithDocument are both true, so the picture is
-                                ' also stored inside the workbook. It is placed over column 7 at
+                                ' LinkToFile is false and SaveWithDocument true, so the picture is
+                                ' stored inside the workbook. It is placed over column 7 at
                                 ' that column's width and 50 points high, and the row is raised to
                                 ' 50 points to hold it.
-                                XLWS.Shapes.AddPicture("C:\XmlData\" & Val(ArrI) & ".jpg", Microsoft.Office.Core.MsoTriState.msoTrue, Microsoft.Office.Core.MsoTriState.msoTrue, CSng(XLWS.Range(XLWS.Cells(8 + I, 7), XLWS.Cells(8 + I, 7)).Left), CSng(XLWS.Range(XLWS.Cells(8 + I, 7), XLWS.Cells(8 + I, 7)).Top), CSng(XLWS.Range(XLWS.Cells(8 + I, 7), XLWS.Cells(8 + I, 7)).Width), 50)
+                                XLWS.Shapes.AddPicture("C:\XmlData\" & Val(ArrI) & ".jpg", Microsoft.Office.Core.MsoTriState.msoFalse, Microsoft.Office.Core.MsoTriState.msoTrue, CSng(XLWS.Range(XLWS.Cells(8 + I, 7), XLWS.Cells(8 + I, 7)).Left), CSng(XLWS.Range(XLWS.Cells(8 + I, 7), XLWS.Cells(8 + I, 7)).Top), CSng(XLWS.Range(XLWS.Cells(8 + I, 7), XLWS.Cells(8 + I, 7)).Width), 50)
                                 XLWS.Cells(8 + I, 7).Cells.RowHeight = 50
+                                End Using
                             Catch ex As Exception
 
                             End Try
+                            End Using
                         End If
                     End If
                     XLWS.Cells(8 + I, 8).Value = DS.Tables(0).Rows(ArrI).Item("CadRcdDate")
@@ -399,9 +401,9 @@ jump:
                     If DS.Tables(0).Rows(ArrI).Item("Image") = 1 Then
                         Dim ImageData As Byte() = DS.Tables(0).Rows(ArrI).Item("SamplePict")
                         If ImageData.Length > 1 Then
-                            Dim ms As New IO.MemoryStream(ImageData)
+                            Using ms As New IO.MemoryStream(ImageData)
                             Try
-                                Dim image As System.Drawing.Image = System.Drawing.Image.FromStream(ms)
+                                Using image As System.Drawing.Image = System.Drawing.Image.FromStream(ms)
 
                                 ' Every picture in fabric mode passes through this one file, which
                                 ' is removed and rewritten for each sample.
@@ -409,11 +411,13 @@ jump:
                                     System.IO.File.Delete("C:\XmlData\1.jpg")
                                 End If
                                 image.Save("C:\XmlData\1.jpg")
-                                XLWS.Shapes.AddPicture("C:\XmlData\1.jpg", Microsoft.Office.Core.MsoTriState.msoTrue, Microsoft.Office.Core.MsoTriState.msoTrue, CSng(XLWS.Range(XLWS.Cells(8 + I, 7), XLWS.Cells(8 + I, 7)).Left), CSng(XLWS.Range(XLWS.Cells(8 + I, 7), XLWS.Cells(8 + I, 7)).Top), CSng(XLWS.Range(XLWS.Cells(8 + I, 7), XLWS.Cells(8 + I, 7)).Width), 50)
+                                XLWS.Shapes.AddPicture("C:\XmlData\1.jpg", Microsoft.Office.Core.MsoTriState.msoFalse, Microsoft.Office.Core.MsoTriState.msoTrue, CSng(XLWS.Range(XLWS.Cells(8 + I, 7), XLWS.Cells(8 + I, 7)).Left), CSng(XLWS.Range(XLWS.Cells(8 + I, 7), XLWS.Cells(8 + I, 7)).Top), CSng(XLWS.Range(XLWS.Cells(8 + I, 7), XLWS.Cells(8 + I, 7)).Width), 50)
                                 XLWS.Cells(8 + I, 7).Cells.RowHeight = 50
+                                End Using
                             Catch ex As Exception
 
                             End Try
+                            End Using
                         End If
                     End If
                     XLWS.Cells(8 + I, 8).Value = DS.Tables(0).Rows(ArrI).Item("CadRcdDate")
@@ -505,26 +509,22 @@ jump1:
         Try
             Common.CloseProcessingWindow(PleaseWait)
             ' Reads CopyFolder from the Mail/Path settings section, falling back to
-            ' HtmlFilePath_For_Write. The fixed file name means every run targets the same file.
+            ' HtmlFilePath_For_Write. The fixed file name means every run first tries the same file.
             FilePath = GetSetting("Mail", "Path", "CopyFolder", HtmlFilePath_For_Write) & "\SampleStatusReport.Xls"
             XLWB.SaveAs(FilePath)
         Catch ex As Exception
             Try
-                FilePath = GetSetting("Mail", "Path", "CopyFolder", HtmlFilePath_For_Write) & "\SampleStatusReport.Xls"
+                FilePath = GetSetting("Mail", "Path", "CopyFolder", HtmlFilePath_For_Write) & "\SampleStatusReport_" & Format(Now, "yyyyMMddHHmmss") & ".Xls"
                 XLWB.SaveAs(FilePath)
                 MsgBox("File Already open in Same Name,Currently Stored in another File " & vbNewLine & vbNewLine & FilePath, MsgBoxStyle.Information)
             Catch ex1 As Exception
-                MsgBox(ex.ToString, MsgBoxStyle.Information, "Sample Status Report Sheet Saving")
+                MsgBox(ex1.ToString, MsgBoxStyle.Information, "Sample Status Report Sheet Saving")
             End Try
 
         End Try
         Try
             XLWB.Close()
             Xl.Workbooks.Close()
-            ' Opens the saved file with the program Windows associates with it, after this Excel
-            ' instance has closed the workbook.
-            Process.Start(FilePath)
-            Application.DoEvents()
             Xl = Nothing
             KillAllExcelApps()
             ' The first collect queues finalizers for the released Excel wrappers, the wait runs
@@ -532,6 +532,10 @@ jump1:
             GC.Collect()
             GC.WaitForPendingFinalizers()
             GC.Collect()
+            ' Opens the saved file with the program Windows associates with it, after this Excel
+            ' instance has closed the workbook.
+            Process.Start(FilePath)
+            Application.DoEvents()
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Sample Status Report Sheet Opening...")
         End Try

@@ -443,11 +443,12 @@ Partial Public Class Excel_Reports
                         ' An array of 0 or 1 bytes counts as no picture, and the row keeps a
                         ' normal height of 12.75.
                         If strImage.Length > 1 Then
-                            Dim stream As New MemoryStream(strImage)
+                            Using stream As New MemoryStream(strImage)
                             ' A bad image only loses the picture for this row. The exception is
                             ' swallowed, and the row is still set to the 50-point picture height.
                             Try
                                 FedexImage = System.Drawing.Image.FromStream(stream)
+                                Using FedexImage
                                 ' The file is named after the row index and deleted first, so Save
                                 ' writes a fresh file. The files stay in the folder after the
                                 ' report is built.
@@ -456,15 +457,17 @@ Partial Public Class Excel_Reports
                                 End If
                                 FedexImage.Save("C:\XmlData\" & Val(iRow) & ".jpg")
 
-                                ' Both flags are msoTrue, so the picture is linked and also saved
-                                ' inside the workbook. It is placed at the top-left of column C,
+                                ' LinkToFile is msoFalse and SaveWithDocument msoTrue, so the picture
+                                ' is saved inside the workbook. It is placed at the top-left of column C,
                                 ' given the cell's width and a height of 50 points to match the
                                 ' row height set below.
-                                XLWS.Shapes.AddPicture("C:\XmlData\" & Val(iRow) & ".jpg", MsoTriState.msoTrue, MsoTriState.msoTrue, CSng(XLWS.Range(XLWS.Cells(8 + iRow + WithAmmendCounter, 3), XLWS.Cells(8 + iRow + WithAmmendCounter, 3)).Left), CSng(XLWS.Range(XLWS.Cells(8 + iRow + WithAmmendCounter, 3), XLWS.Cells(8 + iRow + WithAmmendCounter, 3)).Top), CSng(XLWS.Range(XLWS.Cells(8 + iRow + WithAmmendCounter, 3), XLWS.Cells(8 + iRow + WithAmmendCounter, 3)).Width), 50)
+                                XLWS.Shapes.AddPicture("C:\XmlData\" & Val(iRow) & ".jpg", MsoTriState.msoFalse, MsoTriState.msoTrue, CSng(XLWS.Range(XLWS.Cells(8 + iRow + WithAmmendCounter, 3), XLWS.Cells(8 + iRow + WithAmmendCounter, 3)).Left), CSng(XLWS.Range(XLWS.Cells(8 + iRow + WithAmmendCounter, 3), XLWS.Cells(8 + iRow + WithAmmendCounter, 3)).Top), CSng(XLWS.Range(XLWS.Cells(8 + iRow + WithAmmendCounter, 3), XLWS.Cells(8 + iRow + WithAmmendCounter, 3)).Width), 50)
+                                End Using
 
                             Catch ex As Exception
 
                             End Try
+                            End Using
                             ' This runs whether or not the picture was added, so a failed decode
                             ' still leaves a 50-point row.
                             XLWS.Cells(8 + iRow + WithAmmendCounter, 3).Cells.RowHeight = 50
@@ -1235,21 +1238,20 @@ Partial Public Class Excel_Reports
             OutFileName = GetSetting("Mail", "Path", "CopyFolder", HtmlFilePath_For_Write)
             OutFileName = OutFileName + "\CostingStatusReport.Xls"
 
-            ' SaveAs writes to the path built just above. If it throws, the Catch rebuilds the
-            ' same path and tries once more.
+            ' SaveAs writes to the path built just above. If it throws, the Catch tries once more
+            ' under a name with the time in it.
             XLWB.SaveAs(OutFileName)
         Catch ex As Exception
             Try
 
                 OutFileName = GetSetting("Mail", "Path", "CopyFolder", HtmlFilePath_For_Write)
-                OutFileName = OutFileName + "\CostingStatusReport.Xls"
+                OutFileName = OutFileName + "\CostingStatusReport_" + Format(Now, "yyyyMMddHHmmss") + ".Xls"
                 XLWB.SaveAs(OutFileName)
                 ' This message appears only after the second SaveAs succeeds. It reports the path
                 ' the workbook was stored under.
                 MsgBox("File Already open in Same Name,Currently Stored in another File " + vbNewLine + vbNewLine + OutFileName, MsgBoxStyle.Information)
             Catch ex1 As Exception
-                ' Here the first save error is shown, not the second.
-                MsgBox(ex.ToString, MsgBoxStyle.Information, "Costing Status Report Sheet Saving")
+                MsgBox(ex1.ToString, MsgBoxStyle.Information, "Costing Status Report Sheet Saving")
             End Try
         End Try
         '-------------------------------------------------------
@@ -1258,15 +1260,10 @@ Partial Public Class Excel_Reports
             ' the file open when the shell opens it.
             XLWB.Close()
             Xl.Workbooks.Close()
-            ' The saved file is opened with whatever program the system associates with .Xls. If
-            ' the save failed, this throws and the message below is shown.
-            System.Diagnostics.Process.Start(OutFileName)
-            System.Windows.Forms.Application.DoEvents()
             ' Only the application field is cleared here. The workbook and sheet fields still
             ' refer to their objects until they are replaced.
             Xl = Nothing
 
-            ' This comes after the file has been handed to the shell.
             KillAllExcelApps()
 
 
@@ -1275,6 +1272,10 @@ Partial Public Class Excel_Reports
             GC.Collect()
             GC.WaitForPendingFinalizers()
             GC.Collect()
+            ' The saved file is opened with whatever program the system associates with .Xls. If
+            ' the save failed, this throws and the message below is shown.
+            System.Diagnostics.Process.Start(OutFileName)
+            System.Windows.Forms.Application.DoEvents()
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Costing Status Report Sheet Opening...")
         End Try
