@@ -31,13 +31,13 @@ Partial Public Class Excel_Reports
         Dim RR() As DataRow
         Dim SavePath As String
         Dim strCode As String = ""
-        Dim OrdNo As String
+        Dim OrdNo As String = intIpono.ToString
         Dim Xls_txtPassword As String
         Dim intSizeTot() As Integer
         Dim intRowTot As Integer
 
 
-        If dsOrderSheet.Tables.Count < 5 Then
+        If dsOrderSheet.Tables.Count < 8 Then
             MsgBox("Record not Found", MsgBoxStyle.OkOnly)
             Exit Sub
         Else
@@ -52,11 +52,11 @@ Partial Public Class Excel_Reports
             dsOrderSheet.Tables(6).TableName = "ImageDate"
             dsOrderSheet.Tables(7).TableName = "TermsAndCond"
 
-            ' The ratio tables are named only when more than seven tables come back. Ratio
-            ' printing below also requires at least nine tables.
-            If dsOrderSheet.Tables.Count > 7 Then
+            ' Each ratio table is named only when it is present in the result. Ratio
+            ' printing below requires both.
+            If dsOrderSheet.Tables.Count > 8 Then
                 dsOrderSheet.Tables(8).TableName = "RatioColor"
-                dsOrderSheet.Tables(9).TableName = "RatioColorSizeQty"
+                If dsOrderSheet.Tables.Count > 9 Then dsOrderSheet.Tables(9).TableName = "RatioColorSizeQty"
 
 
             End If
@@ -65,6 +65,7 @@ Partial Public Class Excel_Reports
 
 
         Xl = New Excel.ApplicationClass
+        Try
         XLWB = Xl.Workbooks.Add
         XLWS = XLWB.ActiveSheet
         XLWS.Name = "FINAL QUANTITY PO WISE"
@@ -208,7 +209,7 @@ Partial Public Class Excel_Reports
         End With
 
         'Style Code
-        With XLWS.Cells(6, 4)
+        With XLWS.Cells(6, 8)
             .Value = "Style"
             .HorizontalAlignment = Excel.Constants.xlCenter
             .VerticalAlignment = Excel.Constants.xlCenter
@@ -433,10 +434,9 @@ Partial Public Class Excel_Reports
         ' as having no image.
         bytEmpHead = dsOrderSheet.Tables("ImageDate").Rows(0).Item("ImageData")
         If bytEmpHead.Length > 1 Then
-            Dim str2 As New System.IO.MemoryStream(bytEmpHead)
-            Dim objIImage As System.Drawing.Image
+            Using str2 As New System.IO.MemoryStream(bytEmpHead)
             Try
-                objIImage = System.Drawing.Image.FromStream(str2)
+                Using objIImage As System.Drawing.Image = System.Drawing.Image.FromStream(str2)
                 ' The image goes through a fixed temporary file. It is deleted first so Save
                 ' writes a fresh copy, and the folder must already exist. Any failure in decoding,
                 ' saving or inserting is ignored, and the sheet is built without a picture.
@@ -448,8 +448,10 @@ Partial Public Class Excel_Reports
                 ' wide as the column and 50 points high. It is both linked to the file and stored
                 ' in the workbook.
                 XLWS.Shapes.AddPicture("C:\XmlData\1.jpg", Microsoft.Office.Core.MsoTriState.msoTrue, Microsoft.Office.Core.MsoTriState.msoTrue, XLWS.Range(XLWS.Cells(intImgLen, 4), XLWS.Cells(intImgLen + 4, 4)).Left, XLWS.Range(XLWS.Cells(intImgLen, 4), XLWS.Cells(intImgLen + 4, 4)).Top, XLWS.Range(XLWS.Cells(intImgLen, 4), XLWS.Cells(intImgLen + 4, 4)).Width, 50)
+                End Using
             Catch ex As Exception
             End Try
+            End Using
         End If
 
 
@@ -595,8 +597,8 @@ Partial Public Class Excel_Reports
             If i = 0 Then
                 XLWS.Columns(o).numberFormat = "@"
                 With XLWS.Cells(intImgLen, o)
-                    ' A null or non-date ShipDt in the first row makes CDate throw. This is
-                    ' outside any Try, so it ends the method with Excel left open.
+                    ' A null or non-date ShipDt in the first row makes CDate throw. Excel is
+                    ' then closed and the exception is passed on.
                     .Value = Format(CDate(dsOrderSheet.Tables(0).Rows(i).Item("ShipDt")), "dd/MM/yyyy")
                     .HorizontalAlignment = Excel.Constants.xlRight
                     .VerticalAlignment = Excel.Constants.xlCenter
@@ -903,10 +905,10 @@ Partial Public Class Excel_Reports
         End Try
 
         Dim strOrd As Integer
-        ' The ratio section runs only when some colour was assorted and at least nine tables came
+        ' The ratio section runs only when some colour was assorted and both ratio tables came
         ' back. Its return value becomes the row to continue from. Otherwise writing continues
         ' from the last grid row.
-        If Len(strCode) > 0 And dsOrderSheet.Tables.Count >= 9 Then
+        If Len(strCode) > 0 And dsOrderSheet.Tables.Count > 9 Then
             strOrd = OrderSheetRatioPrinting(intRowCnt, dsOrderSheet, strCode)
         Else
             strOrd = intRowCnt
@@ -914,7 +916,7 @@ Partial Public Class Excel_Reports
         intImgLen = strOrd
 
         'Packing
-        If Len(Trim(dsOrderSheet.Tables("Packing").Rows(0).Item(0).ToString)) > 0 Then
+        If dsOrderSheet.Tables("Packing").Rows.Count > 0 AndAlso Len(Trim(dsOrderSheet.Tables("Packing").Rows(0).Item(0).ToString)) > 0 Then
             intImgLen = intImgLen + 2
 
             With XLWS.Cells(intImgLen, 2)
@@ -943,7 +945,7 @@ Partial Public Class Excel_Reports
         End If
 
         'Special Instruction
-        If Len(Trim(dsOrderSheet.Tables("SplIns").Rows(0).Item(0).ToString)) > 0 Then
+        If dsOrderSheet.Tables("SplIns").Rows.Count > 0 AndAlso Len(Trim(dsOrderSheet.Tables("SplIns").Rows(0).Item(0).ToString)) > 0 Then
             intImgLen = intImgLen + 1
             With XLWS.Cells(intImgLen, 2)
                 .Value = "Special Instruction"
@@ -1002,6 +1004,13 @@ Partial Public Class Excel_Reports
         ' through the UI. OrdNo is the password, and drawing objects, contents and scenarios are
         ' locked with user-interface-only protection.
         XLWS.Protect(OrdNo, True, True, True, True)
+        Catch
+            Xl.DisplayAlerts = False
+            Xl.Quit()
+            Xl = Nothing
+            KillAllExcelApps()
+            Throw
+        End Try
 
         Try
             ' The target folder comes from the VB registry settings under "Mail", "Path",
@@ -1022,8 +1031,7 @@ Partial Public Class Excel_Reports
                 MsgBox("File Already open in Same Name,Currently Stored in another File " & vbNewLine & vbNewLine & SavePath, MsgBoxStyle.Information)
 
             Catch ex1 As Exception
-                ' If the fallback also fails, the first exception is shown, not the second.
-                MsgBox(ex.ToString, MsgBoxStyle.Information, "Order Sheet Saving")
+                MsgBox(ex1.ToString, MsgBoxStyle.Information, "Order Sheet Saving")
             End Try
 
         End Try
@@ -1033,8 +1041,6 @@ Partial Public Class Excel_Reports
             ' associated program rather than by this instance.
             XLWB.Close()
             Xl.Workbooks.Close()
-            Process.Start(SavePath)
-            System.Windows.Forms.Application.DoEvents()
             Xl = Nothing
             KillAllExcelApps()
             ' Collecting, waiting for finalizers and collecting again lets the COM wrappers
@@ -1043,6 +1049,8 @@ Partial Public Class Excel_Reports
 
             GC.WaitForPendingFinalizers()
             GC.Collect()
+            Process.Start(SavePath)
+            System.Windows.Forms.Application.DoEvents()
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Factory Order Sheet Opening...")
         End Try

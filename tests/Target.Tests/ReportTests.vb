@@ -163,8 +163,8 @@ Public Class ReportTests
     End Sub
 
     ' The Excel order sheet (Excel_Reports.OrderSheetPrint) of an IPO: a line a colour with its
-    ' quantity in each size, the factory of its work order, and the packing instructions, saved in
-    ' the folder the report window's Change Path set.
+    ' quantity in each size, the factory of its work order, and the packing instructions, saved
+    ' under the IPO's number in the folder the report window's Change Path set.
     <Fact>
     Public Sub TheOrderSheetListsEachColourInEachSize()
         AddOrder(705, 76, 300)
@@ -184,8 +184,8 @@ Public Class ReportTests
         Finally
             DeleteSetting("Mail", "Path")
         End Try
-        Dim sheet = IO.File.ReadAllLines(folder & "\OrderSheet - .Xls")
-        Assert.Contains(",Supplier Code,PONO,Style,Factory,ModelNo,ArtNo,Style,Garment,Country,Dest.,Color Code,Fabric,Pack Type,M,L,Total,Total,Ship Date,Factory Price,Buyer Price", sheet)
+        Dim sheet = IO.File.ReadAllLines(folder & "\OrderSheet - 705.Xls")
+        Assert.Contains(",Supplier Code,PONO,Image,Factory,ModelNo,ArtNo,Style,Garment,Country,Dest.,Color Code,Fabric,Pack Type,M,L,Total,Total,Ship Date,Factory Price,Buyer Price", sheet)
         Assert.Contains(sheet, Function(line) line.StartsWith(",F76,ORD705-0,,FACTORY 76,") AndAlso line.Contains(",-RED,,Solid,120,80,200,300,"))
         Assert.Contains(sheet, Function(line) line.Contains(",-BLUE,,Solid,0,100,100,"))
         Assert.Contains(sheet, Function(line) line.StartsWith(",Grand Total") AndAlso line.Contains(",120,180,300,300,"))
