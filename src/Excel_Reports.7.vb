@@ -271,9 +271,9 @@ Partial Public Class Excel_Reports
             ' one byte or fewer are skipped as well.
             arr = CType(Ds.Tables("ImageDate").Rows(0)("ImageData"), Byte())
             If arr.Length > 1 Then
-                Dim oXMemoryStream As New System.IO.MemoryStream(arr)
+                Using oXMemoryStream As New System.IO.MemoryStream(arr)
                 Try
-                    Dim l_oXBitmap As Image = Image.FromStream(oXMemoryStream)
+                    Using l_oXBitmap As Image = Image.FromStream(oXMemoryStream)
                     ' The image goes through a fixed file path, so the previous file is removed
                     ' before each save. The picture is anchored at column 4 of the first data row,
                     ' as wide as that column and 50 points high. SaveWithDocument is true, so the
@@ -284,9 +284,11 @@ Partial Public Class Excel_Reports
 
                     l_oXBitmap.Save("C:\XmlData\1.jpg")
                     XLWS.Shapes.AddPicture("C:\XmlData\1.jpg", Microsoft.Office.Core.MsoTriState.msoTrue, Microsoft.Office.Core.MsoTriState.msoTrue, XLWS.Range(XLWS.Cells(IntFc, 4), XLWS.Cells(IntFc + 4, 4)).Left, XLWS.Range(XLWS.Cells(IntFc, 4), XLWS.Cells(IntFc + 4, 4)).Top, XLWS.Range(XLWS.Cells(IntFc, 4), XLWS.Cells(IntFc + 4, 4)).Width, 50)
+                    End Using
                 Catch ex As Exception
 
                 End Try
+                End Using
 
             End If
         Catch ex As Exception
@@ -580,7 +582,7 @@ Partial Public Class Excel_Reports
                                 ' total, rounded down. Example: a quantity of 500 with ratios
                                 ' 1,2,2,1 (total 6) gives 83 packs, and the 2 leftover pieces are
                                 ' not shown.
-                                .Value = Int(Val(FindRow(K)("OrderQty")) / Val(TotRatio))
+                                If TotRatio <> 0 Then .Value = Int(Val(FindRow(K)("OrderQty")) / Val(TotRatio))
                                 .HorizontalAlignment = Excel.Constants.xlRight
                                 .VerticalAlignment = Excel.Constants.xlCenter
                                 .Font.Name = "Arial"
