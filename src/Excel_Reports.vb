@@ -6,7 +6,7 @@ Partial Public Class Excel_Reports
 
     Dim Xl As Excel.Application
     Dim XLWB As Excel.Workbook
-    Dim XLWS As Excel.Worksheet = New Excel.Worksheet
+    Dim XLWS As Excel.Worksheet
     Const ColSuppCode As Integer = 2
     Const ColPono As Integer = 3
     Const ColStylePict As Integer = 4
@@ -74,6 +74,7 @@ Using objDataSet As DataSet = Dataset
         Dim Sai As Integer = 0 'This variable specifies where we should start in our dataset in our looping later on 
 
         Dim rngRange As Excel.Range 'A range variable to contain the Data to be transfered 
+        Try
         For SheetCounter = Sai To objDataSet.Tables.Count - 1
 
             Dim dtb As DataTable
@@ -120,8 +121,12 @@ Using objDataSet As DataSet = Dataset
         Next
 
         excelAppx.SaveAs(OutputFileName, , , , , , Excel.XlSaveAsAccessMode.xlNoChange) 'Save our work even though it's not going in the next big step 
-        excelAppx.Close()
+        Finally
+        excelAppx.Close(False)
         ObjXL.Quit()
+        dcr.Quit()
+        releaseObject(dcr)
+        End Try
         ObjXL = Nothing
 
         ' Opens the saved file with the program registered for its extension.
