@@ -114,7 +114,7 @@ Public Class FabricGDNReport
             End If
             str = str & " and convert(varchar(10),fih.Gdn_date,112) between '" & DtToYMD(CDate(dtpFromDate.Text)) & "' and '" & DtToYMD(CDate(dtpToDate.Text)) & "'"
             Param.ParameterName = "@Strcond"
-            Param.DbType = WovenServ.DbType.Int64
+            Param.DbType = WovenServ.DbType.String
             Param.Value = str
             Dim params() As WovenServ.SqlParameter = {Param}
             Dim DSXml As String
@@ -230,7 +230,7 @@ Public Class FabricGDNReport
             End If
             str = str & " and convert(varchar(10),fih.Gdn_date,112) between '" & DtToYMD(CDate(dtpFromDate.Text)) & "' and '" & DtToYMD(CDate(dtpToDate.Text)) & "'"
             Param.ParameterName = "@Strcond"
-            Param.DbType = WovenServ.DbType.Int64
+            Param.DbType = WovenServ.DbType.String
             Param.Value = str
             Dim params() As WovenServ.SqlParameter = {Param}
             Dim DSXml As String
@@ -584,7 +584,10 @@ Public Class FabricGDNReport
                                 aryImage = DS.Tables(0).Rows(0).Item("SwatImage")
                                 Dim ms As New System.IO.MemoryStream(aryImage)
                                 TempImg = Image.FromStream(ms)
-                                TempImg.Save("C:\TempPhoto.jpeg")
+                                Try
+                                    TempImg.Save("C:\TempPhoto.jpeg")
+                                Catch
+                                End Try
                                 Call Compress(TempImg)
                                 With pbImage
                                     .SizeMode = PictureBoxSizeMode.CenterImage
@@ -593,7 +596,7 @@ Public Class FabricGDNReport
                             End If
                         End If
                     Catch ex As Exception
-
+                        MsgBox(ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, Me.Text)
                     End Try
             End Select
         End With
