@@ -34,6 +34,7 @@ Public Class FabricGRNReport
     ''' Holds the last swatch decoded from the database. Each image button click replaces it.
     ''' </summary>
     Private TempImg As System.Drawing.Image
+    Private TempImgStream As IO.MemoryStream
 
     Private Sub btnView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnView.Click
         View()
@@ -580,9 +581,17 @@ Public Class FabricGRNReport
                             If Val(DS.Tables(0).Rows(0).Item("SwatImage").length) > 10 Then
                                 Dim byteImg As Byte()
                                 byteImg = DS.Tables(0).Rows(0).Item("SwatImage")
+                                If TempImg IsNot Nothing Then TempImg.Dispose()
+                                If TempImgStream IsNot Nothing Then TempImgStream.Dispose()
+                                TempImg = Nothing
+                                TempImgStream = Nothing
                                 Dim memStream As New IO.MemoryStream(byteImg)
+                                TempImgStream = memStream
                                 TempImg = Image.FromStream(memStream)
-                                TempImg.Save("C:\TempPhoto.jpeg")
+                                Try
+                                    TempImg.Save("C:\TempPhoto.jpeg")
+                                Catch
+                                End Try
                                 ' Compress is what makes the panel visible. If decoding fails, the
                                 ' empty Catch leaves the panel as it was.
                                 Compress(TempImg)
@@ -622,7 +631,9 @@ Public Class FabricGRNReport
 
         ' GetThumbnailImage ignores its abort callback and data pointer, so Nothing and a zero
         ' IntPtr are enough.
+        Dim oldThumb As Image = pbImage.Image
         pbImage.Image = img.GetThumbnailImage(cWidth, cHeight, Nothing, New System.IntPtr)
+        If oldThumb IsNot Nothing Then oldThumb.Dispose()
         Exit Sub
 
     End Sub
