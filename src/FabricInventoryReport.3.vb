@@ -72,7 +72,7 @@ Partial Public Class FabricInventoryReport
                 End If
             End If
             p1.ParameterName = "@Strcond"
-            p1.DbType = DbType.Int64
+            p1.DbType = DbType.String
             p1.Value = strcond
             p2.ParameterName = "@Having"
             p2.DbType = DbType.String
