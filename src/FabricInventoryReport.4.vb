@@ -114,7 +114,7 @@ Partial Public Class FabricInventoryReport
                 End If
             End If
             param.ParameterName = "@Strcond"
-            param.DbType = DbType.Int64
+            param.DbType = DbType.String
             param.Value = strCond
 
             parmHaving.ParameterName = "@Having"
