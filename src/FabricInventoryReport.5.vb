@@ -110,7 +110,7 @@ Partial Public Class FabricInventoryReport
             End With
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -305,7 +305,6 @@ Partial Public Class FabricInventoryReport
                             ' The memory stream is left open because Image.FromStream needs its
                             ' stream for the whole life of the image.
                             TempImg = Image.FromStream(strm)
-                            TempImg.Save("C:\TempPhoto.jpeg")
 
                             ' The picture box is filled and the image panel shown only after a
                             ' swatch has decoded.
@@ -316,6 +315,7 @@ Partial Public Class FabricInventoryReport
                                 .BorderStyle = BorderStyle.Fixed3D
 
                             End With
+                            TempImg.Save("C:\TempPhoto.jpeg")
                         Else
                         End If
 
