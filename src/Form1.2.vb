@@ -36,9 +36,9 @@ Partial Public Class Form1
             For Each xDtNode In xdoc.DocumentElement.ChildNodes
 
                 ' tblName starts as Nothing, which VB compares as an empty string, so the first
-                ' node always opens a new table. A name met again after a different name opens
-                ' another table with that name.
-                If tblName <> xDtNode.Name Then
+                ' node always opens a new table. A name met again after a different name adds
+                ' rows to the table already opened with that name.
+                If tblName <> xDtNode.Name AndAlso Not ds.Tables.Contains(xDtNode.Name) Then
                     tblName = xDtNode.Name
                     dt = New DataTable(tblName)
                     dr = dt.NewRow
@@ -51,10 +51,15 @@ Partial Public Class Form1
                     dt.Rows.Add(dr)
                     ds.Tables.Add(dt)
                 Else
+                    If tblName <> xDtNode.Name Then
+                        tblName = xDtNode.Name
+                        dt = ds.Tables(tblName)
+                    End If
                     dr = dt.NewRow
                     For i = 0 To xDtNode.ChildNodes.Count - 1
                         dtCount = xDtNode.ChildNodes.Item(i)
-                        ' Later rows fill only columns created from the first node of the run.
+                        ' A child that the first node with that name lacks adds its column.
+                        If Not dt.Columns.Contains(dtCount.Name) Then dt.Columns.Add(dtCount.Name)
                         dr(dtCount.Name) = Trim(xDtNode.ChildNodes(i).InnerText)
                     Next
                     dt.Rows.Add(dr)

@@ -831,10 +831,9 @@ Public Class frmCriticalPathUpdate
         Dim strTblName As String
         If xdoc.DocumentElement.HasChildNodes Then
             For Each node As System.Xml.XmlNode In xdoc.DocumentElement.ChildNodes
-                ' Rows of one table must be contiguous. If the name returns after another table, a
-                ' second table with the same name is added, and DataSet.Tables.Add rejects the
-                ' duplicate.
-                If strTblName <> node.Name Then
+                ' A name that returns after another table adds rows to the table already opened
+                ' with that name.
+                If strTblName <> node.Name AndAlso Not dsTbl.Tables.Contains(node.Name) Then
                     strTblName = node.Name
                     dtFromXml = New DataTable(strTblName)
                     Dim drFromXML As DataRow = dtFromXml.NewRow
@@ -842,19 +841,21 @@ Public Class frmCriticalPathUpdate
                     Dim i As Long
                     For i = 0 To node.ChildNodes.Count - 1
                         xmlchildNode = node.ChildNodes.Item(i)
-                        ' Columns come only from the first row of each table. A later row with an
-                        ' element the first row lacks has no matching column.
+                        ' Columns come from the first row of each table; a later row with an
+                        ' element the first row lacks adds its column.
                         dtFromXml.Columns.Add(xmlchildNode.Name)
                         drFromXML(xmlchildNode.Name) = Trim(node.ChildNodes(i).InnerText)
                     Next
                     dtFromXml.Rows.Add(drFromXML)
                     dsTbl.Tables.Add(dtFromXml)
                 Else
+                    If strTblName <> node.Name Then strTblName = node.Name : dtFromXml = dsTbl.Tables(strTblName)
                     Dim drFromXML As DataRow = dtFromXml.NewRow
                     Dim xmlchildNode As System.Xml.XmlNode
                     Dim i As Long
                     For i = 0 To node.ChildNodes.Count - 1
                         xmlchildNode = node.ChildNodes.Item(i)
+                        If Not dtFromXml.Columns.Contains(xmlchildNode.Name) Then dtFromXml.Columns.Add(xmlchildNode.Name)
                         drFromXML(xmlchildNode.Name) = Trim(node.ChildNodes(i).InnerText)
                     Next
                     dtFromXml.Rows.Add(drFromXML)

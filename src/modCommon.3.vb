@@ -272,9 +272,9 @@ f_ValidKey_Err:
             For Each xnode In xdoc.DocumentElement.ChildNodes
                 ' Each run of consecutive same-named children of the root becomes one table, whose
                 ' columns come from the first element of that run. A later element with a child
-                ' not in the first one throws on drow.Item. A name that returns after a different
-                ' one adds a second table of the same name, which the DataSet rejects.
-                If strTblName <> xnode.Name Then
+                ' not in the first one adds its column. A name that returns after a different
+                ' one adds rows to the table already opened with that name.
+                If strTblName <> xnode.Name AndAlso Not dstXml.Tables.Contains(xnode.Name) Then
                     strTblName = xnode.Name
                     dtbl = New DataTable(strTblName)
                     drow = dtbl.NewRow
@@ -288,11 +288,13 @@ f_ValidKey_Err:
                     dtbl.Rows.Add(drow)
                     dstXml.Tables.Add(dtbl)
                 Else
+                    If strTblName <> xnode.Name Then strTblName = xnode.Name : dtbl = dstXml.Tables(strTblName)
                     drow = dtbl.NewRow
 
                     For i = 0 To xnode.ChildNodes.Count - 1
                         'Xay dung Tables
                         Dim xxnode As System.Xml.XmlNode = xnode.ChildNodes.Item(i)
+                        If Not dtbl.Columns.Contains(xxnode.Name) Then dtbl.Columns.Add(xxnode.Name)
                         drow.Item(xxnode.Name) = Trim(xnode.ChildNodes(i).InnerText)
                     Next
                     dtbl.Rows.Add(drow)

@@ -22,12 +22,13 @@ Public Class ModCommonTests
         Assert.Equal(0, Target.modCommon.cnvtToDs(doc).Tables.Count)
     End Sub
 
-    ' A later element with a column the first one lacks is refused.
+    ' A later element with a column the first one lacks adds that column.
     <Fact>
-    Public Sub CnvtToDsRefusesAColumnTheFirstElementLacks()
+    Public Sub CnvtToDsAddsAColumnTheFirstElementLacks()
         Dim doc As New Xml.XmlDocument
         doc.LoadXml("<NewDataSet><Table><Id>1</Id></Table><Table><Id>2</Id><Name>Japan</Name></Table></NewDataSet>")
-        Assert.Throws(Of ArgumentException)(Function() Target.modCommon.cnvtToDs(doc))
+        Dim ds = Target.modCommon.cnvtToDs(doc)
+        Assert.Equal("|Japan", ds.Tables("Table").Rows(0)("Name").ToString & "|" & ds.Tables("Table").Rows(1)("Name"))
     End Sub
 
     ' The dates the program's SQL compares as yyyyMMdd text.
