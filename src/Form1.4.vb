@@ -251,7 +251,9 @@ Partial Public Class Form1
         If e.col = 4 Then
             grdDetails.Col = e.col
             grdDetails.Row = e.row
-            CriticalPathS.Tables("Detail").Rows(e.row - 1).Item("Days") = CInt(grdDetails.Text)
+            Dim Days As Integer
+            Integer.TryParse(Trim(grdDetails.Text), Days)
+            CriticalPathS.Tables("Detail").Rows(e.row - 1).Item("Days") = Days
         ElseIf e.col = 6 Then
             grdDetails.Col = e.col
             grdDetails.Row = e.row
@@ -395,7 +397,7 @@ Partial Public Class Form1
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.F2 Then
             StyleHelp(txtStyle.Text)
         ElseIf e.KeyCode = Keys.Back Then
-            CriticalPathS.Tables("Header").Rows(0).Item("Style") = 0
+            CriticalPathS.Tables("Header").Rows(0).Item("Style") = ""
         End If
     End Sub
 
@@ -477,7 +479,8 @@ Partial Public Class Form1
             CriticalPathS.Tables("Header").Rows(0).Item("OrderNo") = ""
             Dim DR As DataRow
             For Each DR In DS.Tables(0).Rows
-                CriticalPathS.Tables("Header").Rows(0).Item("OrderNo") += DR.Item("OrderNo")
+                If CStr(CriticalPathS.Tables("Header").Rows(0).Item("OrderNo")).Length > 0 Then CriticalPathS.Tables("Header").Rows(0).Item("OrderNo") &= ","
+                CriticalPathS.Tables("Header").Rows(0).Item("OrderNo") &= CStr(DR.Item("OrderNo"))
             Next
 
             ResetHeaderBindings()
