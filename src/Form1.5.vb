@@ -73,6 +73,7 @@ Partial Public Class Form1
         If objHelp.PopulateControls(1, "TrackName Help", 1, "", True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
 
         ' An empty HelpDT means the dialog closed without a selection, and nothing changes.
         If HelpDT.Rows.Count <> 0 Then
@@ -138,6 +139,7 @@ Partial Public Class Form1
         If objHelp.PopulateControls(1, "TrackName Help", 1, Trim(grdDetails.Text), True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
 
         If HelpDT.Rows.Count <> 0 Then
             ' The chosen dependency is stored on the active row's DataRow and shown in column
@@ -227,6 +229,7 @@ Partial Public Class Form1
         If objHelp.PopulateControls(0, "Template Help", 0, StartingWith, True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
 
         If HelpDT.Rows.Count <> 0 Then
             txtTemplate.Text = CStr(HelpDT.Rows(0).Item("Template"))
@@ -268,7 +271,7 @@ Partial Public Class Form1
                 HelpSTR.Append(" and Ipono = " & CriticalPathS.Tables("Header").Rows(0).Item("Ipono").ToString)
             End If
         Else
-            If CriticalPathS.Tables("Header").Rows(0).Item("Ipono") > 0 Then
+            If CriticalPathS.Tables("Header").Rows(0).Item("SampleID") > 0 Then
                 HelpSTR.Append(" and SampleID = " & CriticalPathS.Tables("Header").Rows(0).Item("SampleID").ToString)
             End If
         End If
@@ -284,6 +287,7 @@ Partial Public Class Form1
         If objHelp.PopulateControls(0, "CP Help", 1, StartingWith, True) = True Then
             objHelp.ShowDialog()
         End If
+        objHelp.Dispose()
 
         If HelpDT.Rows.Count <> 0 Then
             CriticalPathS.Tables("Header").Rows(0).Item("CriticalPathNo") = HelpDT.Rows(0).Item("CPno")
@@ -348,7 +352,7 @@ Partial Public Class Form1
             ROW.Item("SerialNo") = DRow.Item("TaSlno")
             ' TaskGroup "C" marks a colour-wise task. Any other value, including none, is
             ' stored as False.
-            If DRow.Item("TaskGroup") = "C" Then
+            If Convert.ToString(DRow.Item("TaskGroup")) = "C" Then
                 ROW.Item("IsTaskColorWise") = True
             Else
                 ROW.Item("IsTaskColorWise") = False
@@ -453,10 +457,10 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Only rbtnOrderDt's event is handled. The value is taken from whichever of the three
+    ''' The events of rbtnOrderDt and rbtnShipDt are handled. The value is taken from whichever of the three
     ''' buttons is checked when it fires.
     ''' </summary>
-    Private Sub rbtnOrderDt_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtnOrderDt.CheckedChanged
+    Private Sub rbtnOrderDt_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtnOrderDt.CheckedChanged, rbtnShipDt.CheckedChanged
         If rbtnOrderDt.Checked Then
             CriticalPathS.Tables("Header").Rows(0).Item("PlanDateBasedOn") = 0
         ElseIf rbtnShipDt.Checked Then
