@@ -217,7 +217,7 @@ Partial Public Class FormBookedOrder
                     txtBuyer.Text = Trim(IPONOInfo.Buyer(0))
                     txtBuyer.Tag = Val(IPONOInfo.BuyerID(0))
                 End If
-                txtIPONO.Text = Val(IPONOInfo.Ipono(0))
+                txtIPONO.Text = Trim(IPONOInfo.Ipono(0))
                 ' Tag holds a list ready for an SQL IN clause, with embedded quotes doubled.
                 ' Picking A1 and B'2 gives Text "A1,B'2" and Tag "'A1','B''2'".
                 txtIPONO.Tag = "'" & Replace(Trim(IPONOInfo.Ipono(0)), "'", "''") & "'"
