@@ -128,11 +128,11 @@ Partial Public Class FormBookedOrder
 
             If chkDateFilter.Checked = True Then
                 If cboShipType.SelectedIndex = 0 Then
-                    mstrCon = mstrCon & " And O.ShipDt between Convert(Datetime,'" & Trim(dtShipFrom.Value) & "',103)"
-                    mstrCon = mstrCon & " And Convert(Datetime,'" & Trim(dtShipTo.Value) & "',103)"
+                    mstrCon = mstrCon & " And O.ShipDt between Convert(Datetime,'" & dtShipFrom.Value.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "',103)"
+                    mstrCon = mstrCon & " And Convert(Datetime,'" & dtShipTo.Value.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "',103)"
                 ElseIf cboShipType.SelectedIndex = 1 Then
-                    mstrCon = mstrCon & " And O.FacDelDt between Convert(Datetime,'" & Trim(dtShipFrom.Value) & "',103)"
-                    mstrCon = mstrCon & " And Convert(Datetime,'" & Trim(dtShipTo.Value) & "',103)"
+                    mstrCon = mstrCon & " And O.FacDelDt between Convert(Datetime,'" & dtShipFrom.Value.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "',103)"
+                    mstrCon = mstrCon & " And Convert(Datetime,'" & dtShipTo.Value.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "',103)"
                 End If
             End If
 
