@@ -28,16 +28,17 @@ Partial Public Class FormBookedOrder
             If Val(txtCountry.Tag) <> 0 Then strCond &= " And CountryId = " & Val(txtCountry.Tag)
             If Len(txtCurrency.Text) <> 0 Then strCond &= " And Curr = '" & Replace(Trim(txtCurrency.Text), "'", "''") & "'"
 
-            If Val(txtIPONO.Tag) <> 0 Or Trim(txtIPONO.Text) <> "" Then strCond &= " And O.IpoNo in (" & BuildInList(Trim(txtIPONO.Text)) & ")"
+            Dim strIpoList As String = BuildInList(Trim(txtIPONO.Text))
+            If (Val(txtIPONO.Tag) <> 0 Or Trim(txtIPONO.Text) <> "") AndAlso strIpoList <> "" Then strCond &= " And O.IpoNo in (" & strIpoList & ")"
 
             If chkDateFilter.Checked Then
 
                 If cboShipType.SelectedIndex = 0 Then
-                    strCond &= " And O.ShipDt between Convert(Datetime,'" & Trim(dtShipFrom.Value) & "',103)"
-                    strCond &= " And Convert(Datetime,'" & Trim(dtShipTo.Value) & "',103)"
+                    strCond &= " And O.ShipDt between Convert(Datetime,'" & dtShipFrom.Value.ToString("dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "',103)"
+                    strCond &= " And Convert(Datetime,'" & dtShipTo.Value.ToString("dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "',103)"
                 ElseIf cboShipType.SelectedIndex = 1 Then
-                    strCond &= " And O.FacDelDt between Convert(Datetime,'" & Trim(dtShipFrom.Value) & "',103)"
-                    strCond &= " And Convert(Datetime,'" & Trim(dtShipTo.Value) & "',103)"
+                    strCond &= " And O.FacDelDt between Convert(Datetime,'" & dtShipFrom.Value.ToString("dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "',103)"
+                    strCond &= " And Convert(Datetime,'" & dtShipTo.Value.ToString("dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture) & "',103)"
                 End If
 
             End If
@@ -85,14 +86,17 @@ Partial Public Class FormBookedOrder
             ObJfrmReportView.ReportViewer1.LocalReport.ReportPath = ReportPath
             If DtsData Is Nothing Then
                 MsgBox("Record Not Found.", MsgBoxStyle.Information, Me.Text)
+                ObJfrmReportView.Dispose()
                 Exit Sub
             Else
                 If DtsData.Tables.Count = 0 Then
                     MsgBox("Record Not Found.", MsgBoxStyle.Information, Me.Text)
+                    ObJfrmReportView.Dispose()
                     Exit Sub
                 End If
                 If DtsData.Tables(0).Rows.Count = 0 Then
                     MsgBox("Record Not Found.", MsgBoxStyle.Information, Me.Text)
+                    ObJfrmReportView.Dispose()
                     Exit Sub
                 End If
 
@@ -234,7 +238,7 @@ Partial Public Class FormBookedOrder
             Dim strValue As String = strItem.Trim()
             If strValue.Length = 0 Then Continue For
             Dim blnQuoted As Boolean = strValue.Length >= 2 AndAlso strValue.StartsWith("'") AndAlso strValue.EndsWith("'")
-            If blnQuoted Then strValue = strValue.Substring(1, strValue.Length - 2)
+            If blnQuoted Then strValue = strValue.Substring(1, strValue.Length - 2).Replace("''", "'")
             Dim decValue As Decimal
             If Not blnQuoted AndAlso Decimal.TryParse(strValue, NumberStyles.Number, CultureInfo.InvariantCulture, decValue) Then
                 lstItems.Add(decValue.ToString(CultureInfo.InvariantCulture))
