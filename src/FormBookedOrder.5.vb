@@ -59,16 +59,16 @@ Partial Public Class FormBookedOrder
             If Len(txtCurrency.Text) <> 0 Then
                 strCommands = strCommands & " And Curr = '" & Replace(Trim(txtCurrency.Text), "'", "''") & "'"
             End If
-            If Val(txtIPONO.Tag) <> 0 Or Trim(txtIPONO.Text) <> "" Then
+            If (Val(txtIPONO.Tag) <> 0 Or Trim(txtIPONO.Text) <> "") AndAlso ToSqlInList(txtIPONO.Text) <> "" Then
                 strCommands = strCommands & " And IpoNo in (" & ToSqlInList(txtIPONO.Text) & ")"
             End If
             If chkDateFilter.Checked Then
                 If cboShipType.SelectedIndex = 0 Then
-                    strCommands = strCommands & " And ShipDt between Convert(Datetime,'" & Trim(dtShipFrom.Value) & "',103)"
-                    strCommands = strCommands & " And Convert(Datetime,'" & Trim(dtShipTo.Value) & "',103)"
+                    strCommands = strCommands & " And ShipDt between Convert(Datetime,'" & dtShipFrom.Value.ToString("dd/MM/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "',103)"
+                    strCommands = strCommands & " And Convert(Datetime,'" & dtShipTo.Value.ToString("dd/MM/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "',103)"
                 ElseIf cboShipType.SelectedIndex = 1 Then
-                    strCommands = strCommands & " And FacDelDt between Convert(Datetime,'" & Trim(dtShipFrom.Value) & "',103)"
-                    strCommands = strCommands & " And Convert(Datetime,'" & Trim(dtShipTo.Value) & "',103)"
+                    strCommands = strCommands & " And FacDelDt between Convert(Datetime,'" & dtShipFrom.Value.ToString("dd/MM/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "',103)"
+                    strCommands = strCommands & " And Convert(Datetime,'" & dtShipTo.Value.ToString("dd/MM/yyyy HH:mm:ss", System.Globalization.CultureInfo.InvariantCulture) & "',103)"
                 End If
             End If
             If cboShipMode.Text = "Sea" Then
@@ -115,10 +115,12 @@ Partial Public Class FormBookedOrder
             Dim lstrInvDate As String = ""
             If ds.Tables.Count = 0 Then
                 MsgBox("Records not found", MsgBoxStyle.Information, Me.Text)
+                objRptFile.Dispose()
                 Exit Sub
             End If
             If ds.Tables(0).Rows.Count = 0 Then
                 MsgBox("Records not found", MsgBoxStyle.Information, Me.Text)
+                objRptFile.Dispose()
                 Exit Sub
             End If
 
@@ -126,10 +128,10 @@ Partial Public Class FormBookedOrder
             For i As Integer = 0 To ds.Tables(0).Rows.Count - 1
                 InvoicedRows = ds.Tables(1).Select(" IPONo='" & Val(ds.Tables(0).Rows(i)("Ipono")) & "'")
                 For j As Integer = 0 To InvoicedRows.Length - 1
-                    If InStr(lstrInvNo, InvoicedRows(j).Item("InvoiceNo").ToString, vbTextCompare) = 0 Then
+                    If InStr("," & lstrInvNo, "," & Trim(InvoicedRows(j).Item("InvoiceNo").ToString) & ",", vbTextCompare) = 0 Then
                         lstrInvNo = lstrInvNo & Trim(InvoicedRows(j).Item("InvoiceNo").ToString) & ","
                     End If
-                    If InStr(lstrInvDate, InvoicedRows(j).Item("InvoiceDate").ToString, vbTextCompare) = 0 Then
+                    If InStr("," & lstrInvDate, "," & Trim(InvoicedRows(j).Item("InvoiceDate").ToString) & ",", vbTextCompare) = 0 Then
                         lstrInvDate = lstrInvDate & Trim(InvoicedRows(j).Item("InvoiceDate").ToString) & ","
                     End If
                 Next
@@ -299,7 +301,7 @@ Partial Public Class FormBookedOrder
     Private Function ToSqlInList(ByVal strValues As String) As String
         Dim lstItems As New List(Of String)
         For Each strItem As String In strValues.Split(","c)
-            Dim strValue As String = Trim(strItem).Trim("'"c)
+            Dim strValue As String = Replace(Trim(strItem).Trim("'"c), "''", "'")
             If strValue <> "" Then
                 lstItems.Add("'" & Replace(strValue, "'", "''") & "'")
             End If
