@@ -75,16 +75,19 @@ Partial Public Class FormBookedOrder
             ' Nothing is shown and no viewer is opened.
             If Ds Is Nothing Then
                 MsgBox("Record Not Found.", vbInformation, Text)
+                ReportViewerForm.Dispose()
                 Exit Sub
             End If
 
             If Ds.Tables.Count = 0 Then
                 MsgBox("Record Not Found.", vbInformation, Text)
+                ReportViewerForm.Dispose()
                 Exit Sub
             End If
 
             If Ds.Tables(0).Rows.Count = 0 Then
                 MsgBox("Record Not Found.", vbInformation, Text)
+                ReportViewerForm.Dispose()
                 Exit Sub
             End If
 
@@ -256,7 +259,7 @@ Partial Public Class FormBookedOrder
 
     Private Sub ComboBoxFormat_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxFormat.SelectedIndexChanged
         If ComboBoxFormat.SelectedIndex = 1 Then
-            LabelAsOnDate.Visible = False
+            LabelAsOnDate.Visible = True
         Else
             LabelAsOnDate.Visible = False
         End If
