@@ -167,7 +167,7 @@ Public Class FormFactoryOrderSheet
                 strCond = strCond & " And G.AccId = " & Val(TxtFactory.Tag)
             End If
             If Val(TxtStyle.Tag) <> 0 Or Trim(TxtStyle.Text) <> "" Then
-                strCond = strCond & " And O.StyleNO in (" & "'" & Replace(Trim(TxtStyle.Text), "'", "''") & "')"
+                strCond = strCond & " And O.StyleNO in (" & "'" & Replace(Replace(Trim(TxtStyle.Text), "'", "''"), ",", "','") & "')"
             End If
             If Val(TextBoxDivision.Tag) <> 0 Then
                 strCond = strCond & " And O.Division_ID = " & Val(TextBoxDivision.Tag)
@@ -282,11 +282,11 @@ Public Class FormFactoryOrderSheet
                 For i = 0 To ds.Tables(0).Rows.Count - 1
                     drs = ds.Tables(1).Select(" IPONo='" & Val(ds.Tables(0).Rows(i).Item("Ipono")) & "'")
                     For j = 0 To drs.Length - 1
-                        If InStr(strIpos, drs(j)("OrderNo").ToString, CompareMethod.Text) = 0 Then
+                        If InStr("," & strIpos, "," & Trim(drs(j)("OrderNo").ToString) & ",", CompareMethod.Text) = 0 Then
                             strIpos = (strIpos & Trim(drs(j)("OrderNo").ToString) & ",")
                         End If
                     Next
-                    strIpos = strIpos.Remove(strIpos.Length - 1, 1)
+                    If strIpos.Length > 0 Then strIpos = strIpos.Remove(strIpos.Length - 1, 1)
                     ds.Tables(0).Rows(i).Item("OrderNos") = CStr(strIpos)
                     strIpos = ""
                 Next
@@ -307,6 +307,7 @@ Public Class FormFactoryOrderSheet
             rptview.TopMost = True
             rptview.Show()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
     End Sub
 
