@@ -371,7 +371,7 @@ Partial Public Class FormLCRequest
     End Sub
     Private Sub TextBoxLCReqNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxLCReqNo.KeyPress
         Dim GblSearch As New clsGblSearch
-        e.Handled = GblSearch.CheckNumber(TextBoxLCValue.Text, 0, e)
+        e.Handled = GblSearch.CheckNumber(TextBoxLCReqNo.Text, 0, e)
     End Sub
     Private Sub TextBoxSupplier_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBoxSupplier.KeyPress
     End Sub
