@@ -200,6 +200,7 @@ Partial Public Class FormLCRequest
         ds = GetDataSet(strXMLSrc, "")
         If ds.Tables.Count = 0 Then
             ReteriveFactoryPrice(IpoNo, ActRow)
+            Exit Sub
             If ds.Tables(0).Rows.Count = 0 Then
                 ReteriveFactoryPrice(IpoNo, ActRow)
             Else
