@@ -218,7 +218,7 @@ Partial Public Class FormLCRequest
                 Do
                     strReason = InputBox("Enter Reason", "Reason")
                     If strReason = "" Then
-                        MsgBox("Reason Should be Enter !", MsgBoxStyle.Information, Me.Text)
+                        If MsgBox("Reason Should be Enter !", MsgBoxStyle.OkCancel Or MsgBoxStyle.Information, Me.Text) = MsgBoxResult.Cancel Then GoTo Do_Exit
                     Else
                         Exit Do
                     End If
@@ -351,6 +351,9 @@ Partial Public Class FormLCRequest
 
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
 
+        Finally
+            If objWovenService IsNot Nothing Then objWovenService.Dispose()
+            If objMailService IsNot Nothing Then objMailService.Dispose()
         End Try
 
 Do_Exit:
