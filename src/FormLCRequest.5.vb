@@ -387,7 +387,7 @@ Partial Public Class FormLCRequest
                     GridLCRequest.Col = COLFactoryCurr
                     GridLCRequest.Text = Trim(varCosts(3))
                 End If
-            Else
+            ElseIf OpType = "New" Then
                 With Me.GridLCRequest
                     .Col = COLFactoryFOB
                     .Text = 0
