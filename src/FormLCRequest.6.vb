@@ -3,6 +3,8 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class FormLCRequest
     Inherits System.Windows.Forms.Form
 
+    Private mblnLCExportFailed As Boolean
+
     Private Sub LCRequestOrderPrint(ByVal intLCRequestNo As Long)
         Dim svr As New WovenServ.WovenService
 
@@ -121,6 +123,10 @@ Partial Public Class FormLCRequest
             rptAudit.Load(Application.StartupPath & "\CrystalFiles\LCRequestOrderCrystalPrint.rpt")
             frmReportVwr.crv.ReportSource = rptAudit
             frmReportVwr.ShowDialog()
+            frmReportVwr.Dispose()
+            rptAudit.Close()
+            rptAudit.Dispose()
+            rptAuditDoc.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -235,7 +241,15 @@ Partial Public Class FormLCRequest
             sbOrderDetail.Append("</body>")
             sbOrderDetail.Append("</html>")
             Mailbodyreference = sbOrderDetail.ToString
-            exportCrystal(CrystalForAttachment(Val(LCReqNo)), "LCRequestOrderCrystalPrint")
+            Dim rptAttach As ReportDocument = CrystalForAttachment(Val(LCReqNo))
+            If rptAttach Is Nothing Then
+                MsgBox("Records Not Found", MsgBoxStyle.Critical, Me.Text)
+                Exit Sub
+            End If
+            exportCrystal(rptAttach, "LCRequestOrderCrystalPrint")
+            rptAttach.Close()
+            rptAttach.Dispose()
+            If mblnLCExportFailed Then Exit Sub
             attachment(0) = Application.StartupPath & "\LCRequestOrderCrystalPrint.pdf"
             strsendmail = Me.SendEmailAttachment(MailId, MailPassword, MailServer, MailPort, Subject, sbOrderDetail.ToString, ToMailId, SSL, attachment)
             If strsendmail.Contains("Sucessfully") Then
@@ -243,6 +257,8 @@ Partial Public Class FormLCRequest
 
             ElseIf strsendmail.Contains("This property cannot be set to an empty string") Then
 
+            Else
+                MsgBox(strsendmail, MsgBoxStyle.Critical, Me.Text)
             End If
 
 
@@ -298,6 +314,8 @@ Partial Public Class FormLCRequest
 
             frmReportVwr.Text = "Report"
             rptAudit.Load(Application.StartupPath & "\CrystalFiles\LCRequestOrderCrystalPrint.rpt")
+            frmReportVwr.Dispose()
+            rptAuditDoc.Dispose()
             Return rptAudit
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -307,6 +325,7 @@ Partial Public Class FormLCRequest
 
     Private Sub exportCrystal(ByVal cryRpt As ReportDocument, ByVal fileName As String)
         Try
+            mblnLCExportFailed = False
             Dim crExportOptions1 As New CrystalDecisions.Shared.ExportOptions
             Dim crDiskFileDestinationOptions As New CrystalDecisions.Shared.DiskFileDestinationOptions()
             Dim CrFormatTypeOptions As New CrystalDecisions.Shared.PdfRtfWordFormatOptions
@@ -322,6 +341,7 @@ Partial Public Class FormLCRequest
             End With
             cryRpt.Export()
         Catch ex As Exception
+            mblnLCExportFailed = True
             MsgBox(ex.ToString)
         End Try
     End Sub
@@ -352,7 +372,14 @@ Partial Public Class FormLCRequest
                 v.Body = MailBody
                 v.IsBodyHtml = True
                 v.Attachments.Add(New System.Net.Mail.Attachment(attachment(0)))
-                mailserver.Send(v)
+                Try
+                    mailserver.Send(v)
+                Finally
+                    v.Dispose()
+                End Try
+            Else
+                v.Dispose()
+                Return "No recipient mail id configured for LC request"
             End If
             If v.Attachments.Count <> 0 Then
                 For i = 0 To v.Attachments.Count - 1

@@ -95,6 +95,13 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Doc.Print()
         End Sub
 
+        ''' <summary>The stand-in holds no open file or print job: closing and disposing release nothing.</summary>
+        Public Sub Close()
+        End Sub
+
+        Public Sub Dispose()
+        End Sub
+
     End Class
 
     Public Class DataDefinition
