@@ -117,9 +117,17 @@ Partial Public Class FormMerchandiserSummaryReport
             ' Rows are added by raising MaxRows by one, so clearing to zero makes the first detail
             ' row row 1.
             GridMerchandiserOrderSummay15A.MaxRows = 0
-            ' Only these grand total fields are cleared before the run. Others, such as
-            ' TotalPOCostwithallcost, TotalProfitincludingVAT, CustomClearance and OtherCost,
-            ' start from the clearing at the end of the previous run.
+            ' The grand total fields shown in the Grand Total row, and the order fields that feed
+            ' ActualProfit, are cleared before the run.
+            GrandTotalFld.TotalPOCostwithallcost = 0
+            GrandTotalFld.TotalProfitincludingVAT = 0
+            GrandTotalFld.CustomClearance = 0
+            GrandTotalFld.OtherCost = 0
+            GrandTotalFld.ImportAirFrieghtCost = 0
+            GrandTotalFld.AirFrieghtCostFactory = 0
+            GrandTotalFld.AirFrieghtCostTorsatra = 0
+            SubTotalFld.TorsatraValueInUSD = 0
+            SubTotalFld.TotPOCost = 0
             GrandTotalFld.ActualFactoryValue = 0
             GrandTotalFld.Comminsion = 0
             GrandTotalFld.Deliverycost = 0
@@ -539,6 +547,28 @@ Partial Public Class FormMerchandiserSummaryReport
                                 ' ColorId.
                                 Result = False
                                 FitPhotoshotOekotex = 0
+                                PrintingperPc = 0
+                                TestingperPc = 0
+                                OthersPerPc = 0
+                                SeaFreightPerPc = 0
+                                ExportAirFreightPerPc = 0
+                                DeliveryCharge = 0
+                                CustomCLRPerPc = 0
+                                DNAdjustmentperPc = 0
+                                AcssoriesperPc = 0
+                                ImportAirFreightPerPc = 0
+                                RoyaltyPerPc = 0
+                                DNAdjustmentAmount = 0
+                                AirFreightAmount = 0
+                                ImportAirFreightValue = 0
+                                RoadTransportAmount = 0
+                                FaightAmount = 0
+                                CustomClrAmount = 0
+                                OthersAmount = 0
+                                AcssoriesAmount = 0
+                                PrintingAmount = 0
+                                RoyaltyAmount = 0
+                                TestingAmount = 0
                                 FactoryAirFreight = 0
                                 ImportAirFreightTotal = 0
                                 RoadTransport = 0
@@ -791,9 +821,9 @@ Partial Public Class FormMerchandiserSummaryReport
                                 ' example, invoice 10000, sea freight 800, delivery 150 and custom
                                 ' clearance 50 add 11000 here, while the row's TotalPOCost also
                                 ' counts printing and the rest.
-                                GrandTotalFld.POCost = GrandTotalFld.POCost + Convert.ToDecimal(Val(FitPhotoshotOekotex) + Val(ImportAirFreightTotal) + Val(SeaFreightTotal) + Val(RoadTransport) + Val(FactoryInvValueinUSD) + Val(CustomClrAmount) + Val(OthersAmount))
-                                SubTotalFld.TotPOCost = SubTotalFld.TotPOCost + Convert.ToDecimal(Val(FitPhotoshotOekotex) + Val(ImportAirFreightTotal) + Val(SeaFreightTotal) + Val(RoadTransport) + Val(FactoryInvValueinUSD) + Val(CustomClrAmount) + Val(OthersAmount))
-                                SubTotalFld.TotBuyerPOCost = SubTotalFld.TotBuyerPOCost + Convert.ToDecimal(Val(FitPhotoshotOekotex) + Val(ImportAirFreightTotal) + Val(SeaFreightTotal) + Val(RoadTransport) + Val(FactoryInvValueinUSD) + Val(CustomClrAmount) + Val(OthersAmount))
+                                GrandTotalFld.POCost = GrandTotalFld.POCost + Convert.ToDecimal(Val(FitPhotoshotOekotex) + Val(ImportAirFreightTotal) + Val(SeaFreightTotal) + Val(RoadTransport) + Val(FactoryInvValueinUSD) + Val(CustomCLRTotal) + Val(OtherTotal))
+                                SubTotalFld.TotPOCost = SubTotalFld.TotPOCost + Convert.ToDecimal(Val(FitPhotoshotOekotex) + Val(ImportAirFreightTotal) + Val(SeaFreightTotal) + Val(RoadTransport) + Val(FactoryInvValueinUSD) + Val(CustomCLRTotal) + Val(OtherTotal))
+                                SubTotalFld.TotBuyerPOCost = SubTotalFld.TotBuyerPOCost + Convert.ToDecimal(Val(FitPhotoshotOekotex) + Val(ImportAirFreightTotal) + Val(SeaFreightTotal) + Val(RoadTransport) + Val(FactoryInvValueinUSD) + Val(CustomCLRTotal) + Val(OtherTotal))
 
                             Next
                             ' Runs once per order, after all its detail rows. Profit is the
