@@ -110,6 +110,55 @@ Partial Public Class FormMerchandiserSummaryReport
             GrandTotalFld.SupplierTotal = 0
             GrandTotalFld.POCost = 0
             GrandTotalFld.ActualProfit = 0
+            GrandTotalFld.ImportAirFrieghtCost = 0
+            GrandTotalFld.CustomClearance = 0
+            GrandTotalFld.OtherCost = 0
+            GrandTotalFld.AirFrieghtCostFactory = 0
+            GrandTotalFld.AirFrieghtCostTorsatra = 0
+            GrandTotalFld.TotalPOCostwithallcost = 0
+            GrandTotalFld.TotalProfitincludingVAT = 0
+            GrandTotalFld.BuyerCustomClearance = 0
+            GrandTotalFld.BuyerOtherCost = 0
+            GrandTotalFld.BuyerAirFrieghtCost = 0
+            GrandTotalFld.BuyerImportAirFrieghtCost = 0
+            GrandTotalFld.BuyerDeliveryFrieghtCost = 0
+            GrandTotalFld.BuyerSeeFrightCost = 0
+            GrandTotalFld.BuyerAirFrieghtCostTorsatra = 0
+            GrandTotalFld.BuyerAirFrieghtCostFactory = 0
+            GrandTotalFld.BuyerSupplierTotal = 0
+
+            SubTotalFld.OrderQty = 0
+            SubTotalFld.TotOrderQty = 0
+            SubTotalFld.ShippedQty = 0
+            SubTotalFld.TotShippedQty = 0
+            SubTotalFld.InvoiceValueInEuro = 0
+            SubTotalFld.InvoiceValueInGBP = 0
+            SubTotalFld.InvoiceValueInUSD = 0
+            SubTotalFld.TotInvoiceValueInEuro = 0
+            SubTotalFld.TotInvoiceValueInGBP = 0
+            SubTotalFld.TotInvoiceValueInUSD = 0
+            SubTotalFld.TorsatraValueInEuro = 0
+            SubTotalFld.TorsatraValueInGBP = 0
+            SubTotalFld.TorsatraValueInUSD = 0
+            SubTotalFld.TotTorsatraValueInEuro = 0
+            SubTotalFld.TotTorsatraValueInGBP = 0
+            SubTotalFld.TotTorsatraValueInUSD = 0
+            SubTotalFld.TotalPOCostwithallcost = 0
+            SubTotalFld.TotTotalPOCostwithallcost = 0
+            SubTotalFld.TotalProfitincludingVAT = 0
+            SubTotalFld.TotTotalProfitincludingVAT = 0
+            SubTotalFld.TotAirFrieghtCost = 0
+            SubTotalFld.TotImportAirFrieghtCost = 0
+            SubTotalFld.TotDeliveryFrieghtCost = 0
+            SubTotalFld.TotSeeFrightCost = 0
+            SubTotalFld.TotCustomClearance = 0
+            SubTotalFld.TotOtherCost = 0
+            SubTotalFld.TotAirFrieghtCostTorsatra = 0
+            SubTotalFld.TotAirFrieghtCostFactory = 0
+            SubTotalFld.TotPOCost = 0
+            SubTotalFld.TotBuyerPOCost = 0
+            SubTotalFld.TotActualProfit = 0
+            SubTotalFld.TotBuyerActualProfit = 0
 
 
             ' Two filters are built because the procedure takes two condition strings. strcond
@@ -278,7 +327,7 @@ Partial Public Class FormMerchandiserSummaryReport
                     With GridMerchandiserOrderSummay15A
                         Application.DoEvents()
                         LblMessage.Visible = True
-                        LblMessage.Text = "Loading Data " & cnt.ToString & " of " & GridMerchandiserOrderSummay15A.MaxRows.ToString & vbCrLf & "       Please Wait..."
+                        LblMessage.Text = "Loading Data " & cnt.ToString & " of " & ds.Tables(0).Rows.Count.ToString & vbCrLf & "       Please Wait..."
 
                         ' Rows come out customer by customer from table 2 and, within a customer,
                         ' in the order of table 0. Table 1 holds the detail rows for each order
@@ -541,6 +590,12 @@ Partial Public Class FormMerchandiserSummaryReport
                                 ' These per-row sums are cleared before each detail row's cost
                                 ' scan so that one row's cost lines do not add into the next.
                                 AmountFreightTorsatra = 0
+                                AirFreightCost = 0
+                                ImportAirCost = 0
+                                DeliveryCost = 0
+                                SeaFreightCost = 0
+                                CustomClearance = 0
+                                OtherCost = 0
                                 AmountFreightFactory = 0
                                 TotalImportAirCost = 0
                                 TotalDeliveryCost = 0
@@ -800,10 +855,10 @@ Partial Public Class FormMerchandiserSummaryReport
                                 ' + 300 import air + 250 sea + 100 delivery + 80 customs + 20
                                 ' other = 5750. The same sum feeds the grand, per-order and
                                 ' per-buyer totals, so all three lines must change together.
-                                GrandTotalFld.POCost = GrandTotalFld.POCost + CDec(Val(AmountFreightTorsatra) + Val(TotalImportAirCost) + Val(TotalSeaFreightCost) + Val(TotalDeliveryCost) + Val(Supplierallowance1) + Val(CustomClearance) + Val(OtherCost))
-                                SubTotalFld.TotPOCost = SubTotalFld.TotPOCost + CDec(Val(AmountFreightTorsatra) + Val(TotalImportAirCost) + Val(TotalSeaFreightCost) + Val(TotalDeliveryCost) + Val(Supplierallowance1) + Val(CustomClearance) + Val(OtherCost))
+                                GrandTotalFld.POCost = GrandTotalFld.POCost + CDec(Val(AmountFreightTorsatra) + Val(TotalImportAirCost) + Val(TotalSeaFreightCost) + Val(TotalDeliveryCost) + Val(Supplierallowance1) + Val(TotalCustomClearance) + Val(TotalOtherCost))
+                                SubTotalFld.TotPOCost = SubTotalFld.TotPOCost + CDec(Val(AmountFreightTorsatra) + Val(TotalImportAirCost) + Val(TotalSeaFreightCost) + Val(TotalDeliveryCost) + Val(Supplierallowance1) + Val(TotalCustomClearance) + Val(TotalOtherCost))
 
-                                SubTotalFld.TotBuyerPOCost = SubTotalFld.TotBuyerPOCost + CDec(Val(AmountFreightTorsatra) + Val(TotalImportAirCost) + Val(TotalSeaFreightCost) + Val(TotalDeliveryCost) + Val(Supplierallowance1) + Val(CustomClearance) + Val(OtherCost))
+                                SubTotalFld.TotBuyerPOCost = SubTotalFld.TotBuyerPOCost + CDec(Val(AmountFreightTorsatra) + Val(TotalImportAirCost) + Val(TotalSeaFreightCost) + Val(TotalDeliveryCost) + Val(Supplierallowance1) + Val(TotalCustomClearance) + Val(TotalOtherCost))
 
                             Next
 
@@ -857,6 +912,8 @@ Partial Public Class FormMerchandiserSummaryReport
                             airamount1 = 0
                             royalty = 0
                             AccessoriesPerPc = 0
+                            ImpAccandImpairfreight = 0
+                            DNAdjust = 0
 
                             SubTotalFld.TotalPrintCost = 0
                             SubTotalFld.TotalCustomCLRCost = 0
@@ -1256,10 +1313,8 @@ Partial Public Class FormMerchandiserSummaryReport
                 Next
             End With
 
-            ' Several grand totals, including ImportAirFrieghtCost, CustomClearance, OtherCost,
-            ' TotalPOCostwithallcost and TotalProfitincludingVAT, are not cleared at the start of
-            ' the load. This block must therefore run at the end so the next load starts from
-            ' zero.
+            ' Grand totals are also cleared at the start of the load; this block leaves them at
+            ' zero once the report has been written.
             GrandTotalFld.ActualFactoryValue = 0
             GrandTotalFld.Comminsion = 0
             GrandTotalFld.Deliverycost = 0
@@ -1304,7 +1359,7 @@ Partial Public Class FormMerchandiserSummaryReport
             GrandTotalFld.TotalProfitexcludingVAT = 0
         Catch ex As Exception
             ' On any error the message is shown and the grid keeps the rows added before the
-            ' failure. Grand totals that are only cleared at the end carry into the next load.
+            ' failure. Totals left from it are cleared when the next load starts.
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
             Exit Function
 
