@@ -33,7 +33,7 @@ Public Class FormOrderStatus
         BuyHelp = objGblSearch.BuyerMultiHelp(strCond, Trim(TxtBuyer.Text), True, 0)
         If BuyHelp.Ret Then
             For CNT = 0 To UBound(BuyHelp.Buyer)
-                If TxtBuyer.Text.Length > 0 Then
+                If TxtBuyer.Tag.ToString.Length > 0 Then
                     TxtBuyer.Text = TxtBuyer.Text & "," & BuyHelp.Buyer(CNT)
                     TxtBuyer.Tag = TxtBuyer.Tag & "," & BuyHelp.BuyerId(CNT)
                 Else
@@ -52,7 +52,7 @@ Public Class FormOrderStatus
 
         If GenMasterTypeMulti.Ret Then
             For CNT = 0 To UBound(GenMasterTypeMulti.AccName)
-                If TxtFactory.Text.Length > 0 Then
+                If TxtFactory.Tag.ToString.Length > 0 Then
                     TxtFactory.Text = TxtFactory.Text & "," & GenMasterTypeMulti.AccName(CNT)
                     TxtFactory.Tag = TxtFactory.Tag & "," & GenMasterTypeMulti.AccId(CNT)
                 Else
@@ -372,7 +372,7 @@ Public Class FormOrderStatus
                 Sb.Append(BuyerId)
                 Dim MonTbl() As DataRow = ds.Tables(4).Select(Sb.ToString)
                 NewInt = MonTbl.Length
-                Dim QtyVal() As QtyValStruct = Nothing
+                Dim QtyVal(UBound(pos) - 1) As QtyValStruct
 
                 Erase GrandTot
                 ReDim GrandTot(4)
@@ -524,6 +524,7 @@ Public Class FormOrderStatus
             Frm.Show()
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
         End Try
     End Sub
@@ -778,6 +779,7 @@ Public Class FormOrderStatus
                         ReDim Preserve QtyVal(UBound(pos) - 1)
                         For f = 0 To 0
                             Dim Month As Integer = CInt(FacTbl(f).Item("Month"))
+                            ReDim Tot(4)
                             strSubHead = strSubHead & "<TR bordercolordark=White  bordercolorlight=Gray>"
                             Dim Factory As String = " --"
                             If NewInt > 0 Then
