@@ -90,8 +90,15 @@ Partial Public Class FormMerchandiserSummaryReport
             TextBoxFactory.Text = ""
         End If
     End Sub
+    Private LoadRunning As Boolean = False
     Private Sub ButtonLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonLoad.Click
-        LoadGrid()
+        If LoadRunning Then Exit Sub
+        LoadRunning = True
+        Try
+            LoadGrid()
+        Finally
+            LoadRunning = False
+        End Try
         ' The status message is hidden only after LoadGrid returns without throwing.
         LblMessage.Text = ""
         LblMessage.Visible = False

@@ -114,6 +114,7 @@ Public Class FormOrderSummaryReport
 #Region "Variables"
     Private GrandTotalFld As GrandTotalColumns
     Private SubTotalFld As SubTotalColumns
+    Private LoadRunning As Boolean = False
 #End Region
 
 #End Region
@@ -479,7 +480,13 @@ Public Class FormOrderSummaryReport
 
     Private Sub ButtonLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonLoad.Click
 
-        Call LoadGrid()
+        If LoadRunning Then Exit Sub
+        LoadRunning = True
+        Try
+            Call LoadGrid()
+        Finally
+            LoadRunning = False
+        End Try
         LblMessage.Text = ""
         LblMessage.Visible = False
         ' After a load the progress label is hidden and focus returns to the year picker.
@@ -575,9 +582,9 @@ Public Class FormOrderSummaryReport
             xmldoc.LoadXml(ws)
             ds = cnvtToDs(xmldoc)
 
-            ' Fewer than two tables is treated as an empty result. The grid was already emptied
+            ' Fewer than three tables is treated as an empty result. The grid was already emptied
             ' above, so the message is the only outcome.
-            If ds.Tables.Count < 2 Then
+            If ds.Tables.Count < 3 Then
                 MsgBox("Records not Found!", MsgBoxStyle.Information, Me.Text)
 
                 GridDetails.MaxRows = 0
@@ -712,7 +719,7 @@ Public Class FormOrderSummaryReport
 
                 Dim dsSubTable() As DataRow
 
-                dsSubTable = ds.Tables(1).Select("Customer= '" & ds.Tables(2).Rows(i).Item("Customer") & "' ")
+                dsSubTable = ds.Tables(1).Select("Customer= '" & Replace(ds.Tables(2).Rows(i).Item("Customer").ToString, "'", "''") & "' ")
 
                 For j As Integer = 0 To ds.Tables(0).Rows.Count - 1
                     With GridDetails
@@ -726,7 +733,7 @@ Public Class FormOrderSummaryReport
 
                         ' Filtering on both invoice and customer keeps each customer's lines under
                         ' the correct invoice. InvoiceId is compared here as quoted text.
-                        dsSubTable = ds.Tables(1).Select("InvoiceId= '" & ds.Tables(0).Rows(j).Item("InvoiceId") & "' and Customer= '" & ds.Tables(2).Rows(i).Item("Customer") & "' ")
+                        dsSubTable = ds.Tables(1).Select("InvoiceId= '" & ds.Tables(0).Rows(j).Item("InvoiceId") & "' and Customer= '" & Replace(ds.Tables(2).Rows(i).Item("Customer").ToString, "'", "''") & "' ")
 
                         If dsSubTable.Length > 0 Then
                             ExitFlag = True
@@ -870,6 +877,13 @@ Public Class FormOrderSummaryReport
                                 ImportAirFrieghtAmt = 0
                                 TotalCustomClearance = 0
                                 TotalOtherCost = 0
+                                perPcsPrintCost = 0
+                                PerpcsImpactcesories = 0
+                                PerPcsTestingCost = 0
+                                PerPcsOtherCost = 0
+                                PerPcsSeaF = 0
+                                PerPcsDeliveryF = 0
+                                PerPcsRoyalty = 0
 
                                 ' Cost rows in table 3 are matched to this grid row by invoice
                                 ' number text, not by InvoiceId. Each ProcessType literal below
@@ -1164,14 +1178,14 @@ Public Class FormOrderSummaryReport
         SB.Append("</tr>")
 
         SB.Append("<TR bordercolordark=White  bordercolorlight=Gray>")
-        SB.Append("<td &nbsp;</td>")
-        SB.Append("<td &nbsp;</td>")
-        SB.Append("<td &nbsp;</td>")
-        SB.Append("<td &nbsp;</td>")
-        SB.Append("<td &nbsp;</td>")
-        SB.Append("<td &nbsp;</td>")
-        SB.Append("<td &nbsp;</td>")
-        SB.Append("<td &nbsp;</td>")
+        SB.Append("<td>&nbsp;</td>")
+        SB.Append("<td>&nbsp;</td>")
+        SB.Append("<td>&nbsp;</td>")
+        SB.Append("<td>&nbsp;</td>")
+        SB.Append("<td>&nbsp;</td>")
+        SB.Append("<td>&nbsp;</td>")
+        SB.Append("<td>&nbsp;</td>")
+        SB.Append("<td>&nbsp;</td>")
         ' In this pattern "/" is replaced by the current culture's date separator, and HH gives a
         ' 24-hour clock.
         SB.Append("<td Colspan=10 Align=Right><B><Font Face=Verdana size=0.25>&nbsp; Date :" & Format(Now, "dd/MM/yyyy HH:mm") & "  &nbsp;</FONT></td>")
