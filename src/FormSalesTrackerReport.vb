@@ -176,10 +176,14 @@ Public Class FormSalesTrackerReport
         Dim StrBuyerId As String = ""
 
         Try
-            ' Sheets 1 and 2 are emptied first, so an empty or failed load shows no rows from the
-            ' last one.
+            ' Sheets 1, 2 and 3 are emptied first, so an empty or failed load shows no rows from
+            ' the last one.
             GridShipmentTracker.Sheet = 1
             GridShipmentTracker.ActiveSheet = 1
+            GridShipmentTracker.MaxRows = 0
+
+            GridShipmentTracker.Sheet = 3
+            GridShipmentTracker.ActiveSheet = 3
             GridShipmentTracker.MaxRows = 0
 
             GridShipmentTracker.Sheet = 2
