@@ -177,8 +177,10 @@ Partial Public Class FormSupplierPI
         GeMa = New clsGblSearch.GenMasterType
         AccTypes = AccTypes & " And AccType in ('T')"
         GeMa = GblSear.GeneralMaster(AccTypes, "Suppliers", Trim(TextBoxSupplier.Text))
-        TextBoxSupplier.Text = Trim(GeMa.AccName)
-        TextBoxSupplier.Tag = Val(GeMa.AccId)
+        If GeMa.Ret = True Then
+            TextBoxSupplier.Text = Trim(GeMa.AccName)
+            TextBoxSupplier.Tag = Val(GeMa.AccId)
+        End If
     End Sub
 
     Private Sub LabelSupplier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelSupplier.Click

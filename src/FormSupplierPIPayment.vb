@@ -130,9 +130,11 @@ Public Class FormSupplierPIPayment
         ' with " And".
         StrCond += " And AccType in ('T')"
         DataSer = Help.GeneralMaster(StrCond, "Suppliers", Trim(TextBoxSupplier.Text))
-        TextBoxSupplier.Text = Trim(DataSer.AccName)
-        ' A Tag of 0 means no supplier. Both the invoice lookup and ValidToSave check for that.
-        TextBoxSupplier.Tag = Val(DataSer.AccId)
+        If DataSer.Ret = True Then
+            TextBoxSupplier.Text = Trim(DataSer.AccName)
+            ' A Tag of 0 means no supplier. Both the invoice lookup and ValidToSave check for that.
+            TextBoxSupplier.Tag = Val(DataSer.AccId)
+        End If
     End Sub
 
     Private Sub LabelSupplier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelSupplier.Click
