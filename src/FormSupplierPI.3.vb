@@ -52,7 +52,7 @@ Partial Public Class FormSupplierPI
             Parameter = New SqlParameter
             With Parameter
                 .ParameterName = "@Strcond"
-                .DbType = DbType.Int32
+                .DbType = DbType.String
                 .Value = StrCond
             End With
 
@@ -101,6 +101,7 @@ Partial Public Class FormSupplierPI
                 SpreadOrderDetail.Text = Qty.ToString("F2")
             Next
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
     End Sub
 
@@ -315,7 +316,12 @@ Partial Public Class FormSupplierPI
 
         If ValidateInsert() = False Then Exit Sub
 
-        Dim VarRate As Double = Convert.ToDouble(TextBoxTotalRate.Text)
+        Dim VarRate As Double
+        If Not Double.TryParse(TextBoxTotalRate.Text, VarRate) Then
+            MsgBox("Please Enter the Rate", MsgBoxStyle.Critical, Me.Text)
+            If TextBoxTotalRate.Enabled Then TextBoxTotalRate.Focus()
+            Exit Sub
+        End If
         Dim VarAmount, VarQty As Double
         Dim VarOrderNo, VarArtNo, VarStyle, VarOrderDt As String
         ProductName = TextBoxProduct.Text
@@ -485,7 +491,9 @@ Partial Public Class FormSupplierPI
 
                 .Row = intRows
                 .Col = 7
-                TotalQty += Convert.ToDouble(.Text)
+                Dim CellQty As Double
+                Double.TryParse(.Text, CellQty)
+                TotalQty += CellQty
             Next
         End With
 
@@ -518,10 +526,10 @@ Partial Public Class FormSupplierPI
                 Dim Qty, Rate As Double
                 .Row = intRow
                 .Col = 7
-                Qty = Convert.ToDouble(.Text)
+                Double.TryParse(.Text, Qty)
                 .Row = intRow
                 .Col = 8
-                Rate = Convert.ToDouble(.Text)
+                Double.TryParse(.Text, Rate)
 
                 Amount = Qty * Rate
                 .Row = intRow
