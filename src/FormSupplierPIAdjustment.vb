@@ -187,8 +187,10 @@ Public Class FormSupplierPIAdjustment
         ' " And".
         Str = Str & " And AccType in ('T')"
         SupplierInfo = retITem.GeneralMaster(Str, "Suppliers", Trim(TextBoxSupplier.Text))
-        TextBoxSupplier.Text = Trim(SupplierInfo.AccName)
-        TextBoxSupplier.Tag = Val(SupplierInfo.AccId)
+        If SupplierInfo.Ret = True Then
+            TextBoxSupplier.Text = Trim(SupplierInfo.AccName)
+            TextBoxSupplier.Tag = Val(SupplierInfo.AccId)
+        End If
     End Sub
 
     Private Sub LabelSupplier_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LabelSupplier.Click
@@ -306,7 +308,7 @@ Public Class FormSupplierPIAdjustment
             Param.Value = Val(TextBoxSupplyTo.Tag)
             Dim ParamSearch As New WovenServ.SqlParameter
             ParamSearch.ParameterName = "@Strcond"
-            ParamSearch.DbType = WovenServ.DbType.Int32
+            ParamSearch.DbType = WovenServ.DbType.String
             ParamSearch.Value = Str
             obj(0) = Param
             obj(1) = ParamSearch
@@ -338,7 +340,7 @@ Public Class FormSupplierPIAdjustment
                 SpreadOrderDetail.Text = OrdQty.ToString("F2")
             Next
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
 
     End Sub
@@ -630,7 +632,7 @@ Public Class FormSupplierPIAdjustment
                 TotAmt = TotAmt + Convert.ToDouble(.Text)
                 .Row = row
                 .Col = COLADJUSTAMOUNT
-                TotAdjAmt = TotAdjAmt + Convert.ToDouble(.Text)
+                If Trim(.Text) <> "" Then TotAdjAmt = TotAdjAmt + Convert.ToDouble(.Text)
             End With
         Next
         TextBoxTotalAmount.Text = TotAmt.ToString("F4")
@@ -660,7 +662,7 @@ Public Class FormSupplierPIAdjustment
                 ' Calculating the Amount
                 .Row = row
                 .Col = COLDTLPOQTY
-                PoQty = Convert.ToDouble(.Text)
+                If Trim(.Text) = "" Then PoQty = 0 Else PoQty = Convert.ToDouble(.Text)
                 .Col = COLRATE
                 RatePerPcs = Convert.ToDouble(.Text)
                 Amount = PoQty * RatePerPcs
