@@ -167,17 +167,17 @@ Partial Public Class FormTrimPurchase
         Else
             dr("Source") = "Import"
         End If
-        If ComboBoxSource.SelectedIndex = 0 Then
+        If ComboBoxSourceType.SelectedIndex = 0 Then
             dr("SourceType") = "All"
-        ElseIf ComboBoxSource.SelectedIndex = 1 Then
+        ElseIf ComboBoxSource.SelectedIndex = 0 AndAlso ComboBoxSourceType.SelectedIndex = 1 Then
             dr("SourceType") = "LS"
-        ElseIf ComboBoxSource.SelectedIndex = 2 Then
+        ElseIf ComboBoxSource.SelectedIndex = 0 AndAlso ComboBoxSourceType.SelectedIndex = 2 Then
             dr("SourceType") = "LFS"
-        ElseIf ComboBoxSource.SelectedIndex = 3 Then
+        ElseIf ComboBoxSource.SelectedIndex <> 0 AndAlso ComboBoxSourceType.SelectedIndex = 1 Then
             dr("SourceType") = "IS"
-        ElseIf ComboBoxSource.SelectedIndex = 4 Then
+        ElseIf ComboBoxSource.SelectedIndex <> 0 AndAlso ComboBoxSourceType.SelectedIndex = 2 Then
             dr("SourceType") = "IBS"
-        ElseIf ComboBoxSource.SelectedIndex = 5 Then
+        ElseIf ComboBoxSource.SelectedIndex <> 0 AndAlso ComboBoxSourceType.SelectedIndex = 3 Then
             dr("SourceType") = "IFS"
         End If
 
@@ -281,16 +281,19 @@ Partial Public Class FormTrimPurchase
         dr("Yarn_Po_Id") = 0
         dt.Rows.Add(dr)
         ds.Tables.Add(dt)
+        objwoven.Dispose()
         objwoven = New Target.WovenServ.WovenService
+        errMsg = "Record Not Saved."
         Try
             errDesc = objwoven.Trims_HeaderAndDetail_Save(ds, OpType)
         Catch ex
-            MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
+            errMsg = ex.Message
         End Try
         Me.Cursor = Cursors.Default
         If Trim(errDesc) <> "" Then
             If OpType <> "Delete" Then
                 Dim dsDisp As DataSet
+                objwoven.Dispose()
                 objwoven = New Target.WovenServ.WovenService
                 dsDisp = New DataSet
                 dsDisp = ExecuteQuery(" Select Trim_Pono  from tblTrimPurchaseHdr Where Trim_Po_Id= " & Val(errDesc))
@@ -317,6 +320,7 @@ Partial Public Class FormTrimPurchase
             Init()
         Else
             MsgBox(errMsg, MsgBoxStyle.Critical, Me.Text)
+            objwoven.Dispose()
             Exit Sub
         End If
         objwoven.Dispose()
