@@ -412,10 +412,11 @@ Partial Public Class FormTrimPurchase
 
 			objService = New WovenServ.WovenService
 
+			Str_Msg = "Template Not Saved"
 			Try
 				Str_Id = objService.HeaderAndDetail_Save(dsTerms, "Terms_Template_Id", "New")
 			Catch ex As Exception
-				MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
+				Str_Msg = ex.Message
 			End Try
 			' The cursor is restored before any result message is shown.
 			Cursor = Cursors.Default
