@@ -128,7 +128,7 @@ Partial Public Class FormTrimPurchase
             BuyerValues += Trim(DSTrimPurchaseOrder_Buyer.Tables(0).Rows(i).Item("Buyer"))
             BuyerValues = Trim(BuyerValues) & ","
         Next
-        BuyerValues = Microsoft.VisualBasic.Left(BuyerValues, BuyerValues.Length - 1)
+        BuyerValues = Microsoft.VisualBasic.Left(BuyerValues, Math.Max(0, BuyerValues.Length - 1))
         ReportParameterBuyer = New ReportParameter
         ReportParameterBuyer.Name = "Buyer"
         ReportParameterBuyer.Values.Add(BuyerValues)
@@ -137,7 +137,7 @@ Partial Public Class FormTrimPurchase
             OrdernoValues += Trim(DSTrimPurchaseOrder_OrderNo.Tables(0).Rows(i).Item("OrderNo"))
             OrdernoValues = Trim(OrdernoValues) & ","
         Next
-        OrdernoValues = Microsoft.VisualBasic.Left(OrdernoValues, OrdernoValues.Length - 1)
+        OrdernoValues = Microsoft.VisualBasic.Left(OrdernoValues, Math.Max(0, OrdernoValues.Length - 1))
         ReportParameterOrderNo = New ReportParameter
         ReportParameterOrderNo.Name = "OrderNo"
         ReportParameterOrderNo.Values.Add(OrdernoValues)
