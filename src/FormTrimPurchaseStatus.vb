@@ -831,7 +831,7 @@ Public Class FormTrimPurchaseStatus
         End If
     End Sub
     Private Sub TextBoxPONo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxPONo.KeyDown
-        If e.KeyCode = Windows.Forms.Keys.F2 Or e.KeyCode = Windows.Forms.Keys.Enter Then PoNoHelp()
+        If e.KeyCode = Windows.Forms.Keys.F2 Or e.KeyCode = Windows.Forms.Keys.Enter Then LabelPONo_Click(sender, e)
     End Sub
     Private Sub TextBoxPONo_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxPONo.KeyUp
         If Len(TextBoxPONo.Text) = 0 Then
