@@ -197,7 +197,7 @@ Partial Class FrmAlert
         'BtnClear
         '
         Me.BtnClear.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.BtnClear.Location = New System.Drawing.Point(400, 232)
+        Me.BtnClear.Location = New System.Drawing.Point(440, 0)
         Me.BtnClear.Name = "BtnClear"
         Me.BtnClear.Size = New System.Drawing.Size(64, 24)
         Me.BtnClear.TabIndex = 9
