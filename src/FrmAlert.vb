@@ -249,6 +249,7 @@ Public Class FrmAlert
             Next
 
             ds.Tables.Add(tbl)
+            svc.Dispose()
             svc = New Target.WovenServ.WovenService
 
             Try
@@ -256,6 +257,7 @@ Public Class FrmAlert
             Catch ex As Exception
 
                 Me.Cursor = Cursors.Default
+                svc.Dispose()
                 MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
                 Exit Function
 
@@ -356,7 +358,9 @@ Public Class FrmAlert
     End Sub
 
     Private Sub BtnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnClear.Click
-        init()
+        TxtTo.Text = ""
+        TxtTo.Tag = ""
+        txtSendmsg.Text = ""
     End Sub
 
     Private Sub BtnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -366,8 +370,9 @@ Public Class FrmAlert
     Private Sub TimerLoad_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerLoad.Tick
         ' The designer sets the interval to 10000 ms, so this runs every ten seconds while the
         ' form is open.
-        TimerLoad.Enabled = True
+        TimerLoad.Enabled = False
         Retrive("READ")
+        TimerLoad.Enabled = True
     End Sub
 
     Private Sub BtnClose_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnClose.Click
