@@ -49,6 +49,7 @@ Partial Public Class FrmAlerts
 		TxtTo.Text = ""
 		TxtTo.Tag = ""
 		txtAlertNo.Text = ""
+		txtAlertNo.Tag = ""
 		txtSendmsg.Text = ""
 		txtSubj.Text = ""
 		CmbPriority.SelectedIndex = 1
@@ -450,7 +451,7 @@ Partial Public Class FrmAlerts
 
 	Private Sub btnprev_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnprev.Click
 		TimerAlert.Enabled = False
-		Timeactive = Timeactive - 1
+		If Timeactive > 0 Then Timeactive = Timeactive - 1
 		TimerAlert.Enabled = True
 	End Sub
 
