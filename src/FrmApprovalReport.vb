@@ -132,17 +132,17 @@ Public Class FrmApprovalReport
         If Me.chkDeliReqDate.Checked = True Then
             ' General POs use unqualified DelDt and PoDt, while every other type uses the P alias.
             If Me.RadGeneral.Checked = True Then
-                ' SQL Server style 103 is dd/mm/yyyy.
-                SqlStr = SqlStr & " And DelDt Between convert(varchar(10),'" & DtpDeliReqFrom.Value & "',103) and convert(varchar(10),'" & DtpDeliReqTo.Value & "',103)"
+                ' SQL Server style 112 is yyyymmdd.
+                SqlStr = SqlStr & " And DelDt Between convert(datetime,'" & DtpDeliReqFrom.Value.ToString("yyyyMMdd") & "',112) and convert(datetime,'" & DtpDeliReqTo.Value.ToString("yyyyMMdd") & "',112)"
             Else
-                SqlStr = SqlStr & " And P.DelDt Between convert(varchar(10),'" & DtpDeliReqFrom.Value & "',103) and convert(varchar(10),'" & DtpDeliReqTo.Value & "',103)"
+                SqlStr = SqlStr & " And P.DelDt Between convert(datetime,'" & DtpDeliReqFrom.Value.ToString("yyyyMMdd") & "',112) and convert(datetime,'" & DtpDeliReqTo.Value.ToString("yyyyMMdd") & "',112)"
             End If
         End If
         If Me.ChkWithDate.Checked = True Then
             If Me.RadGeneral.Checked = True Then
-                SqlStr = SqlStr & " And PoDt Between convert(varchar(10),'" & DtpFrom.Value & "',103) and convert(varchar(10),'" & DtpTo.Value & "',103)"
+                SqlStr = SqlStr & " And PoDt Between convert(datetime,'" & DtpFrom.Value.ToString("yyyyMMdd") & "',112) and convert(datetime,'" & DtpTo.Value.ToString("yyyyMMdd") & "',112)"
             Else
-                SqlStr = SqlStr & " And P.PoDt Between convert(varchar(10),'" & DtpFrom.Value & "',103) and convert(varchar(10),'" & DtpTo.Value & "',103)"
+                SqlStr = SqlStr & " And P.PoDt Between convert(datetime,'" & DtpFrom.Value.ToString("yyyyMMdd") & "',112) and convert(datetime,'" & DtpTo.Value.ToString("yyyyMMdd") & "',112)"
             End If
         End If
 

@@ -107,7 +107,7 @@ Partial Public Class frmFilters
                 ' Ship dates filter only the POR and SOR reports, and only while the date box is
                 ' ticked.
                 If (Me.Tag = "POR" Or Me.Tag = "SOR") And chkDateFilter.Checked = True Then
-                    Cond = Cond & "  and ShipDt " & " between convert(varchar(10),'" & dtShipFrom.Value & "',103) " & "  and convert(varchar(10),'" & dtShipTo.Value & "',103)"
+                    Cond = Cond & "  and ShipDt " & " between convert(datetime,'" & dtShipFrom.Value.ToString("yyyyMMdd") & "',112) " & "  and convert(datetime,'" & dtShipTo.Value.ToString("yyyyMMdd") & "',112)"
                 End If
                 If Me.Tag = "OrdFabStatus" Then
                     Cond = Cond & " and FabSpec = 'Y' "

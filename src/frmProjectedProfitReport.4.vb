@@ -62,8 +62,8 @@ Partial Public Class frmProjectedProfitReport
 
                 If (Me.Tag = "POR" Or Me.Tag = "SOR") And chkDateFilter.Checked = True Then
                     Str = Str & "  and ShipDt " & _
-                   " between convert(varchar(10),'" & dtShipFrom.Value & "',103)  " & _
-                   " and convert(varchar(10),'" & dtShipTo.Value & "',103)"
+                   " between convert(datetime,'" & dtShipFrom.Value.ToString("yyyyMMdd") & "',112)  " & _
+                   " and convert(datetime,'" & dtShipTo.Value.ToString("yyyyMMdd") & "',112)"
                 End If
                 If Me.Tag = "OrdFabStatus" Then
                     Str = Str & " and FabSpec = 'Y' "
