@@ -100,15 +100,15 @@ Public Class frmBuyerlog
         ' The service receives the ticked buyers first as Delete rows. For a save, the second pass
         ' below sends the same buyers again with the real OpType.
         SlNo = 0
-        ' Row J of UserDs table 0 is read together with list item J. The list must hold one item
-        ' per row, in row order, as ReadRecords builds it.
-        For J = 0 To UserDs.Tables(0).Rows.Count - 1
+        ' List item J is read together with the row of UserDs table 0 whose index is held in the
+        ' item text, as ReadRecords and LoadListView store it.
+        For J = 0 To Me.LStBuyer.Items.Count - 1
             If Me.LStBuyer.Items(J).Checked Then
                 ' SLNO counts only ticked rows, starting at 1: ticks on rows 0, 3 and 4 give SLNO
                 ' 1, 2 and 3.
                 SlNo = SlNo + 1
                 dr = dt.NewRow()
-                dr("BuyerID") = Val(UserDs.Tables(0).Rows(J)("BuyerID"))
+                dr("BuyerID") = Val(UserDs.Tables(0).Rows(Val(Me.LStBuyer.Items(J).Text))("BuyerID"))
                 dr("UserID") = Val(txtUserName.Tag)
                 dr("SLNO") = Val(SlNo)
                 dr("OpType") = "Delete"
@@ -133,11 +133,11 @@ Public Class frmBuyerlog
                 End With
 
                 SlNo = 0
-                For J = 0 To UserDs.Tables(0).Rows.Count - 1
+                For J = 0 To Me.LStBuyer.Items.Count - 1
                     If Me.LStBuyer.Items(J).Checked Then
                         SlNo = SlNo + 1
                         dr = dt.NewRow()
-                        dr("BuyerID") = Val(UserDs.Tables(0).Rows(J)("BuyerID"))
+                        dr("BuyerID") = Val(UserDs.Tables(0).Rows(Val(Me.LStBuyer.Items(J).Text))("BuyerID"))
                         dr("UserID") = Val(txtUserName.Tag)
                         dr("SLNO") = Val(SlNo)
                         dr("OpType") = OpType
@@ -168,13 +168,13 @@ Public Class frmBuyerlog
             ' A rollback returns before HistorySave, so only saves reach the history call.
             If OpType <> "Delete" Then
                 MsgBox("Buyer Assigned", MsgBoxStyle.Information, Me.Text)
+                Call HistorySave()
                 init()
             Else
                 MsgBox("Assigned Buyer RollBack ", MsgBoxStyle.Information, Me.Text)
                 Call init()
                 Exit Sub
             End If
-            Call HistorySave()
         Else
             MsgBox(xmlstr, MsgBoxStyle.Critical, Me.Text)
             Exit Sub
@@ -242,7 +242,7 @@ Public Class frmBuyerlog
                 End If
             Next
             For J = 0 To UserDs.Tables(0).Rows.Count - 1
-                LStBuyer.Items.Add("")
+                LStBuyer.Items.Add(J.ToString)
                 For I = 1 To UserDs.Tables(0).Columns.Count - 1
                     sText = Trim(UserDs.Tables(0).Columns(I).ColumnName)
                     If (sText = "BuyerControl") OrElse (sText = "BuyerId") Then
@@ -365,6 +365,7 @@ Public Class frmBuyerlog
                 LoadListView(gblDs, True)
                 Me.chkSelect.Enabled = False
             Else
+                ChangeItems()
                 AddListViewColumn()
                 LoadListView(gblDs)
                 Me.chkSelect.Enabled = True
@@ -515,7 +516,9 @@ Public Class frmBuyerlog
                         ' then cut off: "A,B," becomes "A,B".
                         vFileStr = vFileStr & Trim(drSum(J).Item("Buyer")) & ","
                     Next
-                    vFileStr = Microsoft.VisualBasic.Left(vFileStr, vFileStr.Length - 1)
+                    If drSum.Length > 0 Then
+                        vFileStr = Microsoft.VisualBasic.Left(vFileStr, vFileStr.Length - 1)
+                    End If
                     vFileStr = vFileStr & "&nbsp;</FONT> </TD></TR>"
                     dr = Nothing
                 Next

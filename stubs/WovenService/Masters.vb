@@ -520,7 +520,7 @@ Partial Public Class Operations
     ''' Every buyer, BuyerControl 1 where the user has it: the screen ticks those.
     ''' </summary>
     Public Shared Function BuyerRet(ByVal c As SoapCall) As Object
-        Return MasterRead("select case when L.UserId is null then 0 else 1 end as BuyerControl, B.BuyerId, ifnull(B.ShCode, '') as BuyerCode, B.Buyer " &
+        Return MasterRead("select case when L.UserId is null then 0 else 1 end as BuyerControl, B.BuyerId, ifnull(B.ShCode, '') as ShCode, B.Buyer " &
                           "from tblBuyerMst B left join tblBuyerLog L on L.BuyerId = B.BuyerId and L.UserId = @p0 order by B.Buyer", Val(c.Text("lngUserID")))
     End Function
 
