@@ -674,7 +674,7 @@ Public Class FrmDaySchedule
 
         Dim xlsApp As Excel.Application = New Excel.ApplicationClass
 
-        Dim osheet As Excel.Worksheet = New Excel.WorksheetClass
+        Dim osheet As Excel.Worksheet
 
         Dim Chkdat As DateTime
         Chkdat = DateSerial(yrs, mth, 1)
@@ -1066,14 +1066,14 @@ Public Class FrmDaySchedule
             ' &D and &T are Excel header codes that print the date and time.
             osheet.PageSetup.LeftHeader = "&D   &T"
 
+            SaveFileDialog1.CheckPathExists = True
+            SaveFileDialog1.DefaultExt = ".xls"
+            SaveFileDialog1.Filter = "ExcelFiles(*.xls)|*.xls"
+            SaveFileDialog1.ValidateNames = True
+            SaveFileDialog1.OverwritePrompt = False
             Dim res As DialogResult = SaveFileDialog1.ShowDialog()
             If res = DialogResult.OK Then
                 With xlsApp
-                    SaveFileDialog1.CheckPathExists = True
-                    SaveFileDialog1.DefaultExt = ".xls"
-                    SaveFileDialog1.Filter = "ExcelFiles(*.xls)|*.xls"
-                    SaveFileDialog1.ValidateNames = True
-                    SaveFileDialog1.OverwritePrompt = False
                     fpath = SaveFileDialog1.FileName
 
                     ' Adds the extension when it is missing; "report" becomes "report.xls".
@@ -1083,13 +1083,15 @@ Public Class FrmDaySchedule
 
                     .ActiveWorkbook.SaveAs(fpath)
                     .ActiveWorkbook.Close()
+                    .Quit()
+                    xlsApp = Nothing
                     Me.Cursor = Cursors.Default
                 End With
                 Process.Start(fpath)
             Else
                 ' On cancel, every open workbook is closed without saving and Excel is quit.
                 With xlsApp
-                    .ActiveWorkbook.Close()
+                    .ActiveWorkbook.Close(False)
 
                     For i As Integer = 1 To xlsApp.Workbooks.Count
                         xlsApp.Workbooks(i).Close(False)
@@ -1106,6 +1108,10 @@ Public Class FrmDaySchedule
 
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            If xlsApp IsNot Nothing Then
+                xlsApp.DisplayAlerts = False
+                xlsApp.Quit()
+            End If
             xlsApp = Nothing
             MsgBox(ex.Message)
         End Try
@@ -1165,8 +1171,7 @@ Public Class FrmDaySchedule
                 vs = vs + Tab.Rows(i).Item("ShipQty")
                 vc = vc + 1
 
-            End If
-            If Tab.Rows(i).Item("OrderQty") <= Tab.Rows(i).Item("ShipQty") Then
+            ElseIf Tab.Rows(i).Item("OrderQty") <= Tab.Rows(i).Item("ShipQty") Then
                 Qty = Qty + Tab.Rows(i).Item("ShipQty")
                 Shp = Shp + Tab.Rows(i).Item("OrderQty")
                 oc = oc + 1
@@ -1191,10 +1196,12 @@ Public Class FrmDaySchedule
         b.Color = Color.Red
         trg.FillPie(b, R1, 0, VdAng)
         b.Color = Color.Green
-        trg.FillPie(b, R1, VdAng, VdAng + OdAng)
+        trg.FillPie(b, R1, VdAng, OdAng)
         b.Color = Color.Yellow
-        trg.FillPie(b, R1, OdAng, VdAng + OdAng + pdAng)
+        trg.FillPie(b, R1, VdAng + OdAng, pdAng)
         trg.DrawEllipse(Pens.Black, R1)
+        b.Dispose()
+        trg.Dispose()
         LblGrnsum.Text = Qty.ToString & " / " & Shp.ToString
         LblRedSum.Text = vq.ToString & " / " & vs.ToString
         LblYelSum.Text = pq.ToString & " / " & ps.ToString
