@@ -164,9 +164,13 @@ Partial Public Class FrmFabricSpec1
     End Sub
 
     Public Sub LockOrdered()
-        Dim i As Integer, j As Integer
+        Dim i As Integer, j As Integer, intCol As Integer
         Call BlockGrid(grdFabricDetails, False)
         With grdFabricDetails
+            intCol = .Col
+            For i = 1 To .MaxRows
+            .Row = i
+            .Col = intCol
             If Val(.Text) > 0 Then
                 For j = 1 To .MaxCols
                     If j = 1 Then
@@ -183,6 +187,7 @@ Partial Public Class FrmFabricSpec1
                     End If
                 Next
             End If
+            Next
         End With
         Call BlockGrid(grdFabricDetails, True)
     End Sub
