@@ -295,7 +295,7 @@ Partial Public Class FrmFabricSpec1
             GetColorSizeDircectDS = Ds1
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
     End Function
 
