@@ -125,8 +125,10 @@ Partial Public Class FrmFabricSpec1
             ' This uses the form-level clsObj, not a new instance, so that field must already be
             ' set. The tag holds CountryId and not a separate currency id.
             objCountryType = clsObj.CountryMaster("", "Currency", Trim(txtcurrency.Text), 2)
-            txtcurrency.Text = Trim(objCountryType.Currency)
-            txtcurrency.Tag = Trim(objCountryType.CountryId)
+            If objCountryType.Ret = True Then
+                txtcurrency.Text = Trim(objCountryType.Currency)
+                txtcurrency.Tag = Trim(objCountryType.CountryId)
+            End If
             objCountryType = Nothing
         End If
 

@@ -441,10 +441,12 @@ Partial Public Class FrmFabricSpec1
                 ' Currency lookup for the active cell. The symbol is stored as text and the
                 ' country id as the tag.
                 CenT = clsObj.CountryMaster("", "Currency", Trim(.Text), 3)
-                .Row = AccRow
-                .Col = ColCurrc
-                .Text = Trim(CenT.Symbol)
-                .CellTag = Val(CenT.CountryId)
+                If CenT.Ret = True Then
+                    .Row = AccRow
+                    .Col = ColCurrc
+                    .Text = Trim(CenT.Symbol)
+                    .CellTag = Val(CenT.CountryId)
+                End If
                 CenT = Nothing
             End If
         End With
