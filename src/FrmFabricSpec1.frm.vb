@@ -319,7 +319,7 @@ Partial Public Class FrmFabricSpec1
     End Sub
 
     Private Sub lblDesign_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblDesign.Click
-        If Me.LstDesign.Enabled = False Then Exit Sub
+        If Me.LstDesign.Enabled = False Or Me.LstDesign.Items.Count = 0 Then Exit Sub
         ' The state of the first item decides the toggle. If it is ticked, all items are cleared;
         ' otherwise all are ticked.
         If Me.LstDesign.GetItemChecked(0) = True Then
@@ -336,7 +336,7 @@ Partial Public Class FrmFabricSpec1
     End Sub
 
     Private Sub lblSize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblSize.Click
-        If Me.LstSize.Enabled = False Then Exit Sub
+        If Me.LstSize.Enabled = False Or Me.LstSize.Items.Count = 0 Then Exit Sub
         If Me.LstSize.GetItemChecked(0) = True Then
             Me.FindSel = False
         Else
@@ -420,6 +420,8 @@ Partial Public Class FrmFabricSpec1
             If (e.keyCode = 113 Or e.keyCode = COLCONS) And .ActiveCol = ColSupplier Then
                 AccRow = .ActiveRow
                 ActRow = ColSupplier
+                .Row = AccRow
+                .Col = ColSupplier
                 ' Returns without a lookup if the cell at the current row and column already has a
                 ' supplier id.
                 If Val(.CellTag) > 0 Then
@@ -438,6 +440,8 @@ Partial Public Class FrmFabricSpec1
             If (e.keyCode = 113) And .ActiveCol = ColCurrc Then
                 CenT = New clsGblSearch.CountryType
                 AccRow = .ActiveRow
+                .Row = AccRow
+                .Col = ColCurrc
                 ' Currency lookup for the active cell. The symbol is stored as text and the
                 ' country id as the tag.
                 CenT = clsObj.CountryMaster("", "Currency", Trim(.Text), 3)
