@@ -30,6 +30,8 @@ Public Class FrmFieldSelection
                 For Each strarraysub In strarray
                     ChkLstCol.Items.Add(strarraysub, True)
                 Next
+            Else
+                ChkLstCol.Items.Add(SelectedFields, True)
             End If
         End If
     End Function
@@ -114,6 +116,9 @@ Public Class FrmFieldSelection
             For i = 0 To ChkLstCol.Items.Count - 1
                 ' Check states are written back by position, so the table needs at least as many
                 ' rows as the list has items.
+                If i >= XmlDs.Tables(TableName).Rows.Count Then
+                    XmlDs.Tables(TableName).Rows.Add(ChkLstCol.Items(i).ToString, True)
+                End If
                 XmlDs.Tables(TableName).Rows(i).Item("Select") = ChkLstCol.GetItemChecked(i)
             Next
             XmlDs.WriteXml(Application.StartupPath & "\" & TableName)
@@ -165,6 +170,14 @@ Public Class FrmFieldSelection
         BindFinalString()
         Me.Close()
     End Sub
+    Private Function FieldListed(ByVal FieldName As String) As Boolean
+        Dim strarraysub As String
+        For Each strarraysub In SelectedFields.Split(",")
+            If Trim(strarraysub) = FieldName Then Return True
+        Next
+        Return False
+    End Function
+
     Public Function ColFilteredTbl(ByVal dt As DataTable) As DataTable
 
         Try
@@ -172,9 +185,9 @@ Public Class FrmFieldSelection
             ' while enumerating it directly would throw.
             For Each DC As DataColumn In New ArrayList(dt.Columns)
 
-                ' A column is kept when its name appears anywhere inside SelectedFields; every
+                ' A column is kept when its name is one of the entries in SelectedFields; every
                 ' other column is removed from dt itself, and dt is returned.
-                If InStr(SelectedFields, DC.ColumnName) <= 0 Then
+                If Not FieldListed(DC.ColumnName) Then
                     dt.Columns.Remove(DC.ColumnName)
                     dt.AcceptChanges()
                 End If
