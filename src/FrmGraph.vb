@@ -23,8 +23,11 @@ Public Class FrmGraph
         p = MSChrt.Location
         If e.NewValue <> 0 Then
             ' Shifts the chart left in proportion to its width. Example: width 1472, value 10
-            ' gives -(1472 / 736 * 10 * 3) = -60. A value of 0 leaves the position unchanged.
+            ' gives -(1472 / 736 * 10 * 3) = -60. A value of 0 puts the chart back at the left edge.
             p.X = -((MSChrt.Size.Width / 736) * e.NewValue * 3)
+            MSChrt.Location = p
+        Else
+            p.X = 0
             MSChrt.Location = p
         End If
 
@@ -50,6 +53,9 @@ Public Class FrmGraph
             ' Same as the horizontal scroll, using 448 as the base height. Example: height 896,
             ' value 5 gives Y = -30.
             p.Y = -((MSChrt.Size.Height / 448) * e.NewValue * 3)
+            MSChrt.Location = p
+        Else
+            p.Y = 0
             MSChrt.Location = p
         End If
     End Sub
@@ -179,7 +185,7 @@ Public Class FrmGraph
                     GridDetails.MaxRows = dsAdo.Tables(0).Rows.Count
                     Dim MyRow As Integer
                     For MyRow = 0 To dsAdo.Tables(0).Rows.Count - 1
-                        GridDetails.RowHeight(MyRow) = 14.55
+                        GridDetails.RowHeight(MyRow + 1) = 14.55
                         With GridDetails
                             ' Data goes from row 1 because row 0 holds the headers.
                             .Row = MyRow + 1
