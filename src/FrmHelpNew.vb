@@ -111,7 +111,7 @@ Public Class FrmHelpNew
         Dim xSet As Integer = 0
         Dim YSet As Integer = 0
 
-        Panel1.Controls.Clear()
+        CLearcontrols()
         ' Panel1 is cleared first, so one page or none leaves no page buttons.
         If Pagecount > 1 Then
             For i = 0 To Pagecount - 1
@@ -151,6 +151,7 @@ Public Class FrmHelpNew
             Me.ccount = HelpDS.Tables(0).Columns.Count
             Me.rcount = HelpDS.Tables(0).Rows.Count
             Me.pagingstart = 1
+            Me.CURRENTPAGE = 1
             Me.Pagingfinish = PageSize
             lblReturn.Text = Val(Me.rcount) & " Records Returned"
             Me.lstView.Clear()
@@ -161,6 +162,8 @@ Public Class FrmHelpNew
             Me.lstView.GridLines = True
             Me.lstView.AllowColumnReorder = True
             CmbColumns.Items.Clear()
+            Dim chkSel As Object = CmbColChk.SelectedItem
+            CmbColChk.Items.Clear()
             Dim nColumns As Integer
             For nColumns = 0 To HelpDS.Tables(0).Columns.Count - 1
                 CmbColChk.Items.Add(Trim(StrColCap(nColumns)))
@@ -177,6 +180,7 @@ Public Class FrmHelpNew
                 End If
 
             Next
+            CmbColChk.SelectedItem = chkSel
 
             ' For example, 65 rows with PageSize 30 give 3 page buttons.
             Pagecount = Math.Ceiling(rcount / PageSize)
@@ -222,6 +226,8 @@ Public Class FrmHelpNew
         Me.lstView.Clear()
         Me.lstView.Items.Clear()
         Me.lstView.View = View.Details
+        Dim chkSel As Object = CmbColChk.SelectedItem
+        CmbColChk.Items.Clear()
         Dim nColumns As Integer
         For nColumns = 0 To HelpDS.Tables(0).Columns.Count - 1
             CmbColChk.Items.Add(Trim(StrColCap(nColumns)))
@@ -233,12 +239,13 @@ Public Class FrmHelpNew
                 Me.lstView.Columns(nColumns).Width = CInt(StrColWidth(nColumns))
             End If
         Next
+        CmbColChk.SelectedItem = chkSel
 
         Dim i, j, count As Integer
         count = 0
         ' pagingstart and Pagingfinish are 1-based row bounds. count indexes the list items, which
         ' restart at 0 on every page.
-        For i = pagingstart - 1 To Pagingfinish - 1
+        For i = pagingstart - 1 To Math.Min(Pagingfinish, HelpDS.Tables(0).Rows.Count) - 1
 
             Me.lstView.Items.Add(HelpDS.Tables(0).Rows(i)(0).ToString)
             For j = 1 To ccount - 1
@@ -288,7 +295,7 @@ Public Class FrmHelpNew
             HelpDS = New DataSet
             HelpDS = ExecuateQuery(qry)
             Helpds_C = New DataSet
-            Helpds_C = HelpDS
+            Helpds_C = HelpDS.Copy()
             If HelpDS.Tables.Count = 0 Then
             Else
                 If HelpDS.Tables(0).Rows.Count = 0 Then
@@ -298,6 +305,7 @@ Public Class FrmHelpNew
                 If Deftext = "" Then GoTo MEND
 
                 For i = 0 To HelpDS.Tables(0).Rows.Count - 1
+                    If i > HelpDS.Tables(0).Rows.Count - 1 Then Exit For
                     Dim r As DataRow
                     r = HelpDS.Tables(0).Rows(i)
                     pertext = r(Defindex).ToString
@@ -325,6 +333,7 @@ MEND:
             End If
 MEND1:
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Function
@@ -355,6 +364,9 @@ MEND1:
     End Sub
 
     Public Sub CLearcontrols()
+        While Panel1.Controls.Count > 0
+            Panel1.Controls(0).Dispose()
+        End While
         Panel1.Controls.Clear()
     End Sub
 
@@ -419,10 +431,10 @@ MEND1:
             Me.Close()
         End If
         If e.KeyCode = Keys.Down Then
-            If lstView.SelectedItems.Count > 0 AndAlso lstView.SelectedItems(0).Index + 1 = PageSize Then
-                ' LoadPage(PageSize) loads offset PageSize, the rows of page 2, whichever page is
+            If lstView.SelectedItems.Count > 0 AndAlso lstView.SelectedItems(0).Index + 1 = PageSize AndAlso CURRENTPAGE - 1 + PageSize < HelpDS.Tables(0).Rows.Count Then
+                ' LoadPage(CURRENTPAGE - 1 + PageSize) loads the rows of the page after the one
                 ' shown.
-                LoadPage(PageSize)
+                LoadPage(CURRENTPAGE - 1 + PageSize)
                 lstView.Focus()
             End If
         End If
@@ -536,7 +548,7 @@ MEND1:
         Dim clickDR() As DataRow
         ' The header text equals the DataTable column name, because columns are added with
         ' ColumnName as their text.
-        clickDR = HelpDS.Tables(0).Select("1=1", lstView.Columns(e.Column).Text & " " & sort)
+        clickDR = HelpDS.Tables(0).Select("1=1", "[" & lstView.Columns(e.Column).Text.Replace("\", "\\").Replace("]", "\]") & "] " & sort)
         Dim NewDR As DataRow
         Dim i As Integer
         For i = 0 To clickDR.Length - 1
