@@ -140,6 +140,7 @@ Public Class FrmLCRequest
         ' The Tag holds the chosen request id. Val turns an empty or zero Tag into 0, which means
         ' no request has been picked yet.
         LCRequestOrderPrint(CLng(Val(TextBoxLCReqNo.Tag)))
+        HistorySave()
         ' Puts the cursor back to default after the report call.
         Me.Cursor = System.Windows.Forms.Cursors.Default
     End Sub
