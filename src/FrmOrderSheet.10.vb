@@ -17,7 +17,7 @@ Partial Public Class FrmOrderSheet
             strCond = " And CompanyId=" & Val(txtCompany.Tag)
         End If
         If Val(txtBuyer.Tag) > 0 Then
-            strCond = " And BuyerId=" & Val(txtBuyer.Tag)
+            strCond = strCond & " And BuyerId=" & Val(txtBuyer.Tag)
         End If
         Dim strSqlshp As String
         Dim retval As clsGblSearch.IPONO
