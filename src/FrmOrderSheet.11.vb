@@ -148,11 +148,13 @@ Partial Public Class FrmOrderSheet
                 strAssort = ""
 
                 If ChkCtryWise.Checked = True Then
+                    strCntryData = ""
                     Try
 
                         strCntryData = CountryOrderNew(Val(rs.Tables(0).Rows(i).Item("OrderId")))
 
                     Catch exp As Exception
+                        MsgBox(exp.Message, MsgBoxStyle.Critical, Me.Text)
                     End Try
 
                     strHtml = strHtml & strCntryData
