@@ -77,6 +77,7 @@ Partial Public Class FrmOrderSheet
             intCtr = intCtr1
         Next intCntr
         StrRpt = StrRpt & "</Table><P></P>"
+        Me.Cursor = Cursors.Default
         CountryOrder = StrRpt
     End Function
     Private Sub FrmOrderSheet_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
@@ -117,8 +118,8 @@ Partial Public Class FrmOrderSheet
         End If
         System.Windows.Forms.Application.DoEvents()
         'Initialize an instance of the Microsoft Word application object.
-        Dim oWord As Word.Application = New Word.ApplicationClass
-        Dim oDoc As Word.Document = New Word.DocumentClass
+        Dim oWord As Word.Application
+        Dim oDoc As Word.Document = Nothing
         Dim oTable, oTable1 As Word.Table
         Try
             oWord = New Word.ApplicationClass
@@ -158,8 +159,8 @@ Partial Public Class FrmOrderSheet
             ' When the failure is Word's "already open elsewhere" save error, no message is shown.
             ' Any other failure retries the save and shows the full exception.
             If InStr(ex.ToString, "Word cannot save this file because it is already open elsewhere") = 0 Then
-                oDoc.SaveAs(System.Windows.Forms.Application.StartupPath & "\LatestReports\WOP.Doc")
-                Me.ActiveForm.Cursor = Cursors.Default
+                If oDoc IsNot Nothing Then oDoc.SaveAs(System.Windows.Forms.Application.StartupPath & "\LatestReports\WOP.Doc")
+                Me.Cursor = Cursors.Default
                 MsgBox(ex.ToString, MsgBoxStyle.Information, Me.Text)
             End If
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
