@@ -158,7 +158,7 @@ Partial Public Class FrmOrderSheet
                                     Cond = 0
                                     For Cond = 0 To rds1.Tables(0).Rows.Count - 1
                                         With rds1.Tables(0).Rows(Cond)
-                                            If Trim(.Item("AssortType")) = "Ratio" And val(.Item("ColorSlNo")) = COL Then
+                                            If Trim(.Item("AssortType")) = "Ratio" And val(.Item("ColorSlNo")) = Val(rds1.Tables(0).Rows(SlNo).Item("ColorSlNo")) Then
                                                 Desc = Desc & "<TD><Font size=2><B>&nbsp;" & Trim(.Item("Ratio")) & "</font></TD>"
                                             End If
                                         End With
@@ -178,14 +178,17 @@ Partial Public Class FrmOrderSheet
                     Next
                 End If
                 Desc = Desc & "<TD><Font size=2><B>&nbsp;" & Val(GrandTot) & "&nbsp;</B></font></TD>"
+                If rds1.Tables.Count > 0 Then
                 Desc = Desc & "<TD><Font size=2><B>&nbsp;" & Val(rds1.Tables(0).Rows(SlNo - 1).Item("Allow")) & "&nbsp;</B></font></TD>"
                 Desc = Desc & "<TD><Font size=2><B>&nbsp;" & Val(rds1.Tables(0).Rows(SlNo - 1).Item("Rate")) & "&nbsp;</B></font></TD>"
                 Desc = Desc & "<TD><Font size=2><B>&nbsp;" & IIf(Val(rds1.Tables(0).Rows(SlNo - 1).Item("allow")) = 0, Val(GrandTot), (100 + Val(rds1.Tables(0).Rows(SlNo - 1).Item("allow"))) * Val(GrandTot) / 100) & "&nbsp;</B></font></TD>"
+                End If
                 str = str & " </Table> " & DetTitle & DetDesc & Desc & "</Table><P></P>"
                 DetTitle = ""
                 DetDesc = ""
                 Desc = ""
-                mcolorst = CountryORderSheet(Val(rds.Tables(0).Rows(0).Item("OrderID")), False)
+                GrandTot = 0
+                mcolorst = CountryORderSheet(Val(rds.Tables(0).Rows(I).Item("OrderID")), False)
                 str = str & mcolorst
             Next
         End If
