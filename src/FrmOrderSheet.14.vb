@@ -97,15 +97,17 @@ Partial Public Class FrmOrderSheet
                 File.Delete(Application.StartupPath + "\StyleImage.jpeg")
             End If
             If imgData.Length > 1 Then
-                Dim ms As MemoryStream = New MemoryStream(imgData)
+                Using ms As MemoryStream = New MemoryStream(imgData)
                 ' A decode or save failure is ignored and leaves no file, so the image path
                 ' parameter is empty.
                 Try
-                    Dim bm As Image = Image.FromStream(ms)
-                    bm.Save(Application.StartupPath + "\StyleImage.jpeg")
+                    Using bm As Image = Image.FromStream(ms)
+                        bm.Save(Application.StartupPath + "\StyleImage.jpeg")
+                    End Using
                 Catch ex As Exception
 
                 End Try
+                End Using
 
             End If
             Dim objRptvwr As New frmRDLCReportViewer()
@@ -245,7 +247,7 @@ Partial Public Class FrmOrderSheet
             If Trim(CStr(tmpOrderSheet.Tables(0).Rows(0).Item("Area"))).Length > 0 Then _
             mFacotryAdd2 = Trim(CStr(tmpOrderSheet.Tables(0).Rows(0).Item("Area"))) & ","
             If Trim(CStr(tmpOrderSheet.Tables(0).Rows(0).Item("City"))).Length > 0 Then _
-            mFacotryAdd2 = mFacotryAdd2 & Trim(CStr(tmpOrderSheet.Tables(0).Rows(0).Item("City")))
+            mFacotryAdd2 = mFacotryAdd2 & Trim(CStr(tmpOrderSheet.Tables(0).Rows(0).Item("City"))) & ","
             If Trim(CStr(tmpOrderSheet.Tables(0).Rows(0).Item("State"))).Length > 0 Then _
            mFacotryAdd2 = mFacotryAdd2 & Trim(CStr(tmpOrderSheet.Tables(0).Rows(0).Item("State")))
 
