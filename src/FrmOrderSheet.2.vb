@@ -299,8 +299,7 @@ Partial Public Class FrmOrderSheet
                         TempImg = Image.FromStream(imgStream)
                         ' Every call overwrites the same fixed file. Deleting that file in the
                         ' other branches keeps an earlier order's photo from standing in for this
-                        ' one. When the result set has no rows, the file is neither written nor
-                        ' deleted.
+                        ' one. When the result set has no rows, the file is deleted as well.
                         TempImg.Save("C:\TempPhoto.jpeg")
                     Else
                         If System.IO.File.Exists("C:\TempPhoto.jpeg") = True Then System.IO.File.Delete("C:\TempPhoto.jpeg")
@@ -308,6 +307,8 @@ Partial Public Class FrmOrderSheet
                 Else
                     If System.IO.File.Exists("C:\TempPhoto.jpeg") = True Then System.IO.File.Delete("C:\TempPhoto.jpeg")
                 End If
+            Else
+                If System.IO.File.Exists("C:\TempPhoto.jpeg") = True Then System.IO.File.Delete("C:\TempPhoto.jpeg")
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
@@ -394,8 +395,8 @@ Partial Public Class FrmOrderSheet
         ' final slot for the grand total. With 3 sizes, aryTot(0..2) hold the per-size totals and
         ' aryTot(3) holds the total of all rows.
         ReDim aryTot(Ds.Tables(1).Rows.Count)
-        StrHead = StrHead & "<TR bordercolordark=White  bordercolorlight=Gray>"
         For i = 0 To Ds.Tables(0).Rows.Count - 1
+            StrHead = StrHead & "<TR bordercolordark=White  bordercolorlight=Gray>"
             StrHead = StrHead & "<td align = center><b>" & StrHBody & Ds.Tables(0).Rows(i)("OrderNo") & "</td>"
             StrHead = StrHead & "<td align = center><b>" & StrHBody & Ds.Tables(0).Rows(i)("Style") & "</td>"
             dblQtrTot = 0
@@ -407,6 +408,8 @@ Partial Public Class FrmOrderSheet
                     StrHead = StrHead & "<td align = right>" & StrHBody & drSize(0)("TotQty") & "</td>"
                     dblQtrTot = dblQtrTot + drSize(0)("TotQty")
                     aryTot(J) = aryTot(J) + Val(drSize(0)("TotQty"))
+                Else
+                    StrHead = StrHead & "<td align = right>" & StrHBody & "&nbsp;</td>"
                 End If
             Next
             ' Each order's row total is added into the grand-total slot, so the last cell of the
@@ -416,9 +419,9 @@ Partial Public Class FrmOrderSheet
             ' Row totals are shown with three decimals, so 12.5 prints as 12.500. The per-size
             ' footer cells are printed unformatted.
             StrHead = StrHead & "<td align = right>" & StrHBody & Format(dblQtrTot, "#0.000") & "</td>"
+            StrHead = StrHead & "</tr>"
 
         Next
-        StrHead = StrHead & "</tr>"
         StrHead = StrHead & "<TR bordercolordark=White  bordercolorlight=Gray>"
         StrHead = StrHead & "<td align = center><b>" & StrHBody & "&nbsp;</td>"
         StrHead = StrHead & "<td align = center><b>" & StrHBody & "&nbsp;</td>"
