@@ -104,7 +104,7 @@ Partial Public Class FrmOrderSheet
             ObjStrBuil.Append("<td Width=50><b>" & mStrFontSize & "Color</b></td>")
             If lstSizes.Items.Count > 0 Then
                 For i = 0 To lstSizes.Items.Count - 1
-                    ObjStrBuil.Append("<td nowrap><b>" & mStrFontSize & lstSizes.Items(i).Text & "</b></td>")
+                    ObjStrBuil.Append("<td align=center colspan=4><b>" & mStrFontSize & lstSizes.Items(i).Text & "</b></td>")
                 Next
             Else
                 For i = 0 To DsForPrint.Tables(0).Rows.Count - 1
@@ -150,17 +150,17 @@ Partial Public Class FrmOrderSheet
                 Found = DsForPrint.Tables(2).Select(" OrderId = '" & DsForPrint.Tables(1).Rows(i).Item("OrderId") & "'")
                 If Found.Length > 0 Then
                     For j = 0 To Found.Length - 1
-                        ' Both counters count color rows, not garment quantities. They go up for
-                        ' every color of the order, even when that color has no size rows and so
-                        ' prints nothing.
-                        Total_Of_One_OrderNo += 1
-                        TotalCurrentQty += 1
-                        FoundF3 = DsForPrint.Tables(2).Select(" OrderId = '" & DsForPrint.Tables(1).Rows(i).Item("OrderId") & "'" & " and Color = '" & Found(j).Item("Color") & "'")
+                        ' Both counters count color rows, not garment quantities. They go up only
+                        ' for a color that has size rows and so prints a row; a color without
+                        ' size rows is not counted.
+                        FoundF3 = DsForPrint.Tables(2).Select(" OrderId = '" & DsForPrint.Tables(1).Rows(i).Item("OrderId") & "'" & " and Color = '" & Found(j).Item("Color").ToString.Replace("'", "''") & "'")
                         ' Found2 supplies the order details and decides whether the color is
                         ' printed at all. A color with no rows in Tables(3) gets no table row.
-                        Found2 = DsForPrint.Tables(3).Select(" OrderId = '" & DsForPrint.Tables(1).Rows(i).Item("OrderId") & "' and Color = '" & Found(j).Item("Color") & "'") 'shows Ordered Size Base On its Qty
+                        Found2 = DsForPrint.Tables(3).Select(" OrderId = '" & DsForPrint.Tables(1).Rows(i).Item("OrderId") & "' and Color = '" & Found(j).Item("Color").ToString.Replace("'", "''") & "'") 'shows Ordered Size Base On its Qty
 
                         If Found2.Length > 0 Then
+                            Total_Of_One_OrderNo += 1
+                            TotalCurrentQty += 1
                             ObjStrBuil.Append("<TR bordercolordark=White  bordercolorlight=Gray>")
                             ' Order details go only on the order's first color. Later colors leave
                             ' these four cells blank so the order reads as one block.
@@ -182,9 +182,9 @@ Partial Public Class FrmOrderSheet
                                     ' lstSizes but the loop bound comes from Tables(0). lstSizes
                                     ' must therefore have at least as many items as Tables(0) has
                                     ' rows, or Items(k) is out of range.
-                                    Found3 = DsForPrint.Tables(3).Select(" OrderId = '" & DsForPrint.Tables(1).Rows(i).Item("OrderId") & "' and Color = '" & Found(j).Item("Color") & "' and ASize = '" & lstSizes.Items(k).Text & "'")
+                                    Found3 = DsForPrint.Tables(3).Select(" OrderId = '" & DsForPrint.Tables(1).Rows(i).Item("OrderId") & "' and Color = '" & Found(j).Item("Color").ToString.Replace("'", "''") & "' and ASize = '" & lstSizes.Items(k).Text & "'")
                                 Else
-                                    Found3 = DsForPrint.Tables(3).Select(" OrderId = '" & DsForPrint.Tables(1).Rows(i).Item("OrderId") & "' and Color = '" & Found(j).Item("Color") & "' and ASize = '" & DsForPrint.Tables(0).Rows(k).Item("ASize") & "'")
+                                    Found3 = DsForPrint.Tables(3).Select(" OrderId = '" & DsForPrint.Tables(1).Rows(i).Item("OrderId") & "' and Color = '" & Found(j).Item("Color").ToString.Replace("'", "''") & "' and ASize = '" & DsForPrint.Tables(0).Rows(k).Item("ASize") & "'")
                                 End If
                                 ' A size missing for this order and color gets a blank cell and
                                 ' adds nothing to any total.
@@ -218,6 +218,9 @@ Partial Public Class FrmOrderSheet
                                     CurrentQty = 0
                                 Else
                                     ObjStrBuil.Append("<td algn =right>" & mStrFontSize & "&nbsp;</td>")
+                                    ObjStrBuil.Append("<td algn =right>" & mStrFontSize & "&nbsp;</td>")
+                                    ObjStrBuil.Append("<td algn =right>" & mStrFontSize & "&nbsp;</td>")
+                                    ObjStrBuil.Append("<td algn =right>" & mStrFontSize & "&nbsp;</td>")
                                 End If
                             Next
                             ObjStrBuil.Append("<td align=Right width=50><font size=2>" & Temp_OrderTotal.ToString & "</font></td>")
@@ -238,11 +241,12 @@ Partial Public Class FrmOrderSheet
                                 If TotalCurrentQty = Total_Of_One_OrderNo Then
                                     ObjStrBuil.Append("<TR bordercolordark=White  bordercolorlight=Gray>")
                                     TempTotalPage = SizeWiseOrderQty.Length
-                                    ObjStrBuil.Append("<td align =center colspan= 4><Font size=2 face = verdana><b>Page Total</font></td>")
+                                    ObjStrBuil.Append("<td align =center colspan= 5><Font size=2 face = verdana><b>Page Total</font></td>")
                                     For k = 0 To DsForPrint.Tables(0).Rows.Count - 1
                                         ObjStrBuil.Append("<td align = right><b><Font size=2 face = verdana>" & SizeWiseOrderQty(k).ToString & "</b></font></td>")
                                         ObjStrBuil.Append("<td align = right><b><Font size=2 face = verdana>" & SizeWiseCancelQty(k).ToString & "</b></font></td>")
                                         ObjStrBuil.Append("<td align = right><b><Font size=2 face = verdana>" & SizeWiseHoldQty(k).ToString & "</b></font></td>")
+                                        ObjStrBuil.Append("<td algn =right>" & mStrFontSize & "&nbsp;</td>")
                                     Next
                                     ObjStrBuil.Append("<td Align=Right><b><Font size=2 face = verdana>" & OrderTotal & "</b></font></td>")
                                     ObjStrBuil.Append("</tr>")
@@ -268,11 +272,12 @@ Partial Public Class FrmOrderSheet
                                 If TotalCurrentQty = RecordsPerPage Then
                                     ObjStrBuil.Append("<TR bordercolordark=White  bordercolorlight=Gray>")
                                     TempTotalPage = SizeWiseOrderQty.Length
-                                    ObjStrBuil.Append("<td align =center colspan= 4><Font size=2 face = verdana><b>Page Total</font></td>")
+                                    ObjStrBuil.Append("<td align =center colspan= 5><Font size=2 face = verdana><b>Page Total</font></td>")
                                     For k = 0 To DsForPrint.Tables(0).Rows.Count - 1
                                         ObjStrBuil.Append("<td align = right><b><Font size=2 face = verdana>" & SizeWiseOrderQty(k).ToString & "</b></font></td>")
                                         ObjStrBuil.Append("<td align = right><b><Font size=2 face = verdana>" & SizeWiseCancelQty(k).ToString & "</b></font></td>")
                                         ObjStrBuil.Append("<td align = right><b><Font size=2 face = verdana>" & SizeWiseHoldQty(k).ToString & "</b></font></td>")
+                                        ObjStrBuil.Append("<td algn =right>" & mStrFontSize & "&nbsp;</td>")
                                     Next
                                     ObjStrBuil.Append("<td Align=Right><b><Font size=2 face = verdana>" & OrderTotal & "</b></font></td>")
                                     ObjStrBuil.Append("</tr>")
@@ -362,11 +367,11 @@ Partial Public Class FrmOrderSheet
                 Found = DsForPrint.Tables(2).Select(" OrderId = '" & DsForPrint.Tables(1).Rows(i).Item("OrderId") & "'")
                 If Found.Length > 0 Then
                     For j = 0 To Found.Length - 1
-                        Total_Of_One_OrderNo += 1
-                        TotalCurrentQty += 1
-                        FoundF3 = DsForPrint.Tables(2).Select(" OrderId = '" & DsForPrint.Tables(1).Rows(i).Item("OrderId") & "'" & " and Color = '" & Found(j).Item("Color") & "'")
-                        Found2 = DsForPrint.Tables(3).Select(" OrderId = '" & DsForPrint.Tables(1).Rows(i).Item("OrderId") & "' and Color = '" & Found(j).Item("Color") & "'") 'shows Ordered Size Base On its Qty
+                        FoundF3 = DsForPrint.Tables(2).Select(" OrderId = '" & DsForPrint.Tables(1).Rows(i).Item("OrderId") & "'" & " and Color = '" & Found(j).Item("Color").ToString.Replace("'", "''") & "'")
+                        Found2 = DsForPrint.Tables(3).Select(" OrderId = '" & DsForPrint.Tables(1).Rows(i).Item("OrderId") & "' and Color = '" & Found(j).Item("Color").ToString.Replace("'", "''") & "'") 'shows Ordered Size Base On its Qty
                         If Found2.Length > 0 Then
+                            Total_Of_One_OrderNo += 1
+                            TotalCurrentQty += 1
                             ObjStrBuil.Append("<TR bordercolordark=White  bordercolorlight=Gray>")
                             ' As above, order details appear only on the first color row of an
                             ' order.
@@ -387,9 +392,9 @@ Partial Public Class FrmOrderSheet
                                     ' The same rule applies here: lstSizes needs at least
                                     ' Tables(0).Rows.Count items, because k runs over Tables(0)
                                     ' but indexes lstSizes.
-                                    Found3 = DsForPrint.Tables(3).Select(" OrderId = '" & DsForPrint.Tables(1).Rows(i).Item("OrderId") & "' and Color = '" & Found(j).Item("Color") & "' and ASize = '" & lstSizes.Items(k).Text & "'")
+                                    Found3 = DsForPrint.Tables(3).Select(" OrderId = '" & DsForPrint.Tables(1).Rows(i).Item("OrderId") & "' and Color = '" & Found(j).Item("Color").ToString.Replace("'", "''") & "' and ASize = '" & lstSizes.Items(k).Text & "'")
                                 Else
-                                    Found3 = DsForPrint.Tables(3).Select(" OrderId = '" & DsForPrint.Tables(1).Rows(i).Item("OrderId") & "' and Color = '" & Found(j).Item("Color") & "' and ASize = '" & DsForPrint.Tables(0).Rows(k).Item("ASize") & "'")
+                                    Found3 = DsForPrint.Tables(3).Select(" OrderId = '" & DsForPrint.Tables(1).Rows(i).Item("OrderId") & "' and Color = '" & Found(j).Item("Color").ToString.Replace("'", "''") & "' and ASize = '" & DsForPrint.Tables(0).Rows(k).Item("ASize") & "'")
                                 End If
                                 If Found3.Length > 0 Then
                                     ObjStrBuil.Append("<td align = right>" & mStrFontSize & Found3(0).Item("OrderQty") & "</td>")
