@@ -81,12 +81,12 @@ Partial Public Class FrmOrderSheet
 
         Dim Rfarr(), ShipDtArr(), RateRow(), ColorStyle() As DataRow
         For i = 0 To DS.Tables(4).Rows.Count - 1
-            Rfarr = DS.Tables(1).Select(" OrderNo = '" & DS.Tables(4).Rows(i).Item("OrderNo") & "'")
-            ShipDtArr = DS.Tables(5).Select(" OrderNo = '" & DS.Tables(4).Rows(i).Item("OrderNo") & "'")
+            Rfarr = DS.Tables(1).Select(" OrderNo = '" & DS.Tables(4).Rows(i).Item("OrderNo").ToString.Replace("'", "''") & "'")
+            ShipDtArr = DS.Tables(5).Select(" OrderNo = '" & DS.Tables(4).Rows(i).Item("OrderNo").ToString.Replace("'", "''") & "'")
             ' Tables(2) must have at least one row for every order in Tables(4), or indexing (0)
             ' throws. The grid is outside any Try, so that exception reaches the caller. The rate
             ' comes from the first matching row.
-            etstr = Val(DS.Tables(2).Select(" OrderNo = '" & DS.Tables(4).Rows(i).Item("OrderNo") & "'")(0).Item("Rate"))
+            etstr = Val(DS.Tables(2).Select(" OrderNo = '" & DS.Tables(4).Rows(i).Item("OrderNo").ToString.Replace("'", "''") & "'")(0).Item("Rate"))
             For j = 0 To Rfarr.Length - 1
 
                 sGridHead = sGridHead & "<TR bordercolordark=White  bordercolorlight=Gray>"
@@ -98,7 +98,7 @@ Partial Public Class FrmOrderSheet
                 For iD = 0 To DS.Tables(0).Rows.Count - 1
                     ' Only the first match for order, colour, size and style is shown. A missing
                     ' combination prints 0.
-                    ColorStyle = DS.Tables(2).Select(" OrderNo = '" & DS.Tables(4).Rows(i).Item("OrderNo") & "' and Color = '" & Rfarr(j).Item("Color") & "' and ASize = '" & DS.Tables(0).Rows(iD).Item("ASize") & "' and StyleArt = '" & Rfarr(j).Item("StyleArt") & "'")
+                    ColorStyle = DS.Tables(2).Select(" OrderNo = '" & DS.Tables(4).Rows(i).Item("OrderNo").ToString.Replace("'", "''") & "' and Color = '" & Rfarr(j).Item("Color").ToString.Replace("'", "''") & "' and ASize = '" & DS.Tables(0).Rows(iD).Item("ASize").ToString.Replace("'", "''") & "' and StyleArt = '" & Rfarr(j).Item("StyleArt").ToString.Replace("'", "''") & "'")
                     If ColorStyle.Length > 0 Then
 
                         sGridHead = sGridHead & "<td align = right>" & sIn & "" & ColorStyle(0).Item("WoQty") & "</td>"
@@ -215,7 +215,7 @@ Partial Public Class FrmOrderSheet
             For j = 0 To DS.Tables(10).Rows.Count - 1
 
                 RowSpan = ""
-                RateRow = DS.Tables(9).Select(" Color = '" & DS.Tables(10).Rows(j).Item("Color") & "'")
+                RateRow = DS.Tables(9).Select(" Color = '" & DS.Tables(10).Rows(j).Item("Color").ToString.Replace("'", "''") & "'")
                 If RateRow.Length > 0 Then
                     ' Joins the colour's order numbers with "/". A later number at least as long
                     ' as the first adds only its part from the first character that differs,
@@ -252,7 +252,7 @@ Partial Public Class FrmOrderSheet
 
                     ' Quantities come from Tables(8) by colour and size across all orders. Only
                     ' the first match is used.
-                    ColorStyle = DS.Tables(8).Select(" Color = '" & DS.Tables(10).Rows(j).Item("Color") & "' and ASize = '" & DS.Tables(0).Rows(iD).Item("ASize") & "'")
+                    ColorStyle = DS.Tables(8).Select(" Color = '" & DS.Tables(10).Rows(j).Item("Color").ToString.Replace("'", "''") & "' and ASize = '" & DS.Tables(0).Rows(iD).Item("ASize").ToString.Replace("'", "''") & "'")
                     If ColorStyle.Length > 0 Then
                         ColorVal = ColorVal & "<TD ALIGN = RIGHT >" & ColorStyle(0).Item("TotQty") & "</TD>"
                         SizeGrantTot(iD) = SizeGrantTot(iD) + Val(ColorStyle(0).Item("TotQty"))
@@ -304,6 +304,7 @@ Partial Public Class FrmOrderSheet
         Catch ex As Exception
             ' A failure leaves no partial colour table in the output.
             ColorVal = ""
+            Array.Clear(SizeGrantTot, 0, SizeGrantTot.Length)
         End Try
 
         Try
@@ -336,7 +337,7 @@ Partial Public Class FrmOrderSheet
                     RowSpan = ""
                     ' Order numbers are gathered per country and colour pair and joined with the
                     ' same shortening rule as the colour summary.
-                    RateRow = DS.Tables(13).Select(" Country = '" & DS.Tables(12).Rows(j).Item("Country") & "' and Color = '" & DS.Tables(12).Rows(j).Item("Color") & "'")
+                    RateRow = DS.Tables(13).Select(" Country = '" & DS.Tables(12).Rows(j).Item("Country").ToString.Replace("'", "''") & "' and Color = '" & DS.Tables(12).Rows(j).Item("Color").ToString.Replace("'", "''") & "'")
                     If RateRow.Length > 0 Then
                         [rem] = RateRow(0).Item("OrderNo")
                         RowSpan = [rem]
@@ -365,7 +366,7 @@ Partial Public Class FrmOrderSheet
 
                         ' Tables(11) supplies quantities by country, colour and size. Only the
                         ' first match is used.
-                        ColorStyle = DS.Tables(11).Select(" Country = '" & DS.Tables(12).Rows(j).Item("Country") & "' and Color = '" & DS.Tables(12).Rows(j).Item("Color") & "' and ASize = '" & DS.Tables(0).Rows(iD).Item("Asize") & "'")
+                        ColorStyle = DS.Tables(11).Select(" Country = '" & DS.Tables(12).Rows(j).Item("Country").ToString.Replace("'", "''") & "' and Color = '" & DS.Tables(12).Rows(j).Item("Color").ToString.Replace("'", "''") & "' and ASize = '" & DS.Tables(0).Rows(iD).Item("Asize").ToString.Replace("'", "''") & "'")
                         If ColorStyle.Length > 0 Then
                             CtryVal = CtryVal & "<TD>" & ColorStyle(0).Item("TotQty") & "</TD>"
                             SizeGrantTot(iD) = SizeGrantTot(iD) + Val(ColorStyle(0).Item("TotQty"))
