@@ -134,7 +134,7 @@ Partial Public Class FrmOrderSheet
                         HTML = HTML & strTable
                     End If
                 Catch ex As Exception
-
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
                 End Try
 
                 If ChkCtryWise.Checked = True Then
@@ -148,7 +148,7 @@ Partial Public Class FrmOrderSheet
                             HTML = HTML & strHTMLBody
                         End If
                     Catch ex As Exception
-
+                        MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
                     End Try
                 End If
             Next
