@@ -95,7 +95,7 @@ Partial Public Class FrmOrderSheet
                     intLoop3 = intLoop3 + 1
                 Next
                 strtmpWord = strtmpWord & "<TD Align=Right><Font Face=Verdana size=1 color=Black>" & Val(intRowLoop) & "</font></TD>"
-                strtmpWord = strtmpWord & "<TD><Font Face=Verdana size=1 color=Black>" & Trim("") & "&nbsp;</Font></TD>"
+                If Allow = True Then strtmpWord = strtmpWord & "<TD><Font Face=Verdana size=1 color=Black>" & Trim("") & "&nbsp;</Font></TD>"
                 strtmpWord = strtmpWord & "<TD><Font Face=Verdana size=1 color=Black>" & Trim("") & "&nbsp;</Font></TD></TR>"
                 strtmpWord = strtmpWord & "<TR bordercolordark=White  bordercolorlight=Gray><TD><Font Face=Verdana size=1 color=Black>Qty</Font></TD>"
             End If
