@@ -61,7 +61,8 @@ Partial Public Class FrmOrderStatus
 
         DS = GetBookDS(cond, Sel)
         If DS.Tables.Count = 0 Then
-            ' Ret is not assigned on this path and keeps its earlier value.
+            ' Ret is set to False on this path.
+            Ret = False
             MsgBox("Records not found", MsgBoxStyle.Information, "Order Status")
             Exit Function
         End If
@@ -84,6 +85,14 @@ Partial Public Class FrmOrderStatus
     Function PendingOrder(ByVal cond As String, ByVal sel As String)
 
         DS = GetPendDS(cond, sel)
+        If DS.Tables.Count = 0 Then
+            Ret = False
+            LblReturn.Text = "Records not Found"
+            Exit Function
+        End If
+        ' The table is renamed so that LoadItems, which reads the table called "First", finds the
+        ' pending result.
+        DS.Tables(0).TableName = "First"
         TempDS = DS.Copy
         LoadItems()
         If DS.Tables.Count > 0 Then

@@ -316,7 +316,6 @@ Partial Public Class FrmOrderStatus
 
         XML = ServiceCT.ExecuteQuery(Query).OuterXml
         DSTemp = GetBackDataSet(XML, "")
-        DSTemp.Tables(0).TableName = "First"
         Return DSTemp
     End Function
 
