@@ -108,7 +108,7 @@ Partial Public Class FrmOrderStatus
             .SelLength = 100
             .Col = 21
             .Text = "Print Description"
-            .ColWidth(20) = 15
+            .ColWidth(.Col) = 15
             .Col = 23
             .Text = "Color"
             .ColWidth(.Col) = 10
@@ -317,15 +317,17 @@ LoopCnt:
                                 ' A new SampNo moves to a fresh row and increases the serial
                                 ' number. The first data row always begins sample 1 on the current
                                 ' last row.
-                                .Row = (.MaxRows + 1)
+                                .Row = (.MaxRows)
                             End If
                         Else
                             .Row = (.MaxRows)
                         End If
                         If DS.Tables.Count > 1 Then
                             ' Fabric lines are only looked up when a second table exists.
-                            ' Otherwise drFab keeps whatever value it already had.
+                            ' Otherwise drFab is empty.
                             drFab = DS.Tables(1).Select("SampNo='" & DS.Tables(0).Rows(RowCnt)("SampNo") & "'")
+                        Else
+                            drFab = New DataRow() {}
                         End If
                         .Col = 1
                         .Text = RowCntBuy + 1
@@ -423,14 +425,16 @@ LoopCnt:
 
                             ' Adds one grid row per fabric line, so after the loop MaxRows is one
                             ' past the last fabric line. The next sample's picture and fabric
-                            ' lines start on that row. A sample with no fabric lines adds no row,
-                            ' so the next sample's picture and fabric lines land on the same row.
+                            ' lines start on that row. A sample with no fabric lines adds one row
+                            ' after the loop.
                             .MaxRows = .MaxRows + 1
                         Next ctr
-                        ' The trailing columns go one row above the fabric start row, except when
-                        ' the fabric lines started on row 1.
+                        If drFab.Length = 0 Then
+                            .MaxRows = .MaxRows + 1
+                        End If
+                        ' The trailing columns go on the fabric start row.
                         If Not FabRowCnt = 1 Then
-                            .Row = FabRowCnt - 1
+                            .Row = FabRowCnt
                         Else
                             .Row = FabRowCnt
                         End If
