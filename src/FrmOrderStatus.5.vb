@@ -313,14 +313,14 @@ Partial Public Class FrmOrderStatus
 
                                 If CBool(tmpArr(11)) Then
                                     'Amend
-                                    .Col = Amed1FPriceCol : .Text = DS.Tables(0).Rows(i)("Amend" & "1" & "FPrice" & DS.Tables(0).Rows(i)("CNFGroup")) : .CellType = FPSpread.CellTypeConstants.CellTypeStaticText : .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
-                                    .Col = Amed1BPriceCol : .Text = DS.Tables(0).Rows(i)("Amend" & "1" & "BPrice" & DS.Tables(0).Rows(i)("CNFGroup")) : .CellType = FPSpread.CellTypeConstants.CellTypeStaticText : .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
-                                    .Col = Amed2FPriceCol : .Text = DS.Tables(0).Rows(i)("Amend" & "2" & "FPrice" & DS.Tables(0).Rows(i)("CNFGroup")) : .CellType = FPSpread.CellTypeConstants.CellTypeStaticText : .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
-                                    .Col = Amed2BPriceCol : .Text = DS.Tables(0).Rows(i)("Amend" & "2" & "BPrice" & DS.Tables(0).Rows(i)("CNFGroup")) : .CellType = FPSpread.CellTypeConstants.CellTypeStaticText : .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
-                                    .Col = Amed3FPriceCol : .Text = DS.Tables(0).Rows(i)("Amend" & "3" & "FPrice" & DS.Tables(0).Rows(i)("CNFGroup")) : .CellType = FPSpread.CellTypeConstants.CellTypeStaticText : .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
-                                    .Col = Amed3BPriceCol : .Text = DS.Tables(0).Rows(i)("Amend" & "3" & "BPrice" & DS.Tables(0).Rows(i)("CNFGroup")) : .CellType = FPSpread.CellTypeConstants.CellTypeStaticText : .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
-                                    .Col = Amed4FPriceCol : .Text = DS.Tables(0).Rows(i)("Amend" & "4" & "FPrice" & DS.Tables(0).Rows(i)("CNFGroup")) : .CellType = FPSpread.CellTypeConstants.CellTypeStaticText : .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
-                                    .Col = Amed4BPriceCol : .Text = DS.Tables(0).Rows(i)("Amend" & "4" & "BPrice" & DS.Tables(0).Rows(i)("CNFGroup")) : .CellType = FPSpread.CellTypeConstants.CellTypeStaticText : .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
+                                    .Col = Amed1FPriceCol : .Text = DS.Tables(0).Rows(i)("Amend1FPrice1") : .CellType = FPSpread.CellTypeConstants.CellTypeStaticText : .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
+                                    .Col = Amed1BPriceCol : .Text = DS.Tables(0).Rows(i)("Amend1BPrice1") : .CellType = FPSpread.CellTypeConstants.CellTypeStaticText : .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
+                                    .Col = Amed2FPriceCol : .Text = DS.Tables(0).Rows(i)("Amend2FPrice1") : .CellType = FPSpread.CellTypeConstants.CellTypeStaticText : .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
+                                    .Col = Amed2BPriceCol : .Text = DS.Tables(0).Rows(i)("Amend2BPrice1") : .CellType = FPSpread.CellTypeConstants.CellTypeStaticText : .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
+                                    .Col = Amed3FPriceCol : .Text = DS.Tables(0).Rows(i)("Amend3FPrice1") : .CellType = FPSpread.CellTypeConstants.CellTypeStaticText : .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
+                                    .Col = Amed3BPriceCol : .Text = DS.Tables(0).Rows(i)("Amend3BPrice1") : .CellType = FPSpread.CellTypeConstants.CellTypeStaticText : .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
+                                    .Col = Amed4FPriceCol : .Text = DS.Tables(0).Rows(i)("Amend4FPrice1") : .CellType = FPSpread.CellTypeConstants.CellTypeStaticText : .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
+                                    .Col = Amed4BPriceCol : .Text = DS.Tables(0).Rows(i)("Amend4BPrice1") : .CellType = FPSpread.CellTypeConstants.CellTypeStaticText : .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
 
                                 End If
                                 RowVisi = False
