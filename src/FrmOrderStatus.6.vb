@@ -108,11 +108,11 @@ Partial Public Class FrmOrderStatus
                     Dim drProdPlan() As DataRow = DS.Tables(1).Select(" Ipono='" & Val(DS.Tables(0).Rows(i).Item("Ipono")) & "'")
                     If drProdPlan.Length > 0 Then
                         For j As Integer = 0 To drProdPlan.Length - 1
-                            ' A value is added only if InStr finds it nowhere in the list built so
-                            ' far, compared without case. The first row is always added, because
-                            ' InStr on an empty list returns 0.
-                            If InStr(Pono, drProdPlan(j).Item("OrderNo").ToString, CompareMethod.Text) = 0 Then Pono = Pono & Trim(drProdPlan(j).Item("OrderNo").ToString) & ","
-                            If InStr(ModelNo, drProdPlan(j).Item("ModelNo").ToString, CompareMethod.Text) = 0 Then ModelNo = ModelNo & Trim(drProdPlan(j).Item("ModelNo").ToString) & ","
+                            ' A value is added only if InStr finds it as no whole entry of the list
+                            ' built so far, compared without case. The first row is always added,
+                            ' because InStr on an empty list returns 0.
+                            If InStr("," & Pono, "," & Trim(drProdPlan(j).Item("OrderNo").ToString) & ",", CompareMethod.Text) = 0 Then Pono = Pono & Trim(drProdPlan(j).Item("OrderNo").ToString) & ","
+                            If InStr("," & ModelNo, "," & Trim(drProdPlan(j).Item("ModelNo").ToString) & ",", CompareMethod.Text) = 0 Then ModelNo = ModelNo & Trim(drProdPlan(j).Item("ModelNo").ToString) & ","
                         Next
                         ' Drops the trailing comma. At least one value was appended whenever a
                         ' matching row exists, so the list is never empty here.
@@ -125,7 +125,7 @@ Partial Public Class FrmOrderStatus
                         Dim drProd() As DataRow = DS.Tables(2).Select(" Ipono='" & Val(DS.Tables(0).Rows(i).Item("Ipono")) & "'")
                         If drProd.Length > 0 Then
                             For j As Integer = 0 To drProd.Length - 1
-                                If InStr(Factory, drProd(j).Item("Factory").ToString, CompareMethod.Text) = 0 Then Factory = Factory & Trim(drProd(j).Item("Factory").ToString) & ","
+                                If InStr("," & Factory, "," & Trim(drProd(j).Item("Factory").ToString) & ",", CompareMethod.Text) = 0 Then Factory = Factory & Trim(drProd(j).Item("Factory").ToString) & ","
                             Next
                             Factory = Factory.Remove(Factory.Length - 1, 1)
                         End If
@@ -273,7 +273,9 @@ Partial Public Class FrmOrderStatus
                 ' The total profit % is recomputed from the summed values, not averaged from the
                 ' row percentages. For example, buyer value 1000 and factory value 800 give (1000
                 ' - 800) / 1000 * 100 = 20.00%.
-                .Text = Format(((TotBuyerValue - TotFactoryValue) / TotBuyerValue) * 100, "#0.00") + "%"
+                If TotBuyerValue <> 0 Then
+                    .Text = Format(((TotBuyerValue - TotFactoryValue) / TotBuyerValue) * 100, "#0.00") + "%"
+                End If
                 .CellType = FPSpread.CellTypeConstants.CellTypeStaticText
                 .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
                 .FontBold = True
