@@ -75,7 +75,7 @@ Partial Public Class FrmOrderStatus
                             ' Child names are matched case-insensitively, but the column keeps the
                             ' element's own spelling. Val reads only the leading number and gives
                             ' 0 for empty text, so "12.5kg" gives 12.5.
-                            Case "ipono", "availdays", "estimate", "ordered", "recieved", "leaddays", "shipqty", "qty", "artno", "balance", "perc", "statusperc", "rate", "garqty"
+                            Case "ipono", "availdays", "estimate", "ordered", "recieved", "leaddays", "shipqty", "qty", "artno", "balance", "garqty"
                                 DT.Columns.Add(ChildNode.Name, Type.GetType("System.Int64"))
                                 DR(ChildNode.Name) = Val(Nodeno.ChildNodes(i).InnerText)
                             Case "shipdt", "orderdt", "podate", "deldate"
@@ -83,7 +83,7 @@ Partial Public Class FrmOrderStatus
                                 ' CDate needs parseable text here, because empty text raises an
                                 ' error.
                                 DR(ChildNode.Name) = CDate(Nodeno.ChildNodes(i).InnerText)
-                            Case "cons"
+                            Case "cons", "perc", "statusperc", "rate"
                                 DT.Columns.Add(ChildNode.Name, Type.GetType("System.Double"))
                                 DR(ChildNode.Name) = Val(Nodeno.ChildNodes(i).InnerText)
                             Case Else
