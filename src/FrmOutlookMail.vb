@@ -66,7 +66,7 @@ Public Class FrmOutlookMail
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim Prev As String
-        ofl.ShowDialog()
+        If ofl.ShowDialog() <> DialogResult.OK Then Exit Sub
         ' The full path goes into Tag and only the file name is shown in the text box.
         TxtAtt.Tag = ofl.FileName
         ' Reading the reversed path up to its first backslash gives the file name. For example,
@@ -159,7 +159,6 @@ Public Class FrmOutlookMail
         ElseIf e.KeyCode = Keys.F2 Then
             callBCC()
         End If
-        TxtSub.Focus()
     End Sub
 
     Private Sub TxtSub_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtSub.KeyDown
@@ -169,7 +168,7 @@ Public Class FrmOutlookMail
     End Sub
 
     Private Sub Button2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Button2.KeyDown
-        If e.KeyCode = Keys.Enter And e.Modifiers = e.Control Then
+        If e.KeyCode = Keys.Enter And e.Modifiers = Keys.Control Then
             TxtBody.Focus()
         End If
     End Sub
