@@ -98,10 +98,13 @@ Public Class FrmPagingHelp
             End While
             CLearcontrols()
             SelectedId = ""
+            ' A search text that already ends in a wildcard, or an exact search, is used as it is.
+            Dim Pattern As String = Deftext
+            If Microsoft.VisualBasic.Right(Deftext, 1) <> "*" AndAlso Not (OptExactWith.Checked AndAlso Deftext <> "") Then Pattern = Deftext & "%"
             If GuIdentity = "T" Then
-                RetDataFromDB(Strqry, DefIndex, Deftext, Condition)
+                RetDataFromDB(Strqry, DefIndex, Pattern, Condition)
             Else
-                RetDataFromDs(DefIndex, Deftext & "%", Condition)
+                RetDataFromDs(DefIndex, Pattern, Condition)
             End If
             If Tds.Tables.Count = 0 Then
                 MsgBox("Records Not Found")
@@ -118,6 +121,7 @@ Public Class FrmPagingHelp
             ccount = Tempds.Tables(0).Columns.Count
             rcount = Tempds.Tables(0).Rows.Count
             pagingstart = 1
+            CURRENTPAGE = 1
             Pagingfinish = PageSize
             lblReturn.Text = Val(rcount) & " Records Returned"
             lstView.Clear()
@@ -129,6 +133,7 @@ Public Class FrmPagingHelp
             lstView.GridLines = True
             lstView.AllowColumnReorder = True
             CmbColumns.Items.Clear()
+            CmbColChk.Items.Clear()
 
             '======Loading the Coloumn  Captions and Width()
             For cccount As Integer = 0 To Tempds.Tables(0).Columns.Count - 1
@@ -182,12 +187,22 @@ Public Class FrmPagingHelp
     End Function
 
     Public Sub CLearcontrols()
+        ClearPageButtons()
+    End Sub
+    Private Sub ClearPageButtons()
+        Dim ctls(Panel1.Controls.Count - 1) As Control
+        Panel1.Controls.CopyTo(ctls, 0)
         Panel1.Controls.Clear()
+        For Each ctl As Control In ctls
+            Dim fnt As Font = ctl.Font
+            ctl.Dispose()
+            fnt.Dispose()
+        Next
     End Sub
     Public Sub AddPageNoCtrl(ByVal Pagecount As Integer)
         Dim contx As Integer = 0
         Dim conty As Integer = 0
-        Panel1.Controls.Clear()
+        ClearPageButtons()
         If Pagecount > 1 Then
             For contcount As Integer = 0 To Pagecount - 1
                 Dim myControl As New Button
@@ -274,12 +289,15 @@ Public Class FrmPagingHelp
                 Tempds = oWSPrd.ReturnDatasetFromProcedure("RetItemCode", New WovenServ.SqlParameter() {Paramprd, Paramprd1})
             Catch ex As Exception
                 MsgBox(ex.Message)
+                RetDataFromDs(Defindex, DefText, Condition)
+                Exit Sub
             End Try
-            ' A server-reported error ends the fetch without filtering, so Tempds keeps the error
-            ' result.
+            ' A server-reported error ends the fetch without filtering, so Tempds is left without
+            ' rows.
             If Tempds.Tables.Contains("Error") Then
                 MsgBox(Tempds.Tables("Error").Rows(0).Item("Message"), MsgBoxStyle.Critical, Me.Text)
                 lblReturn.Text = ""
+                Tempds = Tds.Clone
                 Exit Sub
             ElseIf Tempds.Tables.Count < 2 Then
                 MsgBox("Records Not Found", MsgBoxStyle.Information, Me.Text)
@@ -303,7 +321,7 @@ Public Class FrmPagingHelp
                 If Tempds.Tables(0).Rows.Count = 5000 Then
                     GoTo second
                 End If
-                RetDataFromDs(Defindex, DefText & "%", Condition)
+                RetDataFromDs(Defindex, DefText, Condition)
                 Exit While
             End If
 second:
@@ -373,6 +391,7 @@ second:
         lstView.Items.Clear()
         lstView.View = View.Details
         Try
+            CmbColChk.Items.Clear()
             For cccount As Integer = 0 To Tempds.Tables(0).Columns.Count - 1
                 CmbColChk.Items.Add(Trim(StrColCap(cccount)))
                 If InStr(1, QueryString, "asc", CompareMethod.Text) > 0 Then
@@ -453,6 +472,7 @@ second:
         ' Position is a zero-based row in Tempds. For example, Position 64 with PageSize 30 is
         ' page 3, starts at offset 60, and is item 64 Mod 30 = 4 on that page.
         pageno = GetPageNo(Position + 1)
+        PAGENUMBER = pageno
         If CURRENTPAGE - 1 <> pageno Then
             LoadPage((pageno - 1) * PageSize)
         End If
@@ -542,7 +562,7 @@ second:
         If e.KeyCode = Keys.Down Then
             If lstView.SelectedItems.Count = 0 Then Exit Sub
             ' Paging happens only from the last item of a full page.
-            If lstView.SelectedItems(0).Index + 1 = PageSize Then
+            If lstView.SelectedItems(0).Index + 1 = PageSize AndAlso PAGENUMBER * PageSize < Tempds.Tables(0).Rows.Count Then
                 ' Moving down past a full page loads the next one. For example, on page 2 with
                 ' size 30 this loads offset 60 and moves to page 3.
                 ControlNo = PAGENUMBER * PageSize
