@@ -20,6 +20,7 @@ Partial Public Class FrmPreCosting
         Dim SampleType As clsGblSearch.SampleType
         Me.Cursor = Cursors.Default
         Dim result, result1 As String
+        Dim crpt As ReportDocument = Nothing
         Try
             Try
                 ' The result of Precostingdroptable is thrown away. The dataset is replaced on the
@@ -53,7 +54,7 @@ Partial Public Class FrmPreCosting
             Else
                 MsgBox("Records Not Found", MsgBoxStyle.Critical, Me.Text)
             End If
-            Dim crpt As New ReportDocument
+            crpt = New ReportDocument
             Dim frm As New frmCryReport
             Dim dsimg As DataSet
             Dim ParamValue As ParameterDiscreteValue
@@ -85,9 +86,11 @@ Partial Public Class FrmPreCosting
                                 buffer = dsimg.Tables(0).Rows(0)("ImageData")
                                 Dim ms As New System.IO.MemoryStream(buffer)
                                 ' The stream is left open because GDI+ needs it for the whole life
-                                ' of an image made with FromStream. The image is kept in TempImg.
+                                ' of an image made with FromStream. The image serves only the file,
+                                ' so it is released once saved.
                                 TempImg = System.Drawing.Image.FromStream(ms)
                                 TempImg.Save("C:\XMLData\Tempimage.jpeg")
+                                TempImg.Dispose() : TempImg = Nothing
                             Else
                                 If System.IO.File.Exists("C:\XMLData\Tempimage.jpeg") = True Then
                                     System.IO.File.Delete("C:\XMLData\Tempimage.jpeg")
@@ -278,6 +281,7 @@ Partial Public Class FrmPreCosting
             frm.ShowDialog()
 
         Catch ex As Exception
+            If crpt IsNot Nothing Then crpt.Close() : crpt.Dispose()
             MsgBox(ex.Message)
         End Try
     End Sub

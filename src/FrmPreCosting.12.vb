@@ -25,6 +25,7 @@ Partial Public Class FrmPreCosting
         Dim SType As New clsGblSearch.SampleType
         Me.Cursor = Cursors.Default
         Dim XStr As String
+        Dim Report As ReportDocument = Nothing
         Try
             Try
                 ' The result of this query is thrown away and ds is replaced at once, so none of
@@ -57,7 +58,7 @@ Partial Public Class FrmPreCosting
                 MsgBox("Records Not Found", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Text)
             End If
 
-            Dim Report As New ReportDocument : Dim fm As New frmCryReport : fm.Text = "Report"
+            Report = New ReportDocument : Dim fm As New frmCryReport : fm.Text = "Report"
             Report.Load(Application.StartupPath & "\CrystalFiles\CostSheetDoc.rpt")
             Try
                 Dim ds1 As DataSet = New DataSet
@@ -144,9 +145,9 @@ Partial Public Class FrmPreCosting
             PVS.Add(PV)
             Report.DataDefinition.ParameterFields("CreatedDate").ApplyCurrentValues(PVS)
 
-            ' This test is case-sensitive, unlike the one used for the fetch. Only a Tag of
-            ' exactly "factory" reads the amendment details.
-            If Me.Tag = "factory" Then
+            ' This test ignores case and surrounding spaces, like the one used for the fetch.
+            ' Only a factory Tag reads the amendment details.
+            If LCase(Trim(Me.Tag)) = "factory" Then
                 ' Amendment details are read from table 8 only when at least nine tables came
                 ' back. Otherwise empty strings are sent, so every parameter still gets a value.
                 If ds.Tables.Count > 8 Then
@@ -217,6 +218,7 @@ Partial Public Class FrmPreCosting
 
             Return Report
         Catch ex As Exception
+            If Report IsNot Nothing Then Report.Close() : Report.Dispose()
             MsgBox(ex.Message)
             Exit Function
         End Try
@@ -238,6 +240,7 @@ Partial Public Class FrmPreCosting
         Dim XStr As String
         ' Starts at 0, so an empty trims table prints "0.000".
         Dim Salcost As Decimal
+        Dim Report As ReportDocument = Nothing
         Try
             Try
                 ds = ExecuateQuery("exec Precostingdroptable")
@@ -259,7 +262,7 @@ Partial Public Class FrmPreCosting
                 MsgBox("Records Not Found", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Text)
             End If
 
-            Dim Report As New ReportDocument : Dim fm As New frmCryReport : fm.Text = "Report"
+            Report = New ReportDocument : Dim fm As New frmCryReport : fm.Text = "Report"
             Report.Load(Application.StartupPath & "\CrystalFiles\FactoryCostSheetDoc.rpt")
             Try
                 Dim ds1 As DataSet = New DataSet
@@ -284,9 +287,10 @@ Partial Public Class FrmPreCosting
                             If Val(ds1.Tables(0).Rows(0)("ImageData").length) > 10 Then
                                 Dim imageData As Byte() = DirectCast(ds1.Tables(0).Rows(0)("ImageData"), Byte())
                                 Dim stream As New MemoryStream(imageData)
-                                ' TempImg keeps the last decoded picture after the call.
+                                ' The decoded picture serves only the file, so it is released once saved.
                                 TempImg = System.Drawing.Image.FromStream(stream)
                                 TempImg.Save("C:\XMLData\Tempimage.jpeg")
+                                TempImg.Dispose() : TempImg = Nothing
                             Else
                                 If File.Exists("C:\XMLData\Tempimage.jpeg") Then
                                     File.Delete("C:\XMLData\Tempimage.jpeg")
@@ -401,8 +405,8 @@ Partial Public Class FrmPreCosting
             Report.DataDefinition.ParameterFields("CreatedDate").ApplyCurrentValues(PVS)
 
 
-            ' Here at least ten tables are required, although the row is still read from table 8.
-            If ds.Tables.Count > 9 Then
+            ' Here at least nine tables are required, as the row is read from table 8.
+            If ds.Tables.Count > 8 Then
                 PV.Value = ds.Tables(8).Rows(0)("Amendno")
                 PVS.Add(PV)
                 Report.DataDefinition.ParameterFields("Amended_No").ApplyCurrentValues(PVS)
@@ -411,7 +415,7 @@ Partial Public Class FrmPreCosting
                 PVS.Add(PV)
                 Report.DataDefinition.ParameterFields("Amended_No").ApplyCurrentValues(PVS)
             End If
-            If ds.Tables.Count > 9 Then
+            If ds.Tables.Count > 8 Then
                 PV.Value = ds.Tables(8).Rows(0)("AmendDt")
                 PVS.Add(PV)
                 Report.DataDefinition.ParameterFields("Amended_Date").ApplyCurrentValues(PVS)
@@ -420,7 +424,7 @@ Partial Public Class FrmPreCosting
                 PVS.Add(PV)
                 Report.DataDefinition.ParameterFields("Amended_Date").ApplyCurrentValues(PVS)
             End If
-            If ds.Tables.Count > 9 Then
+            If ds.Tables.Count > 8 Then
                 PV.Value = ds.Tables(8).Rows(0)("Amendby")
                 PVS.Add(PV)
                 Report.DataDefinition.ParameterFields("Amended_By").ApplyCurrentValues(PVS)
@@ -429,7 +433,7 @@ Partial Public Class FrmPreCosting
                 PVS.Add(PV)
                 Report.DataDefinition.ParameterFields("Amended_By").ApplyCurrentValues(PVS)
             End If
-            If ds.Tables.Count > 9 Then
+            If ds.Tables.Count > 8 Then
                 PV.Value = ds.Tables(8).Rows(0)("AmendReason")
                 PVS.Add(PV)
                 Report.DataDefinition.ParameterFields("Amended_Reason").ApplyCurrentValues(PVS)
@@ -480,6 +484,7 @@ Partial Public Class FrmPreCosting
             Report.DataDefinition.ParameterFields("Screen_Tag_Fab").ApplyCurrentValues(PVS)
             Return Report
         Catch ex As Exception
+            If Report IsNot Nothing Then Report.Close() : Report.Dispose()
             MsgBox(ex.Message)
             Exit Function
         End Try
