@@ -66,7 +66,7 @@ Partial Public Class FrmPreCosting
             Query = New StringBuilder("select U.Supr1UserId   from TblUsermst as U Left Outer Join TblUsermst as S  on  (U.UserId=S.Supr1UserId)where   U.UserId=" & gblUserId).ToString()
             Suserid = Supr1.ExecuteQuery(Trim(Query)).OuterXml
             SuprDs = GetDataSet(Suserid, "")
-            MailsuprTwo = SuprDs.Tables(0).Rows(0)("Supr1UserId")
+            MailsuprTwo = SuprDs.Tables(0).Rows(0)("Supr1UserId").ToString()
 
 
             strFromMailId = ABt.Tables(0).Rows(0)("MailId")
@@ -174,6 +174,8 @@ Partial Public Class FrmPreCosting
             If avd.Contains("Sucessfully") Then
 
             ElseIf avd.Contains("This property cannot be set to an empty string") Then
+            Else
+                MsgBox(avd)
             End If
         Catch ex As Exception
             Throw ex
@@ -229,7 +231,7 @@ Partial Public Class FrmPreCosting
             Query = New StringBuilder("select U.Supr1UserId   from TblUsermst as U Left Outer Join TblUsermst as S  on  (U.UserId=S.Supr1UserId)where   U.UserId=" & gblUserId).ToString()
             Suserid = Supr1.ExecuteQuery(Trim(Query)).OuterXml
             SuprDs = GetDataSet(Suserid, "")
-            MailsuprTwo = SuprDs.Tables(0).Rows(0)("Supr1UserId")
+            MailsuprTwo = SuprDs.Tables(0).Rows(0)("Supr1UserId").ToString()
 
 
             strFromMailId = ABt.Tables(0).Rows(0)("MailId")
@@ -331,6 +333,8 @@ Partial Public Class FrmPreCosting
             If avd.Contains("Sucessfully") Then
 
             ElseIf avd.Contains("This property cannot be set to an empty string") Then
+            Else
+                MsgBox(avd)
             End If
         Catch ex As Exception
             Throw ex
