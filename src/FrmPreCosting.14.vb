@@ -71,7 +71,7 @@ Partial Public Class FrmPreCosting
             sXml = objService.ExecuteQuery(Trim(strSql)).OuterXml
             ds1Supr1 = GetDataSet(sXml, "")
 
-            Supr1UserId = ds1Supr1.Tables(0).Rows(0).Item("Supr1UserId")
+            Supr1UserId = ds1Supr1.Tables(0).Rows(0).Item("Supr1UserId").ToString()
 
             mailid = ds.Tables(0).Rows(0).Item("MailId")
             Password = ds.Tables(0).Rows(0).Item("EmailPassword")
@@ -176,6 +176,8 @@ Partial Public Class FrmPreCosting
             If CostSheetNo.Contains("Sucessfully") Then
             Else
                 If CostSheetNo.Contains("This property cannot be set to an empty string") Then
+                Else
+                    MsgBox(CostSheetNo)
                 End If
             End If
 
@@ -216,6 +218,7 @@ Partial Public Class FrmPreCosting
             Dim view As AlternateView
 
             MyMailMessage = New System.Net.Mail.MailMessage()
+            Try
             If TomailId.Length > 0 Then
                 view = AlternateView.CreateAlternateViewFromString(MailBody,
                                                                         Nothing, System.Net.Mime.MediaTypeNames.Text.Html)
@@ -225,20 +228,26 @@ Partial Public Class FrmPreCosting
                 MyMailMessage.To.Add(New System.Net.Mail.MailAddress(TomailId))
                 MyMailMessage.From = New System.Net.Mail.MailAddress(FromMail)
 
-                MyMailMessage.CC.Add(New System.Net.Mail.MailAddress(ToCcMailId))
+                If Not String.IsNullOrEmpty(ToCcMailId) Then
+                    MyMailMessage.CC.Add(New System.Net.Mail.MailAddress(ToCcMailId))
+                End If
                 MyMailMessage.Subject = Subject
                 MyMailMessage.Body = MailBody
                 MyMailMessage.IsBodyHtml = True
                 MyMailMessage.Attachments.Add(New System.Net.Mail.Attachment(attachment(0)))
                 smtp.Send(MyMailMessage)
             End If
+            Finally
             If MyMailMessage.Attachments.Count <> 0 Then
                 For iAttachmentCount As Integer = 0 To MyMailMessage.Attachments.Count - 1
                     MyMailMessage.Attachments(iAttachmentCount).Dispose()
                 Next
             End If
             MyMailMessage.Dispose()
+            smtp.Dispose()
+            End Try
 
+            If TomailId.Length = 0 Then Return "Recipient mail address is empty"
             Return "Mail Sent Sucessfully"
 
         Catch ex As Exception
@@ -278,6 +287,7 @@ Partial Public Class FrmPreCosting
             Dim view As AlternateView
 
             MyMailMessage = New System.Net.Mail.MailMessage()
+            Try
             If TomailId.Length > 0 Then
                 view = AlternateView.CreateAlternateViewFromString(MailBody,
                                                                         Nothing, System.Net.Mime.MediaTypeNames.Text.Html)
@@ -287,7 +297,9 @@ Partial Public Class FrmPreCosting
                 MyMailMessage.To.Add(New System.Net.Mail.MailAddress(TomailId))
                 MyMailMessage.From = New System.Net.Mail.MailAddress(FromMail)
 
-                MyMailMessage.CC.Add(New System.Net.Mail.MailAddress(ToCcMailId))
+                If Not String.IsNullOrEmpty(ToCcMailId) Then
+                    MyMailMessage.CC.Add(New System.Net.Mail.MailAddress(ToCcMailId))
+                End If
 
                 MyMailMessage.Subject = Subject
                 MyMailMessage.Body = MailBody
@@ -297,13 +309,17 @@ Partial Public Class FrmPreCosting
                 smtp.Send(MyMailMessage)
 
             End If
+            Finally
             If MyMailMessage.Attachments.Count <> 0 Then
                 For iAttachmentCount As Integer = 0 To MyMailMessage.Attachments.Count - 1
                     MyMailMessage.Attachments(iAttachmentCount).Dispose()
                 Next
             End If
             MyMailMessage.Dispose()
+            smtp.Dispose()
+            End Try
 
+            If TomailId.Length = 0 Then Return "Recipient mail address is empty"
             Return "Mail Sent Sucessfully"
 
 
