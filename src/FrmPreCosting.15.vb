@@ -209,8 +209,8 @@ Partial Public Class FrmPreCosting
 
             ' Approving a factory costing keeps the modifier and date already stored in
             ' tblFactoryCostHdr, so the approver is not recorded as the modifier. If the query
-            ' throws or returns no row, reading DsTmp below raises into the outer handler, which
-            ' shows the message and sends nothing.
+            ' throws, or returns no row so that reading DsTmp below raises, the error goes to the
+            ' outer handler, which shows the message and sends nothing.
             If Me.Tag = "FCostingApproval" Then
                 Dim objHdrService As New WovenServ.WovenService
                 Dim strsqlhdr As String
@@ -218,6 +218,7 @@ Partial Public Class FrmPreCosting
                     strsqlhdr = " select Modify_UserId,Modify_Date from tblFactoryCostHdr where CostNo= " & Val(txtCostNo.Tag)
                     DsTmp = ExecuateQuery(strsqlhdr)
                 Catch ex As Exception
+                    Throw
                 End Try
                 CostDr("Modify_UserId") = Val(DsTmp.Tables(0).Rows(0).Item("Modify_UserId"))
                 CostDr("Modify_Date") = DtToYMD(DsTmp.Tables(0).Rows(0).Item("Modify_Date"))
@@ -397,7 +398,7 @@ Partial Public Class FrmPreCosting
                         .Col = 3 : CostDr("Cons") = Val(.Text)
                         .Col = 4 : CostDr("Cons_UOMId") = Val(.CellTag)
                         .Col = 5 : CostDr("Rate") = Val(.Text)
-                        .Col = 6 : CostDr("Rate_UOMId") = Trim(.CellTag)
+                        .Col = 6 : CostDr("Rate_UOMId") = Val(.CellTag)
                         .Col = 7 : CostDr("Currc") = Trim(.Text)
                         .Col = 8 : CostDr("Cost_Dzn") = Val(.Text)
                         .Col = 9 : CostDr("Source") = Trim(.Text)
@@ -562,6 +563,7 @@ Partial Public Class FrmPreCosting
 
             Catch ex As Exception
                 Me.Cursor = Cursors.Default
+                objService.Dispose()
                 MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text) : Exit Function
             End Try
             Me.Cursor = Cursors.Default
@@ -630,6 +632,7 @@ Partial Public Class FrmPreCosting
                             Init()
                     End Select
                 Else
+                    objService.Dispose()
                     MsgBox(Join(Arr_Appr, " "), MsgBoxStyle.Critical, Me.Text) : Exit Function
                 End If
             End If
