@@ -25,12 +25,12 @@ Partial Public Class FrmPreCosting
                   " Left Outer Join tblWoHdr as WH on Wh.SuppCostNo=Ph.CostNo  " & _
                   " Left Outer Join tblWoDtl as WD on WD.WoNo=WH.WoNo" & _
                   " where FH.CostNo= " & Val(txtCostNo.Tag) & ""
-            ' If the query returns no rows, Rows(0) throws. The empty Catch then ends the call
-            ' with no update and no message.
+            ' No rows means no work order to update. Any failure ends the call in the Catch, which
+            ' shows the error message.
             DS = modCommon.ExecuateQuery(Str)
             ' Only the first returned row decides whether the update runs. An empty SuppCostNo
             ' gives Val 0, so nothing is changed.
-            If Val(DS.Tables(0).Rows(0).Item("SuppCostNo")) > 0 Then
+            If DS.Tables.Count > 0 AndAlso Val(DS.Tables(0).Rows(0).Item("SuppCostNo")) > 0 Then
                 ' The rate is rounded to 2 decimals. A price of 4.567 is stored as 4.57.
                 s1 = " update tblWoDtl set Rate=ROUND(" & _
                 " FH.FinFactoryPrice, 2)  from  tblPreCostHdr as PH" & _
@@ -43,7 +43,7 @@ Partial Public Class FrmPreCosting
                 MsgBox("Final Factory Price will be Updated in Factory order sheet", MsgBoxStyle.Information, Me.Text)
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
         End Try
     End Function
     ''' <summary>
@@ -66,9 +66,9 @@ Partial Public Class FrmPreCosting
                   "  left outer join tblfactoryCostHdr as fh on ph.CostsNo= fh.Ref_CostNo " & _
                   " where  fh.CostNo= " & Val(txtCostNo.Tag) & ""
             DS = modCommon.ExecuateQuery(Str)
-            ' An empty LCRequestID gives Val 0, so nothing is updated. A missing first row throws
-            ' and is swallowed by the empty Catch.
-            If Val(DS.Tables(0).Rows(0).Item("LCRequestID")) > 0 Then
+            ' No rows, or an empty LCRequestID (Val 0), means no LC request, so nothing is updated.
+            ' Any failure ends the call in the Catch, which shows the error message.
+            If DS.Tables.Count > 0 AndAlso Val(DS.Tables(0).Rows(0).Item("LCRequestID")) > 0 Then
                 ' Unlike the work order rate, these values are written without rounding.
                 s1 = " update tblLCRequestDtl set FactoryFOB = fh.FinFactoryPrice," & _
                      "FOB=Ph.ArrivedPrice_Buyer" & _
@@ -82,7 +82,7 @@ Partial Public Class FrmPreCosting
                 MsgBox("Factory FOB will be Updated in LC Request", MsgBoxStyle.Information, Me.Text)
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
         End Try
     End Function
     ''' <summary>
