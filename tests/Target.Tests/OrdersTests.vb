@@ -335,6 +335,7 @@ Public Class OrdersTests
     Public Sub AnIpoListFactoryOrderSheetLaysOutInProductionEntry()
         Dim orderId = NewOrder("WOP-1", 30)
         Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Server.Service().ExecuteQuery("update tblOrderDtl set ShipDt = '" & Today.AddDays(60).ToString("yyyy-MM-dd") & "' where OrderId = " & orderId)
         Server.Service().ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, Qty, Rate, OrderDt, ShipDt, FacDelDt, OrderSLNo, Style) select OrderId + 1, IPONO, CompanyId, BuyerId, 'WOP-2', 20, Rate, OrderDt, ShipDt, FacDelDt, 2, Style from tblOrderDtl where OrderId = " & orderId)
         For Each line In {orderId, orderId + 1}
             Dim qty = If(line = orderId, 30, 20)
