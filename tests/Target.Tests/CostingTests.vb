@@ -346,6 +346,7 @@ Public Class CostingTests
         ' The sheet sent for approval names the amendment and sums the trims the factory pays.
         Dim sent = f.CrystalForAttachment1(costNo, 1)
         Assert.Equal("Amend By : ADMIN", sent.Parameters().Find(Function(p) p.Key = "Amendedby").Value.Split(","c).Last().Trim())
+        Assert.Equal("1", sent.Parameters().Find(Function(p) p.Key = "Amended_No").Value.Split(","c).Last().Trim())
         Assert.EndsWith("1.200", sent.Parameters().Find(Function(p) p.Key = "Trims_GTotal").Value)
         f.Close()
 
@@ -378,6 +379,39 @@ Public Class CostingTests
         Next
         Return String.Join("|", shown)
     End Function
+
+    ' The factory costing's approval mail, its two sheets attached, goes to the first supervisor when
+    ' the user has no second one (no copy address), through the company's mail server.
+    <Fact>
+    Public Sub AnApprovalMailGoesWithNoSecondSupervisor()
+        Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        listener.Start()
+        Dim received As String = ""
+        Dim server = Threading.Tasks.Task.Run(Sub()
+                                                   Using client = listener.AcceptTcpClient(), reader As New IO.StreamReader(client.GetStream()), writer As New IO.StreamWriter(client.GetStream()) With {.AutoFlush = True, .NewLine = vbCrLf}
+                                                       writer.WriteLine("220 mail")
+                                                       Dim line = reader.ReadLine(), data = False
+                                                       Do Until line Is Nothing OrElse line.StartsWith("QUIT")
+                                                           If data AndAlso line <> "." Then
+                                                               received &= line & vbLf
+                                                           Else
+                                                               data = line.StartsWith("DATA")
+                                                               writer.WriteLine(If(data, "354 go on", "250 OK"))
+                                                           End If
+                                                           line = reader.ReadLine()
+                                                       Loop
+                                                       writer.WriteLine("221 bye")
+                                                   End Using
+                                               End Sub)
+        Dim sheet = IO.Path.GetTempFileName()
+        Using f As New Target.FrmPreCosting With {.Tag = "factory"}
+            Assert.Equal("Mail Sent Sucessfully", f.SendEmailAttachment1("merch@target.test", "", "127.0.0.1", CType(listener.LocalEndpoint, Net.IPEndPoint).Port, "Factory Costing ", "<html>FACTORY COSTING</html>", "boss@target.test", "", "False", {sheet}, {sheet}))
+        End Using
+        IO.File.Delete(sheet)
+        Assert.True(server.Wait(10000))
+        listener.Stop()
+        Assert.Contains("To: boss@target.test", received)
+    End Sub
 
     ' Pre Costing Review: an amended pre costing shows the amendment and the current cost side by
     ' side, four groups each, with the sheet's own markup and buyer prices; Pre Costing Print's Amend
