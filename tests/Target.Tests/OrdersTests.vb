@@ -376,7 +376,7 @@ Public Class OrdersTests
     End Sub
 
     ' Request Prn > Order Sheet (FrmOrderSheet, Tag FORMAT2, Format 1): the print hands the report the IPO's lines with their
-    ' colours and sizes (a line not yet assorted with none) and its packing instructions.
+    ' colours and sizes (a line not yet assorted with none) and its packing instructions, and the company's address.
     <Fact>
     Public Sub TheOrderSheetPrintsTheIposLinesAndInstructions()
         Dim orderId = NewOrder("OS-1", 40)
@@ -400,6 +400,9 @@ Public Class OrdersTests
             Assert.Equal("OS-2|0", lines.Rows(1)("OrderNo") & "|" & lines.Rows(1)("Qty"))
             Dim packing = CType(sources.First(Function(d) d.Name.EndsWith("PackingIns")).Value, DataTable)
             Assert.Equal("ONE PER POLYBAG", packing.Rows(0)("Instruction"))
+            ' The seeded company's city and state, parted by a comma.
+            Dim shown = CType(Member(CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport, "Parameters"), List(Of Microsoft.Reporting.WinForms.ReportParameter))
+            Assert.Equal("Tiruppur,Tamil Nadu", shown.First(Function(p) p.Name = "FacotryAdd2").Values(0))
             viewer.Close()
         End Using
     End Sub
@@ -615,6 +618,32 @@ Public Class OrdersTests
             Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
             Dim rows = CType(CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources(0).Value, DataTable)
             Assert.Equal(woNo & "|FR-9|UNIT THREE|35", rows.Rows(0)("WoNo") & "|" & rows.Rows(0)("OrderNo") & "|" & rows.Rows(0)("Factory") & "|" & rows.Rows(0)("WoQty"))
+            viewer.Close()
+        End Using
+    End Sub
+
+    ' The styles picked together in the style help (joined with commas, as StyleHelp writes them)
+    ' each bring their work orders into the report.
+    <Fact>
+    Public Sub TheFactoryOrderReportShowsEveryStylePicked()
+        Server.Service().ExecuteQuery("insert into tblGenMst (AccId, AccName, AccType) values (54, 'UNIT FOUR', 'U')")
+        For Each orderNo In {"PK-1", "PK-2"}
+            Dim orderId = NewOrder(orderNo, 20)
+            Dim wo As New DataSet
+            wo.Tables.Add(Table("Table1", "WoNo", 0, "OrderId", orderId, "Ipono", CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0)), "WoDt", "20261205", "UnitId", 54))
+            wo.Tables.Add(Table("Table2", "OrderId", orderId, "Color", "RED", "ColorId", 78, "ColorSlNo", 1, "ASize", "M", "SizeId", 18, "SizeSlNo", 1, "Qty", 20, "WoQty", 20, "Rate", 3))
+            Server.Service().WorkOrderSave(Doc(wo))
+        Next
+        Target.modCommon.gblUserDet.strBuyerIds = "(1)"
+        Using f As New Target.FormFactoryOrderSheet, boxes As New Dialogs()
+            f.Show()
+            Member(f, "TxtFactory").Text = "UNIT FOUR" : Member(f, "TxtFactory").Tag = 54
+            Member(f, "TxtStyle").Text = "ST-PK-1,ST-PK-2"
+            Run(f, "btnview_Click", f, EventArgs.Empty)
+            Assert.True(Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Any(), String.Join(" / ", boxes.Seen))
+            Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+            Dim rows = CType(CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources(0).Value, DataTable)
+            Assert.Equal("PK-1|PK-2", String.Join("|", rows.Rows.Cast(Of DataRow)().Select(Function(r) r("OrderNo"))))
             viewer.Close()
         End Using
     End Sub
