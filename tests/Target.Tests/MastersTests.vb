@@ -321,6 +321,20 @@ Public Class MastersTests
         Assert.True(list.Items(1).Checked)
         Assert.Equal(1, list.Items.Cast(Of ListViewItem)().Count(Function(i) i.Checked))
     End Sub
+    ' "Selected only" right after a user's buyers load lists the buyer ticked, and Save keeps it.
+    <Fact>
+    Public Sub TheSelectedOnlyViewListsTheTickedBuyerAndSaveKeepsIt()
+        Server.Service().ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer, ShCode) values (64, 'EPSILON LINE', 'EL'), (65, 'ZETA CLOTH', 'ZC')")
+        Dim form = Opened(Of Target.FrmBuyerLog)()
+        Field(form, "txtUserName").Tag = 2
+        GetType(Target.FrmBuyerLog).GetMethod("ReadRecords", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {2L})
+        Dim list = CType(Field(form, "LStBuyer"), ListView)
+        list.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(2).Text = "ZETA CLOTH").Checked = True
+        CType(Field(form, "chkView"), CheckBox).Checked = True
+        Assert.Equal("ZETA CLOTH", String.Join(",", list.Items.Cast(Of ListViewItem)().Select(Function(i) i.SubItems(4).Text)))
+        Click(form, "Save")
+        Assert.Equal("65", String.Join(",", Rows("select BuyerId from tblBuyerLog where UserId = 2").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
+    End Sub
     <Fact>
     Public Sub TheConnectionScreenShowsTheServersDatabase()
         Dim form = Opened(Of Target.ConnectionInformations)()
