@@ -69,4 +69,14 @@ Public Class ModCommonTests
         Assert.Equal("Dollars One Thousand Two Hundred Thirty Four & Fifty Six Paise Only.", Target.modCommon.RupeeInWord(1234.56, "Dollars"))
         Assert.Equal("Rupees Ninety Nine & Fifteen Paise Only.", Target.modCommon.RupeeInWord(99.15))
     End Sub
+
+    ' A photo stored through CompressImage (sample, order and costing photos) wider than 200 pixels
+    ' is brought to 200 wide with its height cut in the same ratio.
+    <Fact>
+    Public Sub CompressImageKeepsAWidePhotosShape()
+        Dim compress = GetType(Target.modCommon).Assembly.GetType("Target.Common").GetMethod("CompressImage")
+        Using photo As New Drawing.Bitmap(400, 100), stored = Drawing.Image.FromStream(New IO.MemoryStream(CType(compress.Invoke(Nothing, {photo}), Byte())))
+            Assert.Equal("200x50", stored.Width & "x" & stored.Height)
+        End Using
+    End Sub
 End Class
