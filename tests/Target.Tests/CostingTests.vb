@@ -709,6 +709,38 @@ Public Class CostingTests
         f.Close()
     End Sub
 
+    ' M I S › Projected Profit Report: every order and model number of an IPO is listed, also one
+    ' written inside another ("PO-921" in "PO-9211"), on the screen and in its Excel export.
+    <Fact>
+    Public Sub TheProjectedProfitListsEachOrderAndModelNumberOfAnIpo()
+        Dim service = Server.Service()
+        service.ExecuteQuery("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType, StyleNo) values (921, 1, 501, 'B', 'ST-921')")
+        service.ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, ModelNo, Style, Qty, Rate) values (9210, 921, 1, 501, 'PO-9211', 'M1', 'ST-921', 100, 6), (9211, 921, 1, 501, 'PO-921', 'M12', 'ST-921', 100, 6)")
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "ProjectedProfit" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        SaveSetting("Mail", "Path", "CopyFolder", folder)
+        Dim f As New Target.frmProjectedProfitReport With {.Tag = "PPR"}
+        Try
+            f.Show()
+            Answering(Sub() CType(f.Controls.Find("butShow", True)(0), Button).PerformClick(), "OK")
+            Dim grid As Object = f.Controls.Find("GrdDetails", True)(0)
+            Dim orders = "", models = ""
+            For r = 1 To grid.MaxRows
+                grid.Row = r : grid.Col = 6
+                If grid.Text.StartsWith("921 /") Then
+                    grid.Col = 7 : orders = grid.Text
+                    grid.Col = 8 : models = grid.Text
+                End If
+            Next
+            Assert.Equal({"PO-921", "PO-9211", "M1", "M12"}, orders.Split(","c).OrderBy(Function(v) v).Concat(models.Split(","c).OrderBy(Function(v) v)))
+            Answering(Sub() CType(f.Controls.Find("ButtonExportToXl", True)(0), Button).PerformClick(), "OK")
+            Assert.Contains("""" & orders & """,""" & models & """", IO.File.ReadAllText(folder & "\ProjectedProfitReport.Xls"))
+        Finally
+            DeleteSetting("Mail", "Path")
+            f.Close()
+        End Try
+    End Sub
+
     ' Supplier Costing: an order line's costing processes come in at their average cost, the
     ' supplier's costs are entered and saved, and the costing reads back under its number.
     <Fact>
