@@ -192,6 +192,27 @@ Public Class ReportTests
         Assert.Contains(",,Fold and poly bag,,,,,,,,,,,,,,,,,,", sheet)
     End Sub
 
+    ' The order sheet's ratio packing section: an assorted colour whose sizes have no ratio yet gets
+    ' a ratio total of 0 and no number of packs, and the sheet is still saved.
+    <Fact>
+    Public Sub TheOrderSheetShowsNoPacksForAColourWithoutRatios()
+        AddOrder(709, 80, 120)
+        Dim service = Server.Service()
+        service.ExecuteQuery("insert into tblAssortHdr (AssortId, OrderId, Color, ColorSlNo, Qty, OrderQty, AssortType) values (7091, 7090, 'GREEN', 1, 120, 120, 'R')")
+        service.ExecuteQuery("insert into tblAssortDtl (AssortId, OrderId, Color, ColorSlNo, Qty, ASize, SizeSlNo, Ratio) values (7091, 7090, 'GREEN', 1, 60, 'M', 1, 0), (7091, 7090, 'GREEN', 1, 60, 'L', 2, 0)")
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "OrderSheet" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        SaveSetting("Mail", "Path", "CopyFolder", folder)
+        Try
+            Using New Dialogs()
+                Call New Target.Excel_Reports().OrderSheetPrint(709)
+            End Using
+        Finally
+            DeleteSetting("Mail", "Path")
+        End Try
+        Assert.Contains(",,ORD709-0,,,,,STY0,,,,-GREEN,,Assorted,,,0,,,,", IO.File.ReadAllLines(folder & "\OrderSheet - 709.Xls"))
+    End Sub
+
     ' Cost Estimation (Tag CE): View lists the orders, and a double click on one shows its costing
     ' times its quantity as an HTML page in the report window.
     <Fact>
