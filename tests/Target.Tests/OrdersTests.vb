@@ -494,6 +494,37 @@ Public Class OrdersTests
         Assert.Equal({",WASHING,", ",EMBROIDERY,"}, sheet.Skip(process + 2).Take(2).Select(Function(line) line.Substring(0, line.IndexOf(","c, 1) + 1)))
     End Sub
 
+    ' Format2 with a ratio pack whose ratios are not given yet (all 0): its row in the ratio
+    ' section leaves the pack count empty rather than writing the division by a zero pack size.
+    <Fact>
+    Public Sub TheFactoryOrderSheetFormat2LeavesThePacksOfARatioWithoutRatiosEmpty()
+        Dim service = Server.Service()
+        Dim orderId = NewOrder("FO-3", 60)
+        Dim ipo = CInt(Tables(service.ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        service.ExecuteQuery("insert into tblWoHdr (WoNo, OrderId, Ipono, UnitId) values (540, " & orderId & ", " & ipo & ", 1)")
+        service.ExecuteQuery("insert into tblAssortHdr (OrderId, Color, ColorId, ColorSlNo, Qty, OrderQty, AssortType) values (" & orderId & ", 'GREEN', 540, 1, 60, 60, 'R')")
+        service.ExecuteQuery("insert into tblAssortDtl (OrderId, Color, ColorId, ColorSlNo, Qty, ASize, SizeSlNo, Ratio) values (" & orderId & ", 'GREEN', 540, 1, 30, 'S', 1, 0), (" & orderId & ", 'GREEN', 540, 1, 30, 'M', 2, 0)")
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "FactoryOrderSheet" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        SaveSetting("Mail", "Path", "CopyFolder", folder)
+        Try
+            Using f As New Target.frmWO With {.Tag = "FBOM"}, boxes As New Dialogs()
+                f.Show()
+                Member(f, "txtReqNo").Text = 540 : Member(f, "txtIpoNo").Text = ipo
+                Member(f, "ComboBoxFormat").SelectedIndex = 1
+                Run(f, "CmdPrint_Click", f, EventArgs.Empty)
+                Assert.True(IO.File.Exists(folder & "\FactoryOrderSheet - 540.Xls"), String.Join(" / ", boxes.Seen))
+            End Using
+        Finally
+            DeleteSetting("Mail", "Path")
+        End Try
+        Dim sheet = IO.File.ReadAllLines(folder & "\FactoryOrderSheet - 540.Xls")
+        Dim ratio = Array.FindIndex(sheet, Function(line) line.Contains("RATIO PACKING DETAILS"))
+        Assert.True(ratio > 0, String.Join(vbLf, sheet))
+        Dim heads = sheet(ratio + 1).Split(","c), row = sheet(ratio + 2).Split(","c)
+        Assert.Equal("-GREEN|0|", String.Join("|", {"Color", "Total", "Total Packs"}.Select(Function(h) row(Array.IndexOf(heads, h)))))
+    End Sub
+
     ' M I S > Booked Order Detail (FormBookedOrder, Tag BOR): Show hands the report the booked
     ' order lines of the buyer chosen.
     <Fact>
