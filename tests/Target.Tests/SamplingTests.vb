@@ -387,6 +387,36 @@ Public Class SamplingTests
         End Try
     End Sub
 
+    ' M I S › Sample Status, Print while the last report is still open in Excel (its file held
+    ' open): the sheet is saved under a name of its own, with the sample on it.
+    <Fact>
+    Public Sub TheSampleStatusPrintSavesBesideTheReportStillOpen()
+        AddMasters()
+        Server.Service().ExecuteQuery("insert into tblSampleHdr (SampNo, SamplesNo, SampDate, BuyerID, CompID, Quantity, Instructions, PatternType, Purpose, Style, SampleType, SampleSize, CadRcdDate, OrigSampleReq, FabricOrigin, WashDesc, EmbroideryDesc, PrintDesc, Approved) " &
+                                      "values (821, 821, '2027-03-04', 71, 1, 2, '', 'BASIC', 'FIT', 'NW-821', 'FIT SAMPLE', 'M', '2027-03-10', 'N', 'OWN', '', '', '', 'N')")
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "SampleStatus" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        SaveSetting("Mail", "Path", "CopyFolder", folder)
+        Dim buyers = Target.modCommon.gblUserDet.strBuyerIds
+        Target.modCommon.gblUserDet.strBuyerIds = "(71)"
+        Dim status As New Target.frmSampDetails With {.Tag = "S"}
+        Try
+            status.Show()
+            Find(status, "txtStyle").Text = "NW-821" : Find(status, "txtStyle").Tag = "'NW-821'"
+            Assert.Empty(Run(status, "cmdPrint_Click", Nothing, EventArgs.Empty))
+            Using open As New IO.FileStream(folder & "\SampleStatusReport.Xls", IO.FileMode.Create, IO.FileAccess.ReadWrite, IO.FileShare.Read), boxes As New Dialogs()
+                Run(status, "ButtonPrint_Click", Nothing, EventArgs.Empty)
+                Dim saved = IO.Directory.GetFiles(folder, "SampleStatusReport_*.Xls")
+                Assert.True(saved.Length = 1, String.Join(" / ", boxes.Seen))
+                Assert.Contains(IO.File.ReadAllLines(saved(0)), Function(line) line.Contains(",821,") AndAlso line.Contains("NW-821"))
+            End Using
+        Finally
+            DeleteSetting("Mail", "Path")
+            Target.modCommon.gblUserDet.strBuyerIds = buyers
+            status.Close()
+        End Try
+    End Sub
+
     ' Goods Receipt Note: a received roll saved from the screen is kept with its GRN number, and the
     ' print it offers shows the roll in the report window.
     <Fact>
