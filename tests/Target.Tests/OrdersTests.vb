@@ -556,7 +556,10 @@ Public Class OrdersTests
         Using f As New Target.FormBookedOrder With {.Tag = "POR"}, boxes As New Dialogs()
             f.Show()
             Member(f, "txtCompany").Tag = 37
+            ' Format 1 leaves the date filter's tick box uncovered; Format 2 lays "As On Date" over it.
+            Assert.False(Member(f, "LabelAsOnDate").Visible)
             Member(f, "ComboBoxFormat").SelectedIndex = 1
+            Assert.True(Member(f, "LabelAsOnDate").Visible)
             ' Each month: ordered, its value, shipped, its value, left, its value, opening, closing, their values.
             Dim report = Function()
                              Run(f, "butShow_Click", f, EventArgs.Empty)
@@ -623,6 +626,31 @@ Public Class OrdersTests
             Dim page = IO.File.ReadAllText(Application.CommonAppDataPath & "\Report.html")
             Assert.Contains("ACME", page)
             Assert.Contains(">400<", page.Replace(" ", ""))
+        End Using
+        For Each window In Application.OpenForms.Cast(Of Form)().ToList()
+            window.Close()
+        Next
+    End Sub
+
+    ' M I S > Monthly Ordered and Shipped by factory: a factory's row a buyer totals that buyer's
+    ' orders alone (100 and 20 pieces at 2.00), and the factory's total counts each once.
+    <Fact>
+    Public Sub TheMonthlyFactoryReportTotalsEachBuyerOnce()
+        Dim first = NewOrder("MF-1", 100), second = NewOrder("MF-2", 20)
+        Server.Service().ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer) values (2, 'BETA'); insert into tblGenMst (AccId, AccName, AccType) values (91, 'UNIT MF', 'U'); " &
+            "update tblOrderDtl set ShipDt = '2028-07-10', Rate = 2 where OrderId in (" & first & ", " & second & "); update tblOrderDtl set BuyerId = 2 where OrderId = " & second & "; " &
+            "insert into tblWoHdr (WoNo, UnitId) values (9101, 91); insert into tblWoDtl (WoNo, OrderId) values (9101, " & first & "), (9101, " & second & ")")
+        Target.modCommon.gblUserDet.strBuyerIds = "(1,2)"
+        Using f As New Target.FormOrderStatus, boxes As New Dialogs()
+            f.Show()
+            Member(f, "TxtCompany").Tag = 1
+            Member(f, "Fromdate").Value = New Date(2028, 7, 1) : Member(f, "Todate").Value = New Date(2028, 7, 31)
+            Run(f, "btnview_Click", f, EventArgs.Empty)
+            Dim page = IO.File.ReadAllText(Application.CommonAppDataPath & "\Report.html").Replace(" ", "")
+            Dim total = page.Substring(page.IndexOf("FactoryTotal"))
+            total = total.Substring(0, total.IndexOf("</TR>"))
+            ' July's ordered and shipped pieces and values, then the factory's.
+            Assert.Equal("120 240.00 0 0.00 120 240.00 0 0.00", String.Join(" ", Text.RegularExpressions.Regex.Matches(total, ">\$?([\d,.]+)</TD>").Cast(Of Text.RegularExpressions.Match)().Select(Function(m) m.Groups(1).Value)))
         End Using
         For Each window In Application.OpenForms.Cast(Of Form)().ToList()
             window.Close()
@@ -788,6 +816,8 @@ Public Class OrdersTests
             Assert.Equal("2|2", grid.Sheet & "|" & grid.MaxRows)
             Assert.Equal("INV-66|CI-65|400|2,000.00", Cells(grid, 1, 1, 3, 6, 9))
             AprilFindsNone(f, boxes)
+            grid.Sheet = 3
+            Assert.Equal(0, CInt(grid.MaxRows))
         End Using
     End Sub
 
