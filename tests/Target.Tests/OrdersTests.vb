@@ -779,6 +779,21 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    ' The Order Summary Report of a buyer whose name has an apostrophe (O'NEIL) loads its invoiced lines.
+    <Fact>
+    Public Sub TheOrderSummaryReportLoadsABuyerWithAnApostrophe()
+        TwoInvoices(57)
+        Server.Service().ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer) values (57, 'O''NEIL'); update tblCommercialInvoiceHdr set BuyerId = 57 where InvoiceId in (57, 58)")
+        Using f As New Target.FormOrderSummaryReport, boxes As New Dialogs()
+            f.Show()
+            Member(f, "DateTimePickerYear").Value = New Date(2026, 6, 1)
+            Member(f, "TextBoxFactory").Tag = 57
+            Run(f, "ButtonLoad_Click", f, EventArgs.Empty)
+            Assert.Empty(boxes.Seen)
+            Assert.Equal("CI-57|600 CI-57|400", Cells(Member(f, "GridDetails"), 1, 1, 2) & " " & Cells(Member(f, "GridDetails"), 2, 1, 2))
+        End Using
+    End Sub
+
     ' Logistics > Shipment Tracker Status (FormShipmentTracker): Load with the year and a factory lists
     ' the invoices with their master LC, pieces, the factory's and the buyer's values, the orders and
     ' the factory values, and their totals; another year finds none.
