@@ -278,6 +278,9 @@ Public Class CriticalPathTests
         Target.modCommon.gblUserId = 1
         Dim f As New Target.FrmAlerts
         f.Show()
+        ' An alert opened by its number (its lookup sets the Tag), then Clear: a new one can be sent.
+        Ctl(Of TextBox)(f, "txtAlertNo").Tag = "9"
+        Run(f, "BtnClear_Click", f, EventArgs.Empty)
         Dim sendTo = Ctl(Of TextBox)(f, "TxtTo")
         sendTo.Text = "Quality"
         sendTo.Tag = "3"

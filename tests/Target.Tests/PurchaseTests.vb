@@ -299,7 +299,7 @@ Public Class PurchaseTests
         f.Show()
         Invoke(f, "EditRetrive", CInt(id))
         Assert.Equal("NORD MODE|FACTORY TWO", Member(f, "TextBoxBuyer").Text & "|" & Member(f, "TextBoxFactory").Text)
-        Assert.Equal("901|ST-9|ORD-1|WOVEN SHIRTS|HAMBURG|SEA|5", Cells(Member(f, "GridLCRequest"), 1, 3, 4, 5, 8, 9, 10, 13))
+        Assert.Equal("901|ST-9|ORD-1|WOVEN SHIRTS|HAMBURG|SEA|4|5", Cells(Member(f, "GridLCRequest"), 1, 3, 4, 5, 8, 9, 10, 11, 13))
         f.Close()
     End Sub
     ' Supplier PI: the buyer's orders listed, one ticked and inserted with its product and rate,
@@ -335,6 +335,25 @@ Public Class PurchaseTests
         Invoke(f, "RetriveHelp")
         Assert.Equal("SUD MODE", Member(f, "TextBoxBuyer").Text)
         Assert.Equal("PACKING TAPE|902|ORD-2", Cells(Member(f, "SpreadDetail"), 1, 1, 2, 4))
+        f.Close()
+    End Sub
+    ' Supplier PI Adjustment: a ticked order inserted with its product and rate shows its amount
+    ' in the totals (the adjust amounts are still blank then).
+    <Fact>
+    Public Sub SupplierPIAdjustmentInsertsAnOrderIntoTheTotals()
+        Dim f As New FormSupplierPIAdjustment
+        f.Show()
+        Click(f, "Add")
+        Member(f, "TextBoxSupplyTo").Tag = 1
+        With Member(f, "SpreadOrderDetail")
+            .MaxRows = 1 : .Row = 1 : .Col = 1 : .Text = "1" : .Col = 2 : .Text = "902"
+            .Col = 5 : .Text = "ORD-2" : .CellTag = 802 : .Col = 7 : .Text = "100.00"
+        End With
+        Member(f, "TextBoxProduct").Text = "PACKING TAPE" : Member(f, "TextBoxProduct").Tag = 601
+        Member(f, "TextBoxRatePerPcs").Text = "3"
+        Invoke(f, "InsertRecords")
+        Assert.Equal("902|ORD-2|300.00", Cells(Member(f, "SpreadDetail"), 1, 2, 4, 9))
+        Assert.Equal("300.0000", Member(f, "TextBoxTotalAmount").Text)
         f.Close()
     End Sub
     ' Trim Purchase: an order's trim specification loaded, more than its estimate refused, Save keeps
