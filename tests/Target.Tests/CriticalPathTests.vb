@@ -192,6 +192,19 @@ Public Class CriticalPathTests
         again.Close()
     End Sub
 
+    ' Plans go by the base date the user last picked, also when going from ship date straight to the third option.
+    <Fact>
+    Public Sub ACriticalPathPlansFromTheBaseDatePickedLast()
+        Dim f As New Target.Form1
+        f.Show()
+        Press(f, "Add")
+        Ctl(Of RadioButton)(f, "rbtnShipDt").Checked = True
+        Ctl(Of RadioButton)(f, "rbtnCustomDt").Checked = True
+        Dim cp = CType(f.GetType().GetField("CriticalPathS", Flags).GetValue(f), DataSet)
+        Assert.Equal(2, CInt(cp.Tables("Header").Rows(0).Item("PlanDateBasedOn")))
+        f.Close()
+    End Sub
+
     ' Raises a grid event of the screen through its own handler: the handler's argument type built from its values.
     Private Shared Sub GridEvent(ByVal form As Form, ByVal handler As String, ParamArray values() As Object)
         Dim method = form.GetType().GetMethod(handler, Flags)
