@@ -17,6 +17,7 @@ Namespace Microsoft.Office.Interop.Excel
 
     Public Enum XlLineStyle
         xlContinuous = 1
+        xlLineStyleNone = -4142
     End Enum
 
     Public Enum XlVAlign
@@ -68,6 +69,7 @@ Namespace Microsoft.Office.Interop.Excel
     Public Class Application
         Public ReadOnly Workbooks As Workbooks
         Public Visible As Boolean
+        Public DisplayAlerts As Boolean = True
         Public SheetsInNewWorkbook As Integer = 3
 
         Public Sub New()

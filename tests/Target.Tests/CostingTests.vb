@@ -346,6 +346,7 @@ Public Class CostingTests
         ' The sheet sent for approval names the amendment and sums the trims the factory pays.
         Dim sent = f.CrystalForAttachment1(costNo, 1)
         Assert.Equal("Amend By : ADMIN", sent.Parameters().Find(Function(p) p.Key = "Amendedby").Value.Split(","c).Last().Trim())
+        Assert.Equal("1", sent.Parameters().Find(Function(p) p.Key = "Amended_No").Value.Split(","c).Last().Trim())
         Assert.EndsWith("1.200", sent.Parameters().Find(Function(p) p.Key = "Trims_GTotal").Value)
         f.Close()
 
@@ -378,6 +379,39 @@ Public Class CostingTests
         Next
         Return String.Join("|", shown)
     End Function
+
+    ' The factory costing's approval mail, its two sheets attached, goes to the first supervisor when
+    ' the user has no second one (no copy address), through the company's mail server.
+    <Fact>
+    Public Sub AnApprovalMailGoesWithNoSecondSupervisor()
+        Dim listener As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        listener.Start()
+        Dim received As String = ""
+        Dim server = Threading.Tasks.Task.Run(Sub()
+                                                   Using client = listener.AcceptTcpClient(), reader As New IO.StreamReader(client.GetStream()), writer As New IO.StreamWriter(client.GetStream()) With {.AutoFlush = True, .NewLine = vbCrLf}
+                                                       writer.WriteLine("220 mail")
+                                                       Dim line = reader.ReadLine(), data = False
+                                                       Do Until line Is Nothing OrElse line.StartsWith("QUIT")
+                                                           If data AndAlso line <> "." Then
+                                                               received &= line & vbLf
+                                                           Else
+                                                               data = line.StartsWith("DATA")
+                                                               writer.WriteLine(If(data, "354 go on", "250 OK"))
+                                                           End If
+                                                           line = reader.ReadLine()
+                                                       Loop
+                                                       writer.WriteLine("221 bye")
+                                                   End Using
+                                               End Sub)
+        Dim sheet = IO.Path.GetTempFileName()
+        Using f As New Target.FrmPreCosting With {.Tag = "factory"}
+            Assert.Equal("Mail Sent Sucessfully", f.SendEmailAttachment1("merch@target.test", "", "127.0.0.1", CType(listener.LocalEndpoint, Net.IPEndPoint).Port, "Factory Costing ", "<html>FACTORY COSTING</html>", "boss@target.test", "", "False", {sheet}, {sheet}))
+        End Using
+        IO.File.Delete(sheet)
+        Assert.True(server.Wait(10000))
+        listener.Stop()
+        Assert.Contains("To: boss@target.test", received)
+    End Sub
 
     ' Pre Costing Review: an amended pre costing shows the amendment and the current cost side by
     ' side, four groups each, with the sheet's own markup and buyer prices; Pre Costing Print's Amend
@@ -673,6 +707,38 @@ Public Class CostingTests
         Assert.Equal("PO-906", printed.Select("Ipono = 906")(0)("PONO"))
         viewer.Close()
         f.Close()
+    End Sub
+
+    ' M I S › Projected Profit Report: every order and model number of an IPO is listed, also one
+    ' written inside another ("PO-921" in "PO-9211"), on the screen and in its Excel export.
+    <Fact>
+    Public Sub TheProjectedProfitListsEachOrderAndModelNumberOfAnIpo()
+        Dim service = Server.Service()
+        service.ExecuteQuery("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType, StyleNo) values (921, 1, 501, 'B', 'ST-921')")
+        service.ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, ModelNo, Style, Qty, Rate) values (9210, 921, 1, 501, 'PO-9211', 'M1', 'ST-921', 100, 6), (9211, 921, 1, 501, 'PO-921', 'M12', 'ST-921', 100, 6)")
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "ProjectedProfit" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        SaveSetting("Mail", "Path", "CopyFolder", folder)
+        Dim f As New Target.frmProjectedProfitReport With {.Tag = "PPR"}
+        Try
+            f.Show()
+            Answering(Sub() CType(f.Controls.Find("butShow", True)(0), Button).PerformClick(), "OK")
+            Dim grid As Object = f.Controls.Find("GrdDetails", True)(0)
+            Dim orders = "", models = ""
+            For r = 1 To grid.MaxRows
+                grid.Row = r : grid.Col = 6
+                If grid.Text.StartsWith("921 /") Then
+                    grid.Col = 7 : orders = grid.Text
+                    grid.Col = 8 : models = grid.Text
+                End If
+            Next
+            Assert.Equal({"PO-921", "PO-9211", "M1", "M12"}, orders.Split(","c).OrderBy(Function(v) v).Concat(models.Split(","c).OrderBy(Function(v) v)))
+            Answering(Sub() CType(f.Controls.Find("ButtonExportToXl", True)(0), Button).PerformClick(), "OK")
+            Assert.Contains("""" & orders & """,""" & models & """", IO.File.ReadAllText(folder & "\ProjectedProfitReport.Xls"))
+        Finally
+            DeleteSetting("Mail", "Path")
+            f.Close()
+        End Try
     End Sub
 
     ' Supplier Costing: an order line's costing processes come in at their average cost, the

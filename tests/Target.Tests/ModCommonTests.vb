@@ -22,12 +22,13 @@ Public Class ModCommonTests
         Assert.Equal(0, Target.modCommon.cnvtToDs(doc).Tables.Count)
     End Sub
 
-    ' A later element with a column the first one lacks is refused.
+    ' A later element with a column the first one lacks adds that column.
     <Fact>
-    Public Sub CnvtToDsRefusesAColumnTheFirstElementLacks()
+    Public Sub CnvtToDsAddsAColumnTheFirstElementLacks()
         Dim doc As New Xml.XmlDocument
         doc.LoadXml("<NewDataSet><Table><Id>1</Id></Table><Table><Id>2</Id><Name>Japan</Name></Table></NewDataSet>")
-        Assert.Throws(Of ArgumentException)(Function() Target.modCommon.cnvtToDs(doc))
+        Dim ds = Target.modCommon.cnvtToDs(doc)
+        Assert.Equal("|Japan", ds.Tables("Table").Rows(0)("Name").ToString & "|" & ds.Tables("Table").Rows(1)("Name"))
     End Sub
 
     ' The dates the program's SQL compares as yyyyMMdd text.
@@ -67,5 +68,15 @@ Public Class ModCommonTests
         Assert.Equal("Rupees Twelve & Five Paise Only.", Target.modCommon.RupeeInWord(12.05))
         Assert.Equal("Dollars One Thousand Two Hundred Thirty Four & Fifty Six Paise Only.", Target.modCommon.RupeeInWord(1234.56, "Dollars"))
         Assert.Equal("Rupees Ninety Nine & Fifteen Paise Only.", Target.modCommon.RupeeInWord(99.15))
+    End Sub
+
+    ' A photo stored through CompressImage (sample, order and costing photos) wider than 200 pixels
+    ' is brought to 200 wide with its height cut in the same ratio.
+    <Fact>
+    Public Sub CompressImageKeepsAWidePhotosShape()
+        Dim compress = GetType(Target.modCommon).Assembly.GetType("Target.Common").GetMethod("CompressImage")
+        Using photo As New Drawing.Bitmap(400, 100), stored = Drawing.Image.FromStream(New IO.MemoryStream(CType(compress.Invoke(Nothing, {photo}), Byte())))
+            Assert.Equal("200x50", stored.Width & "x" & stored.Height)
+        End Using
     End Sub
 End Class

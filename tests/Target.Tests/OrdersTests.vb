@@ -335,6 +335,7 @@ Public Class OrdersTests
     Public Sub AnIpoListFactoryOrderSheetLaysOutInProductionEntry()
         Dim orderId = NewOrder("WOP-1", 30)
         Dim ipo = CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        Server.Service().ExecuteQuery("update tblOrderDtl set ShipDt = '" & Today.AddDays(60).ToString("yyyy-MM-dd") & "' where OrderId = " & orderId)
         Server.Service().ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, Qty, Rate, OrderDt, ShipDt, FacDelDt, OrderSLNo, Style) select OrderId + 1, IPONO, CompanyId, BuyerId, 'WOP-2', 20, Rate, OrderDt, ShipDt, FacDelDt, 2, Style from tblOrderDtl where OrderId = " & orderId)
         For Each line In {orderId, orderId + 1}
             Dim qty = If(line = orderId, 30, 20)
@@ -375,7 +376,7 @@ Public Class OrdersTests
     End Sub
 
     ' Request Prn > Order Sheet (FrmOrderSheet, Tag FORMAT2, Format 1): the print hands the report the IPO's lines with their
-    ' colours and sizes (a line not yet assorted with none) and its packing instructions.
+    ' colours and sizes (a line not yet assorted with none) and its packing instructions, and the company's address.
     <Fact>
     Public Sub TheOrderSheetPrintsTheIposLinesAndInstructions()
         Dim orderId = NewOrder("OS-1", 40)
@@ -399,6 +400,9 @@ Public Class OrdersTests
             Assert.Equal("OS-2|0", lines.Rows(1)("OrderNo") & "|" & lines.Rows(1)("Qty"))
             Dim packing = CType(sources.First(Function(d) d.Name.EndsWith("PackingIns")).Value, DataTable)
             Assert.Equal("ONE PER POLYBAG", packing.Rows(0)("Instruction"))
+            ' The seeded company's city and state, parted by a comma.
+            Dim shown = CType(Member(CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport, "Parameters"), List(Of Microsoft.Reporting.WinForms.ReportParameter))
+            Assert.Equal("Tiruppur,Tamil Nadu", shown.First(Function(p) p.Name = "FacotryAdd2").Values(0))
             viewer.Close()
         End Using
     End Sub
@@ -490,6 +494,37 @@ Public Class OrdersTests
         Assert.Equal({",WASHING,", ",EMBROIDERY,"}, sheet.Skip(process + 2).Take(2).Select(Function(line) line.Substring(0, line.IndexOf(","c, 1) + 1)))
     End Sub
 
+    ' Format2 with a ratio pack whose ratios are not given yet (all 0): its row in the ratio
+    ' section leaves the pack count empty rather than writing the division by a zero pack size.
+    <Fact>
+    Public Sub TheFactoryOrderSheetFormat2LeavesThePacksOfARatioWithoutRatiosEmpty()
+        Dim service = Server.Service()
+        Dim orderId = NewOrder("FO-3", 60)
+        Dim ipo = CInt(Tables(service.ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0))
+        service.ExecuteQuery("insert into tblWoHdr (WoNo, OrderId, Ipono, UnitId) values (540, " & orderId & ", " & ipo & ", 1)")
+        service.ExecuteQuery("insert into tblAssortHdr (OrderId, Color, ColorId, ColorSlNo, Qty, OrderQty, AssortType) values (" & orderId & ", 'GREEN', 540, 1, 60, 60, 'R')")
+        service.ExecuteQuery("insert into tblAssortDtl (OrderId, Color, ColorId, ColorSlNo, Qty, ASize, SizeSlNo, Ratio) values (" & orderId & ", 'GREEN', 540, 1, 30, 'S', 1, 0), (" & orderId & ", 'GREEN', 540, 1, 30, 'M', 2, 0)")
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "FactoryOrderSheet" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        SaveSetting("Mail", "Path", "CopyFolder", folder)
+        Try
+            Using f As New Target.frmWO With {.Tag = "FBOM"}, boxes As New Dialogs()
+                f.Show()
+                Member(f, "txtReqNo").Text = 540 : Member(f, "txtIpoNo").Text = ipo
+                Member(f, "ComboBoxFormat").SelectedIndex = 1
+                Run(f, "CmdPrint_Click", f, EventArgs.Empty)
+                Assert.True(IO.File.Exists(folder & "\FactoryOrderSheet - 540.Xls"), String.Join(" / ", boxes.Seen))
+            End Using
+        Finally
+            DeleteSetting("Mail", "Path")
+        End Try
+        Dim sheet = IO.File.ReadAllLines(folder & "\FactoryOrderSheet - 540.Xls")
+        Dim ratio = Array.FindIndex(sheet, Function(line) line.Contains("RATIO PACKING DETAILS"))
+        Assert.True(ratio > 0, String.Join(vbLf, sheet))
+        Dim heads = sheet(ratio + 1).Split(","c), row = sheet(ratio + 2).Split(","c)
+        Assert.Equal("-GREEN|0|", String.Join("|", {"Color", "Total", "Total Packs"}.Select(Function(h) row(Array.IndexOf(heads, h)))))
+    End Sub
+
     ' M I S > Booked Order Detail (FormBookedOrder, Tag BOR): Show hands the report the booked
     ' order lines of the buyer chosen.
     <Fact>
@@ -521,7 +556,10 @@ Public Class OrdersTests
         Using f As New Target.FormBookedOrder With {.Tag = "POR"}, boxes As New Dialogs()
             f.Show()
             Member(f, "txtCompany").Tag = 37
+            ' Format 1 leaves the date filter's tick box uncovered; Format 2 lays "As On Date" over it.
+            Assert.False(Member(f, "LabelAsOnDate").Visible)
             Member(f, "ComboBoxFormat").SelectedIndex = 1
+            Assert.True(Member(f, "LabelAsOnDate").Visible)
             ' Each month: ordered, its value, shipped, its value, left, its value, opening, closing, their values.
             Dim report = Function()
                              Run(f, "butShow_Click", f, EventArgs.Empty)
@@ -594,6 +632,31 @@ Public Class OrdersTests
         Next
     End Sub
 
+    ' M I S > Monthly Ordered and Shipped by factory: a factory's row a buyer totals that buyer's
+    ' orders alone (100 and 20 pieces at 2.00), and the factory's total counts each once.
+    <Fact>
+    Public Sub TheMonthlyFactoryReportTotalsEachBuyerOnce()
+        Dim first = NewOrder("MF-1", 100), second = NewOrder("MF-2", 20)
+        Server.Service().ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer) values (2, 'BETA'); insert into tblGenMst (AccId, AccName, AccType) values (91, 'UNIT MF', 'U'); " &
+            "update tblOrderDtl set ShipDt = '2028-07-10', Rate = 2 where OrderId in (" & first & ", " & second & "); update tblOrderDtl set BuyerId = 2 where OrderId = " & second & "; " &
+            "insert into tblWoHdr (WoNo, UnitId) values (9101, 91); insert into tblWoDtl (WoNo, OrderId) values (9101, " & first & "), (9101, " & second & ")")
+        Target.modCommon.gblUserDet.strBuyerIds = "(1,2)"
+        Using f As New Target.FormOrderStatus, boxes As New Dialogs()
+            f.Show()
+            Member(f, "TxtCompany").Tag = 1
+            Member(f, "Fromdate").Value = New Date(2028, 7, 1) : Member(f, "Todate").Value = New Date(2028, 7, 31)
+            Run(f, "btnview_Click", f, EventArgs.Empty)
+            Dim page = IO.File.ReadAllText(Application.CommonAppDataPath & "\Report.html").Replace(" ", "")
+            Dim total = page.Substring(page.IndexOf("FactoryTotal"))
+            total = total.Substring(0, total.IndexOf("</TR>"))
+            ' July's ordered and shipped pieces and values, then the factory's.
+            Assert.Equal("120 240.00 0 0.00 120 240.00 0 0.00", String.Join(" ", Text.RegularExpressions.Regex.Matches(total, ">\$?([\d,.]+)</TD>").Cast(Of Text.RegularExpressions.Match)().Select(Function(m) m.Groups(1).Value)))
+        End Using
+        For Each window In Application.OpenForms.Cast(Of Form)().ToList()
+            window.Close()
+        Next
+    End Sub
+
     ' M I S > Factory Order Report (FormFactoryOrderSheet): View hands the report the work orders
     ' of the factory chosen.
     <Fact>
@@ -614,6 +677,32 @@ Public Class OrdersTests
             Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
             Dim rows = CType(CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources(0).Value, DataTable)
             Assert.Equal(woNo & "|FR-9|UNIT THREE|35", rows.Rows(0)("WoNo") & "|" & rows.Rows(0)("OrderNo") & "|" & rows.Rows(0)("Factory") & "|" & rows.Rows(0)("WoQty"))
+            viewer.Close()
+        End Using
+    End Sub
+
+    ' The styles picked together in the style help (joined with commas, as StyleHelp writes them)
+    ' each bring their work orders into the report.
+    <Fact>
+    Public Sub TheFactoryOrderReportShowsEveryStylePicked()
+        Server.Service().ExecuteQuery("insert into tblGenMst (AccId, AccName, AccType) values (54, 'UNIT FOUR', 'U')")
+        For Each orderNo In {"PK-1", "PK-2"}
+            Dim orderId = NewOrder(orderNo, 20)
+            Dim wo As New DataSet
+            wo.Tables.Add(Table("Table1", "WoNo", 0, "OrderId", orderId, "Ipono", CInt(Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & orderId)).Tables(0).Rows(0)(0)), "WoDt", "20261205", "UnitId", 54))
+            wo.Tables.Add(Table("Table2", "OrderId", orderId, "Color", "RED", "ColorId", 78, "ColorSlNo", 1, "ASize", "M", "SizeId", 18, "SizeSlNo", 1, "Qty", 20, "WoQty", 20, "Rate", 3))
+            Server.Service().WorkOrderSave(Doc(wo))
+        Next
+        Target.modCommon.gblUserDet.strBuyerIds = "(1)"
+        Using f As New Target.FormFactoryOrderSheet, boxes As New Dialogs()
+            f.Show()
+            Member(f, "TxtFactory").Text = "UNIT FOUR" : Member(f, "TxtFactory").Tag = 54
+            Member(f, "TxtStyle").Text = "ST-PK-1,ST-PK-2"
+            Run(f, "btnview_Click", f, EventArgs.Empty)
+            Assert.True(Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Any(), String.Join(" / ", boxes.Seen))
+            Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+            Dim rows = CType(CType(Member(viewer, "ReportViewer1"), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources(0).Value, DataTable)
+            Assert.Equal("PK-1|PK-2", String.Join("|", rows.Rows.Cast(Of DataRow)().Select(Function(r) r("OrderNo"))))
             viewer.Close()
         End Using
     End Sub
@@ -690,6 +779,21 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    ' The Order Summary Report of a buyer whose name has an apostrophe (O'NEIL) loads its invoiced lines.
+    <Fact>
+    Public Sub TheOrderSummaryReportLoadsABuyerWithAnApostrophe()
+        TwoInvoices(57)
+        Server.Service().ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer) values (57, 'O''NEIL'); update tblCommercialInvoiceHdr set BuyerId = 57 where InvoiceId in (57, 58)")
+        Using f As New Target.FormOrderSummaryReport, boxes As New Dialogs()
+            f.Show()
+            Member(f, "DateTimePickerYear").Value = New Date(2026, 6, 1)
+            Member(f, "TextBoxFactory").Tag = 57
+            Run(f, "ButtonLoad_Click", f, EventArgs.Empty)
+            Assert.Empty(boxes.Seen)
+            Assert.Equal("CI-57|600 CI-57|400", Cells(Member(f, "GridDetails"), 1, 1, 2) & " " & Cells(Member(f, "GridDetails"), 2, 1, 2))
+        End Using
+    End Sub
+
     ' Logistics > Shipment Tracker Status (FormShipmentTracker): Load with the year and a factory lists
     ' the invoices with their master LC, pieces, the factory's and the buyer's values, the orders and
     ' the factory values, and their totals; another year finds none.
@@ -727,6 +831,8 @@ Public Class OrdersTests
             Assert.Equal("2|2", grid.Sheet & "|" & grid.MaxRows)
             Assert.Equal("INV-66|CI-65|400|2,000.00", Cells(grid, 1, 1, 3, 6, 9))
             AprilFindsNone(f, boxes)
+            grid.Sheet = 3
+            Assert.Equal(0, CInt(grid.MaxRows))
         End Using
     End Sub
 

@@ -163,8 +163,8 @@ Public Class ReportTests
     End Sub
 
     ' The Excel order sheet (Excel_Reports.OrderSheetPrint) of an IPO: a line a colour with its
-    ' quantity in each size, the factory of its work order, and the packing instructions, saved in
-    ' the folder the report window's Change Path set.
+    ' quantity in each size, the factory of its work order, and the packing instructions, saved
+    ' under the IPO's number in the folder the report window's Change Path set.
     <Fact>
     Public Sub TheOrderSheetListsEachColourInEachSize()
         AddOrder(705, 76, 300)
@@ -184,12 +184,33 @@ Public Class ReportTests
         Finally
             DeleteSetting("Mail", "Path")
         End Try
-        Dim sheet = IO.File.ReadAllLines(folder & "\OrderSheet - .Xls")
-        Assert.Contains(",Supplier Code,PONO,Style,Factory,ModelNo,ArtNo,Style,Garment,Country,Dest.,Color Code,Fabric,Pack Type,M,L,Total,Total,Ship Date,Factory Price,Buyer Price", sheet)
+        Dim sheet = IO.File.ReadAllLines(folder & "\OrderSheet - 705.Xls")
+        Assert.Contains(",Supplier Code,PONO,Image,Factory,ModelNo,ArtNo,Style,Garment,Country,Dest.,Color Code,Fabric,Pack Type,M,L,Total,Total,Ship Date,Factory Price,Buyer Price", sheet)
         Assert.Contains(sheet, Function(line) line.StartsWith(",F76,ORD705-0,,FACTORY 76,") AndAlso line.Contains(",-RED,,Solid,120,80,200,300,"))
         Assert.Contains(sheet, Function(line) line.Contains(",-BLUE,,Solid,0,100,100,"))
         Assert.Contains(sheet, Function(line) line.StartsWith(",Grand Total") AndAlso line.Contains(",120,180,300,300,"))
         Assert.Contains(",,Fold and poly bag,,,,,,,,,,,,,,,,,,", sheet)
+    End Sub
+
+    ' The order sheet's ratio packing section: an assorted colour whose sizes have no ratio yet gets
+    ' a ratio total of 0 and no number of packs, and the sheet is still saved.
+    <Fact>
+    Public Sub TheOrderSheetShowsNoPacksForAColourWithoutRatios()
+        AddOrder(709, 80, 120)
+        Dim service = Server.Service()
+        service.ExecuteQuery("insert into tblAssortHdr (AssortId, OrderId, Color, ColorSlNo, Qty, OrderQty, AssortType) values (7091, 7090, 'GREEN', 1, 120, 120, 'R')")
+        service.ExecuteQuery("insert into tblAssortDtl (AssortId, OrderId, Color, ColorSlNo, Qty, ASize, SizeSlNo, Ratio) values (7091, 7090, 'GREEN', 1, 60, 'M', 1, 0), (7091, 7090, 'GREEN', 1, 60, 'L', 2, 0)")
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "OrderSheet" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        SaveSetting("Mail", "Path", "CopyFolder", folder)
+        Try
+            Using New Dialogs()
+                Call New Target.Excel_Reports().OrderSheetPrint(709)
+            End Using
+        Finally
+            DeleteSetting("Mail", "Path")
+        End Try
+        Assert.Contains(",,ORD709-0,,,,,STY0,,,,-GREEN,,Assorted,,,0,,,,", IO.File.ReadAllLines(folder & "\OrderSheet - 709.Xls"))
     End Sub
 
     ' Cost Estimation (Tag CE): View lists the orders, and a double click on one shows its costing
