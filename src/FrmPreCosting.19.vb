@@ -338,20 +338,24 @@ Partial Public Class FrmPreCosting
                 ReDim PicOface(0)
                 PicOface(0) = 0
             Else
-                Dim streamImage As New MemoryStream()
-                ' This reads the file last chosen in OFDImage, not pbxPhoto.Image, so that dialog
-                ' must still hold the file shown in the picture box.
-                TempImg = Bitmap.FromFile(OFDImage.FileName)
-                TempImg.Save(streamImage, System.Drawing.Imaging.ImageFormat.Jpeg)
-                ReDim PicOface(0 To streamImage.GetBuffer.Length - 1)
-                PicOface = streamImage.GetBuffer
-                PicOface = Common.CompressImage(TempImg)
-                streamImage.Close()
+                Using streamImage As New MemoryStream()
+                    ' This reads the file last chosen in OFDImage, not pbxPhoto.Image, so that dialog
+                    ' must still hold the file shown in the picture box.
+                    TempImg = Bitmap.FromFile(OFDImage.FileName)
+                    Try
+                        TempImg.Save(streamImage, System.Drawing.Imaging.ImageFormat.Jpeg)
+                        ReDim PicOface(0 To streamImage.GetBuffer.Length - 1)
+                        PicOface = streamImage.GetBuffer
+                        PicOface = Common.CompressImage(TempImg)
+                    Finally
+                        TempImg.Dispose()
+                    End Try
+                End Using
             End If
             ' The Tag holds the current image id sent to the service, and it is replaced by the id
-            ' the service returns. A return of 0 means no success message is shown.
-            pbxPhoto.Tag = Val(SaveImage(Val(pbxPhoto.Tag), PicOface))
-            If Val(pbxPhoto.Tag) > 0 Then MsgBox("Image SucessFully Updated", MsgBoxStyle.Information, Text)
+            ' the service returns when that id is above 0. A return of 0 means no success message is shown.
+            Dim NewImageId As Integer = Val(SaveImage(Val(pbxPhoto.Tag), PicOface))
+            If NewImageId > 0 Then pbxPhoto.Tag = NewImageId : MsgBox("Image SucessFully Updated", MsgBoxStyle.Information, Text)
         Catch ex As Exception
             ' On any failure the photo is cleared, so the user must pick the image again before
             ' retrying.
