@@ -47,12 +47,10 @@ Partial Public Class FrmPreCosting
             ' The dataset is written to C:\XmlData. If that folder is missing, the write raises,
             ' the outer handler shows the error and no report opens.
             PrecostingDS.WriteXml("C:\XmlData\PreCostingPrint.Xml")
-            ' The method carries on after the "Records Not Found" message. The later reads of
-            ' tables 0, 4 and 7 then raise, and the outer handler shows that error instead of a
-            ' report.
             If PrecostingDS.Tables.Count > 1 Then
             Else
                 MsgBox("Records Not Found", MsgBoxStyle.Critical, Me.Text)
+                Exit Sub
             End If
             crpt = New ReportDocument
             Dim frm As New frmCryReport

@@ -74,11 +74,12 @@ Partial Public Class FrmPreCosting
             PicHeight = pbxPhoto.Height
             Ratio = img.Width / img.Height
             PicWidth = PicHeight * Ratio
-            pbxPhoto.Image = img.GetThumbnailImage(PicWidth, PicHeight, Nothing, New IntPtr)
-            pbxPhoto.Image.Save("C:\jnew.jpg")
-            newImg = System.Drawing.Image.FromFile("c:\jnew.jpg")
-            TempImg = System.Drawing.Image.FromFile("c:\jnew.jpg")
         End If
+        pbxPhoto.Image = img.GetThumbnailImage(PicWidth, PicHeight, Nothing, New IntPtr)
+        pbxPhoto.Image.Save("C:\jnew.jpg")
+        newImg = System.Drawing.Image.FromFile("c:\jnew.jpg")
+        TempImg = New System.Drawing.Bitmap(newImg)
+        newImg.Dispose()
     End Sub
 
     ''' <summary>
@@ -278,6 +279,7 @@ Partial Public Class FrmPreCosting
             If ds.Tables.Count > 1 Then
             Else
                 MsgBox("Records Not Found", MsgBoxStyle.Critical, Me.Text)
+                Exit Sub
             End If
 
 
@@ -305,32 +307,46 @@ Partial Public Class FrmPreCosting
             paramFields.Add(currentValue)
             objRpt.DataDefinition.ParameterFields("Group1").ApplyCurrentValues(paramFields)
 
+            currentValue = New CrystalDecisions.Shared.ParameterDiscreteValue
+            paramFields = New CrystalDecisions.Shared.ParameterValues
             currentValue.Value = ds.Tables(4).Rows(0).Item("Group2")
             paramFields.Add(currentValue)
             objRpt.DataDefinition.ParameterFields("Group2").ApplyCurrentValues(paramFields)
 
+            currentValue = New CrystalDecisions.Shared.ParameterDiscreteValue
+            paramFields = New CrystalDecisions.Shared.ParameterValues
             currentValue.Value = ds.Tables(4).Rows(0).Item("Group3")
             paramFields.Add(currentValue)
             objRpt.DataDefinition.ParameterFields("Group3").ApplyCurrentValues(paramFields)
 
+            currentValue = New CrystalDecisions.Shared.ParameterDiscreteValue
+            paramFields = New CrystalDecisions.Shared.ParameterValues
             currentValue.Value = ds.Tables(4).Rows(0).Item("Group4")
             paramFields.Add(currentValue)
             objRpt.DataDefinition.ParameterFields("Group4").ApplyCurrentValues(paramFields)
 
 
+            currentValue = New CrystalDecisions.Shared.ParameterDiscreteValue
+            paramFields = New CrystalDecisions.Shared.ParameterValues
             currentValue.Value = ds.Tables(4).Rows(0).Item("Group1")
             paramFields.Add(currentValue)
             objRpt.DataDefinition.ParameterFields("Group11").ApplyCurrentValues(paramFields)
 
+            currentValue = New CrystalDecisions.Shared.ParameterDiscreteValue
+            paramFields = New CrystalDecisions.Shared.ParameterValues
             currentValue.Value = ds.Tables(4).Rows(0).Item("Group2")
             paramFields.Add(currentValue)
             objRpt.DataDefinition.ParameterFields("Group12").ApplyCurrentValues(paramFields)
 
 
+            currentValue = New CrystalDecisions.Shared.ParameterDiscreteValue
+            paramFields = New CrystalDecisions.Shared.ParameterValues
             currentValue.Value = ds.Tables(4).Rows(0).Item("Group3")
             paramFields.Add(currentValue)
             objRpt.DataDefinition.ParameterFields("Group13").ApplyCurrentValues(paramFields)
 
+            currentValue = New CrystalDecisions.Shared.ParameterDiscreteValue
+            paramFields = New CrystalDecisions.Shared.ParameterValues
             currentValue.Value = ds.Tables(4).Rows(0).Item("Group4")
             paramFields.Add(currentValue)
             objRpt.DataDefinition.ParameterFields("Group14").ApplyCurrentValues(paramFields)

@@ -55,11 +55,10 @@ Partial Public Class frmReq
             ' The C:\XmlData folder must exist. Otherwise WriteXml throws, and the outer handler
             ' reports it.
             ds.WriteXml("C:\XmlData\PreCostingPrint.Xml")
-            ' This is only a warning, and the method carries on. When tables are missing, the
-            ' later Tables(n).Rows(0) reads throw, and the outer handler shows the message.
             If ds.Tables.Count > 1 Then
             Else
                 MsgBox("Records Not Found", MsgBoxStyle.Critical, Text)
+                Exit Sub
             End If
             Dim rptrpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
             Dim objfrmReport As New frmCryReport
