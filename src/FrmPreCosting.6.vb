@@ -46,7 +46,7 @@ Partial Public Class FrmPreCosting
     End Sub
     ''' <summary>
     ''' Same account-type mapping as SuplierHelp, but it uses TrimSupMaster with column alias A. The
-    ''' default "T" case also filters by the module-level trimId.
+    ''' default "T" case also filters by the trim id held in column 2 of ActRow.
     ''' </summary>
     Private Sub TrimSuplierHelp(ByVal strDefltxt As String, ByVal GridName As AxFPSpread.AxvaSpread, ByVal ActRow As Integer, ByVal ActCol As Integer, Optional ByVal SuppType As String = "T")
         Dim strCond As String
@@ -60,9 +60,11 @@ Partial Public Class FrmPreCosting
                     strCond = " And A.AccType in ('U','S','O') "
                 Else
                     strCond = " And A.AccType in ('T','P') "
-                    ' Val(trimId) is 0 if no trim has been picked yet, so the filter then matches
+                    ' The row's trim id is 0 if no trim has been picked yet, so the filter then matches
                     ' TrimId = 0.
-                    strCond = strCond & " And  tr.TrimId =" & Val(trimId)
+                    GridName.Row = ActRow
+                    GridName.Col = 2
+                    strCond = strCond & " And  tr.TrimId =" & Val(GridName.CellTag)
 
                 End If
             End If
@@ -102,7 +104,7 @@ Partial Public Class FrmPreCosting
                 GrdTrims.Col = ActCol
                 GrdTrims.Text = Trim(ProdCat.TrimDesc)
                 GrdTrims.CellTag = Val(ProdCat.TrimID)
-                ' Kept for TrimSuplierHelp's supplier filter.
+                ' Last picked trim id.
                 trimId = Val(ProdCat.TrimID)
                 GrdTrims.Col = 4
                 GrdTrims.Text = Trim(ProdCat.UOM)
@@ -488,8 +490,8 @@ Partial Public Class FrmPreCosting
                         If Not Val(.CellTag) = 0 Then
                             Exit Sub
                         End If
-                        ' Uses the trim supplier search, which depends on trimId set by the last
-                        ' TrimsHelp call.
+                        ' Uses the trim supplier search, which filters by the trim id in column 2
+                        ' of the active row.
                         TrimSuplierHelp(Trim(.Text), GrdTrims, .ActiveRow, .ActiveCol, "T")
                     Case 13
                         .Row = .ActiveRow
@@ -559,9 +561,9 @@ Partial Public Class FrmPreCosting
 
                 Case (10 - 2)
                     .Row = .ActiveRow
-                    ' Typing in column 8 resets the CellTag of column 14, while the Enter/F2
-                    ' handler checks column 8's own CellTag.
-                    .Col = 14
+                    ' Typing in column 8 resets column 8's own CellTag, which the Enter/F2
+                    ' handler checks.
+                    .Col = .ActiveCol
                     If Trim(.Text) = "" Then
                         .CellTag = 0
                     End If
