@@ -69,11 +69,11 @@ Partial Public Class FrmReportSel
                 RepadrX(UBound(RepadrX)) = Trim(RsRepX.Tables(0).Rows(0).Item("Addr1"))
                 ReDim Preserve RepadrX(UBound(RepadrX) + 1)
             End If
-            If Trim(RsRepX.Tables(0).Rows(0).Item("Addr2")).Length > 0 Then
-                RepadrX(UBound(RepadrX)) = Trim(RsRepX.Tables(0).Rows(0).Item("Addr2"))
+            If Trim(RsRepX.Tables(0).Rows(0).Item("Addr2").ToString).Length > 0 Then
+                RepadrX(UBound(RepadrX)) = Trim(RsRepX.Tables(0).Rows(0).Item("Addr2").ToString)
                 ReDim Preserve RepadrX(UBound(RepadrX) + 1)
             End If
-            If Trim(RsRepX.Tables(0).Rows(0).Item("Area")).Length > 0 Or Trim(RsRepX.Tables(0).Rows(0).Item("City")).Length > 0 Or Trim(RsRepX.Tables(0).Rows(0).Item("Pincode")).Length > 0 Then
+            If Trim(RsRepX.Tables(0).Rows(0).Item("Area").ToString).Length > 0 Or Trim(RsRepX.Tables(0).Rows(0).Item("City")).Length > 0 Or Trim(RsRepX.Tables(0).Rows(0).Item("Pincode")).Length > 0 Then
                 Dim cpin As String
                 cpin = ""
                 ' With both parts the result is "City - Pincode", for example "Chennai - 600001".
@@ -83,19 +83,19 @@ Partial Public Class FrmReportSel
                 Else
                     cpin = Trim(RsRepX.Tables(0).Rows(0).Item("City")) & " " & Trim(RsRepX.Tables(0).Rows(0).Item("Pincode"))
                 End If
-                If Trim(cpin).Length > 0 And Trim(RsRepX.Tables(0).Rows(0).Item("Area")).Length > 0 Then
-                    RepadrX(UBound(RepadrX)) = Trim(RsRepX.Tables(0).Rows(0).Item("Area")) & "," & cpin
+                If Trim(cpin).Length > 0 And Trim(RsRepX.Tables(0).Rows(0).Item("Area").ToString).Length > 0 Then
+                    RepadrX(UBound(RepadrX)) = Trim(RsRepX.Tables(0).Rows(0).Item("Area").ToString) & "," & cpin
                 Else
-                    RepadrX(UBound(RepadrX)) = Trim(RsRepX.Tables(0).Rows(0).Item("Area")) & cpin
+                    RepadrX(UBound(RepadrX)) = Trim(RsRepX.Tables(0).Rows(0).Item("Area").ToString) & cpin
                 End If
                 ReDim Preserve RepadrX(UBound(RepadrX) + 1)
             End If
 
-            If Trim(RsRepX.Tables(0).Rows(0).Item("state")).Length > 0 Or Trim(RsRepX.Tables(0).Rows(0).Item("Country")).Length > 0 Then
-                If Trim(RsRepX.Tables(0).Rows(0).Item("state")).Length > 0 And Trim(RsRepX.Tables(0).Rows(0).Item("Country")).Length > 0 Then
-                    RepadrX(UBound(RepadrX)) = Trim(RsRepX.Tables(0).Rows(0).Item("state")) & " , " & Trim(RsRepX.Tables(0).Rows(0).Item("Country"))
+            If Trim(RsRepX.Tables(0).Rows(0).Item("state").ToString).Length > 0 Or Trim(RsRepX.Tables(0).Rows(0).Item("Country")).Length > 0 Then
+                If Trim(RsRepX.Tables(0).Rows(0).Item("state").ToString).Length > 0 And Trim(RsRepX.Tables(0).Rows(0).Item("Country")).Length > 0 Then
+                    RepadrX(UBound(RepadrX)) = Trim(RsRepX.Tables(0).Rows(0).Item("state").ToString) & " , " & Trim(RsRepX.Tables(0).Rows(0).Item("Country"))
                 Else
-                    RepadrX(UBound(RepadrX)) = Trim(RsRepX.Tables(0).Rows(0).Item("state")) & " " & Trim(RsRepX.Tables(0).Rows(0).Item("Country"))
+                    RepadrX(UBound(RepadrX)) = Trim(RsRepX.Tables(0).Rows(0).Item("state").ToString) & " " & Trim(RsRepX.Tables(0).Rows(0).Item("Country"))
                 End If
                 ReDim Preserve RepadrX(UBound(RepadrX) + 1)
             End If
@@ -184,9 +184,9 @@ Partial Public Class FrmReportSel
                 If i > 0 Then
                     RepTop = Trim(RepTop) & " - "
                 End If
-                ' ShipDt arrives as dd/mm/yyyy text (SQL style 103). CDate parses it using the
-                ' current culture.
-                RepTop = Trim(RepTop) & CDate(RsRepX.Tables(0).Rows(i).Item("ShipDt"))
+                ' ShipDt arrives as dd/mm/yyyy text (SQL style 103) and is parsed with that
+                ' exact pattern.
+                RepTop = Trim(RepTop) & Date.ParseExact(Trim(RsRepX.Tables(0).Rows(i).Item("ShipDt").ToString), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
             Next
             TblX.Cell(13, 3).Range.Text = Trim(RepTop)
 
