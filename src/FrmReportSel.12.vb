@@ -187,6 +187,9 @@ Partial Public Class FrmReportSel
                         ScanColFpo = ScanColFpo + 1
                     End If
                 End If
+                If ReportTag <> "PPS" AndAlso CLBfabric.GetItemChecked(8) Then
+                    strFbody = strFbody & "<TD Width=80 border = 1 align = Center Colspan = " & ScanColFpo.ToString & "><Font   face=verdana Color=black size=0.1cm align = center><B><Center>Po Plan</Center></B></TD>"
+                End If
                 ' The Actual group and checklist items 10 to 13 appear only on the PPS report. The
                 ' data rows test the same condition, so header and data keep the same number of
                 ' cells.
@@ -237,6 +240,8 @@ Partial Public Class FrmReportSel
                     ' Prepends the first header row, so strFhead becomes the complete two-row
                     ' header written below.
                     strFhead = strFbody & "<TR bordercolordark=White  bordercolorlight=Gray>" & strFhead & "</tr>"
+                Else
+                    strFhead = strFbody
                 End If
                 strsql = strsql & "<BR>"
                 strsql = strsql & "<center><font face ='Courier New' size=2><b>Fabric Planning</b></font></center>"
@@ -280,7 +285,7 @@ Partial Public Class FrmReportSel
                         strsql = strsql & " <TD Align = Center Width = 75><Font size = 2 >" & IIf(Trim(DrFff1.Item("PoDeptRcdDt")) = "01/01/1900", "", Trim(DrFff1.Item("PoDeptRcdDt"))) & " &nbsp;</Font></TD>"
                     End If
                     If CLBfabric.GetItemChecked(7) Then
-                        strsql = strsql & " <TD Align = Center Width = 75><Font size = 2 >" & IIf(Trim(DrFff1.Item("PoDeptRcdDt")) = "01/01/1900", "", Trim(DrFff1.Item("SpecReqDt"))) & " &nbsp;</Font></TD>"
+                        strsql = strsql & " <TD Align = Center Width = 75><Font size = 2 >" & IIf(Trim(DrFff1.Item("SpecReqDt")) = "01/01/1900", "", Trim(DrFff1.Item("SpecReqDt"))) & " &nbsp;</Font></TD>"
                     End If
                     ' The plan cells must follow the same CLBFpoPlan order as the sub-column
                     ' headers in strFhead.
@@ -314,7 +319,7 @@ Partial Public Class FrmReportSel
                             End If
                         End If
                         If CLBfabric.GetItemChecked(10) Then
-                            strsql = strsql & "<TD><Font size = 2 >" & IIf(Trim(DrFff1.Item("PlanSndRecDt")) = "01/01/1900", "", Trim(DrFff1.Item("ActReqDelDt"))) & " &nbsp;</Font></TD>"
+                            strsql = strsql & "<TD><Font size = 2 >" & IIf(Trim(DrFff1.Item("ActReqDelDt")) = "01/01/1900", "", Trim(DrFff1.Item("ActReqDelDt"))) & " &nbsp;</Font></TD>"
                         End If
                         If CLBfabric.GetItemChecked(11) Then
                             strsql = strsql & "<TD Align  =  Right><Font size = 2 >" & Format(Val(DrFff1.Item("Ordered")), "#0.00") & " &nbsp;</Font></TD>"
@@ -393,6 +398,9 @@ Partial Public Class FrmReportSel
                         ScanCPlan = ScanCPlan + 1
                     End If
                 End If
+                If ReportTag <> "PPS" AndAlso CLBTrim.GetItemChecked(8) Then
+                    strbody = strbody & "<TD Width=80 border = 1 align = Center Colspan = " & ScanCPlan.ToString & "><Font   face=verdana Color=black size=0.1cm align = center><B><Center>Po Plan</Center></B></TD>"
+                End If
                 ' Same PPS-only rule as the fabric table; the data rows below repeat this test.
                 If ReportTag = "PPS" Then
                     If CLBTrim.GetItemChecked(9) Then
@@ -438,6 +446,8 @@ Partial Public Class FrmReportSel
                 strbody = strbody & "</TR>"
                 If Len(Trim(arrutrim)) > 0 Then
                     arrutrim = strbody & "<TR bordercolordark=White  bordercolorlight=Gray>" & arrutrim & "</tr>"
+                Else
+                    arrutrim = strbody
                 End If
                 strsql = strsql & "<BR>"
                 strsql = strsql & "<center><font face ='Courier New' size=2><b>Trims Planning</b></font></center>"
@@ -476,7 +486,7 @@ Partial Public Class FrmReportSel
                         strsql = strsql & " <TD Align = Center Width = 75><Font size = 2 >" & IIf(Trim(DrFff1.Item("PoDeptRcdDt")) = "01/01/1900", "", Trim(DrFff1.Item("PoDeptRcdDt"))) & " &nbsp;</Font></TD>"
                     End If
                     If CLBTrim.GetItemChecked(7) Then
-                        strsql = strsql & " <TD Align = Center Width = 75><Font size = 2 >" & IIf(Trim(DrFff1.Item("PoDeptRcdDt")) = "01/01/1900", "", Trim(DrFff1.Item("SpecReqDt"))) & " &nbsp;</Font></TD>"
+                        strsql = strsql & " <TD Align = Center Width = 75><Font size = 2 >" & IIf(Trim(DrFff1.Item("SpecReqDt")) = "01/01/1900", "", Trim(DrFff1.Item("SpecReqDt"))) & " &nbsp;</Font></TD>"
                     End If
                     If CLBTrim.GetItemChecked(8) Then
                         If CLBTpoPlan.GetItemChecked(0) Then
@@ -509,7 +519,7 @@ Partial Public Class FrmReportSel
                             End If
                         End If
                         If CLBTrim.GetItemChecked(10) Then
-                            strsql = strsql & "<TD><Font size = 2 >" & IIf(Trim(DrFff1.Item("PlanSndRecDt")) = "01/01/1900", "", Trim(DrFff1.Item("ActReqDelDt"))) & " &nbsp;</Font></TD>"
+                            strsql = strsql & "<TD><Font size = 2 >" & IIf(Trim(DrFff1.Item("ActReqDelDt")) = "01/01/1900", "", Trim(DrFff1.Item("ActReqDelDt"))) & " &nbsp;</Font></TD>"
                         End If
                         If CLBTrim.GetItemChecked(11) Then
                             strsql = strsql & "<TD Align  =  Right><Font size = 2 >" & Format(Val(DrFff1.Item("Ordered")), "#0.00") & " &nbsp;</Font></TD>"
