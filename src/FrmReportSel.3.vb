@@ -220,7 +220,7 @@ Partial Public Class FrmReportSel
         End If
     End Sub
     Private Sub TxtGarment_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtGarment.KeyDown
-        If Val(TxtGarment.Text) = 0 And (e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Enter) Then GarmentHelp()
+        If Val(TxtGarment.Tag) = 0 And (e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Enter) Then GarmentHelp()
     End Sub
     Private Sub TxtGarment_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtGarment.KeyUp
         If Trim(TxtGarment.Text) = "" Then
@@ -320,10 +320,10 @@ Partial Public Class FrmReportSel
         '*******************************************************************************
         Close()
     End Sub
-    Private Sub tbOvrhd_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbOvrhd.TextChanged, tbRej.TextChanged, tbIntr.TextChanged, tbpro.TextChanged, tbcom.TextChanged, tbftp.TextChanged
+    Private Sub tbOvrhd_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbOvrhd.TextChanged, tbRej.TextChanged, tbIntr.TextChanged, tbpro.TextChanged, tbcom.TextChanged, tbftp.TextChanged, tbExp.TextChanged, tbfr.TextChanged
         ' Recomputes the whole costing chain whenever a listed box changes. Val reads an empty or
         ' non-numeric box as 0, so a half-typed entry costs as zero. tbExp and tbfr are read here
-        ' but are not in the Handles list, so editing them alone does not recompute.
+        ' and are in the Handles list, so editing them alone also recomputes.
         Dim ftp As Double = Val(tbftp.Text), perV, amtV, dumval, profitpercent, profit, acpercent, acval As Double
         perV = Val(tbOvrhd.Text)
         ' Each charge is a percentage of the factory price, e.g. a price of 100 with overhead 10,
