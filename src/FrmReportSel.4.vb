@@ -148,6 +148,13 @@ Partial Public Class FrmReportSel
                         ' There is no Try here, so an exception from the service skips the message
                         ' and Clear.
                         sRes = oWovenServ.ExecuteQuery(strQuery).OuterXml
+                        Dim xRes As New System.Xml.XmlDocument
+                        xRes.LoadXml(sRes)
+                        Dim dsRes As DataSet = cnvtToDs(xRes)
+                        If dsRes IsNot Nothing AndAlso dsRes.Tables.Contains("Error") Then
+                            MsgBox(dsRes.Tables("Error").Rows(0)("Message"), MsgBoxStyle.Critical, Me.Text)
+                            Exit Sub
+                        End If
                         MsgBox("Order Closed", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Order Closing")
                         Call Clear()
             Case "PP" : Call Win_PurchasePlanning(Val(TxtOrderNo.Tag), "PP")
