@@ -170,7 +170,6 @@ Partial Public Class FrmReportSel
         Dim strHdr As New StringBuilder
         Count = 0
         strHdr.Append("<table border = 1 cellspacing = 0 width=600 bordercolorlight = gray bordercolordark = white>")
-        strHdr.Append("<TR bordercolordark=White  bordercolorlight=Gray>")
 
         If Val(txtCompany.Tag) <> 0 Then
             If Count = 0 Then
