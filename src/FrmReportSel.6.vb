@@ -51,15 +51,15 @@ Partial Public Class FrmReportSel
 
         ' Each section is optional and printed only when a table of that name came back. Only the
         ' first row is read, so a named table must hold at least one row.
+        ' This opens the outer two-column layout table and its left cell. Style, fabric and
+        ' garment go on the left. The matching closing tags are written at the very end of the
+        ' function.
+        PrintRecon = PrintRecon & "<table border = 0 width = 1000>"
+        PrintRecon = PrintRecon & "<TR bordercolordark=White  bordercolorlight=Gray><td " & SHdrCriteria & "   align=left valign=top>"
         If Ds.Tables.Contains("Style") = True Then
             Dim drStyle As DataRow
             drStyle = Ds.Tables("Style").Rows(0)
 
-            ' This opens the outer two-column layout table and its left cell. Style, fabric and
-            ' garment go on the left. The matching closing tags are written at the very end of the
-            ' function.
-            PrintRecon = PrintRecon & "<table border = 0 width = 1000>"
-            PrintRecon = PrintRecon & "<TR bordercolordark=White  bordercolorlight=Gray><td " & SHdrCriteria & "   align=left valign=top>"
             PrintRecon = PrintRecon & "<br><table width = 450 border = 1 cellspacing = 0 bordercolorlight = gray bordercolordark = white width = 300>"
             PrintRecon = PrintRecon & "<TR bordercolordark=White  bordercolorlight=Gray><td   " & SHdrCriteria & "   " & SHdrCriteria & " colspan = 3 align = center><b>" & SHdr & "STYLE DETAILS</font></td></b></tr>"
             ' Row numbers are hard-coded and continue across sections: style 1-6, fabric 7-15,
@@ -133,7 +133,7 @@ Partial Public Class FrmReportSel
             PrintRecon = PrintRecon & "<TR bordercolordark=White  bordercolorlight=Gray><td   " & SHdrCriteria & " colspan = 3 align = center><b>" & SHdr & "SHIPMENT PERFORMANCE</font></b></td></tr>"
             PrintRecon = PrintRecon & "<TR bordercolordark=White  bordercolorlight=Gray><td   " & SHdrCriteria & " width = 10% align = center>" & SHdr & "28</td><td   " & SHdrCriteria & " width = 60%>" & SHdr & "Buyer Delivery Date</font></td><td   " & SHdrCriteria & " width = 30% align = right>" & SHdr & drShipment("SBDT") & "</font></td></tr>"
             PrintRecon = PrintRecon & "<TR bordercolordark=White  bordercolorlight=Gray><td   " & SHdrCriteria & " align = center>" & SHdr & "29</td><td " & SHdrCriteria & " >" & SHdr & "Actual Ship Date</font></td><td   " & SHdrCriteria & " align = right>" & SHdr & drShipment("SADT") & "</font></td></tr>"
-            PrintRecon = PrintRecon & "<TR bordercolordark=White  bordercolorlight=Gray><td   " & SHdrCriteria & " align = center>" & SHdr & "30</td><td " & SHdrCriteria & " >" & SHdr & "<b>No of Days Delayed</b></font></td><td   " & SHdrCriteria & " align = right><B>" & SHdr & drShipment("SDD") & "%</font></B></td></tr>"
+            PrintRecon = PrintRecon & "<TR bordercolordark=White  bordercolorlight=Gray><td   " & SHdrCriteria & " align = center>" & SHdr & "30</td><td " & SHdrCriteria & " >" & SHdr & "<b>No of Days Delayed</b></font></td><td   " & SHdrCriteria & " align = right><B>" & SHdr & drShipment("SDD") & "</font></B></td></tr>"
             PrintRecon = PrintRecon & "<TR bordercolordark=White  bordercolorlight=Gray><td   " & SHdrCriteria & " align = center>" & SHdr & "31</td><td " & SHdrCriteria & " >" & SHdr & "Fabric Lead Time Planned</font></td><td   " & SHdrCriteria & " align = right>" & SHdr & drShipment("SFLTP") & "</font></td></tr>"
             PrintRecon = PrintRecon & "<TR bordercolordark=White  bordercolorlight=Gray><td   " & SHdrCriteria & " align = center>" & SHdr & "32</td><td " & SHdrCriteria & " >" & SHdr & "Fabric Lead Time Actual</font></td><td   " & SHdrCriteria & " align = right>" & SHdr & drShipment("SFLTA") & "</font></td></tr>"
             PrintRecon = PrintRecon & "<TR bordercolordark=White  bordercolorlight=Gray><td   " & SHdrCriteria & " align = center>" & SHdr & "33</td><td " & SHdrCriteria & " >" & SHdr & "<b>Deviation %</b></td><td   " & SHdrCriteria & " align = right><B>" & SHdr & drShipment("SFDevPer") & "%</font></B></td></tr>"
@@ -187,8 +187,10 @@ Partial Public Class FrmReportSel
                 ' Amt is the actual figure and CAmt is the costing figure. The &nbsp; after Amt
                 ' keeps that cell non-empty when the amount is blank.
                 PrintRecon = PrintRecon & "<TR bordercolordark=White  bordercolorlight=Gray><td   " & SHdrCriteria & " align = center width = 10%>" & SHdr & (47 + i).ToString & "</td><td   " & SHdrCriteria & " width = 50%>" & SHdr & drExp("Expen") & "</font></td><td   " & SHdrCriteria & " width = 20% align = right>" & SHdr & drExp("Amt") & "&nbsp;</font></td><td   " & SHdrCriteria & " width = 20% align = right>" & SHdr & drExp("CAmt") & "</font></td></tr>"
-                TT = TT + drExp("Amt")
-                TP = TP + drExp("Amt")
+                If Not drExp.IsNull("Amt") Then
+                    TT = TT + drExp("Amt")
+                    TP = TP + drExp("Amt")
+                End If
                 drExp = Nothing
             Next
             Dim drProfit As DataRow
@@ -232,8 +234,8 @@ Partial Public Class FrmReportSel
         PrintRecon = PrintRecon & "<TR bordercolordark=White  bordercolorlight=Gray><td   " & SHdrCriteria & " align = Center><b>" & SHdr & "Reconcillated By : </font></b></td></tr>"
         PrintRecon = PrintRecon & "</table>"
 
-        ' This closes the right cell, the outer row and the outer layout table opened in the Style
-        ' block. The result has no head or body element; it is only the html wrapper around the
+        ' This closes the right cell, the outer row and the outer layout table opened before the
+        ' Style block. The result has no head or body element; it is only the html wrapper around the
         ' tables.
         PrintRecon = PrintRecon & "</td></tr>"
         PrintRecon = PrintRecon & "</table>"
