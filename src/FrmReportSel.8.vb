@@ -72,10 +72,12 @@ Partial Public Class FrmReportSel
         ' is present.
         If dsOrdReview.Tables.Contains("Header") = False Then MsgBox("Records(Header) not found", 64, Me.Text) : Exit Sub
 
+        Dim fs As System.IO.FileStream = Nothing
+        Dim m_objStreamWriter As System.IO.StreamWriter = Nothing
         Try
             ' Each run writes to the same file and overwrites the last report.
-            Dim fs As New System.IO.FileStream(Application.CommonAppDataPath + "\Report.html", IO.FileMode.Create)
-            Dim m_objStreamWriter As New System.IO.StreamWriter(fs)
+            fs = New System.IO.FileStream(Application.CommonAppDataPath + "\Report.html", IO.FileMode.Create)
+            m_objStreamWriter = New System.IO.StreamWriter(fs)
 
             Dim strTmp As String
             strTmp += "<Html><Body>"
@@ -104,7 +106,7 @@ Partial Public Class FrmReportSel
                         "<TD><Font size=2>" & EncodeHtml(Trim(dr("OrderDt"))) & "</font></TD></TR>"
                 strTmp = strTmp & "<TR bordercolordark=White  bordercolorlight=Gray>" & _
                    "<TD><Font size=2> Style/Art</font></TD>" & _
-                   "<TD><Font size=2>" & EncodeHtml(Trim(dr("Style"))) & IIf(Trim(dr("ArtNo")) = "", " - ", EncodeHtml(Trim(dr("ArtNo")))) & "</font></TD>"
+                   "<TD><Font size=2>" & EncodeHtml(Trim(dr("Style"))) & IIf(Trim(dr("ArtNo")) = "", "", " - " & EncodeHtml(Trim(dr("ArtNo")))) & "</font></TD>"
                 strTmp += "<TD><Font size=2> Quantity</font></TD>" & _
                         "<TD><Font size=2>" & EncodeHtml(Trim(dr("Qty"))) & "</font></TD></TR>"
                 strTmp += "<TR bordercolordark=White  bordercolorlight=Gray>" & _
@@ -330,6 +332,9 @@ Partial Public Class FrmReportSel
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Order Review Report")
+        Finally
+            If m_objStreamWriter IsNot Nothing Then m_objStreamWriter.Close()
+            If fs IsNot Nothing Then fs.Close()
         End Try
     End Sub
 
