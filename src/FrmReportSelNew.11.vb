@@ -105,7 +105,7 @@ Partial Public Class FrmReportSelNew
             lblTotalQty.Text = ""
         ElseIf Val(ds.Tables.Count) > 0 Then
             If Val(ds.Tables(0).Rows.Count) > 0 Then
-                If Val(ds.Tables.Count > 1) And ds.Tables(1).Columns.Contains("InvoiceNo") Then
+                If ds.Tables.Count > 1 AndAlso ds.Tables(1).Columns.Contains("InvoiceNo") Then
                     Dim drfilteredRows() As DataRow, myItem As String = ""
                     For intRow As Integer = 0 To ds.Tables(0).Rows.Count - 1
                         drfilteredRows = ds.Tables(1).Select("OrderId='" & ds.Tables(0).Rows(intRow).Item("OrderId") & "'")
@@ -204,7 +204,7 @@ Partial Public Class FrmReportSelNew
             Next
             lblTotalQty.Text = "Total Order Qty = " & String.Format("{0:N0}", CDec(Val(Qty))) & "  Total Shipped Qty=" & String.Format("{0:N0}", CDec(Val(ShipQty))) & "  Total Balance Qty =" & String.Format("{0:N0}", CDec(Val(BalanceQty))) & "  Total Pending Value =$" & String.Format("{0:N2}", CDec(Val(PendingTotalvalue)))
         Catch ex As Exception
-
+            MsgBox(ex.Message, vbExclamation, Text)
         End Try
 
     End Sub
