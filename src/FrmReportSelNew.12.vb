@@ -68,11 +68,12 @@ Partial Public Class FrmReportSelNew
 
         Dim HTMLReport As String, Fab As DataRow
         Dim CFab As DataRow
+        Dim fs As FileStream = Nothing, objStream As StreamWriter = Nothing
         Try
             ' Fixed path opened with FileMode.Create, so each run overwrites the previous report.
             ' The viewer later loads this same path.
-            Dim fs As New FileStream(Application.CommonAppDataPath & "\Report.html", FileMode.Create)
-            Dim objStream As New StreamWriter(fs)
+            fs = New FileStream(Application.CommonAppDataPath & "\Report.html", FileMode.Create)
+            objStream = New StreamWriter(fs)
             HTMLReport &= "<Html><Body>"
             HTMLReport &= "<center><Font Face='Courier New' size=4><b>Material Review Cost Vs Actual Report</b></font></center><BR>"
             Dim Header As DataRow
@@ -96,9 +97,9 @@ Partial Public Class FrmReportSelNew
                 HTMLReport &= "<TD><Font size=2> Season</font></TD><TD><Font size=2>" & HtmlText(Header.Item("season")) & "</font></TD></TR>"
                 HTMLReport &= "<TR bordercolordark=White  bordercolorlight=Gray><TD><Font size=2> Order No.</font></TD><TD><Font size=2>" & HtmlText(Header.Item("Orderno")) & "</font></TD>"
                 HTMLReport &= "<TD><Font size=2> Order Date</font></TD><TD><Font size=2>" & HtmlText(Header.Item("OrderDt")) & "</font></TD></TR>"
-                ' A blank ArtNo shows " - " after the style; otherwise the art number follows the
-                ' style directly.
-                HTMLReport &= "<TR bordercolordark=White  bordercolorlight=Gray><TD><Font size=2> Style/Art</font></TD><TD><Font size=2>" & HtmlText(Header.Item("Style")) & IIf(Trim(Header.Item("ArtNo")) = "", " - ", HtmlText(Header.Item("ArtNo"))) & "</font></TD>"
+                ' A blank ArtNo shows the style alone; otherwise " - " and the art number follow
+                ' the style.
+                HTMLReport &= "<TR bordercolordark=White  bordercolorlight=Gray><TD><Font size=2> Style/Art</font></TD><TD><Font size=2>" & HtmlText(Header.Item("Style")) & IIf(Trim(Header.Item("ArtNo")) = "", "", " - " & HtmlText(Header.Item("ArtNo"))) & "</font></TD>"
                 HTMLReport &= "<TD><Font size=2> Quantity</font></TD><TD><Font size=2>" & HtmlText(Header.Item("Qty")) & "</font></TD></TR>"
                 HTMLReport &= "<TR bordercolordark=White  bordercolorlight=Gray><TD><Font size=2> Garment Desc.</font></TD><TD><Font size=2>" & HtmlText(Header.Item("Garment")) & "</font></TD>"
                 HTMLReport &= "<TD><Font size=2> Ship Date</font></TD><TD><Font size=2>" & HtmlText(Header.Item("Shipdt")) & "</font></TD></TR>"
@@ -218,6 +219,8 @@ Partial Public Class FrmReportSelNew
                 HTMLReport &= "<TD colSpan =2 align=center><font size=2><B>  Costing  </B></font></TD>"
                 HTMLReport &= "<TD colSpan =2 align=center><font size=2><B>  Actual  </B></font></TD>"
                 HTMLReport &= "<TD><font size=2>  &nbsp;  </font></TD>"
+                HTMLReport &= "<TD><font size=2>  &nbsp;  </font></TD>"
+                HTMLReport &= "<TD><font size=2>  &nbsp;  </font></TD>"
                 HTMLReport &= "<TR bordercolordark=White  bordercolorlight=Gray><Td align=center><Font size=2>Trim/Item Desc</Td>"
                 HTMLReport &= "<Td align=center><Font size=2>Color</Td>"
                 HTMLReport &= "<Td align=center><Font size=2>Est Qty</Td>"
@@ -228,7 +231,9 @@ Partial Public Class FrmReportSelNew
                 HTMLReport &= "<Td align=center><Font size=2>Amount</Td>"
                 HTMLReport &= "<Td align=center><Font size=2>Rate</Td>"
                 HTMLReport &= "<Td align=center><Font size=2>Amount</Td>"
-                HTMLReport &= "<Td align=center><Font size=2>Diff.Amt</Td></TR>"
+                HTMLReport &= "<Td align=center><Font size=2>Diff.Amt</Td>"
+                HTMLReport &= "<Td ><Font size=2>PoNo</Td>"
+                HTMLReport &= "<Td ><Font size=2>Supplier</Td></TR>"
                 Dim F As Double, FA As Double
                 ' TrimEstTotal is not reset here, but it starts at zero because it is only added
                 ' to in this section.
@@ -292,9 +297,9 @@ Partial Public Class FrmReportSelNew
                 HTMLReport &= "<TD align=Right><font size=1><Strong>" & Format(Val(TrimEstTotal), "#0.00") & "</Strong></font></TD>"
                 HTMLReport &= "<TD align=Right><font size=1><Strong> &nbsp; </Strong></font></TD>"
                 HTMLReport &= "<TD align=Right><font size=1><Strong>" & Format(Val(CTrimOrdTotal), "#0.00") & "</Strong></font></TD>"
-                HTMLReport &= "<TD align=Right><font size=1><Strong>" & Format(Val(TrimEstTotal) - Val(CTrimOrdTotal), "#0.00") & "</Strong></font></TD></Table>"
-                HTMLReport &= "<TD align=Right><font size=1>&nbsp;</font></TD></TR>"
-                HTMLReport &= "<td>&nbsp;</td><td>&nbsp;</td></Table>"
+                HTMLReport &= "<TD align=Right><font size=1><Strong>" & Format(Val(TrimEstTotal) - Val(CTrimOrdTotal), "#0.00") & "</Strong></font></TD>"
+                HTMLReport &= "<TD align=Right><font size=1>&nbsp;</font></TD>"
+                HTMLReport &= "<td>&nbsp;</td></TR></Table>"
             End If
             HTMLReport &= "</Body></Html>"
             ' The writer must be closed before navigation so buffered text reaches the file before
@@ -310,6 +315,9 @@ Partial Public Class FrmReportSelNew
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Material Review Report")
             Exit Sub
+        Finally
+            If objStream IsNot Nothing Then objStream.Close()
+            If fs IsNot Nothing Then fs.Close()
         End Try
     End Sub
 
