@@ -25,15 +25,16 @@ Partial Public Class FrmReportSelNew
         Dim i, j, lngRow As Long
         Dim strHead, strQry As String
         Dim dblTotCAlQty, dblRate As Double
+        Dim wFs As FileStream = Nothing
+        Dim wSw As StreamWriter = Nothing
         Try
 
 
-            Dim wFs As FileStream
             ' FileMode.Create truncates any existing file, so each run replaces the previous
             ' report.
             wFs = New FileStream(Application.CommonAppDataPath & "\Report.html", FileMode.Create)
 
-            Dim wSw As New StreamWriter(wFs)
+            wSw = New StreamWriter(wFs)
 
             strHead = strHead & "<Html><Body>"
             strHead = strHead & "<Table width=500 border=0 cellSpacing =0>"
@@ -64,7 +65,7 @@ Partial Public Class FrmReportSelNew
             Dim strReturn As String = Nothing
             strReturn = wService.ExecuteQuery(Trim(strQry)).OuterXml
             wDset = GetDataSet(strReturn, "")
-            wDset.WriteXml("C:\xml\OrderConf.xml")
+            If Directory.Exists("C:\xml") Then wDset.WriteXml("C:\xml\OrderConf.xml")
             ' Only the first returned row is printed. When no table comes back, the page holds
             ' just the title.
             If Not wDset.Tables.Count = 0 Then
@@ -96,8 +97,8 @@ Partial Public Class FrmReportSelNew
                 strHead = strHead & "<TR><TD><Font size=2> No Of Pcs. </font></TD><TD><Font size=2>" & Val(wDr("Qty")) & "&nbsp;</font></TD></TR>"
                 strHead = strHead & "<TR><TD><Font size=2> Rate </font></TD><TD><Font size=2>" & Val(wDr("Rate")) & "&nbsp;</font></TD></TR>"
                 strHead = strHead & "<TR><TD><Font size=2> Total Value </font></TD><TD><Font size=2>" & Val(wDr("Amt")) & "&nbsp;</font></TD></TR>"
-                ' CDate parses the day/month/year text using the current culture's date order.
-                strHead = strHead & "<TR><TD><Font size=2> Date of Shipment </font></TD><TD><Font size=2>" & CDate(wDr("ShipDt")) & "&nbsp;</font></TD></TR>"
+                ' The day/month/year text is parsed with that fixed order, whatever the current culture.
+                strHead = strHead & "<TR><TD><Font size=2> Date of Shipment </font></TD><TD><Font size=2>" & DateTime.ParseExact(Trim(wDr("ShipDt")), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "&nbsp;</font></TD></TR>"
                 strHead = strHead & "<TR><TD><Font size=2> Mode of Shipment</font></TD><TD><Font size=2>" & Trim(wDr("ShipMode")) & "&nbsp;</font></TD></TR>"
                 strHead = strHead & "<TR><TD><Font size=2> Shipment through</font></TD><TD><Font size=2>" & Trim(wDr("Unit")) & "&nbsp;</font></TD></TR>"
                 strHead = strHead & "<TR><TD><Font size=2> Shipment from</font></TD><TD><Font size=2>India</font></TD></TR>"
@@ -131,6 +132,9 @@ Partial Public Class FrmReportSelNew
             ' Any failure, including file or query errors, shows only its message, and no viewer
             ' window opens.
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Order Confirmation Report")
+        Finally
+            If wSw IsNot Nothing Then wSw.Close()
+            If wFs IsNot Nothing Then wFs.Close()
         End Try
 
     End Sub

@@ -76,7 +76,7 @@ Partial Public Class FrmReportSel
             ' The service result goes on as XML text and is read back into a DataSet.
             strResult = objWovenService.ExecuteQuery(Trim(strSQL)).OuterXml
             oDS = GetDataSet(strResult, "")
-            oDS.WriteXml("C:\xml\OrderConf.xml")
+            If Directory.Exists("C:\xml") Then oDS.WriteXml("C:\xml\OrderConf.xml")
 
             If oDS.Tables.Count <> 0 Then
                 Dim oRow As DataRow
@@ -115,10 +115,10 @@ Partial Public Class FrmReportSel
                                                 "<TD><Font size=2>" & Val(oRow("Rate")) & "&nbsp;</font></TD></TR>")
                 strHTML = strHTML & ("<TR bordercolordark=White  bordercolorlight=Gray><TD><Font size=2> Total Value </font></TD>" & _
                                                 "<TD><Font size=2>" & Val(oRow("Amt")) & "&nbsp;</font></TD></TR>")
-                ' ShipDt arrives as dd/mm/yyyy text, and CDate converts it with the current
-                ' culture's date settings before it is written out.
+                ' ShipDt arrives as dd/mm/yyyy text and is parsed with that fixed order, whatever
+                ' the current culture.
                 strHTML = strHTML & ("<TR bordercolordark=White  bordercolorlight=Gray><TD><Font size=2> Date of Shipment </font></TD>" & _
-                                                "<TD><Font size=2>" & CDate(oRow("ShipDt")) & "&nbsp;</font></TD></TR>")
+                                                "<TD><Font size=2>" & DateTime.ParseExact(Trim(oRow("ShipDt")), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "&nbsp;</font></TD></TR>")
                 strHTML = strHTML & ("<TR bordercolordark=White  bordercolorlight=Gray><TD><Font size=2> Mode of Shipment</font></TD>" & _
                                                 "<TD><Font size=2>" & HtmlText(oRow("ShipMode")) & "&nbsp;</font></TD></TR>")
                 strHTML = strHTML & ("<TR bordercolordark=White  bordercolorlight=Gray><TD><Font size=2> Shipment through</font></TD>" & _
