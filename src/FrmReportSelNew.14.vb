@@ -40,7 +40,7 @@ Partial Public Class FrmReportSelNew
         Dim strResult As String
         Dim ds As New DataSet
         Dim Strval As String
-        Dim Amountbase As Integer
+        Dim Amountbase As Double
         Dim i, J, K, M, N, O, p As Integer
 
         ' Zero means no IPO was chosen, so nothing is built.
@@ -200,8 +200,8 @@ Partial Public Class FrmReportSelNew
             For p = 0 To ds.Tables(0).Rows.Count - 1
                 If p > 0 Then StrVal1 = Trim(StrVal1) & " / "
                 StrVal1 = Trim(StrVal1) & Trim((VB.Val(ds.Tables(0).Rows(p).Item("Rate")).ToString))
-                ' Amountbase is an Integer, so every addition rounds to a whole number. Amounts
-                ' 10.40 and 10.40 give 10 and then 20, which prints as 20.00.
+                ' Amountbase is a Double, so fractional amounts are kept. Amounts 10.40 and
+                ' 10.40 give 20.80.
                 Amountbase = Amountbase + VB.Val(ds.Tables(0).Rows(p).Item("amt"))
             Next
             ' Term2 and the currency come from the first row and prefix the whole list of rates.
@@ -211,9 +211,9 @@ Partial Public Class FrmReportSelNew
             StrVal1 = ""
             For J = 0 To ds.Tables(0).Rows.Count - 1
                 If J > 0 Then StrVal1 = Trim(StrVal1) & " - "
-                ' CDate reads the dd/mm/yyyy text using the current culture, so the day and month
-                ' are read correctly only where the culture puts the day first.
-                StrVal1 = Trim(StrVal1) & CDate(ds.Tables(0).Rows(J).Item("ShipDt"))
+                ' The dd/mm/yyyy text is read with a fixed pattern, so the day and month are
+                ' read correctly whatever the current culture.
+                StrVal1 = Trim(StrVal1) & Date.ParseExact(CStr(ds.Tables(0).Rows(J).Item("ShipDt")), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
             Next
             WDTABLE.Cell(COLINVOICENO, 3).Range.Text = Trim(StrVal1)
 
@@ -249,7 +249,10 @@ Partial Public Class FrmReportSelNew
             ' document is kept under a second name and the full error is shown. When it is that
             ' message, nothing is shown.
             If InStr(ex.ToString, "Word cannot save this file because it is already open elsewhere") = 0 Then
-                WDDoc.SaveAs(Filename:=Application.StartupPath & "\LatestReports\OrderCRep.Doc")
+                Try
+                    WDDoc.SaveAs(Filename:=Application.StartupPath & "\LatestReports\OrderCRep.Doc")
+                Catch
+                End Try
                 MsgBox(ex.ToString, MsgBoxStyle.Information, "OC Reports")
             End If
             Cursor.Current = Cursors.Default
