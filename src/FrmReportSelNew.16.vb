@@ -243,9 +243,11 @@ Partial Public Class FrmReportSelNew
                 ' TmpActHead, not TmpHead, is what gets written as the table header. When at
                 ' least one Po Plan or Actual sub-column is chosen, it becomes the first
                 ' header row followed by a second row of those sub-columns. When none is
-                ' chosen, it stays empty and the table is written with no header row.
+                ' chosen, it is the first header row followed by an empty second row.
                 If Trim(TmpActHead).Length > 0 Then
                     TmpActHead = TmpHead & "<tr>" & TmpActHead & "</tr>"
+                Else
+                    TmpActHead = TmpHead & "<tr></tr>"
                 End If
                 strTmpHtml = strTmpHtml & "<BR>"
                 strTmpHtml = strTmpHtml & "<center><font face ='Courier New' size=2><b>Fabric Planning</b></font></center>"
@@ -289,7 +291,7 @@ Partial Public Class FrmReportSelNew
                         strTmpHtml = strTmpHtml & " <TD Align = Center Width = 75><Font size = 2 >" & IIf(Trim(CType(rsSamp("PoDeptRcdDt"), String)) = "01/01/1900", "", Trim(CType(rsSamp("PoDeptRcdDt"), String))) & " &nbsp;</Font></TD>"
                     End If
                     If CLBfabric.GetItemChecked(7) = True Then
-                        strTmpHtml = strTmpHtml & " <TD Align = Center Width = 75><Font size = 2 >" & IIf(Trim(CType(rsSamp("PoDeptRcdDt"), String)) = "01/01/1900", "", Trim(CType(rsSamp("SpecReqDt"), String))) & " &nbsp;</Font></TD>"
+                        strTmpHtml = strTmpHtml & " <TD Align = Center Width = 75><Font size = 2 >" & IIf(Trim(CType(rsSamp("SpecReqDt"), String)) = "01/01/1900", "", Trim(CType(rsSamp("SpecReqDt"), String))) & " &nbsp;</Font></TD>"
                     End If
 
                     ' The row cells follow the same checks and order as the header cells, so
@@ -321,7 +323,7 @@ Partial Public Class FrmReportSelNew
                             End If
                         End If
                         If CLBfabric.GetItemChecked(COLSEASON) Then
-                            strTmpHtml = strTmpHtml & "<TD><Font size = 2 >" & IIf(Trim(CType(rsSamp("PlanSndRecDt"), String)) = "01/01/1900", "", Trim(CType(rsSamp("ActReqDelDt"), String))) & " &nbsp;</Font></TD>"
+                            strTmpHtml = strTmpHtml & "<TD><Font size = 2 >" & IIf(Trim(CType(rsSamp("ActReqDelDt"), String)) = "01/01/1900", "", Trim(CType(rsSamp("ActReqDelDt"), String))) & " &nbsp;</Font></TD>"
                         End If
                         If CLBfabric.GetItemChecked(COLSHIPMODE) Then
                             strTmpHtml = strTmpHtml & "<TD Align  =  Right><Font size = 2 >" & Format(Val(rsSamp("Ordered")), "#0.00") & " &nbsp;</Font></TD>"
@@ -425,12 +427,12 @@ Partial Public Class FrmReportSelNew
 
                         End If
                     End If
-                    If CLBfabric.GetItemChecked(8) = True Or CLBfabric.GetItemChecked(9) = True Then
-                        If CLBfabric.GetItemChecked(8) = True Then
+                    If CLBTrim.GetItemChecked(8) = True Or CLBTrim.GetItemChecked(9) = True Then
+                        If CLBTrim.GetItemChecked(8) = True Then
                             TmptrmHead = TmptrmHead & "<TD Width=80 border = 1 align = Center" & " Colspan = " & actt1.ToString & "><Font   face=verdana Color=black size=0.1cm align = center><B><Center>Po Plan</Center></B></TD>"
                         End If
                         If Trim(ReportTag) = "PPS" Then
-                            If CLBfabric.GetItemChecked(9) = True Then
+                            If CLBTrim.GetItemChecked(9) = True Then
                                 TmptrmHead = TmptrmHead & "<TD Width=80 align = Center" & " Colspan = " & actts1.ToString & "><Font   face=verdana Color=black size=0.1cm ><B><Center>Actual</Center></B></TD>"
                             End If
                         End If
@@ -449,10 +451,12 @@ Partial Public Class FrmReportSelNew
                     End If
                 End If
                 TmptrmHead = TmptrmHead & "</TR>"
-                ' As with fabric, this becomes the two-row header only when a trim sub-column
-                ' exists. Otherwise it is empty and the trims table gets no header row.
+                ' As with fabric, this is the two-row header with the trim sub-columns, or the
+                ' first header row followed by an empty second row when none is chosen.
                 If Trim(TmptrmActHead).Length > 0 Then
                     TmptrmActHead = TmptrmHead & "<tr>" & TmptrmActHead & "</tr>"
+                Else
+                    TmptrmActHead = TmptrmHead & "<tr></tr>"
                 End If
                 strTmpHtml = strTmpHtml & "<BR>"
                 strTmpHtml = strTmpHtml & "<center><font face ='Courier New' size=2><b>Trims Planning</b></font></center>"
@@ -493,7 +497,7 @@ Partial Public Class FrmReportSelNew
                         strTmpHtml = strTmpHtml & " <TD Align = Center Width = 75><Font size = 2 >" & IIf(Trim(CType(rsTrim("PoDeptRcdDt"), String)) = "01/01/1900", "", Trim(CType(rsTrim("PoDeptRcdDt"), String))) & " &nbsp;</Font></TD>"
                     End If
                     If CLBTrim.GetItemChecked(7) = True Then
-                        strTmpHtml = strTmpHtml & " <TD Align = Center Width = 75><Font size = 2 >" & IIf(Trim(CType(rsTrim("PoDeptRcdDt"), String)) = "01/01/1900", "", Trim(CType(rsTrim("SpecReqDt"), String))) & " &nbsp;</Font></TD>"
+                        strTmpHtml = strTmpHtml & " <TD Align = Center Width = 75><Font size = 2 >" & IIf(Trim(CType(rsTrim("SpecReqDt"), String)) = "01/01/1900", "", Trim(CType(rsTrim("SpecReqDt"), String))) & " &nbsp;</Font></TD>"
                     End If
 
                     If CLBTrim.GetItemChecked(8) = True Then
@@ -527,7 +531,7 @@ Partial Public Class FrmReportSelNew
                         ' The PO delivery date and the quantity columns appear only under
                         ' "PPS", matching the trim header.
                         If CLBTrim.GetItemChecked(COLSEASON) Then
-                            strTmpHtml = strTmpHtml & "<TD><Font size = 2 >" & IIf(Trim(CType(rsTrim("PlanSndRecDt"), String)) = "01/01/1900", "", Trim(CType(rsTrim("ActReqDelDt"), String))) & " &nbsp;</Font></TD>"
+                            strTmpHtml = strTmpHtml & "<TD><Font size = 2 >" & IIf(Trim(CType(rsTrim("ActReqDelDt"), String)) = "01/01/1900", "", Trim(CType(rsTrim("ActReqDelDt"), String))) & " &nbsp;</Font></TD>"
                         End If
 
                         If CLBTrim.GetItemChecked(COLSHIPMODE) Then
