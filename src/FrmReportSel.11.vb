@@ -42,10 +42,10 @@ Partial Public Class FrmReportSel
             If Not Trim(txtNewCompany.Text) = "" Then
                 strRemarks = "OldCompany:" & txtCompany.Text & " NewCompany:" & txtNewCompany.Text
             End If
-            ' If both a new company and a new buyer are entered, this assignment replaces the
-            ' company text, so only the buyer change reaches Remarks.
+            ' If both a new company and a new buyer are entered, the buyer change is appended to
+            ' the company text, so Remarks keeps both.
             If Not Trim(txtNewBuyer.Text) = "" Then
-                strRemarks = "OldBuyer:" & txtBuyerName.Text & " NewBuyer:" & txtNewBuyer.Text
+                strRemarks = strRemarks & " OldBuyer:" & txtBuyerName.Text & " NewBuyer:" & txtNewBuyer.Text
             End If
             Hrow.Item("Remarks") = Trim(strRemarks)
             Hrow.Item("FormName") = "Color Transfer "

@@ -41,9 +41,9 @@ Partial Public Class FrmReportSelNew
             ro("TranDesc") = "IPONO:" & TxtIpono.Text & "   OrderNo:" & TxtOrderNo.Text
             StrRemarks = ""
             If Trim(txtNewCompany.Text) <> "" Then StrRemarks = "OldCompany:" & txtCompany.Text & " NewCompany:" & txtNewCompany.Text
-            ' When both a new company and a new buyer are filled, this overwrites the company text
-            ' and only the buyer change is kept in Remarks.
-            If Trim(txtNewBuyer.Text) <> "" Then StrRemarks = "OldBuyer:" & txtBuyerName.Text & " NewBuyer:" & txtNewBuyer.Text
+            ' When both a new company and a new buyer are filled, the buyer change is appended to
+            ' the company text, so Remarks keeps both.
+            If Trim(txtNewBuyer.Text) <> "" Then StrRemarks = StrRemarks & " OldBuyer:" & txtBuyerName.Text & " NewBuyer:" & txtNewBuyer.Text
 
             ro("Remarks") = Trim(StrRemarks)
             ro("FormName") = "Color Transfer "

@@ -423,13 +423,13 @@ Partial Public Class FrmReportSelNew
             dtrow("TranDesc") = "IPONO:" & TextBoxIponoNew.Text & "   OrderNo:" & TextBoxOrdernoNew.Text
             Dim StrDes As String
             StrDes = ""
-            ' When both fields are filled, the second assignment replaces this text, so Remarks
-            ' keeps only the buyer part.
+            ' When both fields are filled, the second part is appended to this text, so Remarks
+            ' keeps both parts.
             If Not Trim(TextBoxColorOld.Text) = "" Then
                 StrDes = "OldCompany:" & TextBoxComanyNew.Text & " NewCompany:" & TextBoxColorOld.Text
             End If
             If Not Trim(TextBoxColorNew.Text) = "" Then
-                StrDes = "OldBuyer:" & txtBuyerName.Text & " NewBuyer:" & TextBoxColorNew.Text
+                StrDes = StrDes & " OldBuyer:" & txtBuyerName.Text & " NewBuyer:" & TextBoxColorNew.Text
             End If
             dtrow("Remarks") = Trim(StrDes)
             dtrow("FormName") = "Color Transfer "
