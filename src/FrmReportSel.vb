@@ -22,7 +22,7 @@ Partial Public Class FrmReportSel
     Dim Tar(5), Act(5) As Double
 #Region "Function -- Get Sewing Date Bettween Selected period"
     Function GetSewingDates(ByVal F As Date, ByVal T As Date) As String()
-        Dim diff As TimeSpan = T.Subtract(F)
+        Dim diff As TimeSpan = T.Date.Subtract(F.Date)
         Dim X(diff.Days) As String
         Dim dt As Date
         Dim SundayCt, WorkingDays As Integer

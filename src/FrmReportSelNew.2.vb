@@ -12,7 +12,7 @@ Partial Public Class FrmReportSelNew
     ''' Returns one "MMM-dd" label per non-Sunday day from F to T.
     ''' </summary>
     Public Function GetSewingDates(ByVal F As Date, ByVal T As Date) As String()
-        Dim ts As TimeSpan = T.Subtract(F)
+        Dim ts As TimeSpan = T.Date.Subtract(F.Date)
         Dim ArrDays(ts.Days) As String
         Dim I, J, K As Integer
         Dim tmpDay As Date
