@@ -189,7 +189,7 @@ Partial Public Class FrmReportSel
                 For i = CLBTrim.Items.Count To (CLBTrim.Items.Count + CLBTpoPlan.Items.Count) - 1
                     CLBTpoPlan.SetItemChecked(i - CLBTrim.Items.Count, myds.Tables(0).Rows(1).Item(i))
                 Next i
-                For i = CLBfabric.Items.Count + CLBFpoPlan.Items.Count To (CLBfabric.Items.Count + CLBFpoPlan.Items.Count) + CLBfActual.Items.Count - 1
+                For i = CLBTrim.Items.Count + CLBTpoPlan.Items.Count To (CLBTrim.Items.Count + CLBTpoPlan.Items.Count) + CLBTactual.Items.Count - 1
                     CLBTactual.SetItemChecked(i - (CLBTrim.Items.Count + CLBTpoPlan.Items.Count), myds.Tables(0).Rows(1).Item(i))
                 Next i
             Else

@@ -299,7 +299,7 @@ Exit_From:
                     CLBTpoPlan.SetItemChecked(i - CLBTrim.Items.Count, dsImp.Tables(0).Rows(1).Item(i))
 
                 Next
-                For i = CLBfabric.Items.Count + CLBFpoPlan.Items.Count To CLBfabric.Items.Count + CLBFpoPlan.Items.Count + (CLBfActual.Items.Count - 1)
+                For i = CLBTrim.Items.Count + CLBTpoPlan.Items.Count To CLBTrim.Items.Count + CLBTpoPlan.Items.Count + (CLBTactual.Items.Count - 1)
                     CLBTactual.SetItemChecked(i - (CLBTrim.Items.Count + CLBTpoPlan.Items.Count), dsImp.Tables(0).Rows(1).Item(i))
 
                 Next
@@ -309,7 +309,8 @@ Exit_From:
             End If
 
         Catch ex As Exception
-
+            MsgBox("Default settings loaded", MsgBoxStyle.Critical, Me.Text)
+            DefaultSet()
         End Try
     End Sub
 
