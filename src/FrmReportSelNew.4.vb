@@ -284,8 +284,11 @@ Partial Public Class FrmReportSelNew
             IPOType = clsIPO.IPOHelp(Trim(Me.TxtIpono.Text), StrAppend, False, True, False, 1)
         End If
         If IPOType.Ret = False Then Exit Sub
-        ' Only the style is copied back and the order tag stays unset. The guard above therefore
-        ' does not block a later lookup.
+        ' The IPO number, order number, order id and style are copied back. The order tag then
+        ' makes the guard above skip a later lookup until it is cleared.
+        Me.TxtIpono.Text = Val(IPOType.Ipono)
+        Me.TxtOrderNo.Text = Trim(IPOType.OrderNo)
+        Me.TxtOrderNo.Tag = Val(IPOType.Orderid)
         Me.TxtStyle.Text = Trim(IPOType.Style)
         ' Cost estimate screens reload their data after each pick.
         If Me.Tag = "CE" Then
