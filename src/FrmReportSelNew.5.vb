@@ -192,10 +192,10 @@ Partial Public Class FrmReportSelNew
     ''' Worked example: tbftp 100, overhead 5, rejection 2, interest 3 (percent of tbftp) give 5 + 2
     ''' + 3; other expense 4 and freight 6 are added as amounts, so tbOc is 20 and tbNetTot is 120.
     ''' Profit 10% of 120 is 12. Commission 5% is taken on 132 (total plus profit), giving 6.6, so
-    ''' tbgcost is 138.6. Non-numeric text counts as 0 through Val. tbExp and tbfr are read here but
-    ''' are not in the Handles list, so editing only those two does not recompute.
+    ''' tbgcost is 138.6. Non-numeric text counts as 0 through Val. tbExp and tbfr are read here and
+    ''' are in the Handles list, so editing only those two also recomputes.
     ''' </summary>
-    Private Sub tbOvrhd_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbOvrhd.TextChanged, tbRej.TextChanged, tbIntr.TextChanged, tbpro.TextChanged, tbcom.TextChanged, tbftp.TextChanged
+    Private Sub tbOvrhd_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbOvrhd.TextChanged, tbRej.TextChanged, tbIntr.TextChanged, tbpro.TextChanged, tbcom.TextChanged, tbftp.TextChanged, tbExp.TextChanged, tbfr.TextChanged
         Dim c1 As Double
         Dim amt As Double
         Dim sum As Double
