@@ -79,8 +79,7 @@ Partial Public Class FrmReportSelNew
 
                 ' Column 5's CellTag holds the row's OrderId and column 1 holds its check value (1
                 ' ticked, 0 not). Each ticked row is set Closed = 'Y' and each unticked row 'N'. A
-                ' row with a zero OrderId ends the handler at once, so later rows stay unchanged
-                ' and no message is shown.
+                ' row with a zero OrderId is skipped.
                 For intRow = 1 To AxfpSpreadOrderReview.MaxRows
                     AxfpSpreadOrderReview.Row = intRow
                     AxfpSpreadOrderReview.Col = 5
@@ -93,7 +92,7 @@ Partial Public Class FrmReportSelNew
                         strSql = "Update tblOrderDtl set Closed  = " & IIf(Val(AxfpSpreadOrderReview.Text) = 0, "'N'", "'Y'") & " Where 1=1 "
                     Else
                         strOrderCriteria = ""
-                        Exit Sub
+                        Continue For
 
                     End If
 
@@ -177,6 +176,7 @@ Partial Public Class FrmReportSelNew
                         strSql = "Update tblOrderDtl set Cancelled  = " & IIf(Val(AxfpSpreadOrderReview.Text) = 0, "'N'", "'Y'") & " Where 1=1 "
                     Else
                         strOrderCriteria = ""
+                        Continue For
                     End If
 
                     strOrderId = objService.ExecuteQuery(strSql & strOrderCriteria).OuterXml
