@@ -187,7 +187,6 @@ Partial Public Class FrmReportSelNew
         Dim HdrCount As Integer = 0
 
         sb.Append("<table border = 1 cellspacing = 0 width=600 bordercolorlight = gray bordercolordark = white>")
-        sb.Append("<tr>")
         ' A nonzero Tag marks a field that was filtered on. It is shown here, and its column is
         ' left out of the grid because every row would hold the same value.
         If Val(txtCompany.Tag) <> 0 Then
