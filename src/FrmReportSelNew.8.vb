@@ -43,13 +43,13 @@ Partial Public Class FrmReportSelNew
         ' not from the data.
         SRecon = SRecon & "<tr><td   " & Fld & " align = right><b>" & FontName & "Date: " & Now.ToShortDateString & "</font></b></td></tr>"
         SRecon = SRecon & "</table>"
+        ' Opens the outer two-column layout. The left cell holds the style, fabric and garment
+        ' blocks; the right cell starts once the garment block is done.
+        SRecon = SRecon & "<table border = 0 width = 1000>"
+        SRecon = SRecon & "<tr><td " & Fld & "   align=left valign=top>"
         ' A block whose table exists but has no rows throws on Rows(0) rather than being skipped.
         If Ds.Tables.Contains("Style") Then
             StyleRow = Ds.Tables("Style").Rows(0)
-            ' Opens the outer two-column layout. The left cell holds the style, fabric and garment
-            ' blocks; the right cell starts once the garment block is done.
-            SRecon = SRecon & "<table border = 0 width = 1000>"
-            SRecon = SRecon & "<tr><td " & Fld & "   align=left valign=top>"
             SRecon = SRecon & "<br><table width = 450 border = 1 cellspacing = 0 bordercolorlight = gray bordercolordark = white " & _
                         "width = 300>"
             SRecon = SRecon & "<tr><td   " & Fld & "   " & Fld & " colspan = 3 align = center><b>" & FontName & "STYLE DETAILS</font></td></b></tr>"
@@ -123,7 +123,7 @@ Partial Public Class FrmReportSelNew
             SRecon = SRecon & "<tr><td   " & Fld & " colspan = 3 align = center><b>" & FontName & "SHIPMENT PERFORMANCE</font></b></td></tr>"
             SRecon = SRecon & "<tr><td   " & Fld & " width = 10% align = center>" & FontName & "28</td><td   " & Fld & " width = 60%>" & FontName & "Buyer Delivery Date</font></td><td   " & Fld & " width = 30% align = right>" & FontName & ShipmentRow.Item("SBDT") & "</font></td></tr>"
             SRecon = SRecon & "<tr><td   " & Fld & " align = center>" & FontName & "29</td><td " & Fld & " >" & FontName & "Actual Ship Date</font></td><td   " & Fld & " align = right>" & FontName & ShipmentRow.Item("SADT") & "</font></td></tr>"
-            SRecon = SRecon & "<tr><td   " & Fld & " align = center>" & FontName & "30</td><td " & Fld & " >" & FontName & "<b>No of Days Delayed</b></font></td><td   " & Fld & " align = right><B>" & FontName & ShipmentRow.Item("SDD") & "%</font></B></td></tr>"
+            SRecon = SRecon & "<tr><td   " & Fld & " align = center>" & FontName & "30</td><td " & Fld & " >" & FontName & "<b>No of Days Delayed</b></font></td><td   " & Fld & " align = right><B>" & FontName & ShipmentRow.Item("SDD") & "</font></B></td></tr>"
 
             SRecon = SRecon & "<tr><td   " & Fld & " align = center>" & FontName & "31</td><td " & Fld & " >" & FontName & "Fabric Lead Time Planned</font></td><td   " & Fld & " align = right>" & FontName & ShipmentRow.Item("SFLTP") & "</font></td></tr>"
             SRecon = SRecon & "<tr><td   " & Fld & " align = center>" & FontName & "32</td><td " & Fld & " >" & FontName & "Fabric Lead Time Actual</font></td><td   " & Fld & " align = right>" & FontName & ShipmentRow.Item("SFLTA") & "</font></td></tr>"
