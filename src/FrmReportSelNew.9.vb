@@ -42,7 +42,7 @@ Partial Public Class FrmReportSelNew
         If Not (StrIpO = 0) Then
             strCriteria = strCriteria & "  and O.IpoNo = " & Val(CStr(StrIpO)) & " "
         End If
-        If Not (StrBuyer.Length = 0) Then
+        If Not (Strstyle.Length = 0) Then
             ' Doubling single quotes keeps a style such as 10'S inside one SQL string literal.
             strCriteria = strCriteria & "  And O.Style  = '" & Replace(Trim(Strstyle), "'", "''") & "'  "
         End If
@@ -365,6 +365,8 @@ Partial Public Class FrmReportSelNew
         Catch ex As Exception
             ' The cursor is reset only on failure; the success path leaves it unchanged.
             Cursor = Cursors.Default
+            If sw IsNot Nothing Then sw.Close()
+            If fs IsNot Nothing Then fs.Close()
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
 
