@@ -47,6 +47,7 @@ Public Class FrmSizeMst
 
     Private Sub Init()
         OpType = ""
+        BoolChkStatus = False
         ClearGrid()
         LabelTrackChanges.Tag = ""
         Retrieve()
@@ -77,7 +78,7 @@ Public Class FrmSizeMst
             grddetails.SetActiveCell(COLSIZE, 1)
             grddetails.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
         End Try
 
     End Sub
@@ -128,7 +129,7 @@ Public Class FrmSizeMst
                     .Columns.Add("OPType", Type.GetType("System.String"))
                 End With
                 'Insert NewElement
-                OpType = "New"
+                OpType = If(Val(txtSize.Tag) = 0, "New", "Edit")
                 Dim Dr_New As DataRow
                 Dr_New = DT.NewRow()
                 Dr_New("SizeId") = Val(txtSize.Tag)
@@ -137,6 +138,7 @@ Public Class FrmSizeMst
                 Dr_New("OpType") = Trim(OpType)
                 DT.Rows.Add(Dr_New)
                 ds.Tables.Add(DT)
+                co.Dispose()
                 co = New WovenServ.WovenService
                 StrXML = co.bSizeSave(GetXMLDoc(ds))
             End If
@@ -173,11 +175,13 @@ Public Class FrmSizeMst
                     DT.Rows.Add(Dr_Exists)  'Add the row to the Table
                 Next
                 ds.Tables.Add(DT)   'Add the table to the dataset
+                co.Dispose()
                 co = New WovenServ.WovenService
                 StrXML = co.bSizeSave(GetXMLDoc(ds))
             End If
 
         Catch ex As Exception
+            co.Dispose()
             Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
             Exit Sub
