@@ -130,6 +130,7 @@ Partial Public Class FrmTrackReport
         StrColWidth(1) = 120
         StrCond = ""
         PrintValidate()
+        StrCond = Replace(StrCond, " And UserID ", " And U.UserID ")
 
         ' StrCond comes from PrintValidate, so the task list is narrowed by the filters already
         ' chosen.
@@ -203,10 +204,12 @@ Partial Public Class FrmTrackReport
             Dim ret As System.Windows.Forms.DialogResult = frm.ShowDialog()
             If ret <> Windows.Forms.DialogResult.OK Or ret = Windows.Forms.DialogResult.None Then Exit Sub
         End If
-        ' These lines run even when PopulateControls returns False, so HelpDT must already hold a
-        ' row here.
-        txtTaskName.Text = HelpDT.Rows(0).Item("TrackName")
-        txtTaskName.Tag = HelpDT.Rows(0).Item("TrackID")
+        ' The row-count guard is needed because this point is also reached when PopulateControls
+        ' returns False.
+        If HelpDT.Rows.Count <> 0 Then
+            txtTaskName.Text = HelpDT.Rows(0).Item("TrackName")
+            txtTaskName.Tag = HelpDT.Rows(0).Item("TrackID")
+        End If
     End Sub
 
     ''' <summary>
@@ -293,6 +296,8 @@ Partial Public Class FrmTrackReport
         dtpActualTo.Value = Today
         dtpPlannedFrom.Value = Today
         DtpPlannedTo.Value = Today
+        chkActualDt.Checked = False
+        chkPlannedDt.Checked = False
         tbUser.Tag = ""
         tbUser.Text = ""
         tbStyle.Text = ""
@@ -352,10 +357,9 @@ Partial Public Class FrmTrackReport
 
     ''' <summary>
     ''' Activated fires every time the form regains focus, including when a modal help dialog
-    ''' closes. Init then runs again and resets every filter.
+    ''' closes. Init runs once from Load, so the chosen filters are kept here.
     ''' </summary>
     Private Sub FrmTrackReport_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-        Init()
 
     End Sub
 
@@ -445,8 +449,8 @@ Partial Public Class FrmTrackReport
     ''' <summary>
     ''' Blanks repeated values in place so a grouped report shows each value only at its first row.
     ''' For each row the key columns in sdr are checked from left to right. A column equal to the
-    ''' previous kept value is set to " ". The first column that differs stores its new value and
-    ''' ends the check, so the columns after it are left as they are. Example with keys (Buyer,
+    ''' previous kept value is set to " ". The first column that differs stores its new value, and
+    ''' the columns after it store theirs and are left as they are. Example with keys (Buyer,
     ''' Garment) and rows (A,X),(A,X),(A,Y),(B,Y): the result is (A,X),( , ),( ,Y),(B,Y).
     ''' </summary>
     Private Sub SupressDuplicates(ByRef dt As DataTable, ByVal sdr() As Integer)
@@ -462,12 +466,13 @@ Partial Public Class FrmTrackReport
         For i As Int32 = 0 To dt.Rows.Count - 1
             Dim dr As DataRow
             dr = dt.Rows(i)
+            Dim blnChanged As Boolean = False
             For j As Int32 = 0 To sdr.Length - 1
-                If strArr(j) = Trim(dr.Item(sdr(j))) Then
+                If Not blnChanged And strArr(j) = Trim(dr.Item(sdr(j))) Then
                     dr.Item(sdr(j)) = " "
                 Else
                     strArr(j) = dr.Item(sdr(j))
-                    Exit For
+                    blnChanged = True
                 End If
             Next
             dr = Nothing
@@ -533,15 +538,15 @@ Partial Public Class FrmTrackReport
 
 
         If chkActualDt.Checked Then
-            ' The picker's DateTime is written in its default current-culture text form, then
+            ' The picker's DateTime is written as yyyyMMdd in the invariant culture, then
             ' given to SQL convert with style 103.
-            StrCond = StrCond & " And ActualDt between convert(Varchar(10),'" & dtpActualFrom.Value & "',103)"
-            StrCond = StrCond & "And convert(Varchar(10),'" & dtpActualTo.Value & "',103)"
+            StrCond = StrCond & " And ActualDt between convert(Varchar(10),'" & dtpActualFrom.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "',103)"
+            StrCond = StrCond & "And convert(Varchar(10),'" & dtpActualTo.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "',103)"
         End If
 
         If chkPlannedDt.Checked Then
-            StrCond = StrCond & " And PlannedDt between convert(Varchar(10),'" & dtpPlannedFrom.Value & "',103)"
-            StrCond = StrCond & "And convert(Varchar(10),'" & DtpPlannedTo.Value & "',103)"
+            StrCond = StrCond & " And PlannedDt between convert(Varchar(10),'" & dtpPlannedFrom.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "',103)"
+            StrCond = StrCond & "And convert(Varchar(10),'" & DtpPlannedTo.Value.ToString("yyyyMMdd", System.Globalization.CultureInfo.InvariantCulture) & "',103)"
         End If
     End Sub
     ''' <summary>
@@ -557,6 +562,7 @@ Partial Public Class FrmTrackReport
     End Sub
 
     Private Sub FrmTrackReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Init()
 
     End Sub
     Private Function Pnl_ena(ByVal ena As Boolean)
