@@ -12,12 +12,17 @@ Partial Public Class FrmTrimSpec
                 Dim dblqty1 As Double, dblests2 As Double
                 Dim ll As Integer
                 If ChkInsert.Checked = True Then
-                    ' Insert mode opens space for every dataset row at the active row. MaxRows is
+                    ' Insert mode opens space for every dataset row with a positive OrdQty at the
+                    ' active row. MaxRows is
                     ' enlarged first so the inserted block fits. Append mode instead grows MaxRows
                     ' one written row at a time.
                     Introw = .ActiveRow
-                    .MaxRows = .MaxRows + ds.Tables(0).Rows.Count
-                    .InsertRows(Introw, ds.Tables(0).Rows.Count)
+                    Dim IntIns As Integer = 0
+                    For r2 As Integer = 0 To ds.Tables(0).Rows.Count - 1
+                        If Val(ds.Tables(0).Rows(r2).Item("OrdQty")) > 0 Then IntIns = IntIns + 1
+                    Next
+                    .MaxRows = .MaxRows + IntIns
+                    If IntIns > 0 Then .InsertRows(Introw, IntIns)
                     .Row = .ActiveRow
                 Else
                     Introw = .MaxRows + 1

@@ -252,12 +252,16 @@ Partial Public Class FrmTrimSpecification
             dblUomrate = 0
             ' A dataset with no tables adds nothing and leaves the grid unchanged.
             If LCODS.Tables.Count = 0 Then Exit Function
-            ' Insert mode makes room for every source row up front, at the active row. The loop
-            ' then moves .Row only past the rows it fills.
+            ' Insert mode makes room up front, at the active row, for every source row with a
+            ' positive order quantity. The loop then moves .Row only past the rows it fills.
             If ChkInsert.Checked = True Then
                 lngRow = .ActiveRow
-                .MaxRows = .MaxRows + LCODS.Tables(0).Rows.Count
-                .InsertRows(lngRow, LCODS.Tables(0).Rows.Count)
+                Dim IntIns As Integer = 0
+                For i = 0 To LCODS.Tables(0).Rows.Count - 1
+                    If Val(LCODS.Tables(0).Rows(i).Item("OrdQty")) > 0 Then IntIns = IntIns + 1
+                Next
+                .MaxRows = .MaxRows + IntIns
+                .InsertRows(lngRow, IntIns)
                 ' After InsertRows, filling starts at the active row, which is now the first of
                 ' the new blank rows.
                 .Row = .ActiveRow
