@@ -39,6 +39,8 @@ Partial Public Class FrmTrimSpec
             If (e.keyCode = Keys.F2 Or e.keyCode = ColAllow) And .ActiveCol = ColNomVendor Then
                 Introw = .ActiveRow
                 ind = ColNomVendor
+                .Row = Introw
+                .Col = ColNomVendor
                 ' A vendor id already stored in the cell tag blocks the lookup. KeyUp clears the
                 ' tag once the cell text is emptied, which allows the lookup again.
                 If Val(.CellTag) > 0 Then Exit Sub
@@ -269,10 +271,9 @@ Partial Public Class FrmTrimSpec
                 Dim ItemType As String
                 ItemType = Trim(.Text)
                 .Col = ColDivide
-                ' Assigning the Double from Val to a Long rounds it, so ConvCalc gets a whole
-                ' number (2.5 becomes 2). The Divide column further down keeps the unrounded grid
-                ' value.
-                Dim lngDivide As Long
+                ' ConvCalc gets the grid value unrounded, the same value the Divide column further
+                ' down keeps.
+                Dim lngDivide As Double
                 lngDivide = Val(.Text)
                 Dim ItemDtlRow As DataRow
                 ItemDtlRow = dtMst.NewRow()
@@ -429,16 +430,21 @@ Partial Public Class FrmTrimSpec
                         ' The deletions, the update call and BOM regeneration run only after that.
                         If (strResult.IndexOf("Error:") >= 0) Then
                             MsgBox(strResult, MsgBoxStyle.Critical, Text)
+                            Me.Cursor = Cursors.Default
+                            Exit Sub
                         Else
                             If Len(DelStr) > 0 Then
                                 ' DelStr ends with one separator that is cut off here, e.g.
                                 ' "12,15," becomes " and Spno in (12,15)".
                                 strDel = VB.Left(DelStr, Len(DelStr) - 1)
                                 strDel = " and Spno in (" & strDel & ")"
-                                Dim sw As New StreamWriter("C:\Out.Txt", True)
-                                ' Add some text to the file.
-                                sw.WriteLine(strDel)
-                                sw.Close()
+                                Try
+                                    Dim sw As New StreamWriter("C:\Out.Txt", True)
+                                    ' Add some text to the file.
+                                    sw.WriteLine(strDel)
+                                    sw.Close()
+                                Catch exLog As Exception
+                                End Try
 
                                 Try
                                     strRetVal = obj.bTrimSpecUpdDel(Val(txtIpono.Tag), "DelOpt", strDel)
@@ -484,6 +490,8 @@ Partial Public Class FrmTrimSpec
                     Catch ex As Exception
                         MsgBox(strResult, MsgBoxStyle.Critical, Me.Text)
                         MsgBox(ex.Message)
+                        Me.Cursor = Cursors.Default
+                        Exit Sub
 
                     End Try
 
@@ -508,10 +516,13 @@ Partial Public Class FrmTrimSpec
                     If Len(DelStr) > 0 Then
                         strDel = VB.Left(DelStr, Len(DelStr) - 1)
                         strDel = " and Spno in (" & strDel & ")"
-                        Dim sw As New StreamWriter("C:\Out.Txt", True)
-                        ' Add some text to the file.
-                        sw.WriteLine(strDel)
-                        sw.Close()
+                        Try
+                            Dim sw As New StreamWriter("C:\Out.Txt", True)
+                            ' Add some text to the file.
+                            sw.WriteLine(strDel)
+                            sw.Close()
+                        Catch exLog As Exception
+                        End Try
 
                         Try
                             strRetVal = obj.bTrimSpecUpdDel(Val(txtIpono.Tag), "DelOpt", strDel)

@@ -26,6 +26,7 @@ Partial Public Class FrmUnitConversion
                 If .ActiveCol = ColNomVendor Then
                     j = CShort(.ActiveRow)
                     I = ColNomVendor
+                    .Row = j : .Col = ColNomVendor
                     If Val(.CellTag) > 0 Then Exit Sub
                     Dim objSearch As New clsGblSearch()
                     Dim objGblType As New clsGblSearch.GenMasterType()
