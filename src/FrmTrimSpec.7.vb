@@ -204,7 +204,7 @@ Partial Public Class FrmTrimSpec
             System.Windows.Forms.Cursor.Current = Cursors.Default
             CboSource.Focus()
         Else
-            System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
+            System.Windows.Forms.Cursor.Current = Cursors.Default
         End If
     End Sub
 
@@ -541,12 +541,13 @@ Partial Public Class FrmTrimSpec
                 ' Both the current order and the repeat order need an id before going on.
                 If Val(txtIpono.Tag) = 0 Or Val(TxtRepeatno.Tag) = 0 Then
                     MsgBox("Please Select Order Properly", MsgBoxStyle.Information, Me.Text)
+                    Cursor.Current = Cursors.Default
                     Exit Sub
                 End If
 
             Else
                 If Val(txtIpono.Tag) = 0 Or Val(TxtRepeatno.Tag) = 0 Then
-
+                    Cursor.Current = Cursors.Default
                     Exit Sub
                 End If
             End If
