@@ -132,7 +132,7 @@ Partial Public Class FrmTrimSpec
     End Sub
 
     Private Sub ChkProcess_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkProcess.CheckedChanged
-        If ChkProcess.Checked = 1 Then
+        If ChkProcess.Checked = True Then
             TxtProcess.Enabled = True
         Else
             TxtProcess.Text = ""
