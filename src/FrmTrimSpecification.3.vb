@@ -178,9 +178,12 @@ Partial Public Class FrmTrimSpecification
     Sub LockOrdered()
         Dim Row As Integer
         Dim Col As Integer
+        Dim ChkCol As Integer = grdTrimDetails.Col
         ' Block mode is switched off while cell types change and turned back on afterwards.
         Call BlockGrid(grdTrimDetails, False)
         With grdTrimDetails
+            For Row = 1 To .MaxRows
+            .Row = Row : .Col = ChkCol
             If Val(.Text) > 0 Then
                 For Col = 1 To .MaxCols
                     If Col = 1 Then
@@ -192,6 +195,7 @@ Partial Public Class FrmTrimSpecification
                     End If
                 Next
             End If
+            Next
         End With
         Call BlockGrid(grdTrimDetails, True)
     End Sub
