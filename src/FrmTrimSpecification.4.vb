@@ -333,7 +333,7 @@ Partial Public Class FrmTrimSpecification
         BtnInsert.Tag = ""
         PanelConsCalc.Visible = False
         TextBoxTotalQty.Text = ""
-        TextBoxQtyPerCtn.Text = "' "
+        TextBoxQtyPerCtn.Text = ""
         TextBoxEstQty.Text = ""
         TextBoxTotalQty1.Text = ""
         TextBoxCalculatedCons.Text = ""
