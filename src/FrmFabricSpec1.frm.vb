@@ -430,8 +430,7 @@ Partial Public Class FrmFabricSpec1
                 clsGen = New clsGblSearch()
                 grd = New clsGblSearch.GenMasterType
                 strCondition = strCondition & " And AccType in ('F')"
-                ' The search text comes from the header supplier box, not from the grid cell.
-                grd = clsGen.GeneralMaster(strCondition, "Suppliers", Trim(Me.txtSupplier.Text))
+                grd = clsGen.GeneralMaster(strCondition, "Suppliers", Trim(.Text))
                 .Row = AccRow
                 .Col = ColSupplier
                 .Text = Trim(grd.AccName)

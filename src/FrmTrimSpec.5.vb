@@ -388,7 +388,7 @@ Partial Public Class FrmTrimSpec
 
 
     Private Sub lblDesign_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblDesign.Click
-        If LstDesign.Enabled = False Then Exit Sub
+        If LstDesign.Enabled = False Or LstDesign.Items.Count = 0 Then Exit Sub
         ' Clicking the label checks every item, or unchecks every item if the first is already
         ' checked. The first item decides the direction for the whole list.
         If LstDesign.GetItemChecked(0) = True Then
@@ -407,7 +407,7 @@ Partial Public Class FrmTrimSpec
 
     End Sub
     Private Sub lblSize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblSize.Click
-        If LstSize.Enabled = False Then Exit Sub
+        If LstSize.Enabled = False Or LstSize.Items.Count = 0 Then Exit Sub
         If LstSize.GetItemChecked(0) = True Then
             FindSel = False
         Else

@@ -51,7 +51,7 @@ Partial Public Class FrmTrimSpec
                 ' qry is empty before this line, so the lookup filter is only the account type
                 ' condition.
                 qry = qry & " And AccType in ('T','P')"
-                SelID = SelFrm.GeneralMaster(qry, "Suppliers", Trim(txtSupplier.Text))
+                SelID = SelFrm.GeneralMaster(qry, "Suppliers", Trim(.Text))
                 ' Row and column are set again before writing, so the chosen supplier lands in the
                 ' row that was active when the key was pressed. The id goes to the cell tag, which
                 ' Save reads as VendorId.

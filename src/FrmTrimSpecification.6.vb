@@ -100,7 +100,8 @@ Partial Public Class FrmTrimSpecification
             Exit Sub
         Else
             ' The first item's state decides the toggle: if it is ticked, everything is unticked,
-            ' otherwise everything is ticked. An empty list makes GetItemChecked(0) throw.
+            ' otherwise everything is ticked. An empty list leaves the toggle without effect.
+            If LstDesign.Items.Count = 0 Then Exit Sub
             If LstDesign.GetItemChecked(0) = True Then
                 FindSel = False
             Else
@@ -116,6 +117,7 @@ Partial Public Class FrmTrimSpecification
         If LstSize.Enabled = False Then
             Exit Sub
         Else
+            If LstSize.Items.Count = 0 Then Exit Sub
             If LstSize.GetItemChecked(0) = True Then
                 FindSel = False
             Else
@@ -195,6 +197,8 @@ Partial Public Class FrmTrimSpecification
             If (e.keyCode = Keys.F2 Or e.keyCode = Keys.Enter) And .ActiveCol = ColSupplier Then
                 Dim intRow As Short = CShort(.ActiveRow)
                 Dim intCol As Short = CShort(ColSupplier)
+                .Row = intRow
+                .Col = intCol
                 ' A cell that already holds a supplier id is not looked up again until its text is
                 ' cleared (see KeyUpEvent).
                 If Val(.CellTag) > 0 Then Exit Sub
@@ -203,7 +207,7 @@ Partial Public Class FrmTrimSpecification
                 Dim clsObj As New clsGblSearch
                 resAcc = New clsGblSearch.GenMasterType
                 Str += " And AccType in ('T')" 'add cond, for trim additional condition
-                resAcc = clsObj.GeneralMaster(Str, "Suppliers", Trim(txtSupplier.Text))
+                resAcc = clsObj.GeneralMaster(Str, "Suppliers", Trim(.Text))
                 .Row = intRow
                 .Col = ColSupplier
                 .Text = Trim(resAcc.AccName)
@@ -405,7 +409,10 @@ Partial Public Class FrmTrimSpecification
             DsTrim.Tables.Add(DelData)
         End With
 
-        DsTrim.WriteXml("C:\FabSpec27.xml")
+        Try
+            DsTrim.WriteXml("C:\FabSpec27.xml")
+        Catch ex As Exception
+        End Try
         Dim wor As New WovenServ.WovenService
         ResTrim = wor.TrimSpecSave(GetXMLDoc(DsTrim))
         ' An empty reply from the service means success. Any other text is shown as the error, and

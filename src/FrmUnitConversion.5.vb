@@ -293,9 +293,9 @@ Partial Public Class FrmUnitConversion
     End Sub
 
     Private Sub lblDesign_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblDesign.Click
-        If LstDesign.Enabled = False Then Exit Sub
-        ' Toggles every item to the opposite of the first item's state. Index 0 requires the list
-        ' to have at least one item.
+        If LstDesign.Enabled = False Or LstDesign.Items.Count = 0 Then Exit Sub
+        ' Toggles every item to the opposite of the first item's state. An empty list is left as
+        ' it is.
         If LstDesign.GetItemChecked(0) Then
             FindSel = False
         Else
@@ -312,7 +312,7 @@ Partial Public Class FrmUnitConversion
     End Sub
 
     Private Sub lblSize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblSize.Click
-        If LstSize.Enabled = False Then Exit Sub
+        If LstSize.Enabled = False Or LstSize.Items.Count = 0 Then Exit Sub
         If LstSize.GetItemChecked(0) Then
             FindSel = False
         Else

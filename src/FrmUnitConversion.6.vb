@@ -32,7 +32,7 @@ Partial Public Class FrmUnitConversion
                     Dim objGblType As New clsGblSearch.GenMasterType()
                     Dim StrCond As String = ""
                     StrCond = StrCond + " And AccType in ('T','P')"
-                    objGblType = objSearch.GeneralMaster(StrCond, "Suppliers", Trim(txtSupplier.Text))
+                    objGblType = objSearch.GeneralMaster(StrCond, "Suppliers", Trim(.Text))
                     .Row = j : .Col = ColNomVendor
                     .Text = Trim(objGblType.AccName)
                     .CellTag = Val(objGblType.AccId)
