@@ -105,7 +105,7 @@ Partial Public Class FrmTrimSpecification
 
                 txtUOMRate.Text = Trim(TrimInfo.RateUOM)
                 txtUOMRate.Tag = Val(TrimInfo.RateUOMID)
-                txtrate.Text = Val(TrimInfo.Rate)
+                txtrate.Text = Format(Val(TrimInfo.Rate), "#0.00")
                 CboSource.Text = Trim(TrimInfo.Source)
                 txtcurrency.Text = Trim(TrimInfo.Currency)
                 txtRemarks.Text = Trim(TrimInfo.Remarks)
@@ -186,7 +186,11 @@ Partial Public Class FrmTrimSpecification
             ' example, a total of 1000 at 24 per carton gives 1000/24 = 41.67, which rounds up to
             ' 42 cartons, so consumption is 42/1000 = 0.042.
             TextBoxEstQty.Text = CLng(Math.Round(Math.Ceiling(Val(dblTotQty / dbcPerCarton)), 0))
-            TextBoxCalculatedCons.Text = Format(Math.Round((Val(TextBoxEstQty.Text) / dblTotQty), 3), "#0.000")
+            If dblTotQty <> 0 Then
+                TextBoxCalculatedCons.Text = Format(Math.Round((Val(TextBoxEstQty.Text) / dblTotQty), 3), "#0.000")
+            Else
+                TextBoxCalculatedCons.Text = ""
+            End If
         Else
             TextBoxEstQty.Text = ""
             TextBoxCalculatedCons.Text = ""
