@@ -70,12 +70,12 @@ Public Class FrmUOMConvert
     End Sub
 
     Private Function Valid_To_Save() As Boolean
-        If Trim(TxtBaseUOM.Text) = "" Then
+        If Trim(TxtBaseUOM.Text) = "" Or Val(TxtBaseUOM.Tag) = 0 Then
             MsgBox("Please Select the BaseUOM ", MsgBoxStyle.Critical, Me.Text)
             If TxtBaseUOM.Enabled = True Then TxtBaseUOM.Focus()
             Call modCommon.ShowError(TxtBaseUOM, "Please Select the BaseUOM")
             Exit Function
-        ElseIf Trim(txtTargetUOM.Text) = "" Then
+        ElseIf Trim(txtTargetUOM.Text) = "" Or Val(txtTargetUOM.Tag) = 0 Then
             MsgBox("Please Select the TargetUOM", MsgBoxStyle.Critical, Me.Text)
             If txtTargetUOM.Enabled = True Then txtTargetUOM.Focus()
             Call modCommon.ShowError(txtTargetUOM, "Please Select the TargetUOM")
@@ -85,9 +85,14 @@ Public Class FrmUOMConvert
             If txtValue.Enabled = True Then txtValue.Focus()
             Call modCommon.ShowError(txtValue, "Please Enter the VAlue Desc")
             Exit Function
+        ElseIf Not IsNumeric(Trim(txtValue.Text)) Then
+            MsgBox("Please Enter a Numeric Value", MsgBoxStyle.Critical, Me.Text)
+            If txtValue.Enabled = True Then txtValue.Focus()
+            Call modCommon.ShowError(txtValue, "Please Enter a Numeric Value")
+            Exit Function
         End If
-        ' Each early Exit Function above leaves the result at the Boolean default, False. Only the
-        ' unit text is checked here, not the id in its Tag.
+        ' Each early Exit Function above leaves the result at the Boolean default, False. Both the
+        ' unit text and the id in its Tag are checked here.
         Valid_To_Save = True
 
 
@@ -110,6 +115,7 @@ Public Class FrmUOMConvert
         If Trim(ErrDesc) = "" Then
             ' Record history before Init, because Init clears the base unit text, OpType and the
             ' track-changes note that HistorySave reads.
+            OpType = "Delete"
             Call HistorySave()
             MsgBox("Record Deleted", MsgBoxStyle.Information, Me.Text)
         Else
@@ -326,14 +332,19 @@ Public Class FrmUOMConvert
     End Sub
 
     Private Sub TxtBaseUOM_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtBaseUOM.TextChanged
-        ' Clearing the box drops the stale unit id; the target box does the same on KeyUp.
-        If Trim(TxtBaseUOM.Text) = "" Then
+        ' Clearing the box, or typing in it in New mode, drops the stale unit id; the target box
+        ' does the same.
+        If Trim(TxtBaseUOM.Text) = "" Or OpType = "New" Then
             TxtBaseUOM.Tag = 0
         End If
     End Sub
 
     Private Sub txtTargetUOM_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTargetUOM.KeyUp
         If Trim(txtTargetUOM.Text) = "" Then txtTargetUOM.Tag = 0
+    End Sub
+
+    Private Sub txtTargetUOM_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTargetUOM.TextChanged
+        If OpType = "New" Then txtTargetUOM.Tag = 0
     End Sub
 
 
