@@ -20,8 +20,8 @@ Public Class FrmUOMMaster
 
     Private Sub txtUOMCode_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtUOMCode.KeyUp
         ' txtUOMCode.Tag holds the UOM id of the loaded record, and save sends it as UOMId.
-        ' Clearing the code resets it to 0 so the entry is no longer tied to that record.
-        If Trim(txtUOMCode.Text).Length = 0 Then
+        ' Clearing the code outside Edit resets it to 0 so the entry is no longer tied to that record.
+        If Trim(txtUOMCode.Text).Length = 0 And OpType <> "Edit" Then
             txtUOMCode.Tag = 0
         End If
     End Sub
@@ -282,7 +282,7 @@ Public Class FrmUOMMaster
         If e.KeyCode = Keys.F10 Then
 
         End If
-        If e.KeyCode = Keys.F2 Then
+        If e.KeyCode = Keys.F2 And Not (txtUOMCode.Focused Or txtUOMDesc.Focused) Then
             Dim btnArgs As System.Windows.Forms.ToolBarButtonClickEventArgs = New System.Windows.Forms.ToolBarButtonClickEventArgs(tbrGeneral.Buttons(8))
             If tbrGeneral.Buttons(8).Visible = True Then
                 tbrGeneral_ButtonClick(sender, btnArgs)
