@@ -288,7 +288,7 @@ Partial Public Class FrmUnitConversion
                 dvHdr = Val(toDecimal)
                 .Col = ColDivide : .Text = 0
             End If
-            .Col = ColEstQty : .Text = Val(TxtTotqty.Text)
+            .Col = ColEstQty : .Text = dvHdr
             .Col = COlSOurce : .Text = Trim(CboSource.Text)
             .Col = ColTspno : .Text = 0
             .Col = ColProcess : .Text = Trim(TxtProcess.Text)
