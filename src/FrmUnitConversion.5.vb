@@ -23,8 +23,8 @@ Partial Public Class FrmUnitConversion
 
         If ChkInsert.Checked = True Then
             lngrows = GrdSprd.ActiveRow
-            GrdSprd.MaxRows = GrdSprd.MaxRows + Ds.Tables(0).Rows.Count
-            GrdSprd.InsertRows(lngrows, Ds.Tables(0).Rows.Count)
+            GrdSprd.MaxRows = GrdSprd.MaxRows + CountPositiveQty(Ds.Tables(0))
+            GrdSprd.InsertRows(lngrows, CountPositiveQty(Ds.Tables(0)))
             GrdSprd.Row = GrdSprd.ActiveRow
         Else
             lngrows = GrdSprd.MaxRows + 1
@@ -403,7 +403,7 @@ Partial Public Class FrmUnitConversion
                             dblEstQty = Math.Round(dblQty)
                         End If
                     End If
-                    .Col = ColEstQty
+                    .Col = ColEstQty : .Text = CStr(dblEstQty)
 
                 Case 16
             End Select
@@ -439,6 +439,14 @@ Partial Public Class FrmUnitConversion
             .MaxRows = .MaxRows - 1
         End With
     End Sub
+
+    Private Function CountPositiveQty(ByVal dt As DataTable) As Integer
+        Dim n As Integer = 0
+        For Each dr As DataRow In dt.Rows
+            If Val(dr("OrdQty")) > 0 Then n = n + 1
+        Next
+        Return n
+    End Function
 
 
 End Class
