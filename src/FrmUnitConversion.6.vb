@@ -67,6 +67,7 @@ Partial Public Class FrmUnitConversion
 
                         .Row = j1 : .Col = ColCons : Dim Cons As Decimal = Val(.Text)
                         .Col = ColMesUnit : Dim Convval As Decimal = Val(.CellTag)
+                        If Convval = 0 Then Exit Sub
                         .Col = ColQty : Dim Qty As Decimal = Val(.Text) * Cons
                         .Col = ColAllow : Dim Allow As Decimal = Val(.Text)
                         If Allow <> 0 Then Qty += Qty * Allow / 100
@@ -343,10 +344,14 @@ Partial Public Class FrmUnitConversion
                 If Len(DelStr) > 0 Then
                     Dim StrDel As String = Microsoft.VisualBasic.Left(DelStr, Len(DelStr) - 1)
                     StrDel = " and Spno in (" & StrDel & ")"
-                    Dim foo As New IO.StreamWriter("C:\Out.Txt", True)
+                    Try
+                        Using foo As New IO.StreamWriter("C:\Out.Txt", True)
 
-                    foo.WriteLine(StrDel)
-                    foo.Close()
+                            foo.WriteLine(StrDel)
+                            foo.Close()
+                        End Using
+                    Catch ex As Exception
+                    End Try
                     Try
                         Retstr = Ws.bTrimSpecUpdDel(Val(txtIpono.Tag), "DelOpt", StrDel)
                     Catch ex As Exception
