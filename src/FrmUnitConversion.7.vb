@@ -127,7 +127,7 @@ Partial Public Class FrmUnitConversion
             Cursor.Current = Cursors.Default
             CboSource.Focus()
         Else
-            Cursor.Current = Cursors.WaitCursor
+            Cursor.Current = Cursors.Default
         End If
     End Sub
 
@@ -249,6 +249,7 @@ Partial Public Class FrmUnitConversion
 
             Me.Cursor = Cursors.Default
             MsgBox(exp.Message, MsgBoxStyle.Critical, Me.Text)
+            wobjWeb.Dispose()
             Exit Function
         End Try
         Me.Cursor = Cursors.Default
