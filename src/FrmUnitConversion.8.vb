@@ -82,7 +82,7 @@ Partial Public Class FrmUnitConversion
 
 
     Public Function BuyerShortCode(ByVal lngBuyerid As Long) As String
-        Dim strcode, sql As String
+        Dim strcode As String = "", sql As String
         Dim objDs As Object = New DataSet
 
         sql = "Select ShCode from tblbuyerMst where BuyerId=" & Val(lngBuyerid)
@@ -111,7 +111,7 @@ Partial Public Class FrmUnitConversion
     End Sub
 
     Private Sub ChkProcess_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkProcess.CheckedChanged
-        If ChkProcess.Checked = 1 Then
+        If ChkProcess.Checked = True Then
             TxtProcess.Enabled = True
         Else
             TxtProcess.Text = ""
