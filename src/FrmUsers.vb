@@ -176,7 +176,8 @@ Public Class FrmUsers
         Catch ex As Exception
 
         End Try
-        If ds.Tables.Count > 0 Then
+        WovenService.Dispose()
+        If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
         Else
             If Len(Trim(TextMailPassword.Text)) = 0 And Not Optype = "Delete" Then
                 MsgBox("Please Enter E-Mail Id Password", MsgBoxStyle.Critical, Me.Text)
@@ -264,8 +265,8 @@ Public Class FrmUsers
         End If
         UserDr("Mailpassword") = Trim(TextMailPassword.Text)
 
-        UserDr("DeptId") = Trim(txtDept.Tag)
-        UserDr("DesgId") = Trim(txtDesg.Tag)
+        UserDr("DeptId") = Val(txtDept.Tag)
+        UserDr("DesgId") = Val(txtDesg.Tag)
 
         If ChkLCRequstMail.Checked = True Then strLcreqAct = "Y" Else strLcreqAct = "N"
         UserDr("LCRequstActive") = Trim(strLcreqAct.ToString())
@@ -280,6 +281,7 @@ Public Class FrmUsers
         Catch exp As Exception
             Me.Cursor = Cursors.Default
             MsgBox(exp.Message, MsgBoxStyle.Critical, Me.Text)
+            wovenService.Dispose()
             Exit Function
         End Try
         Me.Cursor = Cursors.Default
@@ -296,6 +298,7 @@ Public Class FrmUsers
             Call Init()
         Else
             MsgBox(resxml, MsgBoxStyle.Critical, Me.Text)
+            wovenService.Dispose()
             Exit Function
         End If
         wovenService.Dispose()
@@ -410,6 +413,7 @@ Public Class FrmUsers
         Dim xmldoc As New XmlDocument
 
         xmldoc.LoadXml(WovenService.UserRet(lngUserId).OuterXml)
+        WovenService.Dispose()
         UserDs = New DataSet
         UserDs = cnvtToDs(xmldoc)
 
@@ -610,7 +614,7 @@ Public Class FrmUsers
                 Intcount += 1
             Next
         Catch ex As Exception
-            IdStyleList = ""
+            IdStyleList = ex.Message
         End Try
     End Function
 
