@@ -173,6 +173,7 @@ Public Class FrmTaxMst
             strMsg = objWS.TaxSave(GetXMLDoc(dsTaxTable))
 
         Catch exp As Exception
+            If Not objWS Is Nothing Then objWS.Dispose()
             MsgBox(exp.Message, MsgBoxStyle.Critical, Me.Text)
             Me.Cursor = Cursors.Default
             Exit Sub
@@ -185,6 +186,7 @@ Public Class FrmTaxMst
             ChkSubTax.Checked = False
             Call SubTaxValidate(ChkSubTax.Checked)
         Else
+            objWS.Dispose()
             MsgBox(strMsg, MsgBoxStyle.Critical, Me.Text)
             Me.Cursor = Cursors.Default
             Exit Sub
@@ -212,12 +214,13 @@ Public Class FrmTaxMst
         If strMsg = "" Then
             MsgBox("Record Deleted", MsgBoxStyle.Information, Me.Text)
             Call Clear()
+            ToolbarWhenLoad(tbrGeneral)
         Else
             MsgBox(strMsg, MsgBoxStyle.Critical, Me.Text)
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
-        EnaDis(True)
+        EnaDis(False)
         Me.Cursor = Cursors.Default
     End Sub
 
