@@ -180,7 +180,7 @@ Public Class GRNClose
                 Next
             End With
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
     End Sub
 
@@ -219,6 +219,15 @@ Public Class GRNClose
         End If
         If e.KeyCode = Keys.F2 Or e.KeyCode = Keys.Enter Then
             ChallenHelp()
+        End If
+    End Sub
+
+    Private Sub txtChellanRef_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtChellanRef.TextChanged
+        ' Runs after the text has changed, so an emptied reference also drops the linked GRN.
+        If Len(txtChellanRef.Text) = 0 Then
+            txtChellanRef.Tag = ""
+            txtGRNNo.Text = ""
+            txtGRNNo.Tag = ""
         End If
     End Sub
 End Class
