@@ -93,6 +93,7 @@ Public Class Graph
         strResult = aqueries.ExecuteQuery(qry).OuterXml
 
         BreakupDS = GetDataSet(strResult, "")
+        Return BreakupDS
 
     End Function
 
