@@ -133,6 +133,10 @@ Partial Public Class Form1
         ' rule.
         UserS.Tables(0).Rows(clbUsers.SelectedIndex)("Selected") = clbUsers.GetItemCheckState(clbUsers.SelectedIndex)
     End Sub
+    Private Sub clbUsers_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles clbUsers.ItemCheck
+        ' Records the new tick state of the item being changed, whether or not the selection moves.
+        UserS.Tables(0).Rows(e.Index)("Selected") = (e.NewValue = System.Windows.Forms.CheckState.Checked)
+    End Sub
     Private Sub llblUserOk_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llblUserOk.LinkClicked
         Me.UserListOnClose()
         Me.ResetDetailBindings()
