@@ -46,37 +46,37 @@ Partial Module ModReport
                 If SCompany = "H" Then
                     strTextHtml = strTextHtml + "<TR bordercolordark=White  bordercolorlight=Gray>"
                     strTextHtml = strTextHtml + "<td align=Left Width = 30%><Font Font Size = 2><B>Company</B> </font></td>"
-                    strTextHtml = strTextHtml + "<td align=Left Width = 70%><Font Font Size = 2>" & HtmlText(Trim(rsData.Item("Company"))) & " &nbsp; </font></td>"
+                    strTextHtml = strTextHtml + "<td align=Left Width = 70%><Font Font Size = 2>" & HtmlText(Trim("" & rsData.Item("Company"))) & " &nbsp; </font></td>"
                     strTextHtml = strTextHtml + "</TR>"
                 End If
                 If SBuyer = "H" Then
                     strTextHtml = strTextHtml + "<TR bordercolordark=White  bordercolorlight=Gray>"
                     strTextHtml = strTextHtml + "<td align=Left Width = 30%><Font Font Size = 0.1cm><B>Buyer</B> </font></td>"
-                    strTextHtml = strTextHtml + "<td align=Left Width = 70%><Font Font Size = 0.1cm>" & HtmlText(Trim(rsData.Item("Buyer"))) & " &nbsp; </font></td>"
+                    strTextHtml = strTextHtml + "<td align=Left Width = 70%><Font Font Size = 0.1cm>" & HtmlText(Trim("" & rsData.Item("Buyer"))) & " &nbsp; </font></td>"
                     strTextHtml = strTextHtml + "</TR>"
                 End If
                 If SGarment = "H" Then
                     strTextHtml = strTextHtml + "<TR bordercolordark=White  bordercolorlight=Gray>"
                     strTextHtml = strTextHtml + "<td align=Left Width = 30%><Font Font Size = 0.1cm><B>Garment</B> </font></td>"
-                    strTextHtml = strTextHtml + "<td align=Left Width = 70%><Font Font Size = 0.1cm>" & HtmlText(Trim(rsData.Item("GarmentDesc"))) & " &nbsp; </font></td>"
+                    strTextHtml = strTextHtml + "<td align=Left Width = 70%><Font Font Size = 0.1cm>" & HtmlText(Trim("" & rsData.Item("GarmentDesc"))) & " &nbsp; </font></td>"
                     strTextHtml = strTextHtml + "</TR>"
                 End If
                 If SCountry = "H" Then
                     strTextHtml = strTextHtml + "<TR bordercolordark=White  bordercolorlight=Gray>"
                     strTextHtml = strTextHtml + "<td align=Left Width = 30%><Font Font Size = 0.1cm><B>Country</B> </font></td>"
-                    strTextHtml = strTextHtml + "<td align=Left Width = 70%><Font Font Size = 0.1cm>" & HtmlText(Trim(rsData.Item("Country"))) & " &nbsp; </font></td>"
+                    strTextHtml = strTextHtml + "<td align=Left Width = 70%><Font Font Size = 0.1cm>" & HtmlText(Trim("" & rsData.Item("Country"))) & " &nbsp; </font></td>"
                     strTextHtml = strTextHtml + "</TR>"
                 End If
                 If SUserCode = "H" Then
                     strTextHtml = strTextHtml + "<TR bordercolordark=White  bordercolorlight=Gray>"
                     strTextHtml = strTextHtml + "<td align=Left Width = 30%><Font Font Size = 0.1cm><B>UserName</B> </font></td>"
-                    strTextHtml = strTextHtml + "<td align=Left Width = 70%><Font Font Size = 0.1cm>" & HtmlText(Trim(rsData.Item("UserName"))) & " &nbsp; </font></td>"
+                    strTextHtml = strTextHtml + "<td align=Left Width = 70%><Font Font Size = 0.1cm>" & HtmlText(Trim("" & rsData.Item("UserName"))) & " &nbsp; </font></td>"
                     strTextHtml = strTextHtml + "</TR>"
                 End If
                 If SampleNo = "H" Then
                     strTextHtml = strTextHtml + "<TR bordercolordark=White  bordercolorlight=Gray>"
                     strTextHtml = strTextHtml + "<td align=Left Width = 30%><Font Font Size = 0.1cm><B>Samp No</B> </font></td>"
-                    strTextHtml = strTextHtml + "<td align=Left Width = 70%> <Font Font Size = 0.1cm>" & HtmlText(Trim(rsData.Item("SampNo"))) & " &nbsp; </font></td>"
+                    strTextHtml = strTextHtml + "<td align=Left Width = 70%> <Font Font Size = 0.1cm>" & HtmlText(Trim("" & rsData.Item("SampNo"))) & " &nbsp; </font></td>"
                     strTextHtml = strTextHtml + "</TR>"
                 End If
 
