@@ -127,9 +127,13 @@ Partial Module ModReport
         Dataout.Table = rsd.Tables(0)
         Dataout.AllColumnAlignment = DosPrint.Align.Left
         If Trim(SupName) = "" Then
-            ' With no PO or supplier filter, the columns are PurNo, Supplier, PoDate and so on, so
-            ' index 1 is Supplier.
-            Dataout.ColumnWidth(1) = 20
+            ' With no supplier filter, Supplier is index 1 after PurNo, or index 0 when a single PO
+            ' leaves PurNo out.
+            If Val(lngPoNo) <> 0 Then
+                Dataout.ColumnWidth(0) = 20
+            Else
+                Dataout.ColumnWidth(1) = 20
+            End If
         End If
         Dataout.NewLine()
         Dataout.ColumnAlignment(rsd.Tables(0).Columns.Count - 1) = DosPrint.Align.Right
@@ -240,6 +244,7 @@ Partial Module ModReport
 
         End Select
 
+        ADDFabric = StrFile
     End Function
 
 End Module
