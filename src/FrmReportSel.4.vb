@@ -157,7 +157,7 @@ Partial Public Class FrmReportSel
                         End If
                         MsgBox("Order Closed", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Order Closing")
                         Call Clear()
-            Case "PP" : Call Win_PurchasePlanning(Val(TxtOrderNo.Tag), "PP")
+            Case "PP" : Call Win_PurchasePlanning(Val(TxtIpono.Text), "PP")
             Case "PPS" : Call Win_PurchasePlanningNew(Val(TxtIpono.Text), "PPS")
             Case "RAW" : Call Win_RawMaterial(Trim(CStr(txtCompany.Tag)), Trim(CStr(txtBuyerName.Tag)), Val(TxtIpono.Text), Trim(CStr(TxtOrderNo.Tag)), Trim(TxtStyle.Text), Val(TxtOrderNo.Tag), Trim(CStr(TxtGarment.Tag)))
             Case "ProdPlanStatus" : Call Win_ProductionPlaningReport(TxtOrderNo.Text, Val(TxtOrderNo.Tag), txtCompany.Text, TxtIpono.Text, txtBuyerName.Text, strsd, strdt, TxtStyle.Text, TxtGarment.Text)

@@ -111,7 +111,7 @@ Partial Public Class FrmReportSelNew
                     Clear()
                 End If
             Case "PP"
-                ModReport.Win_PurchasePlanning(Val(TxtOrderNo.Tag), "PP")
+                ModReport.Win_PurchasePlanning(Val(TxtIpono.Text), "PP")
             Case "PPS"
                 Win_PurchasePlanningNew(Val(TxtIpono.Text), "PPS")
 

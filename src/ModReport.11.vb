@@ -40,7 +40,7 @@ Module ModReport
 
                 dsTemp = New DataSet
                 strFinSQL = ""
-                ' lngIpono is matched against OD.OrderId here, not against IPONO. Style 103 turns
+                ' lngIpono is matched against OM.IPONO here. Style 103 turns
                 ' the dates into dd/mm/yyyy text, which the date checks further down compare as
                 ' strings.
                 strFinSQL = " Select Top 1 OD.OrderId,Company,Buyer, OD.OrderNo,OD.Style,OD.ArtNo, " & _
@@ -50,7 +50,7 @@ Module ModReport
                     "tblOrderDtl OD, tblOrderHdr OM,tblCompanyMst C,  tblBuyerMst B, " & _
                     " tblSeasonMst S,tblGarmentMst  G " & _
                     " Where OM.CompanyId=C.CompanyId and OM.BuyerId=B.BuyerId and S.SeasonId=OD.SeasonId " & _
-                    " and G.GarmentId=Od.GarmentId and OM.Ipono = OD.Ipono and OD.OrderId=" & Val(lngIpono)
+                    " and G.GarmentId=Od.GarmentId and OM.Ipono = OD.Ipono and OM.Ipono=" & Val(lngIpono)
                 oclsService = New WovenServ.WovenService
                 strData = oclsService.ExecuteQuery(Trim(strFinSQL)).OuterXml
                 dsTemp = modCommon.GetDataSet(strData, "")
@@ -141,22 +141,18 @@ Module ModReport
                     ' "01/01/1900" is treated as "no date" and shown as an empty cell. The
                     ' trailing &nbsp; keeps every cell non-empty, so its border is still drawn.
                     aTag = aTag & " <TD Align = Center Width = 75><Font size = 2 >" & IIf(Trim(drEach("PoDeptRcdDt")) = "01/01/1900", "", Trim(drEach("PoDeptRcdDt"))) & " &nbsp;</Font></TD>"
-                    ' The delivery date is shown only when PoDeptRcdDt is set. SpecReqDt itself is
-                    ' not checked.
-                    aTag = aTag & " <TD Align = Center Width = 75><Font size = 2 >" & IIf(Trim(drEach("PoDeptRcdDt")) = "01/01/1900", "", Trim(drEach("SpecReqDt"))) & " &nbsp;</Font></TD>"
+                    aTag = aTag & " <TD Align = Center Width = 75><Font size = 2 >" & IIf(Trim(drEach("SpecReqDt")) = "01/01/1900", "", Trim(drEach("SpecReqDt"))) & " &nbsp;</Font></TD>"
 
                     aTag = aTag & "<TD><Font size = 2 >" & IIf(Trim(drEach("PlanPoDt")) = "01/01/1900", "", Trim(drEach("PlanPoDt"))) & " &nbsp;</Font></TD>"
                     aTag = aTag & "<TD><Font size = 2 >" & IIf(Trim(drEach("PlanFstRecDt")) = "01/01/1900", "", Trim(drEach("PlanFstRecDt"))) & " &nbsp;</Font></TD>"
                     aTag = aTag & "<TD><Font size = 2 >" & IIf(Trim(drEach("PlanSndRecDt")) = "01/01/1900", "", Trim(drEach("PlanSndRecDt"))) & " &nbsp;</Font></TD>"
                     If Trim(ReportTag) = "PPS" Then
-                        ' In the fabric table, each actual date is blanked when the matching
-                        ' planned date is "01/01/1900", whatever the actual value is.
-                        aTag = aTag & "<TD><Font size = 2 >" & IIf(Trim(drEach("PlanPoDt")) = "01/01/1900", "", Trim(drEach("ActPoDt"))) & " &nbsp;</Font></TD>"
-                        aTag = aTag & "<TD><Font size = 2 >" & IIf(Trim(drEach("PlanFstRecDt")) = "01/01/1900", "", Trim(drEach("ActFstRecDt"))) & " &nbsp;</Font></TD>"
-                        aTag = aTag & "<TD><Font size = 2 >" & IIf(Trim(drEach("PlanSndRecDt")) = "01/01/1900", "", Trim(drEach("ActSndRecDt"))) & " &nbsp;</Font></TD>"
-                        ' The supplier required date depends on PlanSndRecDt here. The trims table
-                        ' uses ActSndRecDt instead.
-                        aTag = aTag & "<TD><Font size = 2 >" & IIf(Trim(drEach("PlanSndRecDt")) = "01/01/1900", "", Trim(drEach("ActReqDelDt"))) & " &nbsp;</Font></TD>"
+                        ' In the fabric table, each actual date is checked against its own value,
+                        ' not against the planned date.
+                        aTag = aTag & "<TD><Font size = 2 >" & IIf(Trim(drEach("ActPoDt")) = "01/01/1900", "", Trim(drEach("ActPoDt"))) & " &nbsp;</Font></TD>"
+                        aTag = aTag & "<TD><Font size = 2 >" & IIf(Trim(drEach("ActFstRecDt")) = "01/01/1900", "", Trim(drEach("ActFstRecDt"))) & " &nbsp;</Font></TD>"
+                        aTag = aTag & "<TD><Font size = 2 >" & IIf(Trim(drEach("ActSndRecDt")) = "01/01/1900", "", Trim(drEach("ActSndRecDt"))) & " &nbsp;</Font></TD>"
+                        aTag = aTag & "<TD><Font size = 2 >" & IIf(Trim(drEach("ActReqDelDt")) = "01/01/1900", "", Trim(drEach("ActReqDelDt"))) & " &nbsp;</Font></TD>"
                         aTag = aTag & "<TD Align  =  Right><Font size = 2 >" & Format(Val(drEach("Ordered")), "#0.00") & " &nbsp;</Font></TD>"
                         aTag = aTag & "<TD Align  =  Right><Font size = 2 >" & Format(Val(drEach("Received")), "#0.00") & " &nbsp;</Font></TD>"
                         aTag = aTag & "<TD Align  =  Right><Font size = 2 >" & Format(Val(drEach("BalReceived")), "#0.00") & " &nbsp;</Font></TD>"
@@ -226,7 +222,7 @@ Module ModReport
                     aTag = aTag & "<TD Align = Right><Font size = 2 >" & Format(Val(drEach("Estimate")), "#0.00") & " &nbsp;</Font></TD>"
 
                     aTag = aTag & " <TD Align = Center Width = 75><Font size = 2 >" & IIf(Trim(drEach("PoDeptRcdDt")) = "01/01/1900", "", Trim(drEach("PoDeptRcdDt"))) & " &nbsp;</Font></TD>"
-                    aTag = aTag & " <TD Align = Center Width = 75><Font size = 2 >" & IIf(Trim(drEach("PoDeptRcdDt")) = "01/01/1900", "", Trim(drEach("SpecReqDt"))) & " &nbsp;</Font></TD>"
+                    aTag = aTag & " <TD Align = Center Width = 75><Font size = 2 >" & IIf(Trim(drEach("SpecReqDt")) = "01/01/1900", "", Trim(drEach("SpecReqDt"))) & " &nbsp;</Font></TD>"
 
                     aTag = aTag & "<TD><Font size = 2 >" & IIf(Trim(drEach("PlanPoDt")) = "01/01/1900", "", Trim(drEach("PlanPoDt"))) & " &nbsp;</Font></TD>"
                     aTag = aTag & "<TD><Font size = 2 >" & IIf(Trim(drEach("PlanFstRecDt")) = "01/01/1900", "", Trim(drEach("PlanFstRecDt"))) & " &nbsp;</Font></TD>"
@@ -237,7 +233,7 @@ Module ModReport
                         aTag = aTag & "<TD><Font size = 2 >" & IIf(Trim(drEach("ActPoDt")) = "01/01/1900", "", Trim(drEach("ActPoDt"))) & " &nbsp;</Font></TD>"
                         aTag = aTag & "<TD><Font size = 2 >" & IIf(Trim(drEach("ActFstRecDt")) = "01/01/1900", "", Trim(drEach("ActFstRecDt"))) & " &nbsp;</Font></TD>"
                         aTag = aTag & "<TD><Font size = 2 >" & IIf(Trim(drEach("ActSndRecDt")) = "01/01/1900", "", Trim(drEach("ActSndRecDt"))) & " &nbsp;</Font></TD>"
-                        aTag = aTag & "<TD><Font size = 2 >" & IIf(Trim(drEach("ActSndRecDt")) = "01/01/1900", "", Trim(drEach("ActReqDelDt"))) & " &nbsp;</Font></TD>"
+                        aTag = aTag & "<TD><Font size = 2 >" & IIf(Trim(drEach("ActReqDelDt")) = "01/01/1900", "", Trim(drEach("ActReqDelDt"))) & " &nbsp;</Font></TD>"
                         aTag = aTag & "<TD Align = Right><Font size = 2 >" & Format(Val(drEach("Ordered")), "#0.00") & " &nbsp;</Font></TD>"
                         aTag = aTag & "<TD Align =  Right><Font size = 2 >" & Format(Val(drEach("Received")), "#0.00") & " &nbsp;</Font></TD>"
                         aTag = aTag & "<TD Align  = Right><Font size = 2 >" & Format(Val(drEach("BalReceived")), "#0.00") & " &nbsp;</Font></TD>"
