@@ -231,7 +231,7 @@ Partial Module ModReport
         ' Style 103 returns OrderDt, ShipDT and the IPO date as dd/mm/yyyy text. The inner join to
         ' tblFabSpec means an order with no fabric spec row yields no header row.
         Dim strPlanChk As String = "select Distinct(O.OrderNo) as OrderNo " + _
-            ",C.Country as Country ,C.Company as Company,B.Buyer as Buyer,O.Style as Style " + _
+            ",Co.Country as Country ,C.Company as Company,B.Buyer as Buyer,O.Style as Style " + _
             ",G.Garment as Garment, convert(varchar(18),O.Ipono)+'/'+Convert(varchar(10),IpoDt,103) as IpoNoDate,ArtNo " + _
             ", S.Season as Season,convert(varchar(10),O.OrderDt,103) as OrderDt,O.Qty as Qty" + _
             ",convert(varchar(10),ShipDt,103) as ShipDT " + _
@@ -241,7 +241,7 @@ Partial Module ModReport
             " and O.OrderId = F.OrderId and o.OrderId = " & Val(strOrder) & _
             "  and O.CompanyId  = C.CompanyId  and B.BuyerId  = " & Val(StrBuyer) & _
             " and B.BuyerId  = O.BuyerId  and H.IpoNo = O.IpoNo and O.IpoNo = " & Val(StrIpO) & _
-            " and S.SeasonId  = O.SeasonId "
+            " and S.SeasonId  = O.SeasonId and G.GarmentId = O.GarmentId "
         ' Color joins fabric and spec colour with "/". Under SQL Server's default null
         ' concatenation, a null on either side makes the whole value null. UsedBy is turned from
         ' null into an empty string.
