@@ -323,9 +323,9 @@ Partial Module ModReport
             objDos.PrintString(strText, 0, DosPrint.Align.Left, " ")
             objDos.NewLine(1)
 
-            strText = Space(5) & "|" & Space(1) & "Ord Dt  : " & Left(Trim(Format(MatRowChk("OrderDt"), "short Date")), 30)
-            strText = strText & Space(30 - Len(Left(Trim(Format(MatRowChk("OrderDt"), "short Date")), 30))) + Space(10) + "Ship Dt    : " & Left(Trim(Format(MatRowChk("ShipDt"), "Short Date")), 30)
-            strText = strText & Space(30 - Len(Left(Trim(Format(MatRowChk("ShipDt"), "Short Date")), 30))) & "|"
+            strText = Space(5) & "|" & Space(1) & "Ord Dt  : " & Left(Trim(Format(Date.ParseExact(CStr(MatRowChk("OrderDt")), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture), "short Date")), 30)
+            strText = strText & Space(30 - Len(Left(Trim(Format(Date.ParseExact(CStr(MatRowChk("OrderDt")), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture), "short Date")), 30))) + Space(10) + "Ship Dt    : " & Left(Trim(Format(Date.ParseExact(CStr(MatRowChk("ShipDt")), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture), "Short Date")), 30)
+            strText = strText & Space(30 - Len(Left(Trim(Format(Date.ParseExact(CStr(MatRowChk("ShipDt")), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture), "Short Date")), 30))) & "|"
             objDos.PrintString(strText, 0, DosPrint.Align.Left, " ")
             objDos.NewLine(1)
 

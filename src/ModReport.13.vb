@@ -105,12 +105,12 @@ Partial Module ModReport
             objDosPrint.NewLine(1)
 
             ' The dates arrive as dd/mm/yyyy text from the query.
-            strLine = Space(5) & "|" & Space(1) & "Ord Dt  : " & Left(Trim(Format(oRow.Item("OrderDt"), "short Date")), 30)
+            strLine = Space(5) & "|" & Space(1) & "Ord Dt  : " & Left(Trim(Format(Date.ParseExact(CStr(oRow.Item("OrderDt")), "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), "short Date")), 30)
 
-            strLine = strLine & Space(30 - Len(Left(Trim(Format(oRow.Item("OrderDt"), "short Date")), 30)))
-            strLine = strLine & Space(10) & "Ship Dt    : " & Left(Trim(Format(oRow.Item("ShipDt"), "Short Date")), 30)
+            strLine = strLine & Space(30 - Len(Left(Trim(Format(Date.ParseExact(CStr(oRow.Item("OrderDt")), "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), "short Date")), 30)))
+            strLine = strLine & Space(10) & "Ship Dt    : " & Left(Trim(Format(Date.ParseExact(CStr(oRow.Item("ShipDt")), "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), "Short Date")), 30)
 
-            strLine = strLine & Space(30 - Len(Left(Trim(Format(oRow.Item("ShipDt"), "Short Date")), 30))) & "|"
+            strLine = strLine & Space(30 - Len(Left(Trim(Format(Date.ParseExact(CStr(oRow.Item("ShipDt")), "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), "Short Date")), 30))) & "|"
             objDosPrint.PrintString(strLine, 0, DosPrint.Align.Left, " ")
             objDosPrint.NewLine(1)
 
@@ -178,7 +178,7 @@ Partial Module ModReport
                     " ,  s.ASize+'/'+T.ItSize as [ItGrSize]" & _
                     " ,isnull(S.Estimate,0) as Estimated ,isnull(S.Ordered,0) as Ordered," & _
                     "  isnull(S.Received,0) -isnull(S.RetQty,0) as Recd,isnull(S.QcPass,0) as QcPass, isnull(S.Unit,'') as Unit" & _
-                    ",Cast(isnull(D.nRate,0) as Decimal(10,3)) as Rate, Cast((isnull(S.Received,0) -isnull(S.RetQty,0)) * D.NRate as Decimal(10,3)) as Amount " & _
+                    ",Cast(isnull(D.nRate,0) as Decimal(10,3)) as Rate, Cast((isnull(S.Received,0) -isnull(S.RetQty,0)) * isnull(D.NRate,0) as Decimal(10,3)) as Amount " & _
                     "  From  tbltrimMst T, tblContentMst C, tblTypeMst E,tblTrimSpec S" & _
                     "  Left Outer Join tblTrimPurDtl D  On (S.SpNo = D.SpNo And D.TrimId = S.TrimId)" & _
                     "  Where(T.TrimId = S.TrimId And C.ContentId = T.ContentId)  And T.TypeId = E.TypeId and s.OrderId = " & Val(lngOrderId) & ""

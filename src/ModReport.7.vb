@@ -100,10 +100,10 @@ Partial Module ModReport
             objPrint.PrintString(strLine, , DosPrint.Align.Left, " ")
             objPrint.NewLine()
 
-            strLine = Space(5) & "|" & Space(1) & "Ord Dt  : " & Left(Trim(Format(dr("OrderDt"), "short Date")), 30)
-            strLine = strLine & Space(30 - Len(Left(Trim(Format(dr("OrderDt"), "short Date")), 30)))
-            strLine = strLine & Space(10) & "Ship Dt    : " & Left(Trim(Format(dr("ShipDt"), "Short Date")), 30)
-            strLine = strLine & Space(30 - Len(Left(Trim(Format(dr("ShipDt"), "Short Date")), 30))) & "|"
+            strLine = Space(5) & "|" & Space(1) & "Ord Dt  : " & Left(Trim(Format(Date.ParseExact(CStr(dr("OrderDt")), "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), "short Date")), 30)
+            strLine = strLine & Space(30 - Len(Left(Trim(Format(Date.ParseExact(CStr(dr("OrderDt")), "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), "short Date")), 30)))
+            strLine = strLine & Space(10) & "Ship Dt    : " & Left(Trim(Format(Date.ParseExact(CStr(dr("ShipDt")), "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), "Short Date")), 30)
+            strLine = strLine & Space(30 - Len(Left(Trim(Format(Date.ParseExact(CStr(dr("ShipDt")), "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), "Short Date")), 30))) & "|"
 
             objPrint.PrintString(strLine, , DosPrint.Align.Left, " ")
             objPrint.NewLine()
