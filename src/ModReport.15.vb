@@ -44,7 +44,7 @@ Partial Friend Module ModReport
                         sHTML = sHTML & "</table><br>"
                     End If
                     Select Case RepType
-                        Case "N"
+                        Case "N", "Name"
                             n = 100
                             sHTML = sHTML + "<center><Font face ='Courier New' size=2><b>Responsible :  </b> " + Ds.Tables(0).Rows(0).Item("ResPerson") + "</font></center><BR>"
                         Case "S"
