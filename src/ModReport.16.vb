@@ -198,7 +198,7 @@ Partial Module ModReport
                     .AllColumnAlignment = DosPrint.Align.Left
                     lobjDosprint(0) = 20
 
-                    rsRs.Tables(0).Columns.Remove("Process")
+                    rsRs.Tables(0).Columns.Remove("ProdName")
 
                     .Table = rsRs.Tables(0)
 
