@@ -170,13 +170,13 @@ Partial Module ModReport
 
             objReport.NewLine(1)
             objReport.Tab(objReport.LeftMargin)
-            ' WoDt and ProdDt arrive as dd/mm/yyyy text (SQL style 103). CDate parses them with
-            ' the current culture, so day and month are read correctly only where that culture
-            ' puts the day first.
-            objReport.PrintString("WO.No.- WODt : " & Trim(mRow("WONO")) & "-" & CDate(mRow("WoDt")) & "", 0, DosPrint.Align.Left, " ")
+            ' WoDt and ProdDt arrive as dd/mm/yyyy text (SQL style 103). They are parsed with
+            ' that exact pattern, so day and month are read correctly whatever the current
+            ' culture is.
+            objReport.PrintString("WO.No.- WODt : " & Trim(mRow("WONO")) & "-" & DateTime.ParseExact(Trim(mRow("WoDt")), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "", 0, DosPrint.Align.Left, " ")
             objReport.Tab(4)
             objReport.PrintString("Prod No - Date : " & Val(mRow("ProdNo")), 0, DosPrint.Align.Left, " ")
-            objReport.PrintString("-" & CDate(mRow("ProdDt")), 0, DosPrint.Align.Left, " ")
+            objReport.PrintString("-" & DateTime.ParseExact(Trim(mRow("ProdDt")), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture), 0, DosPrint.Align.Left, " ")
             objReport.NewLine(1)
             objReport.Tab(objReport.LeftMargin)
             objReport.PrintString("Garments : " & Trim(mRow("Garment")), objReport.PageWidth, DosPrint.Align.Left, " ")
@@ -212,12 +212,13 @@ Partial Module ModReport
         Else
             ' For type "C", distinct collapses the size join to one record per colour. That record
             ' carries the colour's TotQty as a single quantity with size serial 1, so each colour
-            ' prints one quantity cell.
+            ' prints one quantity cell in a single size column.
             StrQry = " Select distinct C.Color as Color,C.colorSlNo as ColorSlNo, Case When C.LineId>0 then isnull((Select isnull(LineName,'') from tblLineHdr where C.LineId=LineId),'') Else '' End  as Line,H.EntryType, " & _
                     " 1 as SizeSlNo,'' as ASize ,C.TOtqty as SizeQty from  tblDlyProdColorDtl C, " & _
                     " tblDlyProdSizeDtl S,tblDlyprodHdr as H " & _
                     " where  H.ProdNo=C.ProdNo and H.ProdNo=S.ProdNo and C.ProdNo = S.ProdNo And  C.prodNo =" & Val(lngPoNo).ToString() & " And C.ColorSlNo = S.ColorSlNo " & _
-                    " Order by C.ColorSlNo,S.sizeSlNo"
+                    " Order by ColorSlNo"
+            MaxSz = 1
 
         End If
 
