@@ -91,11 +91,13 @@ Partial Module ModReport
             Kill(Application.CommonAppDataPath & "\Report.html")
         End If
 
-        ' Any failure not caught by an inner Try ends up in the outer Catch, which ignores it. In
-        ' that case no page is shown and no message is given.
+        ' Any failure not caught by an inner Try ends up in the outer Catch, which shows its
+        ' message. In that case no page is shown.
+        Dim fs As FileStream = Nothing
+        Dim sw As StreamWriter = Nothing
         Try
-            Dim fs As New FileStream(Application.CommonAppDataPath & "\Report.html", FileMode.Create)
-            Dim sw As New StreamWriter(fs)
+            fs = New FileStream(Application.CommonAppDataPath & "\Report.html", FileMode.Create)
+            sw = New StreamWriter(fs)
             HtmlHdr = ""
             HtmlHdr = HtmlHdr & " <Html><Body>"
             ' The logo is optional. When logo.bmp sits next to the executable it is drawn at the
@@ -306,6 +308,10 @@ Partial Module ModReport
             frmBrowser.WebControl.Navigate2(Application.CommonAppDataPath & "\Report.html")
             frmBrowser.Show()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "JOB WORK")
+        Finally
+            If sw IsNot Nothing Then sw.Close()
+            If fs IsNot Nothing Then fs.Close()
         End Try
     End Sub
     Private Function AssortDet(ByVal DS As DataSet) As String
