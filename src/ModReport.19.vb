@@ -290,6 +290,8 @@ Partial Module ModReport
                         mac_type = "Tupe"
                     ElseIf Trim(dr.Item("Type")) = "O" Then
                         mac_type = "Other"
+                    Else
+                        mac_type = Trim(dr.Item("Type"))
                     End If
                     strReport = strReport & "<td Width = 46 align  = left ><Font size = 2> " & mac_type & " </font></td>"
                     strReport = strReport & "<td Width = 40 align  = Right ><Font size = 2> " & Trim(dr.Item("TotNos")) & " </font></td>"
@@ -303,6 +305,7 @@ Partial Module ModReport
                 Next
                 strReport = strReport & "</TABLE>"
             Catch ex As Exception
+                strReport = strReport & "</TR></TABLE>"
 
             End Try
 
