@@ -229,27 +229,27 @@ Partial Module ModReport
 
                             If arow.Length > 0 Then
                                 If InStr(StrFld, "PoNo_Date") > 0 Then
-                                    If LCase(PoDtVal) = LCase(arow(0)("PoDate")) Then
-                                        str &= "<TD><font Face=Verdana Size=1 Color=Black>""&nbsp</font></TD>"
+                                    If LCase(PoDtVal) = LCase(arow(0)("PoDate").ToString()) Then
+                                        str &= "<TD><font Face=Verdana Size=1 Color=Black>&nbsp</font></TD>"
                                     Else
                                         str = str & "<TD><font Face=Verdana Size=1 Color=Black>" & arow(0)("PoDate") & "&nbsp</font></TD>"
-                                        PoDtVal = arow(0)("PoDate")
+                                        PoDtVal = arow(0)("PoDate").ToString()
                                     End If
                                 End If
                                 If InStr(StrFld, "DelDate") > 0 Then
-                                    If LCase(DDtVal) = LCase(arow(0)("DelDate")) Then
-                                        str &= "<TD><font Face=Verdana Size=1 Color=Black>""&nbsp</font></TD>"
+                                    If LCase(DDtVal) = LCase(arow(0)("DelDate").ToString()) Then
+                                        str &= "<TD><font Face=Verdana Size=1 Color=Black>&nbsp</font></TD>"
                                     Else
                                         str = str & "<TD><font Face=Verdana Size=1 Color=Black>" & arow(0)("DelDate") & "&nbsp</font></TD>"
-                                        DDtVal = arow(0)("DelDate")
+                                        DDtVal = arow(0)("DelDate").ToString()
                                     End If
                                 End If
                                 If InStr(StrFld, "Supplier") > 0 Then
-                                    If LCase(SupVal) = LCase(arow(0)("Supplier")) Then
-                                        str &= "<TD><font Face=Verdana Size=1 Color=Black>""&nbsp</font></TD>"
+                                    If LCase(SupVal) = LCase(arow(0)("Supplier").ToString()) Then
+                                        str &= "<TD><font Face=Verdana Size=1 Color=Black>&nbsp</font></TD>"
                                     Else
-                                        str &= "<TD><font Face=Verdana Size=1 Color=Black>" + Left(arow(0)("Supplier"), 16) + "&nbsp</font></TD>"
-                                        SupVal = arow(0)("Supplier")
+                                        str &= "<TD><font Face=Verdana Size=1 Color=Black>" + Left(arow(0)("Supplier").ToString(), 16) + "&nbsp</font></TD>"
+                                        SupVal = arow(0)("Supplier").ToString()
                                     End If
                                 End If
                             Else
@@ -275,6 +275,7 @@ Partial Module ModReport
                             End If
                         End If
                         str &= "</TR>"
+                        IsRepeat = True
                     Next i
                     rwIndex = Nothing
                 Else
@@ -297,6 +298,7 @@ Partial Module ModReport
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Trim Order Status")
+            Exit Sub
         End Try
         Try
             Dim FrReport As frmReports = New frmReports
