@@ -12,7 +12,7 @@ Partial Module ModReport
         Dim dtQty As DataTable, dtAssort As DataTable
         Dim arrRows() As DataRow
         Dim i As Integer, j As Integer, k As Integer, m As Integer, n As Integer
-        Dim lngTotOrderQty As Long, lngTotShipQty As Long, lngTotQty As Long
+        Dim lngTotOrderQty As Double, lngTotShipQty As Double, lngTotQty As Double
         Dim lngCount As Integer, intProdMax As Integer, intColorCount As Integer
         Dim dblColor() As Double
         Dim lngOrderNo As Long
@@ -169,8 +169,8 @@ Partial Module ModReport
                                 .Cell(j + 2, 10).Range.Text = Format(Val(dsOC.Tables(i + 1).Rows(j)("Bal")), "#0.00")
 
                                 ' These totals sum the value columns ForderedVal, FIssuedVal and
-                                ' BalPrice, not quantities. Because the totals are Long, each
-                                ' addition is rounded to a whole number.
+                                ' BalPrice, not quantities. The totals are Double, so each
+                                ' addition keeps its fractional part.
                                 lngTotOrderQty = lngTotOrderQty + Val(dsOC.Tables(i + 1).Rows(j)("ForderedVal"))
                                 lngTotShipQty = lngTotShipQty + Val(dsOC.Tables(i + 1).Rows(j)("FIssuedVal"))
                                 lngTotQty = lngTotQty + Val(dsOC.Tables(i + 1).Rows(j)("BalPrice"))
