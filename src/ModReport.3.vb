@@ -144,28 +144,16 @@ Partial Module ModReport
 
                     StrResult = StrResult + "<TD><Font size = 2 >" & VB.Trim(dri("Unit")) & " &nbsp;</Font></TD>"
 
-                    ' Row index 0 gets six blank quantity cells. Its Ordered to Excess values are
-                    ' never printed, and quantities appear only from the second row on.
-                    If lCnt = 0 Then
-                        StrResult = StrResult + "<TD Align = Right><Font size = 2 >&nbsp;</Font></TD>"
-                        StrResult = StrResult + "<TD Align = Right><Font size = 2 >&nbsp;</Font></TD>"
-                        StrResult = StrResult + "<TD Align = Right><Font size = 2 >&nbsp;</Font></TD>"
-                        StrResult = StrResult + "<TD Align = Right><Font size = 2 >&nbsp;</Font></TD> "
-                        StrResult = StrResult + "<TD Align = Right><Font size = 2 >&nbsp;</Font></TD>"
-                        StrResult = StrResult + "<TD Align = Right><Font size = 2 >&nbsp;</Font></TD></TR>"
-                        StrResult = StrResult + "</TR>"
-                    Else
-                        ' Val reads the leading numeric part of the text, and "#0.00" gives two
-                        ' decimals. For example "12.5" gives "12.50", "7kg" gives "7.00" and ""
-                        ' gives "0.00".
-                        StrResult = StrResult + "<TD Align = Right><Font size = 2 >" & Format(Val(dri("Ordered")), "#0.00") & " &nbsp;</Font></TD>"
-                        StrResult = StrResult + "<TD Align = Right><Font size = 2 >" & Format(Val(dri("Received")), "#0.00") & "&nbsp;</Font></TD>"
-                        StrResult = StrResult + "<TD Align = Right><Font size = 2 >" & Format(Val(dri("QcPass")), "#0.00") & " &nbsp;</Font></TD>"
-                        StrResult = StrResult + "<TD Align = Right><Font size = 2 >" & Format(Val(dri("Reject")), "#0.00") & " &nbsp;</Font></TD>"
-                        StrResult = StrResult + "<TD Align = Right><Font size = 2 >" & Format(Val(dri("Shortage")), "#0.00") & " &nbsp;</Font></TD>"
-                        StrResult = StrResult + "<TD Align = Right><Font size = 2 >" & Format(Val(dri("Excess")), "#0.00") & " &nbsp;</Font></TD>"
-                        StrResult = StrResult + "</TR>"
-                    End If
+                    ' Val reads the leading numeric part of the text, and "#0.00" gives two
+                    ' decimals. For example "12.5" gives "12.50", "7kg" gives "7.00" and ""
+                    ' gives "0.00".
+                    StrResult = StrResult + "<TD Align = Right><Font size = 2 >" & Format(Val(dri("Ordered")), "#0.00") & " &nbsp;</Font></TD>"
+                    StrResult = StrResult + "<TD Align = Right><Font size = 2 >" & Format(Val(dri("Received")), "#0.00") & "&nbsp;</Font></TD>"
+                    StrResult = StrResult + "<TD Align = Right><Font size = 2 >" & Format(Val(dri("QcPass")), "#0.00") & " &nbsp;</Font></TD>"
+                    StrResult = StrResult + "<TD Align = Right><Font size = 2 >" & Format(Val(dri("Reject")), "#0.00") & " &nbsp;</Font></TD>"
+                    StrResult = StrResult + "<TD Align = Right><Font size = 2 >" & Format(Val(dri("Shortage")), "#0.00") & " &nbsp;</Font></TD>"
+                    StrResult = StrResult + "<TD Align = Right><Font size = 2 >" & Format(Val(dri("Excess")), "#0.00") & " &nbsp;</Font></TD>"
+                    StrResult = StrResult + "</TR>"
                     dri = Nothing
                 Next
 
