@@ -58,7 +58,7 @@ Partial Module ModReport
                     stlHtmlCode = stlHtmlCode & "</TR>"
                     ' ColCnt adds a fixed amount for each attribute moved to the header. For
                     ' example, Company and Buyer both "H" give 320, and Country alone gives 130.
-                    ' The total is written into the width text of the detail table.
+                    ' The total is subtracted from the width of the detail table.
                     ColCnt = ColCnt + 160
                 End If
                 If SBuyer = "H" Then
@@ -102,7 +102,7 @@ Partial Module ModReport
                 End If
                 TRow = Nothing
 
-                stHtmlCode = stHtmlCode & "<BR><TABLE border=1 cellspacing=0 width =  2500 - " & Val(ColCnt) & " " & "bordercolordark=white bordercolorlight=gray>"
+                stHtmlCode = stHtmlCode & "<BR><TABLE border=1 cellspacing=0 width =  " & (2500 - ColCnt) & " " & "bordercolordark=white bordercolorlight=gray>"
                 stHtmlCode = stHtmlCode & "<TR bordercolordark=White  bordercolorlight=Gray>"
                 ' The header cells built here must match the data cells in the row loop in count
                 ' and order. Any condition added or moved here needs the same change below, or
