@@ -27,12 +27,10 @@ Partial Module ModReport
         ' than to the message box below.
         myDataSet = ow.ReturnDatasetFromQuery(strQuery)
         Try
-            ' Only the table count is checked, not the row count.
-            If myDataSet.Tables.Count > 0 Then
+            ' Both the table count and the row count of the first table are checked.
+            If myDataSet.Tables.Count > 0 AndAlso myDataSet.Tables(0).Rows.Count > 0 Then
 
-                ' Header details are read from the first row only. A first table with no rows
-                ' throws here, so the outer Catch shows the exception instead of the "Records Not
-                ' available" message.
+                ' Header details are read from the first row only.
                 dRow = myDataSet.Tables(0).Rows(0)
                 sHTMLString = sHTMLString & "<Html><Body>"
                 sHTMLString = sHTMLString & "<center><Font  face=verdana Color=black size=1 align = Center><u><b>Costing Status Report</b></u></font></center><BR>"
@@ -95,9 +93,9 @@ Partial Module ModReport
                 sHTMLString = sHTMLString & "<td align=Left width = 9%><Font Size =  1 face = verdana>Division</font></td>"
                 If SStyle <> "H" Then sHTMLString = sHTMLString & "<td align=Left width = 30%><Font Size =  1 face = verdana>Style</font></td>"
                 sHTMLString = sHTMLString & "<td align=Left width = 16%><Font Size =  1 face = verdana>Fabric</font></td>"
-                ' Garment drops out of the grid only when SGarment is "D". With "H", garment
-                ' appears in both the header block and the grid.
-                If SGarment <> "D" Then sHTMLString = sHTMLString & "<td align=Left width = 40%><Font Size =  1 face = verdana>Garment</font></td>"
+                ' Garment drops out of the grid when SGarment is "D" or "H". With "H", garment
+                ' appears in the header block instead.
+                If SGarment <> "D" And SGarment <> "H" Then sHTMLString = sHTMLString & "<td align=Left width = 40%><Font Size =  1 face = verdana>Garment</font></td>"
                 sHTMLString = sHTMLString & "<td align=Left width = 6%><Font Size =  1 face = verdana>Cost Size</font></td>"
                 sHTMLString = sHTMLString & "<td align=Left width = 6%><Font Size =  1 face = verdana>Curr</font></td>"
                 sHTMLString = sHTMLString & "<td align=Left width = 10%><Font Size =  1 face = verdana>Target Price(B)</font></td>"
@@ -151,6 +149,7 @@ Partial Module ModReport
                                             Dim imageData As Byte() = DirectCast(tempdataset.Tables(0).Rows(0)("ImageData"), Byte())
                                             Dim stream As New System.IO.MemoryStream(imageData)
 
+                                            If TempImg IsNot Nothing Then TempImg.Dispose()
                                             TempImg = Image.FromStream(stream)
                                             TempImg.Save("C:\XMLData\" & i & ".jpeg")
                                         Else
@@ -197,7 +196,7 @@ Partial Module ModReport
                             sHTMLString = sHTMLString & "<td align=Left><Font Size =1 face = verdana>" & HtmlText(dRow("Style")) & " &nbsp;</font></td>"
                         End If
                         sHTMLString = sHTMLString & "<td align=Left><Font Size =1 face = verdana>" & HtmlText(dRow("Fabric")) & " &nbsp;</font></td>"
-                        If SGarment <> "D" Then
+                        If SGarment <> "D" And SGarment <> "H" Then
                             sHTMLString = sHTMLString & "<td align=Left><Font Size =1 face = verdana>" & HtmlText(dRow("Garment")) & " &nbsp;</font></td>"
                         End If
                         sHTMLString = sHTMLString & "<td align=Left><Font Size =1 face = verdana>" & HtmlText(dRow("CostSize")) & " &nbsp;</font></td>"
@@ -211,6 +210,7 @@ Partial Module ModReport
                         ' FNDetailbool is reset for every costing. The first group block written
                         ' fills the main row, and each later block starts a new TR that opens with
                         ' a 16-column spacer cell.
+                        Dim rowStart As Integer = sHTMLString.Length
                         FNDetailbool = True
                         If DetailRpt = True Then
                             ' CNFGroup picks which of the four cost groups counts as confirmed.
@@ -282,13 +282,16 @@ Partial Module ModReport
                             If WithBuyerPrice = True Then sHTMLString = sHTMLString & "<td align=Right><Font Size =1 face = verdana><B>" & Format(Val(dRow("ArrivedPrice_Buyer")), "#0.00") & " &nbsp;</B></font></td>"
                         End If
 
-                        ' These cells follow the last group block written. On a costing with
-                        ' several groups, they land on the last continuation row, not on the main
-                        ' row.
-                        sHTMLString = sHTMLString & "<td align=Left><Font Size =1 face = verdana>" & HtmlText(dRow("WithGSP")) & " &nbsp; </font></td>"
-                        sHTMLString = sHTMLString & "<td align=Left><Font Size =1 face = verdana>" & HtmlText(Trim(dRow("Approved"))) & " &nbsp; </font></td>"
-                        sHTMLString = sHTMLString & "<td align=Left><Font Size =1 face = verdana>" & HtmlText(dRow("ApprovedBy")) & " &nbsp; </font></td>"
-                        sHTMLString = sHTMLString & "<td align=Left><Font Size =1 face = verdana>" & HtmlText(dRow("AppDt")) & " &nbsp; </font></td>"
+                        ' These cells go on the main row, ahead of any continuation row opened by
+                        ' a later group block.
+                        Dim sTail As String = ""
+                        sTail = sTail & "<td align=Left><Font Size =1 face = verdana>" & HtmlText(dRow("WithGSP")) & " &nbsp; </font></td>"
+                        sTail = sTail & "<td align=Left><Font Size =1 face = verdana>" & HtmlText(Trim(dRow("Approved"))) & " &nbsp; </font></td>"
+                        sTail = sTail & "<td align=Left><Font Size =1 face = verdana>" & HtmlText(dRow("ApprovedBy")) & " &nbsp; </font></td>"
+                        sTail = sTail & "<td align=Left><Font Size =1 face = verdana>" & HtmlText(dRow("AppDt")) & " &nbsp; </font></td>"
+                        Dim contPos As Integer = sHTMLString.IndexOf("<TR", rowStart, StringComparison.Ordinal)
+                        If contPos < 0 Then contPos = sHTMLString.Length
+                        sHTMLString = sHTMLString.Insert(contPos, sTail)
 
                         sHTMLString = sHTMLString & "</TR>"
                         dRow = Nothing
@@ -319,7 +322,7 @@ Partial Module ModReport
                     fpopup.Show()
                 End With
             Else
-                ' This message appears only when the query returns no tables at all.
+                ' This message appears when the query returns no tables or no rows.
                 MsgBox("Records Not available for Selections", MsgBoxStyle.Information, "Costing Status")
             End If
         Catch ex As Exception
