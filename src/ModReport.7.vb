@@ -40,7 +40,7 @@ Partial Module ModReport
                 " tblBuyerMst B, " & _
                 " tblSeasonMst S,tblGarmentMst  G,tblcountryMst Co " & _
                 " Where OM.CompanyId=C.CompanyId and OM.BuyerId=B.BuyerId and S.SeasonId=OD.SeasonId " & _
-                " and G.GarmentId=Od.GarmentId and OM.Ipono = OD.Ipono and OrderId=" & Val(lngOrderId)
+                " and G.GarmentId=Od.GarmentId and Co.CountryId=OD.CountryId and OM.Ipono = OD.Ipono and OrderId=" & Val(lngOrderId)
 
             objWSvc = New WovenServ.WovenService
             strXmlString = objWSvc.ExecuteQuery(Trim(strSql)).OuterXml
