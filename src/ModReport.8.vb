@@ -54,8 +54,12 @@ Partial Module ModReport
         Dim WorkingDays As Double
         Dim strworkingdays As String
 
-        ' Needs at least one row in the first result set. An empty set throws here, before
-        ' anything is printed.
+        ' Needs at least one row in the first result set. An empty or missing set shows a
+        ' message, and nothing is printed.
+        If dsProdPlan.Tables("Table") Is Nothing OrElse dsProdPlan.Tables("Table").Rows.Count = 0 Then
+            MsgBox("No production plan found for this order.", MsgBoxStyle.Critical, "Production Planning Report")
+            Exit Sub
+        End If
         ProductionRow = dsProdPlan.Tables("Table").Rows(0)
         With objDos
             .PageHeight = 77
@@ -223,6 +227,10 @@ Partial Module ModReport
         Dim WorkingDays As Double
         Dim strworkingdays As String
 
+        If dsProdPlan.Tables("Table") Is Nothing OrElse dsProdPlan.Tables("Table").Rows.Count = 0 Then
+            MsgBox("No production plan found for this order.", MsgBoxStyle.Critical, "Production Planning Report")
+            Exit Sub
+        End If
         ProductionRow = dsProdPlan.Tables("Table").Rows(0)
         With objDos
             .PageHeight = 77
