@@ -142,13 +142,13 @@ Partial Module ModReport
                 mPrint.Tab(mPrint.LeftMargin)
                 For j = 1 To UBound(RptHeader)
                     ReDim tmpHead(4)
-                    tmpHead(0) = Left(RptHeader(j), RptHeader(j).IndexOf(":") - 1)
+                    tmpHead(0) = Left(RptHeader(j), RptHeader(j).IndexOf(":"))
                     tmpHead(1) = RptHeader(j).Substring(RptHeader(j).IndexOf(":") + 1)
                     If j = UBound(RptHeader) Then
                         tmpHead(2) = ""
                         tmpHead(3) = ""
                     Else
-                        tmpHead(2) = Left(RptHeader(j + 1), RptHeader(j + 1).IndexOf(":") - 1)
+                        tmpHead(2) = Left(RptHeader(j + 1), RptHeader(j + 1).IndexOf(":"))
                         tmpHead(3) = RptHeader(j + 1).Substring(RptHeader(j + 1).IndexOf(":") + 1)
                     End If
                     mPrint.PrintItem(tmpHead)

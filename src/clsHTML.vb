@@ -206,7 +206,7 @@ Public Class clsHTML
                 Try
                     'Searches for string ":" and assigns
                     'value before ":" as String(0)
-                    RptString(0) = Microsoft.VisualBasic.Left(Head(i), Head(i).IndexOf(":") - 1)
+                    RptString(0) = Microsoft.VisualBasic.Left(Head(i), Head(i).IndexOf(":"))
                 Catch ex As Exception
                 End Try
                 RptString(1) = Head(i).Substring(Head(i).IndexOf(":") + 1)
@@ -218,7 +218,7 @@ Public Class clsHTML
                 Else
                     ' This call is not guarded, so the second line of each pair must contain a
                     ' ":".
-                    RptString(2) = Microsoft.VisualBasic.Left(Head(i + 1), Head(i + 1).IndexOf(":") - 1)
+                    RptString(2) = Microsoft.VisualBasic.Left(Head(i + 1), Head(i + 1).IndexOf(":"))
                     'Assigns value before ":" as String(2)
                     RptString(3) = Head(i + 1).Substring(Head(i + 1).IndexOf(":") + 1)
                     'Assigns the remaining string to String(3)
