@@ -72,12 +72,12 @@ Partial Module ModReport
 
         Try
             Dim strStyleFull As String
-            ' ArtNo is added after " / " only when it is not blank after trimming. For example,
-            ' Style "  S12 " with ArtNo "A7" gives "S12 / A7", and with a blank ArtNo it gives
-            ' "S12".
-            strStyleFull = Trim(Ds.Tables("Header").Rows(0).Item("Style")) & _
-                                                             IIf(Len(Trim(Ds.Tables("Header").Rows(0).Item("ArtNo"))) > 0, " / " & Ds.Tables("Header").Rows(0).Item("ArtNo"), "")
             If Ds.Tables.Contains("Header") Then
+                ' ArtNo is added after " / " only when it is not blank after trimming. For example,
+                ' Style "  S12 " with ArtNo "A7" gives "S12 / A7", and with a blank ArtNo it gives
+                ' "S12".
+                strStyleFull = Trim(Ds.Tables("Header").Rows(0).Item("Style")) & _
+                                                                 IIf(Len(Trim(Ds.Tables("Header").Rows(0).Item("ArtNo"))) > 0, " / " & Ds.Tables("Header").Rows(0).Item("ArtNo"), "")
                 With Ds.Tables("Header").Rows(0)
                     StrHtml = StrHtml & "<Html><Body>"
                     ' Every service value goes through HtmlEncode, so characters such as < or & in
