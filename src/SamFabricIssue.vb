@@ -151,10 +151,6 @@ Public Class SamFabricIssue
             Dim imageQR1 As System.Drawing.Bitmap
 
             For i = 0 To DsSearch.Tables(0).Rows.Count - 1
-                Dim rptBth As New frmRDLCReportViewer
-                Dim rptPath As String
-                rptPath = System.Windows.Forms.Application.StartupPath & "\RDLC\barcodeprnt3inch" & ".rdlc"
-                rptBth.ReportViewer1.LocalReport.ReportPath = rptPath
                 Gdn_no = Trim(DsSearch.Tables(0).Rows(i).Item("barcode"))
 
                 prmBarcode.ParameterName = "@Fbarcode"
@@ -167,13 +163,16 @@ Public Class SamFabricIssue
                 DsRet = GetDataSet(RetXML, "")
 
                 Dim xx As New BarcodeLib.Barcode.QRCode
-                ' An empty result for one barcode ends the whole run, so later barcodes are not
-                ' printed.
-                If DsRet.Tables.Count = 0 Then Exit Try
-                If DsRet.Tables(0).Rows.Count = 0 Then Exit Try
+                ' A barcode with an empty result is skipped, and later barcodes are still printed.
+                If DsRet.Tables.Count = 0 Then Continue For
+                If DsRet.Tables(0).Rows.Count = 0 Then Continue For
                 ' Every field except Division is read from the first row, so each pass differs
                 ' only in its division.
                 For k As Integer = 0 To DsRet.Tables(0).Rows.Count - 1
+                    Dim rptBth As New frmRDLCReportViewer
+                    Dim rptPath As String
+                    rptPath = System.Windows.Forms.Application.StartupPath & "\RDLC\barcodeprnt3inch" & ".rdlc"
+                    rptBth.ReportViewer1.LocalReport.ReportPath = rptPath
 
                     Dim orderrefno As String = DsRet.Tables(0).Rows(0).Item("Gdn_no").ToString
                     Dim date1 As String = DsRet.Tables(0).Rows(0).Item("Gdn_date").ToString
@@ -181,10 +180,10 @@ Public Class SamFabricIssue
                     Dim BUYERGROUP As String = DsRet.Tables(0).Rows(0).Item("BuyerGroupName").ToString
                     Dim STYLEE As String = DsRet.Tables(0).Rows(0).Item("Style").ToString
                     Dim SAMPLETYPEE As String = DsRet.Tables(0).Rows(0).Item("SampleType").ToString
-                    Dim HOD As String = DsRet.Tables(0).Rows(0).Item("HOD")
+                    Dim HOD As String = DsRet.Tables(0).Rows(0).Item("HOD").ToString
                     Dim SEASON As String = DsRet.Tables(0).Rows(0).Item("Season").ToString
                     Dim RETURNED As String = DsRet.Tables(0).Rows(0).Item("Qty_Received")
-                    Dim Fabcomp As String = DsRet.Tables(0).Rows(0).Item("FabComp")
+                    Dim Fabcomp As String = DsRet.Tables(0).Rows(0).Item("FabComp").ToString
                     Dim Fabtype As String = DsRet.Tables(0).Rows(0).Item("FabricType")
                     Dim ChallanRef As String = DsRet.Tables(0).Rows(0).Item("ChallanRef").ToString
                     Dim GSM As String = DsRet.Tables(0).Rows(0).Item("GSM").ToString
@@ -193,7 +192,7 @@ Public Class SamFabricIssue
                     Dim unitt As String = DsRet.Tables(0).Rows(0).Item("UOMDesc").ToString
                     Dim FabricReceivedDate As String = DsRet.Tables(0).Rows(0).Item("Receiveddate").ToString
                     Dim division As String = DsRet.Tables(0).Rows(k).Item("Division").ToString
-                    Dim Noofrolll As String = DsRet.Tables(0).Rows(0).Item("NoofRoll")
+                    Dim Noofrolll As String = DsRet.Tables(0).Rows(0).Item("NoofRoll").ToString
 
                     str = ""
                     ' The QR payload is one line of tab-and-comma separated fields, ending in
@@ -212,24 +211,28 @@ Public Class SamFabricIssue
                     rvc.Options = encodingOptionsLarg
                     rvc.Format = ZXing.BarcodeFormat.QR_CODE
 
-                    ' A failure here is swallowed. The parameter below then uses whatever file is
-                    ' at that path, or the logo if no file is there.
+                    ' A failure here is shown, and the logo is used instead of the QR for that label.
+                    Dim qrSaved As Boolean = False
                     Try
 
-                        imageQR1 = New System.Drawing.Bitmap(rvc.Write(str.ToString))
-
-                        IO.File.Delete("c:/QR1Code.png")
-                        imageQR1.Save("c:/QR1Code.png")
+                        Using qrImage = rvc.Write(str.ToString)
+                            imageQR1 = New System.Drawing.Bitmap(qrImage)
+                            Using imageQR1
+                                IO.File.Delete("c:/QR1Code.png")
+                                imageQR1.Save("c:/QR1Code.png")
+                            End Using
+                        End Using
+                        qrSaved = True
 
                     Catch ex As Exception
-
+                        MsgBox(ex.Message)
                     End Try
 
                     '-----------------------------------------------QR Code---------------------------------------------------------
                     Dim parameter7 As New Microsoft.Reporting.WinForms.ReportParameter
                     parameter7.Name = "QRCODE"
                     str = "C:\QR1Code.png"
-                    If System.IO.File.Exists(str) = True Then
+                    If qrSaved AndAlso System.IO.File.Exists(str) = True Then
                         ' ReportViewer takes external images only as "File:" URIs, and only when
                         ' EnableExternalImages is set below.
                         str = "File:" & str
@@ -298,6 +301,7 @@ Public Class SamFabricIssue
                     ' its own viewer.
                     If ChckDirectPrnt.Checked = True Then
                         RDLC_Direct_Print(rptBth.ReportViewer1.LocalReport, 1)
+                        rptBth.Dispose()
                     Else
                         rptBth.ShowInTaskbar = True
                         rptBth.ReportViewer1.SetDisplayMode(Microsoft.Reporting.WinForms.DisplayMode.PrintLayout)
@@ -803,7 +807,7 @@ Public Class SamFabricIssue
                 .Row = i
                 .Col = ColChallanRef
                 If Not Trim(.Text) = "" Then
-                    Str1 = Str1 + Val(.CellTag) & ","
+                    Str1 = Str1 & Val(.CellTag) & ","
                 End If
             Next
             If Str1.Length > 0 Then
@@ -929,6 +933,7 @@ Public Class SamFabricIssue
                 Next
             End With
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
         End Try
     End Sub
     Private Sub RetriveReceipt_Edit_New(ByVal grnid As Long)
@@ -988,6 +993,7 @@ Public Class SamFabricIssue
                 Next
             End With
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
         End Try
     End Sub
     Private Sub RetriveIssue_Edit(ByVal Gdnid As Long)
@@ -1130,8 +1136,9 @@ Public Class SamFabricIssue
     End Sub
 
     Private Sub SamFabricIssue_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode <> Keys.Enter Then Exit Sub
         With GridDetails
-            ' KeyPreview is on, so any key pressed anywhere on the form moves the grid focus along
+            ' KeyPreview is on, so Enter pressed anywhere on the form moves the grid focus along
             ' challan, then issue quantity, then style, then remarks.
             Select Case .ActiveCol
                 Case 3
@@ -1172,7 +1179,7 @@ Public Class SamFabricIssue
                             If DS.Tables.Count > 0 Then
 
                                 ' A value of 10 bytes or fewer is treated as no image.
-                                If Val(DS.Tables(0).Rows(0).Item("SwatImage").length) > 10 Then
+                                If DS.Tables(0).Rows.Count > 0 AndAlso Not IsDBNull(DS.Tables(0).Rows(0).Item("SwatImage")) AndAlso Val(DS.Tables(0).Rows(0).Item("SwatImage").length) > 10 Then
 
                                     Dim Arr() As Byte = DS.Tables(0).Rows(0).Item("SwatImage")
                                     Dim ms As New IO.MemoryStream(Arr)
