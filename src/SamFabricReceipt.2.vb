@@ -110,6 +110,9 @@ Partial Public Class SamFabricReceipt
                 ' The asterisks are the start and stop characters a Code 39 font needs for a
                 ' scannable symbol.
                 graphics.DrawString("*" + barcode + "*", oFont, blackBrush, point)
+                oFont.Dispose()
+                blackBrush.Dispose()
+                whiteBrush.Dispose()
 
             End Using
             Using memoryStream As New System.IO.MemoryStream()
