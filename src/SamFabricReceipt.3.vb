@@ -310,11 +310,12 @@ Partial Public Class SamFabricReceipt
 
                             ms = New IO.MemoryStream
                             img.Save(ms, img.RawFormat)
+                            img.Dispose()
 
-                            ' GetBuffer returns the stream's internal array, sized by its capacity
-                            ' rather than ms.Length. The ReDim is replaced by the next assignment.
+                            ' ToArray copies exactly ms.Length bytes. The ReDim is replaced by the
+                            ' next assignment.
                             ReDim bimg(ms.GetBuffer.Length - 1)
-                            bimg = ms.GetBuffer
+                            bimg = ms.ToArray
                             ms.Close()
 
                             ' str is the receipt id returned above, for both New and Edit.
@@ -398,7 +399,7 @@ Partial Public Class SamFabricReceipt
                 If NewChallanDs Is Nothing Then flag = False
                 If NewChallanDs.Tables.Count = 0 Then flag = False
                 If NewChallanDs.Tables(0).Rows.Count = 0 Then flag = False
-                If NewChallanDs.Tables.Count = 1 Then flag = True
+                If NewChallanDs.Tables.Count = 1 AndAlso NewChallanDs.Tables(0).Rows.Count > 0 Then flag = True
 
             End If
             ISChallanRefExists = flag
@@ -506,8 +507,11 @@ Partial Public Class SamFabricReceipt
 
         Try
             ' The same file is overwritten on every call, and a failed write is ignored.
-            Dim bm As New Bitmap(qrWriter.Write(strError.ToString()))
-            bm.Save("c:/QR1Code.png")
+            Using src As Bitmap = qrWriter.Write(strError.ToString())
+                Using bm As New Bitmap(src)
+                    bm.Save("c:/QR1Code.png")
+                End Using
+            End Using
         Catch ex As Exception
 
         End Try
