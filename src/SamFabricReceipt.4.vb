@@ -389,7 +389,6 @@ Partial Public Class SamFabricReceipt
             paramList.Add(Remarks)
             paramList.Add(GatePass)
             paramList.Add(ChallanDate)
-            paramList.Add(GatePass1)
             paramList.Add(Grn_no)
             paramList.Add(GrnDat)
             ' The data source name must match the dataset name inside the RDLC file, or the report
