@@ -64,15 +64,10 @@ Partial Public Class SamFabricReceipt
                 Exit Function
             End If
 
-            ' Each label row from GEPRINTBARCODEFABRIC gets its own viewer form and its own lookup
-            ' by barcode. So a receipt with three barcodes prints or previews three separate
-            ' reports.
+            ' Each label row from GEPRINTBARCODEFABRIC gets its own lookup by barcode, and each
+            ' label its own viewer form. So a receipt with three barcodes prints or previews three
+            ' separate reports.
             For m As Integer = 0 To DSt1.Tables(0).Rows.Count - 1
-
-                Dim rptA4 As New frmRDLCReportViewer
-                Dim NewReportPathA4 As String = Application.StartupPath & "\RDLC\barcodeprnt3inch.rdlc"
-                rptA4.ReportViewer1.LocalReport.ReportPath = NewReportPathA4
-
 
                 Fbarcode = Trim(DSt1.Tables(0).Rows(m).Item("barcode"))
 
@@ -92,33 +87,36 @@ Partial Public Class SamFabricReceipt
                 Dim qrbarcode As New BarcodeLib.Barcode.QRCode
 
 
-                ' This Exit Function (and the one at 117) ends the whole print run. Barcodes after
-                ' one that returns no detail rows are not printed, and no message is shown.
+                ' A barcode that returns no detail rows is skipped, and the remaining barcodes
+                ' are still printed. No message is shown.
                 If DSt.Tables.Count = 0 Then
-                    Exit Function
+                    Continue For
                 End If
 
                 If DSt.Tables(0).Rows.Count = 0 Then
-                    Exit Function
+                    Continue For
                 End If
 
 
                 ' Every field except Division is read from the first detail row. Each pass of this
                 ' loop therefore differs only in Division, and each pass prints one more label.
                 For S As Integer = 0 To DSt.Tables(0).Rows.Count - 1
+                    Dim rptA4 As New frmRDLCReportViewer
+                    Dim NewReportPathA4 As String = Application.StartupPath & "\RDLC\barcodeprnt3inch.rdlc"
+                    rptA4.ReportViewer1.LocalReport.ReportPath = NewReportPathA4
                     Dim grnNo As String = DSt.Tables(0).Rows(0).Item("Grn_no").ToString
                     Dim grndate As String = DSt.Tables(0).Rows(0).Item("Grn_date").ToString
                     Dim Buyer As String = DSt.Tables(0).Rows(0).Item("Buyer").ToString
                     Dim BuyerGroupname As String = DSt.Tables(0).Rows(0).Item("BuyerGroupName").ToString
                     Dim Style As String = DSt.Tables(0).Rows(0).Item("Style").ToString
                     Dim SampleType As String = DSt.Tables(0).Rows(0).Item("SampleType").ToString
-                    ' HOD, Qty_Received, FabComp, FabricType and NoofRoll are converted without
-                    ' ToString. A DBNull in any of them throws, and the outer Catch shows the
-                    ' message and stops the remaining labels.
-                    Dim HOD As String = DSt.Tables(0).Rows(0).Item("HOD")
+                    ' Qty_Received and FabricType are converted without ToString. A DBNull in
+                    ' either of them throws, and the outer Catch shows the message and stops the
+                    ' remaining labels.
+                    Dim HOD As String = DSt.Tables(0).Rows(0).Item("HOD").ToString
                     Dim Season As String = DSt.Tables(0).Rows(0).Item("Season").ToString
                     Dim qty_Received As String = DSt.Tables(0).Rows(0).Item("Qty_Received")
-                    Dim FabComposition As String = DSt.Tables(0).Rows(0).Item("FabComp")
+                    Dim FabComposition As String = DSt.Tables(0).Rows(0).Item("FabComp").ToString
                     Dim FabricType As String = DSt.Tables(0).Rows(0).Item("FabricType")
                     Dim GSM As String = DSt.Tables(0).Rows(0).Item("GSM").ToString
                     Dim Color As String = DSt.Tables(0).Rows(0).Item("Color").ToString
@@ -130,7 +128,7 @@ Partial Public Class SamFabricReceipt
                     Dim Receiveddate As String = DSt.Tables(0).Rows(0).Item("Receiveddate").ToString
 
                     Dim Division As String = DSt.Tables(0).Rows(S).Item("Division").ToString
-                    Dim NoofRoll As String = DSt.Tables(0).Rows(0).Item("NoofRoll")
+                    Dim NoofRoll As String = DSt.Tables(0).Rows(0).Item("NoofRoll").ToString
                     printstring = ""
                     ' This is the QR payload. It has a leading tab, and fields are separated by
                     ' comma plus tab. Type-GSM and Qty-UOM-Rolls are joined by hyphen plus tab,
@@ -147,20 +145,26 @@ Partial Public Class SamFabricReceipt
                     Dim _barcodeWriter = New BarcodeWriter()
                     _barcodeWriter.Options = encodingOptions
                     _barcodeWriter.Format = ZXing.BarcodeFormat.QR_CODE
-                    ' Any failure deleting or writing the QR image is ignored. The File.Exists
-                    ' check below decides whether the QR or the logo is used.
+                    ' A failure deleting or writing the QR image is shown, and the logo is used
+                    ' instead of the QR for that label.
+                    Dim qrSaved As Boolean = False
                     Try
-                        Dim bitmap = New Bitmap(_barcodeWriter.Write(printstring.ToString()))
-                        ' The QR image goes to one fixed path that every label overwrites in turn.
-                        IO.File.Delete("c:/QR1Code.png")
-                        bitmap.Save("c:/QR1Code.png")
+                        Using qrImage = _barcodeWriter.Write(printstring.ToString())
+                            Using bitmap = New Bitmap(qrImage)
+                                ' The QR image goes to one fixed path that every label overwrites in turn.
+                                IO.File.Delete("c:/QR1Code.png")
+                                bitmap.Save("c:/QR1Code.png")
+                            End Using
+                        End Using
+                        qrSaved = True
                     Catch ex As Exception
+                        MsgBox(ex.Message)
                     End Try
 
                     Dim Rparam1 As New ReportParameter
                     Rparam1.Name = "QRCODE"
                     LogoImagePath = "C:\QR1Code.png"
-                    If File.Exists(LogoImagePath) Then
+                    If qrSaved AndAlso File.Exists(LogoImagePath) Then
                         ' The "File:" prefix makes the path a URI that the report can load as an
                         ' external image. This only works because EnableExternalImages is set
                         ' before rendering.
@@ -200,7 +204,7 @@ Partial Public Class SamFabricReceipt
                         LogoImagePath1 = "File:" & LogoImagePath1
                         Rparam2.Values.Add(LogoImagePath1)
                     Else
-                        LogoImagePath = Application.StartupPath & "\Images\Logo.jpeg"
+                        LogoImagePath1 = Application.StartupPath & "\Images\Logo.jpeg"
                         If File.Exists(LogoImagePath1) Then
                             LogoImagePath1 = "File:" & LogoImagePath1
                             Rparam2.Values.Add(LogoImagePath1)
@@ -222,6 +226,7 @@ Partial Public Class SamFabricReceipt
 
                     If ChkDirectPrint.Checked = True Then
                         RDLC_Direct_Print(rptA4.ReportViewer1.LocalReport, 1)
+                        rptA4.Dispose()
 
                     Else
                         ' Preview forms are shown modelessly, so several barcodes leave several
@@ -270,7 +275,7 @@ Partial Public Class SamFabricReceipt
             xmlstring = obj.FillDatasetFromProcedure("uspFabricReceiptRetrieveEdit", p).OuterXml
             DS = GetDataSet(xmlstring)
 
-            ' With no tables, Tables(0) throws and the empty Catch ends the fill before the grid
+            ' With no tables, Tables(0) throws and the Catch shows the message before the grid
             ' is touched.
             If DS Is Nothing Then Exit Sub
             If DS.Tables.Count < 0 Then Exit Sub
@@ -290,8 +295,8 @@ Partial Public Class SamFabricReceipt
 
                     .Row = cnt + 1
                     .Col = 3
-                    ' Trim of a DBNull throws. The empty Catch then stops filling at that row and
-                    ' leaves both totals unset.
+                    ' Trim of a DBNull throws. The Catch then shows the message, and filling stops
+                    ' at that row with both totals unset.
                     .Text = Trim(DS.Tables(0).Rows(cnt).Item("BuyerGroupName"))
                     .CellTag = Val(DS.Tables(0).Rows(cnt).Item("BuyerGrp"))
 
@@ -420,7 +425,7 @@ Partial Public Class SamFabricReceipt
             txtTotRecQty.Text = Format(ActualRecQty, "#0.000")
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
