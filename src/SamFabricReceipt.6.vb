@@ -459,9 +459,9 @@ Partial Public Class SamFabricReceipt
             End If
             .Row = .ActiveRow
             .Col = 2
-            ' The buyer filter takes the number from the cell text of column 2, not from its tag.
-            If Val(.Text) <> 0 Then
-                strPasval += " and oh.BuyerId=" & Val(.Text)
+            ' The buyer filter takes the number from the tag of column 2, not from its cell text.
+            If Val(.CellTag) <> 0 Then
+                strPasval += " and oh.BuyerId=" & Val(.CellTag)
             End If
             .Row = .ActiveRow
             .Col = 7
