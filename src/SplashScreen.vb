@@ -10,6 +10,7 @@ Public Class SplashScreen
     ''' </summary>
     Dim tLoadUser As New System.Threading.Thread(AddressOf Me.init)
     Dim StrMACADD As String
+    Dim StrTitle As String
     Public Delegate Sub DispMsg(ByVal Msg As String)
     Public Delegate Sub Display()
     Public Delegate Sub LoadUserDetails()
@@ -30,6 +31,7 @@ Public Class SplashScreen
         InitializeComponent()
 
         'Add any initialization after the InitializeComponent() call
+        StrTitle = Me.Text
         tLoadUser.Start()
     End Sub
 
@@ -61,11 +63,13 @@ Public Class SplashScreen
             ' Connection failures are recognised only by message text. Any other error shows its
             ' own message.
             If InStr(ex.ToString, "An error has occurred while establishing a connection to the server", CompareMethod.Text) > 0 Then
-                MsgBox("Unable to Connect Server,Check Network Availablity", MsgBoxStyle.Information, Me.Text)
+                MsgBox("Unable to Connect Server,Check Network Availablity", MsgBoxStyle.Information, StrTitle)
             Else
                 MsgBox(ex.Message, , Nothing)
             End If
-            Me.Hide()
+            If Me.IsHandleCreated Then
+                Me.Invoke(New Display(AddressOf Me.Hide))
+            End If
             End
             Me.Close()
         End Try
