@@ -63,14 +63,20 @@ Public Module TBSMODCommon
         printDoc = New PrintDocument
         If printDoc.PrinterSettings.IsValid = False Then
             MessageBox.Show("Default Printer Not Detected, Please Check", "Printer Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Dispose()
+            printDoc.Dispose()
             Return False
         End If
         AddHandler printDoc.PrintPage, AddressOf PrintPage
         printDoc.PrinterSettings.Copies = Val(_NoOfCopies)
-        printDoc.Print()
-        ' Print raises every PrintPage event before it returns, so the page streams can be closed
-        ' here.
-        Dispose()
+        Try
+            printDoc.Print()
+        Finally
+            ' Print raises every PrintPage event before it returns, so the page streams can be closed
+            ' here.
+            Dispose()
+            printDoc.Dispose()
+        End Try
 
         Return True
     End Function
@@ -80,8 +86,9 @@ Public Module TBSMODCommon
     ''' index becomes 1, 2, 3 and HasMorePages is True, True, False.
     ''' </summary>
     Private Sub PrintPage(ByVal sender As Object, ByVal ev As PrintPageEventArgs)
-        Dim pageImage As New Metafile(CType(m_streams(m_currentPageIndex), Stream))
-        ev.Graphics.DrawImage(pageImage, ev.PageBounds)
+        Using pageImage As New Metafile(CType(m_streams(m_currentPageIndex), Stream))
+            ev.Graphics.DrawImage(pageImage, ev.PageBounds)
+        End Using
         m_currentPageIndex += 1
         ev.HasMorePages = (m_currentPageIndex < m_streams.Count)
     End Sub
@@ -120,12 +127,18 @@ Public Module TBSMODCommon
         printDoc = New PrintDocument
         If printDoc.PrinterSettings.IsValid = False Then
             MessageBox.Show("Default Printer Not Detected, Please Check", "Printer Information", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Dispose()
+            printDoc.Dispose()
             Return False
         End If
         AddHandler printDoc.PrintPage, AddressOf PrintPage
         printDoc.PrinterSettings.Copies = Val(_NoOfCopies)
-        printDoc.Print()
-        Dispose()
+        Try
+            printDoc.Print()
+        Finally
+            Dispose()
+            printDoc.Dispose()
+        End Try
 
         Return True
 
@@ -143,11 +156,11 @@ Public Module TBSMODCommon
     End Sub
 
     ''' <summary>
-    ''' Each page goes to a file under C:\ named after the render name and extension.
+    ''' Each page goes to a file in the user's temporary folder named after the render name and extension.
     ''' FileMode.Create overwrites an existing file with that name.
     ''' </summary>
     Private Function CreateStream(ByVal name As String, ByVal fileNameExtension As String, ByVal encoding As System.Text.Encoding, ByVal mimeType As String, ByVal willSeek As Boolean) As Stream
-        Dim outputStream As Stream = New FileStream("C:\" + name + "." + fileNameExtension, FileMode.Create)
+        Dim outputStream As Stream = New FileStream(Path.Combine(Path.GetTempPath(), name + "." + fileNameExtension), FileMode.Create)
         m_streams.Add(outputStream)
         Return outputStream
     End Function
