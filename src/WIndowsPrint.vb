@@ -81,6 +81,8 @@ Public Class WIndowsPrint
         AddString(s)
         col = 0
         With CurrFont
+            ' DosPrint.DisplayReport passes one byte past its output (ReDim Preserve bs(bas)), so
+            ' the last byte is not read.
             For i = 0 To D.Length - 2
                 ' ESC (27) pairs are printer commands. i += 1 skips the command byte so it is
                 ' never written as text. Only 69 and 70 produce bold on and off.
@@ -130,7 +132,7 @@ Public Class WIndowsPrint
                         Case CharCons.Tshape
                             AddString(T)
                         Case CharCons.Space
-                            AddString("\par")
+                            AddString("\par ")
                         Case Else
                             bs(bas) = D(i)
                             bas += 1
@@ -142,13 +144,15 @@ Public Class WIndowsPrint
         AddString(sa)
         ' Write(bs) sends the whole array, so it is shrunk first rather than writing the full
         ' buffer.
-        ReDim Preserve bs(bas)
+        ReDim Preserve bs(bas - 1)
         ' FileMode.Create overwrites an existing file.
         BFile = New System.IO.FileStream(TOFile, IO.FileMode.Create)
         BWriter = New System.IO.BinaryWriter(BFile)
         BWriter.Write(bs)
         BWriter.Close()
         BFile.Close()
+        bas = 0
+        ReDim bs(5000000)
     End Sub
 
 End Class
