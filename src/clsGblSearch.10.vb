@@ -164,9 +164,6 @@ Partial Public Class clsGblSearch
         If blnWithClose Then
             HelpQry = HelpQry & " And Closed ='N'"
         End If
-        If Len(StrCond) > 0 Then
-            HelpQry = HelpQry & StrCond
-        End If
         HelpQry = HelpQry & " Order by Ipono Desc"
 
         Dim pfrmHelp As New frmHelp()
@@ -184,6 +181,7 @@ Partial Public Class clsGblSearch
         If pfrmHelp.PopulateControls(lngColIndex, "IPO Selection", 1, Trim(StrDeftext), True) = True Then
             pfrmHelp.ShowDialog()
         End If
+        pfrmHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ObjDR = HelpDT.Rows(0)
@@ -371,9 +369,6 @@ Partial Public Class clsGblSearch
         If blnWithClose Then
             HelpQry = HelpQry & " And Closed ='N'"
         End If
-        If Len(StrCond) > 0 Then
-            HelpQry = HelpQry & StrCond
-        End If
         HelpQry = HelpQry & " Order by Ipono Desc"
 
         Dim pfrmHelp As New frmHelp()
@@ -391,6 +386,7 @@ Partial Public Class clsGblSearch
         If pfrmHelp.PopulateControls(lngColIndex, "IPO Selection", 1, Trim(StrDeftext), True) = True Then
             pfrmHelp.ShowDialog()
         End If
+        pfrmHelp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 ObjDR = HelpDT.Rows(0)
