@@ -7,7 +7,7 @@ Partial Public Class clsGblSearch
         Dim ErrorFound As Boolean
         Dim rowcntr As Integer
         Dim i As Integer
-        strCond = StrSerCond
+        strCond = ""
 
 
         ReDim StrColName(2)
@@ -186,7 +186,7 @@ Partial Public Class clsGblSearch
                   " Convert(varchar(10),FabLockDt,103)as FabLockDt, Convert(varchar(10),TrimLockDt,103)as TrimLockDt, Convert(varchar(10),IpoDt,103) as IpoDt, " & _
                   " PropSpec,Exchange,Curr,CostNo " & _
                   " From QryBookedOrders O " & _
-                  " Where 1 = 1 " & StrCond
+                  " Where 1 = 1 "
         If blnChkBuyerLog Then
             HelpQry = HelpQry & " And BuyerId in " & Trim(gblUserDet.strBuyerIds)
             If gblUserDet.blnBuyerlog Then HelpQry = HelpQry & " And UserId =" & Val(gblUserDet.intUserId)
