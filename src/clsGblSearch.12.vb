@@ -122,8 +122,7 @@ Partial Public Class clsGblSearch
 
         HelpQry = " Select Distinct O.Orderid,Ipono,Orderno,Style,ArtNo,  Company,O.CompanyId, Buyer, BuyerId, Country, CountryID  " & _
                       " From QryBookedOrders O,tblFabPurHdr P,TblFabSpec S,tblFabPurDtl D  " & _
-                      " Where 1 = 1 And P.PoNo=D.PoNo And s.SpNo=D.SpNo And O.OrderID=S.OrderID " & StrCond & " And POType='G' " & _
-                      " Order by Ipono Desc "
+                      " Where 1 = 1 And P.PoNo=D.PoNo And s.SpNo=D.SpNo And O.OrderID=S.OrderID " & StrCond & " And POType='G' "
 
         HelpQry = HelpQry & " Order by Ipono Desc"
         Dim Frm As New frmHelp
@@ -390,7 +389,7 @@ Partial Public Class clsGblSearch
         StrColCap(9) = "BuyerId"
         StrColCap(10) = "Company"
         StrColCap(11) = "CompanyId"
-        StrColName(12) = "OrderID"
+        StrColCap(12) = "OrderID"
 
         StrColWidth(0) = 60
         StrColWidth(1) = 70
