@@ -75,6 +75,7 @@ Partial Public Class clsGblSearch
         If frmH.PopulateControls(0, "Fabric Receipt Help", 1, Trim(DefText), True) = True Then
             frmH.ShowDialog()
         End If
+        frmH.Dispose()
         Try
             If HelpDT.Rows.Count = 0 Then Exit Function
             MultiFabRecHelp.ret = True
@@ -97,6 +98,7 @@ Partial Public Class clsGblSearch
             MultiFabRecHelp.ToUnit = Val(HelpDT.Rows(0)("ToUnit"))
             MultiFabRecHelp.Company = Trim(HelpDT.Rows(0)("company"))
         Catch Ex As Exception
+            MultiFabRecHelp.ret = False
             MsgBox(Ex.ToString)
         End Try
     End Function
@@ -311,6 +313,7 @@ Partial Public Class clsGblSearch
             TrimRecHelp.ToUnit = Val(HelpDT.Rows(0)("TOUnit"))
 
         Catch Ex As Exception
+            TrimRecHelp.ret = False
             MsgBox(Ex.ToString)
         End Try
     End Function
@@ -409,6 +412,7 @@ Partial Public Class clsGblSearch
             MultiTrimRecHelp.ToUnit = Val(HelpDT.Rows(0)("ToUnit"))
 
         Catch Ex As Exception
+            MultiTrimRecHelp.ret = False
             MsgBox(Ex.ToString)
         End Try
 
