@@ -56,6 +56,7 @@ Partial Public Class clsGblSearch
         Dim RetVal As Boolean
         RetVal = frmH.PopulateControls(0, "Fabric Return Help", 1, Trim(DefText), True)
         If RetVal = True Then frmH.ShowDialog()
+        frmH.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 MultiFabRetHelp.Ret = True
@@ -73,6 +74,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
+            MultiFabRetHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -129,6 +131,7 @@ Partial Public Class clsGblSearch
         Dim retval As Boolean
         retval = objfrmhlp.PopulateControls(0, "Fabric Return Help", 1, Trim(DefText), True)
         If retval = True Then objfrmhlp.ShowDialog()
+        objfrmhlp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabRetHelp.Ret = True
@@ -149,6 +152,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
+            FabRetHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -209,6 +213,7 @@ Partial Public Class clsGblSearch
         Dim retval As Boolean
         retval = objfrmhlp.PopulateControls(0, "Trim Return Help", 1, Trim(DefText), True)
         If retval = True Then objfrmhlp.ShowDialog()
+        objfrmhlp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 MultiTrimRetHelp.Ret = True
@@ -228,6 +233,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
+            MultiTrimRetHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -290,6 +296,7 @@ Partial Public Class clsGblSearch
         Dim retval As Boolean
         retval = objfrmhlp.PopulateControls(0, "Trim Return Help", 1, Trim(DefText), True)
         If retval = True Then objfrmhlp.ShowDialog()
+        objfrmhlp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 TrimRetHelp.Ret = True
@@ -309,6 +316,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
+            TrimRetHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
