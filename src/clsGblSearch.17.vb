@@ -114,8 +114,7 @@ Partial Public Class clsGblSearch
         End If
         Try
             ' Ret is set only when a row exists, so callers must test it before using the other
-            ' fields. If a field read fails after this point, Ret stays True and the fields read
-            ' so far keep their values.
+            ' fields. If a field read fails after this point, Ret is set back to False.
             If Not (HelpDT.Rows.Count = 0) Then
                 FabQcHelp.Ret = True
                 FabQcHelp.QcSno = Trim(HelpDT.Rows(0).Item("QcSNo"))
@@ -137,6 +136,7 @@ Partial Public Class clsGblSearch
                 FabQcHelp.Company = Trim(HelpDT.Rows(0).Item("Company"))
             End If
         Catch ex As Exception
+            FabQcHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -234,6 +234,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
+            MultiFabQcHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -340,6 +341,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
+            MultiTrimQcHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
