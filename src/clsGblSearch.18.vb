@@ -78,6 +78,7 @@ Partial Public Class clsGblSearch
         End If
         frm = New frmHelp
         If frm.PopulateControls(0, "Trim QC Help", 1, VB.Trim(DefText), True) Then frm.ShowDialog()
+        frm.Dispose()
         Try
             If HelpDT.Rows.Count Then
                 TrimQcHelp.Ret = True
@@ -100,6 +101,7 @@ Partial Public Class clsGblSearch
                 TrimQcHelp.Company = VB.Trim(CStr(HelpDT.Rows(0).Item("Company")))
             End If
         Catch ex As Exception
+            TrimQcHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -174,7 +176,7 @@ Partial Public Class clsGblSearch
                   " Where G.AccID=P.VendorId And P.PoClose='N' and F.PONO=P.PONO  And RD.PONO=P.PONO And RD.REcNo=R.RecNo and C.CompanyID=P.CompanyID And RD.PONO=P.PONO " & StrCond & " Order by R.RecNO desc "
 
         frm = New frmHelp
-        If frm.PopulateControls(0, "Grey Receipt Help", 1, "", True) Then frm.ShowDialog()
+        If frm.PopulateControls(0, "Grey Receipt Help", 1, VB.Trim(DefText), True) Then frm.ShowDialog()
         Try
             If HelpDT.Rows.Count Then
                 GreyRecHelp.ret = True
@@ -199,6 +201,7 @@ Partial Public Class clsGblSearch
             End If
 
         Catch ex As Exception
+            GreyRecHelp.ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -295,6 +298,7 @@ Partial Public Class clsGblSearch
             End If
 
         Catch ex As Exception
+            MultiGreyRecHelp.ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
