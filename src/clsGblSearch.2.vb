@@ -63,6 +63,7 @@ Partial Public Class clsGblSearch
         If lsthelp.PopulateControls(1, "Buyer Selection", 1, Trim(StrDefText)) = True Then
             lsthelp.ShowDialog()
         End If
+        lsthelp.Dispose()
         Dim i As Integer
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -93,8 +94,9 @@ Partial Public Class clsGblSearch
                 BuyerHelpMultiForBudgetComaprison.Ret = False
             End If
         Catch ex As Exception
-            ' Errors are only shown. The record is returned with whatever was filled before the
-            ' failure.
+            ' Errors are shown and Ret is set False. The record is returned with whatever was
+            ' filled before the failure.
+            BuyerHelpMultiForBudgetComaprison.Ret = False
             MsgBox(ex.ToString)
 
         End Try
@@ -144,7 +146,8 @@ Partial Public Class clsGblSearch
         ' The join yields one row per user per logged buyer. DISTINCT collapses these to one row
         ' per user.
         HelpQry = " Select distinct UM.Userid,Usercode,Username ,Dept,Desg,PatDept,SampDept,Mailid,supr1userid,supr2userid From  " & _
-             " tblUserMst  UM join tblBuyerLog BL on UM.UserId = BL.UserId where 1=1 " & cbinausr.ToString
+             " tblUserMst  UM join tblBuyerLog BL on UM.UserId = BL.UserId where 1=1 "
+        If cbinausr <> "Y" Then HelpQry = HelpQry & cbinausr.ToString
 
         ' cbinausr is appended as raw SQL right after the WHERE, so it must be a whole condition
         ' starting with " and". ORDER BY must stay last.
@@ -189,6 +192,7 @@ Partial Public Class clsGblSearch
                 MerchandaiserMultiHelpBudgetCompare.Ret = False
             End If
         Catch ex As Exception
+            MerchandaiserMultiHelpBudgetCompare.Ret = False
             MsgBox(ex.ToString)
 
         End Try
