@@ -68,6 +68,7 @@ Partial Public Class clsGblSearch
             ' back.
             MsgBox(ex.ToString)
         End Try
+        objhelp.Dispose()
         ' With no row selected, this returns the default ProcessMstType, whose Ret is False.
         Return ProcessMstVar
 
