@@ -63,6 +63,7 @@ Partial Public Class clsGblSearch
         If Help.PopulateControls(0, "Sample Cut Slip Help", 1, Trim(StrDefText), True) Then
             Help.ShowDialog()
         End If
+        Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
@@ -83,6 +84,7 @@ Partial Public Class clsGblSearch
                 Ret.BoxNo = HelpDT.Rows(0).Item("BoxNo")
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -166,6 +168,7 @@ Partial Public Class clsGblSearch
         If Help.PopulateControls(0, "Sample Dispatch Help", 1, Trim(StrDefText), True) Then
             Help.ShowDialog()
         End If
+        Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
@@ -191,6 +194,7 @@ Partial Public Class clsGblSearch
                 Ret.Fiscal_Year = HelpDT.Rows(0).Item("Fiscal_Year")
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
@@ -270,6 +274,7 @@ Partial Public Class clsGblSearch
         If Help.PopulateControls(0, "Sample Help", 1, Trim(StrDefText), True) Then
             Help.ShowDialog()
         End If
+        Help.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Ret.Ret = True
