@@ -68,6 +68,7 @@ Partial Public Class clsGblSearch
                 A.Width = HelpDT.Rows(0)("GSM")
             End If
         Catch ex As Exception
+            A.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return A
@@ -116,6 +117,7 @@ Partial Public Class clsGblSearch
                 A.UserCode = HelpDT.Rows(0)("USerCode")
             End If
         Catch ex As Exception
+            A.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return A
@@ -151,6 +153,7 @@ Partial Public Class clsGblSearch
                 A.Type = HelpDT.Rows(0)("Type")
             End If
         Catch ex As Exception
+            A.Ret = False
             MsgBox(ex.Message)
         End Try
         Return A
@@ -247,6 +250,7 @@ Partial Public Class clsGblSearch
                 A.BuyerId = Val(HelpDT.Rows(0)("BuyerID"))
             End If
         Catch ex As Exception
+            A.Ret = False
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Costing Help")
         End Try
         Return A
@@ -302,6 +306,7 @@ Partial Public Class clsGblSearch
                 A.OrderID = Val(HelpDT.Rows(0)("OrderID"))
             End If
         Catch ex As Exception
+            A.Ret = False
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Costing Help")
         End Try
         Return A
