@@ -76,8 +76,9 @@ Partial Public Class clsGblSearch
             " as Approval From CostHdr "
         ' StrCond is appended straight after "Where 1=1", so it must start with its own " And
         ' ...", for example " And CompanyId=2".
+        HelpQry = HelpQry & " Where 1=1 "
         If Len(StrCond) > 0 Then
-            HelpQry = HelpQry & " Where 1=1 " & StrCond
+            HelpQry = HelpQry & StrCond
         End If
         ' strBuyerIds is placed right after "in", so it must already carry its own parentheses.
         ' For example, "(3,7)" gives " And BuyerId in (3,7)".
@@ -97,6 +98,7 @@ Partial Public Class clsGblSearch
             If .PopulateControls(0, "Costing Help", 1, Trim(strDefText), True) = True Then
                 .ShowDialog()
             End If
+            .Dispose()
         End With
         Try
             ' Only row 0 of HelpDT is read. With no rows nothing is assigned, Ret is never set
@@ -121,8 +123,9 @@ Partial Public Class clsGblSearch
                 CostingHelp.Amended = Trim(HelpDT.Rows(0).Item("Amended"))
             End If
         Catch ex As Exception
-            ' Any exception while copying fields is shown in a message box and not rethrown, so
-            ' fields assigned before it keep their values.
+            ' Any exception while copying fields is shown in a message box and not rethrown; Ret
+            ' is set back to False, so the partly copied record is not used.
+            CostingHelp.Ret = False
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Costing Help")
         End Try
     End Function
@@ -233,6 +236,7 @@ Partial Public Class clsGblSearch
                 preCostingHelp.FactoryName = Trim(HelpDT.Rows(0).Item("FactoryName"))
             End If
         Catch ex As Exception
+            preCostingHelp.Ret = False
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Pre Costing Help")
         End Try
     End Function
@@ -285,7 +289,7 @@ Partial Public Class clsGblSearch
         StrColWidth(8) = 0
         StrColWidth(9) = 30
         StrColWidth(10) = 80
-        StrColWidth(10) = 0
+        StrColWidth(11) = 0
 
         HelpQry = " Select AmendNo,Convert(Varchar(10),Amenddt,103) as AmendDt,CostsNo,CostNo,Convert(Varchar(10),CostDt,103) as CostDt," & _
             "Style, " & _
@@ -428,6 +432,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
+            preCostingAmendHelp.Ret = False
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Pre Costing Help")
         End Try
     End Function
