@@ -63,7 +63,7 @@ Partial Public Class clsGblSearch
                                   " from tblUserMst as UM" & _
                                   " Left join tbl_GblBudget_Hdr as GBH " & _
                                   " on GBH.merchandiserId = UM.UserId" & _
-                                  " where UM.Active= 'Y' and year = " & filterer
+                                  " where UM.Active= 'Y'" & IIf(Trim(filterer) <> "", " and year = " & filterer, "")
         End If
 
 
@@ -306,7 +306,7 @@ Partial Public Class clsGblSearch
                   " Order by H.IssueNo Desc"
 
         Dim oFrmHelp As New frmHelp
-        If oFrmHelp.PopulateControls(0, "Fabric Issues Help", 1, "", True) = True Then oFrmHelp.ShowDialog()
+        If oFrmHelp.PopulateControls(0, "Fabric Issues Help", 1, Trim(DefText), True) = True Then oFrmHelp.ShowDialog()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 FabIssHelp.Ret = True
