@@ -110,6 +110,7 @@ Partial Public Class clsGblSearch
                 GreyIssHelp.Remarks = Trim(HelpDT.Rows(0).Item("Remarks"))
             End If
         Catch ex As Exception
+            GreyIssHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -185,7 +186,7 @@ Partial Public Class clsGblSearch
                 " tblGenMst IG Where H.Type='P' and P.PoNo=H.PONO And P.PoNo=Pd.PoNo and PD.SpNo=S.SPNo And S.OrderID=Q.OrderID " & _
                 " And H.companyID=Q.CompanyID and H.UnitID=IG.AccID " & StrCond & " Order by IssueNo desc "
 
-        Found = frmHelps.PopulateControls(1, "Grey Fabric Issues Help", 1, "", True)
+        Found = frmHelps.PopulateControls(1, "Grey Fabric Issues Help", 1, Trim(DefText), True)
         If Found Then frmHelps.ShowDialog()
 
         Try
@@ -211,6 +212,7 @@ Partial Public Class clsGblSearch
                 TrimGreyIssHelp.Remarks = Trim(HelpDT.Rows(0).Item("PuPose"))
             End If
         Catch ex As Exception
+            TrimGreyIssHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
     End Function
@@ -258,7 +260,7 @@ Partial Public Class clsGblSearch
                  " from tblTrimPurhdr H,tblGenMst G,TblcOMPANYMst C where Potype='G' " & StrCond & _
                  " And G.AccID=H.VendorID And H.CompanyId=C.CompanyId  Order by PONO desc "
         frmHelps = New frmHelp
-        Found = frmHelps.PopulateControls(0, "Trim PoNo Help", 1, "", True)
+        Found = frmHelps.PopulateControls(0, "Trim PoNo Help", 1, Trim(DefText), True)
         If Found = True Then frmHelps.ShowDialog()
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -350,6 +352,7 @@ Partial Public Class clsGblSearch
                 TrimsPOHelp.Trim_Po_ID = Val(HelpDT.Rows(0).Item("Trim_Po_ID"))
             End If
         Catch ex As Exception
+            TrimsPOHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return TrimsPOHelp
