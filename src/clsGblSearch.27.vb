@@ -139,7 +139,7 @@ Partial Public Class clsGblSearch
         StrColWidth(12) = 0
 
         HelpQry = ("select distinct ChallanRef,convert(varchar(10),Receiveddate,103) as Receiveddate,Grn_no," & _
-        "convert(varchar(10),Grn_date,103) as Grn_date,GatePass,AccName,SupplierId,Company_id,Company,rh.Remarks,UserName,rh.FabRecid ,Closed " & _
+        "convert(varchar(10),Grn_date,103) as Grn_date,GatePass,isnull(AccName,'') as AccName,SupplierId,Company_id,isnull(Company,'') as Company,rh.Remarks,isnull(UserName,'') as UserName,rh.FabRecid ,Closed " & _
         " from tblFabricRechdr as rh left outer join tblFabricRecdtl as fd on (fd.FabRecid=rh.FabRecid)  left outer join tblGenMst as sm on rh.SupplierId=sm.AccId" & _
         " left outer join tblCompanyMst as cm on rh.Company_id=cm.CompanyId" & _
         " left outer join tblUserMst as um on rh.Created_by=um.UserId " & _
@@ -297,7 +297,7 @@ Partial Public Class clsGblSearch
         StrColCap(9) = "Curr"
         StrColCap(10) = "PurType"
         StrColCap(11) = "PoType"
-        StrColName(12) = "PoNo"
+        StrColCap(12) = "PoNo"
 
         StrColWidth(0) = 50
         StrColWidth(1) = 70
@@ -321,7 +321,7 @@ Partial Public Class clsGblSearch
         StrColWidth(11) = 0
         StrColWidth(12) = 0
 
-        If BlnPoClose Then HelpQry = HelpQry & " and H.PoClose='N'"
+        If BlnPoClose Then StrCond = StrCond & " and H.PoClose='N'"
 
         HelpQry = " Select Distinct H.PurNo, Convert(Varchar(10), H.PoDt, 103) as PoDt, " & _
                 " Convert( Varchar(10), H.DelDt, 103) as DelDt, H.VendorId, G.AccName, " & _
