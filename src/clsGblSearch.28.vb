@@ -83,7 +83,7 @@ Partial Public Class clsGblSearch
             Response = If(HelpDT.Rows.Count = 0, False, True)
             If Response = True Then
                 ' Ret is set before the fields are copied. If a later read throws, the message box
-                ' shows the error and the partly filled RetType is still returned with Ret True.
+                ' shows the error and Ret is set back to False.
                 RetType.Ret = True
 
                 ' Val takes the leading number of the text, e.g. "125" gives 125 and "ABC" gives
@@ -105,6 +105,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
+            RetType.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -281,16 +282,16 @@ Partial Public Class clsGblSearch
         StrColWidth(0) = 70
         StrColWidth(1) = 70
         StrColWidth(2) = 70
-        StrColWidth(3) = 0
-        StrColWidth(4) = 100
-        StrColWidth(5) = 50
-        StrColWidth(6) = 60
-        StrColWidth(7) = 100
-        StrColWidth(8) = 0
-        StrColWidth(9) = 100
-        StrColWidth(10) = 0
-        StrColWidth(11) = 100
-        StrColWidth(12) = 0
+        StrColWidth(3) = 70
+        StrColWidth(4) = 0
+        StrColWidth(5) = 100
+        StrColWidth(6) = 50
+        StrColWidth(7) = 60
+        StrColWidth(8) = 100
+        StrColWidth(9) = 0
+        StrColWidth(10) = 100
+        StrColWidth(11) = 0
+        StrColWidth(12) = 100
         StrColWidth(13) = 0
         StrColWidth(14) = 0
         StrColWidth(15) = 0
