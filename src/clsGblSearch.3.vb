@@ -32,6 +32,7 @@ Partial Public Class clsGblSearch
 
         Dim theHelp As New frmHelp
         If theHelp.PopulateControls(1, StrHelpCap, 1, Trim(StrDefText), True) Then theHelp.ShowDialog()
+        theHelp.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
