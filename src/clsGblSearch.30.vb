@@ -122,6 +122,7 @@ Partial Public Class clsGblSearch
                 End If
 
             Catch ex As Exception
+                .Ret = False
                 MsgBox(ex.ToString)
             End Try
         End With
@@ -174,7 +175,7 @@ Partial Public Class clsGblSearch
                   " where S.SampNo=h.SampNo and B.BuyerID=h.BuyerID " & StrCond & " Order by s.ProgID desc "
         Fm = New frmHelp
         With SampleSizeHelp
-            If Fm.PopulateControls(0, "Sampel Size Help", 1, "", True) = True Then
+            If Fm.PopulateControls(0, "Sampel Size Help", 1, Trim(DefText), True) = True Then
                 Fm.ShowDialog()
             End If
             Try
@@ -274,7 +275,7 @@ Partial Public Class clsGblSearch
         Fm = New frmHelp
         With BudgetHelp
 
-            If Fm.PopulateControls(0, "Budget Help", 1, "", True) = True Then
+            If Fm.PopulateControls(0, "Budget Help", 1, Trim(DefText), True) = True Then
                 Fm.ShowDialog()
             End If
 
@@ -304,6 +305,7 @@ Partial Public Class clsGblSearch
                 End If
 
             Catch ex As Exception
+                .Ret = False
                 MsgBox(ex.ToString)
             End Try
         End With
