@@ -88,6 +88,7 @@ Partial Public Class clsGblSearch
                 BillTypeObj.remarks = Trim(HelpDT.Rows(0)("Remarks"))
             End If
         Catch ex As Exception
+            BillTypeObj.ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -171,6 +172,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
+            ProcPoTypeObj.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -243,6 +245,7 @@ Partial Public Class clsGblSearch
                 dcoutTypeObj.Type = Trim(HelpDT.Rows(0)("Type"))
             End If
         Catch ex As Exception
+            dcoutTypeObj.Ret = False
             MsgBox(ex.ToString)
         End Try
 
