@@ -66,9 +66,9 @@ Partial Public Class clsGblSearch
         End If
         Dim FrmHlp As New frmHelp
         If FrmHlp.PopulateControls(1, "DCIn Help", 1, Trim(DefText), True) Then FrmHlp.ShowDialog()
+        FrmHlp.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
-                DcInHelp.Ret = True
                 DcInHelp.DcInNo = Val(HelpDT.Rows(0)("DcInNo"))
                 DcInHelp.SDcInNo = Val(HelpDT.Rows(0)("SDcInNo"))
                 DcInHelp.DcInDt = Trim(HelpDT.Rows(0)("DcInDt"))
@@ -82,6 +82,7 @@ Partial Public Class clsGblSearch
                 DcInHelp.UnitName = Trim(HelpDT.Rows(0)("UnitName"))
                 DcInHelp.UnitID = Val(HelpDT.Rows(0)("TypeID"))
                 DcInHelp.Type = Trim(HelpDT.Rows(0)("Type"))
+                DcInHelp.Ret = True
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
@@ -228,7 +229,6 @@ Partial Public Class clsGblSearch
 
         Try
             If HelpDT.Rows.Count <> 0 Then
-                MDCOUTHELP.Ret = True
                 MDCOUTHELP.DcOutNo = Val(HelpDT.Rows(0)("DcOutNo"))
                 MDCOUTHELP.DcOutDt = Trim(HelpDT.Rows(0)("dcOutDt"))
                 MDCOUTHELP.FromUnit = Trim(HelpDT.Rows(0)("FromUnit"))
@@ -238,6 +238,7 @@ Partial Public Class clsGblSearch
                 MDCOUTHELP.CarriedBy = Trim(HelpDT.Rows(0)("carriedBy"))
                 MDCOUTHELP.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
                 MDCOUTHELP.Transport = Trim(HelpDT.Rows(0)("Transport"))
+                MDCOUTHELP.Ret = True
 
             End If
         Catch ex As Exception
@@ -280,8 +281,8 @@ Partial Public Class clsGblSearch
         StrColWidth(4) = 100
         StrColWidth(5) = 0
         StrColWidth(6) = 100
-        StrColWidth(7) = 100
-        StrColWidth(8) = 0
+        StrColWidth(7) = 0
+        StrColWidth(8) = 100
 
         HelpQry = " Select Distinct DCinNo,convert(varchar(10),DcinDt,103) as DCinDt, O.DcoutNo," & _
                     "Convert(Varchar(10),DcOutdt,103) as DcoutDt , " & _
@@ -293,7 +294,6 @@ Partial Public Class clsGblSearch
 
         Try
             If HelpDT.Rows.Count <> 0 Then
-                MDCInHELP.REt = True
                 MDCInHELP.DcInNo = Val(HelpDT.Rows(0)("DCInNo"))
                 MDCInHELP.DcInDt = Trim(HelpDT.Rows(0)("DcInDt"))
                 MDCInHELP.DcoutNo = Val(HelpDT.Rows(0)("DcOutNo"))
@@ -303,6 +303,7 @@ Partial Public Class clsGblSearch
                 MDCInHELP.Remarks = Trim(HelpDT.Rows(0)("Remarks"))
                 MDCInHELP.User = Trim(HelpDT.Rows(0)("UserName"))
                 MDCInHELP.UserId = Val(HelpDT.Rows(0)("UserID"))
+                MDCInHELP.REt = True
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
