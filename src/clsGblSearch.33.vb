@@ -145,7 +145,8 @@ Partial Public Class clsGblSearch
         End If
 
         Dim frmH As New frmHelp
-        If frmH.PopulateControls(0, "Bill Help", 1, "", True) = True Then frmH.ShowDialog()
+        If frmH.PopulateControls(0, "Bill Help", 1, Trim(DefText), True) = True Then frmH.ShowDialog()
+        frmH.Dispose()
 
         Dim Tp As ProcBillType
         Try
@@ -183,6 +184,7 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
+            Tp = New ProcBillType
             MsgBox(ex.ToString)
         End Try
         Return Tp
@@ -274,6 +276,7 @@ Partial Public Class clsGblSearch
                 Jt.RecType = Trim(HelpDT.Rows(0).Item("RecType"))
             End If
         Catch ex As Exception
+            Jt = New JobFabGrType
             MsgBox(ex.ToString)
         End Try
         Return Jt
@@ -368,6 +371,7 @@ StrCond & " order by R.RecNo Desc "
                 Jt.GateNo = Trim(HelpDT.Rows(0).Item("GateNo"))
             End If
         Catch ex As Exception
+            Jt = New JobFabGrType
             MsgBox(ex.ToString)
         End Try
         Return Jt
