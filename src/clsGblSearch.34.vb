@@ -30,7 +30,7 @@ Partial Public Class clsGblSearch
         StrColWidth(5) = 150
         StrColWidth(6) = 0
         HelpQry = "Select Distinct OD.OrderNo,OD.OrderId,OH.StyleNo,OD.ArtNo,OD.IpoNo,BM.Buyer,OD.BuyerId From tblOrderDtl as OD, BuyAgent as BM ,tblorderHdr as OH where OD.BuyerId=BM.BuyerId and OD.ipono=OH.ipono " _
-                    & StrCond & "Order by StyleNo"
+                    & StrCond & " Order by StyleNo"
 
         Dim RET As Boolean
         Dim Frmobj As frmHelp
@@ -42,6 +42,7 @@ Partial Public Class clsGblSearch
             Frmobj.ShowDialog()
 
         End If
+        Frmobj.Dispose()
 
         Try
             If HelpDT.Rows.Count <> 0 Then
@@ -137,8 +138,8 @@ Partial Public Class clsGblSearch
 
         Try
             If HelpDT.Rows.Count <> 0 Then
-                orderRefForReceipthelp.Division = HelpDT.Rows(0).Item("Division")
-                orderRefForReceipthelp.Season = HelpDT.Rows(0).Item("Season")
+                orderRefForReceipthelp.Division = HelpDT.Rows(0).Item("Division").ToString()
+                orderRefForReceipthelp.Season = HelpDT.Rows(0).Item("Season").ToString()
                 orderRefForReceipthelp.Division_Id = HelpDT.Rows(0).Item("Division_Id")
                 orderRefForReceipthelp.F_SeasonId = HelpDT.Rows(0).Item("F_SeasonId")
                 orderRefForReceipthelp.IpoNo = HelpDT.Rows(0).Item("IpoNo")
