@@ -67,6 +67,7 @@ Partial Public Class clsGblSearch
                 frmH.ShowDialog()
             End If
         End If
+        frmH.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 TrimCd.Ret = True
@@ -106,7 +107,7 @@ Partial Public Class clsGblSearch
         StrColWidth(0) = 0
         StrColWidth(1) = 100
         StrColWidth(2) = 200
-        HelpQry = " select ColorId,ColorCode,ColorDesc from TblColorMst Order By ColorCode  "
+        HelpQry = " select ColorId,ColorCode,ColorDesc from TblColorMst Where 1=1 " & strCond & " Order By ColorCode  "
 
         Dim frmH As New frmHelp
         If frmH.PopulateControls(IntDefCol, "Color Master", 1, Trim(strDefText), True) = True Then
@@ -257,15 +258,15 @@ Partial Public Class clsGblSearch
                 FBarCodeRet.Ret = True
                 FBarCodeRet.FabricIssue_id = Val(HelpDT.Rows(0)(0))
                 FBarCodeRet.Barcode = Val(HelpDT.Rows(0)(1))
-                FBarCodeRet.Fabric_Type = Trim(HelpDT.Rows(0)(2))
-                FBarCodeRet.Fabric_Quality = Trim(HelpDT.Rows(0)(3))
-                FBarCodeRet.Fabric_composition = Trim(HelpDT.Rows(0)(4))
-                FBarCodeRet.GSM = Val(HelpDT.Rows(0)(5))
-                FBarCodeRet.Width = Val(HelpDT.Rows(0)(6))
-                FBarCodeRet.Color = Trim(HelpDT.Rows(0)(7))
-                FBarCodeRet.HOD = Trim(HelpDT.Rows(0)(8))
-                FBarCodeRet.Buyer = Trim(HelpDT.Rows(0)(9))
-                FBarCodeRet.BuyerId = Trim(HelpDT.Rows(0)(10))
+                FBarCodeRet.Fabric_Type = Trim(HelpDT.Rows(0)(2).ToString())
+                FBarCodeRet.Fabric_Quality = Trim(HelpDT.Rows(0)(3).ToString())
+                FBarCodeRet.Fabric_composition = Trim(HelpDT.Rows(0)(4).ToString())
+                FBarCodeRet.GSM = Val(HelpDT.Rows(0)(5).ToString())
+                FBarCodeRet.Width = Val(HelpDT.Rows(0)(6).ToString())
+                FBarCodeRet.Color = Trim(HelpDT.Rows(0)(7).ToString())
+                FBarCodeRet.HOD = Trim(HelpDT.Rows(0)(8).ToString())
+                FBarCodeRet.Buyer = Trim(HelpDT.Rows(0)(9).ToString())
+                FBarCodeRet.BuyerId = Trim(HelpDT.Rows(0)(10).ToString())
             End If
         Catch ex As Exception
             MsgBox(ex.ToString)
