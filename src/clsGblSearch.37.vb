@@ -149,23 +149,23 @@ Partial Public Class clsGblSearch
         Try
             If HelpDT.Rows.Count <> 0 Then
                 mIct.Ret = True
-                ' Val turns an unreadable value into 0. Trim is applied straight to the cell, so a
-                ' null cell raises an error and leaves the later fields at their defaults.
+                ' Val turns an unreadable value into 0. Text cells are read through ToString, so a
+                ' null cell gives an empty string.
                 mIct.FabId = Val(HelpDT.Rows(0).Item(0))
-                mIct.Fabric = Trim(HelpDT.Rows(0).Item(1))
+                mIct.Fabric = Trim(HelpDT.Rows(0).Item(1).ToString())
                 mIct.TypeId = Val(HelpDT.Rows(0).Item(2))
                 mIct.Contentid = Val(HelpDT.Rows(0).Item(3))
-                mIct.Composition = Trim(HelpDT.Rows(0).Item(4))
-                mIct.ItemCode = Trim(HelpDT.Rows(0).Item(5))
+                mIct.Composition = Trim(HelpDT.Rows(0).Item(4).ToString())
+                mIct.ItemCode = Trim(HelpDT.Rows(0).Item(5).ToString())
                 mIct.GSM = Val(HelpDT.Rows(0).Item(6))
                 mIct.UOMID = Val(HelpDT.Rows(0).Item(7))
-                mIct.UOMCode = Trim(HelpDT.Rows(0).Item(8))
+                mIct.UOMCode = Trim(HelpDT.Rows(0).Item(8).ToString())
                 mIct.Cons = Val(HelpDT.Rows(0).Item(9))
                 mIct.RateUOMId = Val(HelpDT.Rows(0).Item(10))
-                mIct.RateUOMCode = Trim(HelpDT.Rows(0).Item(11))
+                mIct.RateUOMCode = Trim(HelpDT.Rows(0).Item(11).ToString())
                 mIct.Rate = Val(HelpDT.Rows(0).Item(12))
-                mIct.Currency = Trim(HelpDT.Rows(0).Item(13))
-                mIct.source = Trim(HelpDT.Rows(0).Item(14))
+                mIct.Currency = Trim(HelpDT.Rows(0).Item(13).ToString())
+                mIct.source = Trim(HelpDT.Rows(0).Item(14).ToString())
                 mIct.OpStock = Val(HelpDT.Rows(0).Item(15))
                 mIct.Remarks = Trim(HelpDT.Rows(0).Item(16))
             End If
@@ -247,7 +247,7 @@ Partial Public Class clsGblSearch
                     "T.ItemType,T.TypeId,C.Contentid,C.Content,F.ItemCode,F.GSM, " & _
                     " D.UOMID,U.UOMCode,D.Cons,F.RateUOMId,UM.UOMCode,F.Rate,D.Allow,D.Position,Source,isnull(Remarks,'') as Remarks,F.OpStock  " & _
                     " From tblFabricMst as F,tblTypeMst as T,TblContentMst as C,TblUOMmst as U,TblUOMmst as UM,tblSampleFabricDtl D  " & _
-                    " Where D.FabId = F.FabId And F.TypeId = T.TypeId And F.ContentId = C.ContentId And U.UOMId = F.UOMID and UM.UOMId = F.RateUOMID " & strCond
+                    " Where D.FabId = F.FabId And F.TypeId = T.TypeId And F.ContentId = C.ContentId And U.UOMId = D.UOMID and UM.UOMId = F.RateUOMID " & strCond
         Dim FrmObj As New frmHelp
         If FrmObj.PopulateControls(SearchBy, "Fabric Master", 1, Trim(strDefText), True) = True Then FrmObj.ShowDialog()
         Try
