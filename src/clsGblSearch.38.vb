@@ -30,6 +30,7 @@ Partial Public Class clsGblSearch
         If BlHelp = True Then
             FO.ShowDialog()
         End If
+        FO.Dispose()
         Try
             If HelpDT.Rows.Count <> 0 Then
                 Retval.Ret = True
@@ -57,7 +58,7 @@ Partial Public Class clsGblSearch
         StrColName(5) = "Convert(varchar(10),LCEXPIRYDATENEEDED,103) as LCEXPIRYDATENEEDED"
         StrColName(6) = "CURRENCY"
         StrColName(7) = "LCVALUE"
-        StrColName(8) = "Convert(varchar(10),LCEXPIRYDATENEEDED,103) as SHIPDATE"
+        StrColName(8) = "Convert(varchar(10),ShipDate,103) as SHIPDATE"
         StrColName(9) = "PRESENTATIONPERIOD"
         StrColName(10) = "GOODSDESC"
         StrColName(11) = "ATTNPERSON"
