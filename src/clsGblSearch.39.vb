@@ -85,6 +85,7 @@ Partial Public Class clsGblSearch
                 coll.Ret = False
             End If
         Catch ex As Exception
+            coll.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return coll
@@ -161,7 +162,7 @@ Partial Public Class clsGblSearch
                             " from tblTrimMst T,TblUOmMst A,TblUOmMst B,tblTypeMst TM,   tblBasicTrim_Template as TH,tblBasicTrim_Template_Detail as TD  " & _
                             "  Where TH.Basic_Trim_Template_id=TD.Basic_Trim_Template_id and TD.TrimId=T.TrimId and   " & _
                             "  T.UOMId=A.UOMId And T.RateUOMId=B.UOMId and T.TypeID=TM.TypeID And T.Active= '" & Trim(strActive) & "' " & _
-                             strCond & "Order By T.TrimID Desc"
+                             strCond & " Order By T.TrimID Desc"
 
         End Select
 
