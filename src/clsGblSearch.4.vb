@@ -57,7 +57,7 @@ Partial Public Class clsGblSearch
         If Len(strCond) > 0 Then
             HelpQry += strCond
         End If
-        HelpQry += "Order by Style asc"
+        HelpQry += " Order by Style asc"
 
 
         Dim _Help As New frmHelp
@@ -151,7 +151,7 @@ Partial Public Class clsGblSearch
                 strCap = "Item Description Master"
             Case "T', 'P"
                 strCap = "Item Description Master"
-            Case "T ','O','P"
+            Case "T','O','P"
                 strCap = "Item Description Master"
             Case "Y"
                 strCap = "Yarn Type"
@@ -448,6 +448,7 @@ Partial Public Class clsGblSearch
                 Ret.YarnRate = Trim(HelpDT.Rows(0)("Rate"))
             End If
         Catch ex As Exception
+            Ret.Ret = False
             MsgBox(ex.ToString)
         End Try
         Return Ret
