@@ -466,7 +466,7 @@ Partial Public Class clsGblSearch
             ' fill fields with the wrong columns.
             If HelpDT.Rows.Count <> 0 Then
                 ' Ret is set before any field is converted. If a later conversion throws, the
-                ' caller still receives Ret True with only the earlier fields filled.
+                ' handler below clears the result, so the caller receives Ret False.
                 c.Ret = True
 
                 ' Val parses leading digits and yields 0 for text with none. For example,
@@ -501,9 +501,10 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
-            ' Errors are shown as a message box and swallowed. The function still returns normally
-            ' with whatever was filled so far.
+            ' Errors are shown as a message box and swallowed. The result is cleared, so the
+            ' caller sees Ret False as for a cancelled lookup.
             MsgBox(ex.ToString)
+            c = New clsGblSearch.SupplierPIType
         End Try
         Return c
     End Function
@@ -585,9 +586,10 @@ Partial Public Class clsGblSearch
 
             End If
         Catch ex As Exception
-            ' A failing read is reported and swallowed. The caller may get Ret True with only some
-            ' fields filled.
+            ' A failing read is reported and swallowed. The result is cleared, so the caller sees
+            ' Ret False.
             MsgBox(ex.ToString)
+            c = New clsGblSearch.SupplierPIPaymentType
         End Try
         Return c
     End Function
