@@ -461,6 +461,31 @@ Public Class MastersTests
         Click(form, "Save")
         Assert.Equal("97>98,98>97", String.Join(",", Rows("select Base_UOMId || '>' || Target_UOMId from tblUOMConvertMst order by UOMConverterId").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
     End Sub
+    ' A unit typed in New mode without its lookup has no id: the save is refused, no conversion is kept with unit 0.
+    <Fact>
+    Public Sub AConverterWithTypedUnitsIsNotSaved()
+        Dim form = Opened(Of Target.FrmUOMConvert)()
+        Click(form, "Add")
+        Field(form, "TxtBaseUOM").Text = "MTR"
+        Field(form, "txtTargetUOM").Text = "YDS"
+        Field(form, "txtValue").Text = "1.0936"
+        Click(form, "Save")
+        Assert.Equal(0, Rows("select UOMConverterId from tblUOMConvertMst where Base_UOMId = 0 or Target_UOMId = 0").Rows.Count)
+    End Sub
+    ' A code cleared and typed again in Edit still saves over the unit that was loaded.
+    <Fact>
+    Public Sub AUOMCodeRetypedInEditUpdatesTheLoadedUnit()
+        Server.Service().ExecuteQuery("insert into tblUOMMst (UOMId, UOMCode, UOMDesc) values (93, 'CTN', 'Carton')")
+        Dim form = Opened(Of Target.FrmUOMMaster)()
+        Field(form, "txtUOMCode").Text = "CTN" : Field(form, "txtUOMCode").Tag = 93
+        Field(form, "txtUOMDesc").Text = "Carton"
+        Click(form, "Edit")
+        Field(form, "txtUOMCode").Text = ""
+        GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Field(form, "txtUOMCode"), {New KeyEventArgs(Keys.Back)})
+        Field(form, "txtUOMCode").Text = "CTNS"
+        Click(form, "Save")
+        Assert.Equal("93", String.Join(",", Rows("select UOMId from tblUOMMst where UOMCode like 'CTN%'").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
+    End Sub
     ' Yes to "Continue in Same Mode?" keeps the saved fabric's fields; the next save is another fabric, with its own item code.
     <Fact>
     Public Sub ASecondFabricInTheSameModeIsAnotherRecord()
