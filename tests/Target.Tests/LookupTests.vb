@@ -93,4 +93,16 @@ Public Class LookupTests
         Assert.False(picked.Ret)
         Assert.Equal(0, Target.modHelp.HelpDT.Rows.Count)
     End Sub
+
+    ' A cut slip whose buyer is no longer in the buyer master: the one row found fails to copy,
+    ' and no half-filled pick goes back as chosen.
+    <Fact>
+    Public Sub ACutSlipThatFailsToCopyIsNotHandedBackAsChosen()
+        Server.Service().FillDatasetFromQuery("insert into tblSample_CutSlipHdr (SCutSlipId, SCutSlipNo, SCutslipDate, BuyerId, Company_id) values (6602, 6602, '2024-01-05', 9966, 1)", Nothing)
+        Using boxes As New Dialogs()
+            Dim picked = New Target.clsGblSearch().SampleCutSlipHelp("", " And SC.SCutSlipId=6602")
+            Assert.Single(boxes.Seen)
+            Assert.False(picked.Ret)
+        End Using
+    End Sub
 End Class
