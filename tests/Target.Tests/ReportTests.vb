@@ -96,6 +96,25 @@ Public Class ReportTests
         screen.Close()
     End Sub
 
+    ' A report's IPO lookup (F2 in the IPO box; Order Confirmation here): the order line picked
+    ' fills the IPO, the order number and the order id that the report is printed for.
+    <Fact>
+    Public Sub AReportsIpoLookupKeepsThePickedOrder()
+        AddOrder(710, 81, 50)
+        Server.Service().ExecuteQuery("update tblBuyerMst set GBuyerId = 81 where BuyerId = 81")
+        Server.Service().ExecuteQuery("update tblOrderDtl set GarmentId = 81, SeasonId = 81, CountryId = 81, ArtNo = '', ModelNo = '', Curr = '', FabLockDt = ShipDt, TrimLockDt = ShipDt where IPONO = 710")
+        Server.Service().ExecuteQuery("update tblOrderHdr set GarmentType = 'W', Sample = 'N', StyleNo = 'STY', UserId = 1, Division_Id = 81, SampleTypeId = 81, IPODt = '" & Format(Today, "yyyyMMdd") & "' where IPONO = 710")
+        Dim screen As New Target.FrmReportSelNew With {.Tag = "ORDCON"}
+        screen.Show()
+        Find(screen, "txtBuyerName").Tag = 81
+        Using dialogs As New Dialogs()
+            screen.GetType().GetMethod("TxtIpono_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(screen, {Find(screen, "TxtIpono"), New KeyEventArgs(Keys.F2)})
+            Assert.Empty(dialogs.Seen)
+        End Using
+        Assert.Equal("710|ORD710-0|7100", Find(screen, "TxtIpono").Text & "|" & Find(screen, "TxtOrderNo").Text & "|" & Find(screen, "TxtOrderNo").Tag)
+        screen.Close()
+    End Sub
+
     ' Order Transfer (FrmReportSel, Tag OT): the IPO and its lines move to the new company and
     ' buyer once the user confirms and gives a reason, which the deletion log keeps.
     <Fact>
