@@ -356,6 +356,23 @@ Public Class MastersTests
         Next
         Assert.Contains("XXL", shown)
     End Sub
+    ' A size picked from the list by a double click and changed is saved in its place, not added.
+    <Fact>
+    Public Sub ASizePickedFromTheListIsChangedInPlace()
+        Server.Service().ExecuteQuery("insert into tblSizeMst (Sizes, SizeSlno) values ('S-61', 61)")
+        Dim form = Opened(Of Target.FrmSizeMst)()
+        Dim grid = CType(Field(form, "grddetails"), AxFPSpreadADO.AxfpSpread)
+        Dim r = 1
+        grid.Col = 2
+        Do
+            grid.Row = r : r += 1
+        Loop Until grid.Text = "S-61"
+        grid.SetActiveCell(2, grid.Row)
+        GetType(Target.FrmSizeMst).GetMethod("grddetails_DblClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {grid, New AxFPSpreadADO._DSpreadEvents_DblClickEvent(2, grid.Row)})
+        Field(form, "txtSize").Text = "S-62"
+        Click(form, "Save")
+        Assert.Equal("0|1", Rows("select count(*) from tblSizeMst where Sizes = 'S-61'").Rows(0)(0) & "|" & Rows("select count(*) from tblSizeMst where Sizes = 'S-62'").Rows(0)(0))
+    End Sub
     ' The process master keeps an unsaved entry for the next opening, and clears it on save.
     <Fact>
     Public Sub AProcessIsSavedAndTheUnsavedEntryCleared()
