@@ -138,6 +138,18 @@ Public Class ReportTests
         Assert.Contains("Wrong buyer", Column("select Remarks from tbldellog"))
     End Sub
 
+    ' Cost Estimation (FrmReportSel, Tag CE): an expense typed on its own counts in the other
+    ' charges and the gross cost at once.
+    <Fact>
+    Public Sub AnExpenseAloneCountsInTheCostEstimate()
+        Dim screen As New Target.FrmReportSel With {.Tag = "CE"}
+        screen.Show()
+        Find(screen, "tbftp").Text = "100"
+        Find(screen, "tbExp").Text = "5"
+        Assert.Equal("5.00|105.00", Find(screen, "tbOc").Text & "|" & Find(screen, "tbgcost").Text)
+        screen.Close()
+    End Sub
+
     ' Colour Transfer (FrmReportSel, Tag CT): the old colour of the order line's assortment takes
     ' the new name once the user confirms and gives a reason.
     <Fact>
