@@ -147,6 +147,26 @@ Public Class OrdersTests
         Assert.Equal("Y|Y", String.Join("|", Tables(Server.Service().ExecuteQuery("select FabSpec from tblOrderDtl where OrderId = " & orderId & " union all select S_FabSpec from tblOrderHdr where IPONO = " & ipo)).Tables(0).Rows.Cast(Of DataRow).Select(Function(r) r(0))))
     End Sub
 
+    ' Fabric Specification loading from a sample: the sample's fabric line counts in metres, its
+    ' fabric master in kilos; the pick brings the line's own unit with its id.
+    <Fact>
+    Public Sub AFabricPickedFromASampleKeepsTheSampleLinesUnit()
+        For Each q In {"insert into tblTypeMst (TypeId, ItemType, Type) values (187, 'TWILL', 'F')",
+                       "insert into tblContentMst (ContentId, Content) values (187, 'LINEN')",
+                       "insert into tblUOMMst (UOMId, UOMCode) values (187, 'KGS'), (188, 'MTR')",
+                       "insert into tblFabricMst (FabId, ItemCode, TypeId, ContentId, UOMId, RateUOMId) values (187, 'TWILL-20', 187, 187, 187, 187)",
+                       "insert into tblSampleFabricDtl (SampNo, FabID, Position, Cons, UOMId, Allow, Source) values (187, 187, 'BODY', 1.5, 188, 0, 'IMPORT')"}
+            Server.Service().ExecuteQuery(q)
+        Next
+        Using f As New Target.FrmFabricSpec1, boxes As New Dialogs()
+            f.Show()
+            Member(f, "RdoSample").Checked = True
+            Member(f, "txtSampleNo").Tag = 187
+            Run(f, "FabricHelp", "")
+            Assert.Equal("TWILL-20|MTR|188", Member(f, "TxtItCode").Text & "|" & Member(f, "txtUOMQTY").Text & "|" & Member(f, "txtUOMQTY").Tag)
+        End Using
+    End Sub
+
     ' Trim Specification: an IPO's trim lines saved from the grid and read back into it
     ' (bTrimSpecRet through LoadGrid); Delete takes the IPO's spec off.
     <Fact>
