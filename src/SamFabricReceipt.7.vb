@@ -355,10 +355,8 @@ Partial Public Class SamFabricReceipt
                 CfDocGrid = objSwatch.SwatchImageRetrive(pk, intDoc)
                 Try
                     If CfDocGrid.Tables.Count > 0 Then
-                        ' A stored image of 10 bytes or fewer is treated as no image. If the
-                        ' service returns a table with no rows, the exception from Rows(0) is
-                        ' swallowed and nothing is shown.
-                        If Val(CfDocGrid.Tables(0).Rows(0)("SwatImage").length) > 10 Then
+                        ' A stored image of 10 bytes or fewer is treated as no image.
+                        If CfDocGrid.Tables(0).Rows.Count > 0 AndAlso Not IsDBNull(CfDocGrid.Tables(0).Rows(0)("SwatImage")) AndAlso Val(CfDocGrid.Tables(0).Rows(0)("SwatImage").length) > 10 Then
                             Dim img1 As Byte() = CfDocGrid.Tables(0).Rows(0)("SwatImage")
                             Dim stream As New System.IO.MemoryStream(img1)
                             TempImg = System.Drawing.Image.FromStream(stream)
@@ -370,12 +368,13 @@ Partial Public Class SamFabricReceipt
                                 .BorderStyle = BorderStyle.Fixed3D
                             End With
                         Else
-
+                            MsgBox("No Swatch Available", MsgBoxStyle.Information, Me.Text)
                         End If
                     Else
-
+                        MsgBox("No Swatch Available", MsgBoxStyle.Information, Me.Text)
                     End If
                 Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
                 End Try
             End If
         End If
@@ -449,8 +448,10 @@ Partial Public Class SamFabricReceipt
                         System.IO.File.Delete(Application.CommonAppDataPath & "\TempIMG.jpg")
                     End If
                     image.Save(Application.CommonAppDataPath & "\TempIMG.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                    image.Dispose()
 
                     image = Image.FromFile(Application.CommonAppDataPath & "\TempIMG.jpg")
+                    image.Dispose()
                     C = Application.CommonAppDataPath & "\TempIMG.jpg"
                 Else
                     MyMsg = "Unable to read the file from the specified location"
