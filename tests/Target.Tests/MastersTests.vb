@@ -167,6 +167,20 @@ Public Class MastersTests
         Assert.Equal("Y|N|Y|m3rch", String.Join("|", user.ItemArray))
     End Sub
 
+    ' A user saved with no department or designation picked.
+    <Fact>
+    Public Sub AUserWithoutDepartmentOrDesignationIsSaved()
+        Dim form = Opened(Of Target.FrmUsers)()
+        Click(form, "Add")
+        For Each pair In {"txtUsercode=STORE1", "txtUserName=Store keeper", "TxtPassword=st0re", "TextMailPassword=mail"}
+            Field(form, pair.Split("="c)(0)).Text = pair.Split("="c)(1)
+        Next
+        Field(form, "TxtSup1").Tag = 1
+        Field(form, "txtSup2").Tag = 1
+        Click(form, "Save")
+        Assert.Equal("Store keeper", Rows("select UserName from tblUserMst where UserCode = 'STORE1'").Rows(0)(0))
+    End Sub
+
     <Fact>
     Public Sub AColorTemplateIsSavedForABuyerAndShownAgain()
         Server.Service().ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer, ShCode) values (71, 'OCEAN WEAR', 'OW')")

@@ -325,4 +325,16 @@ Public Class ReportTests
         Assert.Contains("Attachment: " & Application.CommonAppDataPath & "\Report.html", sent)
     End Sub
 
+    ' A DOS-style report previewed in Windows (DosPrint.DisplayReport, which passes one byte past
+    ' its output): a line is a paragraph of the RTF the preview loads, and no zero byte is written.
+    <Fact>
+    Public Sub APreviewedDosReportKeepsEachLine()
+        Dim file = IO.Path.GetTempFileName()
+        Call New Target.WIndowsPrint().ConvetToRTF(Text.Encoding.ASCII.GetBytes("Style 12" & vbLf & "Qty 40" & vbLf & Chr(0)), file)
+        Dim preview As New RichTextBox
+        preview.LoadFile(file)
+        Assert.Contains("Qty 40", preview.Lines)
+        Assert.DoesNotContain(CByte(0), IO.File.ReadAllBytes(file))
+    End Sub
+
 End Class

@@ -458,6 +458,24 @@ Public Class SamplingTests
         Assert.Equal("15", stock.Rows(0)(0))
     End Sub
 
+    ' Goods Delivery Note: a second receipt picked by its challan while a row already holds one.
+    <Fact>
+    Public Sub AnIssueTakesASecondReceiptByItsChallan()
+        ReceiveRoll("CH-14", "8104", 20)
+        ReceiveRoll("CH-15", "8105", 20)
+        Dim issue As New Target.SamFabricIssue
+        issue.Show()
+        Press(issue, "Add")
+        Find(issue, "txtCompany").Tag = 1
+        Run(issue, "RetriveReceipt_Edit_New", CLng(8104))
+        Find(issue, "btnColorAdd").PerformClick()
+        Dim grid = Find(issue, "GridDetails")
+        grid.SetActiveCell(3, 2)
+        Run(issue, "ChallanHelp", "CH-15")
+        Assert.Equal("CH-14|CH-15", Cell(grid, 1, 3) & "|" & Cell(grid, 2, 3))
+        issue.Close()
+    End Sub
+
     ' The lines of the last print the screens showed, whose report windows it closes.
     Private Printed As DataTable
 
