@@ -148,9 +148,16 @@ Partial Public Class FrmReportSel
                         ' There is no Try here, so an exception from the service skips the message
                         ' and Clear.
                         sRes = oWovenServ.ExecuteQuery(strQuery).OuterXml
+                        Dim xRes As New System.Xml.XmlDocument
+                        xRes.LoadXml(sRes)
+                        Dim dsRes As DataSet = cnvtToDs(xRes)
+                        If dsRes IsNot Nothing AndAlso dsRes.Tables.Contains("Error") Then
+                            MsgBox(dsRes.Tables("Error").Rows(0)("Message"), MsgBoxStyle.Critical, Me.Text)
+                            Exit Sub
+                        End If
                         MsgBox("Order Closed", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Order Closing")
                         Call Clear()
-            Case "PP" : Call Win_PurchasePlanning(Val(TxtOrderNo.Tag), "PP")
+            Case "PP" : Call Win_PurchasePlanning(Val(TxtIpono.Text), "PP")
             Case "PPS" : Call Win_PurchasePlanningNew(Val(TxtIpono.Text), "PPS")
             Case "RAW" : Call Win_RawMaterial(Trim(CStr(txtCompany.Tag)), Trim(CStr(txtBuyerName.Tag)), Val(TxtIpono.Text), Trim(CStr(TxtOrderNo.Tag)), Trim(TxtStyle.Text), Val(TxtOrderNo.Tag), Trim(CStr(TxtGarment.Tag)))
             Case "ProdPlanStatus" : Call Win_ProductionPlaningReport(TxtOrderNo.Text, Val(TxtOrderNo.Tag), txtCompany.Text, TxtIpono.Text, txtBuyerName.Text, strsd, strdt, TxtStyle.Text, TxtGarment.Text)

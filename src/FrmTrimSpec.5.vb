@@ -12,12 +12,17 @@ Partial Public Class FrmTrimSpec
                 Dim dblqty1 As Double, dblests2 As Double
                 Dim ll As Integer
                 If ChkInsert.Checked = True Then
-                    ' Insert mode opens space for every dataset row at the active row. MaxRows is
+                    ' Insert mode opens space for every dataset row with a positive OrdQty at the
+                    ' active row. MaxRows is
                     ' enlarged first so the inserted block fits. Append mode instead grows MaxRows
                     ' one written row at a time.
                     Introw = .ActiveRow
-                    .MaxRows = .MaxRows + ds.Tables(0).Rows.Count
-                    .InsertRows(Introw, ds.Tables(0).Rows.Count)
+                    Dim IntIns As Integer = 0
+                    For r2 As Integer = 0 To ds.Tables(0).Rows.Count - 1
+                        If Val(ds.Tables(0).Rows(r2).Item("OrdQty")) > 0 Then IntIns = IntIns + 1
+                    Next
+                    .MaxRows = .MaxRows + IntIns
+                    If IntIns > 0 Then .InsertRows(Introw, IntIns)
                     .Row = .ActiveRow
                 Else
                     Introw = .MaxRows + 1
@@ -383,7 +388,7 @@ Partial Public Class FrmTrimSpec
 
 
     Private Sub lblDesign_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblDesign.Click
-        If LstDesign.Enabled = False Then Exit Sub
+        If LstDesign.Enabled = False Or LstDesign.Items.Count = 0 Then Exit Sub
         ' Clicking the label checks every item, or unchecks every item if the first is already
         ' checked. The first item decides the direction for the whole list.
         If LstDesign.GetItemChecked(0) = True Then
@@ -402,7 +407,7 @@ Partial Public Class FrmTrimSpec
 
     End Sub
     Private Sub lblSize_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblSize.Click
-        If LstSize.Enabled = False Then Exit Sub
+        If LstSize.Enabled = False Or LstSize.Items.Count = 0 Then Exit Sub
         If LstSize.GetItemChecked(0) = True Then
             FindSel = False
         Else

@@ -167,6 +167,20 @@ Public Class MastersTests
         Assert.Equal("Y|N|Y|m3rch", String.Join("|", user.ItemArray))
     End Sub
 
+    ' A user saved with no department or designation picked.
+    <Fact>
+    Public Sub AUserWithoutDepartmentOrDesignationIsSaved()
+        Dim form = Opened(Of Target.FrmUsers)()
+        Click(form, "Add")
+        For Each pair In {"txtUsercode=STORE1", "txtUserName=Store keeper", "TxtPassword=st0re", "TextMailPassword=mail"}
+            Field(form, pair.Split("="c)(0)).Text = pair.Split("="c)(1)
+        Next
+        Field(form, "TxtSup1").Tag = 1
+        Field(form, "txtSup2").Tag = 1
+        Click(form, "Save")
+        Assert.Equal("Store keeper", Rows("select UserName from tblUserMst where UserCode = 'STORE1'").Rows(0)(0))
+    End Sub
+
     <Fact>
     Public Sub AColorTemplateIsSavedForABuyerAndShownAgain()
         Server.Service().ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer, ShCode) values (71, 'OCEAN WEAR', 'OW')")
@@ -356,6 +370,23 @@ Public Class MastersTests
         Next
         Assert.Contains("XXL", shown)
     End Sub
+    ' A size picked from the list by a double click and changed is saved in its place, not added.
+    <Fact>
+    Public Sub ASizePickedFromTheListIsChangedInPlace()
+        Server.Service().ExecuteQuery("insert into tblSizeMst (Sizes, SizeSlno) values ('S-61', 61)")
+        Dim form = Opened(Of Target.FrmSizeMst)()
+        Dim grid = CType(Field(form, "grddetails"), AxFPSpreadADO.AxfpSpread)
+        Dim r = 1
+        grid.Col = 2
+        Do
+            grid.Row = r : r += 1
+        Loop Until grid.Text = "S-61"
+        grid.SetActiveCell(2, grid.Row)
+        GetType(Target.FrmSizeMst).GetMethod("grddetails_DblClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {grid, New AxFPSpreadADO._DSpreadEvents_DblClickEvent(2, grid.Row)})
+        Field(form, "txtSize").Text = "S-62"
+        Click(form, "Save")
+        Assert.Equal("0|1", Rows("select count(*) from tblSizeMst where Sizes = 'S-61'").Rows(0)(0) & "|" & Rows("select count(*) from tblSizeMst where Sizes = 'S-62'").Rows(0)(0))
+    End Sub
     ' The process master keeps an unsaved entry for the next opening, and clears it on save.
     <Fact>
     Public Sub AProcessIsSavedAndTheUnsavedEntryCleared()
@@ -460,6 +491,31 @@ Public Class MastersTests
         Field(form, "txtValue").Text = "0.9144"
         Click(form, "Save")
         Assert.Equal("97>98,98>97", String.Join(",", Rows("select Base_UOMId || '>' || Target_UOMId from tblUOMConvertMst order by UOMConverterId").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
+    End Sub
+    ' A unit typed in New mode without its lookup has no id: the save is refused, no conversion is kept with unit 0.
+    <Fact>
+    Public Sub AConverterWithTypedUnitsIsNotSaved()
+        Dim form = Opened(Of Target.FrmUOMConvert)()
+        Click(form, "Add")
+        Field(form, "TxtBaseUOM").Text = "MTR"
+        Field(form, "txtTargetUOM").Text = "YDS"
+        Field(form, "txtValue").Text = "1.0936"
+        Click(form, "Save")
+        Assert.Equal(0, Rows("select UOMConverterId from tblUOMConvertMst where Base_UOMId = 0 or Target_UOMId = 0").Rows.Count)
+    End Sub
+    ' A code cleared and typed again in Edit still saves over the unit that was loaded.
+    <Fact>
+    Public Sub AUOMCodeRetypedInEditUpdatesTheLoadedUnit()
+        Server.Service().ExecuteQuery("insert into tblUOMMst (UOMId, UOMCode, UOMDesc) values (93, 'CTN', 'Carton')")
+        Dim form = Opened(Of Target.FrmUOMMaster)()
+        Field(form, "txtUOMCode").Text = "CTN" : Field(form, "txtUOMCode").Tag = 93
+        Field(form, "txtUOMDesc").Text = "Carton"
+        Click(form, "Edit")
+        Field(form, "txtUOMCode").Text = ""
+        GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Field(form, "txtUOMCode"), {New KeyEventArgs(Keys.Back)})
+        Field(form, "txtUOMCode").Text = "CTNS"
+        Click(form, "Save")
+        Assert.Equal("93", String.Join(",", Rows("select UOMId from tblUOMMst where UOMCode like 'CTN%'").Rows.Cast(Of DataRow)().Select(Function(r) r(0))))
     End Sub
     ' Yes to "Continue in Same Mode?" keeps the saved fabric's fields; the next save is another fabric, with its own item code.
     <Fact>

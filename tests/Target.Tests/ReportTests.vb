@@ -96,6 +96,25 @@ Public Class ReportTests
         screen.Close()
     End Sub
 
+    ' A report's IPO lookup (F2 in the IPO box; Order Confirmation here): the order line picked
+    ' fills the IPO, the order number and the order id that the report is printed for.
+    <Fact>
+    Public Sub AReportsIpoLookupKeepsThePickedOrder()
+        AddOrder(710, 81, 50)
+        Server.Service().ExecuteQuery("update tblBuyerMst set GBuyerId = 81 where BuyerId = 81")
+        Server.Service().ExecuteQuery("update tblOrderDtl set GarmentId = 81, SeasonId = 81, CountryId = 81, ArtNo = '', ModelNo = '', Curr = '', FabLockDt = ShipDt, TrimLockDt = ShipDt where IPONO = 710")
+        Server.Service().ExecuteQuery("update tblOrderHdr set GarmentType = 'W', Sample = 'N', StyleNo = 'STY', UserId = 1, Division_Id = 81, SampleTypeId = 81, IPODt = '" & Format(Today, "yyyyMMdd") & "' where IPONO = 710")
+        Dim screen As New Target.FrmReportSelNew With {.Tag = "ORDCON"}
+        screen.Show()
+        Find(screen, "txtBuyerName").Tag = 81
+        Using dialogs As New Dialogs()
+            screen.GetType().GetMethod("TxtIpono_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(screen, {Find(screen, "TxtIpono"), New KeyEventArgs(Keys.F2)})
+            Assert.Empty(dialogs.Seen)
+        End Using
+        Assert.Equal("710|ORD710-0|7100", Find(screen, "TxtIpono").Text & "|" & Find(screen, "TxtOrderNo").Text & "|" & Find(screen, "TxtOrderNo").Tag)
+        screen.Close()
+    End Sub
+
     ' Order Transfer (FrmReportSel, Tag OT): the IPO and its lines move to the new company and
     ' buyer once the user confirms and gives a reason, which the deletion log keeps.
     <Fact>
@@ -117,6 +136,18 @@ Public Class ReportTests
         screen.Close()
         Assert.Equal("73,73", Column("select BuyerId from tblOrderHdr where IPONO = 702 union all select BuyerId from tblOrderDtl where IPONO = 702"))
         Assert.Contains("Wrong buyer", Column("select Remarks from tbldellog"))
+    End Sub
+
+    ' Cost Estimation (FrmReportSel, Tag CE): an expense typed on its own counts in the other
+    ' charges and the gross cost at once.
+    <Fact>
+    Public Sub AnExpenseAloneCountsInTheCostEstimate()
+        Dim screen As New Target.FrmReportSel With {.Tag = "CE"}
+        screen.Show()
+        Find(screen, "tbftp").Text = "100"
+        Find(screen, "tbExp").Text = "5"
+        Assert.Equal("5.00|105.00", Find(screen, "tbOc").Text & "|" & Find(screen, "tbgcost").Text)
+        screen.Close()
     End Sub
 
     ' Colour Transfer (FrmReportSel, Tag CT): the old colour of the order line's assortment takes
@@ -292,6 +323,18 @@ Public Class ReportTests
         Dim sent = IO.Directory.GetFiles(IO.Path.Combine(IO.Path.GetTempPath(), "Outbox")).Select(Function(f) IO.File.ReadAllText(f)).Single(Function(t) t.Contains(subject))
         Assert.Contains("To: buyer@example.com", sent)
         Assert.Contains("Attachment: " & Application.CommonAppDataPath & "\Report.html", sent)
+    End Sub
+
+    ' A DOS-style report previewed in Windows (DosPrint.DisplayReport, which passes one byte past
+    ' its output): a line is a paragraph of the RTF the preview loads, and no zero byte is written.
+    <Fact>
+    Public Sub APreviewedDosReportKeepsEachLine()
+        Dim file = IO.Path.GetTempFileName()
+        Call New Target.WIndowsPrint().ConvetToRTF(Text.Encoding.ASCII.GetBytes("Style 12" & vbLf & "Qty 40" & vbLf & Chr(0)), file)
+        Dim preview As New RichTextBox
+        preview.LoadFile(file)
+        Assert.Contains("Qty 40", preview.Lines)
+        Assert.DoesNotContain(CByte(0), IO.File.ReadAllBytes(file))
     End Sub
 
 End Class
