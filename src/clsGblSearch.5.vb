@@ -126,6 +126,7 @@ Partial Public Class clsGblSearch
         If Help1.PopulateControls(SearchBy, "Fabric Master", 1, Trim(strDefText), True) = True Then
             Help1.ShowDialog()
         End If
+        Help1.Dispose()
 
         Try
             ' Only the first row of HelpDT is read.
@@ -263,6 +264,8 @@ Partial Public Class clsGblSearch
                         " F.OpStock+F.StockQty as StockQty,F.OpStockA+F.StockQtyA as StockQtyA,F.OpStockB+F.StockQtyB as StockQtyB " & _
                         " from FabricMst F " & _
                         " Where 1=1 " & strCond
+        Else
+            Exit Function
         End If
 
         Dim Help1 As New frmHelp
