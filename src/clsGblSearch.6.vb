@@ -340,6 +340,8 @@ Partial Public Class clsGblSearch
             HelpQry = "Select Distinct Unit from tblFabricMst " & StrCond
         ElseIf Type = "Y" Then
             HelpQry = "Select Distinct Unit from tblYarnMst " & StrCond
+        Else
+            Exit Function
         End If
         frm = New frmHelp
         If frm.PopulateControls(0, "Unit Help", 1, Trim(strDefText), True) = True Then
@@ -396,6 +398,8 @@ Partial Public Class clsGblSearch
             HelpQry = "Select Distinct Reference from tblFabricMst " & StrCond
         ElseIf Type = "Y" Then
             HelpQry = "Select Distinct Reference from tblYarnMst " & StrCond
+        Else
+            Return RefHelp
         End If
         frm = New frmHelp
         If frm.PopulateControls(0, "Reference Help", 1, Trim(strDefText), True) = True Then
@@ -426,6 +430,8 @@ Partial Public Class clsGblSearch
             HelpQry = "Select Distinct Color from tblFabricMst where color <>''" & StrCond
         ElseIf Type = "Y" Then
             HelpQry = "Select Distinct Color from tblYarnMst where color <>''" & StrCond
+        Else
+            Return ColPATHelp
         End If
         frm = New frmHelp
         If frm.PopulateControls(0, "color Help", 1, Trim(strDefText), True) = True Then
