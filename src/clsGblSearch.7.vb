@@ -29,6 +29,7 @@ Partial Public Class clsGblSearch
                 IPONOHelp.BuyerId = Trim(HelpDT.Rows(0).Item(5))
             End If
         Catch ex As Exception
+            IPONOHelp.Ret = False
             MsgBox(ex.ToString)
         End Try
 
@@ -104,6 +105,7 @@ Partial Public Class clsGblSearch
                 IPONOHelpOnly.sample = Trim(HelpDT.Rows(0).Item(23))
             End If
         Catch ex As Exception
+            IPONOHelpOnly.Ret = False
             MsgBox(ex.Message)
         End Try
     End Function
@@ -177,6 +179,7 @@ Partial Public Class clsGblSearch
                 IPONOHelpOnlyForFabReceipt.sample = Trim(HelpDT.Rows(0).Item(23))
             End If
         Catch ex As Exception
+            IPONOHelpOnlyForFabReceipt.Ret = False
             MsgBox(ex.Message)
         End Try
     End Function
