@@ -110,7 +110,7 @@ Partial Public Class clsGblSearch
                   "Convert(varchar(10),Q.TrimLockDt,103)as TrimLockDt, " & _
                   "Convert(varchar(10),Q.IpoDt,103) as IpoDt, " & _
                   " Q.PropSpec,Q.Exchange,Q.Curr,Q.CostNo " & _
-                  " From QryBookedOrders as Q,tblCriticalHdr as H   Where 1 = 1 and Q.OrderNo = H.OrderNo " & StrCond
+                  " From QryBookedOrders as Q,tblCriticalHdr as H   Where 1 = 1 and Q.OrderNo = H.OrderNo "
         If blnChkBuyerLog Then
             HelpQry &= " And BuyerId in " & Trim(gblUserDet.strBuyerIds)
             If gblUserDet.blnBuyerlog Then
@@ -119,7 +119,7 @@ Partial Public Class clsGblSearch
         End If
         If blnWithCancel Then HelpQry &= " And Cancelled ='N'"
         If blnWithClose Then HelpQry &= " And Closed ='N'"
-        If Len(StrCond) > 0 Then HelpQry &= StrCond
+        If Len(StrCond) > 0 Then HelpQry &= " And (1 = 1 " & StrCond & ")"
 
         HelpQry &= " Order by Ipono Desc"
 
@@ -305,7 +305,7 @@ Partial Public Class clsGblSearch
                   "Convert(varchar(10),IpoDt,103) as IpoDt, " & _
                   " PropSpec,Exchange,Curr,CostNo,ModelNo," & _
                           "Division_ID,Division ,SampleTypeId,SampleType ,BuyerGroupId,BuyerGroup ,Userid ,UserName ,Sample From QryBookedOrders " & _
-                  " Where 1 = 1 " & StrCond
+                  " Where 1 = 1 "
         If blnChkBuyerLog Then
             HelpQry &= " And BuyerId in " & Trim(gblUserDet.strBuyerIds)
             If gblUserDet.blnBuyerlog Then
@@ -314,7 +314,7 @@ Partial Public Class clsGblSearch
         End If
         If blnWithCancel Then HelpQry &= " And Cancelled ='N'"
         If blnWithClose Then HelpQry &= " And Closed ='N'"
-        If Len(StrCond) > 0 Then HelpQry &= StrCond
+        If Len(StrCond) > 0 Then HelpQry &= " And (1 = 1 " & StrCond & ")"
 
         HelpQry &= " Order by Ipono Desc"
 
