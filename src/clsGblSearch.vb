@@ -395,8 +395,8 @@ Partial Public  Class clsGblSearch
         StrColWidth(6) = 0
         StrColWidth(7) = 0
         StrColWidth(8) = 0
-        ' BuyerGrp is selected without isnull here, unlike in BuyerHelp.
-        HelpQry = " Select BuyerId, Buyer, ShCode,Agent,AgShort,PortFolio,BufferDays,BuyerGrp,GBuyerId From   BuyAgent Where 1=1 "
+        ' BuyerGrp is selected with isnull here, as in BuyerHelp.
+        HelpQry = " Select BuyerId, Buyer, ShCode,Agent,AgShort,PortFolio,BufferDays,isnull(BuyerGrp,'') as BuyerGrp,GBuyerId From   BuyAgent Where 1=1 "
         If Val(GroupBuyerid) > 0 Then HelpQry = HelpQry & " and GBuyerid=" & Val(GroupBuyerid)
         HelpQry = HelpQry & " and BuyerId in " & gblUserDet.strBuyerIds
         BlnChkBuyerLog = True
