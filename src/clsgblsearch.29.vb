@@ -280,7 +280,7 @@ Partial Public Class clsGblSearch
             If HelpDT.Rows.Count <> 0 Then
                 InvoiceHelp.Ret = True
                 InvoiceHelp.InvNO = Trim(HelpDT.Rows(0).Item("InvNo"))
-                InvoiceHelp.InvDt = CDate(HelpDT.Rows(0).Item("InvDt"))
+                InvoiceHelp.InvDt = Date.ParseExact(Trim(HelpDT.Rows(0).Item("InvDt")), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 InvoiceHelp.InvId = Val(HelpDT.Rows(0).Item("InvID"))
                 InvoiceHelp.Company = Trim(HelpDT.Rows(0).Item("Company"))
                 InvoiceHelp.CompanyId = Val(HelpDT.Rows(0).Item("companyID"))
