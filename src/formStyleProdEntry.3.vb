@@ -451,7 +451,7 @@ Partial Public Class formStyleProdEntry
     Public Sub ReturnWono(ByVal dt As DataTable)
         Dim intI As Integer
         For intI = 0 To dt.Rows.Count - 1
-            Wono_ret += dt.Rows(intI)(0) + ","
+            Wono_ret &= dt.Rows(intI)(0) & ","
         Next
         If Len(Wono_ret) > 0 Then
             Wono_ret = Microsoft.VisualBasic.Left(Wono_ret, Len(Wono_ret) - 1)
