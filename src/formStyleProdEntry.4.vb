@@ -227,7 +227,7 @@ Partial Public Class formStyleProdEntry
                         ' Work order, colour and size are matched as text in the filter. A
                         ' combination with no Quantity row is marked "X" in all three rows of the
                         ' block.
-                        CheckCond = " WoNo = '" & WonoINTeger.ToString & "' and Color = '" & ColorName & "' and ASize = '" & strWONo & "'"
+                        CheckCond = " WoNo = '" & WonoINTeger.ToString & "' and Color = '" & Replace(ColorName, "'", "''") & "' and ASize = '" & Replace(strWONo, "'", "''") & "'"
                         ColorMatch = ProdDs.Tables("Quantity").Select(CheckCond)
 
                         .Row = Rowscount + 1
@@ -386,6 +386,7 @@ Partial Public Class formStyleProdEntry
         For I = 0 To UBound(Quantity)
             ReDim Quantity(I)(grdDetails.MaxRows)
         Next
+        Return True
     End Function
 
     Private Function LoadListNew(ByVal ProdDs As DataSet) As Boolean
@@ -413,13 +414,13 @@ Partial Public Class formStyleProdEntry
         ' At least one Wono row is needed here. With none, Items(0) throws.
         lstWono.Items(0).Selected = True
         lstWono.SelectedItems(0).BackColor = Color.Yellow
-        ' This runs before LoadGridNew, so the row search in LoadHeader scans the grid as it stood
-        ' before this load.
-        LoadHeader(ProdDs, ProdDs.Tables("Wono").Rows(0)("Wono"))
         ' The quantity grid is only rebuilt when Optype is "New".
         If Me.Optype = "New" Then
-            Call LoadGridNew(ProdDs)
+            If Not CBool(LoadGridNew(ProdDs)) Then Return False
         End If
+        ' This runs after LoadGridNew, so the row search in LoadHeader scans the grid as it stands
+        ' after this load.
+        LoadHeader(ProdDs, ProdDs.Tables("Wono").Rows(0)("Wono"))
 
         Return True
 
