@@ -21,7 +21,7 @@ Partial Public Class formStyleProdEntry
 
         SSQL = SSQL & " And Sty.ProdProcessId= " & Val(TxtProcess.Tag)
         If Len(txtStyle.Text.Trim) <> 0 Then
-            SSQL = SSQL & " And Sty.Style= '" & Replace(Trim(TxtStyleh.Text), "'", "''") & "'"
+            SSQL = SSQL & " And Sty.Style= '" & Replace(Trim(txtStyle.Text), "'", "''") & "'"
         End If
         If Optype <> "New" Then
             SSQL = SSQL & " And Prev.ProdProcessId = " & Val(ColNames.PrevProdProcessId)
@@ -70,7 +70,7 @@ Partial Public Class formStyleProdEntry
         WoQuery = objctrl.ExecuteQuery(StrQuery).OuterXml
         DS = New DataSet
         DS = GetDataSet(WoQuery, "")
-        If DS.Tables.Count > 0 Then
+        If DS.Tables.Count > 0 AndAlso DS.Tables(0).Rows.Count > 0 Then
             TxtPresent.Text = Val(DS.Tables(0).Rows(0)("Preworker"))
             Txtabsent.Text = Val(DS.Tables(0).Rows(0)("Absworker"))
         Else
