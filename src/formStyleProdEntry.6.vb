@@ -388,9 +388,9 @@ Partial Public Class formStyleProdEntry
             For intLp = 1 To .MaxRows Step 3
                 .Row = intLp
                 .Col = 2 'Check Box
-                ' A block is checked only when column 2 of its first row reads 1; other blocks are
-                ' skipped and add nothing to LastVal.
-                If Val(.Text) = 1 Then   'TO Check the Size Row Select the Checkbox or not
+                ' A block is checked when column 2 of its first row reads 1 or holds a colour name
+                ' as static text; other blocks are skipped and add nothing to LastVal.
+                If Val(.Text) = 1 Or (.CellType = SS_CELL_TYPE_STATIC_TEXT And Trim(.Text) <> "") Then   'TO Check the Size Row Select the Checkbox or not
                     .Row = intLp
                     .Col = COLADDTOTAL 'Enter Qty Only
                     lngAddRow = Val(.Text)
