@@ -173,6 +173,7 @@ Partial Public Class formStyleProdEntry
             Return True
         Catch ex As Exception
             Dim ErrorMessage As String = ex.Message
+            MsgBox(ErrorMessage, MsgBoxStyle.Critical, Text)
             Return False
         End Try
     End Function
@@ -321,7 +322,10 @@ Partial Public Class formStyleProdEntry
         Dts.Tables.Add(rsHD)
         Dts.Tables.Add(RSclr)
         Dts.Tables.Add(RSized)
-        Dts.WriteXml("C:\Output.Xml")
+        Try
+            Dts.WriteXml("C:\Output.Xml")
+        Catch
+        End Try
         Dim ErrMsg As String
         Try
             Dim Str As New Target.WovenServ.WovenService
