@@ -13,7 +13,15 @@ Partial Public Class formStyleProdEntry
         objDS = GetEditDS()
         If objDS.Tables.Count = 0 Then
             MsgBox("Records not Found.", MsgBoxStyle.Critical, Me.Text)
+            Exit Function
         End If
+        ' Tables arrive in pairs: a one-cell table whose first value names the table after it. The
+        ' last two tables are left unpaired and unnamed. With 12 tables, i runs 0, 2, 4, 6, 8, so
+        ' tables 1, 3, 5, 7 and 9 get names and tables 10 and 11 keep their defaults. This must
+        ' run before any lookup by name, such as "Size", "CurrUnit", "Worker" or "Issued".
+        For i As Integer = 0 To objDS.Tables.Count - 3 Step 2
+            objDS.Tables(i + 1).TableName = Trim(objDS.Tables(i).Rows(0).Item(0))
+        Next
         ' A short result carrying all three header tables is treated as having no sheet. The early
         ' exit leaves the function's return value False.
         If objDS.Tables.Count < 10 Then
@@ -26,14 +34,6 @@ Partial Public Class formStyleProdEntry
                 End If
             End If
         End If
-
-        ' Tables arrive in pairs: a one-cell table whose first value names the table after it. The
-        ' last two tables are left unpaired and unnamed. With 12 tables, i runs 0, 2, 4, 6, 8, so
-        ' tables 1, 3, 5, 7 and 9 get names and tables 10 and 11 keep their defaults. This must
-        ' run before any lookup by name, such as "Size", "CurrUnit", "Worker" or "Issued".
-        For i As Integer = 0 To objDS.Tables.Count - 3 Step 2
-            objDS.Tables(i + 1).TableName = Trim(objDS.Tables(i).Rows(0).Item(0))
-        Next
         ' The copy is taken after the tables are renamed, so ProductionDS keeps the names.
         Me.ProductionDS = objDS.Copy()
         LoadListNew(objDS)
@@ -271,8 +271,8 @@ Partial Public Class formStyleProdEntry
                 .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
                 ' The colour check box is ticked when any size has an order quantity or when the
                 ' row already has an entered quantity.
+                .Col = 2 : .Row = Rw + 1
                 If Val(ListQty) > 0 Or Val(objDS.Tables(objDS.Tables.Count - 2).Rows(Ctr).Item("EnterQty")) > 0 Then
-                    .Col = 2 : .Row = Rw + 1
                     .Text = 1
                 Else : .Text = 0
                 End If
