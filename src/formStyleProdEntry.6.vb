@@ -193,9 +193,9 @@ Partial Public Class formStyleProdEntry
                     .TypeHAlign = SS_CELL_H_ALIGN_RIGHT
                     lngTotal = lngTotal + Val(dsSizeDtl.Tables(0).Rows(lngActRow).Item("TotalQty"))
                     lngAddTotal = lngAddTotal + Val(dsSizeDtl.Tables(0).Rows(lngActRow).Item("EnterQty"))
-                    ' The raw balance is summed here, negatives included, so balances of 5 and -2
-                    ' show as 5 and 0 but add to 3.
-                    lngTotBalQty = lngTotBalQty + Val(dsSizeDtl.Tables(0).Rows(lngActRow).Item("BalQty"))
+                    ' The balance is summed as shown, so balances of 5 and -2 show as 5 and 0
+                    ' and add to 5.
+                    lngTotBalQty = lngTotBalQty + Val(.Text)
                 Next
 
                 .Col = COLADDTOTAL
@@ -208,8 +208,6 @@ Partial Public Class formStyleProdEntry
 
                 .Col = COLADDTOTAL
                 .Row = intTotCol + 3
-                ' Only the summed total is clamped, so it can be less than the sum of the shown
-                ' size cells.
                 If Val(lngTotBalQty) > 0 Then
                     .Text = Val(lngTotBalQty)
                 Else

@@ -181,9 +181,9 @@ Partial Public Class formStyleProdEntry
 
                         .Row = Rw + 3
                         .Col = ColSizes(col).SizeCol
-                        ' A negative balance is shown as 0 in the cell, but the raw value still
-                        ' goes into listTotAmt. For example, balances of 5 and -3 show as 5 and 0,
-                        ' and the total shows 2.
+                        ' A negative balance is shown as 0 in the cell, and listTotAmt adds the
+                        ' cells as shown. For example, balances of 5 and -3 show as 5 and 0, and
+                        ' the total shows 5.
                         If Val(Rows(0).Item("BalQty")) > 0 Then
                             .Text = Val(Rows(0).Item("BalQty"))
                         Else : .Text = 0
@@ -193,7 +193,7 @@ Partial Public Class formStyleProdEntry
                         .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
                         ListQty = ListQty + Val(Rows(0).Item("TotalQty"))
                         listTotClose = listTotClose + Val(Rows(0).Item("EnterQty"))
-                        listTotAmt = listTotAmt + Val(Rows(0).Item("BalQty"))
+                        listTotAmt = listTotAmt + Val(.Text)
                     Else
                         .Row = Rw + 1
                         .Col = ColSizes(col).SizeCol
@@ -227,8 +227,6 @@ Partial Public Class formStyleProdEntry
                 .ForeColor = Color.DarkGreen
 
                 .Col = COLADDTOTAL : .Row = Rw + 3
-                ' The total is clamped only after summing, so it can be smaller than the sum of
-                ' the visible cells.
                 If Val(listTotAmt) > 0 Then
                     .Text = Val(listTotAmt)
                 Else : .Text = 0

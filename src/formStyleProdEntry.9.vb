@@ -237,7 +237,7 @@ Partial Public Class formStyleProdEntry
                     Else
                         .Text = 0
                     End If
-                    RemRowQty += Val(ReqRowQty) - Val(NextRowQty)
+                    RemRowQty += Val(.Text)
                 Next
                 .Row = rowcount + 1
                 .Col = COLADDTOTAL
