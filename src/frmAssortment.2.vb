@@ -653,10 +653,10 @@ Partial Public Class frmAssortment
                 .EditEnterAction = 5
                 .TypeHAlign = SS_CELL_H_ALIGN_CENTER
             End If
-            .ColWidth(.ActiveCol) = 10
+            .ColWidth(.ActiveCol + 1) = 10
 
             'Change All Cells in Col
-            ChangeCols(.ActiveCol)
+            ChangeCols(.ActiveCol + 1)
             ' The size count is the columns beyond the fixed five, so 9 columns give 4 sizes.
             txtSizes.Text = .MaxCols - 5
         End With
