@@ -127,7 +127,7 @@ Partial Public Class frmAssortment
                 ' editing an incomplete ratio just returns False.
                 If blnValid = True Then
                     MsgBox("Please Enter the Ratio ", MsgBoxStyle.Critical, Me.Text)
-                    .Row = lngCurrentRow : .Col = .MaxCols + 1
+                    .Row = lngCurrentRow : .Col = 6
                     .Focus()
                     .Action = FPSpread.ActionConstants.ActionActiveCell
                 End If
@@ -335,7 +335,7 @@ Partial Public Class frmAssortment
         Dim strCompare As String
 
         If Val(txtCompany.Tag) <> 0 Then strCompare = " And CompanyId=" & Val(txtCompany.Tag)
-        If Val(txtBuyer.Tag) > 0 Then strCompare = " And BuyerId=" & Val(txtBuyer.Tag)
+        If Val(txtBuyer.Tag) > 0 Then strCompare = strCompare & " And BuyerId=" & Val(txtBuyer.Tag)
         ' A new assortment may only pick orders not yet assorted; edit mode only orders already
         ' assorted.
         If OpType = "New" Then strCompare = strCompare & " And Assorted='N' " Else strCompare = strCompare & " And Assorted='Y' "

@@ -195,7 +195,7 @@ Partial Public Class frmAssortmentCry
                 If blnValid = True Then
                     MsgBox("Please Enter the Ratio ", MsgBoxStyle.Critical, Me.Text)
                     .Row = lngCurrentRow
-                    .Col = .MaxCols + 1
+                    .Col = 9
                     .Focus()
                     .Action = 0
                 Else
