@@ -61,8 +61,8 @@ Partial Public Class frmAssortment
 				.CellTag = StrSizeId(int)
 				.FontBold = True
 				.TypeMaxEditLen = 8
-				' Once a spec or work order exists, the size headers become cell type 5. The key
-				' handler skips the lookup for that cell type.
+				' Once a spec or work order exists, the size headers become cell type 5, and the
+				' key handler skips the size lookup.
 				If BlnSpec Or BlnWO Then
 					.CellType = 5
 				End If
@@ -451,7 +451,13 @@ Partial Public Class frmAssortment
 			End If
 		Loop
 
-		strRes = WeavedServ.AssortDel(lngOrderid)
+		Try
+			strRes = WeavedServ.AssortDel(lngOrderid)
+		Catch ex As Exception
+			WeavedServ = Nothing
+			MsgBox(ex.Message, MsgBoxStyle.Critical, Text)
+			Exit Sub
+		End Try
 		If Len(Trim(strRes)) = 0 Then
 			' The reason is written to history only after the service reports an empty result.
 			HistorySave(rsnmsg)
@@ -475,10 +481,10 @@ Partial Public Class frmAssortment
 	End Function
 	Private Sub grdAssort_KeyDownEvent(ByVal sender As Object, ByVal e As AxFPSpread._DSpreadEvents_KeyDownEvent) Handles grdAssort.KeyDownEvent
 		' Key code 13 is Enter and 113 is F2. On a header size cell either key opens the size
-		' lookup.
+		' lookup, unless a spec or work order has locked the sizes.
 		If e.keyCode = 13 Or e.keyCode = 113 Then
 			If grdAssort.ActiveRow = 0 And grdAssort.ActiveCol > 5 Then
-				SizeMasterHelp(grdAssort.ActiveCol, 0)
+				If Not (BlnSpec Or BlnWO) Then SizeMasterHelp(grdAssort.ActiveCol, 0)
 			End If
 		End If
 		grdAssort.Row = grdAssort.ActiveRow

@@ -818,7 +818,13 @@ Partial Public Class frmAssortmentCry
         bBC = New Target.WovenServ.WovenService()
         ' The service takes the IPO number first, in the same order Save uses for its own delete
         ' call.
-        StrRet = bBC.CAssortDel(lngIpono, lngOrderid, lngOrderSlno, lngConSlno)
+        Try
+            StrRet = bBC.CAssortDel(lngIpono, lngOrderid, lngOrderSlno, lngConSlno)
+        Catch Ex As Exception
+            bBC = Nothing
+            MsgBox(Ex.Message, MsgBoxStyle.Critical, Me.Text)
+            Exit Sub
+        End Try
         ' An empty reply means the delete succeeded. Otherwise the reply is shown and the form
         ' keeps its data.
         If Len(Trim(StrRet)) = 0 Then
