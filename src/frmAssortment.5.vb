@@ -127,7 +127,6 @@ Partial Public Class frmAssortment
             Me.dblWoQty = Val(DrHdr.Item("WdQty"))
             Me.StrFabSpec = Trim(DrHdr.Item("FabSpec"))
             Me.StrTrimSpec = Trim(DrHdr.Item("TrimSpec"))
-            dblWoQty = 0
             Ena_DisHdr(False) : Ena_DisDtl(True)
             AlignGrid_New()
             Me.grdAssort.LeftCol = 1 : Me.grdAssort.Col = 1 : Me.grdAssort.Row = 1
