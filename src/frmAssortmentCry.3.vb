@@ -282,7 +282,7 @@ Partial Public Class frmAssortmentCry
             .Row = lngCurRow + 1
             .Col = 5
             .TypeNumberDecPlaces = 0
-            .CellType = FPSpread.CellTypeConstants.CellTypeFloat
+            .CellType = FPSpread.CellTypeConstants.CellTypeNumber
             .TypeNumberDecPlaces = 0
             .Row = lngCurRow + 1
             .Col = 6
@@ -576,8 +576,8 @@ Partial Public Class frmAssortmentCry
                 .Col = .ActiveCol + 1
                 .Action = FPSpread.ActionConstants.ActionInsertCol 'insert a col 
             End If
-            .ColWidth(.ActiveCol) = 8
-            ChangeCols(.ActiveCol)
+            .ColWidth(.ActiveCol + 1) = 8
+            ChangeCols(.ActiveCol + 1)
             ' Columns 1 to 8 are fixed, so a MaxCols of 11 means 3 size columns.
             txtSizes.Text = Val(.MaxCols) - 8  'where 8 = columns which appear before the sizes in each row
         End With
