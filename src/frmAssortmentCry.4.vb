@@ -156,8 +156,7 @@ Partial Public Class frmAssortmentCry
                     ' A ratio entry spans two rows, the ratios and then the quantities below them,
                     ' so both are skipped together.
                     lngRow = lngRow + 2
-                End If
-                If strRowType = "S" Then
+                Else
                     lngRow = lngRow + 1
                 End If
             Loop
