@@ -776,6 +776,12 @@ Partial Public Class frmAssortmentCry
                 ' reported after the delete has already run.
                 If OpType <> "New" Then
                     RetVal = bBC.CAssortDel(Val(txtIpoNo.Text), Val(txtIpoNo.Tag), Val(lblDest.Tag), Val(lblCountry.Tag))
+                    If Trim(RetVal) <> "" Then
+                        bBC = Nothing
+                        Me.Cursor = Cursors.Default
+                        MsgBox(RetVal, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, Me.Text)
+                        Exit Sub
+                    End If
                 End If
 
                 RetVal = bBC.bCAssortmentInsert(GetXMLDoc(DsSave))
