@@ -284,7 +284,7 @@ Partial Public Class frmAssortmentCry
         Dim I As Integer
         Dim SizeArray() As String
         Dim StrSizes As String
-        N = 5
+        N = 8
         StrSizes = Trim(CmbSizes.SelectedItem)
 
         SizeArray = Split(StrSizes, ",")
