@@ -300,15 +300,15 @@ Partial Public Class FrmOrderSheet
                         ' Every call overwrites the same fixed file. Deleting that file in the
                         ' other branches keeps an earlier order's photo from standing in for this
                         ' one. When the result set has no rows, the file is deleted as well.
-                        TempImg.Save("C:\TempPhoto.jpeg")
+                        TempImg.Save(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                     Else
-                        If System.IO.File.Exists("C:\TempPhoto.jpeg") = True Then System.IO.File.Delete("C:\TempPhoto.jpeg")
+                        If System.IO.File.Exists(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg")) = True Then System.IO.File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                     End If
                 Else
-                    If System.IO.File.Exists("C:\TempPhoto.jpeg") = True Then System.IO.File.Delete("C:\TempPhoto.jpeg")
+                    If System.IO.File.Exists(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg")) = True Then System.IO.File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                 End If
             Else
-                If System.IO.File.Exists("C:\TempPhoto.jpeg") = True Then System.IO.File.Delete("C:\TempPhoto.jpeg")
+                If System.IO.File.Exists(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg")) = True Then System.IO.File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)

@@ -59,9 +59,9 @@ Partial Public Class FrmOrderSheet
 
         RetriveImage(Val(txtIpono.Tag))
 
-        ds1 = New System.IO.FileInfo("C:\TempPhoto.jpeg")
+        ds1 = New System.IO.FileInfo(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
         If ds1.Exists Then
-            strImage = strImage & "<IMG style=""Z-INDEX: 106; LEFT: 520px; POSITION: absolute; TOP: 80px"" height=150   isMap src = ""C:\TempPhoto.jpeg"" width=175>"
+            strImage = strImage & "<IMG style=""Z-INDEX: 106; LEFT: 520px; POSITION: absolute; TOP: 80px"" height=150   isMap src = """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg") & """ width=175>"
         End If
 
         If DsOrders.Tables.Count > 0 Then

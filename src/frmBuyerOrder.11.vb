@@ -46,10 +46,10 @@ Partial Public Class frmBuyerOrder
         Dim decTotalIssued As Double
         Dim i As Integer
         Dim j As Integer
-        Dim TotalIssueQty() As Integer
-        Dim TotalBoxIssueQty() As Integer
-        Dim GrantTotalIssueQty As Integer
-        Dim GrantBoxTotalIssueQty As Integer
+        Dim TotalIssueQty() As Double
+        Dim TotalBoxIssueQty() As Double
+        Dim GrantTotalIssueQty As Double
+        Dim GrantBoxTotalIssueQty As Double
         Dim k As Integer
         Dim l As Integer
         Dim GrantIssueTot() As Integer
@@ -120,21 +120,21 @@ Partial Public Class frmBuyerOrder
                         TempImg = Image.FromStream(mstream)
                         Dim filePath As String
 
-                        filePath = "C:\TempPhoto.jpeg"
+                        filePath = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg")
                         TempImg.Save(filePath)
                     Else
-                        If File.Exists("C:\TempPhoto.jpeg") Then
-                            File.Delete("C:\TempPhoto.jpeg")
+                        If File.Exists(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg")) Then
+                            File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                         End If
                     End If
                 Else
-                    If File.Exists("C:\TempPhoto.jpeg") Then
-                        File.Delete("C:\TempPhoto.jpeg")
+                    If File.Exists(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg")) Then
+                        File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                     End If
                 End If
             Catch ex As Exception
-                If File.Exists("C:\TempPhoto.jpeg") Then
-                    File.Delete("C:\TempPhoto.jpeg")
+                If File.Exists(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg")) Then
+                    File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                 End If
             End Try
         End If
@@ -155,11 +155,11 @@ Partial Public Class frmBuyerOrder
             Dim SW As System.IO.StreamWriter
             SW = New StreamWriter(FS)
             Dim FInfo As FileInfo
-            FInfo = New FileInfo("C:\TempPhoto.jpeg")
+            FInfo = New FileInfo(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
             ' The image is absolutely positioned, so its place on the page does not depend on
             ' where strData1 lands. strData1 is appended after the header table.
             If FInfo.Exists Then
-                strData1 = strData1 & "<IMG style=""Z-INDEX: 106; LEFT: 470px; POSITION: absolute; TOP: 62px"" height=170   isMap src = ""C:\TempPhoto.jpeg"" width=180>"
+                strData1 = strData1 & "<IMG style=""Z-INDEX: 106; LEFT: 470px; POSITION: absolute; TOP: 62px"" height=170   isMap src = """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg") & """ width=180>"
             End If
             strData1 = strData1 & "<table width = 600 >"
             strData1 = strData1 & "<tr>"
@@ -279,9 +279,8 @@ Partial Public Class frmBuyerOrder
                                 strData3 = strData3 & "<TD> <Font Face=Verdana size=1 color=Black>" & System.Net.WebUtility.HtmlEncode(Trim(arrIssueRows(l).Item("Color"))) & "</FONT> </TD> "
                                 strData3 = strData3 & "<TD> <Font Face=Verdana size=1 color=Black>" & System.Net.WebUtility.HtmlEncode(Trim(arrIssueRows(l).Item("StylishDesc"))) & "</FONT> </TD> "
                                 strData3 = strData3 & "<TD Align=Right> <Font Face=Verdana size=1 color=Black>" & Val(arrIssueRows(l).Item("Qty")) & "</FONT> </TD> "
-                                ' The totals are Integer while Val returns Double, so each add
-                                ' rounds. A quantity of 2.5 added to 0 gives 2, although 2.5 is
-                                ' printed on the line.
+                                ' The totals are Double, as Val returns, so a quantity of 2.5
+                                ' is added in full, matching what is printed on the line.
                                 GrantBoxTotalIssueQty = GrantBoxTotalIssueQty + Val(arrIssueRows(l).Item("Qty"))
                                 GrantTotalIssueQty = GrantTotalIssueQty + Val(arrIssueRows(l).Item("Qty"))
 
@@ -295,7 +294,7 @@ Partial Public Class frmBuyerOrder
                                 If Val(arrRcptRows.Length) > 0 Then
                                     For k = 0 To arrRcptRows.Length - 1
                                         strData3 = strData3 & "<TD Align=Right> <Font Face=Verdana size=1 color=Black>" & System.Net.WebUtility.HtmlEncode(Trim(arrRcptRows(k).Item("Qty"))) & "</FONT> </TD> "
-                                        ' The same rounding applies here as to the quantity
+                                        ' These add as Double, the same as the quantity
                                         ' totals.
                                         TotalBoxIssueQty(k) = TotalBoxIssueQty(k) + Val(arrRcptRows(k).Item("Qty"))
                                         TotalIssueQty(k) = TotalIssueQty(k) + Val(arrRcptRows(k).Item("Qty"))
@@ -422,7 +421,7 @@ Partial Public Class frmBuyerOrder
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
             ' On failure, the partly written report is closed and deleted so the viewer never
             ' opens an incomplete page.
-            FS.Close()
+            If FS IsNot Nothing Then FS.Close()
             If Len(Dir(Application.CommonAppDataPath & "\Report.html")) <> 0 Then Kill(Application.CommonAppDataPath & "\Report.html")
         End Try
     End Sub

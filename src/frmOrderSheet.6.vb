@@ -31,11 +31,11 @@ Partial Public Class FrmOrderSheet
 
                         Call RetriveImage(Val(txtIpono.Tag))
 
-                        Dim fsPhoto As New FileInfo("C:\TempPhoto.jpeg")
+                        Dim fsPhoto As New FileInfo(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
 
                         If fsPhoto.Exists Then
 
-                            strFooter = strFooter & "<IMG style=""Z-INDEX: 106; LEFT: 500px; POSITION: absolute; TOP: 100px"" height=150   isMap src = ""C:\TempPhoto.jpeg"" width=175>"
+                            strFooter = strFooter & "<IMG style=""Z-INDEX: 106; LEFT: 500px; POSITION: absolute; TOP: 100px"" height=150   isMap src = """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg") & """ width=175>"
 
                         End If
 

@@ -74,17 +74,17 @@ Partial Public Class frmReq
                     TempImg = System.Drawing.Bitmap.FromStream(stream)
                     ' This fixed path is also the src of the IMG tag built below. The two paths
                     ' must match, or the page shows no photo.
-                    TempImg.Save("C:\TempPhoto.jpeg")
+                    TempImg.Save(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                 Else
                     ' A photo of 10 bytes or fewer counts as no photo. The old file is deleted so
                     ' a photo saved for an earlier sample is not shown on this page.
-                    If System.IO.File.Exists("C:\TempPhoto.jpeg") Then
-                        System.IO.File.Delete("C:\TempPhoto.jpeg")
+                    If System.IO.File.Exists(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg")) Then
+                        System.IO.File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                     End If
                 End If
             Else
-                If System.IO.File.Exists("C:\TempPhoto.jpeg") Then
-                    System.IO.File.Delete("C:\TempPhoto.jpeg")
+                If System.IO.File.Exists(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg")) Then
+                    System.IO.File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                 End If
             End If
 
@@ -104,12 +104,12 @@ Partial Public Class frmReq
 
             Dim sw As New System.IO.StreamWriter(objWriter)
 
-            Dim fi As New System.IO.FileInfo("C:\TempPhoto.jpeg")
+            Dim fi As New System.IO.FileInfo(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
             ' The IMG tag is added only when the photo file exists, so this depends on the photo
             ' step above. It is positioned absolutely, so where strHeader appears in the markup
             ' does not move it on the page.
             If fi.Exists Then
-                strHeader = strHeader & "<IMG style=""Z-INDEX: 106; LEFT: 480px; POSITION: absolute; TOP: 72px"" height=170   isMap src = ""C:\TempPhoto.jpeg"" width=208>"
+                strHeader = strHeader & "<IMG style=""Z-INDEX: 106; LEFT: 480px; POSITION: absolute; TOP: 72px"" height=170   isMap src = """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg") & """ width=208>"
             End If
 
             strHeader = strHeader & "<table width = 600 >"

@@ -86,18 +86,18 @@ Partial Public Class frmReq
 
                         ' This path must match the existence check and the IMG src further down.
                         ' The page links to the file rather than embedding it.
-                        TempImg.Save("C:\TempPhoto.jpeg")
+                        TempImg.Save(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
 
 
                     Else
-                        If File.Exists("C:\TempPhoto.jpeg") Then
-                            File.Delete("C:\TempPhoto.jpeg")
+                        If File.Exists(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg")) Then
+                            File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                         End If
                     End If
 
                 Else
-                    If File.Exists("C:\TempPhoto.jpeg") Then
-                        File.Delete("C:\TempPhoto.jpeg")
+                    If File.Exists(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg")) Then
+                        File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                     End If
                 End If
             End If
@@ -155,11 +155,11 @@ Partial Public Class frmReq
 
             ' The image tag is emitted only when the file exists. The create/delete step above
             ' therefore decides whether a photo is shown.
-            fil = New FileInfo("C:\TempPhoto.jpeg")
+            fil = New FileInfo(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
             If fil.Exists Then
                 ' Absolute positioning places the 200 x 170 photo at the top right, beside the
                 ' header table rather than in the flow of the page.
-                strBody &= "<IMG style=""Z-INDEX: 106; LEFT: 470px; POSITION: absolute; TOP: 75px"" height=170   isMap src = ""C:\TempPhoto.jpeg"" width=200>"
+                strBody &= "<IMG style=""Z-INDEX: 106; LEFT: 470px; POSITION: absolute; TOP: 75px"" height=170   isMap src = """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg") & """ width=200>"
             End If
             strBody &= "<table width = 600 >"
             strBody &= "<tr>"

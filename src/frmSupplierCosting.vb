@@ -1019,22 +1019,22 @@ Partial Public Class frmSupplierCosting
 
                 If Not IsDBNull(DsPhoto.Tables(0).Rows(0).Item("SampPic")) Then
                     ' A picture of 10 bytes or fewer counts as no picture. The file is deleted
-                    ' in that case because the page shows whatever sits at C:\TempPhoto.jpeg,
+                    ' in that case because the page shows whatever sits in the temp TempPhoto.jpeg,
                     ' which may be left from an earlier print.
                     If Val(DsPhoto.Tables(0).Rows(0).Item("SampPic").length) > 10 Then
                         Dim arrImage() As Byte = DsPhoto.Tables(0).Rows(0).Item("SampPic")
                         Dim mstream As New System.IO.MemoryStream(arrImage)
                         TempImg = System.Drawing.Image.FromStream(mstream)
                         ' The HTML refers to this fixed path, and each print overwrites it.
-                        TempImg.Save("C:\TempPhoto.jpeg")
+                        TempImg.Save(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                     Else
-                        If System.IO.File.Exists("C:\TempPhoto.jpeg") Then
-                            System.IO.File.Delete("C:\TempPhoto.jpeg")
+                        If System.IO.File.Exists(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg")) Then
+                            System.IO.File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                         End If
                     End If
                 Else
-                    If System.IO.File.Exists("C:\TempPhoto.jpeg") Then
-                        System.IO.File.Delete("C:\TempPhoto.jpeg")
+                    If System.IO.File.Exists(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg")) Then
+                        System.IO.File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                     End If
                 End If
             End If
@@ -1086,11 +1086,11 @@ Partial Public Class frmSupplierCosting
             End If
             ' This checks the file on disk, not DsPhoto, so the image appears whenever the
             ' steps above left a file in place.
-            Dim photoExists As New System.IO.FileInfo("C:\TempPhoto.jpeg")
+            Dim photoExists As New System.IO.FileInfo(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
             If photoExists.Exists Then
                 ' The photo is placed absolutely at fixed page coordinates, beside the header
                 ' table.
-                strPhoto += "<IMG style=""Z-INDEX: 106; LEFT: 480px; POSITION: absolute; TOP: 95px"" height=170   isMap src = ""C:\TempPhoto.jpeg"" width=200>"
+                strPhoto += "<IMG style=""Z-INDEX: 106; LEFT: 480px; POSITION: absolute; TOP: 95px"" height=170   isMap src = """ & System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg") & """ width=200>"
             End If
 
             strPhoto += "<table width = 600 >"
