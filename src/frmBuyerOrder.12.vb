@@ -35,11 +35,12 @@ Partial Public Class frmBuyerOrder
         Dim SqlStr As String
         Dim rs As Object = New DataSet
         Try
-            ' The id is placed straight into the SQL text, and any error from the delete is caught
-            ' here.
+            ' The id is placed straight into the SQL text, and any error from the delete is passed
+            ' on to the caller.
             SqlStr = "Delete From tblImageMst where ImageId=" & Val(lngImageId)
             rs = ExecuateQuery(SqlStr)
         Catch ex As Exception
+            Throw
         End Try
     End Function
 #End Region
@@ -129,6 +130,7 @@ Partial Public Class frmBuyerOrder
                 MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
             End Try
         Catch exOuter As Exception
+            MsgBox(exOuter.Message, MsgBoxStyle.Information, Me.Text)
         End Try
     End Sub
     Private Sub txtSalesCountry_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSalesCountry.KeyDown
