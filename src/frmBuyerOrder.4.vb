@@ -160,7 +160,7 @@ Partial Public Class frmBuyerOrder
                     '************* 28-11-2012
                     .Col = 2
                     If IsDate(.Text) = False Then
-                        MsgBox("Please Enter the Order Date", MsgBoxStyle.Critical, Me.Text) : .SetActiveCell(1, IntRow) : Exit Function
+                        MsgBox("Please Enter the Order Date", MsgBoxStyle.Critical, Me.Text) : .SetActiveCell(2, IntRow) : Exit Function
                     Else
                         DtIpoDate = Trim(.Text)
                     End If
