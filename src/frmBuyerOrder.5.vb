@@ -283,10 +283,11 @@ Partial Public Class frmBuyerOrder
                 .Columns.Add("Remarks", Type.GetType("System.String"))
             End With
             ' Any exception while copying country rows is ignored, and the save continues with the
-            ' rows copied before it. This includes DestDt being Nothing when no detail line was
-            ' read.
+            ' rows copied before it. When no detail line was read, DestDt is Nothing and no
+            ' country rows are copied.
             Try
                 With grddest
+                    If DestDt IsNot Nothing Then
                     For itemp = 0 To DestDt.Rows.Count - 1
                         drDtl = dtCountryOrder.NewRow
                         drDtl("IPONO") = Val(DestDt.Rows(itemp)("IPONO"))
@@ -296,11 +297,12 @@ Partial Public Class frmBuyerOrder
                         drDtl("nQty") = Val(DestDt.Rows(itemp)("nQty"))
                         drDtl("OrderSlNO") = Val(DestDt.Rows(itemp)("OrderSLNO"))
                         drDtl("ConSLNo") = Val(DestDt.Rows(itemp)("ConslNo"))
-                        drDtl("DelDt") = Trim(DestDt.Rows(itemp)("DelDt"))
-                        drDtl("Remarks") = Trim(DestDt.Rows(itemp)("Remarks"))
+                        drDtl("DelDt") = Trim(DestDt.Rows(itemp)("DelDt").ToString())
+                        drDtl("Remarks") = Trim(DestDt.Rows(itemp)("Remarks").ToString())
                         drDtl("OpType") = Trim(OpType)
                         dtCountryOrder.Rows.Add(drDtl)
                     Next
+                    End If
                 End With
             Catch ex As Exception
 
