@@ -230,7 +230,7 @@ Partial Public Class frmBuyerOrder
                     ' In New mode the assorted tags describe every line as unassorted, so a copied
                     ' order starts with no assortment.
                     If OpType = "New" Then
-                        .CellTag = dsOrder.Tables("TableName2").Rows(ind).Item("Assorted") = "No"
+                        .CellTag = "No"
                     Else
                         .CellTag = IIf(dsOrder.Tables("TableName2").Rows(ind).Item("Assorted") = "Y", "Yes", "No")
                     End If
