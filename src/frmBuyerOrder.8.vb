@@ -61,12 +61,12 @@ Partial Public Class frmBuyerOrder
 
                         .Row = intRow
                         .Col = 7
-                        .Text = Trim(DestDt.Rows(I)!Remarks)
+                        .Text = Trim(DestDt.Rows(I)!Remarks & "")
                         .Col = 6
                         ' DelDt is stored with its first two 3-character parts swapped for
                         ' display, e.g. "25/12/2024" shows as "12/25/2024". Two-digit parts with
                         ' separators are assumed, or the pieces split wrongly.
-                        .Text = VB.Mid(DestDt.Rows(I)!DelDt, 4, 3) & VB.Mid(DestDt.Rows(I)!DelDt, 1, 3) & VB.Mid(DestDt.Rows(I)!DelDt, 7, 4)
+                        .Text = VB.Mid(DestDt.Rows(I)!DelDt & "", 4, 3) & VB.Mid(DestDt.Rows(I)!DelDt & "", 1, 3) & VB.Mid(DestDt.Rows(I)!DelDt & "", 7, 4)
                         intRow += 1
                     End If
                 Next I
@@ -299,7 +299,7 @@ Partial Public Class frmBuyerOrder
                         .Col = COLDELDATE
                         ' Delivery date is the ship date minus the buyer's buffer days. A ship
                         ' date of 20 March with 5 buffer days gives 15 March. With no buyer picked
-                        ' the buffer is 0, so both dates match.
+                        ' the buffer is 10, as Clear and Add set it.
                         .Text = DateAdd(DateInterval.Day, -IntBufferDays, ldtShipDate)
                     End If
                 Case 12
@@ -367,7 +367,10 @@ Partial Public Class frmBuyerOrder
 #End Region
     Private Sub chkAmend_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkAmend.CheckedChanged
         If chkAmend.Checked = True Then
-            If MsgBox("Do You Want to Amend this Order?", VB.MsgBoxStyle.YesNo, Me.Text) = VB.MsgBoxResult.No Then Exit Sub
+            If MsgBox("Do You Want to Amend this Order?", VB.MsgBoxStyle.YesNo, Me.Text) = VB.MsgBoxResult.No Then
+                chkAmend.Checked = False
+                Exit Sub
+            End If
             LockCell(True)
             chkAmend.Text = "Yes"
             txtAmendReason.ReadOnly = False
@@ -404,7 +407,10 @@ Partial Public Class frmBuyerOrder
     Private Sub txtBuyer_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtBuyer.KeyUp
         ' Clearing the text also clears the id, so the order lookups stop filtering on a buyer
         ' that is no longer shown.
-        If Len(Trim(txtBuyer.Text)) = 0 Then txtBuyer.Tag = ""
+        If Len(Trim(txtBuyer.Text)) = 0 Then
+            txtBuyer.Tag = ""
+            IntBufferDays = 10
+        End If
     End Sub
 
     Private Sub txtBuyer_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBuyer.LostFocus
@@ -435,6 +441,7 @@ Partial Public Class frmBuyerOrder
         If Val(txtBuyer.Tag) <> 0 Then
             txtBuyer.Text = ""
             txtBuyer.Tag = ""
+            IntBufferDays = 10
         Else
             BuyerHelp()
         End If
