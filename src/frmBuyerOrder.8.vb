@@ -142,6 +142,7 @@ Partial Public Class frmBuyerOrder
                 objRow!CountryID = Val(grddest.CellTag)
                 grddest.Col = 3
                 objRow!Dest = Trim(grddest.Text)
+                If intConSeq = 1 Then strDtVal = Trim(grddest.Text)
                 ' Anything other than "Y" in the destination CellTag is saved as "N".
                 objRow!Assorted = IIf(Trim(grddest.CellTag) = "Y", "Y", "N")
                 grddest.Col = 4
@@ -158,16 +159,13 @@ Partial Public Class frmBuyerOrder
                 blnAddToDefault = True
             End If
         Next
-        ' The order-line cell shows grid row 1's destination, plus " (+) " once any row is ticked.
-        ' For example "London (+) ". Row 1 is read even when it is not ticked.
+        ' The order-line cell shows the first ticked row's destination, plus " (+) " once any row
+        ' is ticked. For example "London (+) ".
         If blnAddToDefault = True Then
             strType = " (+) "
         Else
             strType = ""
         End If
-        grddest.Row = 1
-        grddest.Col = 3
-        strDtVal = Trim(grddest.Text)
         ' The summary goes to the active fpDetail row, not to intActInsertId. Call this while the
         ' row being split is still active.
         fpDetail.Row = fpDetail.ActiveRow

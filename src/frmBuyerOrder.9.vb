@@ -7,9 +7,6 @@ Partial Public Class frmBuyerOrder
 
     Private Sub btColorSub_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btColorSub.Click
         Dim dr As DataRow
-        ' Destination rows are keyed by the grid row number, so the rows for the active line are
-        ' dropped here.
-        DeleteTakaDet(fpDetail.ActiveRow)
         With fpDetail
             .Row = .ActiveRow
             .Col = 3
@@ -19,16 +16,19 @@ Partial Public Class frmBuyerOrder
                 MsgBox("Assort Already been Made", MsgBoxStyle.Critical, Me.Text)
                 Exit Sub
             End If
-            dr = gblDs.NewRow
-            .Row = .ActiveRow
-            .Col = 1
-            ' The removed line's OrderId is recorded in gblDs.
-            dr("OrderId") = Val(.CellTag)
-            gblDs.Rows.Add(dr)
             ' The last remaining line stays on the grid.
             If .MaxRows = 1 Then
                 Exit Sub
             Else
+                ' Destination rows are keyed by the grid row number, so the rows for the active line
+                ' are dropped here.
+                DeleteTakaDet(fpDetail.ActiveRow)
+                dr = gblDs.NewRow
+                .Row = .ActiveRow
+                .Col = 1
+                ' The removed line's OrderId is recorded in gblDs.
+                dr("OrderId") = Val(.CellTag)
+                gblDs.Rows.Add(dr)
                 Delete_Row(.ActiveRow, fpDetail, 1)
                 ' Shrinking and then growing MaxRows leaves the row count unchanged, so the grid
                 ' keeps its number of lines after the delete.
@@ -156,7 +156,7 @@ Partial Public Class frmBuyerOrder
         Dim strsupp As String
 
         If Val(txtCompany.Tag) <> 0 Then strsupp = " And CompanyId=" & Val(txtCompany.Tag)
-        If Val(txtBuyer.Tag) > 0 Then strsupp = " And BuyerId=" & Val(txtBuyer.Tag)
+        If Val(txtBuyer.Tag) > 0 Then strsupp = strsupp & " And BuyerId=" & Val(txtBuyer.Tag)
 
         N = objGblSearch.IPOHelp(Trim(txtIPONo.Text), strsupp, True, True, True, 1)
         If N.Ret = True Then
@@ -281,7 +281,7 @@ Partial Public Class frmBuyerOrder
                             .Col = 4
                             dblNRate = Val(.Text)
                             .Col = 6
-                            If IsDate(.Text) Then dtNDate = .Text
+                            If IsDate(.Text) Then dtNDate = .Text Else dtNDate = Nothing
                             If lng = lngNCountry And strCountry = strCountrycheck And dblRate = dblNRate And dtDate = dtNDate Then
                                 MsgBox("Duplicates Found in (Country,Dest,Rate,Date),Can't Allowed", MsgBoxStyle.Information, Me.Text)
                                 .SetActiveCell(2, lngIntCounter)
@@ -349,9 +349,9 @@ EH:
                 End If
             Next
             If flag = True Then
-                ' When any row is ticked, the summary in the order line always comes from row 1's
-                ' destination, followed by "(+)".
-                .Row = 1 : .Col = 3
+                ' When any row is ticked, the summary in the order line comes from the first ticked
+                ' row's destination, followed by "(+)".
+                .Row = I : .Col = 3
                 strdest = Trim(.Text)
                 fpDetail.Row = fpDetail.ActiveRow
                 fpDetail.Col = COLDESTINATION
@@ -386,7 +386,7 @@ EH:
     End Sub
 
     Private Sub grddest_Change(ByVal sender As System.Object, ByVal e As AxFPSpreadADO._DSpreadEvents_ChangeEvent) Handles grddest.Change
-        CalCTotQty()
+        CalTotQTy()
     End Sub
 
     Private Sub grddest_KeyDownEvent(ByVal sender As System.Object, ByVal e As AxFPSpreadADO._DSpreadEvents_KeyDownEvent) Handles grddest.KeyDownEvent
@@ -554,10 +554,12 @@ EH:
                     ' that failed. Once it is cleared, later errors show the exception text
                     ' instead.
                     strMessage = "Unable to read the file from the specified location"
-                    TempImg = Image.FromFile(OFDImage.FileName)
+                    Dim bmpImg As Image = Image.FromFile(OFDImage.FileName)
                     strMessage = "Please make sure that " & Application.CommonAppDataPath & "is accessible"
+                    If TempImg IsNot Nothing AndAlso TempImg IsNot pbxPhoto.Image Then TempImg.Dispose()
                     If File.Exists(Application.CommonAppDataPath & "\TempIMG.jpg") Then File.Delete(Application.CommonAppDataPath & "\TempIMG.jpg")
-                    TempImg.Save(Application.CommonAppDataPath & "\TempIMG.jpg", ImageFormat.Jpeg)
+                    bmpImg.Save(Application.CommonAppDataPath & "\TempIMG.jpg", ImageFormat.Jpeg)
+                    bmpImg.Dispose()
                     TempImg = Image.FromFile(Application.CommonAppDataPath & "\TempIMG.jpg")
                 Else
                     strMessage = "Unable to read the file from the specified location"
