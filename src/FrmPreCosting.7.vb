@@ -216,9 +216,9 @@ Partial Public Class FrmPreCosting
                 End Select
                 If FNAme <> "" Then
                     Dim frm As New frmDownload()
-                    ' The name and extension are appended to the configured download address as
-                    ' they stand, with no encoding.
-                    Dim javaScript As String = My.Settings.FILE_DOWNLOAD_URL & "?FCODE=" & FTYPE & "&FNAME=" & FNAme & "&FTYPE=" & extn & "&OPTYPE=" & "''"
+                    ' The name, escaped, and the extension are appended to the configured download
+                    ' address.
+                    Dim javaScript As String = My.Settings.FILE_DOWNLOAD_URL & "?FCODE=" & FTYPE & "&FNAME=" & Uri.EscapeDataString(FNAme) & "&FTYPE=" & extn & "&OPTYPE=" & "''"
                     frm.WebBrowser1.Navigate(javaScript)
                 Else
                     MsgBox("Invalid Document Name")

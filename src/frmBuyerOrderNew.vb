@@ -98,7 +98,7 @@ Public Class frmBuyerOrderNew
                         ' "PC" never reads column 4, so FromTorsatra is always "N" for it.
                         If FormType <> "PC" Then
                             .Col = 4
-                            If CDbl(.Text) = 1 Then
+                            If Val(.Text) = 1 Then
                                 NewRow.Item("FromTorsatra") = "Y"
                             Else
                                 NewRow.Item("FromTorsatra") = "N"
@@ -314,9 +314,10 @@ Public Class frmBuyerOrderNew
                     Dim FrmOrdDocUpload As New frmFileAttachment
                     ' FCODE is always "C", and OPTYPE is the form's OpType in upper case, for
                     ' example "NEW".
-                    NStrFlName = My.Settings.FILE_UPLOAD_URL & "?FCODE=" & LitOpType & "&FNAME=" & DocName & "&FTYPE=" & StrFlName & "&OPTYPE=" & OpType.ToUpper
+                    NStrFlName = My.Settings.FILE_UPLOAD_URL & "?FCODE=" & LitOpType & "&FNAME=" & Uri.EscapeDataString(DocName) & "&FTYPE=" & StrFlName & "&OPTYPE=" & OpType.ToUpper
                     FrmOrdDocUpload.WebBrowser1.Navigate(NStrFlName)
                     FrmOrdDocUpload.ShowDialog()
+                    FrmOrdDocUpload.Dispose()
                 Else
                     MsgBox("Please Enter Document Name")
                     .Row = e.row
@@ -372,7 +373,7 @@ Public Class frmBuyerOrderNew
                 If DocName <> "" Then
                     ' The download address sends OPTYPE as a pair of quote characters, not the
                     ' form's OpType.
-                    NStrFlName = My.Settings.FILE_DOWNLOAD_URL & "?FCODE=" & LitOpType & "&FNAME=" & DocName & "&FTYPE=" & StrFlName & "&OPTYPE='" & "" & "'"
+                    NStrFlName = My.Settings.FILE_DOWNLOAD_URL & "?FCODE=" & LitOpType & "&FNAME=" & Uri.EscapeDataString(DocName) & "&FTYPE=" & StrFlName & "&OPTYPE='" & "" & "'"
                     Dim frmFileDownLoad As New frmDownload
                     frmFileDownLoad.WebBrowser1.Navigate(NStrFlName)
                 Else
@@ -391,15 +392,15 @@ Public Class frmBuyerOrderNew
 
     ''' <summary>
     ''' Reads Rows(0), so the table must hold at least one row, which Load checks first. Nothing is
-    ''' shown unless the first row's ProdProcessId is above 0. Table row i goes to grid row i+1 and
-    ''' is ticked.
+    ''' shown unless the first row has a ProdProcessId above 0 or a process name. Table row i goes
+    ''' to grid row i+1 and is ticked.
     ''' </summary>
     Public Sub RetrieveProcess(ByVal DTRetrieve As DataTable)
         Dim i As Integer
         Try
             With grdDetailsProcess
                 .Enabled = True
-                If Val(DTRetrieve.Rows(0).Item("ProdProcessId")) > 0 Then
+                If Val(DTRetrieve.Rows(0).Item("ProdProcessId")) > 0 OrElse Trim(DTRetrieve.Rows(0).Item("ProdName").ToString) <> "" Then
                     For i = 0 To DTRetrieve.Rows.Count - 1
                         .Row = i + 1
                         .Col = 1
@@ -431,7 +432,7 @@ Public Class frmBuyerOrderNew
         Try
             With grdDetailsProcess
                 .Enabled = True
-                If Val(DTRetrieve.Rows(0).Item("ProdProcessId")) > 0 Then
+                If Val(DTRetrieve.Rows(0).Item("ProdProcessId")) > 0 OrElse Trim(DTRetrieve.Rows(0).Item("ProdName").ToString) <> "" Then
                     For i = 0 To DTRetrieve.Rows.Count - 1
                         .Row = i + 1
                         .Col = 1
@@ -468,9 +469,8 @@ Public Class frmBuyerOrderNew
                     .Text = Trim(DTRetrieve.Rows(i).Item("DocType"))
                     .Col = 4
                     ' After a save and reload, DefaultFile holds the grid text "Yes" or "No"
-                    ' rather than "Y". Only an exact "Y" shows as "Yes", so such rows reload as
-                    ' "No".
-                    If DTRetrieve.Rows(i).Item("DefaultFile") = "Y" Then
+                    ' rather than "Y". Both "Y" and "Yes" show as "Yes".
+                    If DTRetrieve.Rows(i).Item("DefaultFile").ToString = "Y" OrElse DTRetrieve.Rows(i).Item("DefaultFile").ToString = "Yes" Then
                         .Text = "Yes"
                     Else
                         .Text = "No"
