@@ -72,7 +72,7 @@ Public Class frmColorMst
 			Exit Sub
 		End If
 		Dim Ds As New DataSet("Color")
-		Dim objWvn As New Target.WovenServ.WovenService
+		Dim objWvn As Target.WovenServ.WovenService
 		Me.Cursor = Cursors.WaitCursor
 		Dim dr As DataRow
 		Dim dt As DataTable
@@ -98,6 +98,7 @@ Public Class frmColorMst
 		Try
 			strmsg = objWvn.bColorSave(modCommon.GetXMLDoc(Ds))
 		Catch ex As Exception
+			objWvn.Dispose()
 			Me.Cursor = Cursors.Default
 			MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
 			Exit Sub
@@ -112,6 +113,7 @@ Public Class frmColorMst
 			MsgBox("Record Saved", MsgBoxStyle.Information, Me.Text)
 			Init()
 		Else
+			objWvn.Dispose()
 			MsgBox(strmsg, MsgBoxStyle.Critical, Me.Text)
 			Exit Sub
 		End If
@@ -136,6 +138,7 @@ Public Class frmColorMst
 		Me.Cursor = Cursors.Default
         If Trim(strmsg) = "" Then
             ' As in Save, history is logged before Init wipes the fields it reads.
+            OpType = "Delete"
             HistorySave()
             MsgBox("Record Deleted", MsgBoxStyle.Information, Me.Text)
         Else
