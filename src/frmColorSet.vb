@@ -115,6 +115,7 @@ Public Class frmColorSet
             Save()
             LoadColor()
         Catch ex As Exception
+            MessageBox.Show("The colour settings could not be saved: " & ex.Message, "Color Settings", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
         End Try
     End Sub
