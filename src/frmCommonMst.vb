@@ -58,8 +58,8 @@ Public Class frmCommonMst
 
     ''' <summary>
     ''' Me.Tag chooses which master the form edits. This runs on every activation, not only the
-    ''' first. These settings are reapplied each time the form regains focus, including rad1 being
-    ''' checked.
+    ''' first. These settings are reapplied each time the form regains focus, except that for Trim
+    ''' Description rad1 is checked only while no option is checked.
     ''' </summary>
     Private Sub frmCommonMst_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
 
@@ -93,7 +93,7 @@ Public Class frmCommonMst
                 rad1.Visible = True
                 rad2.Visible = True
                 rad3.Visible = True
-                rad1.Checked = True
+                If Not (rad1.Checked Or rad2.Checked Or rad3.Checked) Then rad1.Checked = True
                 rad1.Text = "Trim"
                 rad2.Text = "Packing"
                 rad3.Text = "Others"
@@ -447,6 +447,11 @@ Public Class frmCommonMst
         ' that id. On Edit the id already in txt.Tag is used.
         If Me.Tag = "Trim Description" Then
             If OpType = "New" Then
+                If Val(Result) = 0 Then
+                    MsgBox(Result, MsgBoxStyle.Critical, Me.Text)
+                    Me.Cursor = Cursors.Default
+                    Exit Sub
+                End If
                 SaveSupplier(Val(Result))
             Else
                 SaveSupplier(Val(txt.Tag))
@@ -460,7 +465,6 @@ Public Class frmCommonMst
                 MsgBox("Record Saved", MsgBoxStyle.Information, Me.Text)
                 Me.Cursor = Cursors.Default
                 Clear()
-                Exit Sub
             Else
                 MsgBox(Result, MsgBoxStyle.Critical, Me.Text)
                 Me.Cursor = Cursors.Default
@@ -708,6 +712,7 @@ Public Class frmCommonMst
                     txt.Text = Trim(D.ItemType)
                     txt.Tag = Val(D.TypeId)
                     D = Nothing
+                    ClearSelect()
                     RetrieveSuppGrid()
 
                 Case "Track Name"
@@ -732,7 +737,7 @@ Public Class frmCommonMst
                 Case "Count Construction"
                     Dim D As New clsGblSearch.CountType
                     D = ObjSearch.CountMaster(Trim(txt.Text), True)
-                    txt.Text = D.CntCns
+                    txt.Text = D.Count
                     txt.Tag = D.CountId
                     txtReed.Text = D.Reed
                     txtPick.Text = D.Pick
@@ -1025,9 +1030,11 @@ Public Class frmCommonMst
         If Len(Dir(Application.CommonAppDataPath & "\Report.html")) Then
             Kill(Application.CommonAppDataPath & "\Report.html")
         End If
+        Dim objWriter As System.IO.FileStream = Nothing
+        Dim objFile As System.IO.StreamWriter = Nothing
         Try
-            Dim objWriter As New System.IO.FileStream(Application.CommonAppDataPath & "\Report.html", IO.FileMode.Create)
-            Dim objFile As New System.IO.StreamWriter(objWriter)
+            objWriter = New System.IO.FileStream(Application.CommonAppDataPath & "\Report.html", IO.FileMode.Create)
+            objFile = New System.IO.StreamWriter(objWriter)
 
             If ds.Tables.Count <> 0 Then
                 Dim LoopVar As Long
@@ -1066,7 +1073,7 @@ Public Class frmCommonMst
                         Title = Title & "<TD width  = 275><Font Face=Verdana Size  = 1 Color = Black>" & Trim(dr3.Item("SurPer")) & "&nbsp;</Font></TD></TR>"
                     ElseIf Me.Tag = "Trim Description" Then
                         Title = Title & " <TD  Width = 275><Font Face=Verdana size=1 Color=Black>" & Trim(dr3.Item("ItemType")) & "&nbsp;</FONT> </TD></TR>"
-                    ElseIf Me.Tag = "Weave Type" Then
+                    ElseIf Me.Tag = "Weave Type" Or Me.Tag = "Yarn Type" Then
                         Title = Title & " <TD  Width = 275><Font Face=Verdana size=1 Color=Black>" & Trim(dr3.Item("ItemType")) & "&nbsp;</FONT> </TD></TR>"
                     ElseIf Me.Tag = "Fabric Type" Then
                         Title = Title & " <TD  Width = 275><Font Face=Verdana size=1 Color=Black>" & Trim(dr3.Item("ItemType")) & "&nbsp;</FONT> </TD></TR>"
@@ -1087,6 +1094,9 @@ Public Class frmCommonMst
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
+        Finally
+            If Not objFile Is Nothing Then objFile.Close()
+            If Not objWriter Is Nothing Then objWriter.Close()
         End Try
     End Function
 
@@ -1129,7 +1139,7 @@ Public Class frmCommonMst
         Dim ds As New DataSet
         Dim method, Result As String
         Dim Service As New WovenServ.WovenService
-        method = "Select AccId,AccName,City,type from TblGenMst where accType IN ('T','P','O')"
+        method = "Select AccId,AccName,City,type from TblGenMst where accType IN ('T','P','O') Order By AccId"
         Result = Service.ExecuteQuery(method).OuterXml
         ds = GetDataSet(Result, "")
         ' Setting MaxRows to 0 first drops rows left from a previous fill. An empty result leaves
@@ -1194,6 +1204,7 @@ Public Class frmCommonMst
                     ReturnValue = ObjService.ExecuteProcedure("HSaveSupplier", SaveParam)
                 Catch ex As Exception
                     ReturnValue = ex.Message
+                    MsgBox(ReturnValue, MsgBoxStyle.Critical, Me.Text)
                 End Try
             End If
         Next
