@@ -5,6 +5,8 @@ Imports System.Data.OleDb
 Partial Public Class frmCostingStatus
     Inherits System.Windows.Forms.Form
 
+    Private blnActivatedOnce As Boolean = False
+
     Private Sub frmSampleStatus_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' cmbtype must already hold at least one item at load time, or setting index 0 throws.
         cmbtype.SelectedIndex = 0
@@ -55,8 +57,10 @@ Partial Public Class frmCostingStatus
     End Sub
 
     Private Sub frmSampleStatus_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-        ' Activated fires every time the form regains focus, so any filters the user typed are
-        ' wiped when they switch away and come back.
+        ' Activated fires every time the form regains focus, so the setup below runs only on the
+        ' first activation and the user's filters survive switching away and back.
+        If blnActivatedOnce Then Exit Sub
+        blnActivatedOnce = True
         Clear()
         ' The form's Tag decides which controls are shown and what the View button does.
         Select Case Me.Tag
@@ -67,8 +71,8 @@ Partial Public Class frmCostingStatus
                 txtstyle.Visible = True
                 txtcostno.Visible = True
                 cmbtype.Visible = True
-                ' The list is rebuilt on each activation so repeat activations do not add
-                ' duplicate formats.
+                ' The list is cleared before the formats are added so they are never
+                ' duplicated.
                 cmbtype.Items.Clear()
                 cmbtype.Items.Add("Format1")
                 cmbtype.Items.Add("Format2")
@@ -267,7 +271,7 @@ Partial Public Class frmCostingStatus
             strData = strData & "<TD align=center colspan=3><font face=verdana size=2><B>Trims</B></font></TD>"
             ' The colspan equals the number of process rows, so this heading spans exactly the
             ' per-process cells in the second header row.
-            strData = strData & "<TD align=center colspan=" & ds.Tables(1).Rows.Count.ToString & "><font face=verdana size=2><B>Fabric</B></font></TD>"
+            strData = strData & "<TD align=center colspan=" & ds.Tables(1).Rows.Count.ToString & "><font face=verdana size=2><B>Process</B></font></TD>"
             strData = strData & "</TR>"
             strData = strData & "<TR>"
             strData = strData & "<TD align=center><font face=verdana size=2><B>&nbsp;</B></font></TD>"
