@@ -42,7 +42,7 @@ Partial Public Class frmCostingStatus
 
             StrSql = " select  B.ShCode,count(buyer) as Total" & _
                      " from tblenqhdr as H ,tblBuyermst as B " & _
-                     "            where(B.BuyerId = H.BuyerId And B.AgentId = 0)group by B.ShCode"
+                     "            where(B.BuyerId = H.BuyerId And B.AgentId = 0) " & Cond & " group by B.ShCode"
             Xml = svc.ExecuteQuery(Trim(StrSql)).OuterXml
             DsData3 = GetDataSet(Xml, "")
             If DsData3.Tables.Count > 0 Then
@@ -62,7 +62,7 @@ Partial Public Class frmCostingStatus
 
             StrSql = "select  B.ShCode,count(buyer) as Cnt,status" & _
                      " from tblenqhdr as H ,tblBuyermst as B " & _
-                     "          where(B.BuyerId = H.BuyerId And B.AgentId = 0)group by B.ShCode,status"
+                     "          where(B.BuyerId = H.BuyerId And B.AgentId = 0) " & Cond & " group by B.ShCode,status"
 
             Xml = svc.ExecuteQuery(Trim(StrSql)).OuterXml
             DsData2 = GetDataSet(Xml, "")
@@ -90,7 +90,7 @@ Partial Public Class frmCostingStatus
                 Xml = svc.ExecuteQuery(Trim(StrSql)).OuterXml
                 DsExc = GetDataSet(Xml, "")
                 HTML &= "<tr>"
-                HTML &= "<td align = left >" & Pres & DsExc.Tables(0).Rows(0).Item("Company") & "</td><td align = right>" & Pres & MonthName(Month(Now)) & Now.Day.ToString & "," & _
+                HTML &= "<td align = left >" & Pres & DsExc.Tables(0).Rows(0).Item("Company") & "</td><td align = right>" & Pres & MonthName(Month(Now)) & " " & Now.Day.ToString & "," & _
                         Now.Year.ToString & "</td>"
                 HTML &= "</tr>"
 
@@ -104,9 +104,8 @@ Partial Public Class frmCostingStatus
                 End With
 
                 HTML &= "</td><td>&nbsp;</td>"
-                HTML &= "</td><td>&nbsp;</td>"
             Else
-                If gblCompanyDS.Tables.Count = 0 Then GoTo hto
+                If gblCompanyDS.Tables.Count = 0 Then HTML &= "</table>" : GoTo hto
 
                 For I = 0 To gblCompanyDS.Tables.Count - 1
                     If gblCompanyDS.Tables(I).Rows(0).Item(0) = "Company" Then
@@ -115,11 +114,11 @@ Partial Public Class frmCostingStatus
                     End If
                 Next
 
-                If gblCompanyDS.Tables.Contains("Company") = False Then GoTo hto
+                If gblCompanyDS.Tables.Contains("Company") = False Then HTML &= "</table>" : GoTo hto
                 Dr = gblCompanyDS.Tables("Company").Select(" CompanyId = '" & gblCompDet.CompanyId.ToString & "'")
 
                 HTML &= "<tr>"
-                HTML &= "<td align = left >" & Pres & Dr(0).Item("Company") & "</td><td align = right>" & Pres & MonthName(Month(Now)) & Now.Day.ToString & "," & _
+                HTML &= "<td align = left >" & Pres & Dr(0).Item("Company") & "</td><td align = right>" & Pres & MonthName(Month(Now)) & " " & Now.Day.ToString & "," & _
                         Now.Year.ToString & "</td>"
                 HTML &= "</tr>"
 
