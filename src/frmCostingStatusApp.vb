@@ -786,11 +786,10 @@ Public Class frmCostingStatusApp
 
     Private Sub txtUserCode_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles txtUserCode.KeyDown
         ' With Me.Tag "E", F2 with no user picked opens the enquiry lookup. Otherwise F2 always
-        ' opens the users lookup. Outside "E" mode, any key opens the users lookup while no user
-        ' is picked.
+        ' opens the users lookup.
         If (eventArgs.KeyCode = System.Windows.Forms.Keys.F2 And Val(txtUserCode.Tag) = 0 And Me.Tag = "E") Then
             EnqHelp()
-        ElseIf (eventArgs.KeyCode = System.Windows.Forms.Keys.F2) Or (Val(txtUserCode.Tag) = 0 And Me.Tag <> "E") Then
+        ElseIf eventArgs.KeyCode = System.Windows.Forms.Keys.F2 Then
             UsersHelp()
         End If
     End Sub

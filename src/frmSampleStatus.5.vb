@@ -72,7 +72,7 @@ Partial Public Class frmSampleStatus
     Private Sub txtUserCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtUserCode.KeyDown
         If e.KeyCode = Windows.Forms.Keys.F2 And Val(txtUserCode.Tag) = 0 And Me.Tag = "E" Then
             EnqHelp()
-        ElseIf e.KeyCode = Windows.Forms.Keys.F2 Or (Val(txtUserCode.Tag) = 0 And Me.Tag <> "E") Then
+        ElseIf e.KeyCode = Windows.Forms.Keys.F2 Then
             UsersHelp()
         End If
     End Sub
