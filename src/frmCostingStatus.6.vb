@@ -365,7 +365,7 @@ Partial Public Class frmCostingStatus
         Dim StrCond As String
         Dim TmpCosthelp As clsGblSearch.Costtype
         TmpCosthelp = New clsGblSearch.Costtype
-        If Val(TxtCompany.Text) <> 0 Then
+        If Val(TxtCompany.Tag) <> 0 Then
             StrCond = StrCond & " And CompanyID=" & Val(TxtCompany.Tag)
         End If
         StrCond = StrCond & " And CompanyID=" & Val(gblCompDet.CompanyId)
@@ -380,8 +380,9 @@ Partial Public Class frmCostingStatus
             StrCond = StrCond & " and SeasonId=" & Val(txtseason.Tag)
         End If
         If Len(txtstyle.Text) > 0 Then
-            ' Single quotes are doubled so the style name stays one SQL string literal.
-            StrCond = StrCond & " and Style='" & Replace(Trim(txtstyle.Text), "'", "''") & "'"
+            ' Single quotes are doubled, and each comma-separated style name becomes its own SQL
+            ' string literal in the list.
+            StrCond = StrCond & " and Style in ('" & Replace(Replace(Trim(txtstyle.Text), "'", "''"), ",", "','") & "')"
         End If
 
         If Val(txtDivision.Tag) > 0 Then
