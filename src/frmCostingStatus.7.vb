@@ -21,6 +21,8 @@ Partial Public Class frmCostingStatus
     Private Sub GrdDetails_MouseMoveEvent(ByVal sender As System.Object, ByVal e As AxFPUSpreadADO._DSpreadEvents_MouseMoveEvent) Handles GrdDetails.MouseMoveEvent
         If (e.x < 86) And (e.y < 425) Then
             Me.Cursor = Cursors.Hand
+        Else
+            Me.Cursor = Cursors.Default
         End If
     End Sub
 
