@@ -3,6 +3,7 @@ Imports System.Xml
 Public Class frmCountryMst
 
     Dim OpType As String
+    Dim RepOk As Boolean
 
     Private Sub txtCountry_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCountry.KeyDown
         If e.KeyCode = Keys.Return Or e.KeyCode = Keys.F2 Then
@@ -157,6 +158,7 @@ Public Class frmCountryMst
         Me.Cursor = Cursors.Default
 
         If Trim(sMsg) = "" Then
+            OpType = "Delete"
             HistorySave()
             MsgBox("Record Deleted", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, Me.Text)
 
@@ -210,6 +212,7 @@ Public Class frmCountryMst
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
+            WSO.Dispose()
             Exit Sub
         End Try
         Me.Cursor = Cursors.Default
@@ -221,6 +224,7 @@ Public Class frmCountryMst
             Init()
         Else
             MsgBox(sXML, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
+            WSO.Dispose()
             Exit Sub
         End If
         WSO.Dispose()
@@ -305,6 +309,7 @@ Public Class frmCountryMst
                     Exit Select
                 Case "Print"
                     Call RepPrint()
+                    If Not RepOk Then Exit Select
                     Dim aa As frmReports
                     aa = New frmReports()
                     aa.WebControl.Navigate2(Application.CommonAppDataPath & "\Report.html")
@@ -356,6 +361,7 @@ Public Class frmCountryMst
         Dim WSO As New WovenServ.WovenService
 
         Me.Cursor = Cursors.WaitCursor
+        RepOk = False
         Dim Obj1 As String
         Try
             PrintStr = ""
@@ -378,9 +384,11 @@ Public Class frmCountryMst
         Me.Cursor = Cursors.Default
 
         If Len(Dir(Application.CommonAppDataPath & "\Report.html", FileAttribute.Normal)) <> 0 Then Kill(Application.CommonAppDataPath & "\Report.html")
+        Dim FileNum As IO.FileStream = Nothing
+        Dim MyFile As IO.StreamWriter = Nothing
         Try
-            Dim FileNum As New IO.FileStream(Application.CommonAppDataPath & "\Report.html", IO.FileMode.Create)
-            Dim MyFile As New IO.StreamWriter(FileNum)
+            FileNum = New IO.FileStream(Application.CommonAppDataPath & "\Report.html", IO.FileMode.Create)
+            MyFile = New IO.StreamWriter(FileNum)
             Dim ROCus As DataRow
             Dim I As Long
 
@@ -407,10 +415,14 @@ Public Class frmCountryMst
             MyFile.Write(tablestring)
             MyFile.Close()
             FileNum.Close()
+            RepOk = True
 
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
+        Finally
+            If MyFile IsNot Nothing Then MyFile.Close()
+            If FileNum IsNot Nothing Then FileNum.Close()
         End Try
     End Sub
     Private Function ChkBln() As Boolean
