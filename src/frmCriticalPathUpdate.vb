@@ -417,6 +417,7 @@ Public Class frmCriticalPathUpdate
     End Sub
 
     Private Sub grdIPO_DblClick(ByVal sender As Object, ByVal e As AxFPSpread._DSpreadEvents_DblClickEvent) Handles grdIPO.DblClick
+        If e.row < 1 Or e.row > DS.Tables("Ipono").Rows.Count Then Exit Sub
         If rbtnBulk.Checked Then
             ' In bulk mode the number passed is the order number, and in sample mode it is
             ' SampleId. GetTask reads the same radio buttons to choose which column to filter on,
@@ -556,14 +557,14 @@ Public Class frmCriticalPathUpdate
                 dr("Color") = DRTemp("ColorCode")
                 dr("PlanDate") = DRTemp("PlannedDt")
                 dr("CompletedDate") = DRTemp("ActualDt")
-                ' The two branches use opposite signs. A completed task gets actual minus planned,
-                ' e.g. planned on the 10th and done on the 12th gives 2. A pending task keeps
+                ' Both branches use the same sign. A completed task gets planned minus actual,
+                ' e.g. planned on the 10th and done on the 12th gives -2. A pending task keeps
                 ' planned minus today from the query.
                 If DRTemp("Status") = "Y" Then
                     dr("Completed") = True
                     ' The week arguments only matter for week intervals. For DateInterval.Day they
                     ' change nothing.
-                    dr("Days") = DateDiff(DateInterval.Day, DRTemp("PlannedDt"), DRTemp("ActualDt"), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                    dr("Days") = DateDiff(DateInterval.Day, DRTemp("ActualDt"), DRTemp("PlannedDt"), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
                 Else
                     dr("Completed") = False
                     dr("Days") = DRTemp("Days")
@@ -591,9 +592,9 @@ Public Class frmCriticalPathUpdate
             grdTask.Text = CType(dr("PlanDate"), Date).ToString("dd/MM/yyyy")
 
             grdTask.Col = Col_TASK_WIP
-            ' Only a count of exactly 1 is highlighted. A count of 0 or 2 and above gets the form
+            ' Any count of 1 and above is highlighted. A count of 0 gets the form
             ' background colour.
-            If dr("WIP") = 1 Then
+            If dr("WIP") >= 1 Then
                 grdTask.BackColor = System.Drawing.Color.FromArgb(255, 0, 255)
             Else
                 grdTask.BackColor = System.Drawing.Color.FromArgb(222, 239, 255)
@@ -679,16 +680,20 @@ Public Class frmCriticalPathUpdate
             DS.Tables("Task").Rows(e.row - 1)("Completed") = CType(grdTask.Text, Boolean)
             If DS.Tables("Task").Rows(e.row - 1)("Completed") = True Then
                 grdTask.Col = Col_TASK_CompletedDate
-                ' The completed-date cell must hold a date before the status is ticked, because
-                ' its text is stored straight into a DateTime column.
-                DS.Tables("Task").Rows(e.row - 1)("CompletedDate") = grdTask.Text
+                ' A blank completed-date cell takes today's date, because its text is stored
+                ' into a DateTime column.
+                If Trim(grdTask.Text) = "" Then
+                    DS.Tables("Task").Rows(e.row - 1)("CompletedDate") = Date.Today
+                Else
+                    DS.Tables("Task").Rows(e.row - 1)("CompletedDate") = grdTask.Text
+                End If
                 grdTask.Col = Col_TASK_CompletedDate
                 grdTask.Text = CType(DS.Tables("Task").Rows(e.row - 1)("CompletedDate"), Date).ToString("dd/MM/yyyy")
                 grdTask.Col = Col_TASK_Days
-                DS.Tables("Task").Rows(e.row - 1)("Days") = DateDiff(DateInterval.Day, DS.Tables("Task").Rows(e.row - 1)("PlanDate"), DS.Tables("Task").Rows(e.row - 1)("CompletedDate"), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
-                ' The grid shows the negated value while the row keeps the unnegated one.
+                DS.Tables("Task").Rows(e.row - 1)("Days") = DateDiff(DateInterval.Day, DS.Tables("Task").Rows(e.row - 1)("CompletedDate"), DS.Tables("Task").Rows(e.row - 1)("PlanDate"), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                ' The grid shows the same value the row keeps.
                 ' ChangeColor reads the row.
-                grdTask.Text = Val(DS.Tables("Task").Rows(e.row - 1)("Days") * -1)
+                grdTask.Text = DS.Tables("Task").Rows(e.row - 1)("Days")
             End If
 
             If e.col = Col_TASK_Remarks Then
@@ -710,11 +715,15 @@ Public Class frmCriticalPathUpdate
             DS.Tables("Task").Rows(e.row - 1)("Completed") = CType(grdTask.Text, Boolean)
             If DS.Tables("Task").Rows(e.row - 1)("Completed") = True Then
                 grdTask.Col = Col_TASK_CompletedDate
-                DS.Tables("Task").Rows(e.row - 1)("CompletedDate") = grdTask.Text
+                If Trim(grdTask.Text) = "" Then
+                    DS.Tables("Task").Rows(e.row - 1)("CompletedDate") = Date.Today
+                Else
+                    DS.Tables("Task").Rows(e.row - 1)("CompletedDate") = grdTask.Text
+                End If
                 grdTask.Col = Col_TASK_CompletedDate
                 grdTask.Text = CType(DS.Tables("Task").Rows(e.row - 1)("CompletedDate"), Date).ToString("dd/MM/yyyy")
                 grdTask.Col = Col_TASK_Days
-                DS.Tables("Task").Rows(e.row - 1)("Days") = DateDiff(DateInterval.Day, DS.Tables("Task").Rows(e.row - 1)("PlanDate"), DS.Tables("Task").Rows(e.row - 1)("CompletedDate"), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                DS.Tables("Task").Rows(e.row - 1)("Days") = DateDiff(DateInterval.Day, DS.Tables("Task").Rows(e.row - 1)("CompletedDate"), DS.Tables("Task").Rows(e.row - 1)("PlanDate"), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
                 grdTask.Text = DS.Tables("Task").Rows(e.row - 1)("Days")
             End If
         ElseIf e.col = Col_TASK_Remarks Then
@@ -730,10 +739,11 @@ Public Class frmCriticalPathUpdate
         Dim strSql As New StringBuilder
         strSql.Append(" select WIPDt,WIP ")
         strSql.Append("  from tblCPhistorydtl ")
-        ' History rows are keyed by TAno, TrackId and ColorID of the active task.
+        ' History rows are keyed by TAno, TrackId, ColorID and UserId of the active task.
         strSql.Append(" where TAno = " & DS.Tables("Task").Rows(grdTask.ActiveRow - 1)("TAno").ToString)
         strSql.Append(" and TrackId = " & DS.Tables("Task").Rows(grdTask.ActiveRow - 1)("TaskID").ToString)
         strSql.Append(" and ColorID = " & DS.Tables("Task").Rows(grdTask.ActiveRow - 1)("ColorID").ToString)
+        strSql.Append(" and UserId = " & DS.Tables("Task").Rows(grdTask.ActiveRow - 1)("UserID").ToString)
 
         Dim dsTemp As New DataSet
         Dim dr As DataRow
