@@ -290,6 +290,7 @@ Public Class frmCriticalPathrRPTs
                     StrCond = "and T.CompanyId=" & Trim(Convert.ToInt32(txtCompany.Tag)) & "" & StrCond
                 End If
             End If
+            If xmlstr <> "" Then ds.ReadXml(New Xml.XmlNodeReader(xmldoc))
             If Me.Tag = "TRACKSTATUS" Then
                 Dim str1 As New Target.WovenServ.SqlParameter
                 str1.ParameterName = "@StrCond"
@@ -429,7 +430,7 @@ Public Class frmCriticalPathrRPTs
                     .division = cmbdivision.Text
                     .ipono = Trim(txtipono.Text)
                     .basedon = Trim(cmbdate.Text)
-                    If Not cmbdate.SelectedIndex = 3 Then
+                    If Not cmbdate.SelectedIndex = 2 Then
                         .fromdt = Trim(DtpFrom.Text)
                         .todt = Trim(DtpTo.Text)
                     End If
@@ -462,7 +463,7 @@ Public Class frmCriticalPathrRPTs
                     .TrackName = Trim(txtTaskName.Text)
                     .TrackNo = Trim(txttrackNo.Text)
                     .basedon = Trim(cmbdate.Text)
-                    If Not cmbdate.SelectedIndex = 3 Then
+                    If Not cmbdate.SelectedIndex = 2 Then
                         .fromdt = Trim(DtpFrom.Text)
                         .todt = Trim(DtpTo.Text)
                     End If
@@ -509,18 +510,18 @@ Public Class frmCriticalPathrRPTs
                 End If
                 retstr = retstr & "<TD align=Left><font face=verdana size=2>" & Trim(dw("GarmentDesc")) & "&nbsp;</font></TD>"
 
-                Dim rows As DataRow() = ds.Tables(1).Select("Style='" & Trim(dw("Style")) & "' and GarmentDesc='" & Trim(dw("GarmentDesc")).Replace("'", "''") & "'")
+                Dim rows As DataRow() = ds.Tables(1).Select("Style='" & Trim(dw("Style")).Replace("'", "''") & "' and GarmentDesc='" & Trim(dw("GarmentDesc")).Replace("'", "''") & "'")
                 Dim ipo As String = ""
                 For r As Integer = 0 To rows.Length - 1
                     If r = 0 Then
                         ipo = rows(r)("IPono").ToString
                     End If
                     If r = rows.Length - 1 Then
-                        If InStr(ipo, rows(r)("IPono").ToString) <= 0 Then
+                        If InStr(", " & ipo & ", ", ", " & rows(r)("IPono").ToString & ", ") <= 0 Then
                             ipo = ipo & rows(r)("IPono").ToString
                         End If
                     Else
-                        If InStr(ipo, rows(r)("IPono").ToString) <= 0 Then
+                        If InStr(", " & ipo & ", ", ", " & rows(r)("IPono").ToString & ", ") <= 0 Then
                             ipo = ipo & rows(r)("IPono").ToString & ", "
                         End If
                     End If
@@ -1060,10 +1061,10 @@ Public Class frmCriticalPathrRPTs
         End If
 
         If Len(TxtTATemplate.Text) > 0 Then
-            cond = cond & " A.Template_Type='" & Trim(TxtTATemplate.Text).Replace("'", "''") & "'"
+            cond = cond & " And A.Template_Type='" & Trim(TxtTATemplate.Text).Replace("'", "''") & "'"
 
         End If
-        HelpQry = " Select a.TANo ,Convert(varchar(10),a.TADt,103) ,b.cOMPANY , c.Buyer ,a.OrderNo ,a.Style,C.BuyerId     From tblcphdr A ,tblcompANYmst  B, tblbuyermst  C  where  B.Companyid = A.CompanyID and A.BuyerID = C.BuyerID  ORDER BY a.tano DESC "
+        HelpQry = " Select a.TANo ,Convert(varchar(10),a.TADt,103) ,b.cOMPANY , c.Buyer ,a.OrderNo ,a.Style,C.BuyerId     From tblcphdr A ,tblcompANYmst  B, tblbuyermst  C  where  B.Companyid = A.CompanyID and A.BuyerID = C.BuyerID " & cond & " ORDER BY a.tano DESC "
         frm = New frmHelp
         If frm.PopulateControls(1, "CP.No Description", 1, "", True) Then
             rslt = frm.ShowDialog()
@@ -1144,7 +1145,7 @@ Public Class frmCriticalPathrRPTs
 
         HelpQry = "select distinct Template_Type from tblCPhdr "
         If Len(txtTAGroup.Text) > 0 Then
-            HelpQry = HelpQry & " Where Template_Type='" & Trim(txtTAGroup.Text).Replace("'", "''") & "'"
+            HelpQry = HelpQry & " , tblTrackAssign A Where Template_Type = A.Type and A.TemplateGroup='" & Trim(txtTAGroup.Text).Replace("'", "''") & "'"
 
         End If
         If frm.PopulateControls(0, "Template Help", 1, StartingWith, True) Then frm.ShowDialog()
