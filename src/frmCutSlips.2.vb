@@ -107,6 +107,7 @@ Partial Public Class frmCutSlips
                         End If
                     Next
                 Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
                 End Try
 
                 ' Without a header table nothing is filled in and the fields keep their earlier
@@ -356,11 +357,11 @@ Partial Public Class frmCutSlips
         Dim objret As New clsGblSearch.FBarCodeType
         Strcolor = ""
         objret = objsea.FBarCodeRet(Trim(StrDefText), Strcolor, True, 1, "O")
-        txtBuyer.Text = Trim(objret.Buyer)
-        txtBuyer.Tag = Val(objret.BuyerId)
 
         With grdFabDetails
             If objret.Ret Then
+                txtBuyer.Text = Trim(objret.Buyer)
+                txtBuyer.Tag = Val(objret.BuyerId)
                 ' Layout is relative to the barcode column. One column before it gets the flag 1,
                 ' and the barcode cell carries the fabric issue id in its CellTag. The columns
                 ' after it hold type, quality, composition, GSM, width, colour and HOD. With
@@ -560,7 +561,7 @@ Partial Public Class frmCutSlips
             ' blanked as well.
             .Row = .ActiveRow : .Col = 2
             If .Text = "" Then
-                .Row = .ActiveRow : .Col = 2 : .Text = "" : .Tag = 0
+                .Row = .ActiveRow : .Col = 2 : .Text = "" : .CellTag = 0
                 .Row = .ActiveRow : .Col = 3 : .Text = ""
                 .Row = .ActiveRow : .Col = 4 : .Text = ""
                 .Row = .ActiveRow : .Col = 5 : .Text = ""
