@@ -83,8 +83,8 @@ EndFn:
     End Function
     ''' <summary>
     ''' A fabric row counts only when column 1 holds 1, and each such row must carry a fabric id in
-    ''' the column 2 CellTag. The assortment check accepts any row whose column 2 colour is not
-    ''' blank, whatever column 1 holds.
+    ''' the column 2 CellTag. The assortment check needs a row with 1 in column 1 whose column 2
+    ''' colour is not blank.
     ''' </summary>
     Private Function Detail_ToSave() As Boolean
         Dim Ok As Boolean
@@ -129,6 +129,8 @@ EndFn:
                     .Row = Cnt
                     .Col = 2
                     Colour = Trim(.Text)
+                    .Col = 1
+                    If Val(.Text) <> 1 Then Colour = ""
                     .Col = .MaxCols - 1
                     If Len(Colour) <> 0 Then Flag = True
                 Next
@@ -190,7 +192,7 @@ EndFn:
         Dim Errmsg As String
 
         xmldoc = New Xml.XmlDocument
-        Dim objCutslip As New WovenService
+        Dim objCutslip As WovenService
         Me.Cursor = Cursors.WaitCursor
 
         If OptKnitted.Checked = True Then
@@ -337,6 +339,7 @@ EndFn:
         Try
             Result = objCutslip.kSampleCutSlipSave(GetXMLDoc(ds), Errmsg)
         Catch exc
+            objCutslip.Dispose()
             Me.Cursor = Cursors.Default
             MsgBox(exc.Message, MsgBoxStyle.Critical, Me.Text)
             Exit Sub
