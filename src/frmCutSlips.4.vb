@@ -99,13 +99,13 @@ Partial Public Class frmCutSlips
                 'Qr Code 
                 Dim oQRCode As New BarcodeLib.Barcode.QRCode
 
-                ' An empty result here ends the whole print run, not just this label. Assortment
-                ' lines after this one are not printed.
+                ' An empty result here skips this label only. Assortment lines after this one are
+                ' still printed.
                 If datBar.Tables.Count = 0 Then
-                    Exit Function
+                    Continue For
                 End If
                 If (datBar.Tables(0).Rows.Count = 0) Then
-                    Exit Function
+                    Continue For
                 End If
                 For j As Integer = 0 To datBar.Tables(0).Rows.Count - 1
                     Dim CutsilpNo As String
@@ -187,15 +187,18 @@ Partial Public Class frmCutSlips
                     nQr1.Options = nOptions
                     nQr1.Format = BarcodeFormat.QR_CODE
 
+                    Dim QrSaved As Boolean = True
                     Try
-                        Dim QrCodeImage As New Bitmap(nQr1.Write(sQRCode.ToString))
-                        ' The QR image goes to one fixed file, which every label overwrites. Any
-                        ' failure is swallowed, and the report then shows whatever file is at that
-                        ' path, or the logo if there is none.
-                        System.IO.File.Delete("c:/QRCCode.png")
-                        QrCodeImage.Save("c:/QRCCode.png")
+                        Using QrSource As Bitmap = nQr1.Write(sQRCode.ToString)
+                            Using QrCodeImage As New Bitmap(QrSource)
+                                ' The QR image goes to one fixed file, which every label overwrites. On
+                                ' any failure the report shows the logo instead.
+                                System.IO.File.Delete("c:/QRCCode.png")
+                                QrCodeImage.Save("c:/QRCCode.png")
+                            End Using
+                        End Using
                     Catch ex As Exception
-
+                        QrSaved = False
                     End Try
 
 
@@ -204,7 +207,7 @@ Partial Public Class frmCutSlips
                     rpt2.Name = "QRCODE"
 
                     sPath = "C:\QRCCode.png"
-                    If System.IO.File.Exists(sPath) = True Then
+                    If QrSaved AndAlso System.IO.File.Exists(sPath) = True Then
                         ' The report reads images through external file URIs, so the path needs
                         ' the "File:" prefix. EnableExternalImages below must also be on.
                         sPath = "File:" & sPath
@@ -246,7 +249,7 @@ Partial Public Class frmCutSlips
                         BetweenPath = "File:" & BetweenPath
                         rpt3.Values.Add(BetweenPath)
                     Else
-                        sPath = Application.StartupPath & "\Images\Logo.jpeg"
+                        BetweenPath = Application.StartupPath & "\Images\Logo.jpeg"
                         If System.IO.File.Exists(BetweenPath) = True Then
                             BetweenPath = "File:" & BetweenPath
                             rpt3.Values.Add(BetweenPath)
@@ -493,6 +496,7 @@ Partial Public Class frmCutSlips
                     Next
                 End If
             Catch ex As NullReferenceException
+            Catch ex As InvalidCastException
             End Try
 
         End If
@@ -527,6 +531,7 @@ Partial Public Class frmCutSlips
                 Next
             End If
         Catch ex As NullReferenceException
+        Catch ex As InvalidCastException
         End Try
 
         ' In view mode, button 1 is hidden. Otherwise the toolbar is set for edit or delete, and
