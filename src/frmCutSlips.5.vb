@@ -90,7 +90,7 @@ Partial Public Class frmCutSlips
                 .Row = .ActiveRow
                 .Col = 2
                 .Text = ""
-                .Tag = 0
+                .CellTag = 0
                 .Row = .ActiveRow
                 .Col = 3
                 .text = ""
