@@ -38,11 +38,11 @@ Public Class frmDelHistory
             ' The filter uses the id the lookup put in Tag, not the typed text. The text only
             ' decides whether the filter applies. Quotes are doubled so the id stays one string
             ' literal.
-            SQL = SQL + (" and Hs.Form_ID = '" & Replace(Txtformname.Tag.Trim, "'", "''") & "'")
+            SQL = SQL + (" and Hs.Form_ID = '" & Replace(Trim(Convert.ToString(Txtformname.Tag)), "'", "''") & "'")
         End If
 
         If Trim(TxtUserName.Text) <> "" Then
-            SQL = SQL + (" and Hs.UserId = '" & Replace(TxtUserName.Tag.Trim, "'", "''") & "'")
+            SQL = SQL + (" and Hs.UserId = '" & Replace(Trim(Convert.ToString(TxtUserName.Tag)), "'", "''") & "'")
         End If
 
         SQL = SQL + " Order by TranDate desc "
@@ -79,9 +79,9 @@ Public Class frmDelHistory
                     .Text = rsAuditTrail.Tables(0).Rows(i)("TranDesc")
 
                     .Col = 5
-                    .Text = rsAuditTrail.Tables(0).Rows(i)("Remarks")
+                    .Text = rsAuditTrail.Tables(0).Rows(i)("Remarks").ToString()
                     .Col = 6
-                    .Text = rsAuditTrail.Tables(0).Rows(i)("Reason")
+                    .Text = rsAuditTrail.Tables(0).Rows(i)("Reason").ToString()
                 End With
             Next
         Catch ex As Exception
@@ -285,9 +285,9 @@ Public Class frmDelHistory
                     .Text = rsAuditTrail.Tables(0).Rows(i)("TranDesc")
 
                     .Col = 5
-                    .Text = rsAuditTrail.Tables(0).Rows(i)("Remarks")
+                    .Text = rsAuditTrail.Tables(0).Rows(i)("Remarks").ToString()
                     .Col = 6
-                    .Text = rsAuditTrail.Tables(0).Rows(i)("Reason")
+                    .Text = rsAuditTrail.Tables(0).Rows(i)("Reason").ToString()
                 End With
             Next
         Catch ex As Exception
@@ -326,7 +326,7 @@ Public Class frmDelHistory
             ' Every "/" becomes "-" because Windows file names cannot contain a slash. Exports
             ' with the same date and filters get the same name.
             MasterFile = Application.StartupPath & "\DeleteHistory\" & Replace(gDate, "/", "-") & IIf(ChkDtbet.Checked, " Date Between " & Replace(DtpFrom.Text, "/", "-") & " and " & Replace(DtpTo.Text, "/", "-"), "") & " ReadType-" & Cmbt.Text & ".html"
-            Res = grdDetails.ExportRangeToHTML(2, 1, grdDetails.MaxCols, grdDetails.MaxRows, MasterFile, True, "C:\Test.Log")
+            Res = grdDetails.ExportRangeToHTML(col.FormName, 1, grdDetails.MaxCols, grdDetails.MaxRows, MasterFile, True, "C:\Test.Log")
             ' A false result shows no message.
             If Res Then
                 MsgBox("File Exported Successfully on " & MasterFile)
