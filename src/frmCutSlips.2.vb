@@ -100,7 +100,7 @@ Partial Public Class frmCutSlips
                     ' empty are skipped.
                     For Tblno = 0 To .Tables.Count - 1 Step 2
                         If .Tables(Tblno).Rows.Count > 0 Then
-                            If .Tables.Count >= Tblno + 1 Then
+                            If .Tables.Count >= Tblno + 2 Then
                                 .Tables(Tblno).TableName = Trim(.Tables(Tblno + 1).Rows(0).Item(0))
                                 ds.Tables.Add(dsHead.Tables(Tblno).Copy)
                             End If

@@ -122,7 +122,7 @@ Partial Public Class frmDispatch
                 ' named after the cell in table 1, and tables 2 and 3 another.
                 For i = 0 To DataSetClaim.Tables.Count - 1 Step 2
                     If DataSetClaim.Tables(i).Rows.Count > 0 Then
-                        If DataSetClaim.Tables.Count >= i + 1 Then
+                        If DataSetClaim.Tables.Count >= i + 2 Then
                             DataSetClaim.Tables(i).TableName = Trim(DataSetClaim.Tables(i + 1).Rows(0)(0))
                             ' A copy is added because a DataTable that already belongs to one
                             ' DataSet cannot be added to another.
@@ -572,7 +572,7 @@ Partial Public Class frmDispatch
             .Row = .ActiveRow : .Col = 2
             If .Text = "" Then
                 .Row = .ActiveRow : .Col = 2
-                .Text = "" : .Tag = 0
+                .Text = "" : .CellTag = 0
                 .Row = .ActiveRow : .Col = 3
                 .Text = ""
                 .Row = .ActiveRow : .Col = 4

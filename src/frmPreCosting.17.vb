@@ -28,7 +28,7 @@ Partial Public Class FrmPreCosting
                 ' are renamed and copied into CostDs.
                 For intI As Integer = 0 To ds.Tables.Count - 1 Step 2
                     If ds.Tables(intI).Rows.Count > 0 Then
-                        If (ds.Tables.Count >= intI + 1) Then
+                        If (ds.Tables.Count >= intI + 2) Then
                             ds.Tables(intI).TableName = Trim(ds.Tables(intI + 1).Rows(0)(0))
                             CostDs.Tables.Add(ds.Tables(intI).Copy)
                         End If

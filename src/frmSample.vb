@@ -213,7 +213,7 @@ Partial Public Class frmSample
             Try
                 For k As Integer = 0 To Ds.Tables.Count - 1 Step 2
                     If Ds.Tables(k).Rows.Count > 0 Then
-                        If Ds.Tables.Count >= k + 1 Then
+                        If Ds.Tables.Count >= k + 2 Then
                             Ds.Tables(k).TableName = Trim(Ds.Tables(k + 1).Rows(0).Item(0))
                             DsTemp.Tables.Add(Ds.Tables(k).Copy)
                         End If
