@@ -263,6 +263,7 @@ Partial Public Class frmDispatch
         End With
         dsSave.Tables.Add(dtDtl)
         pFilename = CreateFileName("SampleDispatchSave")
+        svc.Dispose()
         svc = New Target.WovenServ.WovenService
         Dim pStrResult As String
         Try
@@ -273,8 +274,9 @@ Partial Public Class frmDispatch
             Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
             Exit Sub
+        Finally
+            svc.Dispose()
         End Try
-        svc.Dispose()
         Me.Cursor = Cursors.Default
         ' A positive result is the saved dispatch number. Any other non-blank result is shown as
         ' the error text, and the form is left as entered.
@@ -341,7 +343,7 @@ Partial Public Class frmDispatch
         ' Each filter starts with " And " so it can be appended to the search's own condition.
         ' With no filter the string stays Nothing.
         If Val(txtCompany.Tag) <> 0 Then strStr = strStr & " And DH.Company_id=" & Val(txtCompany.Tag)
-        If Val(txtBuyer.Tag) <> 0 Then strStr = strStr & " And DH.DispatchId=" & Val(txtDispatchTo.Tag)
+        If Val(txtBuyer.Tag) <> 0 Then strStr = strStr & " And DH.BuyerId=" & Val(txtBuyer.Tag)
         typDispHdr = clsSearch.SampleDispatchHelp(Trim(txtDispatchNo.Text), strStr)
         If typDispHdr.Ret = True Then
             txtDispatchNo.Tag = Val(typDispHdr.DispatchId)
