@@ -377,18 +377,22 @@ Partial Public Class frmDispatch
                     MsgStr = "Unable to read the file from the specified location"
                     ' MsgStr is set before each step to describe the step that is about to run,
                     ' and it is cleared once the image has loaded.
-                    TempImg = System.Drawing.Image.FromFile(OFDImage.FileName)
-                    MsgStr = "Please make sure that " & System.Windows.Forms.Application.CommonAppDataPath & "is accessible"
-                    ' An earlier temp file is removed before saving, so each BMP pick overwrites
-                    ' the same single file.
-                    If System.IO.File.Exists(System.Windows.Forms.Application.CommonAppDataPath & "\TempIMG.jpg") Then
-                        System.IO.File.Delete(System.Windows.Forms.Application.CommonAppDataPath & "\TempIMG.jpg")
-                    End If
-                    TempImg.Save(System.Windows.Forms.Application.CommonAppDataPath & "\TempIMG.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                    Using BmpImg As System.Drawing.Image = System.Drawing.Image.FromFile(OFDImage.FileName)
+                        MsgStr = "Please make sure that " & System.Windows.Forms.Application.CommonAppDataPath & "is accessible"
+                        If TempImg IsNot Nothing Then TempImg.Dispose() : TempImg = Nothing
+                        ' An earlier temp file is removed before saving, so each BMP pick overwrites
+                        ' the same single file.
+                        If System.IO.File.Exists(System.Windows.Forms.Application.CommonAppDataPath & "\TempIMG.jpg") Then
+                            System.IO.File.Delete(System.Windows.Forms.Application.CommonAppDataPath & "\TempIMG.jpg")
+                        End If
+                        BmpImg.Save(System.Windows.Forms.Application.CommonAppDataPath & "\TempIMG.jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                    End Using
                     TempImg = System.Drawing.Image.FromFile(System.Windows.Forms.Application.CommonAppDataPath & "\TempIMG.jpg")
                 Else
                     MsgStr = "Unable to read the file from the specified location"
-                    TempImg = System.Drawing.Image.FromFile(OFDImage.FileName)
+                    Dim NewImg As System.Drawing.Image = System.Drawing.Image.FromFile(OFDImage.FileName)
+                    If TempImg IsNot Nothing Then TempImg.Dispose()
+                    TempImg = NewImg
                 End If
                 MsgStr = ""
                 ' The folder of the last picked file is kept, so the next dialog opens there.
@@ -396,6 +400,11 @@ Partial Public Class frmDispatch
                 InitialDir = FI.DirectoryName
             End If
         Catch ex As Exception
+            If MsgStr <> "" Then
+                MsgBox(MsgStr, MsgBoxStyle.Information, Me.Text)
+            Else
+                MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
+            End If
         End Try
 
     End Sub
