@@ -58,10 +58,10 @@ Partial Public Class frmDispatch
     End Sub
 
     ''' <summary>
-    ''' Any key here clears all header fields while the dispatch-to box is empty.
+    ''' Any key here clears all header fields while the cut slip number box is empty.
     ''' </summary>
     Private Sub txtCutNo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCutNo.KeyUp
-        If Len(txtDispatchTo.Text) = 0 Then
+        If Len(txtCutNo.Text) = 0 Then
             txtDispatchTo.Tag = ""
             txtDispatchTo.Text = ""
             txtCutNo.Text = ""
