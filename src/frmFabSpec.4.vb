@@ -164,6 +164,7 @@ Partial Public Class frmFabSpec
         SqlStr += " And AccType in ('F')"
 
         Ret = obj.GeneralMaster(SqlStr, "Vendor Help", Trim(txtNominated.Text))
+        If Ret.Ret <> True Then Return
 
         txtNominated.Text = Trim(Ret.AccName)
         ' The id sits in Tag as a number, and Val gives 0 when none was picked.
@@ -478,6 +479,8 @@ Partial Public Class frmFabSpec
             txtDesign.Text = Trim(ItemType.Color)
             cboWidthUnit.Text = Trim(ItemType.WidthUnit)
 
+        Else
+            Exit Sub
         End If
 
 
