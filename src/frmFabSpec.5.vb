@@ -211,6 +211,8 @@ Partial Public Class frmFabSpec
         'Color of First Record of Multi Color Garment Spec
         Count = 1
         SrNo = Count
+        ' GetDataSet makes no table for an empty result, so no assortment rows means no tables.
+        If ds.Tables.Count < 2 Then MsgBox("Records Not Found", MsgBoxStyle.Critical, Me.Text) : Exit Sub
         StrFirstColor = Trim(ds.Tables(0).Rows(0)("Color"))
 
         For i = 0 To ds.Tables(0).Rows.Count - 1
@@ -455,6 +457,7 @@ Partial Public Class frmFabSpec
                 LoadRecords(DsDet)
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         Finally
             objService = Nothing
         End Try
