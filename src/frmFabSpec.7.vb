@@ -66,7 +66,7 @@ Partial Public Class frmFabSpec
                     If Trim(.Text) = "" Then
                         MsgBox("Please Enter the Position", MsgBoxStyle.Critical, Me.Text)
                         .Row = pint
-                        .Col = COLCONS
+                        .Col = COLPOSTITION
                         .Focus()
                         Exit Function
                     End If
@@ -446,8 +446,8 @@ Partial Public Class frmFabSpec
 
     Private Sub frmFabSpec_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         ' Activated fires on every reactivation, including return from a modal search dialog, so
-        ' focus goes back to txtBuyer each time.
-        txtBuyer.Focus()
+        ' focus goes back to txtBuyer each time unless the grid is being edited.
+        If Not Me.ActiveControl Is grdDetails Then txtBuyer.Focus()
     End Sub
 
     Private Sub cboSpecType_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboSpecType.KeyDown
@@ -550,9 +550,9 @@ Partial Public Class frmFabSpec
             ' whole condition is always prefixed with " and ". Example with company 5: " and 1=1
             ' and CompanyId=5 and  Assorted='Y' and FabSpec='Y' and Cancelled='N'".
             StrCond = "1=1"
-            ' The company filter comes from lblCompany.Tag, not txtCompany.Tag.
-            If Val(lblCompany.Tag) > 0 Then
-                StrCond = StrCond & " and CompanyId=" & Val(lblCompany.Tag)
+            ' The company filter comes from txtCompany.Tag.
+            If Val(txtCompany.Tag) > 0 Then
+                StrCond = StrCond & " and CompanyId=" & Val(txtCompany.Tag)
             End If
             If Len(StrCond) > 0 Then
                 StrCond = StrCond & " and "
@@ -571,6 +571,8 @@ Partial Public Class frmFabSpec
                 ' Copying needs both the current order id and the source order id.
                 If Val(txtOrderNo.Tag) = 0 Or Val(txtRepeat.Tag) = 0 Then
                     MsgBox("Please Select Order Properly", MsgBoxStyle.Information, Me.Text)
+                    txtRepeat.Text = ""
+                    txtRepeat.Tag = ""
                     Exit Sub
                 End If
             Else
