@@ -161,8 +161,8 @@ Partial Public Class frmFabSpec
                         .Col = COLUNIT
                         .Text = Trim(DsNew.Tables(0).Rows(lngColor).Item("Unit"))
                         ' With the same-color option set, the pattern takes the new order's color
-                        ' in place of the source Design.
-                        If chkSameColor.Checked = True Then
+                        ' in place of the source Design; a spec with no color keeps its Design.
+                        If chkSameColor.Checked = True And Not lngColNotFound Then
                             .Col = COLPATTERN
                             .Text = DsColor.Tables(0).Rows(m).Item("Color")
                         Else
@@ -170,7 +170,11 @@ Partial Public Class frmFabSpec
                             .Text = DsNew.Tables(0).Rows(lngColor).Item("Design")
                         End If
                         .Col = COLBASECOLOR
-                        .Text = Trim(DsColor.Tables(0).Rows(m).Item("Color"))
+                        If lngColNotFound Then
+                            .Text = Trim(strColor)
+                        Else
+                            .Text = Trim(DsColor.Tables(0).Rows(m).Item("Color"))
+                        End If
 
                         .Col = COLPOSTITION
                         .Text = Trim(DsNew.Tables(0).Rows(lngColor).Item("Pos"))
@@ -293,11 +297,12 @@ Partial Public Class frmFabSpec
                 drNew = Nothing
                 With grd
                     .Enabled = True
-                    ' The grid row count is set to the source index plus one on every pass. The
-                    ' first pass cuts the grid to one row. A row skipped by Continue For leaves
-                    ' its grid row empty, or cuts the grid short if it was the last row.
-                    .MaxRows = m + 1
-                    .Row = m + 1
+                    ' The grid row count is set to the number of specs written so far on every
+                    ' pass. The first written spec cuts the grid to one row. A row skipped by
+                    ' Continue For takes no grid row.
+                    lngRowCnt = lngRowCnt + 1
+                    .MaxRows = lngRowCnt
+                    .Row = lngRowCnt
 
                     .Col = 1
                     .Value = 1
