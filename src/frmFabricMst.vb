@@ -443,7 +443,7 @@ Public Class frmFabricMst
         dtRw("OpStockA") = 0
         dtRw("OpStockB") = 0
         dtRw("StockQty") = 0
-        dtRw("Active") = "N"
+        dtRw("Active") = IIf(chkActive.Checked, "Y", "N")
         dtRw("Unit") = ""
         dtRw("SecUnit") = ""
         dtRw("UserCode") = ""
@@ -1184,7 +1184,7 @@ TopRtn:
         Dim sStr As String
         Dim xml As String
         Dim obj As New WovenServ.WovenService
-        sStr = "select * from tblFabspec where FabId  = " & Val(txtFabricType.Tag)
+        sStr = "select * from tblFabspec where FabId  = " & Val(txtITCode.Tag)
         xml = obj.ExecuteQuery(sStr).OuterXml
         ds = GetDataSet(xml, "")
         If ds.Tables.Count > 0 Then
@@ -1363,6 +1363,7 @@ TopRtn:
             ' The WHERE clause acts as inner joins. A fabric is listed only if its type, content,
             ' UOM and rate UOM ids all match master rows. A fabric saved with rate 0 and no rate
             ' UOM has RateUOMId 0, and appears only if TblUOMmst has a row with UOMId 0.
+            sQry = " and F.FabId = " & Val(txtITCode.Tag)
             lQry = " Select F.FabId ,T.ItemType as Fabric,T.TypeId,C.Contentid,C.Content as Composition,F.ItemCode,F.GSM,F.Rate,F.OpStock, " & _
             " F.RateUOMId as RateUOM,UM.UOMCode as RateUOMCode,F.UOMID as UOM,U.UOMCode as UOMCode " & _
             " From tblFabricMst as F,tblTypeMst as T,TblContentMst as C,TblUOMmst as U, TblUOMmst as UM " & _
