@@ -195,7 +195,7 @@ Partial Public Class frmCostingStatus
             End If
 
             If Len(txtstyle.Text) > 0 Then
-                WhString = WhString & " and  Style in(" & Trim(txtstyle.Tag) & ")"
+                WhString = WhString & " and  Style in(" & IIf(Trim(txtstyle.Tag) = "", "'" & Replace(Trim(txtstyle.Text), "'", "''") & "'", Trim(txtstyle.Tag)) & ")"
                 strSty = "H"
             End If
             WhString = WhString & " and BuyerId in " & gblUserDet.strBuyerIds

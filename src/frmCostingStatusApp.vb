@@ -17,6 +17,7 @@ Public Class frmCostingStatusApp
     Private intHlpColor As System.Drawing.Color = System.Drawing.Color.FromArgb(CType(247, Byte), CType(254, Byte), CType(214, Byte))
     Dim OptSampling As Boolean
     Private ObjHelp As New clsGblSearch
+    Private blnActivated As Boolean
     Dim strHeader() As String
     ''' <summary>
     ''' Column positions in GrdDetails, counted from 1 as Spread does. The CostNo column also
@@ -82,11 +83,13 @@ Public Class frmCostingStatusApp
         lblTotalRecords.Text = " Total Records : 0"
     End Sub
     ''' <summary>
-    ''' This runs on every activation, not just the first. Returning from FrmPreCosting or any other
-    ''' window resets all filters and empties the grid. It also shows the style, cost number and
-    ''' status controls that the designer leaves hidden.
+    ''' This runs on the first activation only, so returning from FrmPreCosting or any other window
+    ''' keeps the filters and the grid. It also shows the style, cost number and status controls
+    ''' that the designer leaves hidden.
     ''' </summary>
     Private Sub frmSampleStatus_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Activated
+        If blnActivated Then Exit Sub
+        blnActivated = True
         Clear()
         txtstyle.Visible = True
         txtcostno.Visible = True
@@ -909,8 +912,8 @@ Public Class frmCostingStatusApp
 
         If Len(txtstyle.Text) > 0 Then
             ' txtstyle.Tag holds the quoted, comma-separated list built by stylehelp, so it goes
-            ' straight into the IN list.
-            strCriteria = strCriteria & " and  Style in(" & Trim(txtstyle.Tag) & ")"
+            ' straight into the IN list; a style typed without the lookup leaves it empty.
+            strCriteria = strCriteria & " and  Style in(" & IIf(Trim(txtstyle.Tag) = "", "'" & Replace(Trim(txtstyle.Text), "'", "''") & "'", Trim(txtstyle.Tag)) & ")"
         End If
 
         strCriteria = strCriteria & " and BuyerId in " & gblUserDet.strBuyerIds

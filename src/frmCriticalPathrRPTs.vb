@@ -162,11 +162,11 @@ Public Class frmCriticalPathrRPTs
             End If
             If Me.Tag = "TRACKSTATUS" Then
                 If Not Trim(txtstyle.Text) = "" Then
-                    StrCond = StrCond & " and O.Style in(" & Trim(txtstyle.Tag) & ")"
+                    StrCond = StrCond & " and O.Style in(" & IIf(Trim(txtstyle.Tag) = "", "'" & Replace(Trim(txtstyle.Text), "'", "''") & "'", Trim(txtstyle.Tag)) & ")"
                 End If
             Else
                 If Not Trim(txtstyle.Text) = "" Then
-                    StrCond = StrCond & " and O.Style in(" & Trim(txtstyle.Tag) & ")"
+                    StrCond = StrCond & " and O.Style in(" & IIf(Trim(txtstyle.Tag) = "", "'" & Replace(Trim(txtstyle.Text), "'", "''") & "'", Trim(txtstyle.Tag)) & ")"
                 End If
             End If
             If Trim(TxtQtyUnit.Text).Length > 0 Then

@@ -7,6 +7,7 @@ Public Class frmFactoryCostingStatusApp
     Private intHlpColor As Color = Color.FromArgb(247, 254, 214)
     Private OptSampling As Boolean
     Private ObjHelp As New clsGblSearch
+    Private blnActivated As Boolean
     Dim strHeader() As String
 
     Public WithEvents imgIcon As System.Windows.Forms.ImageList
@@ -65,7 +66,8 @@ Public Class frmFactoryCostingStatusApp
     End Sub
 
     Private Sub frmSampleStatus_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-
+        If blnActivated Then Exit Sub
+        blnActivated = True
         Clear()
         txtstyle.Visible = True
         txtcostno.Visible = True
@@ -552,8 +554,8 @@ L1:
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
-            Fw.Close()
-            Fsm.Close()
+            If Fw IsNot Nothing Then Fw.Close()
+            If Fsm IsNot Nothing Then Fsm.Close()
             If Len(Dir(Application.CommonAppDataPath & "\Report.html")) <> 0 Then Kill(Application.CommonAppDataPath & "\Report.html")
             Exit Sub
         End Try
@@ -632,7 +634,7 @@ L1:
     Private Sub txtUserCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtUserCode.KeyDown
         If (e.KeyCode = Keys.F2 And Val(Me.txtUserCode.Tag) = 0) And Me.Tag = "E" Then
             EnqHelp()
-        ElseIf e.KeyCode = Keys.F2 Or (Val(Me.txtUserCode.Tag) = 0) And (Me.Tag <> "E") Then
+        ElseIf e.KeyCode = Keys.F2 Then
             UsersHelp()
         End If
     End Sub
@@ -736,7 +738,11 @@ L1:
             StrFilter = StrFilter & " and  Merch_UserId = " & Val(txtUserCode.Tag)
         End If
         If Len(txtstyle.Text) > 0 Then
-            StrFilter = StrFilter & " and  Style in(" & Trim(txtstyle.Tag) & ")"
+            If Len(Trim(txtstyle.Tag)) > 0 Then
+                StrFilter = StrFilter & " and  Style in(" & Trim(txtstyle.Tag) & ")"
+            Else
+                StrFilter = StrFilter & " and  Style='" & Replace(Trim(txtstyle.Text), "'", "''") & "'"
+            End If
         End If
         StrFilter = StrFilter & " and BuyerId in " & gblUserDet.strBuyerIds
         If Val(txtseason.Tag) > 0 Then
@@ -860,7 +866,7 @@ L1:
             Next lngRow
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
 
 
