@@ -584,23 +584,23 @@ Public Class frmFactorycostreview
 
     Private Sub DesignFabricGrid(ByVal FabDS As DataSet)
         With grdFabDetails
-            .Row = 1
-            .Col = 1
+            .Row = ROW_MAINGROUP1
+            .Col = COL_DESC_FAB
             If Trim(FabDS.Tables("tblFabricDetails").Rows(0)("Group1")) <> "" Then
                 .Text = Trim(FabDS.Tables("tblFabricDetails").Rows(0)("Group1"))
             End If
-            .Row = 1
-            .Col = 1
+            .Row = ROW_MAINGROUP2
+            .Col = COL_DESC_FAB
             If Trim(FabDS.Tables("tblFabricDetails").Rows(0)("Group2")) <> "" Then
                 .Text = Trim(FabDS.Tables("tblFabricDetails").Rows(0)("Group2"))
             End If
-            .Row = 1
-            .Col = 1
+            .Row = ROW_MAINGROUP3
+            .Col = COL_DESC_FAB
             If Trim(FabDS.Tables("tblFabricDetails").Rows(0)("Group3")) <> "" Then
                 .Text = Trim(FabDS.Tables("tblFabricDetails").Rows(0)("Group3"))
             End If
-            .Row = 1
-            .Col = 1
+            .Row = ROW_MAINGROUP4
+            .Col = COL_DESC_FAB
             If Trim(FabDS.Tables("tblFabricDetails").Rows(0)("Group4")) <> "" Then
                 .Text = Trim(FabDS.Tables("tblFabricDetails").Rows(0)("Group4"))
             End If
@@ -915,7 +915,7 @@ Public Class frmFactorycostreview
                         End If
                     Else
                         dupval += 1
-                        drval = TrimsDS.Tables("tblTrimsDetailsValues").Select("Slno='" & intcol & "'" & " And Amendno='" & dupval & "'")
+                        drval = TrimsDS.Tables("tblTrimsDetailsValues").Select("Slno='" & intcol & "'" & " And Amendno='" & cnt & "'")
                         If drval.Length > 0 Then
                             .Text = Trim(drval(0)("Cons"))
                         Else
@@ -941,7 +941,7 @@ Public Class frmFactorycostreview
 
                     Else
                         dupval += 1
-                        drval = TrimsDS.Tables("tblTrimsDetailsValues").Select("Slno='" & intcol & "'" & " And Amendno='" & dupval & "'")
+                        drval = TrimsDS.Tables("tblTrimsDetailsValues").Select("Slno='" & intcol & "'" & " And Amendno='" & cnt & "'")
                         If drval.Length > 0 Then
                             .Text = Trim(drval(0)("Rate"))
                         Else
@@ -966,7 +966,7 @@ Public Class frmFactorycostreview
 
                     Else
                         dupval += 1
-                        drval = TrimsDS.Tables("tblTrimsDetailsValues").Select("Slno='" & intcol & "'" & " And Amendno='" & dupval & "'")
+                        drval = TrimsDS.Tables("tblTrimsDetailsValues").Select("Slno='" & intcol & "'" & " And Amendno='" & cnt & "'")
                         If drval.Length > 0 Then
                             .Text = Trim(drval(0)("Cost_Dzn"))
                         Else

@@ -798,26 +798,26 @@ Public Class frmcostreview
    End Sub
    Private Sub DesignFabricGrid(ByVal FabDS As DataSet)
        With grdFabDetails
-           .Row = 1
-           .Col = 1
+           .Row = ROW_MAINGROUP1
+           .Col = COL_DESC_FAB
            If Not (Trim(FabDS.Tables("tblFabricDetails").Rows(0)("Group1")) = "") Then
                .Text = Trim(FabDS.Tables("tblFabricDetails").Rows(0)("Group1"))
            End If
 
-           .Row = 1
-           .Col = 1
+           .Row = ROW_MAINGROUP2
+           .Col = COL_DESC_FAB
            If Not (Trim(FabDS.Tables("tblFabricDetails").Rows(0)("Group2")) = "") Then
                .Text = Trim(FabDS.Tables("tblFabricDetails").Rows(0)("Group2"))
            End If
 
-           .Row = 1
-           .Col = 1
+           .Row = ROW_MAINGROUP3
+           .Col = COL_DESC_FAB
            If Not (Trim(FabDS.Tables("tblFabricDetails").Rows(0)("Group3")) = "") Then
                .Text = Trim(FabDS.Tables("tblFabricDetails").Rows(0)("Group3"))
            End If
 
-           .Row = 1
-           .Col = 1
+           .Row = ROW_MAINGROUP4
+           .Col = COL_DESC_FAB
            If Not (Trim(FabDS.Tables("tblFabricDetails").Rows(0)("Group4")) = "") Then
                .Text = Trim(FabDS.Tables("tblFabricDetails").Rows(0)("Group4"))
            End If
