@@ -76,12 +76,15 @@ Partial Public Class frmFilters
       ' The processing window stays up while the order-status form fills itself from ds. It is
       ' closed before that form is shown.
       Common.ShowProcessingWindow()
-      frmOrder.ProjectedProfitReport(ds)
-      frmOrder.Text = "Projected Profit Report"
-      frmOrder.lblTitle.Text = "Projected Profit Report"
-      frmOrder.PanelScreen.BringToFront()
+      Try
+        frmOrder.ProjectedProfitReport(ds)
+        frmOrder.Text = "Projected Profit Report"
+        frmOrder.lblTitle.Text = "Projected Profit Report"
+        frmOrder.PanelScreen.BringToFront()
 
-      Common.CloseProcessingWindow(PleaseWait)
+      Finally
+        Common.CloseProcessingWindow(PleaseWait)
+      End Try
       frmOrder.Show()
 
     Catch Ex As Exception
@@ -188,7 +191,7 @@ Partial Public Class frmFilters
     Dim ColcntPtr2 As Integer
     ' Only rows whose Sizes value equals the whole size string are included. Each comma-separated
     ' piece of that string becomes one quantity column, in the same order.
-    dr = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & sizes & "'")
+    dr = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & Replace(sizes, "'", "''") & "'")
     If dr.Length > 0 Then
       strstizes = "<TABLE BORDER = 1 CELLSPACING = 0 BORDERCOLORLIGHT = gray BORDERCOLORDARK = white >"
       strHtml.Append(strstizes)
@@ -288,7 +291,7 @@ Partial Public Class frmFilters
         Colcnt = Colcnt + 1
       End If
       If tbl.Columns.Contains("FACDELDT") Then
-        strstizes = "<TD><B><font face=verdana size=2>SHIPDATE</font></B></TD>"
+        strstizes = "<TD><B><font face=verdana size=2>FACDELDT</font></B></TD>"
         strHtml.Append(strstizes)
         Colcnt = Colcnt + 1
       End If
@@ -401,7 +404,7 @@ Partial Public Class frmFilters
             For i = 0 To arr.Length - 1
               ' One lookup per size column, keyed by the full line identity plus ASize. A size
               ' with no row prints 0. Only the first matching row is used if several match.
-              drCMT = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & sizes & "' and ASize='" & arr(i) & "' and Color='" & Trim(dr1.Item("COLOR")) & "' and OrderID=" & Val(dr1.Item("OrderID")).ToString & " and OrderSlno=" & Val(dr1.Item("OrderSlno")).ToString & " and ConSlno=" & Val(dr1.Item("ConSlno")).ToString)
+              drCMT = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & Replace(sizes, "'", "''") & "' and ASize='" & Replace(arr(i), "'", "''") & "' and Color='" & Replace(Trim(dr1.Item("COLOR")), "'", "''") & "' and OrderID=" & Val(dr1.Item("OrderID")).ToString & " and OrderSlno=" & Val(dr1.Item("OrderSlno")).ToString & " and ConSlno=" & Val(dr1.Item("ConSlno")).ToString)
               If drCMT.Length > 0 Then
                 strHtml.Append("<TD align=Right><font face=verdana size=2>" & Val(drCMT(0).Item("OrderAQty")).ToString & "</font></TD>")
                 dblTot = dblTot + (Val(drCMT(0).Item("OrderAQty")))
@@ -446,7 +449,7 @@ Partial Public Class frmFilters
 
             dblVal = 0
             For i = 0 To arr.Length - 1
-              drCMT = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & sizes & "' and ASize='" & arr(i) & "' and Color='" & Trim(dr1.Item("COLOR")) & "' and OrderID=" & Val(dr1.Item("OrderID")).ToString & " and OrderSlno=" & Val(dr1.Item("OrderSlno")).ToString & " and ConSlno=" & Val(dr1.Item("ConSlno")).ToString)
+              drCMT = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & Replace(sizes, "'", "''") & "' and ASize='" & Replace(arr(i), "'", "''") & "' and Color='" & Replace(Trim(dr1.Item("COLOR")), "'", "''") & "' and OrderID=" & Val(dr1.Item("OrderID")).ToString & " and OrderSlno=" & Val(dr1.Item("OrderSlno")).ToString & " and ConSlno=" & Val(dr1.Item("ConSlno")).ToString)
               If drCMT.Length > 0 Then
                 strHtml.Append("<TD align=Right><font face=verdana size=2>" & Val(drCMT(0).Item("OrderAQty")).ToString & "</font></TD>")
                 dblVal = dblVal + (Val(drCMT(0).Item("OrderAQty")))
@@ -457,10 +460,9 @@ Partial Public Class frmFilters
               End If
             Next i
             strHtml.Append("<TD align=Right><font face=verdana size=2>" & dblVal.ToString & "</font></TD>")
-            ' ColcntPtr2 holds the index of the last size found for this row. It is not reset per
-            ' row, so the slot this adds to depends on which sizes matched here or on an earlier
-            ' row.
-            Total(ColcntPtr2 + 1) = Total(ColcntPtr2 + 1) + dblVal
+            ' The row total is added to Total(arr.Length), the grand total slot after the size
+            ' columns.
+            Total(arr.Length) = Total(arr.Length) + dblVal
             strstizes = "</TR>"
             strHtml.Append(strstizes)
           End If

@@ -155,7 +155,7 @@ Partial Public Class frmFilters
     Dim ROWCount, ROWCount1, i As Integer
     ' Rows are selected by exact match on the whole sizes string. Only orders booked under that
     ' same size range come into this table.
-    Dim ROWS() As DataRow = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & sizes & "'")
+    Dim ROWS() As DataRow = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & Replace(sizes, "'", "''") & "'")
 
     Dim SizeTotal() As Double
     Dim LastID As Long = 0
@@ -306,7 +306,7 @@ Partial Public Class frmFilters
             ' The quantity for each size is looked up again rather than read from ROW, so sizes
             ' missing from the run still get a cell. ASize must equal the split entry exactly,
             ' including any spaces around the commas in sizes.
-            RowList = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & sizes & "' and ASize='" & ssizes(i) & "' and Color='" & Trim(ROW("COLOR")) _
+            RowList = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & Replace(sizes, "'", "''") & "' and ASize='" & Replace(ssizes(i), "'", "''") & "' and Color='" & Replace(Trim(ROW("COLOR")), "'", "''") _
                                   & "' and OrderID=" & Val(ROW("OrderID")).ToString)
             If RowList.Length > 0 Then
               ' Only the first matching row is used. If several rows share order, colour and size,

@@ -31,7 +31,7 @@ Partial Public Class frmFilters
 
         ' Sizes is matched as a whole string, so only rows carrying exactly this size set are
         ' reported.
-        Tbuyerrows = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & sizes & "'")
+        Tbuyerrows = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & Replace(sizes, "'", "''") & "'")
 
         If Tbuyerrows.Length > 0 Then
 
@@ -215,7 +215,7 @@ Partial Public Class frmFilters
                         For i = 0 To SizeList.Length - 1
                             ' The first match per size is the only one used. If the same order,
                             ' colour and size appear more than once, the later rows are not added.
-                            tSizeRows = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & sizes & "' and ASize='" & SizeList(i) & "' and Color='" & Trim(row("COLOR")) & "' and OrderID=" & Val(row("OrderID")).ToString)
+                            tSizeRows = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & Replace(sizes, "'", "''") & "' and ASize='" & Replace(SizeList(i), "'", "''") & "' and Color='" & Replace(Trim(row("COLOR")), "'", "''") & "' and OrderID=" & Val(row("OrderID")).ToString)
                             If tSizeRows.Length > 0 Then
                                 s.Append("<TD align=Right><font face=verdana size=2>" & Val(tSizeRows(0)("OrderAQty")).ToString() & "</font></TD>")
                                 it += Val(tSizeRows(0)("OrderAQty"))
@@ -255,7 +255,7 @@ Partial Public Class frmFilters
                         End If
                         bchk = 0
                         For i = 0 To SizeList.Length - 1
-                            tSizeRows = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & sizes & "' and ASize='" & SizeList(i) & "' and Color='" & Trim(row("COLOR")) & "' and OrderID=" & Val(row("OrderID")).ToString)
+                            tSizeRows = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & Replace(sizes, "'", "''") & "' and ASize='" & Replace(SizeList(i), "'", "''") & "' and Color='" & Replace(Trim(row("COLOR")), "'", "''") & "' and OrderID=" & Val(row("OrderID")).ToString)
                             If tSizeRows.Length > 0 Then
                                 s.Append("<TD align=Right><font face=verdana size=2>" & Val(tSizeRows(0)("OrderAQty")).ToString() & "</font></TD>")
                                 bchk += Val(tSizeRows(0)("OrderAQty"))
