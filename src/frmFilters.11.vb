@@ -207,7 +207,7 @@ Partial Public Class frmFilters
                             If BookDs.Tables(0).Columns.Contains("SHIPDATE") = True Then StrBody = StrBody & "<TD ALIGN = Center>" & StrTagHdr & "-</TD>"
                         End If
                         If BookDs.Tables(0).Columns.Contains("FACDELDT") = True Then
-                            If AvailRow.Item("FACDELDT").length > 0 Then
+                            If AvailRow.Item("FACDELDT").ToString().Length > 0 Then
                                 If BookDs.Tables(0).Columns.Contains("FACDELDT") = True Then StrBody = StrBody & "<TD ALIGN = Center>" & StrTagHdr & AvailRow.Item("FACDELDT") & "</TD>"
                                 LastBuyer(j) = AvailRow("FACDELDT")
                             Else
@@ -284,7 +284,7 @@ Partial Public Class frmFilters
                             StrBody = StrBody & "<TD>" & StrTagHdr
                             Dim wo As String = ""
                             If BookDs.Tables.Contains("FABRIC") = True Then
-                                DtTab = BookDs.Tables("FABRIC").Select(" OrderId = '" & AvailRow("OrderId") & "' and Color = '" & AvailRow("Color") & "'")
+                                DtTab = BookDs.Tables("FABRIC").Select(" OrderId = '" & AvailRow("OrderId") & "' and Color = '" & Replace(AvailRow("Color").ToString(), "'", "''") & "'")
                                 If DtTab.Length > 0 Then
                                     wo = wo & DtTab(0)("WeavenType") & "&nbsp;"
                                     If UCase(CurrStr) <> UCase(wo) Or blnNoSuppress = True Then
@@ -304,7 +304,7 @@ Partial Public Class frmFilters
                             StrBody = StrBody & "<TD>" & StrTagHdr
                             Dim wo As String = ""
                             If BookDs.Tables.Contains("FABRIC") = True Then
-                                DtTab = BookDs.Tables("FABRIC").Select(" OrderId = '" & AvailRow("OrderId") & "' and Color = '" & AvailRow("Color") & "'")
+                                DtTab = BookDs.Tables("FABRIC").Select(" OrderId = '" & AvailRow("OrderId") & "' and Color = '" & Replace(AvailRow("Color").ToString(), "'", "''") & "'")
                                 If DtTab.Length > 0 Then
                                     wo = wo & DtTab(0)("Counts") & "&nbsp;"
                                     If UCase(BuyerStr) <> UCase(wo) Or blnNoSuppress = True Then
@@ -379,7 +379,6 @@ Partial Public Class frmFilters
             Array.Clear(LastBuyer, 0, LastBuyer.Length)
 
         End If
-        StrBody = StrBody & "<TR bordercolordark=White  bordercolorlight=Gray>"
         RepLastRow = Nothing
 
         'Grand Total
@@ -410,7 +409,7 @@ Partial Public Class frmFilters
         CurrStr = ""
         BuyerStr = ""
         StrBody = StrBody & "</TABLE>"
-        StrBody = StrBody & "<HTML><BODY>"
+        StrBody = StrBody & "</BODY></HTML>"
 
         Return StrBody
 
