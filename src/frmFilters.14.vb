@@ -14,6 +14,7 @@ Partial Public Class frmFilters
 		Dim strCond As String = " "
 		Dim strOrderBy, sCaption As String
 		Dim SQLSTR As String
+		StrCaption = ""
 		If Me.Tag = "OrdFabStatus" Then
 			If chkStyle.Checked And Me.Tag = "OrdFabStatus" Then StrAlias = "" Else StrAlias = "O."
 		End If
@@ -44,7 +45,7 @@ Partial Public Class frmFilters
 		Else
 			If Val(txtCompany.Tag) <> 0 Then
 				strCond = strCond & " And " & StrAlias & "CompanyID = " & Val(txtCompany.Tag)
-				StrCaption = " Company :" & Trim(txtCompany.Text)
+				StrCaption = StrCaption & " Company :" & Trim(txtCompany.Text)
 			End If
 			If Val(txtBGroup.Tag) <> 0 Then
 				strCond = strCond & " And " & StrAlias & "GroupBuyerID=" & Val(txtBGroup.Tag)
@@ -170,14 +171,14 @@ Partial Public Class frmFilters
 					frm.FabricOrder(strCond, chkPending.Checked, "A")
 				Case LCase("BOR")
 					frm.Tag = "BOR"
-					Dim strfabcolumn, strstr As String, i As Short
+					Dim strfabcolumn As String = "", strstr As String, i As Short
 					For i = 0 To ChkLstCol.Items.Count - 1
 						If ChkLstCol.GetItemChecked(i) Then
 							If InStr(StrCaption, ChkLstCol.Items(i).ToString, CompareMethod.Binary) = 0 Then
 								If LCase(ChkLstCol.Items(i).ToString) = "shipdt" Then
 									strfabcolumn = strfabcolumn & " Convert(varchar(30),ShipDt,103) as ShipDt,"
 								ElseIf LCase(ChkLstCol.Items(i).ToString) = "facdeldt" Then
-									strfabcolumn = strfabcolumn & " Convert(varchar(30),ShipDt,103) as ShipDate,"
+									strfabcolumn = strfabcolumn & " Convert(varchar(30),FacDelDt,103) as FacDelDt,"
 								Else
 									If LCase(Trim(ChkLstCol.Items(i).ToString)) <> "balqty" Then
 										strfabcolumn = strfabcolumn & Trim(ChkLstCol.Items(i).ToString) & ","
@@ -283,7 +284,7 @@ Partial Public Class frmFilters
                 GetSelect &= "Qty * Rate AS TotalValue"
             End If
         Else
-            GetSelect = Microsoft.VisualBasic.Left(GetSelect, Len(GetSelect) - 1)
+            If Microsoft.VisualBasic.Right(GetSelect, 1) = "," Then GetSelect = Microsoft.VisualBasic.Left(GetSelect, Len(GetSelect) - 1)
         End If
 
     End Function
