@@ -103,7 +103,7 @@ Partial Public Class frmFilters
         dt.Columns.Add("Selected", Type.GetType("System.Boolean"))
         For cnt As Integer = 0 To ChkLstCol.Items.Count - 1
             dr = dt.NewRow
-            dr("Field") = ChkLstCol.GetItemText(cnt)
+            dr("Field") = ChkLstCol.GetItemText(ChkLstCol.Items(cnt))
             dr("Selected") = True
             dt.Rows.Add(dr)
         Next
@@ -331,16 +331,16 @@ Partial Public Class frmFilters
                 For i = 0 To ds.Tables(0).Rows.Count - 1
                     With ds.Tables(0).Rows(i)
                         StrDetailHead = StrDetailHead & "<TR bordercolordark=White  bordercolorlight=Gray>"
-                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & Mid(Trim(.Item("Buyer")), 1, 25) & "&nbsp</font></TD>"
-                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & Trim(.Item("IpoNo")) & "&nbsp</font></TD>"
-                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & Trim(.Item("OrderNo")) & "&nbsp</font></TD>"
-                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & Trim(.Item("Style")) & "&nbsp</font></TD>"
-                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & Mid(Trim(.Item("Garment")), 1, 25) & "&nbsp</font></TD>"
-                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & IIf(Trim(.Item("Assorted")) = "Y", "Yes", "No") & "&nbsp</font></TD>"
-                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & IIf(Trim(.Item("FabSpec")) = "Y", "Yes", "No") & "&nbsp</font></TD>"
-                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & IIf(Trim(.Item("TrimSpec")) = "Y", "Yes", "No") & "&nbsp</font></TD>"
-                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & IIf(Val(.Item("WdQty")) > 0, "Yes", "No") & "&nbsp</font></TD>"
-                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & IIf(Trim(.Item("Closed")) = "Y", "Yes", "No") & "&nbsp</font></TD>"
+                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & Mid(Trim(.Item("Buyer") & ""), 1, 25) & "&nbsp</font></TD>"
+                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & Trim(.Item("IpoNo") & "") & "&nbsp</font></TD>"
+                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & Trim(.Item("OrderNo") & "") & "&nbsp</font></TD>"
+                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & Trim(.Item("Style") & "") & "&nbsp</font></TD>"
+                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & Mid(Trim(.Item("Garment") & ""), 1, 25) & "&nbsp</font></TD>"
+                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & IIf(Trim(.Item("Assorted") & "") = "Y", "Yes", "No") & "&nbsp</font></TD>"
+                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & IIf(Trim(.Item("FabSpec") & "") = "Y", "Yes", "No") & "&nbsp</font></TD>"
+                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & IIf(Trim(.Item("TrimSpec") & "") = "Y", "Yes", "No") & "&nbsp</font></TD>"
+                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & IIf(Val(.Item("WdQty") & "") > 0, "Yes", "No") & "&nbsp</font></TD>"
+                        StrDetailHead = StrDetailHead & "<TD Align=Left><font Face=Verdana Size=1 Color=Black>" & IIf(Trim(.Item("Closed") & "") = "Y", "Yes", "No") & "&nbsp</font></TD>"
                     End With
                 Next
                 StrDetailHead = StrDetailHead & "</TR>"
