@@ -254,6 +254,7 @@ Partial Public Class frmFilters
                                         End If
                                     Case "TotalValue", "ShippedValue"
                                         strBOR = strBOR & "<TD align  =  Right Height=23><font Face=Verdana Size=1 Color=Black>" & Val(rsData.Tables(0).Rows(intlast).Item(intchk)) & "</font></TD>"
+                                        totTotfob = totTotfob + Val(rsData.Tables(0).Rows(intlast).Item(intchk))
                                     Case "Style"
                                         Style = intchk
                                         If supress.Checked = True Then
@@ -490,7 +491,7 @@ Partial Public Class frmFilters
                     Case "SOR"
                         sqlstr = "select Curr,sum((Rate * ShipQty)) as TotalAmount from qrybookedorders where 1=1 " & ArrCond(0) & " group by Curr"
                     Case "ASOR"
-                        sqlstr = "select O.Curr,sum((O.Rate * O.ShipQty)) as TotalAmount from qrybookedorders O ,tblShipmentMst H where 1=1 " & ArrCond(0) & " group by Curr"
+                        sqlstr = "select O.Curr,sum((O.Rate * O.ShipQty)) as TotalAmount from qrybookedorders O where exists (select 1 from tblshipmentDtl D,tblShipmentMst H where O.OrderId=D.OrderId And H.ShipNo=D.shipNo " & ArrCond(0) & ") group by Curr"
                     Case "POR"
                         sqlstr = "select Curr,sum((Rate * (Qty-(ShipQty+CancelQty)))) as TotalAmount from qrybookedorders where 1=1 " & ArrCond(0) & " group by Curr"
                         sqlstr = sqlstr.Replace("O.", "")
