@@ -47,8 +47,8 @@ Partial Public Class frmFilters
         Else
             qryDet = qryDet & " Season,"
         End If
-        If Val(txtCurrency.Tag) > 0 Then
-            strWhere = strWhere & " and CountryId=" & Val(txtCountry.Tag)
+        If Trim(txtCurrency.Text) <> "" Then
+            strWhere = strWhere & " and Curr='" & Replace(Trim(txtCurrency.Text), "'", "''") & "'"
             qryHead = qryHead & " Curr,"
         Else
             qryDet = qryDet & " Curr,"
@@ -167,9 +167,13 @@ Partial Public Class frmFilters
         ' Both queries go in one call joined by ";". The result is expected to hold table 0 as the
         ' header row and table 1 as the details.
         CompleteQry = qryHead & ";" & qryDet
-        FileOpen(11, "C:\test.txt", OpenMode.Output, OpenAccess.Write)
-        PrintLine(11, CompleteQry)
-        FileClose(11)
+        Try
+            FileOpen(11, "C:\test.txt", OpenMode.Output, OpenAccess.Write)
+            PrintLine(11, CompleteQry)
+        Catch
+        Finally
+            FileClose(11)
+        End Try
 
         'first line is for Headings
         lineCnt = 5
@@ -530,7 +534,7 @@ Partial Public Class frmFilters
             If Val(txtBuyer.Tag) <> 0 Then
                 .IsSelected("Buyer") = False
             End If
-            If Val(txtSeason.Text) <> 0 Then
+            If Val(txtSeason.Tag) <> 0 Then
                 .IsSelected("Season") = False
             End If
 
