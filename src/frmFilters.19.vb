@@ -60,8 +60,8 @@ Partial Public Class frmFilters
                 Ds.Tables(0).Columns.Remove("Supplier")
             End If
 
-            StrCOnd = Replace(LCase(StrCOnd), "o.", " ")
-            StrCOnd = Replace(LCase(StrCOnd), "s.", " ")
+            StrCOnd = System.Text.RegularExpressions.Regex.Replace(StrCOnd, "(?<![\w.])o\.", " ", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+            StrCOnd = System.Text.RegularExpressions.Regex.Replace(StrCOnd, "(?<![\w.])s\.", " ", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
 
             Str = " select convert(varchar(10),pono) + ' ' + convert(varchar(30),podt1,103) as PoDate,DelDt as DelDate,Vendor as Supplier,ipono,style,color from FabRPono as O where 1=1" & Trim(StrCOnd)
             strconstr = Fws.ExecuteQuery(Str).OuterXml
@@ -85,6 +85,10 @@ Partial Public Class frmFilters
                             If (InStr(StrCOnd, "ipono", CompareMethod.Text) > 0) Then
 
                             Else
+                                PageHead = PageHead & "<TD align = Center><Font Face=Verdana Size=1>" & Trim(.ColumnName) & "&nbsp;</TD>"
+                            End If
+                        ElseIf LCase(Trim(.ColumnName)) = "style" Then
+                            If InStr(StrCOnd, "style", CompareMethod.Text) = 0 Then
                                 PageHead = PageHead & "<TD align = Center><Font Face=Verdana Size=1>" & Trim(.ColumnName) & "&nbsp;</TD>"
                             End If
                         ElseIf LCase(Trim(.ColumnName)) = "jobno" Then
@@ -276,9 +280,9 @@ Partial Public Class frmFilters
                         'sample_code to find the row_value
                         If Ds1.Tables.Count > 0 Then
                             If blnStyle Then
-                                drr = Ds1.Tables(0).Select("ipono = '" & Ds.Tables(0).Rows(k)("jobno") & "' and style = '" & Ds.Tables(0).Rows(k)("style") & "' and color = '" & Ds.Tables(0).Rows(k)("fabcolor") & "'")
+                                drr = Ds1.Tables(0).Select("ipono = '" & Replace(Convert.ToString(Ds.Tables(0).Rows(k)("jobno")), "'", "''") & "' and style = '" & Replace(Convert.ToString(Ds.Tables(0).Rows(k)("style")), "'", "''") & "' and color = '" & Replace(Convert.ToString(Ds.Tables(0).Rows(k)("fabcolor")), "'", "''") & "'")
                             Else
-                                drr = Ds1.Tables(0).Select("ipono = '" & Ds.Tables(0).Rows(k)("IpoNo") & "' and style = '" & Ds.Tables(0).Rows(k)("style") & "' and color = '" & Ds.Tables(0).Rows(k)("fabcolor") & "'")
+                                drr = Ds1.Tables(0).Select("ipono = '" & Replace(Convert.ToString(Ds.Tables(0).Rows(k)("IpoNo")), "'", "''") & "' and style = '" & Replace(Convert.ToString(Ds.Tables(0).Rows(k)("style")), "'", "''") & "' and color = '" & Replace(Convert.ToString(Ds.Tables(0).Rows(k)("color")), "'", "''") & "'")
                             End If
                             If drr.Length > 0 Then
                                 If InStr(StrFields, "PoNo_Date") > 0 Then
@@ -292,11 +296,11 @@ Partial Public Class frmFilters
 
 
                                 If InStr(StrFields, "DelDate") > 0 Then
-                                    If (LCase(DeliD) = LCase(drr(0)("DelDate"))) Then
+                                    If (LCase(DeliD) = LCase(Convert.ToString(drr(0)("DelDate")))) Then
                                         PageHead = PageHead & "<TD><font Face=Verdana Size=1 Color=Black>" & """" & "&nbsp" & "</font></TD>"
                                     Else
                                         PageHead = PageHead & "<TD><font Face=Verdana Size=1 Color=Black>" & drr(0)("DelDate") & "&nbsp" & "</font></TD>"
-                                        DeliD = drr(0)("DelDate")
+                                        DeliD = Convert.ToString(drr(0)("DelDate"))
                                     End If
                                 End If
 
