@@ -886,7 +886,7 @@ Partial Class frmFilters
         '
         'CmdExit
         '
-        Me.CmdExit.Dock = System.Windows.Forms.DockStyle.Top
+        Me.CmdExit.Dock = System.Windows.Forms.DockStyle.Bottom
         Me.CmdExit.Location = New System.Drawing.Point(0, 0)
         Me.CmdExit.Name = "CmdExit"
         Me.CmdExit.Size = New System.Drawing.Size(270, 24)
