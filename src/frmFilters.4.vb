@@ -41,6 +41,7 @@ Partial Public Class frmFilters
                 ShowRep(strHTML)
             Else
                 strHTML = PrintHTMLstyle1(DS, Cond)
+                ShowRep(strHTML)
             End If
         Catch ex As Exception
             MsgBox("Unable to prepare document." & ex.Message, MsgBoxStyle.Critical, Me.Text)
