@@ -557,7 +557,7 @@ Partial Public Class frmFilters
         FactoryStr = ""
 
         strtmp2 = strtmp2 & "</TABLE>"
-        strtmp2 = strtmp2 & "<HTML><BODY>"
+        strtmp2 = strtmp2 & "</BODY></HTML>"
 
         Return strtmp2
 
