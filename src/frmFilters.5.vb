@@ -523,7 +523,6 @@ Partial Public Class frmFilters
 
             Array.Clear(PrevRowStr, 0, PrevRowStr.Length)
         End If
-        strtmp2 = strtmp2 & "<TR bordercolordark=White  bordercolorlight=Gray>"
         TotRow = Nothing
 
         strtmp2 = strtmp2 & "<TR bordercolordark=White  bordercolorlight=Gray>"

@@ -92,7 +92,7 @@ Partial Public Class frmFilters
         ' colCount becomes the COLSPAN of the blank cell before the totals. It should cover every
         ' displayed column to the left of the quantity totals.
         colCount = BookDs.Tables(0).Columns.IndexOf("Qty")
-        ' One slot per data-table column, holding the last value shown at each display position.
+        ' One slot per display position, holding the last value shown at that position.
         ' The last two slots hold the previous WONO and FACTORY texts.
         Dim OldVal(BookDs.Tables(0).Columns.Count - 1) As String
 
@@ -204,6 +204,7 @@ Partial Public Class frmFilters
             strHTML = strHTML & "<TD><B>" & strFont & "ORDER QUANTITY" & "</B></TD>"
             ReDim Preserve strCompany(UBound(strCompany) + 1)
             strCompany(UBound(strCompany)) = "QTY"
+            colCount = UBound(strCompany) - 1
         End If
 
         If BookDs.Tables(0).Columns.Contains("UNIT") = True Then
@@ -286,6 +287,7 @@ Partial Public Class frmFilters
         End If
 
         strHTML = strHTML & "</TR>"
+        ReDim OldVal(UBound(strCompany) + 2)
 
         ' Row pass. Each display column either emits its own cell, or emits nothing when another
         ' case has already printed it.
@@ -296,10 +298,13 @@ Partial Public Class frmFilters
             For i = 1 To UBound(strCompany)
                 Select Case UCase(strCompany(i))
                     ' QTY emits every quantity and value cell for the row in this fixed order:
-                    ' Qty, CANCELQTY, HOLDQTY, UNIT, SHIPQTY, BALQTY, CURR, RATE and the computed
+                    ' Qty, UNIT, CANCELQTY, HOLDQTY, SHIPQTY, BALQTY, CURR, RATE and the computed
                     ' value. Their own entries in strCompany therefore emit nothing.
                     Case "QTY"
                         strHTML = strHTML & "<TD ALIGN = RIGHT>" & strFont & drRows("Qty") & "</TD>"
+                        If BookDs.Tables(0).Columns.Contains("unit") = True Then
+                            strHTML = strHTML & "<TD>" & strFont & Trim(drRows("UNIT")) & "&nbsp;</TD>"
+                        End If
                         If BookDs.Tables(0).Columns.Contains("CANCELQTY") = True Then
                             ' Val turns the cell into a number, so a non-numeric value counts as 0
                             ' and is neither highlighted nor totalled.
@@ -318,10 +323,6 @@ Partial Public Class frmFilters
                                 strHTML = strHTML & "<TD align = right>" & strFont & drRows("HOLDQTY") & "</TD>"
                             End If
                             dHoldQty = dHoldQty + Val(drRows("HOLDQTY"))
-                        End If
-
-                        If BookDs.Tables(0).Columns.Contains("unit") = True Then
-                            strHTML = strHTML & "<TD>" & strFont & Trim(drRows("UNIT")) & "&nbsp;</TD>"
                         End If
 
                         If BookDs.Tables(0).Columns.Contains("SHIPQTY") = True Then
@@ -391,7 +392,9 @@ Partial Public Class frmFilters
 
 
                     Case "FABRIC"
-                        If UCase(OldVal(i)) <> UCase(drRows("FABRIC")) Or blnNoSuppress Then
+                        If Not BookDs.Tables(0).Columns.Contains("FABRIC") Then
+                            strHTML = strHTML & "<TD>" & strFont & "X" & "&nbsp;</TD>"
+                        ElseIf UCase(OldVal(i)) <> UCase(drRows("FABRIC")) Or blnNoSuppress Then
                             strHTML = strHTML & "<TD>" & strFont & Strings.Left(drRows("FABRIC"), 12) & "&nbsp;</TD>"
                             OldVal(i) = drRows("FABRIC")
                         Else
@@ -514,16 +517,19 @@ Partial Public Class frmFilters
 
         Dim drTemp As DataRow
 
-        drTemp = BookDs.Tables(0).Rows(BookDs.Tables(0).Rows.Count - 1)
         ' The group total row is written only when there are data rows. It shows the running
         ' quantity totals and the order value.
         If BookDs.Tables(0).Rows.Count > 0 Then
+            drTemp = BookDs.Tables(0).Rows(BookDs.Tables(0).Rows.Count - 1)
             strHTML = strHTML & "<TR bordercolordark=White  bordercolorlight=Gray>"
             ' The blank span lines the totals up under the quantity columns, because colCount is
-            ' the Qty position plus any COUNTS column.
+            ' the number of displayed columns left of the quantity.
             strHTML = strHTML & "<TD COLSPAN = " & colCount.ToString & ">" & "&nbsp;" & "</TD>"
             If BookDs.Tables(0).Columns.Contains("QTY") = True Then
                 strHTML = strHTML & "<TD ALIGN = RIGHT><B>" & strFont & dQty.ToString & "</B></TD>"
+            End If
+            If BookDs.Tables(0).Columns.Contains("UNIT") = True Then
+                strHTML = strHTML & "<TD>" & "&nbsp;</TD>"
             End If
             If BookDs.Tables(0).Columns.Contains("CANCELQTY") = True Then
                 strHTML = strHTML & "<TD ALIGN = RIGHT><B>" & strFontB_Black & dCancelQty.ToString & "</B></TD>"
@@ -536,9 +542,6 @@ Partial Public Class frmFilters
             End If
             If BookDs.Tables(0).Columns.Contains("BALQTY") = True Then
                 strHTML = strHTML & "<TD ALIGN = RIGHT><B>" & strFont & dBalQty.ToString & "</B></TD>"
-            End If
-            If BookDs.Tables(0).Columns.Contains("UNIT") = True Then
-                strHTML = strHTML & "<TD>" & "&nbsp;</TD>"
             End If
             If BookDs.Tables(0).Columns.Contains("CURR") = True Then
                 strHTML = strHTML & "<TD>" & "&nbsp;</TD>"
@@ -580,7 +583,6 @@ Partial Public Class frmFilters
 
         End If
 
-        strHTML = strHTML & "<TR bordercolordark=White  bordercolorlight=Gray>"
         drTemp = Nothing
 
         strHTML = strHTML & "<TR bordercolordark=White  bordercolorlight=Gray>"
@@ -588,6 +590,9 @@ Partial Public Class frmFilters
         strHTML = strHTML & "<TD COLSPAN = " & colCount.ToString & ">" & "&nbsp;" & "</TD>"
         If BookDs.Tables(0).Columns.Contains("QTY") = True Then
             strHTML = strHTML & "<TD ALIGN = RIGHT><B>" & strFont & dGQty.ToString & "</B></TD>"
+        End If
+        If BookDs.Tables(0).Columns.Contains("UNIT") = True Then
+            strHTML = strHTML & "<TD>" & "&nbsp;</TD>"
         End If
         If BookDs.Tables(0).Columns.Contains("CANCELQTY") = True Then
             strHTML = strHTML & "<TD ALIGN = RIGHT><B>" & strFontB_Black & dGCancelQty.ToString & "</B></TD>"
@@ -617,10 +622,6 @@ Partial Public Class frmFilters
             strHTML = strHTML & "<TD>" & "&nbsp;</TD>"
         End If
 
-        If BookDs.Tables(0).Columns.Contains("UNIT") = True Then
-            strHTML = strHTML & "<TD>" & "&nbsp;</TD>"
-        End If
-
         If ChkLstCol.CheckedItems.Contains("WoNo") = True Then
             strHTML = strHTML & "<TD>" & "&nbsp;</TD>"
         End If
@@ -640,7 +641,7 @@ Partial Public Class frmFilters
 
         strHTML = strHTML & "</TABLE>"
 
-        strHTML = strHTML & "<HTML><BODY>"
+        strHTML = strHTML & "</BODY></HTML>"
 
         Return strHTML
 
