@@ -84,10 +84,10 @@ Partial Public Class frmFilters
             Sb.Append("<H4 align=left></b><font face=verdana size=2>" & Trim(ROW("Buyer")) & "</font></b>&nbsp;</H4>")
             ' Color Categories 
             Sb.Append(Subtable)
+            ' This is updated only when a table was written, so a later size range of the same
+            ' buyer still gets the heading when the first one came out empty.
+            BuyerID = Val(ROW("BuyerID"))
           End If
-          ' This is updated even when the first table came out empty. Later size ranges of the
-          ' same buyer then go through the Else branch and appear without a heading.
-          BuyerID = Val(ROW("BuyerID"))
         Else
           ' Color Categories 
           If Me.Tag = "BOR" Then
@@ -117,8 +117,8 @@ Partial Public Class frmFilters
             Sb.Append("<H4 align=left></b><font face=verdana size=2>" & Trim(ROW("Buyer")) & "</font></b>&nbsp;</H4>")
             ' Color Categories 
             Sb.Append(Subtable)
+            BuyerID = Val(ROW("BuyerID"))
           End If
-          BuyerID = Val(ROW("BuyerID"))
         Else
           ' Color Categories 
           If Me.Tag = "BOR" Then
