@@ -111,7 +111,7 @@ Partial Public Class frmFilters
                 k += 1
             End If
             If tbl.Columns.Contains("FACDELDT") = True Then
-                s.Append("<TD><B><font face=verdana size=2>SHIPDATE</font></B></TD>")
+                s.Append("<TD><B><font face=verdana size=2>FACDELDT</font></B></TD>")
                 k += 1
             End If
             ' COLOR is left out of k because every data row writes the colour cell itself.
@@ -261,10 +261,12 @@ Partial Public Class frmFilters
                                 bchk += Val(tSizeRows(0)("OrderAQty"))
                                 lTotal(i) = lTotal(i) + Val(tSizeRows(0)("OrderAQty"))
                                 m = i
+                            Else
+                                s.Append("<TD align=Right><font face=verdana size=2>0</font></TD>")
                             End If
                         Next
                         s.Append("<TD align=Right><font face=verdana size=2>" & bchk.ToString() & "</font></TD>")
-                        lTotal(m + 1) = lTotal(m + 1) + bchk
+                        lTotal(SizeList.Length) = lTotal(SizeList.Length) + bchk
                         s.Append("</TR>")
                     End If
                     ' These are set again after both branches so the next row is compared against
