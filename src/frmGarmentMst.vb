@@ -11,6 +11,7 @@ Public Class frmGarmentMst
     ''' </summary>
     Private OpType As String
     Private StrType As String
+    Private blnReportDone As Boolean
 
     Public Sub New()
         MyBase.New()
@@ -325,8 +326,11 @@ Public Class frmGarmentMst
                 Exit Sub
 
             End If
-            ' The part grid is sized to all returned rows, both parts and measurements.
+            ' Both grids are cleared and sized to all returned rows, both parts and measurements.
+            grdDetails.MaxRows = 0
             grdDetails.MaxRows = rsTemp.Tables(0).Rows.Count
+            grddetails1.MaxRows = 0
+            grddetails1.MaxRows = rsTemp.Tables(0).Rows.Count
             ' The first table is renamed to the value in its first cell, so an "Empty" marker
             ' table can be detected with Contains.
             rsTemp.Tables(0).TableName = rsTemp.Tables(0).Rows(0).Item(0)
@@ -388,7 +392,7 @@ Public Class frmGarmentMst
                 Else
                     ' A confirmed delete goes through the same save path, with OpType "Delete".
                     rGarmentSave(OpType)
-                    OpType = ""
+                    If OpType <> "New" Then OpType = ""
                 End If
             Case "Exit"
                 Me.Close()
@@ -412,6 +416,7 @@ Public Class frmGarmentMst
             Case "Print"
                 ' The report file must be written before the viewer navigates to it.
                 RepPrint()
+                If blnReportDone = False Then Exit Sub
                 RepFrm = New frmReports
                 RepFrm.WebControl.Navigate2(Application.CommonAppDataPath & "\Report.html")
                 RepFrm.Show()
@@ -648,7 +653,10 @@ Public Class frmGarmentMst
                     End If
                 Else
                     If rsTemp.Tables.Contains("Empty") = False Then
+                        grdDetails.MaxRows = 0
                         grdDetails.MaxRows = rsTemp.Tables(0).Rows.Count
+                        grddetails1.MaxRows = 0
+                        grddetails1.MaxRows = rsTemp.Tables(0).Rows.Count
                         Dim drTemp As DataRow
                         For Each drTemp In rsTemp.Tables(0).Rows
                             ' Unlike GarmentHelp, every row that is not "C" goes to the
@@ -822,6 +830,7 @@ Public Class frmGarmentMst
     Private Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim RepFrm As frmReports
         RepPrint()
+        If blnReportDone = False Then Exit Sub
         RepFrm = New frmReports
         RepFrm.WebControl.Navigate2(Application.CommonAppDataPath & "\Report.html")
         RepFrm.Show()
@@ -849,6 +858,7 @@ Public Class frmGarmentMst
         Dim FsReports As FileStream
         Dim StrWrite As StreamWriter
 
+        blnReportDone = False
         Me.Cursor = Cursors.WaitCursor
         Try
             strCaption = ""
@@ -923,11 +933,15 @@ Public Class frmGarmentMst
             StrWrite.Close()
 
             FsReports.Close()
+            blnReportDone = True
 
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
 
+        Finally
+            If StrWrite IsNot Nothing Then StrWrite.Close()
+            If FsReports IsNot Nothing Then FsReports.Close()
         End Try
     End Sub
 
