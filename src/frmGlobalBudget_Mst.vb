@@ -1401,7 +1401,7 @@ Public Class frmGlobalBudget_Mst
                SalesCountryId = .CellTag
 
 
-               For j As Integer = i + 1 To .MaxRows - 1
+               For j As Integer = i + 1 To .MaxRows
                   .Row = j
                   .Col = COLSEL
                   If Not Val(.Text) = 0 Then
