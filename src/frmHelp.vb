@@ -59,6 +59,7 @@ Public Class frmHelp
                 HelpObj = New WovenService
                 HelpDS = HelpObj.ReturnDatasetFromQuery(FirstTimeQuery)
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical, Header)
                 HelpDT.Clear()
                 QueryString = ""
                 First = 1
@@ -75,6 +76,7 @@ Public Class frmHelp
                 HelpObj = New WovenService
                 HelpDS = HelpObj.ReturnDatasetFromQuery(QueryString)
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical, Header)
                 HelpDT.Clear()
                 QueryString = ""
                 First = 1
