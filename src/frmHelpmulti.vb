@@ -50,6 +50,7 @@ Public Class frmHelpmulti
                 HelpDS = cnvtToDs(objxmlFM)
 
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical, Header)
                 HelpDT.Clear()
                 QueryString = ""
                 First = 1
@@ -70,6 +71,7 @@ Public Class frmHelpmulti
                 objXMLFM.LoadXml(strxmlFM)
                 HelpDS = cnvtToDs(objXMLFM)
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical, Header)
                 HelpDT.Clear()
                 QueryString = ""
                 First = 1
@@ -364,7 +366,7 @@ Public Class frmHelpmulti
     End Sub
     Private Sub txtSrch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSrch.KeyDown
         If e.KeyCode = System.Windows.Forms.Keys.Enter Then
-            If lstView.SelectedItems.Count = 0 Then
+            If lstView.CheckedItems.Count = 0 Then
                 MsgBox("Please Select A Item Form The List...", MsgBoxStyle.Critical, Text)
                 txtSrch.Focus()
             Else
