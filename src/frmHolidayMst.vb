@@ -26,6 +26,7 @@ Public Class FrmHolidayMst
     Dim DT As New DataTable
     Dim DR As DataRow
     Dim chk As Integer = 0
+    Dim SaveOk As Boolean
     Private Sub Ena_Dis(ByVal Ena As Boolean)
         grddetails.Enabled = Ena
     End Sub
@@ -52,6 +53,7 @@ Public Class FrmHolidayMst
         Init()
     End Sub
     Private Sub Save()
+        SaveOk = False
         rcount = 0
         Dim ds As New DataSet
         Dim DT As New DataTable
@@ -81,6 +83,7 @@ Public Class FrmHolidayMst
         End With
         ' If there are no rows, the service is not called and no history is written.
         If DT.Rows.Count = 0 Then
+            SaveOk = True
             Exit Sub
         End If
         ds.Tables.Add(DT)
@@ -96,6 +99,7 @@ Public Class FrmHolidayMst
                 MsgBox(strP, MsgBoxStyle.Critical, Me.Text)
                 Exit Sub
             End If
+            SaveOk = True
             HistorySave()
             MsgBox("Records Added", MsgBoxStyle.Information, Me.Text)
             TxtYear.Enabled = True
@@ -116,6 +120,7 @@ Public Class FrmHolidayMst
                     Stat = GridValid()
                     If Stat = False Then Exit Sub
                     Save()
+                    If Not SaveOk Then Exit Sub
                     ' chk counts the saved rows queued for deletion. The delete call runs after
                     ' the save and only when something is queued.
                     If chk <> 0 Then
@@ -235,7 +240,7 @@ Private Function GridValid() As Boolean
                         grddetails.Focus()
                         Exit Function
                     Else
-                        If Year(CDate(.Text)) <> TxtYear.SelectedItem Then
+                        If Not IsDate(.Text) OrElse Year(CDate(.Text)) <> TxtYear.SelectedItem Then
                             MsgBox("Enter the Proper Date", MsgBoxStyle.Critical, Me.Text)
                             .Action = FPSpreadADO.ActionConstants.ActionActiveCell
                             .SetActiveCell(COLDATE, rcount)
