@@ -32,9 +32,10 @@ Partial Public Class frmIPOReq
         End Select
         GroupBox5.Visible = False
         Me.Text = lblCaption.Text
-        ' Init runs after the mode setup and calls clear, so chkColor ends up unchecked even after
-        ' the trim branch checks it.
+        ' Init runs after the mode setup and calls clear, which unchecks chkColor, so the trim
+        ' default is checked again after Init.
         Init()
+        If Me.Tag = "TRIMIPO" Then chkColor.Checked = True
         ' Size-wise output is offered only in trim mode.
         If Me.Tag = "TRIMIPO" Then chkSizeWise.Visible = True
     End Sub
@@ -216,7 +217,7 @@ Partial Public Class frmIPOReq
         Dim strReturn As String
         Dim strType As String
         Dim XMLDoc As New XmlDocument
-        Dim objService As New WovenServ.WovenService
+        Dim objService As WovenServ.WovenService = Nothing
 
         Cursor = Cursors.WaitCursor
         If Me.Tag = "FABIPO" Then
@@ -253,6 +254,7 @@ Partial Public Class frmIPOReq
             objService = New WovenServ.WovenService
             strReturn = objService.FooterSave(GetXMLDoc(ds))
         Catch ex As Exception
+            If objService IsNot Nothing Then objService.Dispose()
             Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
             Exit Sub
@@ -380,6 +382,7 @@ Partial Public Class frmIPOReq
             Exit Sub
         End If
         If ds.Tables.Contains("Error") Then
+            Cursor = Cursors.Default
             MsgBox(ds.Tables("Error").Rows(0)("Message"), MsgBoxStyle.Critical, Me.Text)
         Else
             Cursor = Cursors.Default
@@ -403,6 +406,8 @@ Partial Public Class frmIPOReq
                     End With
                 Next
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
+                Exit Sub
             End Try
             ' This removes the last comma, so "101,102," becomes "101,102". An empty list stays
             ' empty.
@@ -412,9 +417,11 @@ Partial Public Class frmIPOReq
             If Trim(strStyleNo).Length > 0 Then
                 strStyleNo = Mid(Trim(strStyleNo), 1, Len(Trim(strStyleNo)) - 1)
             End If
+            Dim FileStream As System.IO.FileStream = Nothing
+            Dim W As System.IO.StreamWriter = Nothing
             Try
-                Dim FileStream As New System.IO.FileStream(Application.CommonAppDataPath & "\Report.html", System.IO.FileMode.Create)
-                Dim W As New System.IO.StreamWriter(FileStream)
+                FileStream = New System.IO.FileStream(Application.CommonAppDataPath & "\Report.html", System.IO.FileMode.Create)
+                W = New System.IO.StreamWriter(FileStream)
                 strHTML = ""
                 strHTML += " <Html><Body>"
                 strHTML += "<H4 Align=Center > <Font Face=Verdana> Trim IPO Wise Requisition</Font></H4>"
@@ -514,6 +521,8 @@ Partial Public Class frmIPOReq
                 frmReports.WebControl.Navigate2(Application.CommonAppDataPath & "\Report.html")
                 frmReports.Show()
             Catch Ex As System.Exception
+                If W IsNot Nothing Then W.Close()
+                If FileStream IsNot Nothing Then FileStream.Close()
                 Cursor = Cursors.Default
                 MsgBox(Ex.Message, MsgBoxStyle.Critical, Me.Text)
             End Try
