@@ -111,17 +111,17 @@ Partial Public Class frmIPOReq
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
             Exit Sub
         End Try
+        ' An "Error" table from the service carries the message in its first row.
+        If dsReqIpo.Tables.Contains("Error") = True Then
+            Me.Cursor = Cursors.Default
+            MsgBox(dsReqIpo.Tables("Error").Rows(0).Item("Message"), MsgBoxStyle.Critical, Me.Text)
+            Exit Sub
+        End If
         ' Tables 0, 2 and 3 are read below for the header, order numbers and styles. With fewer
         ' than four tables, the report is not built.
         If dsReqIpo.Tables.Count < 4 Then
             Me.Cursor = Cursors.Default
             MsgBox("Records not found", MsgBoxStyle.Information, Me.Text)
-            Exit Sub
-        End If
-        ' An "Error" table from the service carries the message in its first row.
-        If dsReqIpo.Tables.Contains("Error") = True Then
-            Me.Cursor = Cursors.Default
-            MsgBox(dsReqIpo.Tables("Error").Rows(0).Item("Message"), MsgBoxStyle.Critical, Me.Text)
             Exit Sub
         End If
         Me.Cursor = Cursors.Default
@@ -153,7 +153,8 @@ Partial Public Class frmIPOReq
                 dr = Nothing
             Next
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
+            Exit Sub
         End Try
 
         If Trim(sOrderNo).Length > 0 Then
@@ -164,9 +165,11 @@ Partial Public Class frmIPOReq
         If Trim(sStyle).Length > 0 Then
             sStyle = Mid(Trim(sStyle), 1, Len(Trim(sStyle)) - 1)
         End If
+        Dim FileS As FileStream = Nothing
+        Dim fileW As StreamWriter = Nothing
         Try
-            Dim FileS As New FileStream(Application.CommonAppDataPath & "\Report.html", FileMode.Create)
-            Dim fileW As New StreamWriter(FileS)
+            FileS = New FileStream(Application.CommonAppDataPath & "\Report.html", FileMode.Create)
+            fileW = New StreamWriter(FileS)
             sHtml = ""
 
             sHtml = sHtml & " <Html><Body>"
@@ -236,6 +239,8 @@ Partial Public Class frmIPOReq
 
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            If fileW IsNot Nothing Then fileW.Close()
+            If FileS IsNot Nothing Then FileS.Close()
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
             Exit Sub
         End Try
@@ -342,7 +347,7 @@ Partial Public Class frmIPOReq
 
                     ' A cell is matched on all four keys: size, size id, colour and colour id. If
                     ' several rows match, only the first one is shown and added to the totals.
-                    arr = .Tables("Detail").Select("ASize = '" & SizeName & "' and ItSize = '" & SizeId & "' and Color = '" & ClrName & "' and ItColor = '" & ClrId & "'")
+                    arr = .Tables("Detail").Select("ASize = '" & Replace(SizeName, "'", "''") & "' and ItSize = '" & Replace(SizeId, "'", "''") & "' and Color = '" & Replace(ClrName, "'", "''") & "' and ItColor = '" & Replace(ClrId, "'", "''") & "'")
                     If arr.Length > 0 Then
                         ' The "#0" format only rounds what is displayed. The totals add the
                         ' unrounded value, so 12.6 appears as 13 here but adds 12.6 to the sums.
