@@ -69,9 +69,9 @@ Partial Public Class frmIPOReq
             'ItemDesc selection
             Itemdesc = dsL.Tables("ItemDesc").Rows(lct)("Itemdesc")
 
-            GrSizes = dsL.Tables("GrSize").Select("ItemDesc = '" & Itemdesc & "'")
-            ItSize = dsL.Tables("ItSize").Select("ItemDesc = '" & Itemdesc & "'")
-            color = dsL.Tables("Color").Select("ItemDesc = '" & Itemdesc & "'")
+            GrSizes = dsL.Tables("GrSize").Select("ItemDesc = '" & Replace(Itemdesc, "'", "''") & "'")
+            ItSize = dsL.Tables("ItSize").Select("ItemDesc = '" & Replace(Itemdesc, "'", "''") & "'")
+            color = dsL.Tables("Color").Select("ItemDesc = '" & Replace(Itemdesc, "'", "''") & "'")
 
             ' An item with no item sizes or no colours gets no table at all, not even its title
             ' row.
@@ -90,7 +90,7 @@ Partial Public Class frmIPOReq
                 sb.Append("<td><b> <Font Face=Verdana size=1> GrSizes</b></td>")
 
                 For gscountercnt = 0 To GsCounter - 1
-                    ItemSizeR = dsL.Tables("ItSize").Select(" ASize = '" & GrSizes(gscountercnt)("ASize") & "' and ItemDesc = '" & Itemdesc & "'")
+                    ItemSizeR = dsL.Tables("ItSize").Select(" ASize = '" & GrSizes(gscountercnt)("ASize") & "' and ItemDesc = '" & Replace(Itemdesc, "'", "''") & "'")
 
                     ' The garment size header spans one column per item size mapped to it. For
                     ' example, if size M maps to item sizes 40 and 42, the header is colspan 2
@@ -149,7 +149,7 @@ Partial Public Class frmIPOReq
 
                         ' A cell is identified by all five keys together. When more than one row
                         ' matches, only the first one is shown and added to the totals.
-                        selGrSize = dsL.Tables("Detail").Select("ASize = '" & GrSize & "' and ItSize = '" & ItmSize & "' and Color = '" & Grcol & "' and ItColor = '" & ItCol & "' and ItemDesc = '" & Itemdesc & "'")
+                        selGrSize = dsL.Tables("Detail").Select("ASize = '" & GrSize & "' and ItSize = '" & ItmSize & "' and Color = '" & Grcol & "' and ItColor = '" & ItCol & "' and ItemDesc = '" & Replace(Itemdesc, "'", "''") & "'")
 
                         If selGrSize.Length > 0 Then
                             ' The cell text is rounded by "#0", but the totals add the raw values.
@@ -444,8 +444,8 @@ Partial Public Class frmIPOReq
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.ApplicationModal, Text)
-            streamwriter1.Close()
-            myfilestream.Close()
+            If streamwriter1 IsNot Nothing Then streamwriter1.Close()
+            If myfilestream IsNot Nothing Then myfilestream.Close()
             Exit Sub
         End Try
         ' Closing the writer flushes the file to disk. This must happen before the report window
