@@ -98,6 +98,7 @@ Partial Public Class frmIPOReq
             Next
             Return sBody
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
     End Function
 
@@ -164,6 +165,7 @@ Partial Public Class frmIPOReq
 
             Return sBody
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
     End Function
 
