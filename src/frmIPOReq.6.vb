@@ -71,7 +71,8 @@ Partial Public Class frmIPOReq
             ' colour. Table 5 holds fabric lines.
             DsReport = GetDataSet(fbom, vstrIPONo)
 
-            ' Only an empty dataset is caught here. Table 1 is read just below, outside any Try.
+            ' Only an empty dataset is caught here. Table 1 is read just below, inside the Try
+            ' whose handler reports any failure.
             If DsReport.Tables.Count = 0 Then
                 Me.Cursor = Cursors.Default
                 MsgBox("Record not Found", MsgBoxStyle.Information, Me.Text) : Exit Sub
@@ -87,14 +88,14 @@ Partial Public Class frmIPOReq
                 Dim totBalQty As Integer
                 Dim GrdTotCol As Integer
                 Dim GrdTotRow As Integer
-                ' Each array has one slot more than there are size rows. With 4 sizes, indexes 0
-                ' to 4 are valid. A colour with more size rows than that throws, and the breakdown
-                ' ends in its empty catch.
-                ReDim tblTotCol(Val(DsReport.Tables(1).Rows.Count))
-                ReDim tblArtCol(Val(DsReport.Tables(1).Rows.Count))
-                ReDim tblGrdCol(Val(DsReport.Tables(1).Rows.Count))
-                ReDim tblOrdCol(Val(DsReport.Tables(1).Rows.Count))
                 Try
+                    ' Each array has one slot more than there are size rows. With 4 sizes, indexes 0
+                    ' to 4 are valid. A colour with more size rows than that throws, and the breakdown
+                    ' ends in its catch.
+                    ReDim tblTotCol(Val(DsReport.Tables(1).Rows.Count))
+                    ReDim tblArtCol(Val(DsReport.Tables(1).Rows.Count))
+                    ReDim tblGrdCol(Val(DsReport.Tables(1).Rows.Count))
+                    ReDim tblOrdCol(Val(DsReport.Tables(1).Rows.Count))
 
                     ' Dir returns an empty string when the file is absent, and Len then gives 0,
                     ' so Kill runs only when an earlier report exists.
@@ -148,20 +149,18 @@ Partial Public Class frmIPOReq
                     If ChkBreakdown.Checked = True Then
                         If DsReport.Tables.Count > 3 AndAlso DsReport.Tables(3).Columns.Contains("Color") = False Then
                             vstrBody = vstrBody + "<H6 Align=Left > <Font Face=Verdana> Breakdown: Not Available</Font></H6>"
-                            ' This jump lands at a1, which is past the page break, the fabric
-                            ' lines and the signature rows. When the breakdown is requested but
-                            ' cannot be shown, the page holds only the header table, this heading
-                            ' and the closing tags.
-                            GoTo a1
+                            ' This jump lands at a2, just past the breakdown, so the page break,
+                            ' the fabric lines and the signature rows still follow this heading.
+                            GoTo a2
                         ElseIf DsReport.Tables.Count <= 3 Then
                             vstrBody = vstrBody + "<H6 Align=Left > <Font Face=Verdana> Breakdown: Not Available</Font></H6>"
-                            GoTo a1
+                            GoTo a2
                         End If
                         vstrBody = vstrBody + "<H6 Align=Left > <Font Face=Verdana> Breakdown:</Font></H6>"
 
-                        ' Any error in the breakdown is discarded. Whatever markup was built up to
-                        ' that point stays in vstrBody, and the report carries on with the fabric
-                        ' section.
+                        ' Any error in the breakdown is shown to the user. The table built up to
+                        ' that point is closed and stays in vstrBody, and the report carries on
+                        ' with the fabric section.
                         Try
                             vstrBody = vstrBody + "<Table border = 1 width = 650 cellspacing = 0 bordercolordark = white bordercolorlight = gray>"
                             vstrBody = vstrBody + "<TR bordercolordark=White  bordercolorlight=Gray> "
@@ -283,9 +282,13 @@ Partial Public Class frmIPOReq
                             vstrBody = vstrBody + "</Table>"
 
                         Catch ex As Exception
-
+                            vstrBody = vstrBody + "</Table>"
+                            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
                         End Try
                     End If
+
+' Both "Breakdown: Not Available" paths come here, ahead of the fabric section.
+a2:
 
 
                     ' The page break sits just before the fabric section, so the fabric lines
@@ -295,7 +298,7 @@ Partial Public Class frmIPOReq
                     End If
 
                     vstrBody = vstrBody + "<H6 Align=Left > <Font Face=Verdana> Fabric BOM:</Font></H6>"
-                    ' If table 5 is missing or has no rows, the exception is discarded and only
+                    ' If table 5 is missing or has no rows, the error is shown to the user and only
                     ' the "Fabric BOM:" heading appears. A first row whose first field is empty
                     ' also leaves the table out.
                     Try
@@ -338,6 +341,7 @@ Partial Public Class frmIPOReq
                             vstrBody = vstrBody + "</Table>"
                         End If
                     Catch ex As Exception
+                        MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
                     End Try
 
                     vstrBody = vstrBody + "<Br></BR>"
@@ -365,7 +369,7 @@ Partial Public Class frmIPOReq
                     vstrBody = vstrBody + "<TD Align=Right> <Font Face=Verdana size=1 color=Black>Authorised Signatory</FONT> </TD> "
                     vstrBody = vstrBody + "</TR>"
 
-' Both "Breakdown: Not Available" paths come here. The footer still closes the Body and Html tags.
+' The footer closes the Body and Html tags.
 a1:
                     vstrFooter = vstrFooter + "</Body></Html>"
 
@@ -388,11 +392,14 @@ a1:
                     Me.Cursor = System.Windows.Forms.Cursors.Default
                     MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
 
-                    flStrm.Close()
+                    If flStrm IsNot Nothing Then flStrm.Close()
 
                     ' On failure, the partly written page is removed so the report window cannot
                     ' open a stale or half-built file.
-                    If Len(Dir(System.Windows.Forms.Application.CommonAppDataPath & "\Report.html", FileAttribute.Normal)) Then Kill(Application.CommonAppDataPath & "\Report.html")
+                    Try
+                        If Len(Dir(System.Windows.Forms.Application.CommonAppDataPath & "\Report.html", FileAttribute.Normal)) Then Kill(Application.CommonAppDataPath & "\Report.html")
+                    Catch
+                    End Try
 
                 End Try
             End If
