@@ -128,15 +128,16 @@ Partial Public Class frmIPOReq
                 Str = Str & ""
                 trow = Nothing
             End If
-            ' When the first cell of Table 3 is zero, the report ends after this line. The trim
-            ' BOM and the signature block are both inside the Else, so neither is printed.
+            ' When the first cell of Table 3 is zero, the breakdown is marked as not available and
+            ' left out. The trim BOM and the signature block follow in either case.
             If Val(ds.Tables(3).Rows(0).Item(0)) = 0 Then
                 Str = Str & "<H6 Align=Left > <Font Face=Verdana> Breakdown: Not Available</Font></H6>"
-            Else
-                If ChkBreakdown.Checked = True Then
+            End If
+            If ds.Tables().Count <> 0 Then
+                If Val(ds.Tables(3).Rows(0).Item(0)) <> 0 AndAlso ChkBreakdown.Checked = True Then
                     Str = Str & "<H6 Align=Left > <Font Face=Verdana> Breakdown:</Font></H6>"
-                    ' Any error while building the breakdown is dropped here. Markup already added
-                    ' to Str stays in the page, and the report goes on to the trim section.
+                    ' Any error while building the breakdown is shown to the user here. The open
+                    ' table is closed, and the report goes on to the trim section.
                     Try
                         '--BreadUp Detail
                         Str = Str & "<Table border = 1 width = 650 cellspacing = 0 bordercolordark = white bordercolorlight = gray>"
@@ -230,6 +231,8 @@ Partial Public Class frmIPOReq
                         Str = Str & "<TD> <Font Face=Verdana size=1 color=Black>&nbsp;</FONT> </TD> "
                         Str = Str & "</Table>"
                     Catch ex As Exception
+                        Str = Str & "</Table>"
+                        MsgBox(ex.Message, MsgBoxStyle.Exclamation, Me.Text)
                     End Try
                 End If
                 If chkPageBrk.Checked = True Then
@@ -238,10 +241,10 @@ Partial Public Class frmIPOReq
                     Str = Str & "<P STYLE=""page-break-after:always""><font Size=1 face=verdana>Trim Bill of Material Contined On Next Page</p>"
                 End If
                 Str = Str & "<H6 Align=Left > <Font Face=Verdana> Trim BOM:</Font></H6>"
-                ' An error in the trim section, including an empty Table 5, is dropped. The
-                ' heading stays and the table is left out.
+                ' An empty Table 5 leaves the heading without a table. Any other error in the trim
+                ' section is shown to the user.
                 Try
-                    If Len(ds.Tables(5).Rows(0).Item(0)) > 0 Then
+                    If ds.Tables(5).Rows.Count > 0 AndAlso Len(ds.Tables(5).Rows(0).Item(0)) > 0 Then
                         '-----Trimming detail
                         Str = Str & "<Table border = 1 width = 650 cellspacing = 0 bordercolordark = white bordercolorlight = gray>"
                         Str = Str & "<TR bordercolordark=White  bordercolorlight=Gray> "
@@ -281,6 +284,8 @@ Partial Public Class frmIPOReq
                         Str = Str & "</Table>"
                     End If
                 Catch ex As Exception
+                    Str = Str & "</Table>"
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation, Me.Text)
                 End Try
                 Str = Str & "<Br></BR>"
                 Str = Str & "<Table border = 0 width = 650 cellspacing = 0 bordercolordark = white bordercolorlight = gray>"
@@ -317,7 +322,7 @@ Partial Public Class frmIPOReq
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
-            Fs.Close()
+            If Fs IsNot Nothing Then Fs.Close()
             ' Removes a partly written report so a failed run leaves no half-built page behind.
             If Len(Dir(Application.CommonAppDataPath & "\Report.html")) <> 0 Then
                 Kill(Application.CommonAppDataPath & "\Report.html")
