@@ -29,9 +29,9 @@ Public Class frmDelHistory
         ' Without the date check this query has no date limit at all. LoadGrid instead falls back
         ' to the day in DtpTo.
         If ChkDtbet.Checked Then
-            ' The added times stretch the picked dates to whole days, so From 1 and To 3 covers
-            ' three days. If From is after To, Between matches nothing.
-            SQL = SQL & " and TranDate Between '" & Format(DtpFrom.Value, SQLDateFormat) & " 00:00' and '" & Format(DtpTo.Value, SQLDateFormat) & " 23:59'"
+            ' The range runs from 00:00 on From up to, not including, 00:00 on the day after To, so
+            ' From 1 and To 3 covers three whole days. If From is after To, it matches nothing.
+            SQL = SQL & " and TranDate >= '" & Format(DtpFrom.Value, SQLDateFormat) & " 00:00' and TranDate < '" & Format(DtpTo.Value.AddDays(1), SQLDateFormat) & " 00:00'"
         End If
 
         If Trim(Txtformname.Text) <> "" Then
@@ -243,10 +243,10 @@ Public Class frmDelHistory
         SQL = "select HistoryId as TranNo,TranDate as DtTime,UserName,Form_Name as FormName,Transaction_Comments as TranDesc,Reason,TrackChanges as Remarks,'Y' as ReadFlag from tblHistory as HS,tblusermst as U,tblFormdtl as F where HS.UserId=U.UserId and F.Form_id=HS.Form_Id and Transaction_Type = 3 "
 
         If ChkDtbet.Checked Then
-            SQL = SQL & " and TranDate Between '" & Format(DtpFrom.Value, SQLDateFormat) & " 00:00' and '" & Format(DtpTo.Value, SQLDateFormat) & " 23:59'"
+            SQL = SQL & " and TranDate >= '" & Format(DtpFrom.Value, SQLDateFormat) & " 00:00' and TranDate < '" & Format(DtpTo.Value.AddDays(1), SQLDateFormat) & " 00:00'"
         Else
             ' With the date filter off, only the single day in DtpTo is shown.
-            SQL = SQL & " and TranDate Between '" & Format(DtpTo.Value, SQLDateFormat) & " 00:00' and '" & Format(DtpTo.Value, SQLDateFormat) & " 23:59'"
+            SQL = SQL & " and TranDate >= '" & Format(DtpTo.Value, SQLDateFormat) & " 00:00' and TranDate < '" & Format(DtpTo.Value.AddDays(1), SQLDateFormat) & " 00:00'"
         End If
 
         If Trim(Txtformname.Text) <> "" Then

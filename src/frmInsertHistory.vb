@@ -25,9 +25,9 @@ Public Class frmInsertHistory
         ' the first one.
         sql = "Select TranNo,DtTime,UserName,FormName,TranDesc,Machine,Remarks,ReadFlag,ReadUser,Reason from tblDellog where 1=1"
         If ChkDtbet.Checked = True Then
-            ' Whole days are covered: from 00:00 on the From date through 23:59 on the To date.
-            ' For example, From 1st and To 3rd takes in three days.
-            sql = sql & " and Dttime Between '" & (Format(DtpFrom.Value, ModMain.SQLDateFormat) & " 00:00' and '" & Format(DtpTo.Value, ModMain.SQLDateFormat)) & " 23:59'"
+            ' Whole days are covered: from 00:00 on the From date up to, but not including, 00:00 on
+            ' the day after the To date. For example, From 1st and To 3rd takes in three days.
+            sql = sql & " and Dttime >= '" & Format(DtpFrom.Value, ModMain.SQLDateFormat) & " 00:00' and Dttime < '" & Format(DtpTo.Value.AddDays(1), ModMain.SQLDateFormat) & " 00:00'"
 
         End If
         If Trim(Txtformname.Text) <> "" Then
@@ -257,7 +257,7 @@ Public Class frmInsertHistory
         ' check box is ticked.
         sql = sql + " and ReadFlag='N'"
        
-        sql = sql & " and DtTime Between '" & (Format(DtpFrom.Value, ModMain.SQLDateFormat) & " 00:00' and '" & Format(DtpTo.Value, ModMain.SQLDateFormat)) & " 23:59'"
+        sql = sql & " and DtTime >= '" & Format(DtpFrom.Value, ModMain.SQLDateFormat) & " 00:00' and DtTime < '" & Format(DtpTo.Value.AddDays(1), ModMain.SQLDateFormat) & " 00:00'"
         Try
             ds = ExecuateQuery(sql)
             If ds.Tables.Count = 0 Then
