@@ -168,9 +168,12 @@ Public Class frmInstructions
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
             Exit Sub
         End Try
-        ' Tables 0 to 3 fill the fabric, trim, other and grey grids in that order. Each table has
-        ' its own Try, so a missing table leaves that grid as it was and the rest still load.
+        ' Tables 0 to 3 fill the fabric, trim, other and grey grids in that order. Each grid is
+        ' emptied first and each table has its own Try, so a missing table leaves that grid blank
+        ' and the rest still load.
         Try
+            grdFabDetails.MaxRows = 0
+            grdFabDetails.MaxRows = 14
             If Not dsTC.Tables(0).Rows.Count = 0 Then
                 ' The grid gets one row fewer than the table but never fewer than 14: 30 rows give
                 ' 29, 5 rows give 14.
@@ -191,6 +194,8 @@ Public Class frmInstructions
         Catch ex As Exception
         End Try
         Try
+            grdTrimDetails.MaxRows = 0
+            grdTrimDetails.MaxRows = 14
             If Not dsTC.Tables(1).Rows.Count = 0 Then
                 grdTrimDetails.MaxRows = Val(dsTC.Tables(1).Rows.Count - 1)
                 If grdTrimDetails.MaxRows < 14 Then grdTrimDetails.MaxRows = 14
@@ -208,6 +213,8 @@ Public Class frmInstructions
         Catch ex As Exception
         End Try
         Try
+            grdOtherDetails.MaxRows = 0
+            grdOtherDetails.MaxRows = 14
             If Not dsTC.Tables(2).Rows.Count = 0 Then
                 grdOtherDetails.MaxRows = Val(Val(dsTC.Tables(2).Rows.Count) - 1)
                 If grdOtherDetails.MaxRows < 14 Then grdOtherDetails.MaxRows = 14
@@ -225,6 +232,8 @@ Public Class frmInstructions
         Catch ex As Exception
         End Try
         Try
+            grdGreyDetails.MaxRows = 0
+            grdGreyDetails.MaxRows = 14
             If Not dsTC.Tables(3).Rows.Count = 0 Then
                 grdGreyDetails.MaxRows = Val(Val(dsTC.Tables(3).Rows.Count) - 1)
                 If grdGreyDetails.MaxRows < 14 Then grdGreyDetails.MaxRows = 14
@@ -439,6 +448,8 @@ Public Class frmInstructions
                         dr("IND") = Trim("GI")
                     ElseIf Me.Tag = "Local" Then
                         dr("IND") = Trim("GL")
+                    Else
+                        dr("IND") = Trim("GP")
                     End If
                     dr("INDType") = strIndType
                     intRetVal = intRetVal + 1
