@@ -462,6 +462,12 @@ Public Class frmLogin
         If ChkUserCode(Trim(txtUserCode.Text)) Then
             txtPassword.ReadOnly = False
             txtPassword.Focus()
+        Else
+            txtUserCode.Tag = ""
+            txtUserName.Text = ""
+            txtPassword.Tag = ""
+            blnSampleDept = False
+            BlnPatDept = False
         End If
     End Sub
     Public Sub AssignUserRights(ByVal m As frmMain)
@@ -495,7 +501,7 @@ Public Class frmLogin
         Application.DoEvents()
     End Sub
     Private Sub cboUnit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboUnit.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter And BtnLogin.Enabled = True Then
             Dim newEvent As New System.Windows.Forms.KeyEventArgs(Keys.F2)
             Call btnLogin_Click(sender, newEvent)
         End If
