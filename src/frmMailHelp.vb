@@ -156,6 +156,13 @@ Public Class frmMailHelp
         ElseIf (CmbColumns.SelectedIndex = 2) Then
             PopulateControls("", "", strText)
         End If
+        ' An exact search keeps only the rows whose searched column equals the text.
+        If (OptExactWith.Checked = True) AndAlso (CmbColumns.SelectedIndex >= 0) Then
+            For i As Integer = lstView.Items.Count - 1 To 0 Step -1
+                If (UCase(lstView.Items(i).SubItems(CmbColumns.SelectedIndex).Text) <> UCase(txtSrch.Text)) Then lstView.Items.RemoveAt(i)
+            Next
+            lblReturn.Text = lstView.Items.Count & " Record(s) Returned"
+        End If
     End Function
 
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
