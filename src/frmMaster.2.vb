@@ -108,6 +108,7 @@ Partial Public Class frmMaster
             strSql = WSMaster.rBuyerDet(Val(txtName.Tag)).OuterXml
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Text)
+            Exit Sub
         End Try
         MasterDS = GetDataSet(strSql, "")
         ' Only the first table is checked. An empty result resets the form through Init.
@@ -216,7 +217,6 @@ Partial Public Class frmMaster
         Else
             With MasterDS
                 With .Tables(0).Rows(0)
-                    MasterDS.WriteXml("C:\Output.Xml")
                     txtName.Text = Trim(.Item("AccName"))
                     txtName.Tag = Val(.Item("AccId"))
                     txtShortCode.Text = Trim(.Item("ShCode"))
