@@ -220,14 +220,17 @@ Partial Public Class frmMaster
             gblRetMsg = df.rCompanySave(GetXMLDoc(ds))
         Catch ex As Exception
             Me.Cursor = Windows.Forms.Cursors.Default
+            df.Dispose()
             MsgBox(ex.Message, MsgBoxStyle.OKOnly + MsgBoxStyle.Critical, Me.Text)
             Exit Sub
         End Try
 
-        ' These run whenever the company call returns without an exception, even when gblRetMsg
-        ' carries an error, and before that message is checked.
-        Call RSaveBankAssign()
-        Call RSaveRegAndVATDetails()
+        ' These run only when the company call returns without an exception and gblRetMsg is
+        ' empty, before the message is shown.
+        If Trim(gblRetMsg) = "" Then
+            Call RSaveBankAssign()
+            Call RSaveRegAndVATDetails()
+        End If
         Me.Cursor = Windows.Forms.Cursors.Default
 
 
@@ -240,6 +243,7 @@ Partial Public Class frmMaster
 
         Else
             MsgBox(gblRetMsg, MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, Me.Text)
+            df.Dispose()
             Exit Sub
         End If
 
@@ -364,7 +368,7 @@ Partial Public Class frmMaster
             With GridBankDetails
                 .Row = I
                 .Col = 1
-                If .CellTag() > 0 Then
+                If Val(.CellTag()) > 0 Then
                     cnt += 1
                     row = tbl.NewRow
                     ' For a Tag other than "C", "B" or "G", none of the three id columns is set
@@ -408,7 +412,7 @@ Partial Public Class frmMaster
                     .Row = J
 
                     .Col = 1
-                    If .CellTag() > 0 Then
+                    If Val(.CellTag()) > 0 Then
                         cntCountry = cntCountry + 1
                         row = tbl.NewRow
                         ' Every country row is tied to gblCompId as well as the buyer.
@@ -448,6 +452,7 @@ Partial Public Class frmMaster
         Else
             MsgBox(RetMsg, MsgBoxStyle.Information + MsgBoxStyle.OKOnly, Me.Text)
         End If
+        df.Dispose()
 
 
 

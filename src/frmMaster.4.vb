@@ -142,7 +142,7 @@ Partial Public Class frmMaster
                 .Col = 1
                 ' Only grid rows whose first cell carries a bank id in CellTag are sent. Slno
                 ' counts only those rows, so tags on grid rows 2 and 4 of 5 give Slno 1 and 2.
-                If .CellTag > 0 Then
+                If Val(.CellTag) > 0 Then
                     intGageSl = intGageSl + 1
                     dr = dtGage.NewRow()
                     ' The form tag decides which of the three owner columns gets the record id.
@@ -184,7 +184,7 @@ Partial Public Class frmMaster
             With grdCat
                 .Row = intRowS
                 .Col = 1
-                If .CellTag > 0 Then
+                If Val(.CellTag) > 0 Then
                     intGageSl = intGageSl + 1
                     dr = dtGage.NewRow()
                     ' Category rows are built only for general accounts. For company and buyer
@@ -293,7 +293,7 @@ Partial Public Class frmMaster
             With grdBank
                 .Row = intGridRow
                 .Col = 1
-                If .CellTag > 0 Then
+                If Val(.CellTag) > 0 Then
                     intRecordCount = intRecordCount + 1
 
 
