@@ -216,6 +216,7 @@ Partial Public Class frmMaster
             Me.Cursor = Cursors.Default
             objWovenLoom = Nothing
             MsgBox(Ex.Message, MsgBoxStyle.Critical, Me.Text)
+            Exit Sub
         End Try
 
 
