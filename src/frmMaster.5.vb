@@ -294,6 +294,8 @@ Partial Public Class frmMaster
                     ' The selected account type's caption is inserted into the header, after the
                     ' S.No cell.
                     StrHead &= "<align =  Center><Font Face  = Verdana  Size  =2>" & Trim(txtType.Text) & " </font>"
+                Else
+                    StrType = ""
                 End If
 
 
