@@ -306,7 +306,7 @@ Partial Public Class frmMaster
             Next
             ' Excludes countries already in the grid. For example, rows tagged 3 and 7 give " AND
             ' CountryId Not in (3,7)".
-            strCondition = " AND CountryId Not in (" & LCityID & ")"
+            strCondition = strCondition & " AND CountryId Not in (" & LCityID & ")"
           End If
         End With
 
@@ -387,14 +387,15 @@ Partial Public Class frmMaster
               .Col = 1
               .Row = LRow
               If LRow = 1 Then
-                LCityID = .CellTag
+                LCityID = Val(.CellTag)
               ElseIf LRow <> 1 Then
-                LCityID = LCityID & .CellTag & ","
+                LCityID = LCityID & "," & Val(.CellTag)
               ElseIf LRow = GridDetails.MaxRows Then
                 LCityID = LCityID & .CellTag & ","
                 LCityID = Strings.Left(LCityID, -1)
               End If
             Next
+            strCondition = " AND CatId Not in (" & LCityID & ")"
 
           End If
         End With
