@@ -47,11 +47,15 @@ Partial Public Class frmMaster
                             " on(G.AccId=B.BankId And B.CompanyId=" & Val(txtName.Tag) & ")" & _
                             " Where 1=1 And B.CompanyId=" & Val(txtName.Tag) & " " & WhereClause
         ElseIf Me.Tag = "G" Then
-            ListQrystring = "select Distinct AccId,AccName,ShCode,Isnull(B.BankId,0) as BankId from tblGenmst G " & _
+            ListQrystring = "select Distinct AccId,AccName,ShCode,Isnull(B.BankId,0) as BankId " & _
+                            ",Isnull(BAccNo,'') as BAccNo ,isnull(BSwiftCode,'') as BSwiftCode, isnull(BUSDIBANCode,'') as BUSDIBANCode" & _
+                            ",isnull(BEUROIBANCode,'') as BEUROIBANCode, isnull(BGBPIBANCode,'') as BGBPIBANCode, isnull(SortCode,'') as SortCode from tblGenmst G " & _
                             "Left Outer join tblBankAssignDtl B on(G.AccId=B.BankId And B.GENID=" & Val(txtName.Tag) & _
                             ") Where 1=1 " & WhereClause
         Else
             ListQrystring = " select Distinct AccId,AccName,ShCode,Isnull(B.BankId,0) as BankId " & _
+                            ",Isnull(BAccNo,'') as BAccNo ,isnull(BSwiftCode,'') as BSwiftCode, isnull(BUSDIBANCode,'') as BUSDIBANCode" & _
+                            ",isnull(BEUROIBANCode,'') as BEUROIBANCode, isnull(BGBPIBANCode,'') as BGBPIBANCode, isnull(SortCode,'') as SortCode " & _
                             "from tblGenmst G Left Outer join tblBankAssignDtl B  on(G.AccId=B.BankId And B.BuyerId=" & Val(txtName.Tag) & ")" & _
                              " Where 1=1 " & WhereClause
         End If
