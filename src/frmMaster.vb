@@ -485,6 +485,9 @@ Partial Public Class frmMaster
         ' one row, not only table 0.
         For iTblLp = 0 To dsHlp.Tables.Count - 1
             dsHlp.Tables(iTblLp).TableName = dsHlp.Tables(iTblLp).Rows(0)(0)
+        Next
+        For iTblLp = 0 To dsHlp.Tables.Count - 1
+            dsHlp.Tables(iTblLp).TableName = dsHlp.Tables(iTblLp).Rows(0)(0)
             ' If any table is named AlreadyExists, no fields are filled on any pass, and toolbar
             ' button 2 is hidden on that table's pass.
             If dsHlp.Tables.Contains("AlreadyExists") Then
