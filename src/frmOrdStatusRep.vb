@@ -143,7 +143,7 @@ Public Class frmOrdStatusRep
             txtBuyer.Text = Trim(Ipono.Buyer(0))
             txtBuyer.Tag = Val(Ipono.BuyerID(0))
         End If
-        txtIpoNo.Text = Val(Ipono.Ipono(0))
+        txtIpoNo.Text = Trim(Ipono.Ipono(0))
         txtIpoNo.Tag = QuoteSqlText(Trim(Ipono.Ipono(0)))
         For lintloop = 1 To UBound(Ipono.Ipono)
             txtIpoNo.Text = txtIpoNo.Text & "," & Trim(Ipono.Ipono(lintloop))
@@ -579,7 +579,7 @@ Public Class frmOrdStatusRep
         If chkdate.Checked = True Then
             StrCond = StrCond & " And O.ShipDT Between '" & DtToYMD(txtShipFrom.Text) & _
             "' and '" & DtToYMD(txtShipto.Text) & "'"
-        Else
+        End If
             If Val(txtCompany.Tag) <> 0 Then StrCond = StrCond & " And H.CompanyID=" & Val(txtCompany.Tag)
             If Val(txtBuyer.Tag) <> 0 Then StrCond = StrCond & " and H.BuyerID=" & Val(txtBuyer.Tag)
             If Val(txtSeason.Tag) <> 0 Then StrCond = StrCond & " and O.SeasonID = " & Val(txtSeason.Tag)
@@ -630,7 +630,6 @@ Public Class frmOrdStatusRep
                     StrCond = StrCond & " and V.NextInDt='" & DtToYMD(txtIndDt.Text) & "'"
                 End If
             End If
-        End If
         Return StrCond
     End Function
 
