@@ -134,7 +134,7 @@ Partial Public Class FrmOrderSheet
                             chng1(3) = False
                         End If
 
-                        If strprv(4) <> Val(ds1.Tables(1).Rows(i1).Item("Rate")).ToString Then
+                        If strprv(4) <> ds1.Tables(1).Rows(i1).Item("Rate").ToString Then
                             chng1(4) = True
                         Else
                             chng1(4) = False
