@@ -158,6 +158,7 @@ Partial Public Class frmOthPurchase
         ' Ena_Det also sets txtVendor, so whichever of these calls runs last decides whether the
         ' vendor box is enabled.
         Ena_Det(False)
+        txtVendor.Enabled = True
         ' Button 8 starts hidden, so no shortcut reaches it until it is shown again.
         tbrGeneral.Buttons(8).Visible = False
         MaxCount = 1
@@ -324,8 +325,8 @@ Partial Public Class frmOthPurchase
                         Exit Function
                     End If
 
-                    .Col = 3
-                    If Val(.Text) = 1 Then
+                    .Col = 2
+                    If Val(.Text) = 0 Then
                         MsgBox("Please select the Item Description  ", MsgBoxStyle.Critical, Me.Text)
                         .SetActiveCell(3, Row)
                         .Focus()
