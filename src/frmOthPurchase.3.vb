@@ -387,7 +387,10 @@ Partial Public Class frmOthPurchase
 
         ' The file is written before the service call, so it holds the payload even when the save
         ' fails.
-        ds.WriteXml("C:\Spl.Xml")
+        Try
+            ds.WriteXml("C:\Spl.Xml")
+        Catch ex As UnauthorizedAccessException
+        End Try
 
         wx = New WovenServ.WovenService
 

@@ -286,7 +286,10 @@ Partial Public Class frmTrimGenPurchase
         End With
 
         mDs.Tables.Add(tblDetails)
-        mDs.WriteXml("C:\Spl.Xml")
+        Try
+            mDs.WriteXml("C:\Spl.Xml")
+        Catch ex As UnauthorizedAccessException
+        End Try
         WovenServ = New WovenServ.WovenService
         ' -1 makes the service call wait with no time limit. The form stays blocked under the wait
         ' cursor until the service answers.

@@ -184,7 +184,10 @@ Private Sub Save()
 
     ds.Tables.Add(dtDtl)
 
-    ds.WriteXml("C:/TRecDs.Xml")
+    Try
+        ds.WriteXml("C:/TRecDs.Xml")
+    Catch ex As UnauthorizedAccessException
+    End Try
 
     wsv = New WovenServ.WovenService
     Try

@@ -108,7 +108,10 @@ Public Class frmUserRights
         Dim WovenServ As New WovenService
         Dim XD As New System.Xml.XmlDocument
         XD.LoadXml(DS.GetXml)
-        DS.WriteXml("C:\temp1.xml")
+        Try
+            DS.WriteXml("C:\temp1.xml")
+        Catch ex As UnauthorizedAccessException
+        End Try
         Try
             ' Failures are shown here and not rethrown, so btnSave_Click carries on either way.
             WovenServ.sSaveUserRights(XD)
