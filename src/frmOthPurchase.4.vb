@@ -199,7 +199,7 @@ Partial Public Class frmOthPurchase
         PurUnitHelp()
     End Sub
     Private Sub cboSource_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSource.MouseLeave
-        If cboSource.Text = Trim("Local") Then
+        If cboSource.Text <> Trim("Local") Then
             If txtCurr.Enabled Then txtCurr.Focus()
         Else
             txtCurr.Text = Trim("INR")
