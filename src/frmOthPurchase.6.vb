@@ -304,6 +304,7 @@ Partial Public Class frmOthPurchase
                     dsPoTax = GetDataSet(strSqlQry)
                 Catch ex As Exception
                     Form.ActiveForm.Cursor = Cursors.Default
+                    sw.Close()
                     MsgBox(ex.Message, MsgBoxStyle.Critical, Form.ActiveForm.Text)
                     Exit Sub
                 End Try
@@ -399,10 +400,10 @@ Partial Public Class frmOthPurchase
                 strBody = strBody & "<TABLE border=0 cellspacing = 0 height =5 width=675 bordercolordark=white bordercolorlight=gray>"
                 Try
                     'Prepared by 
-                    If DS.Tables(4).Rows.Count > 0 Then
-                        strBody = strBody & "<TR><TD Colspan=2 Align=Left><Font Face=Verdana size=1 Color=Black>Prepared by   : " & Trim(DS.Tables(4).Rows(0).Item("UserName")) & "</FONT> </TD>"
-                        If DS.Tables(4).Rows.Count > 1 Then
-                            strBody = strBody & "<TD Align=Right><Font Face=Verdana size=1 Color=Black>Approved by   : " & Trim(DS.Tables(4).Rows(1).Item("UserName")) & "</FONT> </TD></TR>"
+                    If DsRpt.Tables(4).Rows.Count > 0 Then
+                        strBody = strBody & "<TR><TD Colspan=2 Align=Left><Font Face=Verdana size=1 Color=Black>Prepared by   : " & Trim(DsRpt.Tables(4).Rows(0).Item("UserName")) & "</FONT> </TD>"
+                        If DsRpt.Tables(4).Rows.Count > 1 Then
+                            strBody = strBody & "<TD Align=Right><Font Face=Verdana size=1 Color=Black>Approved by   : " & Trim(DsRpt.Tables(4).Rows(1).Item("UserName")) & "</FONT> </TD></TR>"
                         Else
                             strBody = strBody & "<TD Align=Right><Font Face=Verdana size=1 Color=Black>Approved by   : &nbsp;</FONT> </TD></TR>"
                         End If
@@ -433,6 +434,7 @@ Partial Public Class frmOthPurchase
             objReport.Show()
 
         Catch ex As Exception
+            If sw IsNot Nothing Then sw.Close()
             Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
             Exit Sub
