@@ -90,13 +90,20 @@ Partial Public Class frmOthPurchase
                 .Text = Trim(Tax.TaxName)
                 .Col = 4
                 .Text = Trim(Tax.taxPer)
-                ' The sub tax and surcharge cells are written only for sub-type "Y". Otherwise the
-                ' earlier values in columns 6 and 7 stay and still count in the recalculation.
+                ' The sub tax and surcharge cells are written only for sub-type "Y". Otherwise
+                ' columns 6 to 8 are cleared so no earlier surcharge counts in the recalculation.
                 If Tax.SubType = "Y" Then
                     .Col = 6
                     .Text = Trim(Tax.SubTaxName)
                     .Col = 7
                     .Text = Trim(Tax.SurCharge)
+                Else
+                    .Col = 6
+                    .Text = ""
+                    .Col = 7
+                    .Text = ""
+                    .Col = 8
+                    .Text = ""
                 End If
                 Call Calculate_TaxTotal()
             End If
@@ -146,12 +153,27 @@ Partial Public Class frmOthPurchase
                 ' A non-zero column 1 marks the row as selected. Unselected rows add nothing to
                 ' any total.
                 If Val(.Value) <> 0 Then ' selected 
+                    .Col = 4
+                    dblTaxPer = Val(.Text)
                     .Col = 2
                     If LCase(Trim(.Text)) = "discount" Then
                         .Col = 5
+                        If dblTaxPer <> 0.0 Then .Text = GetNumber((Val(ldblNewAmt) * Val(dblTaxPer)) / 100, 3)
                         ldblDiscount = ldblDiscount + Val(.Text)
-                    ElseIf LCase(Trim(.Text)) = "excise" Then
+                    End If
+                End If
+            Next
+
+            For lngCtr = 1 To .MaxRows
+                .Row = lngCtr
+                .Col = 1
+                If Val(.Value) <> 0 Then ' selected 
+                    .Col = 4
+                    dblTaxPer = Val(.Text)
+                    .Col = 2
+                    If LCase(Trim(.Text)) = "excise" Then
                         .Col = 5
+                        If dblTaxPer <> 0.0 Then .Text = GetNumber((Val(ldblNewAmt - ldblDiscount) * Val(dblTaxPer)) / 100, 3)
                         dblExcise = dblExcise + Val(.Text)
                     End If
                 End If
@@ -434,7 +456,7 @@ Partial Public Class frmOthPurchase
     Private Sub RdBtnDOS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RdBtnDOS.CheckedChanged
         ' Top margin and pre-printed apply only to DOS printing.
         If RdBtnDOS.Checked = True Then
-            TxtTopMargin.Enabled = True
+            TxtTopMargin.Enabled = Not ChkPrePrinted.Checked
             ChkPrePrinted.Enabled = True
             TxtTopMargin.Focus()
         End If
