@@ -728,7 +728,7 @@ Public Class frmOthReceipt
                 Next I
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
 
 
@@ -789,9 +789,9 @@ Public Class frmOthReceipt
         objhdr("RecNo") = Val(txtGrNo.Tag)
         objhdr("PONO") = Val(txtPoNo.Tag)
 
-        If IsDate(txtGrDt.Text) = True Then
+        If OpType = "New" And IsDate(txtGrDt.Text) = True Then
             ' The PO date must not be later than the receipt date. This check sits outside
-            ' Valid_ToSave, so it also runs before a delete is sent.
+            ' Valid_ToSave and runs only for new receipts, where the PO lookup sets the PO date.
             If CDate(DateTimePickerPoDt.Text) > CDate(txtGrDt.Text) Then
                 MsgBox("Receipt Order Dt. Should be Less than PO Date", MsgBoxStyle.Critical, Me.Text)
                 txtGrDt.Focus()
@@ -894,14 +894,14 @@ Public Class frmOthReceipt
 
         objOthRecSave.Dispose()
         Me.Cursor = Cursors.Default
-        ' The returned value is stored before it is checked. Print and DispPO read txtGrNo.Tag, so
-        ' the slip printed after saving refers to the receipt just saved.
-        txtGrNo.Tag = StrResult
+        ' The returned value is stored once it is a numeric non-zero result. Print and DispPO read
+        ' txtGrNo.Tag, so the slip printed after saving refers to the receipt just saved.
         If IntType = 1 Then
         End If
         ' A numeric non-zero result means success. Non-numeric text is shown as an error and the
         ' form keeps its data. An empty result falls through to Init without a message.
         If Val(StrResult) <> 0 Then
+            txtGrNo.Tag = StrResult
             Me.Cursor = Cursors.Default
 
             If OpType <> "Delete" Then
