@@ -298,6 +298,7 @@ Public Class frmPPMsheet
         txtIpoNo.Text = ""
         txtWoNo.Text = ""
         txtFactory.Text = ""
+        txtFactory.Tag = 0
         rtfRemarks1.Text = ""
         rtfRemarks2.Text = ""
         txtOrderNo.Tag = 0
@@ -429,10 +430,12 @@ Public Class frmPPMsheet
             txtrepipono.Text = ""
             txtrepipono.Tag = 0
             txtOrderNo.Text = ""
+            txtOrderNo.Tag = 0
             txtStyle.Text = ""
             txtGarment.Text = ""
             txtOrdQty.Text = ""
             txtBuyer.Text = ""
+            txtBuyer.Tag = 0
             dtpShipDt.Text = Today.ToShortDateString
             rtfRemarks1.Text = ""
             rtfRemarks2.Text = ""
@@ -448,6 +451,7 @@ Public Class frmPPMsheet
             txtWoNo.Tag = 0
             dtpWoDate.Text = Today.ToShortDateString
             txtFactory.Text = ""
+            txtFactory.Tag = 0
             dtpDelvDt.Text = Today.ToShortDateString
         End If
     End Sub
@@ -468,19 +472,19 @@ Public Class frmPPMsheet
                     BlockGrid(grddetails, False)
 
                 Case "Delete"
-                    OpType = "Delete"
                     If MsgBox("Are you sure to delete this record?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
+                    OpType = "Delete"
                     ' Delete goes through Save with OpType "Delete". Save skips validation in that
                     ' mode but still sends the current header and grid.
                     If Not Save() Then Exit Sub
                     Call InIt()
 
                 Case "Mode"
-                    OpType = "Mode"
                     If MsgBox("Do you want to cancel?", MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then
                         txtBuyer.Focus()
                         Exit Sub
                     End If
+                    OpType = "Mode"
                     BlockGrid(grddetails, False)
                     Call InIt()
 
@@ -681,8 +685,8 @@ Public Class frmPPMsheet
         dt1 = CreateHEADERTable()
         LoadUserHeaderValues(dt1)
         ds1.Tables.Add(dt1)
-        ds.WriteXml("c:\tblppmtran.xml")
-        ds1.WriteXml("c:\tblppmmst.xml")
+        ds.WriteXml(Application.LocalUserAppDataPath & "\tblppmtran.xml")
+        ds1.WriteXml(Application.LocalUserAppDataPath & "\tblppmmst.xml")
         '--creating 4 WovenService SQL parameters.
         Try
             Dim PmHead As New WovenServ.SqlParameter
@@ -797,11 +801,13 @@ Public Class frmPPMsheet
         FileAttribute.Normal)) Then Kill(Application.CommonAppDataPath & _
         "\Report.html")
 
+        Dim Fs As System.IO.FileStream = Nothing
+        Dim Sw As System.IO.StreamWriter = Nothing
         Try
-            Dim Fs As New System.IO.FileStream(Application.CommonAppDataPath & _
+            Fs = New System.IO.FileStream(Application.CommonAppDataPath & _
             "\Report.html", System.IO.FileMode.Create)
 
-            Dim Sw As New System.IO.StreamWriter(Fs)
+            Sw = New System.IO.StreamWriter(Fs)
 
             strFont = "<Font Face=Verdana size = 2>"
 
@@ -889,6 +895,9 @@ Public Class frmPPMsheet
             BrowserForm.Show()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
+        Finally
+            If Sw IsNot Nothing Then Sw.Close()
+            If Fs IsNot Nothing Then Fs.Close()
         End Try
 
     End Sub
@@ -922,10 +931,12 @@ Public Class frmPPMsheet
         Dim strPageNo As String
         Dim CountDr As DataRow
 
-        ' Total pages = Ceiling((items - 1) / 26). For example, 30 items give Ceiling(29 / 26) =
-        ' 2.
+        ' Total pages = Ceiling(items / 25), at least 1, plus one when the remarks move to a new
+        ' page after more than 17 items on the last one. For example, 30 items give 2.
+        Dim TotPages As Integer = Math.Max(1, CInt(Math.Ceiling(HTMLDS.Tables(1).Rows.Count / 25)))
+        If HTMLDS.Tables(1).Rows.Count - (TotPages - 1) * 25 > 17 Then TotPages = TotPages + 1
         strPageNo = PageNo.ToString & " of " & _
-            Math.Ceiling((HTMLDS.Tables(1).Rows.Count - 1) / 26).ToString
+            TotPages.ToString
         strHtml = modCommon.HTMLPageHeader(-33, "PRE PRODUCTION MEETING", strPageNo)
 
         CountDr = HTMLDS.Tables(0).Rows(0)
