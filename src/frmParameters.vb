@@ -328,6 +328,7 @@ Public Class frmParameters
         tbic.Text = ""
         tbpic.Text = ""
         txtUOMForPcs.Text = ""
+        txtUOMForPcs.Tag = 0
         tbProdRatio.Text = ""
         TxtFabPoCode.Text = ""
         TxtTrimPoCode.Text = ""
@@ -586,9 +587,10 @@ Public Class frmParameters
     End Sub
 
     Private Sub tbProdRatio_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tbProdRatio.KeyPress
-        ' Digits, "-" and Backspace (code 8) pass through. Any other key is swallowed and becomes
-        ' a "-" at the end, so typing "50 70" gives "50-70".
+        ' Digits, "-" and Backspace (code 8) pass through. Enter (code 13) is swallowed with no
+        ' "-". Any other key is swallowed and becomes a "-" at the end, so typing "50 70" gives "50-70".
         If (e.KeyChar >= "0" And e.KeyChar <= "9") Or (e.KeyChar = "-") Or (AscW(e.KeyChar) = 8) Then Exit Sub
+        If AscW(e.KeyChar) = 13 Then e.Handled = True : Exit Sub
         e.Handled = True
         Me.tbProdRatio.Text = tbProdRatio.Text + "-"
         ' Moves the caret to the end, after the appended "-".
