@@ -177,7 +177,7 @@ Public Class frmPrintSetting
                 Select Case RepType
                     Case ReportType.DOS
                     Case ReportType.HTML
-                        Dim Obj As Printing.PrintDocument
+                        Dim Obj As New Printing.PrintDocument
                         Obj.DocumentName = Application.CommonAppDataPath & "\Report.html"
                         Obj.PrinterSettings.Copies = NoOfCopies
                         Obj.Print()
