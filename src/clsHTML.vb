@@ -269,10 +269,10 @@ Public Class clsHTML
                         strbul.Append("align = right")
                 End Select
                 'Inserts a space at the column width when the value is longer than the width
-                If ColProp(j).Width >= dtbl.Rows(i).Item(dtbl.Columns(j).ColumnName).Length Then
-                    Rmarks = dtbl.Rows(i).Item(dtbl.Columns(j).ColumnName)
+                If ColProp(j).Width >= dtbl.Rows(i).Item(dtbl.Columns(j).ColumnName).ToString.Length Then
+                    Rmarks = dtbl.Rows(i).Item(dtbl.Columns(j).ColumnName).ToString
                 Else
-                    Rmarks = dtbl.Rows(i).Item(dtbl.Columns(j).ColumnName).Insert(ColProp(j).Width, " ")
+                    Rmarks = dtbl.Rows(i).Item(dtbl.Columns(j).ColumnName).ToString.Insert(ColProp(j).Width, " ")
                 End If
                 Rmarks = System.Net.WebUtility.HtmlEncode(Rmarks)
                 If dtbl.Columns(j).ColumnName = SerlNo1 Then
@@ -348,6 +348,8 @@ Public Class clsHTML
                             Next
                             strbul.Append("><b>" & Format(Val(total(j)), "#0." & Digit2) & " &nbsp;</td>")
                         End If
+                    Else
+                        strbul.Append("><b>" & total(j) & "&nbsp;</td>")
                     End If
                 Else
                     strbul.Append(">&nbsp;</td>")
