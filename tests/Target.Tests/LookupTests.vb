@@ -105,4 +105,18 @@ Public Class LookupTests
             Assert.False(picked.Ret)
         End Using
     End Sub
+
+    ' A buyer in no buyer group, picked by its name in the receipt's buyer help: it comes back
+    ' with a blank group and no error box.
+    <Fact>
+    Public Sub AReceiptBuyerWithNoGroupIsHandedBackWithoutAnError()
+        Server.Service().ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer, ShCode) values (6651, 'VEGA APPAREL', 'VA')")
+        Target.modCommon.gblUserDet.strBuyerIds = "(6651)"
+        Using boxes As New Dialogs()
+            Dim picked = New Target.clsGblSearch().BuyerHelpForReceipt("VEGA", True)
+            Assert.Empty(boxes.Seen)
+            Assert.True(picked.Ret)
+            Assert.Equal("VEGA APPAREL|6651|", picked.Buyer & "|" & picked.BuyerId & "|" & picked.BuyerGrp)
+        End Using
+    End Sub
 End Class
