@@ -176,6 +176,35 @@ Public Class SamplingTests
         Assert.NotEmpty(printed)
     End Sub
 
+    ' Dispatch: with a buyer chosen, the dispatch search offers that buyer's dispatches and the one
+    ' picked loads.
+    <Fact>
+    Public Sub TheDispatchSearchFindsTheChosenBuyersDispatch()
+        Dim id = SaveCutSlip("B11", 7005)("SCutSlipId")
+        Dim screen As New Target.frmDispatch
+        screen.Show()
+        Press(screen, "Add")
+        Find(screen, "txtCompany").Tag = 1
+        Find(screen, "txtDispatchTo").Tag = 71
+        Find(screen, "txtCutNo").Tag = id
+        Find(screen, "txtBuyer").Tag = 71
+        Dim grid = Find(screen, "grdGarmentDetails")
+        SetCell(grid, 1, 1, "1")
+        SetCell(grid, 1, 2, "7005", Rows("select SAssortDtlId from TblSample_CutSlipAssortDtl where SCutSlipId = " & id).Rows(0)(0))
+        SetCell(grid, 1, 5, "12")
+        SetCell(grid, 1, 6, "12")
+        SetCell(grid, 1, 7, "2")
+        Assert.Contains("Record Saved", Press(screen, "Save"))
+        screen.Close()
+        Dim saved = Rows("select max(DispatchNo) from tblSample_DispatchHdr where BuyerId = 71").Rows(0)(0).ToString
+        Dim search As New Target.frmDispatch
+        search.Show()
+        Find(search, "txtBuyer").Tag = 71
+        Run(search, "Retrieve")
+        Assert.Equal(saved, Find(search, "txtDispatchNo").Text)
+        search.Close()
+    End Sub
+
     ' Saves a cut slip of one fabric and one garment line (box, garment barcode) through the Cut
     ' Slip screen; gives its header as kept.
     Private Function SaveCutSlip(ByVal box As String, ByVal barcode As Integer) As DataRow
