@@ -205,6 +205,30 @@ Public Class SamplingTests
         search.Close()
     End Sub
 
+    ' Cut Slip: only ticked garment lines are saved, so a slip whose garment line is typed in but
+    ' not ticked is refused, not saved without garments.
+    <Fact>
+    Public Sub ACutSlipWithNoTickedGarmentLineIsRefused()
+        AddMasters()
+        Dim screen As New Target.frmCutSlips
+        screen.Show()
+        Press(screen, "Add")
+        screen.txtCompany.Tag = 1
+        screen.txtBuyer.Text = "NORDIC WEAR" : screen.txtBuyer.Tag = 71
+        screen.txtSampleType.Text = "FIT SAMPLE" : screen.txtSampleType.Tag = 72
+        screen.txtStyle.Text = "NW-100"
+        screen.txtGarDesc.Text = "SHIRT" : screen.txtGarDesc.Tag = 73
+        screen.txtBoxNo.Text = "B12"
+        SetCell(screen.grdFabDetails, 1, 1, "1")
+        SetCell(screen.grdFabDetails, 1, 2, "5001", "9")
+        SetCell(screen.GrdAssort, 1, 2, "NAVY")
+        SetCell(screen.GrdAssort, 1, 3, "M")
+        SetCell(screen.GrdAssort, 1, 4, "12")
+        Assert.Contains("Please Enter Atleas One Assort Details", Press(screen, "Save"))
+        screen.Close()
+        Assert.Equal(0, Rows("select * from tblSample_CutSlipHdr where BoxNo = 'B12'").Rows.Count)
+    End Sub
+
     ' Saves a cut slip of one fabric and one garment line (box, garment barcode) through the Cut
     ' Slip screen; gives its header as kept.
     Private Function SaveCutSlip(ByVal box As String, ByVal barcode As Integer) As DataRow
