@@ -879,6 +879,26 @@ Public Class OrdersTests
         Assert.Equal(0, Tables(Server.Service().AssortRet(orderId, "Record")).Tables.Count)
     End Sub
 
+    ' Assortment Details: a size inserted beside a size column is read-only in a ratio colour's Qty
+    ' row, as the other sizes there are.
+    <Fact>
+    Public Sub ASizeAddedBesideASizeIsReadOnlyInTheQtyRow()
+        Dim ipo = Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & NewOrder("ASR-3", 100))).Tables(0).Rows(0)(0)
+        Using f As New Target.frmAssortment, boxes As New Dialogs()
+            f.Show()
+            f.LoadOrders(CInt(ipo))
+            Member(f, "optRatio").Checked = True
+            Run(f, "btnColorAdd_Click", Nothing, EventArgs.Empty)
+            Dim grid = Member(f, "grdAssort")
+            grid.SetActiveCell(6, 3)
+            Run(f, "btnSizeAdd_Click", Nothing, EventArgs.Empty)
+            grid.Row = 3 : grid.Col = 2
+            Assert.Equal("RQ", grid.Text)
+            grid.Col = 7
+            Assert.Equal(5, CInt(grid.CellType))
+        End Using
+    End Sub
+
     ' The Factory Order Sheet refuses more than the IPO's assortment holds for a colour and size.
     <Fact>
     Public Sub AFactoryOrderSheetBeyondTheAssortmentIsRefused()
