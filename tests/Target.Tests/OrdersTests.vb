@@ -879,6 +879,28 @@ Public Class OrdersTests
         Assert.Equal(0, Tables(Server.Service().AssortRet(orderId, "Record")).Tables.Count)
     End Sub
 
+    ' Assortment Details: once a fabric spec is raised against the order line, a size heading clicked
+    ' and F2 open no size lookup, and the size stays.
+    <Fact>
+    Public Sub ASpecifiedOrdersSizesAreNotChangedThroughTheSizeLookup()
+        Dim orderId = NewOrder("ASR-4", 100)
+        Server.Service().ExecuteQuery("insert into tblSizeMst (SizeId, Sizes, SizeSlNo) values (741, 'XL', 741); update tblOrderDtl set Assorted = 'Y', FabSpec = 'Y' where OrderId = " & orderId &
+                                      "; insert into tblAssortHdr (AssortId, OrderId, Color, ColorSlNo, Qty, OrderQty, Allow, AssortType, Rate, ColorId) values (741, " & orderId & ", 'RED', 1, 100, 100, 0, 'S', 2.5, 71)" &
+                                      "; insert into tblAssortDtl (AssortId, OrderId, Color, ColorSlNo, Qty, OrderQty, ASize, SizeSlNo, Ratio, ColorId, SizeId) values (741, " & orderId & ", 'RED', 1, 100, 100, 'S', 1, 0, 71, 11)")
+        Using f As New Target.frmAssortment, boxes As New Dialogs()
+            f.Show()
+            ' As the order lookup fills it from the order line.
+            f.GetType().GetField("StrFabSpec", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, "Y")
+            Run(f, "ReterivalIPo", orderId)
+            Click(f, "Edit")
+            Dim grid = Member(f, "grdAssort")
+            Run(f, "grdAssort_ClickEvent", grid, New AxFPSpread._DSpreadEvents_ClickEvent(6, 0))
+            Run(f, "grdAssort_KeyDownEvent", grid, New AxFPSpread._DSpreadEvents_KeyDownEvent(Keys.F2, 0))
+            grid.Row = 0 : grid.Col = 6
+            Assert.Equal("S", grid.Text)
+        End Using
+    End Sub
+
     ' Assortment Details: a size inserted beside a size column is read-only in a ratio colour's Qty
     ' row, as the other sizes there are.
     <Fact>
