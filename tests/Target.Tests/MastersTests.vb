@@ -557,4 +557,46 @@ Public Class MastersTests
         Dim found = Server.Service().ReturnDatasetFromQuery(sql).Tables(0)
         Assert.Equal("ADMIN", found.Rows(0)("UserCode"))
     End Sub
+    ' A new fabric is stored active, as Add ticks its box, so the lookups of active fabrics list it.
+    <Fact>
+    Public Sub ANewFabricIsSavedActive()
+        Dim form = Opened(Of Target.frmFabricMst)()
+        Click(form, "Add")
+        For Each name In {"txtFabricType", "txtContent", "txtUOM"}
+            Field(form, name).Tag = 1
+        Next
+        Click(form, "Save")
+        Dim active = Rows("select Active from tblFabricMst").Rows(0)(0)
+        ' ASecondFabricInTheSameModeIsAnotherRecord counts the fabrics its screen saves.
+        Server.Service().ExecuteQuery("delete from tblFabricMst")
+        Assert.Equal("Y", active)
+    End Sub
+    ' A count found by search, then edited and saved, keeps its count and its reed and pick once.
+    <Fact>
+    Public Sub ACountFoundBySearchIsSavedAgainUnchanged()
+        Dim form = Searched(Of Target.frmCommonMst)("Count Construction", "insert into tblCountMst (CountId, Counts, CntCns, Reed, Pick) values (57, '40x40', '40x40 R132 P72', '132', '72')")
+        Click(form, "Edit")
+        Click(form, "Save")
+        Assert.Equal("40x40|40x40 R132 P72", String.Join("|", Rows("select Counts, CntCns from tblCountMst where CountId = 57").Rows(0).ItemArray))
+    End Sub
+    ' A garment searched after one with more parts and measurements shows only its own.
+    <Fact>
+    Public Sub AGarmentSearchedAfterALargerOneShowsOnlyItsOwnComponents()
+        Server.Service().ExecuteQuery("insert into tblComponentMst (ComponentId, Component, CType) values (61, 'COLLAR', 'C'), (62, 'CUFF', 'C'), (63, 'CHEST', 'M'), (64, 'LENGTH', 'M')")
+        Server.Service().ExecuteQuery("insert into tblGarmentMst (GarmentId, Garment, Type, DivId) values (65, 'DRESS SHIRT', 'K', 1), (66, 'VEST', 'K', 1)")
+        Server.Service().ExecuteQuery("insert into tblGarCompMst (GarmentId, ComponentId, Slno) values (65, 61, 1), (65, 62, 2), (65, 63, 3), (65, 64, 4), (66, 61, 1), (66, 63, 2)")
+        Dim form = Opened(Of Target.frmGarmentMst)()
+        Field(form, "txtGarment").Text = "DRESS"
+        Click(form, "Help")
+        Field(form, "txtGarment").Text = "VEST"
+        Click(form, "Help")
+        Dim shown = {"grdDetails", "grddetails1"}.Select(Function(name)
+                                                             Dim grid = CType(Field(form, name), AxFPSpread.AxvaSpread)
+                                                             Return String.Join(",", Enumerable.Range(1, grid.MaxRows).Select(Function(r)
+                                                                                                                                 grid.Row = r : grid.Col = 1
+                                                                                                                                 Return grid.Text
+                                                                                                                             End Function))
+                                                         End Function)
+        Assert.Equal("COLLAR,|CHEST,", String.Join("|", shown))
+    End Sub
 End Class
