@@ -213,7 +213,8 @@ Public Class CriticalPathTests
     End Sub
 
     ' The user loads the orders that have a critical path, opens one (its pending task 25 days off),
-    ' ticks the task done with its date, updates, and adds a work-in-progress note to it.
+    ' ticks the task done with its date, three days late (Days -3, as an overdue task shows), updates,
+    ' and adds a work-in-progress note to it.
     <Fact>
     Public Sub ATaskIsMarkedDoneAndGetsANoteInTheUpdateScreen()
         Sql("insert into tblTrackMst (TrackId, TrackName) values (301, 'Cutting')")
@@ -240,7 +241,7 @@ Public Class CriticalPathTests
         GridEvent(f, "grdTask_Change", 8, 1)
         tasks.Col = 9 : tasks.Text = "Cut in two lots"
         GridEvent(f, "grdTask_Change", 9, 1)
-        Assert.Equal("3", Cell(tasks, 1, 7))
+        Assert.Equal("-3", Cell(tasks, 1, 7))
         Answering(Sub() Run(f, "btnUpdate_Click", f, EventArgs.Empty))
         Assert.Equal("Y|" & planned.AddDays(3).ToString("yyyy-MM-dd") & "|Cut in two lots", Rows("select Status || '|' || ActualDt || '|' || Remarks from tblCPuserdtl where TANo = 501").Rows(0)(0))
 
