@@ -560,6 +560,23 @@ Public Class CostingTests
         main.Close()
     End Sub
 
+    ' M I S › Costing Status › View, a style typed in rather than picked from its lookup: its costing is listed.
+    <Fact>
+    Public Sub TheCostingStatusListsAStyleTypedIn()
+        SaveCosting("precost", "ST-917").Close()
+        Dim main As New Form With {.IsMdiContainer = True}
+        main.Show()
+        Dim f As New Target.frmCostingStatus With {.Tag = "C", .MdiParent = main}
+        f.Show()
+        Find(Of TextBox)(f, "txtstyle").Text = "ST-917"
+        Using boxes As New Dialogs()
+            Find(Of Button)(f, "cmdWindows").PerformClick()
+            Assert.Empty(boxes.Seen)
+        End Using
+        Assert.Equal(1, CType(f.Controls.Find("GrdDetails", True)(0), Object).MaxRows)
+        main.Close()
+    End Sub
+
     ' M I S › Costing Status, "With Ammend.", View: a costing approved on group 1, with a fabric in
     ' group 2 too, amended twice in Pre Costing with a new fabric rate each time, shows under Amend-1
     ' and Amend-2 the factory and buyer prices it had before each amendment, and a costing never
