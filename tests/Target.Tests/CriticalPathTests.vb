@@ -340,6 +340,19 @@ Public Class CriticalPathTests
         f.Close()
     End Sub
 
+    ' The critical path status's Template help, with a template group entered, lists that group's templates.
+    <Fact>
+    Public Sub TheTemplateHelpListsTheTemplatesOfTheGroupEntered()
+        Sql("insert into tblTrackAssign (TrackID, Slno, Type, Days, DependID, TemplateGroup) values (401, 1, 'T61', 10, 0, 'Denim')")
+        Sql("insert into tblCPhdr (TANo, Type, CompanyID, BuyerID, Ipono, Style, Template_Type) values (611, 'B', 1, 1, 9211, 'ST-21', 'T61')")
+        Dim f As New Target.frmCriticalPathrRPTs With {.Tag = "TRACKSTATUS"}
+        f.Show()
+        Ctl(Of TextBox)(f, "txtTAGroup").Text = "Denim"
+        PickingFirst(Sub() f.TrackTemplateRetrive())
+        Assert.Equal("T61", Ctl(Of TextBox)(f, "TxtTATemplate").Text)
+        f.Close()
+    End Sub
+
     ' The delivery schedule on the calendar loads the open bulk orders with their ship dates, and
     ' the holidays, from its own queries, and lays the month out in weeks of seven days.
     <Fact>
