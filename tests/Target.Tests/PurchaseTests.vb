@@ -124,6 +124,18 @@ Public Class PurchaseTests
         Assert.Equal("601|PACKING TAPE|10|25.0000", Cells(Member(f, "grdDetails"), 1, 2, 3, 5, 8))
         f.Close()
     End Sub
+    ' An imported order keeps the currency picked for it when the mouse leaves the source box.
+    <Fact>
+    Public Sub AnImportedOtherPurchaseKeepsItsCurrency()
+        Dim f As New frmOthPurchase
+        f.Show()
+        Click(f, "Add")
+        Member(f, "cboSource").Text = "Imported"
+        Member(f, "txtCurr").Text = "USD"
+        Invoke(f, "cboSource_MouseLeave", Member(f, "cboSource"), EventArgs.Empty)
+        Assert.Equal("USD", Member(f, "txtCurr").Text)
+        f.Close()
+    End Sub
     ' Print, Format2, of an approved order of two lines, one bought for IPO 903's trim
     ' specification: the report is handed the order, its lines, its supplier, where it goes, the
     ' IPO and style, the company's prefix and code and the user who prepared it.
