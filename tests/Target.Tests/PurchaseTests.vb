@@ -230,6 +230,31 @@ Public Class PurchaseTests
         Assert.Equal("10|4|6", Cells(Member(again, "grdDetails"), 1, 4, 5, 7))
         again.Close()
     End Sub
+    ' Edit of yesterday's receipt, opened as its number's lookup opens it (the PO date keeps the
+    ' picker's today), saves the changed quantity.
+    <Fact>
+    Public Sub AnOtherReceiptOfYesterdayIsEditedAndSaved()
+        Dim poNo = NewOrder()
+        Dim recNo = CLng(Run("select ifnull(max(RecNo), 0) + 1 from tblTrimRecHdr").Rows(0)(0))
+        Run("insert into tblTrimRecHdr (RecNo, RecSNo, PONo, RecDt, DCNO, DCDt, RecType) values (" & recNo & ", " & recNo & ", " & poNo & ", date('now', '-1 day'), 'DC-8', date('now', '-1 day'), 'O')")
+        Run("insert into tblTrimRecDtl (RecNo, RecSLNO, PONo, POSLNo, TrimID, RecQty, Unit) values (" & recNo & ", 1, " & poNo & ", 1, 601, 3, 'NOS')")
+        Dim f As New frmOthReceipt
+        f.Show()
+        Click(f, "Edit")
+        Member(f, "txtVendor").Text = "SUPPLIER ONE" : Member(f, "txtVendor").Tag = 501
+        Member(f, "txtPoNo").Text = poNo : Member(f, "txtPoNo").Tag = poNo
+        Member(f, "txtGrNo").Text = recNo : Member(f, "txtGrNo").Tag = recNo
+        Member(f, "txtDcNo").Text = "DC-8"
+        Member(f, "txtGrDt").Value = Today.AddDays(-1) : Member(f, "txtDcDt").Value = Today.AddDays(-1)
+        Invoke(f, "RetrieveEdit", recNo)
+        Member(f, "grdDetails").SetText(6, 1, 5)
+        Using d As New Dialogs("OK", "Cancel")
+            Click(f, "Save")
+            Assert.Contains("Record Saved", String.Join("|", d.Seen))
+        End Using
+        f.Close()
+        Assert.Equal(5.0, CDbl(Run("select RecQty from tblTrimRecDtl where RecNo = " & recNo).Rows(0)(0)))
+    End Sub
     ' Other Issues (frmTrimGeneralIssues as the menu opens it): Add, Save takes the quantity out of
     ' stock, the saved issue shows again with the unit the item is issued in, Delete puts it back.
     <Fact>
