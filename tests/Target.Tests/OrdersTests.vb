@@ -992,6 +992,47 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    ' Buyer Order, the destination split of an order line: a quantity entered in a ticked row
+    ' gives the split's total, and closing the split names the ticked row's destination in the line.
+    <Fact>
+    Public Sub TheDestinationSplitTotalsItsTickedRowAndNamesItsDestination()
+        Using f As New Target.frmBuyerOrder, boxes As New Dialogs()
+            f.Show()
+            Dim dest = Member(f, "grddest")
+            dest.Row = 1 : dest.Col = 3 : dest.Text = "LONDON"
+            dest.Row = 2 : dest.Col = 1 : dest.Text = "1"
+            dest.Col = 3 : dest.Text = "PARIS"
+            dest.Col = 5 : dest.Text = "300"
+            Run(f, "grddest_Change", dest, New AxFPSpreadADO._DSpreadEvents_ChangeEvent(5, 2))
+            Assert.Equal("300", Member(f, "txtTotQty").Text)
+            Run(f, "CmdClose_Click", f, EventArgs.Empty)
+            Dim grid = Member(f, "fpDetail")
+            grid.Row = grid.ActiveRow : grid.Col = 12
+            Assert.Equal("PARIS (+)", Trim(grid.Text))
+        End Using
+    End Sub
+
+    ' Buyer Order > Process: a process typed in without a pick from the list (so with no id) and
+    ' kept with Back is shown, ticked, when the list is opened again.
+    <Fact>
+    Public Sub AProcessTypedInWithoutAPickShowsAgain()
+        Dim kept As DataTable
+        Using f As New Target.frmBuyerOrderNew(Nothing, "P")
+            f.Show()
+            Dim grid = Member(f, "grdDetailsProcess")
+            grid.Row = 1 : grid.Col = 1 : grid.Text = "1"
+            grid.Col = 2 : grid.Text = "HAND WASH"
+            Run(f, "Button1_Click", f, EventArgs.Empty)
+            kept = f.DTPrc
+        End Using
+        Using f As New Target.frmBuyerOrderNew(kept, "P"), boxes As New Dialogs()
+            f.Show()
+            Dim grid = Member(f, "grdDetailsProcess")
+            grid.Row = 1 : grid.Col = 2
+            Assert.Equal("HAND WASH", grid.Text)
+        End Using
+    End Sub
+
     ' A buyer order repeated from another (Repeat IPO: its lines still carry the OrderIds they were
     ' copied from) is saved as a new IPO with lines of its own; the first IPO keeps its line.
     <Fact>
