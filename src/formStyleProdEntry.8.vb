@@ -13,7 +13,15 @@ Partial Public Class formStyleProdEntry
         objDS = GetEditDS()
         If objDS.Tables.Count = 0 Then
             MsgBox("Records not Found.", MsgBoxStyle.Critical, Me.Text)
+            Exit Function
         End If
+        ' Tables arrive in pairs: a one-cell table whose first value names the table after it. The
+        ' last two tables are left unpaired and unnamed. With 12 tables, i runs 0, 2, 4, 6, 8, so
+        ' tables 1, 3, 5, 7 and 9 get names and tables 10 and 11 keep their defaults. This must
+        ' run before any lookup by name, such as "Size", "CurrUnit", "Worker" or "Issued".
+        For i As Integer = 0 To objDS.Tables.Count - 3 Step 2
+            objDS.Tables(i + 1).TableName = Trim(objDS.Tables(i).Rows(0).Item(0))
+        Next
         ' A short result carrying all three header tables is treated as having no sheet. The early
         ' exit leaves the function's return value False.
         If objDS.Tables.Count < 10 Then
@@ -26,14 +34,6 @@ Partial Public Class formStyleProdEntry
                 End If
             End If
         End If
-
-        ' Tables arrive in pairs: a one-cell table whose first value names the table after it. The
-        ' last two tables are left unpaired and unnamed. With 12 tables, i runs 0, 2, 4, 6, 8, so
-        ' tables 1, 3, 5, 7 and 9 get names and tables 10 and 11 keep their defaults. This must
-        ' run before any lookup by name, such as "Size", "CurrUnit", "Worker" or "Issued".
-        For i As Integer = 0 To objDS.Tables.Count - 3 Step 2
-            objDS.Tables(i + 1).TableName = Trim(objDS.Tables(i).Rows(0).Item(0))
-        Next
         ' The copy is taken after the tables are renamed, so ProductionDS keeps the names.
         Me.ProductionDS = objDS.Copy()
         LoadListNew(objDS)
@@ -181,9 +181,9 @@ Partial Public Class formStyleProdEntry
 
                         .Row = Rw + 3
                         .Col = ColSizes(col).SizeCol
-                        ' A negative balance is shown as 0 in the cell, but the raw value still
-                        ' goes into listTotAmt. For example, balances of 5 and -3 show as 5 and 0,
-                        ' and the total shows 2.
+                        ' A negative balance is shown as 0 in the cell, and listTotAmt adds the
+                        ' cells as shown. For example, balances of 5 and -3 show as 5 and 0, and
+                        ' the total shows 5.
                         If Val(Rows(0).Item("BalQty")) > 0 Then
                             .Text = Val(Rows(0).Item("BalQty"))
                         Else : .Text = 0
@@ -193,7 +193,7 @@ Partial Public Class formStyleProdEntry
                         .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
                         ListQty = ListQty + Val(Rows(0).Item("TotalQty"))
                         listTotClose = listTotClose + Val(Rows(0).Item("EnterQty"))
-                        listTotAmt = listTotAmt + Val(Rows(0).Item("BalQty"))
+                        listTotAmt = listTotAmt + Val(.Text)
                     Else
                         .Row = Rw + 1
                         .Col = ColSizes(col).SizeCol
@@ -227,8 +227,6 @@ Partial Public Class formStyleProdEntry
                 .ForeColor = Color.DarkGreen
 
                 .Col = COLADDTOTAL : .Row = Rw + 3
-                ' The total is clamped only after summing, so it can be smaller than the sum of
-                ' the visible cells.
                 If Val(listTotAmt) > 0 Then
                     .Text = Val(listTotAmt)
                 Else : .Text = 0
@@ -271,8 +269,8 @@ Partial Public Class formStyleProdEntry
                 .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
                 ' The colour check box is ticked when any size has an order quantity or when the
                 ' row already has an entered quantity.
+                .Col = 2 : .Row = Rw + 1
                 If Val(ListQty) > 0 Or Val(objDS.Tables(objDS.Tables.Count - 2).Rows(Ctr).Item("EnterQty")) > 0 Then
-                    .Col = 2 : .Row = Rw + 1
                     .Text = 1
                 Else : .Text = 0
                 End If

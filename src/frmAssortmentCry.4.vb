@@ -156,8 +156,7 @@ Partial Public Class frmAssortmentCry
                     ' A ratio entry spans two rows, the ratios and then the quantities below them,
                     ' so both are skipped together.
                     lngRow = lngRow + 2
-                End If
-                If strRowType = "S" Then
+                Else
                     lngRow = lngRow + 1
                 End If
             Loop
@@ -195,7 +194,7 @@ Partial Public Class frmAssortmentCry
                 If blnValid = True Then
                     MsgBox("Please Enter the Ratio ", MsgBoxStyle.Critical, Me.Text)
                     .Row = lngCurrentRow
-                    .Col = .MaxCols + 1
+                    .Col = 9
                     .Focus()
                     .Action = 0
                 Else

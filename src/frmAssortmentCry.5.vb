@@ -776,6 +776,12 @@ Partial Public Class frmAssortmentCry
                 ' reported after the delete has already run.
                 If OpType <> "New" Then
                     RetVal = bBC.CAssortDel(Val(txtIpoNo.Text), Val(txtIpoNo.Tag), Val(lblDest.Tag), Val(lblCountry.Tag))
+                    If Trim(RetVal) <> "" Then
+                        bBC = Nothing
+                        Me.Cursor = Cursors.Default
+                        MsgBox(RetVal, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, Me.Text)
+                        Exit Sub
+                    End If
                 End If
 
                 RetVal = bBC.bCAssortmentInsert(GetXMLDoc(DsSave))
@@ -818,7 +824,13 @@ Partial Public Class frmAssortmentCry
         bBC = New Target.WovenServ.WovenService()
         ' The service takes the IPO number first, in the same order Save uses for its own delete
         ' call.
-        StrRet = bBC.CAssortDel(lngIpono, lngOrderid, lngOrderSlno, lngConSlno)
+        Try
+            StrRet = bBC.CAssortDel(lngIpono, lngOrderid, lngOrderSlno, lngConSlno)
+        Catch Ex As Exception
+            bBC = Nothing
+            MsgBox(Ex.Message, MsgBoxStyle.Critical, Me.Text)
+            Exit Sub
+        End Try
         ' An empty reply means the delete succeeded. Otherwise the reply is shown and the form
         ' keeps its data.
         If Len(Trim(StrRet)) = 0 Then

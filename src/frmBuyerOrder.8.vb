@@ -61,12 +61,12 @@ Partial Public Class frmBuyerOrder
 
                         .Row = intRow
                         .Col = 7
-                        .Text = Trim(DestDt.Rows(I)!Remarks)
+                        .Text = Trim(DestDt.Rows(I)!Remarks & "")
                         .Col = 6
                         ' DelDt is stored with its first two 3-character parts swapped for
                         ' display, e.g. "25/12/2024" shows as "12/25/2024". Two-digit parts with
                         ' separators are assumed, or the pieces split wrongly.
-                        .Text = VB.Mid(DestDt.Rows(I)!DelDt, 4, 3) & VB.Mid(DestDt.Rows(I)!DelDt, 1, 3) & VB.Mid(DestDt.Rows(I)!DelDt, 7, 4)
+                        .Text = VB.Mid(DestDt.Rows(I)!DelDt & "", 4, 3) & VB.Mid(DestDt.Rows(I)!DelDt & "", 1, 3) & VB.Mid(DestDt.Rows(I)!DelDt & "", 7, 4)
                         intRow += 1
                     End If
                 Next I
@@ -142,6 +142,7 @@ Partial Public Class frmBuyerOrder
                 objRow!CountryID = Val(grddest.CellTag)
                 grddest.Col = 3
                 objRow!Dest = Trim(grddest.Text)
+                If intConSeq = 1 Then strDtVal = Trim(grddest.Text)
                 ' Anything other than "Y" in the destination CellTag is saved as "N".
                 objRow!Assorted = IIf(Trim(grddest.CellTag) = "Y", "Y", "N")
                 grddest.Col = 4
@@ -158,16 +159,13 @@ Partial Public Class frmBuyerOrder
                 blnAddToDefault = True
             End If
         Next
-        ' The order-line cell shows grid row 1's destination, plus " (+) " once any row is ticked.
-        ' For example "London (+) ". Row 1 is read even when it is not ticked.
+        ' The order-line cell shows the first ticked row's destination, plus " (+) " once any row
+        ' is ticked. For example "London (+) ".
         If blnAddToDefault = True Then
             strType = " (+) "
         Else
             strType = ""
         End If
-        grddest.Row = 1
-        grddest.Col = 3
-        strDtVal = Trim(grddest.Text)
         ' The summary goes to the active fpDetail row, not to intActInsertId. Call this while the
         ' row being split is still active.
         fpDetail.Row = fpDetail.ActiveRow
@@ -299,7 +297,7 @@ Partial Public Class frmBuyerOrder
                         .Col = COLDELDATE
                         ' Delivery date is the ship date minus the buyer's buffer days. A ship
                         ' date of 20 March with 5 buffer days gives 15 March. With no buyer picked
-                        ' the buffer is 0, so both dates match.
+                        ' the buffer is 10, as Clear and Add set it.
                         .Text = DateAdd(DateInterval.Day, -IntBufferDays, ldtShipDate)
                     End If
                 Case 12
@@ -367,7 +365,10 @@ Partial Public Class frmBuyerOrder
 #End Region
     Private Sub chkAmend_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkAmend.CheckedChanged
         If chkAmend.Checked = True Then
-            If MsgBox("Do You Want to Amend this Order?", VB.MsgBoxStyle.YesNo, Me.Text) = VB.MsgBoxResult.No Then Exit Sub
+            If MsgBox("Do You Want to Amend this Order?", VB.MsgBoxStyle.YesNo, Me.Text) = VB.MsgBoxResult.No Then
+                chkAmend.Checked = False
+                Exit Sub
+            End If
             LockCell(True)
             chkAmend.Text = "Yes"
             txtAmendReason.ReadOnly = False
@@ -404,7 +405,10 @@ Partial Public Class frmBuyerOrder
     Private Sub txtBuyer_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtBuyer.KeyUp
         ' Clearing the text also clears the id, so the order lookups stop filtering on a buyer
         ' that is no longer shown.
-        If Len(Trim(txtBuyer.Text)) = 0 Then txtBuyer.Tag = ""
+        If Len(Trim(txtBuyer.Text)) = 0 Then
+            txtBuyer.Tag = ""
+            IntBufferDays = 10
+        End If
     End Sub
 
     Private Sub txtBuyer_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBuyer.LostFocus
@@ -435,6 +439,7 @@ Partial Public Class frmBuyerOrder
         If Val(txtBuyer.Tag) <> 0 Then
             txtBuyer.Text = ""
             txtBuyer.Tag = ""
+            IntBufferDays = 10
         Else
             BuyerHelp()
         End If

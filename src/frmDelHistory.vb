@@ -29,20 +29,20 @@ Public Class frmDelHistory
         ' Without the date check this query has no date limit at all. LoadGrid instead falls back
         ' to the day in DtpTo.
         If ChkDtbet.Checked Then
-            ' The added times stretch the picked dates to whole days, so From 1 and To 3 covers
-            ' three days. If From is after To, Between matches nothing.
-            SQL = SQL & " and TranDate Between '" & Format(DtpFrom.Value, SQLDateFormat) & " 00:00' and '" & Format(DtpTo.Value, SQLDateFormat) & " 23:59'"
+            ' The range runs from 00:00 on From up to, not including, 00:00 on the day after To, so
+            ' From 1 and To 3 covers three whole days. If From is after To, it matches nothing.
+            SQL = SQL & " and TranDate >= '" & Format(DtpFrom.Value, SQLDateFormat) & " 00:00' and TranDate < '" & Format(DtpTo.Value.AddDays(1), SQLDateFormat) & " 00:00'"
         End If
 
         If Trim(Txtformname.Text) <> "" Then
             ' The filter uses the id the lookup put in Tag, not the typed text. The text only
             ' decides whether the filter applies. Quotes are doubled so the id stays one string
             ' literal.
-            SQL = SQL + (" and Hs.Form_ID = '" & Replace(Txtformname.Tag.Trim, "'", "''") & "'")
+            SQL = SQL + (" and Hs.Form_ID = '" & Replace(Trim(Convert.ToString(Txtformname.Tag)), "'", "''") & "'")
         End If
 
         If Trim(TxtUserName.Text) <> "" Then
-            SQL = SQL + (" and Hs.UserId = '" & Replace(TxtUserName.Tag.Trim, "'", "''") & "'")
+            SQL = SQL + (" and Hs.UserId = '" & Replace(Trim(Convert.ToString(TxtUserName.Tag)), "'", "''") & "'")
         End If
 
         SQL = SQL + " Order by TranDate desc "
@@ -79,9 +79,9 @@ Public Class frmDelHistory
                     .Text = rsAuditTrail.Tables(0).Rows(i)("TranDesc")
 
                     .Col = 5
-                    .Text = rsAuditTrail.Tables(0).Rows(i)("Remarks")
+                    .Text = rsAuditTrail.Tables(0).Rows(i)("Remarks").ToString()
                     .Col = 6
-                    .Text = rsAuditTrail.Tables(0).Rows(i)("Reason")
+                    .Text = rsAuditTrail.Tables(0).Rows(i)("Reason").ToString()
                 End With
             Next
         Catch ex As Exception
@@ -243,10 +243,10 @@ Public Class frmDelHistory
         SQL = "select HistoryId as TranNo,TranDate as DtTime,UserName,Form_Name as FormName,Transaction_Comments as TranDesc,Reason,TrackChanges as Remarks,'Y' as ReadFlag from tblHistory as HS,tblusermst as U,tblFormdtl as F where HS.UserId=U.UserId and F.Form_id=HS.Form_Id and Transaction_Type = 3 "
 
         If ChkDtbet.Checked Then
-            SQL = SQL & " and TranDate Between '" & Format(DtpFrom.Value, SQLDateFormat) & " 00:00' and '" & Format(DtpTo.Value, SQLDateFormat) & " 23:59'"
+            SQL = SQL & " and TranDate >= '" & Format(DtpFrom.Value, SQLDateFormat) & " 00:00' and TranDate < '" & Format(DtpTo.Value.AddDays(1), SQLDateFormat) & " 00:00'"
         Else
             ' With the date filter off, only the single day in DtpTo is shown.
-            SQL = SQL & " and TranDate Between '" & Format(DtpTo.Value, SQLDateFormat) & " 00:00' and '" & Format(DtpTo.Value, SQLDateFormat) & " 23:59'"
+            SQL = SQL & " and TranDate >= '" & Format(DtpTo.Value, SQLDateFormat) & " 00:00' and TranDate < '" & Format(DtpTo.Value.AddDays(1), SQLDateFormat) & " 00:00'"
         End If
 
         If Trim(Txtformname.Text) <> "" Then
@@ -285,9 +285,9 @@ Public Class frmDelHistory
                     .Text = rsAuditTrail.Tables(0).Rows(i)("TranDesc")
 
                     .Col = 5
-                    .Text = rsAuditTrail.Tables(0).Rows(i)("Remarks")
+                    .Text = rsAuditTrail.Tables(0).Rows(i)("Remarks").ToString()
                     .Col = 6
-                    .Text = rsAuditTrail.Tables(0).Rows(i)("Reason")
+                    .Text = rsAuditTrail.Tables(0).Rows(i)("Reason").ToString()
                 End With
             Next
         Catch ex As Exception
@@ -326,7 +326,7 @@ Public Class frmDelHistory
             ' Every "/" becomes "-" because Windows file names cannot contain a slash. Exports
             ' with the same date and filters get the same name.
             MasterFile = Application.StartupPath & "\DeleteHistory\" & Replace(gDate, "/", "-") & IIf(ChkDtbet.Checked, " Date Between " & Replace(DtpFrom.Text, "/", "-") & " and " & Replace(DtpTo.Text, "/", "-"), "") & " ReadType-" & Cmbt.Text & ".html"
-            Res = grdDetails.ExportRangeToHTML(2, 1, grdDetails.MaxCols, grdDetails.MaxRows, MasterFile, True, "C:\Test.Log")
+            Res = grdDetails.ExportRangeToHTML(col.FormName, 1, grdDetails.MaxCols, grdDetails.MaxRows, MasterFile, True, "C:\Test.Log")
             ' A false result shows no message.
             If Res Then
                 MsgBox("File Exported Successfully on " & MasterFile)

@@ -523,7 +523,6 @@ Partial Public Class frmFilters
 
             Array.Clear(PrevRowStr, 0, PrevRowStr.Length)
         End If
-        strtmp2 = strtmp2 & "<TR bordercolordark=White  bordercolorlight=Gray>"
         TotRow = Nothing
 
         strtmp2 = strtmp2 & "<TR bordercolordark=White  bordercolorlight=Gray>"
@@ -557,7 +556,7 @@ Partial Public Class frmFilters
         FactoryStr = ""
 
         strtmp2 = strtmp2 & "</TABLE>"
-        strtmp2 = strtmp2 & "<HTML><BODY>"
+        strtmp2 = strtmp2 & "</BODY></HTML>"
 
         Return strtmp2
 

@@ -213,7 +213,8 @@ Public Class CriticalPathTests
     End Sub
 
     ' The user loads the orders that have a critical path, opens one (its pending task 25 days off),
-    ' ticks the task done with its date, updates, and adds a work-in-progress note to it.
+    ' ticks the task done with its date, three days late (Days -3, as an overdue task shows), updates,
+    ' and adds a work-in-progress note to it.
     <Fact>
     Public Sub ATaskIsMarkedDoneAndGetsANoteInTheUpdateScreen()
         Sql("insert into tblTrackMst (TrackId, TrackName) values (301, 'Cutting')")
@@ -240,7 +241,7 @@ Public Class CriticalPathTests
         GridEvent(f, "grdTask_Change", 8, 1)
         tasks.Col = 9 : tasks.Text = "Cut in two lots"
         GridEvent(f, "grdTask_Change", 9, 1)
-        Assert.Equal("3", Cell(tasks, 1, 7))
+        Assert.Equal("-3", Cell(tasks, 1, 7))
         Answering(Sub() Run(f, "btnUpdate_Click", f, EventArgs.Empty))
         Assert.Equal("Y|" & planned.AddDays(3).ToString("yyyy-MM-dd") & "|Cut in two lots", Rows("select Status || '|' || ActualDt || '|' || Remarks from tblCPuserdtl where TANo = 501").Rows(0)(0))
 
@@ -336,6 +337,19 @@ Public Class CriticalPathTests
         Assert.Equal("9201|ST-20|300", Cell(grid, 2, 1) & "|" & Cell(grid, 2, 2) & "|" & Cell(grid, 2, 6))
         Assert.Contains("15/04/2026", Enumerable.Range(7, 3).Select(Function(c) Cell(grid, 2, c)))
         status.Close()
+        f.Close()
+    End Sub
+
+    ' The critical path status's Template help, with a template group entered, lists that group's templates.
+    <Fact>
+    Public Sub TheTemplateHelpListsTheTemplatesOfTheGroupEntered()
+        Sql("insert into tblTrackAssign (TrackID, Slno, Type, Days, DependID, TemplateGroup) values (401, 1, 'T61', 10, 0, 'Denim')")
+        Sql("insert into tblCPhdr (TANo, Type, CompanyID, BuyerID, Ipono, Style, Template_Type) values (611, 'B', 1, 1, 9211, 'ST-21', 'T61')")
+        Dim f As New Target.frmCriticalPathrRPTs With {.Tag = "TRACKSTATUS"}
+        f.Show()
+        Ctl(Of TextBox)(f, "txtTAGroup").Text = "Denim"
+        PickingFirst(Sub() f.TrackTemplateRetrive())
+        Assert.Equal("T61", Ctl(Of TextBox)(f, "TxtTATemplate").Text)
         f.Close()
     End Sub
 

@@ -879,6 +879,48 @@ Public Class OrdersTests
         Assert.Equal(0, Tables(Server.Service().AssortRet(orderId, "Record")).Tables.Count)
     End Sub
 
+    ' Assortment Details: once a fabric spec is raised against the order line, a size heading clicked
+    ' and F2 open no size lookup, and the size stays.
+    <Fact>
+    Public Sub ASpecifiedOrdersSizesAreNotChangedThroughTheSizeLookup()
+        Dim orderId = NewOrder("ASR-4", 100)
+        Server.Service().ExecuteQuery("insert into tblSizeMst (SizeId, Sizes, SizeSlNo) values (741, 'XL', 741); update tblOrderDtl set Assorted = 'Y', FabSpec = 'Y' where OrderId = " & orderId &
+                                      "; insert into tblAssortHdr (AssortId, OrderId, Color, ColorSlNo, Qty, OrderQty, Allow, AssortType, Rate, ColorId) values (741, " & orderId & ", 'RED', 1, 100, 100, 0, 'S', 2.5, 71)" &
+                                      "; insert into tblAssortDtl (AssortId, OrderId, Color, ColorSlNo, Qty, OrderQty, ASize, SizeSlNo, Ratio, ColorId, SizeId) values (741, " & orderId & ", 'RED', 1, 100, 100, 'S', 1, 0, 71, 11)")
+        Using f As New Target.frmAssortment, boxes As New Dialogs()
+            f.Show()
+            ' As the order lookup fills it from the order line.
+            f.GetType().GetField("StrFabSpec", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, "Y")
+            Run(f, "ReterivalIPo", orderId)
+            Click(f, "Edit")
+            Dim grid = Member(f, "grdAssort")
+            Run(f, "grdAssort_ClickEvent", grid, New AxFPSpread._DSpreadEvents_ClickEvent(6, 0))
+            Run(f, "grdAssort_KeyDownEvent", grid, New AxFPSpread._DSpreadEvents_KeyDownEvent(Keys.F2, 0))
+            grid.Row = 0 : grid.Col = 6
+            Assert.Equal("S", grid.Text)
+        End Using
+    End Sub
+
+    ' Assortment Details: a size inserted beside a size column is read-only in a ratio colour's Qty
+    ' row, as the other sizes there are.
+    <Fact>
+    Public Sub ASizeAddedBesideASizeIsReadOnlyInTheQtyRow()
+        Dim ipo = Tables(Server.Service().ExecuteQuery("select IpoNo from tblOrderDtl where OrderId = " & NewOrder("ASR-3", 100))).Tables(0).Rows(0)(0)
+        Using f As New Target.frmAssortment, boxes As New Dialogs()
+            f.Show()
+            f.LoadOrders(CInt(ipo))
+            Member(f, "optRatio").Checked = True
+            Run(f, "btnColorAdd_Click", Nothing, EventArgs.Empty)
+            Dim grid = Member(f, "grdAssort")
+            grid.SetActiveCell(6, 3)
+            Run(f, "btnSizeAdd_Click", Nothing, EventArgs.Empty)
+            grid.Row = 3 : grid.Col = 2
+            Assert.Equal("RQ", grid.Text)
+            grid.Col = 7
+            Assert.Equal(5, CInt(grid.CellType))
+        End Using
+    End Sub
+
     ' The Factory Order Sheet refuses more than the IPO's assortment holds for a colour and size.
     <Fact>
     Public Sub AFactoryOrderSheetBeyondTheAssortmentIsRefused()
@@ -947,6 +989,47 @@ Public Class OrdersTests
             Run(f, "fpDetail_KeyDownEvent", grid, New AxFPSpreadADO._DSpreadEvents_KeyDownEvent(Keys.Right, 0))
             grid.Row = 2 : grid.Col = 8
             Assert.Equal(12.5, Val(grid.Text))
+        End Using
+    End Sub
+
+    ' Buyer Order, the destination split of an order line: a quantity entered in a ticked row
+    ' gives the split's total, and closing the split names the ticked row's destination in the line.
+    <Fact>
+    Public Sub TheDestinationSplitTotalsItsTickedRowAndNamesItsDestination()
+        Using f As New Target.frmBuyerOrder, boxes As New Dialogs()
+            f.Show()
+            Dim dest = Member(f, "grddest")
+            dest.Row = 1 : dest.Col = 3 : dest.Text = "LONDON"
+            dest.Row = 2 : dest.Col = 1 : dest.Text = "1"
+            dest.Col = 3 : dest.Text = "PARIS"
+            dest.Col = 5 : dest.Text = "300"
+            Run(f, "grddest_Change", dest, New AxFPSpreadADO._DSpreadEvents_ChangeEvent(5, 2))
+            Assert.Equal("300", Member(f, "txtTotQty").Text)
+            Run(f, "CmdClose_Click", f, EventArgs.Empty)
+            Dim grid = Member(f, "fpDetail")
+            grid.Row = grid.ActiveRow : grid.Col = 12
+            Assert.Equal("PARIS (+)", Trim(grid.Text))
+        End Using
+    End Sub
+
+    ' Buyer Order > Process: a process typed in without a pick from the list (so with no id) and
+    ' kept with Back is shown, ticked, when the list is opened again.
+    <Fact>
+    Public Sub AProcessTypedInWithoutAPickShowsAgain()
+        Dim kept As DataTable
+        Using f As New Target.frmBuyerOrderNew(Nothing, "P")
+            f.Show()
+            Dim grid = Member(f, "grdDetailsProcess")
+            grid.Row = 1 : grid.Col = 1 : grid.Text = "1"
+            grid.Col = 2 : grid.Text = "HAND WASH"
+            Run(f, "Button1_Click", f, EventArgs.Empty)
+            kept = f.DTPrc
+        End Using
+        Using f As New Target.frmBuyerOrderNew(kept, "P"), boxes As New Dialogs()
+            f.Show()
+            Dim grid = Member(f, "grdDetailsProcess")
+            grid.Row = 1 : grid.Col = 2
+            Assert.Equal("HAND WASH", grid.Text)
         End Using
     End Sub
 

@@ -176,6 +176,59 @@ Public Class SamplingTests
         Assert.NotEmpty(printed)
     End Sub
 
+    ' Dispatch: with a buyer chosen, the dispatch search offers that buyer's dispatches and the one
+    ' picked loads.
+    <Fact>
+    Public Sub TheDispatchSearchFindsTheChosenBuyersDispatch()
+        Dim id = SaveCutSlip("B11", 7005)("SCutSlipId")
+        Dim screen As New Target.frmDispatch
+        screen.Show()
+        Press(screen, "Add")
+        Find(screen, "txtCompany").Tag = 1
+        Find(screen, "txtDispatchTo").Tag = 71
+        Find(screen, "txtCutNo").Tag = id
+        Find(screen, "txtBuyer").Tag = 71
+        Dim grid = Find(screen, "grdGarmentDetails")
+        SetCell(grid, 1, 1, "1")
+        SetCell(grid, 1, 2, "7005", Rows("select SAssortDtlId from TblSample_CutSlipAssortDtl where SCutSlipId = " & id).Rows(0)(0))
+        SetCell(grid, 1, 5, "12")
+        SetCell(grid, 1, 6, "12")
+        SetCell(grid, 1, 7, "2")
+        Assert.Contains("Record Saved", Press(screen, "Save"))
+        screen.Close()
+        Dim saved = Rows("select max(DispatchNo) from tblSample_DispatchHdr where BuyerId = 71").Rows(0)(0).ToString
+        Dim search As New Target.frmDispatch
+        search.Show()
+        Find(search, "txtBuyer").Tag = 71
+        Run(search, "Retrieve")
+        Assert.Equal(saved, Find(search, "txtDispatchNo").Text)
+        search.Close()
+    End Sub
+
+    ' Cut Slip: only ticked garment lines are saved, so a slip whose garment line is typed in but
+    ' not ticked is refused, not saved without garments.
+    <Fact>
+    Public Sub ACutSlipWithNoTickedGarmentLineIsRefused()
+        AddMasters()
+        Dim screen As New Target.frmCutSlips
+        screen.Show()
+        Press(screen, "Add")
+        screen.txtCompany.Tag = 1
+        screen.txtBuyer.Text = "NORDIC WEAR" : screen.txtBuyer.Tag = 71
+        screen.txtSampleType.Text = "FIT SAMPLE" : screen.txtSampleType.Tag = 72
+        screen.txtStyle.Text = "NW-100"
+        screen.txtGarDesc.Text = "SHIRT" : screen.txtGarDesc.Tag = 73
+        screen.txtBoxNo.Text = "B12"
+        SetCell(screen.grdFabDetails, 1, 1, "1")
+        SetCell(screen.grdFabDetails, 1, 2, "5001", "9")
+        SetCell(screen.GrdAssort, 1, 2, "NAVY")
+        SetCell(screen.GrdAssort, 1, 3, "M")
+        SetCell(screen.GrdAssort, 1, 4, "12")
+        Assert.Contains("Please Enter Atleas One Assort Details", Press(screen, "Save"))
+        screen.Close()
+        Assert.Equal(0, Rows("select * from tblSample_CutSlipHdr where BoxNo = 'B12'").Rows.Count)
+    End Sub
+
     ' Saves a cut slip of one fabric and one garment line (box, garment barcode) through the Cut
     ' Slip screen; gives its header as kept.
     Private Function SaveCutSlip(ByVal box As String, ByVal barcode As Integer) As DataRow
