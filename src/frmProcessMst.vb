@@ -36,10 +36,8 @@ Public Class frmProcessMst
                 ' OpType "New". On the next load, RestoreMe returns "New" and the toolbar reopens
                 ' in add mode.
                 ClearMe()
-                Call SaveRestore()
-                ' Set after the snapshot. SaveRestore has no GarmentType column, so this choice is
-                ' never recovered.
                 OptKnitted.Checked = True
+                Call SaveRestore()
             Case "Edit"
                 OpType = "Edit"
                 EnaCntrls(True)
@@ -324,13 +322,14 @@ Public Class frmProcessMst
                 'Make a Function Call and Pass the dataset
                 ErrStr = Ws.ProcessMstSave(GetXMLDoc(ProcessDs))
                 ' An empty dataset overwrites the restore snapshot, so RestoreMe finds no tables
-                ' and returns "". This runs whenever the call returns without throwing, whatever
-                ' ErrStr holds.
-                BlankDs = New DataSet("Blank")
-                'Clear the Restore
-                blankxmldoc = New XmlDocument()
-                blankxmldoc.LoadXml(BlankDs.GetXml)
-                Ws.SaveRestore(blankxmldoc, Environment.MachineName & Me.Text)
+                ' and returns "". This runs only when the call returns an empty ErrStr.
+                If ErrStr = "" Then
+                    BlankDs = New DataSet("Blank")
+                    'Clear the Restore
+                    blankxmldoc = New XmlDocument()
+                    blankxmldoc.LoadXml(BlankDs.GetXml)
+                    Ws.SaveRestore(blankxmldoc, Environment.MachineName & Me.Text)
+                End If
             Catch ex As Exception
                 Cursor = Cursors.Default
                 MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
@@ -540,7 +539,7 @@ Public Class frmProcessMst
             .Columns.Add("QcName", Type.GetType("System.String"))
             .Columns.Add("IssName", Type.GetType("System.String"))
             .Columns.Add("PoApp", Type.GetType("System.Char"))
-            ' Has no GarmentType column, unlike the row built in SaveEditDelete.
+            .Columns.Add("GarmentType", Type.GetType("System.String"))
             .Columns.Add("OpType", Type.GetType("System.String"))
 
         End With
@@ -576,6 +575,13 @@ Public Class frmProcessMst
             ProcessDr("PoApp") = "Y"
         Else
             ProcessDr("PoApp") = "N"
+        End If
+        If OptKnitted.Checked = True Then
+            ProcessDr("GarmentType") = "K"
+        ElseIf OptWoven.Checked = True Then
+            ProcessDr("GarmentType") = "W"
+        Else
+            ProcessDr("GarmentType") = ""
         End If
         ProcessDr("Optype") = OpType
         'Add DataRow to DataTable
@@ -684,6 +690,14 @@ Public Class frmProcessMst
                 CmbPoApp.SelectedIndex = 0
             Else
                 CmbPoApp.SelectedIndex = 1
+            End If
+
+            If TblDr.Table.Columns.Contains("GarmentType") Then
+                If TblDr.Item("GarmentType") = "K" Then
+                    OptKnitted.Checked = True
+                ElseIf TblDr.Item("GarmentType") = "W" Then
+                    OptWoven.Checked = True
+                End If
             End If
 
             Return TblDr.Item("OpType")
