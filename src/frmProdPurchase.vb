@@ -45,6 +45,9 @@ Public Class frmProdPurchase
         Dim DeptProcessId As Integer
         Dim Status As String
         Dim ProdProcessId As Integer
+        Dim ProdCode As String
+        Dim PaidBy As Integer
+        Dim Active As Integer
     End Structure
 #End Region
     ' Cell constant declaration
@@ -114,7 +117,7 @@ Public Class frmProdPurchase
         End Try
         Try
 
-            If PaySchDS.Tables(0).Rows.Count <> 0 Then
+            If PaySchDS.Tables.Count <> 0 Then
 
                 ' With no records this is skipped, and the 13 blank rows from Clear remain.
                 grdDetails.MaxRows = PaySchDS.Tables(0).Rows.Count
@@ -219,7 +222,8 @@ Public Class frmProdPurchase
             LockGrid()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
+            LockGrid()
         End Try
 
     End Sub
@@ -312,6 +316,7 @@ Public Class frmProdPurchase
         Dim intCount As Integer
         For intCount = 0 To grdDetails.MaxCols
             grdDetails.Row = 0
+            grdDetails.Col = intCount
             grdDetails.FontBold = True
         Next
     End Sub
@@ -886,7 +891,7 @@ Public Class frmProdPurchase
         With grdDetails
             .Row = .ActiveRow : .Col = 7
             If .ActiveCol = 7 Then
-                If e.keyCode = Keys.F2 And .CellTag = 0 Then
+                If e.keyCode = Keys.F2 AndAlso Val(.CellTag) = 0 Then
                     ProcessHelp(.Text, "")
                 ElseIf e.keyCode = Keys.Delete Then
                     .Row = .ActiveRow : .Col = .ActiveCol
@@ -1048,6 +1053,8 @@ Public Class frmProdPurchase
             .Col = COLPROCESS
             If Temp1.CellTag = "Y" Then
                 .CellType = FPSpread.CellTypeConstants.CellTypeStaticText
+            Else
+                .CellType = FPSpread.CellTypeConstants.CellTypeEdit
             End If
             .CellTag = Temp1.ProdProcessId
             .Text = Temp1.ProdName
@@ -1066,21 +1073,30 @@ Public Class frmProdPurchase
             .Text = Temp1.Purchase
             .Col = COLPRODCODE
             .CellTag = Temp1.Status
+            .Text = Temp1.ProdCode
 
             .Col = COLDAYS
             If Temp1.CellTag = "Y" Then
                 .CellType = FPSpread.CellTypeConstants.CellTypeStaticText
                 .TypeHAlign = FPSpread.TypeHAlignConstants.TypeHAlignRight
+            Else
+                .CellType = FPSpread.CellTypeConstants.CellTypeEdit
             End If
             .Text = Temp1.LeadDays
             .Col = ColDependent
             If Temp1.CellTag = "Y" Then
                 .CellType = FPSpread.CellTypeConstants.CellTypeStaticText
+            Else
+                .CellType = FPSpread.CellTypeConstants.CellTypeEdit
             End If
             .CellTag = Temp1.DeptProcessId
             .Text = Temp1.Dependent_Process
             .Col = ColDefaul
             .Text = Temp1.Deflt
+            .Col = ColPaidByTorsatra
+            .Text = Temp1.PaidBy
+            .Col = ColActive
+            .Text = Temp1.Active
         End With
         Return Temp1
     End Function
@@ -1105,6 +1121,7 @@ Public Class frmProdPurchase
             .Col = COLPRODCODE
             Temp.CellTag = .CellTag
             Temp.Status = Trim(.CellTag)
+            Temp.ProdCode = .Text
             .Col = COLDAYS
             Temp.LeadDays = Val(.Text)
             .Col = ColDependent
@@ -1112,6 +1129,10 @@ Public Class frmProdPurchase
             Temp.Dependent_Process = .Text
             .Col = ColDefaul
             Temp.Deflt = Val(.Text)
+            .Col = ColPaidByTorsatra
+            Temp.PaidBy = Val(.Text)
+            .Col = ColActive
+            Temp.Active = Val(.Text)
         End With
         GetValue = Temp
 
