@@ -107,7 +107,7 @@ Partial Public Class frmProjectedProfitReport
                 col = col + 1
             End If
             If tbl.Columns.Contains("FACDELDT") Then
-                str.Append("<TD><B><font face=verdana size=2>SHIPDATE</font></B></TD>")
+                str.Append("<TD><B><font face=verdana size=2>FACDELDT</font></B></TD>")
                 col = col + 1
             End If
             If tbl.Columns.Contains("COLOR") Then

@@ -109,7 +109,7 @@ Partial Public Class frmProjectedProfitReport
                 ColCnt += 1
             End If
             If tbl.Columns.Contains("FACDELDT") Then
-                strhtml.Append("<TD><B><font face=verdana size=2>SHIPDATE</font></B></TD>")
+                strhtml.Append("<TD><B><font face=verdana size=2>FACDELDT</font></B></TD>")
                 ColCnt += 1
             End If
             If tbl.Columns.Contains("COLOR") Then
