@@ -278,6 +278,9 @@ Partial Public Class frmProjectedProfitReport
                                 totrate += Val(tbRows(0)("OrderAQty"))
                                 totalqtys(i) += Val(tbRows(0)("OrderAQty"))
                                 ok = i
+                            Else
+                                strhtml.Append("<TD align=Right><font face=verdana size=2>" & 0 & "</font></TD>")
+                                ok = i
                             End If
                         Next
                         strhtml.Append("<TD align=Right><font face=verdana size=2>" & totrate.ToString & "</font></TD>")
