@@ -151,7 +151,7 @@ Partial Public Class frmProjectedProfitReport
         End If
         If BookDs.Tables(0).Columns.Contains("BALQTY") Then
             htmlStr = htmlStr + "<TD><B>" & SpanHeaderStr & "BALQTY" & "</B></TD>"
-            NoOfCols = NoOfCols + 1
+            NoOfCols = NoOfCols - 1
         End If
         If BookDs.Tables(0).Columns.Contains("CURR") Then
             htmlStr = htmlStr + "<TD><B>" & SpanHeaderStr & "CURR" & "</B></TD>"
@@ -516,7 +516,6 @@ Partial Public Class frmProjectedProfitReport
             dblbalqty = 0
             Array.Clear(Arr, 0, Arr.Length())
         End If
-        htmlStr = htmlStr + "<TR bordercolordark=White  bordercolorlight=Gray>"
         drLast = Nothing
         htmlStr = htmlStr + "<TR bordercolordark=White  bordercolorlight=Gray>"
         htmlStr = htmlStr + "<TD COLSPAN = " & NoOfCols.ToString() & ">" & "&nbsp;" & "</TD>"
@@ -565,7 +564,7 @@ Partial Public Class frmProjectedProfitReport
         f = ""
         d = ""
         htmlStr = htmlStr + "</TABLE>"
-        htmlStr = htmlStr + "<HTML><BODY>"
+        htmlStr = htmlStr + "</BODY></HTML>"
         Return htmlStr
     End Function
 
