@@ -154,7 +154,7 @@ Partial Public Class frmFilters
         Dim Card As WovenServ.SqlParameter
         Dim Fcard As WovenServ.SqlParameter
         Dim OrdBy As WovenServ.SqlParameter
-        Dim sqlParam(0) As WovenServ.SqlParameter
+        Dim sqlParam(2) As WovenServ.SqlParameter
         Dim arrSelected As String
         Dim WoNo As String
         Dim Result As String
@@ -319,8 +319,9 @@ Partial Public Class frmFilters
         End If
 
         OrdBy.Value = OrderBy
-        ' sqlParam has a single slot. Only @Cond is sent on the FillDatasetFromProcedure path.
-        sqlParam.SetValue(Fcard, 0)
+        sqlParam.SetValue(Card, 0)
+        sqlParam.SetValue(Fcard, 1)
+        sqlParam.SetValue(OrdBy, 2)
         If Me.Tag = "BOR" Then
             Result = Serv.BookedOrderPrint("SH_BookedOrderStyle", arrSelected, Cond, OrderBy).OuterXml
         Else

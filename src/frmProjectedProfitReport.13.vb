@@ -172,7 +172,7 @@ Partial Public Class frmProjectedProfitReport
                 Field = Field & "O.BuyerId,O.OrderId"
         End Select
         Dim oGlobal As New WovenServ.WovenService
-        oParam = New WovenServ.SqlParameter() {P2}
+        oParam = New WovenServ.SqlParameter() {P1, P2, P3}
 
         P1.Value = Field
 
