@@ -116,6 +116,9 @@ Partial Public Class frmProjectedProfitReport
 
             End If
             For I As Integer = 0 To ChkLstCol.Items.Count - 1
+                If I >= XmlDs.Tables(TableName).Rows.Count Then
+                    XmlDs.Tables(TableName).Rows.Add(ChkLstCol.GetItemText(ChkLstCol.Items(I)), True)
+                End If
                 If CBool(XmlDs.Tables(TableName).Rows(I).Item("Selected")) Then
                     ChkLstCol.SetItemCheckState(I, CheckState.Checked)
                 Else
@@ -468,6 +471,8 @@ Partial Public Class frmProjectedProfitReport
 
                 RowData &= ("</Table><P></P>")
             Catch ex As Exception
+                RowData &= Rowend & "</Table><P></P>"
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, Me.Text)
 
             End Try
             SW.Write(TxtHead)
