@@ -170,6 +170,7 @@ Partial Public Class frmProjectedProfitReport
                                             End If
                                         End If
                                     Case "Buyer"
+                                        If Val(txtBuyer.Tag) = 0 Then
                                         If supress.Checked = True Then
                                             If Trim(presup) <> Trim(dsTemp.Tables(0).Rows(rowCount)(mloopCntr)) Then
                                                 BodyStr = BodyStr + "<TD Align=Left NoWrap Height=23><font Face=Verdana Size=1 Color=Black>" & Mid(Trim(dsTemp.Tables(0).Rows(rowCount)(mloopCntr)), 1, 15) & "&nbsp</font></TD>"
@@ -179,6 +180,7 @@ Partial Public Class frmProjectedProfitReport
                                             End If
                                         Else
                                             BodyStr = BodyStr + "<TD Align=Left NoWrap Height=23><font Face=Verdana Size=1 Color=Black>" & Trim(dsTemp.Tables(0).Rows(rowCount)(mloopCntr)) & "&nbsp</font></TD>"
+                                        End If
                                         End If
                                     Case "Country"
                                         If supress.Checked = True Then
@@ -250,6 +252,7 @@ Partial Public Class frmProjectedProfitReport
                                         End If
                                     Case "TotalValue", "ShippedValue"
                                         BodyStr = BodyStr + "<TD align  =  Right Height=23><font Face=Verdana Size=1 Color=Black>" & Val(dsTemp.Tables(0).Rows(rowCount)(mloopCntr)) & "</font></TD>"
+                                        TotalValueSum = TotalValueSum + Val(dsTemp.Tables(0).Rows(rowCount)(mloopCntr))
                                     Case "Style"
                                         PrevOrderNo = mloopCntr
                                         If supress.Checked = True Then
@@ -334,6 +337,7 @@ Partial Public Class frmProjectedProfitReport
                                         End If
                                     End If
                                 Case "Buyer"
+                                    If Val(txtBuyer.Tag) = 0 Then
                                     If supress.Checked = True Then
                                         If Trim(presup) <> Trim(dsTemp.Tables(0).Rows(rowCount)(mloopCntr)) Then
                                             BodyStr = BodyStr + "<TD Align=Left NoWrap><font Face=Verdana Size=1 Color=Black>" & Mid(Trim(dsTemp.Tables(0).Rows(rowCount)(mloopCntr)), 1, 15) & "&nbsp</font></TD>"
@@ -343,6 +347,7 @@ Partial Public Class frmProjectedProfitReport
                                         End If
                                     Else
                                         BodyStr = BodyStr + "<TD Align=Left NoWrap><font Face=Verdana Size=1 Color=Black>" & Trim(dsTemp.Tables(0).Rows(rowCount)(mloopCntr)) & "&nbsp</font></TD>"
+                                    End If
                                     End If
 
                                 Case "Country"
@@ -500,7 +505,7 @@ Partial Public Class frmProjectedProfitReport
                     Case "SOR"
                         sqldata = "select Curr,sum((Rate * ShipQty)) as TotalAmount from qrybookedorders where 1=1 " & arrsSearch(0) & " group by Curr"
                     Case "ASOR"
-                        sqldata = "select O.Curr,sum((O.Rate * O.ShipQty)) as TotalAmount from qrybookedorders O ,tblShipmentMst H where 1=1 " & arrsSearch(0) & " group by Curr"
+                        sqldata = "select O.Curr,sum((O.Rate * O.ShipQty)) as TotalAmount from qrybookedorders O where exists (select 1 from tblshipmentDtl D,tblShipmentMst H where O.OrderId=D.OrderId And H.ShipNo=D.shipNo " & arrsSearch(0) & ") group by Curr"
                     Case "POR"
                         sqldata = "select Curr,sum((Rate * (Qty-(ShipQty+CancelQty)))) as TotalAmount from qrybookedorders where 1=1 " & arrsSearch(0) & " group by Curr"
                         sqldata = sqldata.Replace("O.", "")
