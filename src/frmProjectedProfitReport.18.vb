@@ -56,8 +56,8 @@ Partial Public Class frmProjectedProfitReport
             qryDet = qryDet & " Season,"
         End If
 
-        If Val(txtCurrency.Tag) > 0 Then
-            wcDET = wcDET & " and CountryId=" & Val(txtCountry.Tag)
+        If Len(Trim(txtCurrency.Text)) > 0 Then
+            wcDET = wcDET & " and Curr='" & Replace(Trim(txtCurrency.Text), "'", "''") & "'"
             qryHead = qryHead & " Curr,"
         Else
             qryDet = qryDet & " Curr,"
@@ -96,7 +96,7 @@ Partial Public Class frmProjectedProfitReport
             qryHead = Strings.Left(qryHead, Len(qryHead) - 1)
         End If
         If Strings.Right(qryDet, 1) = "," Then
-            qryHead = Strings.Left(qryDet, Len(qryDet) - 1)
+            qryDet = Strings.Left(qryDet, Len(qryDet) - 1)
         End If
 
         qryHead = qryHead & " From QryBookedOrders where 1=1 "
@@ -166,9 +166,13 @@ Partial Public Class frmProjectedProfitReport
         ' Both statements go in one batch. The result is expected to have one table per statement:
         ' table 0 is the header and table 1 is the detail.
         strOutStr = qryHead & ";" & qryDet
-        FileOpen(11, "C:\test.txt", OpenMode.Output, OpenAccess.Write)
-        PrintLine(11, strOutStr)
-        FileClose(11)
+        ' The copy of the query is optional; the report runs without it.
+        Try
+            FileOpen(11, "C:\test.txt", OpenMode.Output, OpenAccess.Write)
+            PrintLine(11, strOutStr)
+            FileClose(11)
+        Catch
+        End Try
         lineCount = 5
         Try
             xmlDoc.LoadXml(objWS.ExecuteQuery(strOutStr).OuterXml)
@@ -535,7 +539,7 @@ Partial Public Class frmProjectedProfitReport
             If Val(txtBuyer.Tag) <> 0 Then
                 .IsSelected("Buyer") = False
             End If
-            If Val(txtSeason.Text) <> 0 Then
+            If Val(txtSeason.Tag) <> 0 Then
                 .IsSelected("Season") = False
             End If
             If Val(txtGarment.Tag) <> 0 Then
