@@ -273,9 +273,9 @@ Partial Public Class frmProjectedProfitReport
 
                     If dsPO.Tables.Count > 0 Then
                         If blnStyle = True Then
-                            ab = dsPO.Tables(0).Select("ipono = '" & ds.Tables(0).Rows(Loc2)("jobno") & "' and style = '" & ds.Tables(0).Rows(Loc2)("style") & "' and color = '" & ds.Tables(0).Rows(Loc2)("fabcolor") & "'")
+                            ab = dsPO.Tables(0).Select("ipono = '" & ds.Tables(0).Rows(Loc2)("jobno") & "' and style = '" & Replace(Convert.ToString(ds.Tables(0).Rows(Loc2)("style")), "'", "''") & "' and color = '" & Replace(Convert.ToString(ds.Tables(0).Rows(Loc2)("fabcolor")), "'", "''") & "'")
                         Else
-                            ab = dsPO.Tables(0).Select("ipono = '" & ds.Tables(0).Rows(Loc2)("IpoNo") & "' and style = '" & ds.Tables(0).Rows(Loc2)("style") & "' and color = '" & ds.Tables(0).Rows(Loc2)("fabcolor") & "'")
+                            ab = dsPO.Tables(0).Select("ipono = '" & ds.Tables(0).Rows(Loc2)("IpoNo") & "' and style = '" & Replace(Convert.ToString(ds.Tables(0).Rows(Loc2)("style")), "'", "''") & "' and color = '" & Replace(Convert.ToString(ds.Tables(0).Rows(Loc2)("color")), "'", "''") & "'")
                         End If
                         If ab.Length > 0 Then
                             If InStr(StrFields, "PoNo_Date") > 0 Then
@@ -288,11 +288,11 @@ Partial Public Class frmProjectedProfitReport
                             End If
 
                             If InStr(StrFields, "DelDate") > 0 Then
-                                If LCase(DelDate) = LCase(ab(0)("DelDate")) Then
+                                If LCase(DelDate) = LCase(Convert.ToString(ab(0)("DelDate"))) Then
                                     xmlPrinter = xmlPrinter + "<TD><font Face=Verdana Size=1 Color=Black>" & """&nbsp" & "</font></TD>"
                                 Else
                                     xmlPrinter = xmlPrinter & "<TD><font Face=Verdana Size=1 Color=Black>" & ab(0)("DelDate") & "&nbsp" & "</font></TD>"
-                                    DelDate = ab(0)("DelDate")
+                                    DelDate = Convert.ToString(ab(0)("DelDate"))
                                 End If
                             End If
 
