@@ -52,6 +52,8 @@ Partial Public Class frmProjectedProfitReport
                 ShowRep(html)
             Else
                 html = PrintHTMLstyle1(ds, strFilters)
+
+                ShowRep(html)
             End If
 
         Catch myerror As Exception
