@@ -493,7 +493,7 @@ Partial Public Class frmProjectedProfitReport
       sSubBalQty = 0
       System.Array.Clear(arrCellVAL, 0, arrCellVAL.Length)
     End If
-    strHTML += "<TR bordercolordark=White  bordercolorlight=Gray>"
+    strHTML += "<TR bordercolordark=White  bordercolorlight=Gray></TR>"
     drBookL = Nothing
     strHTML += "<TR bordercolordark=White  bordercolorlight=Gray>"
     strHTML = strHTML & "<TD COLSPAN = " & intQtyCol.ToString & ">&nbsp;</TD>"
@@ -544,7 +544,7 @@ Partial Public Class frmProjectedProfitReport
     strRowSpanVal = ""
     drprev = ""
     strHTML += "</TABLE>"
-    strHTML += "<HTML><BODY>"
+    strHTML += "</BODY></HTML>"
     Return strHTML
   End Function
 #End Region
