@@ -163,11 +163,6 @@ Partial Public Class frmProjectedProfitReport
             ReDim Preserve FCol(UBound(FCol) + 1)
             FCol(UBound(FCol)) = "QTY"
         End If
-        If BookDs.Tables(0).Columns.Contains("UNIT") Then
-            HTMstr = HTMstr & "<TD><B>" & Fontst & "UOM</B></TD>"
-            ReDim Preserve FCol(UBound(FCol) + 1)
-            FCol(UBound(FCol)) = "UNIT"
-        End If
         If BookDs.Tables(0).Columns.Contains("CANCELQTY") Then
             HTMstr = HTMstr + ("<TD><B>" & Fontst & "CANCELQTY</B></TD>")
             ReDim Preserve FCol(UBound(FCol) + 1)
@@ -177,6 +172,11 @@ Partial Public Class frmProjectedProfitReport
             HTMstr = HTMstr + ("<TD><B>" & Fontst & "HOLDQTY</B></TD>")
             ReDim Preserve FCol(UBound(FCol) + 1)
             FCol(UBound(FCol)) = "HOLDQTY"
+        End If
+        If BookDs.Tables(0).Columns.Contains("UNIT") Then
+            HTMstr = HTMstr & "<TD><B>" & Fontst & "UOM</B></TD>"
+            ReDim Preserve FCol(UBound(FCol) + 1)
+            FCol(UBound(FCol)) = "UNIT"
         End If
         If BookDs.Tables(0).Columns.Contains("SHIPQTY") Then
             HTMstr = HTMstr & "<TD><B>" & Fontst & "SHIP QUANTITY</B></TD>"
@@ -437,13 +437,13 @@ Partial Public Class frmProjectedProfitReport
         Next
 
         ''FOR PRINTING GRAND TOTOAL
-        Dim lDRow As DataRow = BookDs.Tables(0).Rows(BookDs.Tables(0).Rows.Count - 1)
-        ' BookDs.Tables(0) needs at least one row, because the last-row lookup just above runs
-        ' before this count check.
+        Dim lDRow As DataRow
+        ' The last-row lookup runs only after this count check, so an empty table is allowed.
         If BookDs.Tables(0).Rows.Count > 0 Then
+            lDRow = BookDs.Tables(0).Rows(BookDs.Tables(0).Rows.Count - 1)
             HTMstr = HTMstr + ("<TR bordercolordark=White  bordercolorlight=Gray>")
             ' The totals are written in a fixed order after this blank span: quantity, cancel,
-            ' hold, ship, balance, then blanks for unit and currency, and the value total under
+            ' hold, a blank for unit, ship, balance, a blank for currency, and the value total under
             ' the total-value column.
             HTMstr = HTMstr + "<TD COLSPAN = " & ctr.ToString & ">&nbsp;</TD>"
             If BookDs.Tables(0).Columns.Contains("QTY") Then
@@ -455,14 +455,14 @@ Partial Public Class frmProjectedProfitReport
             If BookDs.Tables(0).Columns.Contains("HOLDQTY") Then
                 HTMstr = HTMstr + "<TD ALIGN = RIGHT><B>" & FontsREd & SumHoldQty.ToString & "</B></TD>"
             End If
+            If BookDs.Tables(0).Columns.Contains("UNIT") Then
+                HTMstr = HTMstr + "<TD>&nbsp;</TD>"
+            End If
             If BookDs.Tables(0).Columns.Contains("SHIPQTY") Then
                 HTMstr = HTMstr + "<TD ALIGN = RIGHT><B>" & Fontst & SumShipQty.ToString & "</B></TD>"
             End If
             If BookDs.Tables(0).Columns.Contains("BALQTY") Then
                 HTMstr = HTMstr + "<TD ALIGN = RIGHT><B>" & Fontst & SumBalQty.ToString & "</B></TD>"
-            End If
-            If BookDs.Tables(0).Columns.Contains("UNIT") Then
-                HTMstr = HTMstr + "<TD>&nbsp;</TD>"
             End If
             If BookDs.Tables(0).Columns.Contains("CURR") Then
                 HTMstr = HTMstr + "<TD>&nbsp;</TD>"
@@ -506,7 +506,6 @@ Partial Public Class frmProjectedProfitReport
         End If
 
 
-        HTMstr = HTMstr + ("<TR bordercolordark=White  bordercolorlight=Gray>")
         lDRow = Nothing
 
         HTMstr = HTMstr + ("<TR bordercolordark=White  bordercolorlight=Gray>")
@@ -521,6 +520,9 @@ Partial Public Class frmProjectedProfitReport
         End If
         If BookDs.Tables(0).Columns.Contains("HOLDQTY") Then
             HTMstr = HTMstr + "<TD ALIGN = RIGHT><B>" & FontsREd & GrSumHoldQty.ToString & "</B></TD>"
+        End If
+        If BookDs.Tables(0).Columns.Contains("UNIT") Then
+            HTMstr = HTMstr + "<TD>&nbsp;</TD>"
         End If
 
         If BookDs.Tables(0).Columns.Contains("SHIPQTY") Then
@@ -545,9 +547,6 @@ Partial Public Class frmProjectedProfitReport
         If BookDs.Tables(0).Columns.Contains("FACDELDT") Then
             HTMstr = HTMstr + "<TD>&nbsp;</TD>"
         End If
-        If BookDs.Tables(0).Columns.Contains("UNIT") Then
-            HTMstr = HTMstr + "<TD>&nbsp;</TD>"
-        End If
         If ChkLstCol.CheckedItems.Contains("WoNo") Then
             HTMstr = HTMstr & "<TD>&nbsp;</TD>"
         End If
@@ -566,7 +565,7 @@ Partial Public Class frmProjectedProfitReport
         prevArt = ""
         prevRecd = ""
         HTMstr = HTMstr + ("</TABLE>")
-        HTMstr = HTMstr + ("<HTML><BODY>")
+        HTMstr = HTMstr + ("</BODY></HTML>")
         Return HTMstr
     End Function
 
