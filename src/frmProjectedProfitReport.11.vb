@@ -25,7 +25,7 @@ Partial Public Class frmProjectedProfitReport
 
         ' sizes is used both as the Sizes filter value and, split on commas, as the size column
         ' headings. It must therefore match the Sizes column text exactly.
-        rows = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & sizes & "'")
+        rows = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & Replace(sizes, "'", "''") & "'")
         If rows.Length > 0 Then
             strhtml.Append("<TABLE BORDER = 1 CELLSPACING = 0 BORDERCOLORLIGHT = gray BORDERCOLORDARK = white >")
             strhtml.Append("<TR bordercolordark=White  bordercolorlight=Gray>")
@@ -228,7 +228,7 @@ Partial Public Class frmProjectedProfitReport
                             ' Looks up the single source row for this size of the current order,
                             ' line and color. Only the first match's OrderAQty is used, and a size
                             ' with no row prints 0 so every size column gets a cell.
-                            tbRows = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & sizes & "' and ASize='" & strs(i) & "' and Color='" & Trim(row("COLOR")) & "' and OrderID=" & Val(row("OrderID")).ToString & " and OrderSlno=" & Val(row("OrderSlno")).ToString & " and ConSlno=" & Val(row("ConSlno")).ToString)
+                            tbRows = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & Replace(sizes, "'", "''") & "' and ASize='" & Replace(strs(i), "'", "''") & "' and Color='" & Replace(Trim(row("COLOR")), "'", "''") & "' and OrderID=" & Val(row("OrderID")).ToString & " and OrderSlno=" & Val(row("OrderSlno")).ToString & " and ConSlno=" & Val(row("ConSlno")).ToString)
                             If tbRows.Length > 0 Then
                                 strhtml.Append("<TD align=Right><font face=verdana size=2>" & Val(tbRows(0)("OrderAQty")).ToString & "</font></TD>")
                                 totrate += Val(tbRows(0)("OrderAQty"))
@@ -272,7 +272,7 @@ Partial Public Class frmProjectedProfitReport
                         Dim totrate As Double = 0
                         Dim ok As Integer
                         For i = 0 To strs.Length - 1
-                            tbRows = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & sizes & "' and ASize='" & strs(i) & "' and Color='" & Trim(row("COLOR")) & "' and OrderID=" & Val(row("OrderID")).ToString & " and OrderSlno=" & Val(row("OrderSlno")).ToString & " and ConSlno=" & Val(row("ConSlno")).ToString)
+                            tbRows = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & Replace(sizes, "'", "''") & "' and ASize='" & Replace(strs(i), "'", "''") & "' and Color='" & Replace(Trim(row("COLOR")), "'", "''") & "' and OrderID=" & Val(row("OrderID")).ToString & " and OrderSlno=" & Val(row("OrderSlno")).ToString & " and ConSlno=" & Val(row("ConSlno")).ToString)
                             If tbRows.Length > 0 Then
                                 strhtml.Append("<TD align=Right><font face=verdana size=2>" & Val(tbRows(0)("OrderAQty")).ToString & "</font></TD>")
                                 totrate += Val(tbRows(0)("OrderAQty"))

@@ -132,7 +132,7 @@ Partial Public Class frmProjectedProfitReport
     Dim tmpasize As String
     Dim tmpQty, grandTotal As Double
     ' Sizes must match the string exactly; callers pass it trimmed.
-    rows = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & sizes & "'")
+    rows = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & Replace(sizes, "'", "''") & "'")
     If rows.Length > 0 Then
       mhtml.Append("<TABLE BORDER = 1 CELLSPACING = 0 BORDERCOLORLIGHT = gray BORDERCOLORDARK = white>")
       mhtml.Append("<TR bordercolordark=White  bordercolorlight=Gray>")
@@ -198,7 +198,7 @@ Partial Public Class frmProjectedProfitReport
           For j = 0 To arr.Length - 1
             ' Only the first match is used; a size with no match shows 0. Val reads leading digits
             ' and gives 0 for non-numeric text.
-            rowsQty = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & sizes & "' and ASize='" & arr(j) & "' and Color='" & Trim(dr("COLOR")) & "' and OrderID=" & Val(dr("OrderID")).ToString)
+            rowsQty = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & Replace(sizes, "'", "''") & "' and ASize='" & Replace(arr(j), "'", "''") & "' and Color='" & Replace(Trim(dr("COLOR")), "'", "''") & "' and OrderID=" & Val(dr("OrderID")).ToString)
             If rowsQty.Length > 0 Then
               mhtml.Append("<TD align=Right><font face=verdana size=2>" & Val(rowsQty(0)("OrderAQty")).ToString & "</font></TD>")
               grandTotal = grandTotal + Val(rowsQty(0)("OrderAQty"))

@@ -17,7 +17,7 @@ Partial Public Class frmProjectedProfitReport
         ' later, so spaces around the commas are kept in both places.
         Dim drsize() As String = szs.Split(",")
         ' Sizes must match the whole size-set string exactly, not any single size within it.
-        dr = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & sizes & "'")
+        dr = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & sizes.Replace("'", "''") & "'")
         Dim i As Integer
         Dim szcol As String
         Dim fdr() As DataRow
@@ -101,7 +101,7 @@ Partial Public Class frmProjectedProfitReport
                     For colrow = 0 To drsize.Length - 1
                         ' This looks up the quantity for one size of the current line. Only the
                         ' first match is used, and a size with no row shows 0.
-                        fdr = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & sizes & "' and ASize='" & drsize(colrow) & "' and Color='" & Trim(dr(fdi).Item("COLOR")) & "' and OrderID=" & Val(dr(fdi).Item("OrderID")).ToString & " and OrderSlno=" & Val(dr(fdi).Item("OrderSlno")).ToString & " and ConSlno=" & Val(dr(fdi).Item("ConSlno")).ToString)
+                        fdr = tbl.Select("buyerID=" & buyerid.ToString & " and Sizes='" & sizes.Replace("'", "''") & "' and ASize='" & drsize(colrow).Replace("'", "''") & "' and Color='" & Trim(dr(fdi).Item("COLOR")).Replace("'", "''") & "' and OrderID=" & Val(dr(fdi).Item("OrderID")).ToString & " and OrderSlno=" & Val(dr(fdi).Item("OrderSlno")).ToString & " and ConSlno=" & Val(dr(fdi).Item("ConSlno")).ToString)
                         If fdr.Length > 0 Then
                             str.Append("<TD align=Right><font face=verdana size=2>" & Val(fdr(0).Item("OrderAQty")).ToString & "</font></TD>")
                             fcols = fcols + Val(fdr(0).Item("OrderAQty"))
