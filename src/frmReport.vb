@@ -280,9 +280,9 @@ Public Class frmReport
     Private Sub btn_cp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_cp.Click
         Try
             If MsgBox("Do You want to Change to Folder", MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
-            ' Clears the whole Path section before asking for a folder.
-            DeleteSetting("Mail", "Path")
-            Fb.ShowDialog()
+            If Fb.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+            ' Clears the whole Path section after a folder is chosen.
+            If Not GetAllSettings("Mail", "Path") Is Nothing Then DeleteSetting("Mail", "Path")
             Regval = Fb.SelectedPath
             SaveSetting("Mail", "Path", "CopyFolder", Regval)
             MsgBox("Folder Successfully Set", MsgBoxStyle.Information, Me.Text)
@@ -310,8 +310,8 @@ Public Class frmReport
     End Sub
 
     Private Sub tbnoc_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tbnoc.KeyPress
-        ' Marking every other key handled keeps non-digits out of the copies box.
-        If e.KeyChar >= "0" And e.KeyChar <= "9" Then
+        ' Marking every other key except Backspace handled keeps non-digits out of the copies box.
+        If (e.KeyChar >= "0" And e.KeyChar <= "9") Or e.KeyChar = ControlChars.Back Then
             Exit Sub
         End If
         e.Handled = True
