@@ -143,7 +143,7 @@ Partial Public Class FrmReportSel
                             StrVal = StrVal & "<td><font size=1>" & WebUtility.HtmlEncode(Trim(.Item("Reference"))) & "&nbsp;</font></Td>"
                             StrVal = StrVal & "<td><font size=1>" & WebUtility.HtmlEncode(Trim(.Item("CntCns"))) & "&nbsp;</font></td>"
                             StrVal = StrVal & "<td><font size=1>" & WebUtility.HtmlEncode(Trim(.Item("Width"))) & "&nbsp;</font></td>"
-                            StrVal = StrVal & "<td><font size=1>" & WebUtility.HtmlEncode(Trim(.Item("Color"))) & "&nbsp;</font></td>"
+                            StrVal = StrVal & "<td><font size=1>" & WebUtility.HtmlEncode(Trim(.Item("Color").ToString())) & "&nbsp;</font></td>"
                             ' The quantity columns are right-aligned so the figures line up, and
                             ' they get no &nbsp; padding.
                             StrVal = StrVal & "<td align = right><font size=1>" & WebUtility.HtmlEncode(Trim(.Item("Estimated"))) & "</font></td>"
@@ -196,10 +196,10 @@ Partial Public Class FrmReportSel
                     For i = 0 To FabricRs.Tables(0).Rows.Count - 1
                         With FabricRs.Tables(0).Rows(i)
                             StrVal = StrVal & "<TR bordercolordark=White  bordercolorlight=Gray>"
-                            StrVal = StrVal & "<td><font size=1>" & WebUtility.HtmlEncode(Trim(.Item("ItemType"))) & "&nbsp;</font></Td>"
-                            StrVal = StrVal & "<td><font size=1>" & WebUtility.HtmlEncode(Trim(.Item("Content"))) & "&nbsp;&nbsp;</font></Td>"
-                            StrVal = StrVal & "<td><font size=1>" & WebUtility.HtmlEncode(Trim(.Item("ItSize"))) & "&nbsp;</font></Td>"
-                            StrVal = StrVal & "<td><font size=1>" & WebUtility.HtmlEncode(Trim(.Item("ItColor"))) & "&nbsp;</font></Td>"
+                            StrVal = StrVal & "<td><font size=1>" & WebUtility.HtmlEncode(Trim(.Item("ItemType").ToString())) & "&nbsp;</font></Td>"
+                            StrVal = StrVal & "<td><font size=1>" & WebUtility.HtmlEncode(Trim(.Item("Content").ToString())) & "&nbsp;&nbsp;</font></Td>"
+                            StrVal = StrVal & "<td><font size=1>" & WebUtility.HtmlEncode(Trim(.Item("ItSize").ToString())) & "&nbsp;</font></Td>"
+                            StrVal = StrVal & "<td><font size=1>" & WebUtility.HtmlEncode(Trim(.Item("ItColor").ToString())) & "&nbsp;</font></Td>"
                             StrVal = StrVal & "<td align = right><font size=1>" & WebUtility.HtmlEncode(Trim(.Item("Estimate"))) & "</font></td>"
                             StrVal = StrVal & "<td align = right><font size=1>" & WebUtility.HtmlEncode(Trim(.Item("Ordered"))) & "</font></td>"
                             StrVal = StrVal & "<td align = right><font size=1>" & WebUtility.HtmlEncode(Trim(.Item("Received"))) & "</font></td>"
@@ -232,6 +232,9 @@ Partial Public Class FrmReportSel
         Catch Exp As Exception
             Cursor = Cursors.Default
             MsgBox(Exp.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
+        Finally
+            If sw IsNot Nothing Then sw.Close()
+            If fsTrim IsNot Nothing Then fsTrim.Close()
         End Try
     End Sub
 
