@@ -291,9 +291,9 @@ Partial Module ModReport
                 strRepText = strRepText & "<TD><Font size=2> Season</font></TD><TD><Font size=2>" & Trim(dr("season")) & "</font></TD></TR>"
                 strRepText = strRepText & "<TR bordercolordark=White  bordercolorlight=Gray><TD><Font size=2> Order No.</font></TD><TD><Font size=2>" & Trim(dr("Orderno")) & "</font></TD>"
                 strRepText = strRepText & "<TD><Font size=2> Order Date</font></TD><TD><Font size=2>" & Trim(dr("OrderDt")) & "</font></TD></TR>"
-                ' ArtNo is placed right after Style. Style ST10 with ArtNo A5 shows "ST10A5", and
-                ' with a blank ArtNo shows "ST10 - ".
-                strRepText = strRepText & "<TR bordercolordark=White  bordercolorlight=Gray><TD><Font size=2> Style/Art</font></TD><TD><Font size=2>" & Trim(dr("Style")) & (IIf(Trim(dr("ArtNo")) = "", " - ", Trim(dr("ArtNo"))) & "</font></TD>")
+                ' ArtNo follows Style after a separator. Style ST10 with ArtNo A5 shows "ST10 - A5", and
+                ' with a blank ArtNo shows "ST10".
+                strRepText = strRepText & "<TR bordercolordark=White  bordercolorlight=Gray><TD><Font size=2> Style/Art</font></TD><TD><Font size=2>" & Trim(dr("Style")) & (IIf(Trim(dr("ArtNo")) = "", "", " - " & Trim(dr("ArtNo"))) & "</font></TD>")
                 strRepText = strRepText & "<TD><Font size=2> Quantity</font></TD><TD><Font size=2>" & Trim(dr("Qty")) & "</font></TD></TR>"
                 strRepText = strRepText & "<TR bordercolordark=White  bordercolorlight=Gray><TD><Font size=2> Garment Desc.</font></TD><TD><Font size=2>" & Trim(dr("Garment")) & "</font></TD>"
                 strRepText = strRepText & "<TD><Font size=2> Ship Date</font></TD><TD><Font size=2>" & Trim(dr("Shipdt")) & "</font></TD></TR>"

@@ -150,7 +150,7 @@ Partial Public Class FrmReportSelNew
                 strHTML = strHTML & "<TD><Font size=2> Season</font></TD>" & "<TD><Font size=2>" & Trim(DRow("season")) & "</font></TD></TR>"
                 strHTML = strHTML & "<TR><TD><Font size=2> Order No.</font></TD>" & "<TD><Font size=2>" & Trim(DRow("Orderno")) & "</font></TD>"
                 strHTML = strHTML & "<TD><Font size=2> Order Date</font></TD>" & "<TD><Font size=2>" & Trim(DRow("OrderDt")) & "</font></TD></TR>"
-                strHTML = strHTML & "<TR><TD><Font size=2> Style/Art</font></TD>" & "<TD><Font size=2>" & Trim(DRow("Style")) & IIf(Trim(DRow("ArtNo")) = "", " - ", Trim(DRow("ArtNo"))) & "</font></TD>"
+                strHTML = strHTML & "<TR><TD><Font size=2> Style/Art</font></TD>" & "<TD><Font size=2>" & Trim(DRow("Style")) & IIf(Trim(DRow("ArtNo")) = "", "", " - " & Trim(DRow("ArtNo"))) & "</font></TD>"
                 strHTML = strHTML & "<TD><Font size=2> Quantity</font></TD>" & "<TD><Font size=2>" & Trim(DRow("Qty")) & "</font></TD></TR>"
                 strHTML = strHTML & "<TR><TD><Font size=2> Garment Desc.</font></TD>" & "<TD><Font size=2>" & Trim(DRow("Garment")) & "</font></TD>"
                 strHTML = strHTML & "<TD><Font size=2> Ship Date</font></TD>" & "<TD><Font size=2>" & Trim(DRow("Shipdt")) & "</font></TD></TR>"
@@ -391,6 +391,8 @@ Partial Public Class FrmReportSelNew
             mfrmReports.Show()
             mfrmReports.BringToFront()
         Catch ex As Exception
+            If srm IsNot Nothing Then srm.Close()
+            If FSW IsNot Nothing Then FSW.Close()
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Order Review Report")
             Exit Sub
         End Try
