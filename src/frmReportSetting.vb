@@ -33,6 +33,7 @@ Public Class frmReportSetting
                 trvReports.Nodes.Add(tnode)
             Next
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
 
@@ -57,8 +58,8 @@ Public Class frmReportSetting
 
     Private Function WhenSave()
         btnEdit.Enabled = True
-        btnSave.Enabled = False
-        btnCancel.Enabled = False
+        btnSave.Enabled = True
+        btnCancel.Enabled = True
         grdDetails.Enabled = True
     End Function
 
@@ -98,9 +99,11 @@ Public Class frmReportSetting
                     ' Grid rows and columns are 1-based, so data row 0 goes to grid row 1.
                     .Row = i + 1
                     .Col = 1
-                    ' Only "T" ticks the box; any other value leaves the cell unchanged.
+                    ' Only "T" ticks the box; any other value clears it.
                     If ds.Tables(0).Rows(i)("Selected") = "T" Then
                         .Text = 1
+                    Else
+                        .Text = 0
                     End If
                     .Col = 2
                     .Text = ds.Tables(0).Rows(i)("ColumnName")
