@@ -142,12 +142,12 @@ Public Class frmReports
     Private Sub Txt_ChPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Txt_ChPath.Click
         Try
             If MsgBox("Do You want to Change to Folder", MsgBoxStyle.YesNo, Me.Text) = MsgBoxResult.No Then Exit Sub
+            If Fb.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
             If GetSetting("Mail", "Path", "CopyFolder") <> "" Then
                 ' Passing Nothing as the key removes the whole Mail\Path section, not just
                 ' CopyFolder, before the new folder is saved.
                 DeleteSetting("Mail", "Path", Nothing)
             End If
-            Fb.ShowDialog()
             Regval = Fb.SelectedPath
             SaveSetting("Mail", "Path", "CopyFolder", Regval)
             MsgBox("Folder Successfully Set", MsgBoxStyle.Information, Me.Text)
