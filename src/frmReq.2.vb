@@ -534,8 +534,7 @@ Partial Public Class frmReq
                 Me.GroupBox2.Visible = False
                 chkMark.Visible = False
         End Select
-        ' This replaces the trimmed title each case set, so the title keeps the caption's leading
-        ' spaces.
-        Me.Text = Me.lblCaption.Text
+        ' This sets the title to the caption without its leading spaces.
+        Me.Text = Trim(Me.lblCaption.Text)
     End Sub
 End Class
