@@ -176,8 +176,8 @@ Partial Public Class frmReq
                 Dim EDR As New clsGblSearch.EndorsType
                 EDR = ObjEndr.EndorsmentHelp(Trim(txtReqNo.Text), pk)
                 If EDR.Ret = True Then
-                    txtReqNo.Tag = Val(EDR.DocId)
                     txtReqNo.Text = Val(EDR.DocId)
+                    txtReqNo.Tag = Val(EDR.DocId)
                     txtSampDt.Text = EDR.DocDt
                     txtBuyer.Tag = Val(EDR.BuyerId)
                     txtBuyer.Text = EDR.Buyer
@@ -235,8 +235,8 @@ Partial Public Class frmReq
                 Dim Enqh As New clsGblSearch.EnqType
                 Enqh = Obj.EnqHelp(Trim(txtReqNo.Text), pk, False)
                 If Enqh.Ret = True Then
-                    txtReqNo.Tag = Enqh.EnqNo
                     txtReqNo.Text = Enqh.EnqsNo
+                    txtReqNo.Tag = Enqh.EnqNo
                     txtSampDt.Text = Enqh.EnqDt
                     txtBuyer.Text = Enqh.Buyer
                     txtBuyer.Tag = Enqh.BuyerID
@@ -269,12 +269,17 @@ Partial Public Class frmReq
         End If
     End Sub
 
+    Private Sub txtReqNo_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtReqNo.TextChanged
+        ' Any change to the number drops the id; lookups set Tag after Text.
+        txtReqNo.Tag = ""
+    End Sub
+
     Private Sub CmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdPrint.Click
         Dim ReqDt As String
         Dim str As String
-        ' Only the Text is checked here; the id passed to printing comes from Tag, which only a
+        ' Both Text and Tag are checked here; the id passed to printing comes from Tag, which only a
         ' lookup sets, and Val gives 0 when Tag is empty.
-        If Len(txtReqNo.Text) = 0 Then
+        If Len(txtReqNo.Text) = 0 Or Val(txtReqNo.Tag) = 0 Then
             MsgBox("Please Enter the " & Trim(LinkReq.Text), MsgBoxStyle.Critical, Me.Text)
             txtReqNo.Focus()
             str = "Please Enter the " & Trim(LinkReq.Text)
