@@ -137,7 +137,7 @@ Partial Public Class frmReq
                 objWrite.Write(myStr)
                 myStr = ""
                 myStr = myStr & "<TR bordercolordark=White  bordercolorlight=Gray bordercolordark=White  bordercolorlight=Gray><TD Width=150> <Font Face=Verdana Size=0.1CM Color=Black >Order Details</Font></TD>"
-                myStr = myStr & "<TD  Align=left colspan=3>' <Font Face=Verdana Size=0.1CM Color=Black >" & HtmlText(Trim(.Item("OrderDtls"))) & "&nbsp;</Font></TD>"
+                myStr = myStr & "<TD  Align=left colspan=3> <Font Face=Verdana Size=0.1CM Color=Black >" & HtmlText(Trim(.Item("OrderDtls"))) & "&nbsp;</Font></TD></TR></Table>"
                 objWrite.Write(myStr)
                 myStr = ""
             End With
@@ -181,7 +181,7 @@ Partial Public Class frmReq
                     ' OrderId =0".
                     DtArr = " OrderId =" & Val(.Item("Orderid"))
                 End With
-                mrows = dst.Tables(2).Select(DtArr)
+                If dst.Tables.Count > 2 Then mrows = dst.Tables(2).Select(DtArr) Else mrows = New DataRow() {}
                 ' An order with no size rows prints only its detail table, with no grid and no
                 ' trailing break.
                 If mrows.Length <> 0 Then
@@ -277,6 +277,8 @@ Partial Public Class frmReq
             ' Any failure from the service call, the XML, the data access or the file writing ends
             ' here with its message. The cursor is reset in case a caller changed it.
             Me.Cursor = Cursors.Default
+            If objWrite IsNot Nothing Then objWrite.Close()
+            If Reader IsNot Nothing Then Reader.Close()
             MsgBox(Exp.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
     End Sub
