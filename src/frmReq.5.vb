@@ -36,7 +36,7 @@ Partial Public Class frmReq
         FileName = CreateFileName("EnquiryREt")
         DataSetpat = GetDataSet(XmlText, FileName)
         Me.Cursor = Cursors.Default
-        Dim stream As System.IO.FileStream
+        Dim stream As System.IO.FileStream = Nothing
         ' This path is used here, when the file is opened and in the error handler. Keep all three
         ' the same. Dir$ returns an empty string when the file is absent, so Kill runs only for an
         ' existing report.
@@ -135,8 +135,9 @@ Partial Public Class frmReq
                 strTbl2 = strTbl2 & " </Table><P></P>"
 
                 ' The fabric section is optional. A missing table 1, an empty table or a missing
-                ' column throws, and the error is swallowed here. Any HTML appended before the
-                ' error stays in the report.
+                ' column throws, and the error is swallowed here. If the error comes after the
+                ' section has started, the partial section is removed and the error is shown.
+                Dim intFabStart As Integer = Len(strTbl2)
                 Try
                     ' Only the first row's Content decides whether the section appears. If that
                     ' value is empty, all fabric rows are hidden, even when later rows have data.
@@ -178,6 +179,10 @@ Partial Public Class frmReq
                         End With
                     End If
                 Catch ex As Exception
+                    If Len(strTbl2) > intFabStart Then
+                        strTbl2 = strTbl2.Substring(0, intFabStart)
+                        MsgBox(ex.Message, MsgBoxStyle.Exclamation, Text)
+                    End If
                 End Try
                 ' From here on, .Item again reads table 0, first row, from the outer With.
                 strTbl2 = strTbl2 & "<H4><U>BODY GRAIN</U></h4>"
@@ -248,9 +253,10 @@ Partial Public Class frmReq
                 ' CAD marking figures and the receipt signature rows are added only when chkMark
                 ' is ticked.
                 If chkMark.Checked = True Then
+                    Dim intCadStart As Integer = Len(strTbl2)
                     Try
                         ' As with the fabric section, the first row's Content gates the whole
-                        ' table, and any error is swallowed.
+                        ' table, and errors are handled the same way.
                         If Len(DataSetpat.Tables(2).Rows(0).Item("Content")) Then
                             strTbl2 = strTbl2 & "<H6><U>Cad Marking </U><H6>"
                             strTbl2 = strTbl2 & "<TABLE border=1 cellspacing = 0 height =5 width=675 bordercolordark=white bordercolorlight=gray>"
@@ -277,6 +283,10 @@ Partial Public Class frmReq
                             End With
                         End If
                     Catch ex As Exception
+                        If Len(strTbl2) > intCadStart Then
+                            strTbl2 = strTbl2.Substring(0, intCadStart)
+                            MsgBox(ex.Message, MsgBoxStyle.Exclamation, Text)
+                        End If
                     End Try
                     Try
                         ' The empty cells leave space for handwritten dates and signatures on the
@@ -317,6 +327,7 @@ Partial Public Class frmReq
             ' removes the partial report file.
             Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical, Text)
+            If stream IsNot Nothing Then stream.Close()
             If Len(Dir$(Application.CommonAppDataPath & "\Report.html")) Then Kill(Application.CommonAppDataPath & "\Report.html")
         End Try
     End Sub
