@@ -314,8 +314,8 @@ Partial Public Class frmReq
             MsgBox(Excep.Message, MsgBoxStyle.Critical, Me.Text)
             ' On a failure while building or writing, the partly written report is closed and
             ' deleted, so no incomplete file stays behind.
-            swrite.Close()
-            objFiletoWrite.Close()
+            If Not swrite Is Nothing Then swrite.Close()
+            If Not objFiletoWrite Is Nothing Then objFiletoWrite.Close()
             If Len(Dir(Application.CommonAppDataPath & "\Report.html", FileAttribute.Normal)) <> 0 Then
 
                 Kill(Application.CommonAppDataPath & "\Report.html")
