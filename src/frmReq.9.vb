@@ -142,6 +142,9 @@ Partial Public Class frmReq
                 End If
 
                 Gobj.CostingReport(TextBoxPassword.Text.Trim, amnd, chkFabric.Checked, chkTrim.Checked)
+                objfrmReport.Dispose()
+                rptrpt.Close()
+                rptrpt.Dispose()
 
                 Exit Sub
             End If
@@ -363,6 +366,9 @@ Partial Public Class frmReq
             ' The cost viewer is modal, so this call waits until the report window closes. The
             ' sample viewer further down opens modeless.
             objfrmReport.ShowDialog()
+            objfrmReport.Dispose()
+            rptrpt.Close()
+            rptrpt.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
