@@ -145,9 +145,9 @@ Partial Public Class frmSampDetails
                 Case "WD"
                     ind = "Report will be generated from start of this Week till today"
                     ' Weekday with Sunday as first day returns 1 to 7. On a Wednesday it returns
-                    ' 4, so the from date is four days back, the Saturday before; on a Sunday it
-                    ' is the day before.
-                    DtpFromDt.Value = DateAdd("d", -Weekday(Today, FirstDayOfWeek.Sunday), Today)
+                    ' 4, so the from date is three days back, the Sunday that starts the week; on
+                    ' a Sunday it is today.
+                    DtpFromDt.Value = DateAdd("d", -(Weekday(Today, FirstDayOfWeek.Sunday) - 1), Today)
                     dtptoDate.Value = Format(Today, "dd/MM/yyyy")
                     DtpFromDt.Enabled = False
                     dtptoDate.Enabled = False
