@@ -180,11 +180,11 @@ Partial Public Class frmSampDetails
                                     StrPrint = StrPrint & "<td Nowrap><Font size = 1>" & Trim("") & "&nbsp;</font></td>"
                                     StrPrint = StrPrint & "<td Nowrap><Font size = 1>" & Trim("") & "&nbsp;</font></td>"
                                     StrPrint = StrPrint & "<td Nowrap><Font size = 1>" & Trim("") & "&nbsp;</font></td>"
-                                    StrPrint = StrPrint & "<td Nowrap><Font size = 1>" & Trim(dsPrint1.Tables(0).Rows(Counter2).Item("ProcDetails")) & "&nbsp;</font></td>"
-                                    StrPrint = StrPrint & "<td Nowrap><Font size = 1>" & Trim(dsPrint1.Tables(0).Rows(Counter2).Item("startDate")) & "&nbsp;</font></td>"
-                                    StrPrint = StrPrint & "<td Nowrap><Font size = 1>" & Trim(dsPrint1.Tables(0).Rows(Counter2).Item("startTime")) & "&nbsp;</font></td>"
-                                    StrPrint = StrPrint & "<td Nowrap><Font size = 1>" & Trim(dsPrint1.Tables(0).Rows(Counter2).Item("EndDate")) & "&nbsp;</font></td>"
-                                    StrPrint = StrPrint & "<td Nowrap><Font size = 1>" & Trim(dsPrint1.Tables(0).Rows(Counter2).Item("EndTime")) & "&nbsp;</font></td>"
+                                    StrPrint = StrPrint & "<td Nowrap><Font size = 1>" & CellText(dsPrint1.Tables(0).Rows(Counter2), "ProcDetails") & "&nbsp;</font></td>"
+                                    StrPrint = StrPrint & "<td Nowrap><Font size = 1>" & CellText(dsPrint1.Tables(0).Rows(Counter2), "startDate") & "&nbsp;</font></td>"
+                                    StrPrint = StrPrint & "<td Nowrap><Font size = 1>" & CellText(dsPrint1.Tables(0).Rows(Counter2), "startTime") & "&nbsp;</font></td>"
+                                    StrPrint = StrPrint & "<td Nowrap><Font size = 1>" & CellText(dsPrint1.Tables(0).Rows(Counter2), "EndDate") & "&nbsp;</font></td>"
+                                    StrPrint = StrPrint & "<td Nowrap><Font size = 1>" & CellText(dsPrint1.Tables(0).Rows(Counter2), "EndTime") & "&nbsp;</font></td>"
                                     StrPrint = StrPrint & "<td Nowrap><Font size = 1>" & Trim("") & "&nbsp;</font></td></TR>"
                                 Next
                             Catch ex As Exception
@@ -316,7 +316,7 @@ Partial Public Class frmSampDetails
                             StrPrint = StrPrint & "<td Nowrap><Font size = 1>" & Trim("") & "&nbsp;</font></td>"
                         End If
 
-                        StrPrint = StrPrint & "<td Nowrap><Font size = 1>" & Trim(dr.Item("Remarks")) & "&nbsp;</font></td>"
+                        StrPrint = StrPrint & "<td Nowrap><Font size = 1>" & CellText(dr, "Remarks") & "&nbsp;</font></td>"
                         StrPrint = StrPrint & "</tr>"
                         SampNo = dsPrint.Tables(0).Rows(Counter).Item("SampNo")
                     End If
@@ -399,6 +399,11 @@ Partial Public Class frmSampDetails
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Critical, Text)
         End Try
+    End Function
+
+    Private Function CellText(ByVal row As DataRow, ByVal col As String) As String
+        If row.Table.Columns.Contains(col) Then Return Trim(row.Item(col).ToString())
+        Return ""
     End Function
 #End Region
 
