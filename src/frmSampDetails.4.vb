@@ -93,15 +93,15 @@ Partial Public Class frmSampDetails
                     DtRow = DsPrint.Tables(0).Rows(I)
                     StrHtmlFile &= "<tr>"
                     ' A trailing nbsp keeps an empty cell drawn with its border.
-                    If Trim(StrMerchandiser) = "" Then StrHtmlFile &= "<td  Nowrap><Font size = 1>" & Trim(DtRow("UserName")) & "&nbsp;</font></td>"
-                    If Trim(StrBuyer) = "" Then StrHtmlFile &= "<td Nowrap><Font size = 1>" & Trim(DtRow("Buyer")) & "&nbsp;</font></td>"
-                    StrHtmlFile &= "<td Nowrap><Font size = 1>" & Trim(DtRow("StyleNo")) & "&nbsp;</font></td>"
-                    If Trim(StrGarment) = "" Then StrHtmlFile &= "<td Nowrap><Font size = 1>" & Trim(DtRow("Garment")) & "&nbsp;</font></td>"
-                    StrHtmlFile &= "<td Nowrap><Font size = 1>" & Trim(DtRow("Sizes")) & "&nbsp;</font></td>"
-                    StrHtmlFile &= "<td Nowrap><Font size = 1 >" & Trim(DtRow("Purpose")) & "&nbsp;</font></td>"
-                    StrHtmlFile &= "<td ><Font size = 1>" & Trim(DtRow("ReqDt")) & "&nbsp;</font></td>"
-                    StrHtmlFile &= "<td ><Font size = 1>" & Trim(DtRow("CommitedDt")) & "&nbsp;</font></td>"
-                    StrHtmlFile &= "<td Nowrap><Font size = 1>" & Trim(DtRow("Remarks")) & "&nbsp;</font></td>"
+                    If Trim(StrMerchandiser) = "" Then StrHtmlFile &= "<td  Nowrap><Font size = 1>" & Trim(DtRow("UserName").ToString) & "&nbsp;</font></td>"
+                    If Trim(StrBuyer) = "" Then StrHtmlFile &= "<td Nowrap><Font size = 1>" & Trim(DtRow("Buyer").ToString) & "&nbsp;</font></td>"
+                    StrHtmlFile &= "<td Nowrap><Font size = 1>" & Trim(DtRow("StyleNo").ToString) & "&nbsp;</font></td>"
+                    If Trim(StrGarment) = "" Then StrHtmlFile &= "<td Nowrap><Font size = 1>" & Trim(DtRow("Garment").ToString) & "&nbsp;</font></td>"
+                    StrHtmlFile &= "<td Nowrap><Font size = 1>" & Trim(DtRow("Sizes").ToString) & "&nbsp;</font></td>"
+                    StrHtmlFile &= "<td Nowrap><Font size = 1 >" & Trim(DtRow("Purpose").ToString) & "&nbsp;</font></td>"
+                    StrHtmlFile &= "<td ><Font size = 1>" & Trim(DtRow("ReqDt").ToString) & "&nbsp;</font></td>"
+                    StrHtmlFile &= "<td ><Font size = 1>" & Trim(DtRow("CommitedDt").ToString) & "&nbsp;</font></td>"
+                    StrHtmlFile &= "<td Nowrap><Font size = 1>" & Trim(DtRow("Remarks").ToString) & "&nbsp;</font></td>"
                     StrHtmlFile &= "</tr>"
                     DtRow = Nothing
                 Next
@@ -140,7 +140,7 @@ Partial Public Class frmSampDetails
                 '16-Nov-07
                 HistorySave()
             Case "P"
-                PatternStatusPrint("", txtCompany.Text, txtBuyer.Text, txtGarment.Text, txtStyle.Text, txtMerchandiser.Text)
+                PatternStatusPrint("", txtCompany.Text, txtBuyer.Text, txtGarment.Text, "", txtMerchandiser.Text)
         End Select
     End Sub
 
