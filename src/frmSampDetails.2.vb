@@ -258,14 +258,14 @@ Partial Public Class frmSampDetails
                     ' Style 103 reads the text as dd/mm/yyyy, so the picker value has to turn into
                     ' text in that order. Both ends use the from date, so between matches that
                     ' single day.
-                    myCondition = myCondition & " And S.JobDate between Convert(Datetime,'" & Trim(DtpFromDt.Value) & "',103)"
-                    myCondition = myCondition & " And Convert(Datetime,'" & Trim(DtpFromDt.Value) & "',103)"
+                    myCondition = myCondition & " And S.JobDate between Convert(Datetime,'" & DtpFromDt.Value.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & "',103)"
+                    myCondition = myCondition & " And Convert(Datetime,'" & DtpFromDt.Value.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & "',103)"
 
                 Else
 
                     ' Range from the from picker to the to picker, both ends included by between.
-                    myCondition = myCondition & " And S.JobDate between Convert(Datetime,'" & Trim(DtpFromDt.Value) & "',103)"
-                    myCondition = myCondition & " And Convert(Datetime,'" & Trim(dtptoDate.Value) & "',103)"
+                    myCondition = myCondition & " And S.JobDate between Convert(Datetime,'" & DtpFromDt.Value.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & "',103)"
+                    myCondition = myCondition & " And Convert(Datetime,'" & dtptoDate.Value.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & "',103)"
 
                 End If
             End If
@@ -277,11 +277,11 @@ Partial Public Class frmSampDetails
                     If RadOn.Checked Then
                         ' Delivery mode filters on P.IDeliveryOn, using the same as-on and range
                         ' rules as the sampling mode.
-                        myCondition = myCondition & " And P.IDeliveryOn between Convert(Datetime,'" & Trim(DtpFromDt.Value) & "',103)"
-                        myCondition = myCondition & " And  Convert(Datetime,'" & Trim(DtpFromDt.Value) & "',103)"
+                        myCondition = myCondition & " And P.IDeliveryOn between Convert(Datetime,'" & DtpFromDt.Value.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & "',103)"
+                        myCondition = myCondition & " And  Convert(Datetime,'" & DtpFromDt.Value.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & "',103)"
                     Else
-                        myCondition = myCondition & " And P.IDeliveryOn between Convert(Datetime,'" & Trim(DtpFromDt.Value) & "',103)"
-                        myCondition = myCondition & " And Convert(Datetime,'" & Trim(dtptoDate.Value) & "',103)"
+                        myCondition = myCondition & " And P.IDeliveryOn between Convert(Datetime,'" & DtpFromDt.Value.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & "',103)"
+                        myCondition = myCondition & " And Convert(Datetime,'" & dtptoDate.Value.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & "',103)"
                     End If
                 End If
             End If

@@ -75,17 +75,17 @@ Partial Public Class frmSampDetails
                 strSeason = Trim(txtSeason.Text)
             End If
             If RadOn.Checked = True Then
-                strCondition = strCondition & " And SampDate between Convert(Datetime,'" & Trim(DtpFromDt.Value) & "',103)"
-                strCondition = strCondition & " And Convert(Datetime,'" & Trim(DtpFromDt.Value) & "',103)"
+                strCondition = strCondition & " And SampDate between Convert(Datetime,'" & DtpFromDt.Value.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & "',103)"
+                strCondition = strCondition & " And Convert(Datetime,'" & DtpFromDt.Value.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & "',103)"
             ElseIf RadMonthtoDate.Checked = True Then
-                strCondition = strCondition & " And SampDate between Convert(Datetime,'" & Trim(DtpFromDt.Value) & "',103)"
-                strCondition = strCondition & " And Convert(Datetime,'" & Trim(dtptoDate.Value) & "',103)"
+                strCondition = strCondition & " And SampDate between Convert(Datetime,'" & DtpFromDt.Value.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & "',103)"
+                strCondition = strCondition & " And Convert(Datetime,'" & dtptoDate.Value.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & "',103)"
             ElseIf RadFullYear.Checked = True Then
-                strCondition = strCondition & " And SampDate between Convert(Datetime,'" & Trim(DtpFromDt.Value) & "',103)"
-                strCondition = strCondition & " And Convert(Datetime,'" & Trim(dtptoDate.Value) & "',103)"
+                strCondition = strCondition & " And SampDate between Convert(Datetime,'" & DtpFromDt.Value.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & "',103)"
+                strCondition = strCondition & " And Convert(Datetime,'" & dtptoDate.Value.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & "',103)"
             ElseIf RadCustom.Checked = True Then
-                strCondition = strCondition & " And SampDate between Convert(Datetime,'" & Trim(DtpFromDt.Value) & "',103)"
-                strCondition = strCondition & " And Convert(Datetime,'" & Trim(dtptoDate.Value) & "',103)"
+                strCondition = strCondition & " And SampDate between Convert(Datetime,'" & DtpFromDt.Value.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & "',103)"
+                strCondition = strCondition & " And Convert(Datetime,'" & dtptoDate.Value.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & "',103)"
             End If
             If ComboBoxApprovalStatus.SelectedIndex = 1 Then
                 strCondition = strCondition + " And Approved='Y'"

@@ -378,7 +378,7 @@ Partial Public Class frmSampleStatus
         If Ret = False Then Enq = Enq & " And E.GarmentID=" & Val(TxtGarment.Tag)
         If Me.Tag = "E" Then
             Ret = ChkWithDate.Checked
-            If Ret = True Then Enq = Enq & " and E.EnqDt Between Convert(datetime,'" & DtpFrom.Value & "', 103) and Convert(datetime, '" & DtpTo.Value & "',103)"
+            If Ret = True Then Enq = Enq & " and E.EnqDt Between Convert(datetime,'" & DtpFrom.Value.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & "', 103) and Convert(datetime, '" & DtpTo.Value.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & "',103)"
             Ret = (ChkSummary.Checked = False)
             If Ret = True Then
                 If RbtnPipeLine.Checked = True Then
