@@ -50,11 +50,11 @@ Partial Public Class frmSampDetails
 
             End If
             If Len(txtStyle.Text) > 0 Then
-                SBy1 = SBy1 & " and  S.Style in('" & Trim(txtStyle.Tag) & "')"
+                SBy1 = SBy1 & " and  S.Style in(" & Trim(txtStyle.Tag) & ")"
                 strStyleHide = "H"
             End If
 
-            If Val(txtSeason.Text) > 0 Then
+            If Val(txtSeason.Tag) > 0 Then
                 SBy1 = SBy1 & " and  S.SeasonId = " & Val(txtSeason.Tag)
                 strSeasonHide = "H"
             End If
@@ -93,7 +93,7 @@ Partial Public Class frmSampDetails
             Try
                 If Ds.Tables.Count > 0 Then
                     sqlstring = sqlstring & "<center><Font face ='Courier New' size=4><b>SAMPLE STATUS </b></font></center>"
-                    If Ds.Tables.Count > 0 Then
+                    If Ds.Tables(0).Rows.Count > 0 Then
                         DRCoName = Ds.Tables(0).Rows(0)
                         SqlStr = SqlStr & "<TABLE  border=1 cellspacing=0 width = 50% bordercolordark=white bordercolorlight=gray>"
                         SqlStr = SqlStr & "<TR bordercolordark=White  bordercolorlight=Gray>"
@@ -164,7 +164,7 @@ Partial Public Class frmSampDetails
 
                         sqlstring = sqlstring & "<TR bordercolordark=White  bordercolorlight=Gray>"
                         sqlstring = sqlstring & "<TD><Font size=1 color=Blue>" & Val(DRProg.Item("Sampno")) & "&nbsp;</font></TD>"
-                        sqlstring = sqlstring & "<TD><Font size=1 Color=Blue>" & Trim(DRProg.Item("ProgramRef")) & "&nbsp;</font></TD>"
+                        If Len(txtCompany.Text) = 0 Then sqlstring = sqlstring & "<TD><Font size=1 Color=Blue>" & Trim(DRProg.Item("ProgramRef")) & "&nbsp;</font></TD>"
                         If Len(txtMerchandiser.Text) = 0 Then sqlstring = sqlstring & "<TD><Font size=1 color=Blue>" & Trim(DRProg.Item("Merchandiser")) & "&nbsp;</font></TD>"
                         If Len(txtBuyer.Text) = 0 Then sqlstring = sqlstring & "<TD><Font size=1 color=blue>" & Trim(DRProg.Item("Buyer")) & "&nbsp;</font></TD>"
                         sqlstring = sqlstring & "<TD><Font size=1 color=blue>" & Trim(DRProg.Item("Style")) & "&nbsp;</font></TD>"
@@ -237,7 +237,7 @@ Partial Public Class frmSampDetails
 
 
                                 Catch ex As Exception
-
+                                    Throw
                                 End Try
 
 
@@ -328,7 +328,7 @@ Partial Public Class frmSampDetails
         End If
 
         If Len(txtProgramRef.Tag) > 0 Then
-            StrCond = StrCond & " and  S.Purpose in('" & Trim(txtProgramRef.Tag) & "')"
+            StrCond = StrCond & " and  Purpose in(" & Trim(txtProgramRef.Tag) & ")"
         End If
         Gdh = SOBJ.GeneralDistinctHelpMulti("Style", "Style", StrTab, StrCond, Trim(txtStyle.Text))
         If Gdh.Ret = True Then
