@@ -339,8 +339,8 @@ Partial Public Class frmSampDetails
             For K = 1 To UBound(Gdh.RetVal)
                 txtStyle.Text = txtStyle.Text & "," & Gdh.RetVal(K)
                 txtStyle.Tag = txtStyle.Tag & ",'" & Replace(Gdh.RetVal(K), "'", "''") & "'"
-                txtGarment.Focus()
             Next
+            txtGarment.Focus()
         End If
         Gdh = Nothing
     End Sub

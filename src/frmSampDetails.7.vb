@@ -29,8 +29,8 @@ Partial Public Class frmSampDetails
             For i As Integer = 1 To UBound(arrData.RetVal)
                 txtProgramRef.Text = txtProgramRef.Text & "," & arrData.RetVal(i)
                 txtProgramRef.Tag = txtProgramRef.Tag & ",'" & arrData.RetVal(i) & "'"
-                txtStyle.Focus()
             Next
+            txtStyle.Focus()
         End If
         arrData = New clsGblSearch.GeneralDistinctHlpMulti
     End Sub
