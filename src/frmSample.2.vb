@@ -229,9 +229,9 @@ Partial Public Class frmSample
         ' The service call and XML load sit outside the Try, so their errors reach the caller.
         docSpec.LoadXml(objOrder.bTrimSpecRetFormSampleReq(Val(LngIpono)).OuterXml)
         dsSpec = cnvtToDs(docSpec)
-        ' Rows written before an error stay in the grid, and no message is shown.
+        ' Rows written before an error stay in the grid.
         Try
-            If dsSpec.Tables(0).Rows.Count = 0 Then Exit Sub
+            If dsSpec.Tables.Count = 0 OrElse dsSpec.Tables(0).Rows.Count = 0 Then Exit Sub
             ' Unlike LoadTrims, the grid is sized to the exact row count with no 10-row minimum.
             ' An empty result returns before this and leaves the grid as it was.
             grdTrimDetails.MaxRows = dsSpec.Tables(0).Rows.Count
@@ -265,6 +265,7 @@ Partial Public Class frmSample
                 End With
             Next
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
         End Try
     End Sub
     Private Sub RetrieveFabSpec(ByVal LngIpono As Long)
@@ -276,7 +277,7 @@ Partial Public Class frmSample
         Try
             strResult = objOrder.FabricSpecRetrieve(LngIpono).OuterXml
             dsSpec = GetDataSet(strResult, "")
-            If dsSpec.Tables(0).Rows.Count = 0 Then Exit Sub
+            If dsSpec.Tables.Count = 0 OrElse dsSpec.Tables(0).Rows.Count = 0 Then Exit Sub
             ' The grid is sized to the exact row count, with no 10-row minimum as in LoadFabric.
             grdFabDetails.MaxRows = dsSpec.Tables(0).Rows.Count
             For i = 0 To dsSpec.Tables(0).Rows.Count - 1
@@ -317,6 +318,7 @@ Partial Public Class frmSample
                 End With
             Next
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
         End Try
     End Sub
     Private Function AlignGrid_Edit() As Long
