@@ -128,12 +128,13 @@ Partial Public Class frmSample
 
             Try
                 ' AlignGrid_Edit is evaluated first, as the argument, so the grid is shaped before
-                ' the assortment rows are written. Any error here is swallowed and the rest of the
+                ' the assortment rows are written. Any error here is reported and the rest of the
                 ' load goes on.
                 Retrieve_AssortDetails(objDs, AlignGrid_Edit(objDs))
                 grdAssort.Col = grdAssort.MaxCols
                 grdAssort.ColWidth(grdAssort.MaxCols) = 5
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
             End Try
             'fabric details----------------------------------------
             Try
@@ -329,9 +330,9 @@ Partial Public Class frmSample
                 Ena_Head(False)
                 Ena_Det(True)
             Else
-                ' Reads the header row without the guards used above, so a missing SampleHeader
-                ' table or row throws here. Approval is compared against "Y".
-                If objDs.Tables("SampleHeader").Rows(0).Item("Approved") = "Y" Then
+                ' A missing SampleHeader table or row is treated as not approved. Approval is
+                ' compared against "Y".
+                If objDs.Tables.Contains("SampleHeader") AndAlso objDs.Tables("SampleHeader").Rows.Count > 0 AndAlso objDs.Tables("SampleHeader").Rows(0).Item("Approved") = "Y" Then
                     ToolbarWhenEditOrDelete(tbrGeneral)
                     tbrGeneral.Buttons(8).Visible = False
                     tbrGeneral.Buttons(2).Visible = False
