@@ -42,7 +42,7 @@ Partial Public Class frmSample
                         .ColWidth(.Col) = 8
                     Next
 
-                    .Row = .MaxRows
+                    .Row = 1
                     .Col = .MaxCols
                     .Text = "Total"
                     .CellType = FPSpread.CellTypeConstants.CellTypeStaticText
@@ -731,6 +731,7 @@ Partial Public Class frmSample
 
 
     Private Sub btnProcessSub_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnProcessSub.Click
+        If grdProcessDetails.MaxRows = 0 Then Exit Sub
         Delete_Row(grdProcessDetails.ActiveRow, grdProcessDetails, 1)
         grdProcessDetails.MaxRows = grdProcessDetails.MaxRows - 1
     End Sub
