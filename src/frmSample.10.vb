@@ -39,6 +39,7 @@ Partial Public Class frmSample
                         .BorderStyle = BorderStyle.Fixed3D
                     End With
                     lblnotfound.Visible = False
+                    BtnClearImg.Enabled = True
                 Else
                     lblnotfound.Visible = True
                 End If

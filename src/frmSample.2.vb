@@ -183,6 +183,7 @@ Partial Public Class frmSample
                     pbxPhoto.SizeMode = PictureBoxSizeMode.StretchImage
                     If Not pbxPhoto.Image Is Nothing Then
                         lblnotfound.Visible = False
+                        BtnClearImg.Enabled = True
                     Else
                         lblnotfound.Visible = True
                     End If
@@ -211,6 +212,7 @@ Partial Public Class frmSample
             pbxPhoto.SizeMode = PictureBoxSizeMode.StretchImage
             If Not pbxPhoto.Image Is Nothing Then
                 lblnotfound.Visible = False
+                BtnClearImg.Enabled = True
             Else
                 lblnotfound.Visible = True
             End If

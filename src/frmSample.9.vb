@@ -367,7 +367,7 @@ Partial Public Class frmSample
                 If Len(strColor) > 0 Then
                     ' DataTable.Select matches without regard to case by default, so "RED" and
                     ' "Red" find the same colour.
-                    Dr = AssDt.Select("color='" & Trim(strColor) & "'")
+                    Dr = AssDt.Select("color='" & Replace(Trim(strColor), "'", "''") & "'")
                     If Dr.Length > 0 Then
                         grdFabDetails.Row = rowNo
                         grdFabDetails.Col = 8
@@ -377,6 +377,7 @@ Partial Public Class frmSample
                         grdFabDetails.Row = rowNo
                         grdFabDetails.Col = 8
                         grdFabDetails.Text = Val(AssDt.Rows(0).Item("AlTotqty"))
+                        GmtQty = Val(grdFabDetails.Text)
                     End If
                     grdFabDetails.Row = rowNo
                     grdFabDetails.Col = 9
@@ -408,9 +409,9 @@ Partial Public Class frmSample
                     ' quantity, else the colour total, else the size summed across all colours,
                     ' else the grand total. Example: size M with 10 in red and 5 in blue and no
                     ' colour given gives 15.
-                    DrCSD = AssDt.Select("Color='" & Trim(ColorDesc) & "' And Size='" & Trim(SizeDesc) & "'")
-                    DrC = AssDt.Select("Color='" & Trim(ColorDesc) & "'")
-                    DrS = AssDt.Select("Size='" & Trim(SizeDesc) & "'")
+                    DrCSD = AssDt.Select("Color='" & Replace(Trim(ColorDesc), "'", "''") & "' And Size='" & Replace(Trim(SizeDesc), "'", "''") & "'")
+                    DrC = AssDt.Select("Color='" & Replace(Trim(ColorDesc), "'", "''") & "'")
+                    DrS = AssDt.Select("Size='" & Replace(Trim(SizeDesc), "'", "''") & "'")
                     For S = 0 To DrS.Length - 1
                         Rtotal = Rtotal + Val(DrS(S).Item("Qty"))
                     Next S
@@ -478,7 +479,7 @@ Partial Public Class frmSample
                 ' row, or Rows(0), can supply these figures.
                 DR.Item("TotQty") = Val(grdAssort.Text)
                 DR.Item("AlTotQty") = Val(txtTotAssort.Text)
-                AssDt.Rows.Add(DR)
+                If Trim(DR.Item("Color")) <> "" Then AssDt.Rows.Add(DR)
             Next
         Next
     End Sub
@@ -612,12 +613,14 @@ Partial Public Class frmSample
                 ' does not clash with an existing file.
                 If LCase(Trim(FName.Extension)) = ".bmp" Then
                     errText = "Unable to read the file from the specified location"
-                    TempImg = Image.FromFile(OFDImage.FileName)
+                    JpegImg = New Bitmap(OFDImage.FileName)
                     errText = "Please make sure that " & Application.CommonAppDataPath & "is accessible"
                     If File.Exists(Application.CommonAppDataPath & "\" & "TempIMG.jpg") = True Then
+                        If TempImg IsNot Nothing AndAlso TempImg IsNot pbxPhoto.Image Then TempImg.Dispose()
                         File.Delete(Application.CommonAppDataPath & "\" & "TempIMG.jpg")
                     End If
-                    TempImg.Save(Application.CommonAppDataPath & "\" & "TempIMG.jpg", ImageFormat.Jpeg)
+                    JpegImg.Save(Application.CommonAppDataPath & "\" & "TempIMG.jpg", ImageFormat.Jpeg)
+                    JpegImg.Dispose()
                     TempImg = Image.FromFile(Application.CommonAppDataPath & "\" & "TempIMG.jpg")
                 Else
                     errText = "Unable to read the file from the specified location"
@@ -640,7 +643,7 @@ Partial Public Class frmSample
                 InitialDir = FName.DirectoryName
             End If
         Catch Ex As Exception
-
+            MsgBox(IIf(errText = "", Ex.Message, errText), MsgBoxStyle.Information, Me.Text)
         End Try
     End Sub
 
@@ -654,6 +657,7 @@ Partial Public Class frmSample
             intImgWidth = pbxPhoto.Width
             dblCompareVariable = img.Width / img.Height
             intImgHeight = CInt(intImgWidth / dblCompareVariable)
+            pbxPhoto.Image = img.GetThumbnailImage(intImgWidth, intImgHeight, Nothing, IntPtr.Zero)
         Else
             intImgHeight = pbxPhoto.Height
             dblCompareVariable = img.Width / img.Height
@@ -665,7 +669,7 @@ Partial Public Class frmSample
 
     Private Sub ClearPhoto()
         pbxPhoto.Image = Nothing
-        BtnClearImg.Enabled = True
+        BtnClearImg.Enabled = False
         lblnotfound.Visible = True
         lblFile.Text = ""
         lblPath.Text = ""
