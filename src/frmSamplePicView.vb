@@ -204,6 +204,7 @@ Public Class frmSamplePicView
             If HelpDT.Rows.Count <> 0 Then
                 txtStyle.Text = (Val(HelpDT.Rows(0)("SampNo")).ToString & " / " & HelpDT.Rows(0)("Style"))
                 txtStyle.Tag = Val(HelpDT.Rows(0)("SampNo"))
+                lblStyle.Tag = Val(HelpDT.Rows(0)("SampNo"))
                 txtBuyer.Text = HelpDT.Rows(0)("Buyer")
                 txtseason.Text = HelpDT.Rows(0)("Season")
                 txtMerchand.Text = HelpDT.Rows(0)("UserName")
@@ -236,7 +237,7 @@ Public Class frmSamplePicView
         StrColCap(0) = "SampNo" : StrColCap(1) = "Style" : StrColCap(2) = "Buyer" : StrColCap(3) = "Season"
         StrColCap(4) = "UserName" : StrColCap(5) = "SampDate"
         StrColWidth(0) = 60 : StrColWidth(1) = 60 : StrColWidth(2) = 120 : StrColWidth(3) = 70 : StrColWidth(4) = 120 : StrColWidth(5) = 40
-        HelpQry = " SELECT SAMPNO,STYLEno,BUYER,SEASON,USERNAME,CONVERT(VARCHAR(12),SAMPDATE,103) AS SAMPDATE76 " & _
+        HelpQry = " SELECT DISTINCT SAMPNO,STYLEno,BUYER,SEASON,USERNAME,CONVERT(VARCHAR(12),SAMPDATE,103) AS SAMPDATE76 " & _
                   " FROM TBLSAMPLEHDR  " & _
                   "  INNER JOIN TBLBUYERMST ON TBLSAMPLEHDR.BUYERID = TBLBUYERMST.BUYERID  " & _
                   "  INNER JOIN TBLSEASONMST ON TBLSAMPLEHDR.SEASONID = TBLSEASONMST.SEASONID  " & _
@@ -254,6 +255,7 @@ Public Class frmSamplePicView
             If HelpDT.Rows.Count <> 0 Then
                 txtStyle.Text = (Val(HelpDT.Rows(0)("SampNo")).ToString & " / " & HelpDT.Rows(0)("Style"))
                 txtStyle.Tag = Val(HelpDT.Rows(0)("SampNo"))
+                lblStyle.Tag = Val(HelpDT.Rows(0)("SampNo"))
                 txtBuyer.Text = HelpDT.Rows(0)("Buyer")
                 txtseason.Text = HelpDT.Rows(0)("Season")
                 txtMerchand.Text = HelpDT.Rows(0)("UserName")
