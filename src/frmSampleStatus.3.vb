@@ -1,6 +1,8 @@
 Partial Public Class frmSampleStatus
     Inherits System.Windows.Forms.Form
 
+    Private blnFirstActivation As Boolean = True
+
     ''' <summary>
     ''' SelectedIndex = 0 needs cmbtype to hold at least one item, or it throws
     ''' ArgumentOutOfRangeException.
@@ -36,6 +38,7 @@ Partial Public Class frmSampleStatus
         txtseason.Tag = ""
 
         txtcostno.Text = ""
+        txtcostno.Tag = ""
         txtstyle.Text = ""
         txtstyle.Tag = ""
 
@@ -58,12 +61,14 @@ Partial Public Class frmSampleStatus
         cmbtype.SelectedIndex = 0
     End Sub
     ''' <summary>
-    ''' This runs every time the form is activated, so the filters are reset whenever the form
-    ''' regains focus, not only when it first opens. Me.Tag selects which variant of the screen is
+    ''' This runs only on the first activation, so the filters are reset when the form first
+    ''' opens, not whenever it regains focus. Me.Tag selects which variant of the screen is
     ''' shown.
     ''' </summary>
     Private Sub frmSampleStatus_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
 
+        If Not blnFirstActivation Then Exit Sub
+        blnFirstActivation = False
         Clear()
         Select Case Me.Tag
             Case "C"
@@ -213,6 +218,7 @@ Partial Public Class frmSampleStatus
 
             End If
             If Val(txtcostno.Text) > 0 Then strSql = strSql & " and H.CostNo=" & Val(txtcostno.Tag).ToString
+            Return strSql
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
@@ -291,7 +297,7 @@ Partial Public Class frmSampleStatus
             prtStr = prtStr & "<TD align=center colspan=3><font face=verdana size=2><B>Trims</B></font></TD>"
             ' This group spans one column for each row in Tables(1), so its width always matches
             ' the process cells added to each data row.
-            prtStr = prtStr & "<TD align=center colspan=" & ds.Tables(1).Rows.Count.ToString & "><font face=verdana size=2><B>Fabric</B></font></TD>"
+            prtStr = prtStr & "<TD align=center colspan=" & ds.Tables(1).Rows.Count.ToString & "><font face=verdana size=2><B>Process</B></font></TD>"
             prtStr = prtStr & "</TR>"
             prtStr = prtStr & "<TR>"
             prtStr = prtStr & "<TD align=center><font face=verdana size=2><B>&nbsp;</B></font></TD>"
