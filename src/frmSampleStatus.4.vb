@@ -50,7 +50,7 @@ Partial Public Class frmSampleStatus
 
 
 
-            sql = " select  B.ShCode,count(buyer) as Total from tblenqhdr as H ,tblBuyermst as B             where(B.BuyerId = H.BuyerId And B.AgentId = 0)group by B.ShCode"
+            sql = " select  B.ShCode,count(buyer) as Total from tblenqhdr as H ,tblBuyermst as B             where B.BuyerId = H.BuyerId And B.AgentId = 0 " & Cond & " group by B.ShCode"
             SeaCon = Service.ExecuteQuery(Trim(sql)).OuterXml
             dsAgent = GetDataSet(SeaCon, "")
             If dsAgent.Tables.Count > 0 Then 'search for any agent is there.
@@ -67,7 +67,7 @@ Partial Public Class frmSampleStatus
                 Exit Sub
             End If
 
-            sql = "select  B.ShCode,count(buyer) as Cnt,status from tblenqhdr as H ,tblBuyermst as B           where(B.BuyerId = H.BuyerId And B.AgentId = 0)group by B.ShCode,status"
+            sql = "select  B.ShCode,count(buyer) as Cnt,status from tblenqhdr as H ,tblBuyermst as B           where B.BuyerId = H.BuyerId And B.AgentId = 0 " & Cond & " group by B.ShCode,status"
             SeaCon = Service.ExecuteQuery(Trim(sql)).OuterXml
             DSAgentData = GetDataSet(SeaCon, "")
 
@@ -97,7 +97,7 @@ Partial Public Class frmSampleStatus
                 SeaCon = Service.ExecuteQuery(Trim(sql)).OuterXml
                 dsCompany = GetDataSet(SeaCon, "")
                 datestr &= "<tr>"
-                datestr &= "<td align = left >" & td & dsCompany.Tables(0).Rows(0).Item("Company") & "</td><td align = right>" & td & MonthName(Month(Now), False) & Now.Day.ToString & "," & Now.Year.ToString & "</td>"
+                datestr &= "<td align = left >" & td & dsCompany.Tables(0).Rows(0).Item("Company") & "</td><td align = right>" & td & MonthName(Month(Now), False) & " " & Now.Day.ToString & "," & Now.Year.ToString & "</td>"
                 datestr &= "</tr>"
                 datestr &= "<tr>"
                 With dsCompany.Tables(0).Rows(0)
@@ -106,7 +106,6 @@ Partial Public Class frmSampleStatus
                         IIf(.Item("City").Length > 0, "," & .Item("City"), "") & _
                         IIf(.Item("Pincode").Length > 0, " - " & .Item("Pincode"), "")
                 End With
-                datestr &= "</td><td>&nbsp;</td>"
                 datestr &= "</td><td>&nbsp;</td>"
             Else
                 If gblCompanyDS.Tables.Count = 0 Then
@@ -124,7 +123,7 @@ Partial Public Class frmSampleStatus
                 End If
                 rowg = gblCompanyDS.Tables("Company").Select(" CompanyId = '" & gblCompDet.CompanyId.ToString & "'")
                 datestr &= "<tr>"
-                datestr &= "<td align = left >" & td & rowg(0).Item("Company") & "</td><td align = right>" & td & MonthName(Month(Now), False) & Now.Day.ToString & "," & Now.Year.ToString & "</td>"
+                datestr &= "<td align = left >" & td & rowg(0).Item("Company") & "</td><td align = right>" & td & MonthName(Month(Now), False) & " " & Now.Day.ToString & "," & Now.Year.ToString & "</td>"
                 datestr &= "</tr>"
 
                 datestr &= "<tr>"
