@@ -60,12 +60,12 @@ Partial Public Class frmSampleStatus
             txtstyle.Text = RetVal.RetVal(0)
             ' The Tag holds the picked styles quoted and comma-separated so it can go into a SQL
             ' IN list. For example, picking A and B gives Text "A,B" and Tag "'A','B'".
-            txtstyle.Tag = "'" & RetVal.RetVal(0) & "'"
+            txtstyle.Tag = "'" & Replace(RetVal.RetVal(0), "'", "''") & "'"
             ' UBound is the last index, so a single pick skips this loop and leaves a single
             ' quoted value in the Tag.
             For I As Integer = 1 To UBound(RetVal.RetVal)
                 txtstyle.Text = txtstyle.Text & "," & RetVal.RetVal(I)
-                txtstyle.Tag = txtstyle.Tag & ",'" & RetVal.RetVal(I) & "'"
+                txtstyle.Tag = txtstyle.Tag & ",'" & Replace(RetVal.RetVal(I), "'", "''") & "'"
             Next
         End If
         RetVal = New clsGblSearch.GeneralDistinctHlpMulti
@@ -130,7 +130,7 @@ Partial Public Class frmSampleStatus
         Dim RetVal As New clsGblSearch.Costtype
         ' Cond starts empty, and every clause below begins with " And". The buyer clause is always
         ' added, so Cond is never empty when the lookup runs.
-        If Val(TxtCompany.Text) <> 0 Then
+        If Val(TxtCompany.Tag) <> 0 Then
             Cond = Cond & " And CompanyID=" & Val(TxtCompany.Tag)
         End If
         If Val(TxtBuyer.Tag) <> 0 Then
@@ -141,7 +141,9 @@ Partial Public Class frmSampleStatus
         If Val(txtseason.Tag) > 0 Then
             Cond = Cond & " and SeasonId=" & Val(txtseason.Tag)
         End If
-        If Len(txtstyle.Text) > 0 Then
+        If Len(txtstyle.Tag & "") > 0 Then
+            Cond = Cond & " and Style in (" & txtstyle.Tag & ")"
+        ElseIf Len(txtstyle.Text) > 0 Then
             ' Apostrophes are doubled so a style name such as O'Neil stays inside the quoted SQL
             ' literal.
             Cond = Cond & " and Style='" & Replace(Trim(txtstyle.Text), "'", "''") & "'"
