@@ -39,9 +39,9 @@ Public Class frmSampleTypeDtl
                     Dim sendDt As Date
 
                     .Col = ColReqDt
-                    ' The send date is compared with the current date and time, not with the value
+                    ' The send date is compared with the current date, not with the value
                     ' shown in the requested date column.
-                    RequestedDt = Now
+                    RequestedDt = Now.Date
                     .Col = ColSendDt
                     sendDt = CDate(.Text)
 
