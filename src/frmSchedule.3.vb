@@ -8,6 +8,8 @@ Imports CrystalDecisions.Shared
 Partial Public Class frmSchedule
     Inherits System.Windows.Forms.Form
 
+    Private blnFormInitialised As Boolean
+
     Private Sub FrmSchedule_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         TxtCompany.Focus()
         CmbMonthAndDay.SelectedIndex = 0
@@ -60,7 +62,7 @@ Partial Public Class frmSchedule
         If (Trim(TxtCompany.Text)).Length > 0 Then
             HelpQry = HelpQry & " and Companyid = " & TxtCompany.Tag
         End If
-        If (Trim(TxtBuyer.Text)).Length > 0 Then
+        If Val(TxtBuyer.Tag) <> 0 Then
             HelpQry = HelpQry & " and Buyerid = " & TxtBuyer.Tag
         End If
         Dim ObjHelp As New frmHelp
@@ -128,7 +130,7 @@ Partial Public Class frmSchedule
             HelpQry = HelpQry & " and Companyid = " & TxtCompany.Tag
 
         End If
-        If (Trim(TxtBuyer.Text)).Length > 0 Then
+        If Val(TxtBuyer.Tag) <> 0 Then
             HelpQry = HelpQry & " and Buyerid = " & TxtBuyer.Tag
 
         End If
@@ -218,7 +220,7 @@ Partial Public Class frmSchedule
         DtpCustomTo.Value = Today
         Rad1Half.Checked = True
 
-        If (Me.Text <> "Day") Then
+        If (Me.Tag <> "Day") Then
             RadOrdered.Checked = True
             RadActual.Checked = True
         Else
@@ -229,6 +231,8 @@ Partial Public Class frmSchedule
     End Sub
 
     Private Sub FrmSchedule_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+        If blnFormInitialised Then Exit Sub
+        blnFormInitialised = True
 
         GroupBoxFactorywise.Enabled = False
         TxtFactory.Enabled = False
@@ -284,7 +288,7 @@ Partial Public Class frmSchedule
             strFromDt = "01/04/" & Val(FinancialYear)
             strToDt = "31/03/" & Val(FinancialYear) + 1
         ElseIf RadCustom.Checked = True Then
-            If Month(DtpCustomFrom.Value) = Month(DtpCustomTo.Value) Then
+            If Month(DtpCustomFrom.Value) = Month(DtpCustomTo.Value) And Year(DtpCustomFrom.Value) = Year(DtpCustomTo.Value) Then
                 MsgBox("Same Month Can't be Seen", MsgBoxStyle.Critical, "Schedule ")
                 Exit Sub
             Else
@@ -299,6 +303,7 @@ Partial Public Class frmSchedule
         Dim s1 As String = objService.ExecuteQuery(Trim(StrSql)).OuterXml
         GDSTotal = GetDataSet(s1, "")
 
+        System.IO.Directory.CreateDirectory("C:\xml")
         GDSTotal.WriteXml("C:\xml\order.xml")
         If GDSTotal.Tables.Count = 0 Then
             Me.Cursor = Cursors.Default
@@ -361,7 +366,7 @@ Partial Public Class frmSchedule
         Datevalue = Year(dtpAssortYear.Value)
 
         If Rad1Half.Checked = True Then
-            StatusReportFilter = "Jan & Year(dtpAssortYear.Value) &- June " & Year(dtpAssortYear.Value)
+            StatusReportFilter = "Jan " & Year(dtpAssortYear.Value) & " - June " & Year(dtpAssortYear.Value)
 
 
             FDate = "01/01/" & Val(Datevalue)
@@ -383,7 +388,7 @@ Partial Public Class frmSchedule
             FDate = "01/04/" & Val(Datevalue)
             TDate = "31/03/" & Val(Datevalue) + 1
         ElseIf RadCustom.Checked = True Then
-            If Month(DtpCustomFrom.Value) = Month(DtpCustomTo.Value) Then
+            If Month(DtpCustomFrom.Value) = Month(DtpCustomTo.Value) And Year(DtpCustomFrom.Value) = Year(DtpCustomTo.Value) Then
                 MsgBox("Same Month Can't be Seen", MsgBoxStyle.Critical, "Schedule ")
                 Exit Sub
             End If
