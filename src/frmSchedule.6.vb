@@ -51,7 +51,7 @@ Partial Public Class frmSchedule
 			' Index 0 is never filled, and each pass grows the array one past the last filled
 			' month, so months sit at 1 to UBound-1. Every loop below uses that range.
 			ReDim Preserve MyDelivery(1)
-			' The loop stops only when the month just reached has StrToDt's month and year, so
+			' The loop stops once the month just reached is StrToDt's month or later, so
 			' there are always at least two months. For example, Jan to Mar gives Jan, Feb, Mar in
 			' slots 1 to 3, with UBound 4.
 			Do 
@@ -62,7 +62,7 @@ Partial Public Class frmSchedule
 				MyDelivery(i).intSlNo = i
 				l_ts = l_ts + 70
 				l_BuyTot = DateAdd("M", 1, CDate(l_BuyTot))
-				If Month(StrToDt) = Month(l_BuyTot) And Year(StrToDt) = Year(l_BuyTot) Then
+				If (VB.Year(l_BuyTot) * 12 + Month(l_BuyTot)) >= (VB.Year(StrToDt) * 12 + Month(StrToDt)) Then
 					i = i + 1
 					ReDim Preserve MyDelivery(UBound(MyDelivery) + 1)
 					MyDelivery(i).intMonth = Month(l_BuyTot)
@@ -101,6 +101,8 @@ Partial Public Class frmSchedule
 			HtmlStr = HtmlStr & "<TD Width=110 align = Right><Font face=verdana Color=black size=0.1cm>" & "Total" & "</TD>"
 			HtmlStr = HtmlStr & "</TR>"
 			
+			strFilter = " And (Yrs * 12 + mnth) Between " & (VB.Year(strFromDt) * 12 + Month(strFromDt)) & " And " & (VB.Year(StrToDt) * 12 + Month(StrToDt))
+			If Val(lngCompId) <> 0 Then strFilter = strFilter & " And O.CompanyId = " & lngCompId
 			Qry = " Select Buyer as Buyer, O.BuyerId," & _
 					"   Sum(nQty) as OrderQty, " & _
 					" mnth as Mth, Yrs as Yr From  tblProjectionDtl O, tblCompanyMst C, tblBuyerMst B Where " & _
