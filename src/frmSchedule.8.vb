@@ -31,7 +31,7 @@ Partial Public Class frmSchedule
         Dim strCond As String
         ' Style 103 reads the literal as day/month/year, so the text produced from each picker
         ' value must be in that order.
-        strCond = " and ShipDt Between convert(datetime,'" & DtpCustomFrom.Value & "',103) and convert(datetime,'" & DtpCustomTo.Value & "',103)"
+        strCond = " and ShipDt Between convert(datetime,'" & Format(DtpCustomFrom.Value, "dd/MM/yyyy") & "',103) and convert(datetime,'" & Format(DtpCustomTo.Value, "dd/MM/yyyy") & "',103)"
         Return strCond
     End Function
 
@@ -71,9 +71,9 @@ Partial Public Class frmSchedule
                     strOpt = "Report will be generated as on date"
                 Case 2
                     strOpt = "Report will be generated from start of this Week till today"
-                    ' Weekday counts Sunday as 1, so a Wednesday steps back four days, to the
-                    ' Saturday before.
-                    DtpCustomFrom.Value = DateAdd("d", -Weekday(CurDate), CurDate)
+                    ' Weekday counts Sunday as 1, so a Wednesday steps back three days, to the
+                    ' Sunday before.
+                    DtpCustomFrom.Value = DateAdd("d", 1 - Weekday(CurDate), CurDate)
                     DtpCustomTo.Value = Format(CurDate, "dd/MM/yyyy")
                     DtpCustomFrom.Enabled = False
                     DtpCustomTo.Enabled = False
