@@ -593,6 +593,7 @@ Public Class frmSeewingPlanner
         tbGarshed.Dock = DockStyle.None
         GroupBox1.Controls.Add(axdates)
         GroupBox1.Controls.Add(tbGarshed)
+        f.Dispose()
     End Sub
 
     Private Sub grd1_EditChange(ByVal sender As Object, ByVal e As AxFPSpreadADO._DSpreadEvents_EditChangeEvent) Handles grd1.EditChange
