@@ -107,8 +107,11 @@ Partial Public Class frmShedTA
                                 "from tblusermst A,VTAUSERS b where  " & _
                                 " A.userid = B.Userid and B.Trackid =" & TrackID & " Order by 1 desc"
                     dsUser = ExecuateQuery(HelpQry)
-                    ' A task with no users skips column 6, so that cell keeps whatever it held
-                    ' before.
+                    ' Column 6 is cleared first, so a task with no users is left with an empty
+                    ' cell.
+                    grdUser.Col = 6
+                    grdUser.Text = ""
+                    grdUser.CellTag = ""
                     If dsUser.Tables.Count = 0 Then Continue For
                     If dsUser.Tables(0).Rows.Count = 0 Then Continue For
                     ' Only users sharing the first, highest Tano are joined. For example, rows
