@@ -309,8 +309,10 @@ Partial Public Class frmShedTA
 
             End With
         Catch ex As Exception
-            ' The error is only shown. Rows already added stay in dt.
+            ' The error is shown and then raised again, so the caller does not go on with a
+            ' partly filled dt.
             MsgBox(ex.Message)
+            Throw
         End Try
 
     End Sub
