@@ -214,7 +214,7 @@ Partial Public Class frmShedTA
             ' where the schedule XML would.
             strIntResult = obj.SheduleTA(" ", Val(txtSampNo.Text), "Delete")
 
-            If strIntResult.IndexOf("Error") > 0 Then
+            If strIntResult.IndexOf("Error") >= 0 Then
                 MsgBox(strIntResult, MsgBoxStyle.Critical, Text)
             Else
                 MsgBox("Record Deleted !", MsgBoxStyle.Exclamation, Text)
@@ -222,6 +222,7 @@ Partial Public Class frmShedTA
 
         Catch ex As Exception
             strIntResult = ex.Message
+            MsgBox(strIntResult, MsgBoxStyle.Critical, Text)
         End Try
 
     End Sub
@@ -242,7 +243,10 @@ Partial Public Class frmShedTA
         dtMaster = CreateUserDetailTable()
         LoadUserDetailValues(dtMaster)
         ds.Tables.Add(dtMaster)
-        ds.WriteXml("c:\tbltahdr.xml")
+        Try
+            ds.WriteXml("c:\tbltahdr.xml")
+        Catch ex As Exception
+        End Try
 
         Dim strIntResult As String
 
@@ -378,7 +382,7 @@ Partial Public Class frmShedTA
                             .Col = 1
                             .Value = 1
                             .Col = 6
-                            If sp_Str.Length > str.Length Then
+                            If cntuser >= str.Length Then
                                 .Text = 0
                             Else
                                 .Text = Val(str(cntuser))
@@ -482,8 +486,8 @@ Partial Public Class frmShedTA
             ElseIf OptOthers.Checked = True Then
 
             End If
+            SendKeys.Send("{tab}")
         End If
-        SendKeys.Send("{tab}")
     End Sub
 
     Private Sub txtSampNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSampNo.KeyDown
