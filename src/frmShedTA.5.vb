@@ -580,7 +580,7 @@ Partial Public Class frmShedTA
     End Sub
 
     Sub SetDescription()
-        For i As Integer = 1 To Grddetails.MaxRows
+        For i As Integer = 1 To grdUser.MaxRows
             With grdUser
                 Dim Desc As String
                 Dim DependDays As Double
