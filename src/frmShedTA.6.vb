@@ -77,10 +77,12 @@ Partial Public Class frmShedTA
                 .Col = gac
                 .CellTag = strDepId
                 .Text = strLeadTime
-                .Col = ColCancelAll
-                .CellTag = strPlan
-                .Col = ColSnoozeall
-                .Text = strPlan
+                If strPlan <> "" Then
+                    .Col = ColCancelAll
+                    .CellTag = strPlan
+                    .Col = ColSnoozeall
+                    .Text = strPlan
+                End If
                 .Col = coldays
                 .Text = strDays
                 .Col = Colcompleted
@@ -156,8 +158,7 @@ Partial Public Class frmShedTA
             MsgBox("Enter the Numeric  Value")
             txtrefid.Focus()
             txtrefid.Clear()
-        Else
-            txtrefid.Text = ""
+            e.Handled = True
         End If
     End Sub
 
@@ -293,7 +294,7 @@ Partial Public Class frmShedTA
             For i = 1 To .MaxRows
                 TempDR = TempDT.NewRow
                 .Row = i
-                .Col = 5
+                .Col = 2
                 TempDR("Dependid") = Val(.CellTag)
                 .Col = 4
                 TempDR("LeadDays") = Val(.Text)
@@ -473,7 +474,10 @@ Partial Public Class frmShedTA
         ' Create a new thumbnail image
         pbxPhoto.Image = img.GetThumbnailImage(Width1, height, Nothing, System.IntPtr.Zero)
         ' This is the file path and filename
-        pbxPhoto.Image.Save("C:\jnew.jpg")
+        Try
+            pbxPhoto.Image.Save("C:\jnew.jpg")
+        Catch Excep As Exception
+        End Try
         pnlPhotofront.Visible = True
     End Sub
 
