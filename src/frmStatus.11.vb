@@ -284,10 +284,11 @@ Partial Public Class frmStatus
         pono = DtToYMD(frmdt.Value)
         Dim Pono1 As String = DtToYMD(todt.Value)
         ' The dates are compared as strings, which follows date order only for a fixed-width,
-        ' year-first format. When the range is reversed, the message is shown and the query still
-        ' runs without a date range.
+        ' year-first format. When the range is reversed, the message is shown and an empty
+        ' DataSet is returned without running the query.
         If pono > Pono1 Then  'Min Period
             MsgBox("Future Date should not be allowed")
+            Return ds
         Else
             ' "None" adds no date column and no range. The other choices add the column both to
             ' the select list and to DtType, so the grouped layouts also group by it.
@@ -362,10 +363,10 @@ Partial Public Class frmStatus
 
         pono = DtToYMD(frmdt.Value)
         Dim Pono1 As String = DtToYMD(todt.Value)
-        ' The same string comparison is used as for trims. A reversed range only shows the
-        ' message, and the query then runs without dates.
+        ' The same string comparison and early return are used as for trims.
         If pono > Pono1 Then  'Min Period
             MsgBox("Future Date should not be allowed")
+            Return ds
         Else
             Select Case dtdselc.SelectedItem
                 Case "None"
