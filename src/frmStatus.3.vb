@@ -124,7 +124,7 @@ Partial Public Class frmStatus
             If Val(txtCompany.Tag) > 0 Then StrCond = StrCond & "and CompanyId=" & Val(txtCompany.Tag)
             If Val(txtBuyer.Tag) > 0 Then StrCond = StrCond & " and BuyerId=" & Val(txtBuyer.Tag)
             If Val(txtSeason.Tag) > 0 Then StrCond = StrCond & " and SeasonId=" & Val(txtSeason.Tag)
-            If Len(txtStyle.Text) > 0 Then
+            If Trim(txtStyle.Tag) <> "" Then
                 StrCond = StrCond & " and Style in(" & Trim(txtStyle.Tag) & ")  "
             End If
             If CboDiv.SelectedIndex <> 0 Then
@@ -285,16 +285,16 @@ Partial Public Class frmStatus
         Help("style")
     End Sub
     Private Sub txtStyle_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSty.KeyDown
-        If e.KeyCode = Keys.Enter And Val(txtStyle.Tag) = 0 Then
+        If e.KeyCode = Keys.Enter And Trim(txtStyle.Tag) = "" Then
             Help("style", Trim(txtStyle.Text))
         ElseIf e.KeyCode = Keys.F2 Then
             Help("style")
         ElseIf e.KeyCode = Keys.Back Then
-            txtStyle.Tag = 0
+            txtStyle.Tag = ""
         End If
     End Sub
     Private Sub txtStyle_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSty.KeyPress
-        If txtStyle.Text.Length = 0 Then txtStyle.Tag = 0
+        If txtStyle.Text.Length = 0 Then txtStyle.Tag = ""
     End Sub
     Private Sub butShow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butShow.Click
         Try
