@@ -180,7 +180,7 @@ Partial Public Class frmStatus
             Next
             getstyles = SqlStr
         Catch ex As Exception
-            getstyles = ""
+            Throw
         End Try
     End Function
 
