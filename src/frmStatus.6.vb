@@ -117,12 +117,12 @@ Partial Public Class frmStatus
                         Case "unit" : sb.Append("<td align = Left >" & HtmlFont & .Item("unit") & "<b></Font></td>")
                         Case "wono" : sb.Append("<td align = right >" & HtmlFont & .Item("wono") & "<b></Font></td>")
                         Case "woqty" : sb.Append("<td align = right >" & HtmlFont & .Item("woqty") & "<b></Font></td>") : StrWoQty += Val(.Item("woqty"))
-                        ' A null or unparsable date makes Date.Parse throw, and then no report is
-                        ' returned. Parsing follows the current culture, and output is
-                        ' day/month/two-digit year.
-                        Case "shipdt" : sb.Append("<td align = right >" & HtmlFont & Format(Date.Parse(.Item("shipdt")), "dd/MM/yy") & "<b></Font></td>")
-                        Case "facdeldt" : sb.Append("<td align = right >" & HtmlFont & Format(Date.Parse(.Item("facdeldt")), "dd/MM/yy") & "<b></Font></td>")
-                        Case "deldt" : sb.Append("<td align = right >" & HtmlFont & Format(Date.Parse(.Item("deldt")), "dd/MM/yy") & "<b></Font></td>")
+                        ' A null date prints a blank cell. An unparsable date makes Date.Parse
+                        ' throw, and then no report is returned. Parsing follows the current
+                        ' culture, and output is day/month/two-digit year.
+                        Case "shipdt" : sb.Append("<td align = right >" & HtmlFont & FormatReportDate(.Item("shipdt")) & "<b></Font></td>")
+                        Case "facdeldt" : sb.Append("<td align = right >" & HtmlFont & FormatReportDate(.Item("facdeldt")) & "<b></Font></td>")
+                        Case "deldt" : sb.Append("<td align = right >" & HtmlFont & FormatReportDate(.Item("deldt")) & "<b></Font></td>")
                         Case "wounit" : sb.Append("<td align = Left >" & HtmlFont & .Item("wounit") & "<b></Font></td>")
                     End Select
                 Next
@@ -168,6 +168,11 @@ Partial Public Class frmStatus
         sb.Append("</TABLE>")
         sb.Append("</Body></Html>")
         Return sb.ToString
+    End Function
+
+    Private Function FormatReportDate(ByVal Value As Object) As String
+        If IsDBNull(Value) OrElse Value Is Nothing Then Return "&nbsp;"
+        Return Format(Date.Parse(CStr(Value)), "dd/MM/yy")
     End Function
 
 End Class
