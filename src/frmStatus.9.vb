@@ -253,7 +253,6 @@ Partial Public Class frmStatus
                     .AddField("Style", SelectString & "Style", True)
                     .AddField("Orderno", SelectString & "Orderno", True)
                     .AddField("ArtNo", SelectString & "ArtNo", True)
-                    .AddField("ItemCode", SelectString & "ItemCode", True)
                     .AddField("GarQty", SelectString & "GarQty", True)
                     .AddField("EstCons", SelectString & "EstCons", True)
                     .AddField("FinalCons", SelectString & "FinalCons", True)
@@ -284,7 +283,6 @@ Partial Public Class frmStatus
                     .AddField("Reference", SelectString + "Reference", True)
                     .AddField("ItemCode", SelectString + "ItemCode", True)
                     .AddField("FabColor", SelectString + "Color as FabColor", True)
-                    .AddField("ItemCode", SelectString & "ItemCode", True)
                     .AddField("GarQty", SelectString & "Sum(GarQty) as GarQty", True)
                     .AddField("FinalQty", SelectString & "Sum(FinalQty) as FinalQty", True)
                     .AddField("Issued", SelectString & "Sum(Issued) as Issued", True)
@@ -306,6 +304,7 @@ Partial Public Class frmStatus
         Try
             SpreadReport()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Text)
         End Try
     End Sub
 
@@ -421,7 +420,7 @@ Partial Public Class frmStatus
                 End If
             End If
         Catch Ex As Exception
-
+            MsgBox(Ex.Message, MsgBoxStyle.Critical, "Order Status")
         End Try
     End Sub
 
