@@ -88,22 +88,22 @@ Partial Public Class frmStatus
                             ' previous row, unless NoSuppress is set. Columns are compared on
                             ' their own, so rows (A, X) then (B, X) print B but leave X blank even
                             ' though the order changed.
-                            sb.Append("<td align = left >" & HtmlFont & IIf(StrPrevIpo <> .Item("IpoNo") Or NoSuppress = True, .Item("IpoNo"), "&nbsp;") & "<b></Font></td>") : StrPrevIpo = .Item("IpoNo")
+                            sb.Append("<td align = left >" & HtmlFont & IIf(StrPrevIpo <> .Item("IpoNo").ToString Or NoSuppress = True, .Item("IpoNo"), "&nbsp;") & "<b></Font></td>") : StrPrevIpo = .Item("IpoNo").ToString
                         Case "orderno"
-                            sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(StrOrderNo <> .Item("orderno") Or NoSuppress = True, .Item("orderno"), " ") & "<b></Font></td>") : StrOrderNo = .Item("orderno")
+                            sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(StrOrderNo <> .Item("orderno").ToString Or NoSuppress = True, .Item("orderno"), " ") & "<b></Font></td>") : StrOrderNo = .Item("orderno").ToString
                         Case "style"
                             If Val(txtStyle.Tag) = 0 Then
-                                sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(StrStyle <> .Item("style") Or NoSuppress = True, .Item("style"), " ") & "<b></Font></td>")
+                                sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(StrStyle <> .Item("style").ToString Or NoSuppress = True, .Item("style"), " ") & "<b></Font></td>")
                             End If
                             ' The previous style is tracked only while the column is shown,
                             ' because it matters only for blanking that column.
-                            If Val(txtStyle.Tag) = 0 Then StrStyle = .Item("style")
-                        Case "artno" : sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(strPrevart <> .Item("artno") Or NoSuppress = True, .Item("artno"), " ") & "<b></Font></td>") : strPrevart = .Item("artno")
-                        Case "description" : sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(strPrevDes <> .Item("description") Or NoSuppress = True, .Item("description"), " ") & "<b></Font></td>") : strPrevDes = .Item("description")
-                        Case "itcolor" : sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(strPrevCol <> .Item("itcolor") Or NoSuppress = True, .Item("itcolor"), " ") & "<b></Font></td>") : strPrevCol = .Item("itcolor")
-                        Case "itsize" : sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(strPrevsize <> .Item("itsize") Or NoSuppress = True, .Item("itsize"), " ") & "<b></Font></td>") : strPrevsize = .Item("itsize")
-                        Case "itstyle" : sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(strPrevstyle <> .Item("itstyle") Or NoSuppress = True, .Item("itstyle"), " ") & "<b></Font></td>") : strPrevstyle = .Item("itstyle")
-                        Case "itemcode" : sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(StrPrev <> .Item("itemcode") Or NoSuppress = True, .Item("itemcode"), " ") & "<b></Font></td>") : StrPrev = .Item("itemcode")
+                            If Val(txtStyle.Tag) = 0 Then StrStyle = .Item("style").ToString
+                        Case "artno" : sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(strPrevart <> .Item("artno").ToString Or NoSuppress = True, .Item("artno"), " ") & "<b></Font></td>") : strPrevart = .Item("artno").ToString
+                        Case "description" : sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(strPrevDes <> .Item("description").ToString Or NoSuppress = True, .Item("description"), " ") & "<b></Font></td>") : strPrevDes = .Item("description").ToString
+                        Case "itcolor" : sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(strPrevCol <> .Item("itcolor").ToString Or NoSuppress = True, .Item("itcolor"), " ") & "<b></Font></td>") : strPrevCol = .Item("itcolor").ToString
+                        Case "itsize" : sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(strPrevsize <> .Item("itsize").ToString Or NoSuppress = True, .Item("itsize"), " ") & "<b></Font></td>") : strPrevsize = .Item("itsize").ToString
+                        Case "itstyle" : sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(strPrevstyle <> .Item("itstyle").ToString Or NoSuppress = True, .Item("itstyle"), " ") & "<b></Font></td>") : strPrevstyle = .Item("itstyle").ToString
+                        Case "itemcode" : sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(StrPrev <> .Item("itemcode").ToString Or NoSuppress = True, .Item("itemcode"), " ") & "<b></Font></td>") : StrPrev = .Item("itemcode").ToString
                         ' Val adds 0 to the total for a non-numeric cell and reads only the
                         ' leading number, so "12.5 kg" adds 12.5.
                         Case "garqty" : sb.Append("<td align = right >" & HtmlFont & .Item("garqty") & "<b></Font></td>") : StrGarQty += Val(.Item("garqty"))

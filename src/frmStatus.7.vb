@@ -121,20 +121,20 @@ Partial Public Class frmStatus
                     ' NoSuppress is set. Each column is compared on its own, so rows need to be
                     ' sorted for this to group them. The last value is stored after the cell is
                     ' written.
-                    Case "ipono" : NewMsg.Append("<td align = left >" & HtmlFont & IIf(strIpoNo <> Dr("IpoNo") Or NoSuppress = True, Dr("IpoNo"), "&nbsp;") & "<b></Font></td>") : strIpoNo = Dr("IpoNo")
+                    Case "ipono" : NewMsg.Append("<td align = left >" & HtmlFont & IIf(strIpoNo <> Dr("IpoNo").ToString Or NoSuppress = True, Dr("IpoNo"), "&nbsp;") & "<b></Font></td>") : strIpoNo = Dr("IpoNo").ToString
                     Case "style"
                         ' StrStyle is only updated while the style column is shown.
-                        If Val(txtStyle.Tag) = 0 Then NewMsg.Append("<td align = left >&nbsp;" & HtmlFont & IIf(StrStyle <> Dr("style") Or NoSuppress = True, Dr("style"), " ") & "<b></Font></td>")
-                        If Val(txtStyle.Tag) = 0 Then StrStyle = Dr("style")
-                    Case "fabcolor" : NewMsg.Append("<td align = left >&nbsp;" & HtmlFont & IIf(strSuplColor <> Dr("fabcolor") Or NoSuppress = True, Dr("fabcolor"), " ") & "<b></Font></td>") : strSuplColor = Dr("fabcolor")
-                    Case "orderno" : NewMsg.Append("<td align =left >&nbsp;" & HtmlFont & IIf(strSuplReference <> Dr("orderno") Or NoSuppress = True, Dr("orderno"), " ") & "<b></Font></td>") : strSuplReference = Dr("orderno")
-                    Case "fabrictype" : NewMsg.Append("<td align = left >&nbsp;" & HtmlFont & IIf(strSuplFabType <> Dr("fabrictype") Or NoSuppress = True, Dr("fabrictype"), " ") & "<b></Font></td>") : strSuplFabType = Dr("fabrictype")
-                    Case "content" : NewMsg.Append("<td align = left >&nbsp;" & HtmlFont & IIf(strSuplContent <> Dr("content") Or NoSuppress = True, Dr("content"), " ") & "<b></Font></td>") : strSuplContent = Dr("content")
-                    Case "weaven" : NewMsg.Append("<td align =left>&nbsp;" & HtmlFont & IIf(strSuplWeaven <> Dr("weaven") Or NoSuppress = True, Dr("weaven"), " ") & "<b></Font></td>") : strSuplWeaven = Dr("weaven")
-                    Case "counts" : NewMsg.Append("<td align =left>&nbsp;" & HtmlFont & IIf(strSuplCount <> Dr("counts") Or NoSuppress = True, Dr("counts"), " ") & "<b></Font></td>") : strSuplCount = Dr("counts")
+                        If Val(txtStyle.Tag) = 0 Then NewMsg.Append("<td align = left >&nbsp;" & HtmlFont & IIf(StrStyle <> Dr("style").ToString Or NoSuppress = True, Dr("style"), " ") & "<b></Font></td>")
+                        If Val(txtStyle.Tag) = 0 Then StrStyle = Dr("style").ToString
+                    Case "fabcolor" : NewMsg.Append("<td align = left >&nbsp;" & HtmlFont & IIf(strSuplColor <> Dr("fabcolor").ToString Or NoSuppress = True, Dr("fabcolor"), " ") & "<b></Font></td>") : strSuplColor = Dr("fabcolor").ToString
+                    Case "orderno" : NewMsg.Append("<td align =left >&nbsp;" & HtmlFont & IIf(strSuplReference <> Dr("orderno").ToString Or NoSuppress = True, Dr("orderno"), " ") & "<b></Font></td>") : strSuplReference = Dr("orderno").ToString
+                    Case "fabrictype" : NewMsg.Append("<td align = left >&nbsp;" & HtmlFont & IIf(strSuplFabType <> Dr("fabrictype").ToString Or NoSuppress = True, Dr("fabrictype"), " ") & "<b></Font></td>") : strSuplFabType = Dr("fabrictype").ToString
+                    Case "content" : NewMsg.Append("<td align = left >&nbsp;" & HtmlFont & IIf(strSuplContent <> Dr("content").ToString Or NoSuppress = True, Dr("content"), " ") & "<b></Font></td>") : strSuplContent = Dr("content").ToString
+                    Case "weaven" : NewMsg.Append("<td align =left>&nbsp;" & HtmlFont & IIf(strSuplWeaven <> Dr("weaven").ToString Or NoSuppress = True, Dr("weaven"), " ") & "<b></Font></td>") : strSuplWeaven = Dr("weaven").ToString
+                    Case "counts" : NewMsg.Append("<td align =left>&nbsp;" & HtmlFont & IIf(strSuplCount <> Dr("counts").ToString Or NoSuppress = True, Dr("counts"), " ") & "<b></Font></td>") : strSuplCount = Dr("counts").ToString
                     ' Width and item code are never suppressed, and every row prints them.
                     Case "width" : NewMsg.Append("<td align =left >&nbsp;" & HtmlFont & Dr("width") & "<b></Font></td>")
-                    Case "reference" : NewMsg.Append("<td align = center >&nbsp;" & HtmlFont & IIf(strSuplRef <> Dr("reference") Or NoSuppress = True, Dr("reference"), " ") & "<b></Font></td>") : strSuplRef = Dr("reference")
+                    Case "reference" : NewMsg.Append("<td align = center >&nbsp;" & HtmlFont & IIf(strSuplRef <> Dr("reference").ToString Or NoSuppress = True, Dr("reference"), " ") & "<b></Font></td>") : strSuplRef = Dr("reference").ToString
                     Case "itemcode" : NewMsg.Append("<td align =left >&nbsp;" & HtmlFont & Dr("itemcode") & "<b></Font></td>")
                     Case "fabcolor" : NewMsg.Append("<td align = left >&nbsp;" & HtmlFont & Dr("fabcolor") & "<b></Font></td>")
                     Case "garqty" : NewMsg.Append("<td align = right >" & HtmlFont & Dr("garqty") & "<b></Font></td>")

@@ -175,30 +175,31 @@ Partial Public Class frmStatus
                     ' a value is still blanked when a column to its left changed. The rows must
                     ' therefore come sorted by these columns for the blanks to read as groups.
                     Case "fabrictype"
-                        sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(CHKfabrictype <> dRow("fabrictype") Or NoSuppress = True, dRow("fabrictype"), " ") & "<b></Font></td>")
+                        sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(CHKfabrictype <> dRow("fabrictype").ToString Or NoSuppress = True, dRow("fabrictype"), " ") & "<b></Font></td>")
                         ' The previous value is stored only after the cell is written, so the
                         ' comparison above always sees the row above. Moving this line earlier
                         ' would blank every cell.
-                        CHKfabrictype = dRow("fabrictype")
+                        CHKfabrictype = dRow("fabrictype").ToString
                     Case "content"
-                        sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(CHKcontent <> dRow("content") Or NoSuppress = True, dRow("content"), " ") & "<b></Font></td>")
-                        CHKcontent = dRow("content")
+                        sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(CHKcontent <> dRow("content").ToString Or NoSuppress = True, dRow("content"), " ") & "<b></Font></td>")
+                        CHKcontent = dRow("content").ToString
 
                     Case "weaven"
-                        sb.Append("<td align =left>&nbsp;" & HtmlFont & IIf(CHKweaven <> dRow("weaven") Or NoSuppress = True, dRow("weaven"), " ") & "<b></Font></td>")
-                        CHKweaven = dRow("weaven")
+                        sb.Append("<td align =left>&nbsp;" & HtmlFont & IIf(CHKweaven <> dRow("weaven").ToString Or NoSuppress = True, dRow("weaven"), " ") & "<b></Font></td>")
+                        CHKweaven = dRow("weaven").ToString
                     Case "counts"
-                        sb.Append("<td align =left>&nbsp;" & HtmlFont & IIf(CHKcounts <> dRow("counts") Or NoSuppress = True, dRow("counts"), " ") & "<b></Font></td>")
-                        CHKcounts = dRow("counts")
+                        sb.Append("<td align =left>&nbsp;" & HtmlFont & IIf(CHKcounts <> dRow("counts").ToString Or NoSuppress = True, dRow("counts"), " ") & "<b></Font></td>")
+                        CHKcounts = dRow("counts").ToString
                     Case "width"
                         ' Width, fabric colour, style and colour are printed on every row and
                         ' never blanked.
                         sb.Append("<td align =left >&nbsp;" & HtmlFont & dRow("width") & "<b></Font></td>")
                     Case "reference"
-                        sb.Append("<td align = center >&nbsp;" & HtmlFont & IIf(CHKreference <> dRow("reference") Or NoSuppress = True, dRow("reference"), " ") & "<b></Font></td>")
-                        CHKreference = dRow("reference")
+                        sb.Append("<td align = center >&nbsp;" & HtmlFont & IIf(CHKreference <> dRow("reference").ToString Or NoSuppress = True, dRow("reference"), " ") & "<b></Font></td>")
+                        CHKreference = dRow("reference").ToString
                     Case "itemcode"
-                        sb.Append("<td align =left >&nbsp;" & HtmlFont & dRow("itemcode") & "<b></Font></td>")
+                        sb.Append("<td align =left >&nbsp;" & HtmlFont & IIf(CHKitemcode <> dRow("itemcode").ToString Or NoSuppress = True, dRow("itemcode"), " ") & "<b></Font></td>")
+                        CHKitemcode = dRow("itemcode").ToString
                     Case "fabcolor"
                         sb.Append("<td align = left >&nbsp;" & HtmlFont & dRow("fabcolor") & "<b></Font></td>")
                     Case "style"
@@ -209,11 +210,11 @@ Partial Public Class frmStatus
                         ' This cell has no leading &nbsp;, so a blanked IpoNo gets &nbsp; instead
                         ' of a space. That keeps the cell from being empty, which browsers may
                         ' draw without borders.
-                        sb.Append("<td align = left >" & HtmlFont & IIf(CHKIpoNo <> dRow("IpoNo") Or NoSuppress = True, dRow("IpoNo"), "&nbsp;") & "<b></Font></td>")
-                        CHKIpoNo = dRow("IpoNo")
+                        sb.Append("<td align = left >" & HtmlFont & IIf(CHKIpoNo <> dRow("IpoNo").ToString Or NoSuppress = True, dRow("IpoNo"), "&nbsp;") & "<b></Font></td>")
+                        CHKIpoNo = dRow("IpoNo").ToString
                     Case "orderno"
-                        sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(CHKOrderNo <> dRow("orderno") Or NoSuppress = True, dRow("orderno"), " ") & "<b></Font></td>")
-                        CHKOrderNo = dRow("orderno")
+                        sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(CHKOrderNo <> dRow("orderno").ToString Or NoSuppress = True, dRow("orderno"), " ") & "<b></Font></td>")
+                        CHKOrderNo = dRow("orderno").ToString
 
                     Case "style"
                         If Val(txtStyle.Tag) = 0 Then
@@ -223,20 +224,20 @@ Partial Public Class frmStatus
                             CHKStyle = dRow("style")
                         End If
                     Case "artno"
-                        sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(CHKartno <> dRow("artno") Or NoSuppress = True, dRow("artno"), " ") & "<b></Font></td>")
-                        CHKartno = dRow("artno")
+                        sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(CHKartno <> dRow("artno").ToString Or NoSuppress = True, dRow("artno"), " ") & "<b></Font></td>")
+                        CHKartno = dRow("artno").ToString
                     Case "description"
-                        sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(CHKDescription <> dRow("description") Or NoSuppress = True, dRow("description"), " ") & "<b></Font></td>")
-                        CHKDescription = dRow("description")
+                        sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(CHKDescription <> dRow("description").ToString Or NoSuppress = True, dRow("description"), " ") & "<b></Font></td>")
+                        CHKDescription = dRow("description").ToString
                     Case "itcolor"
-                        sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(CHKitCol <> dRow("itcolor") Or NoSuppress = True, dRow("itcolor"), " ") & "<b></Font></td>")
-                        CHKitCol = dRow("itcolor")
+                        sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(CHKitCol <> dRow("itcolor").ToString Or NoSuppress = True, dRow("itcolor"), " ") & "<b></Font></td>")
+                        CHKitCol = dRow("itcolor").ToString
                     Case "itsize"
-                        sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(CHKitSize <> dRow("itsize") Or NoSuppress = True, dRow("itsize"), " ") & "<b></Font></td>")
-                        CHKitSize = dRow("itsize")
+                        sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(CHKitSize <> dRow("itsize").ToString Or NoSuppress = True, dRow("itsize"), " ") & "<b></Font></td>")
+                        CHKitSize = dRow("itsize").ToString
                     Case "itstyle"
-                        sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(CHKitStyle <> dRow("itstyle") Or NoSuppress = True, dRow("itstyle"), " ") & "<b></Font></td>")
-                        CHKitStyle = dRow("itstyle")
+                        sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(CHKitStyle <> dRow("itstyle").ToString Or NoSuppress = True, dRow("itstyle"), " ") & "<b></Font></td>")
+                        CHKitStyle = dRow("itstyle").ToString
                     Case "itemcode"
                         sb.Append("<td align = left >&nbsp;" & HtmlFont & IIf(CHKitemcode <> dRow("itemcode") Or NoSuppress = True, dRow("itemcode"), " ") & "<b></Font></td>")
                         CHKitemcode = dRow("itemcode")
@@ -280,14 +281,14 @@ Partial Public Class frmStatus
                         sb.Append("<td align = right >" & HtmlFont & dRow("woqty") & "<b></Font></td>")
                         TotalWoqty = TotalWoqty + Val(dRow("woqty"))
                     Case "shipdt"
-                        ' Date.Parse reads the stored text using the current culture. Text it
-                        ' can't parse throws and stops the whole report. The output is
+                        ' A null date prints a blank cell. Text that Date.Parse can't read under
+                        ' the current culture throws and stops the whole report. The output is
                         ' day/month/two-digit year.
-                        sb.Append("<td align = right >" & HtmlFont & Format(Date.Parse(dRow("shipdt")), "dd/MM/yy") & "<b></Font></td>")
+                        sb.Append("<td align = right >" & HtmlFont & FormatReportDate(dRow("shipdt")) & "<b></Font></td>")
                     Case "facdeldt"
-                        sb.Append("<td align = right >" & HtmlFont & Format(Date.Parse(dRow("facdeldt")), "dd/MM/yy") & "<b></Font></td>")
+                        sb.Append("<td align = right >" & HtmlFont & FormatReportDate(dRow("facdeldt")) & "<b></Font></td>")
                     Case "deldt"
-                        sb.Append("<td align = right >" & HtmlFont & Format(Date.Parse(dRow("deldt")), "dd/MM/yy") & "<b></Font></td>")
+                        sb.Append("<td align = right >" & HtmlFont & FormatReportDate(dRow("deldt")) & "<b></Font></td>")
                     Case "wounit"
                         sb.Append("<td align = Left >" & HtmlFont & dRow("wounit") & "<b></Font></td>")
                 End Select
@@ -301,6 +302,8 @@ Partial Public Class frmStatus
         ' the totals stay under their headers.
         For j = 0 To DS.Tables(0).Columns.Count - 1
             Select Case LCase(DS.Tables(0).Columns(j).ColumnName)
+                Case "fabrictype", "content", "weaven", "counts", "width", "reference", "fabcolor", "color"
+                    sb.Append("<td align = right >" & HtmlFont & "&nbsp;<b></Font></td>")
                 Case Is = "ipono"
                     sb.Append("<td align = right >" & HtmlFont & "&nbsp;<b></Font></td>")
                 Case "orderno"
