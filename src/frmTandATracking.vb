@@ -121,7 +121,7 @@ Public Class frmTandATracking
             Ds = cnvtToDs(xmlDoc)
 
             ' check if all the tables have records
-            If Ds.Tables.Count < 4 Then Exit Try
+            If Ds.Tables.Count < 5 Then Exit Try
             If Ds.Tables(0).Rows.Count = 0 Then Exit Try
             If Ds.Tables(1).Rows.Count = 0 Then Exit Try
             If Ds.Tables(2).Rows.Count = 0 Then Exit Try
@@ -392,7 +392,7 @@ Public Class frmTandATracking
                 Me.ListView1.Items(i).SubItems.Add(dr1(i)("Season").ToString())
                 Me.ListView1.Items(i).SubItems.Add(dr1(i)("Garment").ToString())
 
-                Me.ListView1.Items(i).SubItems.Add(dr2(i)("OrderQty").ToString())
+                Me.ListView1.Items(i).SubItems.Add(dr2(0)("OrderQty").ToString())
                 Me.ListView1.Items(i).SubItems.Add(dr1(i)("ShipDt").ToString())
                 Me.ListView1.Items(i).SubItems.Add(dr1(i)("ToGo").ToString())
 
@@ -453,7 +453,7 @@ Public Class frmTandATracking
         Me.ListView1.Items.Clear()
 
         With GridDetail
-            .Row = .ActiveRow
+            .Row = e.newRow
             .Col = 1
             Ipono = Val(.Text)
             .Col = 2
