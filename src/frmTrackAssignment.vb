@@ -407,11 +407,12 @@ Public Class frmTrackAssignment
             End Try
             If strResult <> "" Then
                 MsgBox(strResult)
+                Save = False
             Else
                 HistorySave()
                 If OpType <> "Delete" Then MsgBox("Record Saved!", MsgBoxStyle.Information, Text)
+                Save = True
             End If
-            Save = True
         Else
             Dim ds As New DataSet("Root")
             Dim dt As DataTable = CreateTaskTable()
@@ -728,6 +729,7 @@ Public Class frmTrackAssignment
             strXml = obj.vGetTATemplatePrint(Trim(txtdays.Text)).OuterXml
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Text)
+            Exit Sub
         End Try
         xmlDoc.LoadXml(strXml)
         ds = modCommon.cnvtToDs(xmlDoc)
@@ -866,6 +868,9 @@ Public Class frmTrackAssignment
         If Len(strIds) > 0 Then
             grdGeneral.Text = strNames.Substring(0, Len(strNames) - 1)
             grdGeneral.CellTag = strIds.Substring(0, Len(strIds) - 1)
+        Else
+            grdGeneral.Text = ""
+            grdGeneral.CellTag = ""
         End If
     End Sub
 
@@ -888,6 +893,10 @@ Public Class frmTrackAssignment
 
     Private Sub ChkLstUser_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChkLstUser.SelectedIndexChanged
         UserS.Tables(0).Rows(ChkLstUser.SelectedIndex)("Selected") = ChkLstUser.GetItemCheckState(ChkLstUser.SelectedIndex)
+    End Sub
+
+    Private Sub ChkLstUser_ItemCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles ChkLstUser.ItemCheck
+        UserS.Tables(0).Rows(e.Index)("Selected") = (e.NewValue = CheckState.Checked)
     End Sub
 
     Private Sub lblUserCancel_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblUserCancel.LinkClicked
