@@ -127,6 +127,7 @@ Public Class FrmTrimCategoryMaster
             ds.Tables.Add(dTblCat)
             Dim strFile As String = CreateFileName("CatMstSave")
             Dim RetStr As String
+            clsCat.Dispose()
             clsCat = New Target.WovenServ.WovenService
             Try
                 RetStr = clsCat.rCatSave(GetXMLDoc(ds))
@@ -146,9 +147,10 @@ Public Class FrmTrimCategoryMaster
                 MsgBox(RetStr, MsgBoxStyle.Critical, Me.Text)
                 Exit Sub
             End If
-            clsCat.Dispose()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information, Me.Text)
+        Finally
+            clsCat.Dispose()
         End Try
     End Sub
     ''' <summary>
@@ -220,6 +222,7 @@ Public Class FrmTrimCategoryMaster
             Case "Delete"
                 OpType = "Delete"
                 RUOMDelete()
+                OpType = ""
             Case "Exit"
                 Me.Close()
             Case "Save"
