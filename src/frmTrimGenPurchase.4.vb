@@ -133,6 +133,7 @@ Rep_1:          StrReason = InputBox("Enter Reason", "Reason")
                     End If
                 Catch ex As Exception
                     errstr = ex.Message
+                    MsgBox(errstr, MsgBoxStyle.Critical, Me.Text)
                     Exit Sub
                 End Try
 
