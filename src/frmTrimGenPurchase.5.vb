@@ -211,7 +211,7 @@ Partial Public Class frmTrimGenPurchase
                     End If
                     .Col = 2
                     mrowDetails("StyleNo") = Trim(.Text)
-                    mrowDetails("PoNo") = Val(txtPoNo.Text)
+                    mrowDetails("PoNo") = Val(txtPoNo.Tag)
                     .Col = 3
                     mrowDetails("TrimId") = Val(.CellTag)
                     .Col = 5
