@@ -130,11 +130,13 @@ Partial Public Class frmTrimGenPurchase
                             ' With operator "x", the value is rate times factor times quantity
                             ' times 12. For example, rate 5, factor 2 and quantity 10 give
                             ' 1200.000. Any other operator divides instead, so the same inputs
-                            ' give 5 / 2 * 10 * 12 = 300.000.
+                            ' give 5 / 2 * 10 * 12 = 300.000. A zero factor gives 0.000.
                             If LCase(strOpr) = "x" Then
                                 .Text = Format((Val(nRate * dblConvQty) * nQty * 12), "#0.000")
-                            Else
+                            ElseIf dblConvQty <> 0 Then
                                 .Text = Format((nRate / dblConvQty * nQty * 12), "#0.000")
+                            Else
+                                .Text = Format(0, "#0.000")
                             End If
                         End If
 
@@ -335,7 +337,7 @@ Partial Public Class frmTrimGenPurchase
                 End With
             End If
         Catch excp As Exception
-
+            MsgBox(excp.Message, MsgBoxStyle.Information, Me.Text)
         End Try
 
 
