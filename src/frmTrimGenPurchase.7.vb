@@ -31,9 +31,9 @@ Partial Public Class frmTrimGenPurchase
     End Sub
 
     Private Sub txtUnit_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtUnit.KeyDown
-        ' Any key opens the factory lookup here, not only F2 or Enter, but only while delivery to
+        ' F2 or Enter opens the factory lookup here, but only while delivery to
         ' factory is selected.
-        If RBDelFactory.Checked Then
+        If ((e.KeyCode = 113) Or (e.KeyCode = Keys.Enter)) And RBDelFactory.Checked Then
             DelivertoFactoryHelp()
         End If
     End Sub
