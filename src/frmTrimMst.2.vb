@@ -364,6 +364,7 @@ Partial Public Class frmTrimMst
             ' whole.
             txtUserCode.Text = Microsoft.VisualBasic.Left(txtUserCode.Text, Len(txtUserCode.Text) - Len(usercode))
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
+            objWov.Dispose()
             Exit Sub
         End Try
         Me.Cursor = Cursors.Default
@@ -374,9 +375,11 @@ Partial Public Class frmTrimMst
             TxtItemcode.Text = Trim(txtUserCode.Text) & Val(strReturn)
         End If
         ' Any non-empty reply that Val reads as zero, including "0" itself, is shown as an error
-        ' and nothing is reset. An empty reply takes the success path.
+        ' and only the appended prefix is removed. An empty reply takes the success path.
         If Trim(strReturn) <> "" And Val(strReturn) = 0 Then
             MsgBox(strReturn, MsgBoxStyle.Critical, Me.Text)
+            txtUserCode.Text = Microsoft.VisualBasic.Left(txtUserCode.Text, Len(txtUserCode.Text) - Len(usercode))
+            objWov.Dispose()
         Else
             Call HistorySave()
             Select Case Optype
