@@ -315,6 +315,7 @@ LoopRecs:
                 Str1 = mobjTrimMst.FillDatasetFromProcedure("RetItemCode", aprParam).OuterXml
             Catch ex As Exception
                 MsgBox(ex.Message)
+                GoTo RetFunc
 
             End Try
             omXMLDoc.LoadXml(Str1)
@@ -399,6 +400,8 @@ LoopRecs:
                         remarks = "Nothing"
                     ElseIf Trim(mrowTrimMst("StockReq")) = "S" Then
                         remarks = "Second Level"
+                    Else
+                        remarks = ""
                     End If
                     mstrHTMLstr.Append(" <TD  Width = 150><Font Face=Verdana size=1 Color=Black>" & Trim(remarks) & "&nbsp;</FONT> </TD></TR>")
                 Next
