@@ -35,8 +35,10 @@ Partial Public Class frmTrimPurchaseOrder
                 oXMLDom.LoadXml(strXML)
                 dtsStock = cnvtToDs(oXMLDom)
             Catch ex As Exception
-                ' Any failure while calling the service or parsing its XML leaves grdRate and the
-                ' cost panel as they were.
+                ' Any failure while calling the service or parsing its XML hides the cost panel
+                ' and is reported.
+                grpCostPnl.Visible = False
+                MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
                 Exit Sub
             End Try
         End With
@@ -69,6 +71,7 @@ Partial Public Class frmTrimPurchaseOrder
                 grpCostPnl.Visible = False
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
 
     End Sub
@@ -243,7 +246,7 @@ Partial Public Class frmTrimPurchaseOrder
         ' A CultureInfo built with New is not read-only, so its NumberFormat may be changed here.
         numberProvider.NumberDecimalDigits = intDec
 
-        Return (dblTot.ToString("N", numberProvider))
+        Return Double.Parse(dblTot.ToString("N", numberProvider), numberProvider)
     End Function
 
 #Region "EnaTermsAndCond()"
