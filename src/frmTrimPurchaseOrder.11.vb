@@ -126,9 +126,9 @@ Partial Public Class frmTrimPurchaseOrder
     ''' Resets the conversion cell tags that the post routines write. Numeric tags go back to 0,
     ''' text tags back to "", and the PO quantity in column 16 is cleared.
     ''' </summary>
-    Private Sub ClearAllConversion()
+    Private Sub ClearAllConversion(ByVal lngActRow As Long)
         With grdDetails
-            .Row = Val(txtEstimate.Text)
+            .Row = lngActRow
             .Col = COLITSTYLE
             .CellTag = 0
             .Col = COLSTOCK
@@ -184,7 +184,7 @@ Partial Public Class frmTrimPurchaseOrder
 
     Private Sub btnFstCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFstCancel.Click
         ' Cancel undoes the row's conversion before closing. Close keeps whatever was posted.
-        ClearAllConversion()
+        ClearAllConversion(Val(txtEstimate.Tag))
         Convert_First(False)
     End Sub
 
@@ -206,7 +206,7 @@ Partial Public Class frmTrimPurchaseOrder
             .Col = COLSTOCK
             .CellTag = Trim(cboFstUnitPer.Text)
             .Col = COLESTQTY
-            .CellTag = Val(txtFstQty.Text)
+            .CellTag = Val(txtFstConvQty.Text)
             .Col = COLALLOW
             .CellTag = Val(txtSndUnitPer.Text)
             .Col = COLTOTQTY
@@ -223,7 +223,7 @@ Partial Public Class frmTrimPurchaseOrder
     End Sub
     Private Sub btnSndCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSndCancel.Click
 
-        ClearAllConversion()
+        ClearAllConversion(Val(txtSndEst.Tag))
         Convert_Sec(False)
 
 
@@ -599,7 +599,7 @@ Partial Public Class frmTrimPurchaseOrder
 
 
     Private Sub grdTaxDtl_KeyDownEvent(ByVal sender As Object, ByVal e As AxFPSpread._DSpreadEvents_KeyDownEvent) Handles grdTaxDtl.KeyDownEvent
-        With grdDetails
+        With grdTaxDtl
             If e.keyCode = VB6.KeyCodeConstants.vbKeyF2 Then
                 If .ActiveCol = 1 Then
                     GridTaxHelp(Val(grdTaxDtl.ActiveRow))
