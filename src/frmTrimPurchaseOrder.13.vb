@@ -182,7 +182,7 @@ Partial Public Class frmTrimPurchaseOrder
         For j As Integer = 1 To grdDetails.MaxRows
             grdDetails.Row = j
             grdDetails.Col = 1
-            If Trim(grdDetails.Text) = 1 Then
+            If Val(grdDetails.Text) = 1 Then
                 grdDetails.Col = 5
                 strItemlist += Val(grdDetails.CellTag) & ","
             End If
@@ -292,7 +292,9 @@ Partial Public Class frmTrimPurchaseOrder
                                     ' proportion to their share, rounded to whole units. Example:
                                     ' the merged total goes from 200 to 250, so the difference is
                                     ' 50, and a line of 80 becomes 80 + 80/200*50 = 100.
-                                    currentrr = System.Math.Round(currentrr + currentrr / Val(grdOrder.CellTag) * difff, 0)
+                                    If Val(grdOrder.CellTag) <> 0 Then
+                                        currentrr = System.Math.Round(currentrr + currentrr / Val(grdOrder.CellTag) * difff, 0)
+                                    End If
                                     CurrentQty = CurrentQty + currentrr
                                 ElseIf Rate = 0 Then
                                     ' When the COLRATE tag read into Rate is 0, the line takes
@@ -329,7 +331,7 @@ Partial Public Class frmTrimPurchaseOrder
                 grdDetails.Col = 16
                 Actual = Val(grdDetails.Text)
                 If Val(grdDetails.Text) <> Val(grdDetails.CellTag) Then
-                    If Actual > Tot Then
+                    If Actual > Tot AndAlso Tot <> 0 Then
                         Diff = Actual - Tot
                         ' Allowance is the excess over the balance, as a percent of the balance.
                         ' Example: balance 70 and order 77 give 10.00. A quantity at or below the
@@ -395,9 +397,9 @@ Partial Public Class frmTrimPurchaseOrder
                 For j As Integer = 1 To grdDetails.MaxRows
                     grdDetails.Row = j
                     grdDetails.Col = 1
-                    ' Only "NA" (unapproved) lines are skipped here. Rate and required date end up
-                    ' with the value of the last matching line.
-                    If Trim(grdDetails.Text) <> "NA" Then
+                    ' Only ticked lines are counted here, the same lines rate posting changes. Rate
+                    ' and required date end up with the value of the last matching line.
+                    If Val(grdDetails.Text) = 1 Then
                         grdDetails.Col = 5
                         If Val(SpNo) = Val(grdDetails.CellTag) Then
                             grdDetails.Row = j
