@@ -64,6 +64,7 @@ Partial Public Class frmTrimPurchaseOrder
         ' are offered.
         strCondition += " And AccType in ('T', 'P')"
         VendorInfo = objGblSearch.GeneralMaster(strCondition, "Vendor Help", Trim(txtVendor.Text))
+        If VendorInfo.Ret = False Then Exit Sub
         txtVendor.Text = Trim(VendorInfo.AccName)
         txtVendor.Tag = Val(VendorInfo.AccId)
         If txtIpoNo.Enabled = True Then
@@ -392,7 +393,7 @@ Partial Public Class frmTrimPurchaseOrder
         ' below. A column added to the query needs a matching slot here, and COLSTOCK needs to
         ' grow with it.
         ReDim StrColName(COLSTOCK - 1), StrColCap(COLSTOCK - 1), StrColWidth(COLSTOCK - 1)
-        StrColName(0) = "Ipono" : StrColName(1) = "Orderno" : StrColName(2) = "Style" : StrColName(3) = "ArtNo" : StrColName(4) = "Buyer" : StrColName(5) = "Company" : StrColName(6) = "CompanyID" : StrColName(7) = "OrderId" : StrColName(8) = "BuyerID" : StrColName(9) = "Country" : StrColName(COLITSTYLE) = "Curr" : StrColName(COLSIZE) = "CountryID"
+        StrColName(0) = "Ipono" : StrColName(1) = "Orderno" : StrColName(2) = "Style" : StrColName(3) = "ArtNo" : StrColName(4) = "Buyer" : StrColName(5) = "Company" : StrColName(6) = "CompanyID" : StrColName(7) = "OrderId" : StrColName(8) = "BuyerID" : StrColName(9) = "Country" : StrColName(COLSIZE) = "Curr" : StrColName(COLITSTYLE) = "CountryID"
         StrColCap(0) = "Ipono" : StrColCap(1) = "Orderno" : StrColCap(2) = "Style" : StrColCap(3) = "Article. No" : StrColCap(4) = "Buyer" : StrColCap(5) = "Company" : StrColCap(6) = "Company Id" : StrColCap(7) = "Orderid" : StrColCap(8) = "BuyerID" : StrColCap(9) = "Country" : StrColCap(COLSIZE) = "Curr" : StrColCap(COLITSTYLE) = "CountryID"
         StrColWidth(0) = 60 : StrColWidth(1) = 60 : StrColWidth(2) = 60 : StrColWidth(3) = 80 : StrColWidth(4) = 80 : StrColWidth(5) = 80 : StrColWidth(6) = 0 : StrColWidth(7) = 0 : StrColWidth(8) = 0 : StrColWidth(9) = 0 : StrColWidth(COLSIZE) = 0 : StrColWidth(COLITSTYLE) = 0
         ' The select list and the StrColName order must stay aligned: both hold twelve columns,
