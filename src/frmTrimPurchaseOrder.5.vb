@@ -290,6 +290,7 @@ EventExitSub:
                 Next lngj
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
         ' The expiry message appears once per load, and only when OptFabric is checked and at
         ' least one row was locked.
