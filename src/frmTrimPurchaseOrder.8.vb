@@ -29,6 +29,7 @@ Partial Public Class frmTrimPurchaseOrder
 
         Catch ex As Exception
             Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
     End Sub
     ''' <summary>
