@@ -97,6 +97,7 @@ Partial Public Class frmTrimPurchaseOrder
                 txtSupp.Text = Trim(drTrimPO("ToSupp"))
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
 
         Try
@@ -244,6 +245,7 @@ Partial Public Class frmTrimPurchaseOrder
                 GetPoTaxDetails(lngPoNo)
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
         ' Runs even when nothing was retrieved; the header and detail stay locked and toolbar
         ' button 8 is hidden.
@@ -281,6 +283,7 @@ Partial Public Class frmTrimPurchaseOrder
             Catch ex As Exception
             End Try
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
 
     End Sub
@@ -294,6 +297,7 @@ Partial Public Class frmTrimPurchaseOrder
             strRet = WebSvc.PoTaxDetRet(lngPoNo).OuterXml
             dstRet = GetDataSet(strRet)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
             Exit Sub
         End Try
 
