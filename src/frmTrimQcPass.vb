@@ -245,13 +245,14 @@ Public Class frmTrimQcPass
                 Try
                     K = Common.DeleteHistory("TrimQC-Gen", "PoNo:" & txtPoNo.Text & " Vendor:" & txtVendor.Text, "Po Dt:" & txtQcdt.Text, StrReason)
                     ' A history result containing "Error:" stops the delete before anything is
-                    ' posted. An exception also stops it, without a message.
+                    ' posted. An exception also stops it, showing its message.
                     If K.IndexOf("Error:") >= 0 Then
                         MsgBox(K, MsgBoxStyle.Critical, Me.Text)
                         Exit Sub
                     End If
                 Catch ex As Exception
                     K = ex.Message
+                    MsgBox(K, MsgBoxStyle.Critical, Me.Text)
                     Exit Sub
                 End Try
                 ' Delete goes through Save with OpType "Delete", which skips validation and sends
@@ -842,7 +843,7 @@ Public Class frmTrimQcPass
             End If
         End If
         Dim Row As Integer, MaxRows As Integer, Grd As AxFPSpread.AxvaSpread
-        Dim CQty, IQty, AProcessQty, AReplaceQty, AQty, NQty, IPQty, PendQty, IReplaceQty As Double, ItemRejQty As Integer
+        Dim CQty, IQty, AProcessQty, AReplaceQty, AQty, NQty, IPQty, PendQty, IReplaceQty As Double, ItemRejQty As Double
         Dim ExsQty As Double
         With grdDetails
             For Row = 1 To .MaxRows
@@ -1092,12 +1093,11 @@ Public Class frmTrimQcPass
         End Try
         ws.Dispose()
         Me.Cursor = Cursors.Default
-        ' The service returns a QC key on success and message text on failure. It is stored in the
-        ' tag before the check below, so UpdateBin and DispPO read it from there.
-        txtQcno.Tag = K
-        ' The bin update runs before the result is checked. When the save failed, Val of the
-        ' message is 0 and the bin query looks for QcNo 0.
-        If Not OpType = "Delete" Then
+        ' The service returns a QC key on success and message text on failure. A key is stored in
+        ' the tag, so UpdateBin and DispPO read it from there.
+        If Not Val(K) = 0 Then txtQcno.Tag = K
+        ' The bin update runs only when the save returned a key.
+        If Not OpType = "Delete" And Not Val(K) = 0 Then
             If OptRegular.Checked = True Or optCombined.Checked = True Then
                 UpdateBin()
             End If
@@ -1188,7 +1188,7 @@ Public Class frmTrimQcPass
             If FBin = False Then
 
                 ' Single quotes in the bin are doubled so the value stays one SQL string literal.
-                StrSql = "Update tblTrimspec set BinNo=BinNo + '" & Replace(Trim(Dr("QcBinNo")), "'", "''") & "' + ',' Where SPNo=" & Val(Dr("SPNo"))
+                StrSql = "Update tblTrimspec set BinNo=IsNull(BinNo,'') + '" & Replace(Trim(Dr("QcBinNo")), "'", "''") & "' + ',' Where SPNo=" & Val(Dr("SPNo"))
                 sXml2 = ws.ExecuteQuery(Trim(StrSql)).OuterXml
 
             End If
