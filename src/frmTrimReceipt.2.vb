@@ -364,9 +364,11 @@ Partial Public Class frmTrimReceipt
             End If
             Str = ObjWs.ExecuteProcedure("MsaveDelhistory", Param)
             ' If the log call reports an error, the receipt is not deleted. If the call throws
-            ' instead, the exception is swallowed and deletion continues below.
+            ' or returns nothing, the error is shown and the receipt is not deleted either.
             If Str.IndexOf("Error:") >= 0 Then MsgBox(Str, MsgBoxStyle.Critical, Me.Text) : Exit Sub
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
+            Exit Sub
         End Try
         Try
             ' Deletion keys on the Tag ids, not the displayed text.
@@ -378,9 +380,11 @@ Partial Public Class frmTrimReceipt
             If Str1 = "" Then
                 MsgBox("Deleted !", MsgBoxStyle.Information)
                 Init()
+            Else
+                MsgBox(Str1, MsgBoxStyle.Critical, Me.Text)
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
     End Sub
 
