@@ -22,7 +22,7 @@ Private Sub Save()
     Dim dsOpenGrd As dataset
     Dim dsV1 As dataset
     Dim xmlDoc As New xml.XmlDocument
-    Dim wsv As New WovenServ.WovenService
+    Dim wsv As WovenServ.WovenService
     Dim strPass As String
     Dim strTemp As String
     Dim Recdate As String
@@ -196,16 +196,16 @@ Private Sub Save()
         Cursor = Cursors.Default
         MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         Exit Sub
+    Finally
+        wsv.Dispose()
     End Try
-    wsv.Dispose()
     Cursor = Cursors.Default
 
-    ' The Tag takes the reply before it is checked, so it holds error text as well as a receipt
-    ' number.
-    txtGrNo.Tag = strPass
+    ' The Tag takes the reply only when it is a receipt number.
     ' A nonzero number means success. Non-numeric text is an error message from the service, and a
     ' blank reply shows nothing.
     If Val(strPass) <> 0 Then
+        txtGrNo.Tag = strPass
         Cursor = Cursors.Default
         If OpType <> "Delete" Then
             ' On success the order is refresh, message, print, then reset.
