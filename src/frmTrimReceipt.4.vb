@@ -108,10 +108,10 @@ Partial Public Class frmTrimReceipt
                 objDosPrint(4) = 7
                 objDosPrint(5) = 7
                 objDosPrint.ColumnWrap(0) = True
-                objDosPrint.PrintTable()
                 objDosPrint.ColumnDecimalDigits(4) = 3
                 ' Only column 4 is totalled, and InsertSummary prints that total under the table.
                 objDosPrint.SummaryFields = New Integer() {4}
+                objDosPrint.PrintTable()
                 objDosPrint.InsertSummary(DosPrint.Align.Right)
                 objDosPrint.NewLine()
                 objDosPrint.Tab(objDosPrint.LeftMargin)
