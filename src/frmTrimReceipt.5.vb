@@ -84,6 +84,8 @@ Partial Public Class frmTrimReceipt
 
             LockGrid()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Me.Text)
+            LockGrid()
         End Try
     End Sub
     Private Sub LockGrid()
@@ -170,10 +172,10 @@ Partial Public Class frmTrimReceipt
     End Sub
 
     ''' <summary>
-    ''' Reads the tags of whatever row is current in the grid, so Row must already point at the
-    ''' wanted line.
+    ''' Reads the tags of the given row in the grid, making it the current row first.
     ''' </summary>
     Private Sub Disheader(ByVal lngrow As Integer)
+        grdDetails.Row = lngrow
         grdDetails.Col = 8
         txtOrdQty.Text = Format(Val(grdDetails.CellTag), "#0.000")
         '
