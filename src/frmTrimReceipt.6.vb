@@ -172,9 +172,9 @@ Partial Public Class frmTrimReceipt
     ''' <summary>
     ''' Spreads each order line's receive quantity (grdOrder column 8) over the detail rows with the
     ''' same trim id, in row order. A row whose balance (column 8 minus consumed column 10) is below
-    ''' what is left takes that balance plus the allowance percent (column 9). Otherwise it takes
-    ''' everything left. Example: 100 left at 10%, a row with balance 60 takes 66, leaving 34; the
-    ''' next row with balance 50 takes 34; later rows take 0.
+    ''' what is left takes that balance plus the allowance percent (column 9), but no more than is
+    ''' left. Otherwise it takes everything left. Example: 100 left at 10%, a row with balance 60
+    ''' takes 66, leaving 34; the next row with balance 50 takes 34; later rows take 0.
     ''' </summary>
     Private Sub FixQty()
         Dim lngTRow As Integer
@@ -185,7 +185,7 @@ Partial Public Class frmTrimReceipt
         Dim dblBalQty As Double
         Dim dblNewQty As Double
         Dim dblRecQty As Double
-        Dim dblAQty As Long
+        Dim dblAQty As Double
         For lngTRow = 1 To grdOrder.MaxRows
             grdOrder.Row = lngTRow
             grdOrder.Col = 12
@@ -196,6 +196,8 @@ Partial Public Class frmTrimReceipt
             dblAQty = Val(grdOrder.Text)
             For lngBRow = 1 To grdDetails.MaxRows
                 grdDetails.Row = lngBRow
+                grdDetails.Col = 1
+                If ((grdDetails.Text = "Locked") Or (grdDetails.Text = "Close") Or (grdDetails.Text = "NA")) Then Continue For
                 grdDetails.Col = COLTRIMID
                 If Val(grdDetails.Text) = Val(lngTrimId) Then
                     grdDetails.Row = lngBRow
@@ -207,7 +209,7 @@ Partial Public Class frmTrimReceipt
                         dblNewQty = Val(dblBalQty - dblConsm) * (dblAQty / 100)
                         grdDetails.Row = lngBRow
                         grdDetails.Col = 11
-                        grdDetails.Text = Val(dblBalQty - dblConsm) + dblNewQty
+                        grdDetails.Text = Math.Min(Val(dblBalQty - dblConsm) + dblNewQty, dblOQty)
                         dblRecQty = Val(grdDetails.Text)
                     Else
                         grdDetails.Row = lngBRow
