@@ -239,6 +239,7 @@ Public Class frmUpdateTA
             txtrefid.Text = Ret.SampNo
             txtBuyer.Tag = Ret.BuyerID
             txtBuyer.Text = Ret.Buyer
+            txtCountry.Text = Ret.Country
             txtCountry.Tag = Ret.CountryId
             txtCompany.Text = Ret.Company
             txtCompany.Tag = Ret.CompanyID
@@ -542,6 +543,14 @@ Public Class frmUpdateTA
                         .Lock = True
                     Next
                 End With
+            Else
+                With grduser
+                    For ColCount As Integer = 1 To .MaxCols
+                        .Row = inti + 1
+                        .Col = ColCount
+                        .Lock = False
+                    Next
+                End With
             End If
 
             grduser.Col = 7
@@ -768,6 +777,7 @@ Public Class frmUpdateTA
 
     Private Sub grduser_ButtonClicked(ByVal sender As Object, ByVal e As AxFPSpread._DSpreadEvents_ButtonClickedEvent) Handles grduser.ButtonClicked
         With grduser
+            .Row = e.row
             .Col = 1
             If Val(grduser.CellTag) = 0 Then Exit Sub
             ' Ticking done in column 5 fills today's date in dd/MM/yyyy form, but only when no
