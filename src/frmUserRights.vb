@@ -484,6 +484,7 @@ Public Class frmUserRights
         Dim s As TreeNode = tv1.SelectedNode, intIndex As Integer, T() As Object
         If s Is Nothing Then Exit Sub
         T = s.Tag
+        If T Is Nothing Then Exit Sub
         intIndex = -1
 
         Dim cn As CheckBox = sender, ms As String
