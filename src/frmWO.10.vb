@@ -230,7 +230,7 @@ Partial Public Class frmWO
                 Next
             End If
         End If
-        If WODs.Tables.Count = 0 Then MsgBox("Records not found.", MsgBoxStyle.Information, Me.Text)
+        If WODs.Tables.Count = 0 Then MsgBox("Records not found.", MsgBoxStyle.Information, Me.Text) : Exit Sub
         strinfo = New System.Text.StringBuilder()
         Try
             ' The old report is deleted first so that a delete failure, such as the file being
@@ -310,8 +310,8 @@ Partial Public Class frmWO
         Finally
             ' The writer is closed before the stream so that its buffered text is flushed to the
             ' file.
-            s2fr1.Close()
-            s2fw1.Close()
+            If s2fr1 IsNot Nothing Then s2fr1.Close()
+            If s2fw1 IsNot Nothing Then s2fw1.Close()
         End Try
 
     End Sub
