@@ -57,7 +57,7 @@ Partial Public Class frmWO
                 Q = 0
                 For DrCol = 1 To DS.Tables("Size").Rows.Count
                     strHtml = strHtml & "<TD Align=Right><Font Face=Verdana size=1 color=Black>" & Val(DS.Tables("Allow").Rows(I).Item("Ratio")) & "</font></TD>"
-                    Q = Q + Val(DS.Tables("qty").Rows(I).Item("Ratio"))
+                    Q = Q + Val(DS.Tables("Allow").Rows(I).Item("Ratio"))
                     I = I + 1
                 Next
                 strHtml = strHtml & "<TD Align=Right><Font Face=Verdana size=1 color=Black>" & Val(Q) & "</font></TD>"
