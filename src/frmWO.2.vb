@@ -8,6 +8,8 @@ Imports System.Windows.Forms
 Partial Public Class frmWO
     Inherits System.Windows.Forms.Form
 
+    Private mBomSettingsLoaded As Boolean
+
     Private Sub frmReq_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Hide the trims-break and rate controls first, so only FBOM shows the trims-break
         ' controls and only WOHTML shows the rate option.
@@ -15,9 +17,9 @@ Partial Public Class frmWO
         lblTrimsbreak1.Visible = False
         txtTrimsBreak.Visible = False
         ChkRate.Visible = False
-        ' Activated runs every time the form regains focus, so preferences are reloaded and
-        ' visibility is recomputed each time. Tags not listed here keep whatever Enad state they
-        ' had before.
+        ' Activated runs every time the form regains focus, so visibility is recomputed each
+        ' time; FBOM preferences load only once. Tags not listed here keep whatever Enad state
+        ' they had before.
         Select Case Me.Tag
             Case "WOHTML"
                 LinkReq.Text = "FOS No."
@@ -65,23 +67,26 @@ Partial Public Class frmWO
                 lblTrimsBreak.Visible = True
                 lblTrimsbreak1.Visible = True
                 txtTrimsBreak.Visible = True
-                Try
-                    ShowCons = GetSetting(Application.ProductName, "BOM", "Allow", "False")
-                    ShowConsEst = GetSetting(Application.ProductName, "BOM", "EstCons", "False")
-                    ' Val turns the saved text into its leading number, with 20 when nothing is
-                    ' saved. Non-numeric text becomes 0, and "15abc" becomes 15. The result is
-                    ' stored as a string and passed through Val again for display.
-                    TrimBreak = Val(GetSetting(Application.ProductName, "BOM", "TrimBrek", CStr(20)))
-                    txtTrimsBreak.Text = CStr(Val(TrimBreak))
-                    ' Key names are matched exactly. A key that is not found yields the default
-                    ' given here.
-                    ChkActual.Checked = GetSetting(Application.ProductName, "BOM", "AssortAcutal", "True")
-                    ChkAllow.Checked = GetSetting(Application.ProductName, "BOM", "AssortAllow", "False")
-                    ChkShwCo.Checked = ShowCons
-                    ChkShwCoEst.Checked = ShowConsEst
-                Catch ex As Exception
-                    MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
-                End Try
+                If Not mBomSettingsLoaded Then
+                    mBomSettingsLoaded = True
+                    Try
+                        ShowCons = GetSetting(Application.ProductName, "BOM", "Allow", "False")
+                        ShowConsEst = GetSetting(Application.ProductName, "BOM", "EstCons", "False")
+                        ' Val turns the saved text into its leading number, with 20 when nothing is
+                        ' saved. Non-numeric text becomes 0, and "15abc" becomes 15. The result is
+                        ' stored as a string and passed through Val again for display.
+                        TrimBreak = Val(GetSetting(Application.ProductName, "BOM", "TrimBrek", CStr(20)))
+                        txtTrimsBreak.Text = CStr(Val(TrimBreak))
+                        ' Key names are matched exactly. A key that is not found yields the default
+                        ' given here.
+                        ChkActual.Checked = GetSetting(Application.ProductName, "BOM", "AssortAcutal", "True")
+                        ChkAllow.Checked = GetSetting(Application.ProductName, "BOM", "AssortAllow", "False")
+                        ChkShwCo.Checked = ShowCons
+                        ChkShwCoEst.Checked = ShowConsEst
+                    Catch ex As Exception
+                        MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
+                    End Try
+                End If
             Case "FABPACK", "TRIMPACK"
                 Enad(False)
         End Select
