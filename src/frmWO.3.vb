@@ -125,15 +125,17 @@ Partial Class frmWO
             ' Zero or one byte counts as no image. A decode or save error is ignored, and the
             ' report then gets an empty image path.
             If imgdata.Length > 1 Then
-                Dim imgst As New MemoryStream(imgdata)
-                Try
-                    Dim img As Image = Image.FromStream(imgst)
-                    ' Save without a format argument does not force JPEG encoding. The .jpeg name
-                    ' is only the file name the report reads.
-                    img.Save(Application.StartupPath & "\StyleImage.jpeg")
-                Catch ex As Exception
+                Using imgst As New MemoryStream(imgdata)
+                    Try
+                        Using img As Image = Image.FromStream(imgst)
+                            ' Save without a format argument does not force JPEG encoding. The
+                            ' .jpeg name is only the file name the report reads.
+                            img.Save(Application.StartupPath & "\StyleImage.jpeg")
+                        End Using
+                    Catch ex As Exception
 
-                End Try
+                    End Try
+                End Using
 
             End If
 
@@ -473,7 +475,7 @@ Partial Class frmWO
             Kill(Application.CommonAppDataPath & "\Report.html")
         End If
         Try
-            Dim f99 As New FileStream(Application.CommonAppDataPath & "\Report.html", FileMode.Create)
+            Using f99 As New FileStream(Application.CommonAppDataPath & "\Report.html", FileMode.Create)
             Dim s99 As New StreamWriter(f99)
             Try
                 ' Only FABPACK and TRIMPACK set StrQuery. CmdPrint calls this method for those two
@@ -546,6 +548,7 @@ Partial Class frmWO
             ' Closing the writer flushes the buffered text. Without it the file can stay empty.
             s99.Close()
             f99.Close()
+            End Using
         Catch ex As Exception
         End Try
     End Sub
