@@ -341,7 +341,7 @@ Partial Public Class frmWO
         End If
 
         ' The HTML is collected in memory and written in one call at the end. Any exception while
-        ' building leaves Report.html empty and shows no message.
+        ' building leaves Report.html empty and shows the error message.
         Try
             fs = New FileStream(Application.CommonAppDataPath & "\Report.html", FileMode.Create)
             sw = New StreamWriter(fs)
@@ -409,10 +409,11 @@ Partial Public Class frmWO
         Catch ex As Exception
 
             Me.Cursor = Cursors.Default
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
             Exit Sub
         Finally
-            sw.Close()
-            fs.Close()
+            If sw IsNot Nothing Then sw.Close()
+            If fs IsNot Nothing Then fs.Close()
         End Try
     End Sub
 
