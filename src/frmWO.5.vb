@@ -24,10 +24,10 @@ Partial Public Class frmWO
         Dim r1 As DataRow
         Try
             ss1 = "<h6><U><B>Trim Details</B></U></h6>"
-            ' Whether the table is written at all depends only on TrimSize having rows, even when
-            ' the Trims table supplies the rows below. With no TrimSize rows, only the heading is
+            ' Whether the table is written at all depends on the table that supplies the rows
+            ' below having rows. With no such rows, only the heading is
             ' returned.
-            If WoDs.Tables("TrimSize").Rows.Count <> 0 Then
+            If WoDs.Tables(IIf(chkTrimSize.Checked = True, "TrimSize", "Trims")).Rows.Count <> 0 Then
                 ss1 = ss1 & "<TABLE border=1 cellspacing = 0  cellPadding=0  width=675 bordercolordark=white bordercolorlight=gray>"
                 ss1 = ss1 & "<TR bordercolordark=White bordercolorlight=Gray><TD> <Font Face=Verdana size=1 color=Black>Type/Content</FONT> </TD> "
                 ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>Item Desc</FONT> </TD> "
@@ -150,6 +150,7 @@ Partial Public Class frmWO
                         r1 = WoDs.Tables("Trims").Rows(i)
                         ss1 = ss1 & "<TR bordercolordark=White bordercolorlight=Gray> <TD> <Font Face=Verdana size=1 color=Black>" & Trim(CType(r1("Type"), String)) & "/" & Trim(CType(r1("Content"), String)) & "&nbsp;</FONT> </TD> "
                         ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(CType(r1("ItemDesc"), String)) & "&nbsp;</FONT> </TD> "
+                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(CType(r1("ITStyle"), String)) & "&nbsp;</FONT> </TD> "
                         ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(CType(r1("ITGRColor"), String)) & "&nbsp;</FONT> </TD> "
                         ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(CType(r1("ITGRSize"), String)) & "&nbsp;</FONT> </TD> "
 
