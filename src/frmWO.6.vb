@@ -89,7 +89,7 @@ Partial Public Class frmWO
                             Else
                                 dTrimTotalQty = dTrimTotalQty + Val(WoDs.Tables(GSDS).Rows(i + 1).Item("TotalQty"))
                             End If
-                            sSize = sSize & "," & Trim(WoDs.Tables(GSDS).Rows(i + 1).Item("GRSize"))
+                            sSize = sSize & "," & Trim(WoDs.Tables(GSDS).Rows(i + 1).Item("ITGRSize"))
                         Else
                             ' A differing next row closes the group. Its descriptive cells come
                             ' from row i, the group's last row, while the totals cover the whole
