@@ -55,8 +55,8 @@ Partial Public Class frmWO
         End If
 
         Try
-            Dim Fs As New System.IO.FileStream(Application.CommonAppDataPath & "\Report.html", IO.FileMode.Create)
-            Dim Sw As New System.IO.StreamWriter(Fs)
+            Using Fs As New System.IO.FileStream(Application.CommonAppDataPath & "\Report.html", IO.FileMode.Create)
+            Using Sw As New System.IO.StreamWriter(Fs)
 
             str = ""
 
@@ -207,11 +207,13 @@ Partial Public Class frmWO
 
             Sw.Write(Tempstr6)
 
-            Sw.Write(Tempstr3)
             Sw.Write(Tempstr7)
+            Sw.Write(Tempstr3)
 
             Sw.Close()
             Fs.Close()
+            End Using
+            End Using
         Catch ex As Exception
             Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
@@ -383,11 +385,11 @@ Partial Public Class frmWO
     End Sub
 
     Private Sub LinkLabel1_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles LinkLabel1.MouseHover
-        LinkReq.LinkColor = System.Drawing.Color.Red
+        LinkLabel1.LinkColor = System.Drawing.Color.Red
     End Sub
 
     Private Sub LinkLabel1_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles LinkLabel1.MouseLeave
-        LinkReq.LinkColor = System.Drawing.ColorTranslator.FromOle(RGB(0, 0, 64))
+        LinkLabel1.LinkColor = System.Drawing.ColorTranslator.FromOle(RGB(0, 0, 64))
     End Sub
     Private Sub LinkLabel1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LinkLabel1.Click
         IpoHelp()
