@@ -269,9 +269,7 @@ Partial Public Class frmWO
     Private Function GetWOAssortDet(ByVal WODs As DataSet) As String
         Dim awstr As New StringBuilder
         Dim totQty As Long
-        ' Setting the box here means the Rate heading and every rate cell are always written,
-        ' whatever the box showed before.
-        ChkRate.Checked = True
+        ' The box as the user left it decides whether the Rate heading and rate cells are written.
         Try
             awstr.Append("<TABLE width=675  border=1 cellSpacing=0 cellPadding=0  bordercolordark=white bordercolorlight=Gray style= BORDER-RIGHT: gray 1pt solid; TABLE-LAYOUT: auto; PADDING-RIGHT: 0pt; BORDER-TOP: gray 1pt solid; PADDING-LEFT: 0pt; PADDING-BOTTOM: 0pt; MARGIN: 0pt; BORDER-LEFT: gray 1pt solid; PADDING-TOP: 0pt; BORDER-BOTTOM: gray 1pt solid; BORDER-COLLAPSE: collapse >")
             awstr.Append("<TR bordercolordark=#ffffff bordercolorlight=Gray> <TD> <Font Face=Verdana size=1 color=Black> Color </FONT> </TD> ")
@@ -305,6 +303,7 @@ Partial Public Class frmWO
                     Next
 
                     awstr.Append("<TD Align=Right><Font Face=Verdana size=1 color=Black>" & Val(TQty) & "</font></TD>")
+                    If ChkRate.Checked = True Then awstr.Append("<TD><Font Face=Verdana size=1 color=Black>&nbsp;</font></TD>")
                     awstr.Append("<TD><Font Face=Verdana size=1 color=Black>" & Trim("") & "&nbsp;</Font></TD></TR>")
                     ' For ratio-type colours the ratio line is closed here and a second line
                     ' labelled Qty is opened, so one colour takes two table rows.
