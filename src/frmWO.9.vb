@@ -43,10 +43,13 @@ Partial Public Class frmWO
                     cn = 0
                     For y = 1 To WODs.Tables("Size").Rows.Count
                         sbRes.Append("<TD Align=Right><Font Face=Verdana size=1 color=Black>" & Val(WODs.Tables("Allow").Rows(j)("Ratio")) & "</font></TD>")
-                        cn += Val(WODs.Tables("Qty").Rows(j)("Ratio"))
+                        cn += Val(WODs.Tables("Allow").Rows(j)("Ratio"))
                         j = j + 1
                     Next
                     sbRes.Append("<TD Align=Right><Font Face=Verdana size=1 color=Black>" & Val(cn) & "</font></TD>")
+                    If ChkRate.Checked = True Then
+                        sbRes.Append("<TD><Font Face=Verdana size=1 color=Black>&nbsp;</font></TD>")
+                    End If
                     sbRes.Append("<TD><Font Face=Verdana size=1 color=Black>" & Trim("") & "&nbsp;</Font></TD></TR>")
                     ' Opens the Qty row that the size cells below fill in.
                     sbRes.Append("<TR bordercolordark=#ffffff bordercolorlight=gray><TD><Font Face=Verdana size=1 color=Black>Qty</Font></TD><td>&nbsp;</td>")
