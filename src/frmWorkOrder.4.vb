@@ -71,6 +71,7 @@ Partial Public Class frmWorkOrder
                                 MsgBox("Please Enter Less than the Total Qty", MsgBoxStyle.Critical, Me.Text)
                                 .SetText(ColIndex, RowIndex, 0)
                                 .SetText(ColIndex, RowIndex + 1, 0)
+                                .SetText(ColIndex, RowIndex + 2, X)
                                 .Row = RowIndex : .Col = ColIndex : .Focus()
                                 CalculateForRow(RowIndex)
                                 Exit Sub
@@ -250,13 +251,17 @@ Partial Public Class frmWorkOrder
 
             Try
                 dsShipdt = New DataSet
-                ' Max returns one row even when no detail rows match. A null result fails the
-                ' assignment below, which the Catch absorbs, leaving the picker as it was.
+                ' Max returns one row even when no detail rows match. A null result resets the
+                ' picker to today's date.
                 dsShipdt = modCommon.ExecuateQuery("Select Convert(Varchar(10),Max(Shipdt),103) as Shipdt from tblOrderDtl where Ipono=" & Val(txtIpoNo.Text))
                 If dsShipdt.Tables.Count <> 0 Then
                     If Not dsShipdt.Tables(0).Rows.Count = 0 Then
                         drShipdt = dsShipdt.Tables(0).Rows(0)
-                        DateTimePickerShipdate.Value = drShipdt.Item("Shipdt")
+                        If IsDBNull(drShipdt.Item("Shipdt")) Then
+                            DateTimePickerShipdate.Value = Today
+                        Else
+                            DateTimePickerShipdate.Value = drShipdt.Item("Shipdt")
+                        End If
                         drShipdt = Nothing
                     End If
                 End If
