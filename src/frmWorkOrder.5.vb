@@ -441,7 +441,7 @@ Partial Public Class frmWorkOrder
                     .Col = COLFactoryDelDate 'factory delivery date
                     ' A factory delivery date after the buyer ship date is a warning the user can
                     ' override.
-                    If CDate(Trim(dtDlDate)) < CDate(Trim(.Text)) Then
+                    If IsDate(Trim(dtDlDate)) AndAlso CDate(Trim(dtDlDate)) < CDate(Trim(.Text)) Then
                         If MsgBox("Factory Delivery Date Should be Less than the Buyer Ship Date,  Do You Want to Continue? ", MsgBoxStyle.YesNo, Me.Text & " ---> " & "OrderNo : " & strOrderNo) = MsgBoxResult.No Then
                             .SetActiveCell(COLFactoryDelDate, ActRow + 1)
                             .Focus()
