@@ -163,7 +163,9 @@ Partial Public Class frmWorkOrder
                             TmpFactoryDeliveryDate = Trim(.Text)
                         End If
 
-                        dtrWowovenDtl("Factory_Delivery_Date") = DtToYMD(CDate(Trim(TmpFactoryDeliveryDate)))
+                        If Not Trim(TmpFactoryDeliveryDate) = "" Then
+                            dtrWowovenDtl("Factory_Delivery_Date") = DtToYMD(CDate(Trim(TmpFactoryDeliveryDate)))
+                        End If
                         ' Only the ordered quantity is totalled here, without the allowance.
                         dblTotQty += Val(TmpSize)
 
