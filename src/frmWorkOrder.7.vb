@@ -260,11 +260,13 @@ Partial Public Class frmWorkOrder
             If StyleImage.Length > 1 Then
                 Dim ms As New MemoryStream(StyleImage)
                 Try
-                    Dim imgStyle As Image = Image.FromStream(ms)
-                    imgStyle.Save(Application.StartupPath & "\StyleImage.jpeg")
+                    Using imgStyle As Image = Image.FromStream(ms)
+                        imgStyle.Save(Application.StartupPath & "\StyleImage.jpeg")
+                    End Using
                 Catch Ex As Exception
 
                 End Try
+                ms.Dispose()
             End If
 
             Dim OBjReport As New frmRDLCReportViewer
