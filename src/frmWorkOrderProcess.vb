@@ -426,11 +426,16 @@ Public Class frmWorkOrderProcess
                 ' "ProdProcessID  not in(0 , 12, 15)", which keeps processes already in the grid
                 ' out of the lookup.
                 Condition = " And Type <>'P' and Prodpurchase='N' And ProdProcessID  not in(0 " & Condition
+                grduser.Col = 3
+                grduser.Row = ar
+                If Trim(grduser.Text) = "Y" Then Exit Sub
                 grduser.Col = ac
                 grduser.Row = ar
                 ProbProcessHelp(Trim(grduser.Text), Condition)
             ElseIf e.keyCode = 8 Or e.keyCode = 46 Then
                 grduser.Row = ar
+                grduser.Col = 3
+                If Trim(grduser.Text) = "Y" Then Exit Sub
                 grduser.Col = 1
                 grduser.Text = ""
                 grduser.CellTag = 0
@@ -596,6 +601,10 @@ Public Class frmWorkOrderProcess
             MsgBox("Please Select Garment !", MsgBoxStyle.Exclamation, Me.Text)
             txtGarDesc.Focus()
             errp1.SetError(txtGarDesc, "Select A Garment !")
+        ElseIf Val(txtipono.Tag) = 0 Or Trim(txtipono.Text) = "" Then
+            MsgBox("Please Select IPO No !", MsgBoxStyle.Exclamation, Me.Text)
+            txtipono.Focus()
+            errp1.SetError(txtipono, "Select An IPO No !")
         Else
             Dim C As Long = 0
             With grduser
@@ -654,7 +663,11 @@ Public Class frmWorkOrderProcess
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
             Exit Sub
         End Try
-        MsgBox("Record Deleted!", MsgBoxStyle.Information, Me.Text)
+        If Str = "" Then
+            MsgBox("Record Deleted!", MsgBoxStyle.Information, Me.Text)
+        Else
+            MsgBox(Str, MsgBoxStyle.Critical, Me.Text)
+        End If
     End Sub
     Sub LoadUserDetailValues(ByRef dt As DataTable)
         With grduser
