@@ -279,7 +279,7 @@ Public Class frmline
         Try
             strResult = obj.ExecuteProcedure("sSaveLineMst", pvararParam)
         Catch Ex As Exception
-            strResult = Ex.Message
+            strResult = "Error: " & Ex.Message
         End Try
         If strResult.IndexOf("Error:") >= 0 Then
             MsgBox(strResult, MsgBoxStyle.Critical, Me.Text)
@@ -332,6 +332,7 @@ Public Class frmline
         pvarMode.ParameterName = "@Mode"
         pvarMode.DbType = WovenServ.DbType.String
         pvarMode.Value = Mode
+        Try
         Dim objWriter As New System.IO.StreamWriter("c:\LineMstScript.txt")
         objWriter.WriteLine("Exec sSaveLineMst  ")
         objWriter.WriteLine("'" & dsHeaderDataSet.GetXml() & "'")
@@ -342,6 +343,8 @@ Public Class frmline
         objWriter.WriteLine(" , ")
         objWriter.WriteLine("'" & Mode & "' ")
         objWriter.Close()
+        Catch ExScript As Exception
+        End Try
 
         Dim pvararParam() As WovenServ.SqlParameter = {pvarLineId, pardtlDoc, pharHeaderDoc, pvarMode}
         Dim strResult As String
@@ -355,9 +358,10 @@ Public Class frmline
                 Return False
             End If
         Catch Ex As Exception
-            ' A service exception returns False with no message shown. The Save toolbar case then
+            ' A service exception shows its message and returns False. The Save toolbar case then
             ' leaves the form editable and keeps the current Mode.
             strResult = Ex.Message
+            MsgBox(strResult, MsgBoxStyle.Critical, Me.Text)
             Return False
         End Try
 
@@ -471,13 +475,13 @@ Public Class frmline
 
                     .Col = DCol.MachineType
                     Dim intMach As Integer = .CellTag
-                    If Val(intMach) = Val(HelpDT.Rows(0)("MachineType")) Then
+                    If Val(intMach) = 0 Or Val(intMach) = Val(HelpDT.Rows(0)("MachTypeID")) Then
                         .Text = Trim(HelpDT.Rows(0)("MachineType"))
                         .CellTag = Trim(HelpDT.Rows(0)("MachTypeID"))
                     End If
 
                     .Col = DCol.MachineID
-                    If Val(intMach) = Val(HelpDT.Rows(0)("MachineType")) Then
+                    If Val(intMach) = 0 Or Val(intMach) = Val(HelpDT.Rows(0)("MachTypeID")) Then
                         .Text = Trim(HelpDT.Rows(0)("MachineName"))
                         .CellTag = Trim(HelpDT.Rows(0)("MachineId"))
                     End If
@@ -836,6 +840,7 @@ Public Class frmline
         objxml.LoadXml(strsql)
         GD = cnvtToDs(objxml)
         If GD.Tables.Count < 2 Then Return True
+        ClearGrid(grdDetails)
 
         Dim dtrow As DataRow
         For intRow As Integer = 0 To GD.Tables(0).Rows.Count - 1
@@ -938,6 +943,9 @@ Public Class frmline
                 grdDetails.Col = DCol.MachineType
                 grdDetails.Text = dtrow("MachineType")
 
+                grdDetails.Col = DCol.Target
+                grdDetails.Text = dtrow("Target")
+
                 grdDetails.Col = DCol.Owner
                 grdDetails.Text = dtrow("owner")
 
@@ -992,6 +1000,8 @@ Public Class frmline
                         .CellTag = 0
                     End If
                 ElseIf intCurCol = DCol.operationId Then
+                    .Row = intcurRow
+                    .Col = DCol.operationId
                     If e.keyCode = SearchKey Then
                         OperationMstHelp()
                     ElseIf e.keyCode = Keys.Enter And Val(.CellTag) = 0 Then
@@ -1121,6 +1131,8 @@ Public Class frmline
             grph.DrawRectangle(Pens.DarkBlue, s - 7, h, 20, 15) 'Vertical line1 
 
         Next p
+        drawFont.Dispose()
+        grph.Dispose()
 
     End Sub
 
@@ -1150,6 +1162,8 @@ Public Class frmline
             End If
             grph.DrawRectangle(Pens.Black, s - 7, h, 20, 15) 'Vertical line1 
         Next
+        drawFont.Dispose()
+        grph.Dispose()
     End Sub
 
     ''' <summary>
@@ -1183,6 +1197,8 @@ Public Class frmline
 
             grph.DrawRectangle(Pens.Blue, s - 7, h, 20, 15) 'Vertical 
         Next p
+        drawFont.Dispose()
+        grph.Dispose()
 
     End Sub
 
@@ -1203,6 +1219,7 @@ Public Class frmline
             Case "Z BEND"
                 DrawZLine()
         End Select
+        grph.Dispose()
     End Sub
 
     Private Sub tbBendType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbBendType.SelectedIndexChanged
@@ -1399,7 +1416,7 @@ Public Class frmline
 
     Private Sub ButPast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButPast.Click
         Dim strGarmnetOper, strMachineType, strMachineName, strOwner As String
-        Dim intdefaultTarget, intMachineTypeId, intMachineId, intOperationId As Integer
+        Dim intdefaultTarget, intMachineTypeId, intMachineId, intOperationId, intActive As Integer
         With grdDetails
 
             .Row = copyRow
@@ -1418,14 +1435,17 @@ Public Class frmline
             .Col = 5
             strOwner = Trim(.Text)
 
-            .Col = 6
+            .Col = 4
             intdefaultTarget = Val(.Text)
+
+            .Col = 6
+            intActive = Val(.Text)
 
             If Val(txtCopytimes.Text) > .MaxRows Then
                 .MaxRows = .MaxRows + Val(txtCopytimes.Text)
             ElseIf Val(txtCopytimes.Text) > .ActiveRow Then
                 .MaxRows = .MaxRows + Val(txtCopytimes.Text)
-            ElseIf .ActiveRow > Val(txtCopytimes.Text) Then
+            ElseIf .ActiveRow >= Val(txtCopytimes.Text) Then
                 .MaxRows = .MaxRows + Val(txtCopytimes.Text)
             End If
 
@@ -1449,8 +1469,10 @@ Public Class frmline
 
                 .Col = 5
                 .Text = strOwner
-                .Col = 6
+                .Col = 4
                 .Text = intdefaultTarget
+                .Col = 6
+                .Text = intActive
             Next ilntUTimes
 
         End With
