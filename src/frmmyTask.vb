@@ -286,7 +286,7 @@ Public Class frmMyTask
                         Dim Img As Image = Image.FromStream(stream)
                         grduser.TypePictPicture = Img
 
-                    ElseIf (dt.Days = 0) Then
+                    ElseIf (dt.Days = 0 Or dt.Days = 1) Then
                         grduser.Col = 1
                         grduser.Row = row + 1
                         Dim stream As New MemoryStream()
@@ -348,7 +348,7 @@ Public Class frmMyTask
     End Sub
 
     ''' <summary>
-    ''' Adds one save row for each grid row whose column 1 tag is non-zero.
+    ''' Adds one save row for each grid row whose column 2 tag is non-zero.
     ''' </summary>
     Sub LoadUserDetailValues(ByRef dt As DataTable)
 
@@ -361,7 +361,7 @@ Public Class frmMyTask
         With objSpread
             For i = 1 To grduser.MaxRows
                 .Row = i
-                .Col = 1
+                .Col = 2
                 If Val(grduser.CellTag) <> 0 Then
                     objSave = dt.NewRow
 
@@ -539,7 +539,8 @@ Public Class frmMyTask
         If grduser.ActiveCol = 4 Then
             SelectWorkFlow()
         End If
-        grduser.Col = 1
+        grduser.Row = e.row
+        grduser.Col = 2
         If Val(grduser.CellTag) = 0 Then
             Exit Sub
         End If
