@@ -580,8 +580,8 @@ Partial Public Class frmSample
 		dsSAMP.Tables.Add(dtTable)
 
 
-		' Any error while reading the image is swallowed and the save goes ahead with whatever
-		' TempPhoto holds at that point.
+		' An error while reading the image is reported and the save is abandoned, so the form
+		' keeps its contents.
 		Try
 			' Without a photo the service receives a single zero byte, never Nothing.
 			ReDim TempPhoto(0)
@@ -599,6 +599,9 @@ Partial Public Class frmSample
 				MemoS.Close()
 			End If
 		Catch ex
+			Me.Cursor = Cursors.Default
+			MsgBox(ex.Message, MsgBoxStyle.Critical, Text)
+			Exit Sub
 		End Try
 
 		filename = CreateFileName("SampleSave")
