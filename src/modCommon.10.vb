@@ -79,21 +79,19 @@ Partial Public Module modCommon
             pagecount = 1
 
             ' Errors in this loop are swallowed, so a missing column leaves the order number and
-            ' style text as far as they got. pono1 is set only inside this loop, so the OrderNo
-            ' cell is empty when table 3 has no rows.
+            ' style text as far as they got. pono1 is set before this loop, so the OrderNo cell is
+            ' filled even when table 3 has no rows.
             Try
                 If Not (DTSPO.Tables.Count = 0) Then
+                    ' With the prefix on, the number reads code/PurNo; for example, TrimPoCode "TP"
+                    ' and PurNo 125 give "TP/125".
+                    If prefix = True Then
+                        pono1 = Trim(dts.Tables(0).Rows(0).Item("TrimPoCode")) & "/" & Trim(DTSPO.Tables(0).Rows(0).Item("PurNo"))
+                    Else
+                        pono1 = Trim(DTSPO.Tables(0).Rows(0).Item("PurNo"))
+                    End If
                     For i = 0 To DTSPO.Tables(3).Rows.Count - 1
                         dr = DTSPO.Tables(3).Rows(i)
-                        If prefix = True Then
-                            ' Every pass computes the same value from the header row. With the
-                            ' prefix on, the number reads code/PurNo; for example, TrimPoCode "TP"
-                            ' and PurNo 125 give "TP/125".
-                            pono1 = Trim(dts.Tables(0).Rows(0).Item("TrimPoCode")) & "/" & Trim(DTSPO.Tables(0).Rows(0).Item("PurNo"))
-                        Else
-                            pono1 = Trim(DTSPO.Tables(0).Rows(0).Item("PurNo"))
-                        End If
-
                         Style = Style & Trim(dr("Style")) & ","
                         striPoNo = striPoNo & Val(dr("IPONO")) & ","
                         dr = Nothing
@@ -439,8 +437,8 @@ Partial Public Module modCommon
             rptDoc1.ColumnWrap(0) = True
             rptDoc1.ColumnWrap(1) = True
             rptDoc1.ColumnWrap(2) = True
-            rptDoc1.ColumnDecimalDigits(4) = 2
-            rptDoc1.ColumnDecimalDigits(6) = 3
+            rptDoc1.ColumnDecimalDigits(4) = 3
+            rptDoc1.ColumnDecimalDigits(6) = 2
             rptDoc1.ColumnAlignment(3) = DosPrint.Align.Right
             rptDoc1.ColumnAlignment(4) = DosPrint.Align.Right
             rptDoc1.ColumnAlignment(6) = DosPrint.Align.Right
