@@ -66,10 +66,11 @@ Partial Public Module modCommon
                 Kill(Application.CommonAppDataPath & "\Report.html")
             End If
 
+            Dim f As FileStream = Nothing
             Try
 
                 ' FileMode.Create makes the file or cuts an existing one to zero length.
-                Dim f As New FileStream(Application.CommonAppDataPath & "\Report.html", FileMode.Create)
+                f = New FileStream(Application.CommonAppDataPath & "\Report.html", FileMode.Create)
                 Dim w As New StreamWriter(f)
 
                 strBody = ""
@@ -409,6 +410,8 @@ Partial Public Module modCommon
                 ' This catches failures in creating the file, in the net amount read and in
                 ' opening the report window. Each is reported as a message, and nothing is shown.
                 MsgBox(ex.Message, MsgBoxStyle.Critical, Form.ActiveForm.Text)
+            Finally
+                If f IsNot Nothing Then f.Close()
             End Try
         End If
 
