@@ -100,22 +100,22 @@ Partial Public Module modCommon
                     ' General orders both lists stay empty.
                     If Trim(ObjDs.Tables(0).Rows(0).Item("PoType")) <> "General" Then
                         For i As Integer = 0 To ObjDs.Tables(4).Rows.Count - 1
-                            ' A value is added only if InStr does not find it anywhere in the list
-                            ' built so far, so repeated rows produce one entry. The ", " separator
+                            ' A value is added only if InStr does not find it as a whole entry in
+                            ' the list built so far, so repeated rows produce one entry. The ", " separator
                             ' is added for every row after the first that gets appended.
-                            If InStr(InNotStr, Trim(ObjDs.Tables(4).Rows(i).Item("Ipono"))) <= 0 Then
+                            If InStr(", " & InNotStr & ", ", ", " & Trim(ObjDs.Tables(4).Rows(i).Item("Ipono")) & ", ") <= 0 Then
                                 If i > 0 Then
                                     InNotStr = InNotStr & ", "
                                 End If
-                                InNotStr = InNotStr & ObjDs.Tables(4).Rows(i).Item("Ipono")
+                                InNotStr = InNotStr & Trim(ObjDs.Tables(4).Rows(i).Item("Ipono"))
                             End If
                         Next
                         For a = 0 To ObjDs.Tables(4).Rows.Count - 1
-                            If InStr(StyleNoStr, Trim(ObjDs.Tables(4).Rows(a).Item("Style"))) <= 0 Then
+                            If InStr(", " & StyleNoStr & ", ", ", " & Trim(ObjDs.Tables(4).Rows(a).Item("Style")) & ", ") <= 0 Then
                                 If a > 0 Then
                                     StyleNoStr = StyleNoStr & ", "
                                 End If
-                                StyleNoStr = StyleNoStr & ObjDs.Tables(4).Rows(a).Item("Style")
+                                StyleNoStr = StyleNoStr & Trim(ObjDs.Tables(4).Rows(a).Item("Style"))
                             End If
                         Next
                     End If
@@ -257,21 +257,21 @@ Partial Public Module modCommon
                 Else
                     If Trim(ObjDs.Tables(0).Rows(0).Item("PoType")) <> "General" Then
                         For i As Integer = 0 To ObjDs.Tables(4).Rows.Count - 1
-                            ' Values already found anywhere in the list by InStr are skipped, so
-                            ' repeated rows give one entry.
-                            If InStr(InNotStr, Trim(ObjDs.Tables(4).Rows(i).Item("Ipono"))) <= 0 Then
+                            ' Values already found as a whole entry in the list by InStr are
+                            ' skipped, so repeated rows give one entry.
+                            If InStr(", " & InNotStr & ", ", ", " & Trim(ObjDs.Tables(4).Rows(i).Item("Ipono")) & ", ") <= 0 Then
                                 If i > 0 Then
                                     InNotStr = InNotStr & ", "
                                 End If
-                                InNotStr = InNotStr & ObjDs.Tables(4).Rows(i).Item("Ipono")
+                                InNotStr = InNotStr & Trim(ObjDs.Tables(4).Rows(i).Item("Ipono"))
                             End If
                         Next
                         For a = 0 To ObjDs.Tables(4).Rows.Count - 1
-                            If InStr(StyleNoStr, Trim(ObjDs.Tables(4).Rows(a).Item("Style"))) <= 0 Then
+                            If InStr(", " & StyleNoStr & ", ", ", " & Trim(ObjDs.Tables(4).Rows(a).Item("Style")) & ", ") <= 0 Then
                                 If a > 0 Then
                                     StyleNoStr = StyleNoStr & ", "
                                 End If
-                                StyleNoStr = StyleNoStr & ObjDs.Tables(4).Rows(a).Item("Style")
+                                StyleNoStr = StyleNoStr & Trim(ObjDs.Tables(4).Rows(a).Item("Style"))
                             End If
                         Next
                     End If
@@ -404,21 +404,21 @@ Partial Public Module modCommon
                 Else
                     If Trim(ObjDs.Tables(0).Rows(0).Item("PoType")) <> "General" Then
                         For i As Integer = 0 To ObjDs.Tables(4).Rows.Count - 1
-                            ' Values already found anywhere in the list by InStr are skipped, so
-                            ' repeated rows give one entry.
-                            If InStr(InNotStr, Trim(ObjDs.Tables(4).Rows(i).Item("Ipono"))) <= 0 Then
+                            ' Values already found as a whole entry in the list by InStr are
+                            ' skipped, so repeated rows give one entry.
+                            If InStr(", " & InNotStr & ", ", ", " & Trim(ObjDs.Tables(4).Rows(i).Item("Ipono")) & ", ") <= 0 Then
                                 If i > 0 Then
                                     InNotStr = InNotStr & ", "
                                 End If
-                                InNotStr = InNotStr & ObjDs.Tables(4).Rows(i).Item("Ipono")
+                                InNotStr = InNotStr & Trim(ObjDs.Tables(4).Rows(i).Item("Ipono"))
                             End If
                         Next
                         For a = 0 To ObjDs.Tables(4).Rows.Count - 1
-                            If InStr(StyleNoStr, Trim(ObjDs.Tables(4).Rows(a).Item("Style"))) <= 0 Then
+                            If InStr(", " & StyleNoStr & ", ", ", " & Trim(ObjDs.Tables(4).Rows(a).Item("Style")) & ", ") <= 0 Then
                                 If a > 0 Then
                                     StyleNoStr = StyleNoStr & ", "
                                 End If
-                                StyleNoStr = StyleNoStr & ObjDs.Tables(4).Rows(a).Item("Style")
+                                StyleNoStr = StyleNoStr & Trim(ObjDs.Tables(4).Rows(a).Item("Style"))
                             End If
                         Next
                     End If
@@ -464,7 +464,7 @@ Partial Public Module modCommon
                     End If
                 End If
                 objcry.SetParameterValue("preparedby", preaparedby)
-                objcry.SetParameterValue("approvedby", "")
+                objcry.SetParameterValue("approvedby", approvedby & "")
                 objfrm.crv.ReportSource = objcry
                 objfrm.Show()
             End If
