@@ -27,7 +27,7 @@ Partial Public Module modCommon
             Dim sAreaCode, striPoNo As String
             Dim dr, dr1 As DataRow
 
-            If Len(lngPoNo) = 0 Then Exit Function
+            If lngPoNo = 0 Then Exit Function
             objXmlDocument = New System.Xml.XmlDocument
 
             Dim DTSPO As New DataSet

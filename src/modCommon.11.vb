@@ -14,7 +14,7 @@ Partial Public Module modCommon
         Dim xmlDoc As System.Xml.XmlDocument, objDataSet As DataSet
         Dim strCompanyDetails As String, strVendor As String, strEndHTML As String, strBody As String, strIPoNo As String, strSalesOrder As String, strStyle As String
         Dim dblNetAmount As Double, dsTaxDet As DataSet, strXmlWoven As String
-        If Len(lngPoNo) = 0 Then
+        If lngPoNo = 0 Then
         Else
             Dim d As Long, k As Integer
             Dim tblGnrlDetail As String

@@ -19,7 +19,7 @@ Partial Public Module modCommon
     ''' failure ends in a message box or is skipped.
     ''' </summary>
     Public Function FabPurchasePrint(ByVal lngPoNo As Long, ByVal lngCompID As Integer, ByVal SuppId As Integer, ByVal InsType As String, Optional ByVal DispIpoNo As Boolean = True, Optional ByVal PurType As String = "")
-        If Len(lngPoNo) = 0 Then
+        If lngPoNo = 0 Then
             Exit Function
         End If
         Dim doc As New XmlDocument
@@ -447,6 +447,8 @@ Partial Public Module modCommon
                     Dim xdTemp As New XmlDocument
                     dsPoTax = GetDataSet(QueryPoNo, "")
                 Catch ex As Exception
+                    sw.Close()
+                    fs.Close()
                     Form.ActiveForm.Cursor = Cursors.Default
                     MsgBox(ex.Message, MsgBoxStyle.Critical, Form.ActiveForm.Text)
                     Exit Function
@@ -609,6 +611,8 @@ Partial Public Module modCommon
         Catch ex As Exception
             ' Errors while writing or opening the report end here. The page may then be incomplete
             ' or not shown.
+            If sw IsNot Nothing Then sw.Close()
+            If fs IsNot Nothing Then fs.Close()
             MsgBox(ex.Message, MsgBoxStyle.Critical, Form.ActiveForm.Text)
         End Try
 

@@ -8,7 +8,7 @@ Partial Public Module modCommon
     ''' or when the order is not approved, writes Report.html and opens it in frmReports.
     ''' </summary>
     Public Function FabPurchasePrint1(ByVal lngPoNo As Long, ByVal lngCompID As Integer)
-        If Len(lngPoNo) = 0 Then Exit Function
+        If lngPoNo = 0 Then Exit Function
         Dim objxmldoc As New Xml.XmlDocument
         Dim objdummy As New WovenServ.WovenService
         Dim Newstr As String

@@ -23,7 +23,7 @@ Partial Public Module modCommon
                                     ByVal BuyerId As Long, _
                                    ByVal InsType As String, Optional ByVal DispIpoNo As Boolean = True)
 
-        If Len(lngPoNo) = 0 Then
+        If lngPoNo = 0 Then
             Exit Function
         End If
 

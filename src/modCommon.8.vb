@@ -27,7 +27,7 @@ Partial Module modCommon
     Public Function PrintFabricDOS(ByVal lngPoNo As Long, ByVal lngCompanyId As Long, _
                                 ByVal PrePrinted As Boolean, Optional ByVal TopMargin As Integer = 6)
         Try
-            If Len(lngPoNo) = 0 Then Exit Function
+            If lngPoNo = 0 Then Exit Function
 
             Dim xmlDoc As XmlDocument
             Dim ds As DataSet

@@ -27,7 +27,7 @@ Partial Public Module modCommon
         Dim clsds As DataSet
         Dim dblTotal As Double
         Try
-            If Len(lngPoNo) = 0 Then Exit Function
+            If lngPoNo = 0 Then Exit Function
             Dim PrintXML As New XmlDocument
             Dim GenDs As New DataSet
             Dim PoBasic As String = ""
