@@ -50,7 +50,7 @@ Partial Public Module modCommon
             Dim TTotQty As Long
             Try
                 ' This only checks that tables exist. Table 0 must also hold a row, or the Rows(0)
-                ' read throws and the catch below leaves an empty page.
+                ' read throws and the catch below shows the error and opens no page.
                 If OrderDs.Tables.Count <> 0 Then
                     row = OrderDs.Tables(0).Rows(0)
                     strMain = strMain & "<HTML><BODY><P Align=Center> <font Size=4 Color=black><b> Proposed Fabric Specification </P>"
@@ -108,7 +108,7 @@ Partial Public Module modCommon
                         For i = 1 To OrderDs.Tables(3).Rows.Count
                             strProc = strProc & "<TD Align=Right><Font Face=Verdana size=1 color=Black>" & Val(OrderDs.Tables(2).Rows(j)("Qty")) & "</font></TD>"
                             lngColorQty = lngColorQty + Val(OrderDs.Tables(2).Rows(j)("Qty"))
-                            Unit = Trim(OrderDs.Tables(1).Rows(k - 1)("Unit"))
+                            If k <= OrderDs.Tables(1).Rows.Count Then Unit = Trim(OrderDs.Tables(1).Rows(k - 1)("Unit"))
                             j = j + 1
                         Next
                         strProc = strProc & "<TD Align=Right><Font Face=Verdana size=1 color=Black>" & Val(lngColorQty) & "</font></TD>"
@@ -172,6 +172,10 @@ Partial Public Module modCommon
                     strMain = strMain & "</Body></HTML>"
                 End If
             Catch ex As Exception
+                sw.Close()
+                fs.Close()
+                MsgBox(ex.Message, MsgBoxStyle.Critical, Form.ActiveForm.Text)
+                GoTo NoRecs
             End Try
             ' When no tables came back, strMain is still Nothing and the report opens blank.
             sw.Write(strMain)
@@ -215,6 +219,8 @@ NoRecs:
         gblUserDet.SampleDept = False
         gblUserDet.Dept = ""
         gblUserDet.blnBuyerlog = False
+        gblUserDet.blnAdvOpts = False
+        gblUserDet.EMAIL = ""
         Try
             Dim Xmldoc As New Xml.XmlDocument
             DsTmp = New DataSet("User")
@@ -241,7 +247,7 @@ NoRecs:
                 ' This runs before the MailId read. If the e-mail read fails, the fields set so
                 ' far keep their new values while the rest keep the defaults.
                 gblUserDet.strBuyerIds = concatenateBuyerIds(lngUserId)
-                gblUserDet.EMAIL = Trim(CStr(.Item("MailId")))
+                gblUserDet.EMAIL = Trim(.Item("MailId").ToString)
             End With
             DsTmp = Nothing
         Catch c As NullReferenceException
