@@ -80,7 +80,7 @@ Partial Public Module modCommon
 
             objDos.NewLine(1)
             objDos.Tab(objDos.LeftMargin)
-            objDos.PrintItem(New String() {Trim(RetDs.Tables(0).Rows(0).Item("CCity")) & " : " & Trim(RetDs.Tables(0).Rows(0).Item("CPin")), Trim(.Item("CCity")) & " : " & Trim(.Item("CPin"))}, -1)
+            objDos.PrintItem(New String() {Trim(RetDs.Tables(0).Rows(0).Item("CCity")) & " : " & Trim(RetDs.Tables(0).Rows(0).Item("CPin")), Trim(.Item("VCity")) & " : " & Trim(.Item("VPin"))}, -1)
             objDos.NewLine(1)
             objDos.Tab(objDos.LeftMargin)
             objDos.PrintItem(New String() {Trim(RetDs.Tables(0).Rows(0).Item("CState")), Trim(.Item("VState"))}, -1)
