@@ -65,7 +65,7 @@ Partial Public Module modCommon
         objDosPrint.NewLine()
 
         objDosPrint.Tab(objDosPrint.LeftMargin)
-        objDosPrint.PrintItem(New String() {Trim(dsInvRec.Tables(1).Rows(0).Item("CCity")) & " : " & Trim(dsInvRec.Tables(1).Rows(0).Item("CPin")), Trim(dsRow.Item("CCity")) & " : " & Trim(dsRow.Item("CPin"))})
+        objDosPrint.PrintItem(New String() {Trim(dsInvRec.Tables(1).Rows(0).Item("CCity")) & " : " & Trim(dsInvRec.Tables(1).Rows(0).Item("CPin")), Trim(dsRow.Item("VCity")) & " : " & Trim(dsRow.Item("VPin"))})
         objDosPrint.NewLine()
 
         objDosPrint.Tab(objDosPrint.LeftMargin)
@@ -98,7 +98,7 @@ Partial Public Module modCommon
             ' Duplicates are detected on the trimmed value, and the first occurrence decides the
             ' order.
             If Array.IndexOf(strlistUniqeIpo, Trim(dsInvRec.Tables(0).Rows(iCntMtchIpo).Item("IPONO"))) < 0 Then
-                strlistUniqeIpo(UBound(strlistUniqeIpo)) = dsInvRec.Tables(0).Rows(iCntMtchIpo).Item("IPONO")
+                strlistUniqeIpo(UBound(strlistUniqeIpo)) = Trim(dsInvRec.Tables(0).Rows(iCntMtchIpo).Item("IPONO"))
                 ReDim Preserve strlistUniqeIpo(UBound(strlistUniqeIpo) + 1)
             End If
             iCntMtchIpo = iCntMtchIpo + 1
