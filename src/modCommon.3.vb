@@ -97,6 +97,7 @@ Partial Public Module modCommon
             .TypeButtonAlign = 2
             .typebuttoncolor = System.Drawing.ColorTranslator.FromOle(RGB(224, 224, 224))
         End With
+        msgHDC.Dispose()
     End Sub
 
     '============== Nhap du lieu so =========================================================================
