@@ -60,7 +60,7 @@ Partial Public Module modCommon
                                 End If
                                 ' Checked after the single-underscore step, so it looks at the
                                 ' column after any one just consumed.
-                                If Microsoft.VisualBasic.Right(DsGrid.Tables(tbl).Columns(tempi + 1).ColumnName, 2) = "__" Then
+                                If tempi < DsGrid.Tables(tbl).Columns.Count - 1 AndAlso Microsoft.VisualBasic.Right(DsGrid.Tables(tbl).Columns(tempi + 1).ColumnName, 2) = "__" Then
                                     grd.Col = 12
                                     grd.CellTag = TempColumn.Item(tempi + 1).ToString()
                                     tempi = tempi + 1
@@ -77,7 +77,9 @@ Partial Public Module modCommon
                 End If
             End With
         Catch ex As NullReferenceException
+            BlockGrid(grd, True)
         Catch ex As Exception
+            BlockGrid(grd, True)
         End Try
         ' Reached on an empty table or any caught exception.
         LoadGrid = False
