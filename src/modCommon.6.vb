@@ -22,12 +22,12 @@ Partial Public Module modCommon
     Public Function SizeWise(ByRef PrevTotal As Double) As String
 
         Dim sb As New System.Text.StringBuilder
-        Dim lAry() As Integer, Total As Double
+        Dim lAry() As Double, Total As Double
         Dim dR() As DataRow
         Dim i As Integer, j As Integer, k As Integer, dRSize() As DataRow, strCriteria As String
         Dim r() As DataRow
         Dim ColSpan As Integer
-        Dim maxColspan As Integer, ary() As Double, pTotal As Integer
+        Dim maxColspan As Integer, ary() As Double, pTotal As Double
         Dim ds As DataSet
         Dim ws As New WovenService
         Dim fQty As Double
