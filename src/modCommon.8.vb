@@ -329,7 +329,7 @@ Partial Module modCommon
             strPayTerm = "Terms Payment : " & Trim(dr1.Item("FTerms"))
             strDesp = "Despatch : " & Trim(dr1.Item("FMode"))
             strDest = "Dest : " & Trim(dr1.Item("UnitName"))
-            strRem = "B.O No : " & Trim(strOrderItemNoVal)
+            strRem = "B.O No : " & Trim(strOrderExp).TrimEnd(","c)
             strOrderStyleExp = "Style : " & Trim(strOrderStyleExp)
             dr1 = Nothing
 
