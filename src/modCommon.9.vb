@@ -108,26 +108,29 @@ Partial Public Module modCommon
                 If GenDs.Tables.Count <> 0 Then
                     ' Every row of table 3 adds its Style to the style line with no separator, and
                     ' its IPONO with a trailing comma. The order number depends only on table 0,
-                    ' so it is the same on every pass. If table 3 has no rows, the order number
-                    ' stays empty.
-                    For Each Row In GenDs.Tables(3).Rows
+                    ' so it is set once before the loop, even when table 3 has no rows.
 
-                        ' When TrimPoNoPrefix is "Y", the order number is printed as
-                        ' TrimPoCode/PurNo. Otherwise it is PurNo alone.
-                        If FabPo = True Then
-                            stPoNo = Trim(ds.Tables(0).Rows(0)("TrimPoCode")) & "/" & Trim(GenDs.Tables(0).Rows(0)("PurNo"))
-                        Else
-                            stPoNo = Trim(GenDs.Tables(0).Rows(0)("PurNo"))
-                        End If
+                    ' When TrimPoNoPrefix is "Y", the order number is printed as
+                    ' TrimPoCode/PurNo. Otherwise it is PurNo alone.
+                    If FabPo = True Then
+                        stPoNo = Trim(ds.Tables(0).Rows(0)("TrimPoCode")) & "/" & Trim(GenDs.Tables(0).Rows(0)("PurNo"))
+                    Else
+                        stPoNo = Trim(GenDs.Tables(0).Rows(0)("PurNo"))
+                    End If
 
-                        CompPoSno = CompPoSno + Trim(Row("Style"))
-                        strbo = strbo & CStr(Val(Row("IPONO")))
-                        strbo = strbo & ","
-                        Row = Nothing
-                    Next
+                    If GenDs.Tables.Count > 3 Then
+                        For Each Row In GenDs.Tables(3).Rows
+
+                            CompPoSno = CompPoSno + Trim(Row("Style").ToString)
+                            strbo = strbo & CStr(Val(Row("IPONO")))
+                            strbo = strbo & ","
+                            Row = Nothing
+                        Next
+                    End If
                 End If
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Form.ActiveForm.Text)
+                Exit Function
             End Try
 
 
@@ -254,7 +257,7 @@ Partial Public Module modCommon
             BillAddr = "Terms Payment : " & Trim(Row("FTerms"))
             ConsigneeAddr = "Despatch : " & Trim(Row("FMode"))
             PoNo = "Dest : " & Trim(Row("UnitName"))
-            BoNo = "B.O No : " & Trim(stPoNo)
+            BoNo = "B.O No : " & Trim(strbo).TrimEnd(","c)
             CompPoSno = "Style  :  " & Trim(CompPoSno)
 
             Row = Nothing
