@@ -581,8 +581,7 @@ Partial Public Class frmOthPurchase
             Dim oRowGeneral As DataRow
             oRowGeneral = orsGeneral.Tables(0).Rows(0)
 
-            ' Non-empty parts are joined with commas. The pin code is added without a comma, e.g.
-            ' "Name,Street,City" becomes "Name,Street,CityPin code-123456".
+            ' Non-empty parts are joined with commas, e.g. "Name,Street,City,Pin code-123456".
             strAddress = Trim(oRowGeneral("Company"))
             If Len(Trim(oRowGeneral("Addr1"))) > 0 Then
                 strAddress = strAddress & "," & Trim(oRowGeneral("Addr1"))
@@ -603,7 +602,7 @@ Partial Public Class frmOthPurchase
                 strAddress = strAddress & "," & Trim(oRowGeneral("Country"))
             End If
             If Len(Trim(oRowGeneral("PinCode"))) > 0 Then
-                strAddress = strAddress & "Pin code-" & Trim(oRowGeneral("Pincode"))
+                strAddress = strAddress & ",Pin code-" & Trim(oRowGeneral("Pincode"))
             End If
             txtSupp.Text = Trim(strAddress)
         End If

@@ -490,8 +490,7 @@ Partial Public Class frmTrimPurchaseOrder
             If Len(Trim(dr.Item("Area"))) > 0 Then strAddress += "," & Trim(dr.Item("Area"))
             If Len(Trim(dr.Item("City"))) > 0 Then strAddress += "," & Trim(dr.Item("City"))
             If Len(Trim(dr.Item("Country"))) > 0 Then strAddress += "," & Trim(dr.Item("Country"))
-            ' The pin code is appended with no comma before it.
-            If Len(Trim(dr.Item("PinCode"))) > 0 Then strAddress += "Pin code-" & Trim(dr.Item("Pincode"))
+            If Len(Trim(dr.Item("PinCode"))) > 0 Then strAddress += ",Pin code-" & Trim(dr.Item("Pincode"))
             txtSupp.Text = Trim(strAddress)
         End If
     End Sub

@@ -111,7 +111,7 @@ Partial Public Module modCommon
                     strcompDet = strcompDet & "," & Trim(Dr("Country"))
                 End If
                 If Len(Trim(Dr("PinCode"))) > 0 Then
-                    strcompDet = strcompDet & "Pin code-" & Trim(Dr("Pincode"))
+                    strcompDet = strcompDet & ",Pin code-" & Trim(Dr("Pincode"))
                 End If
                 GetGoodsDeliverTo = Trim(strcompDet)
                 Exit Function
@@ -170,7 +170,7 @@ Partial Public Module modCommon
     Public Function GetNumber(ByVal dblTot As Double, Optional ByVal intDec As Short = 2) As Double
         Dim nfi As Globalization.NumberFormatInfo = New Globalization.CultureInfo("en-Us", False).NumberFormat
         nfi.NumberDecimalDigits = intDec
-        Return CDbl(dblTot.ToString("N", nfi))
+        Return Double.Parse(dblTot.ToString("N", nfi), nfi)
     End Function
 
     Public Function CreateDirectory() As Boolean
