@@ -38,6 +38,8 @@ Module modGen
                         dr = DS.Tables("Color").Rows(2)
                         FormColor = Color.FromArgb(dr("R"), dr("G"), dr("B"))
                         dr = Nothing
+
+                        TextColor = Color.Navy
                     Else
                         HeadingColor = Color.FromArgb(255, 128, 0)
                         PanelColor = Color.Gainsboro
@@ -57,7 +59,10 @@ Module modGen
                 TextColor = Color.Navy
             End If
         Catch ex As Exception
-
+            HeadingColor = Color.FromArgb(255, 128, 0)
+            PanelColor = Color.Gainsboro
+            FormColor = Color.LightSteelBlue
+            TextColor = Color.Navy
         End Try
     End Function
 
