@@ -27,7 +27,6 @@ Public Module modHelp
 
     Public Function QueryValidator(ByVal StrSql As String, ByVal PassDefText As String, ByVal DefcolName As String, Optional ByVal IntFirsttime As Integer = Nothing) As String
 
-        StrSql = LCase(StrSql)
         Dim Strgrpby, Strordby, StrAppWhere As String
         Dim Strsplinp As Object
 
