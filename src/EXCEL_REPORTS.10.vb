@@ -790,13 +790,13 @@ Partial Public Class Excel_Reports
                 If ds.Tables.Count >= 3 Then
 
                     ' Uses the same Val-converted key as for table 1, and keeps each factory once,
-                    ' skipping a value that occurs anywhere in the list so far.
+                    ' skipping a value that is already a whole entry of the list so far.
                     DrFact = ds.Tables(2).Select(" Ipono='" & Val(ds.Tables(0).Rows(LoopI)("Ipono")) & "'")
 
                     If DrFact.Length > 0 Then
 
                         For Loop2 = 0 To DrFact.Length - 1
-                            If InStr(StrFact, DrFact(Loop2)("Factory").ToString(), CompareMethod.Text) = 0 Then
+                            If InStr("," & StrFact, "," & Trim(DrFact(Loop2)("Factory").ToString()) & ",", CompareMethod.Text) = 0 Then
                                 StrFact = StrFact & Trim(DrFact(Loop2)("Factory").ToString()) & ","
                             End If
                         Next

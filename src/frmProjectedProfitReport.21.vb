@@ -243,7 +243,7 @@ Partial Public Class frmProjectedProfitReport
                         If RAils.Length > 0 Then
                             Dim J As Integer
                             For J = 0 To RAils.Length - 1
-                                If InStr(Str3, RAils(J)("Factory").ToString, CompareMethod.Text) = 0 Then
+                                If InStr("," & Str3, "," & Trim(RAils(J)("Factory").ToString()) & ",", CompareMethod.Text) = 0 Then
                                     Str3 = Str3 & Trim(RAils(J)("Factory").ToString()) & ","
                                 End If
                             Next
@@ -272,7 +272,7 @@ Partial Public Class frmProjectedProfitReport
                     .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
 
                     .Col = 5
-                    .Text = CStr(DS.Tables(0).Rows(I).Item("LCRCDDATE"))
+                    .Text = DS.Tables(0).Rows(I).Item("LCRCDDATE").ToString
                     .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
 
                     .Col = 6
@@ -382,7 +382,7 @@ Partial Public Class frmProjectedProfitReport
                     .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
 
                     .Col = 25
-                    .Text = CStr(DS.Tables(0).Rows(I).Item("ACTUALSHIPDATE"))
+                    .Text = DS.Tables(0).Rows(I).Item("ACTUALSHIPDATE").ToString
                     .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
 
                     .Col = 26
@@ -390,7 +390,7 @@ Partial Public Class frmProjectedProfitReport
                     .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
 
                     .Col = 27
-                    .Text = CStr(DS.Tables(0).Rows(I).Item("REMARKS"))
+                    .Text = DS.Tables(0).Rows(I).Item("REMARKS").ToString
                     .CellType = FPUSpreadADO.CellTypeConstants.CellTypeStaticText
                     ' Scrolling to the current row and calling DoEvents repaint the grid during a
                     ' long fill, so the rows appear as they are added.

@@ -153,7 +153,7 @@ Partial Public Class frmProjectedProfitReport
                                     If dt2.Length > 0 Then
                                         Dim K1 As Integer, j As Integer
                                         For K1 = 0 To dt2.Length - 1
-                                            If InStr(Factory, dt2(K1).Item("Factory").ToString, CompareMethod.Text) = 0 Then Factory = Factory & Trim(dt2(K1).Item("Factory").ToString) & ","
+                                            If InStr("," & Factory, "," & Trim(dt2(K1).Item("Factory").ToString) & ",", CompareMethod.Text) = 0 Then Factory = Factory & Trim(dt2(K1).Item("Factory").ToString) & ","
                                         Next
                                         Factory = Factory.Remove(Factory.Length - 1, 1)
                                     End If
@@ -166,7 +166,7 @@ Partial Public Class frmProjectedProfitReport
                                 .Col = 2 : .Text = dt(i).Item("BUYER") : .CellType = CellTypeConstants.CellTypeStaticText
                                 .Col = 3 : .Text = dt(i).Item("SEASON") : .CellType = CellTypeConstants.CellTypeStaticText
                                 .Col = 4 : .Text = dt(i).Item("ORDERRCDDATE") : .CellType = CellTypeConstants.CellTypeStaticText
-                                .Col = 5 : .Text = dt(i).Item("LCRCDDATE") : .CellType = CellTypeConstants.CellTypeStaticText
+                                .Col = 5 : .Text = dt(i).Item("LCRCDDATE").ToString : .CellType = CellTypeConstants.CellTypeStaticText
                                 .Col = 6 : .Text = Trim(dt(i).Item("Ipono")) & " / " & Trim(dt(i).Item("STYLE")) : .CellType = CellTypeConstants.CellTypeStaticText
                                 .Col = 7 : .Text = Trim(PoNo) : .CellType = CellTypeConstants.CellTypeStaticText
                                 .Col = 8 : .Text = Trim(ModelNo) : .CellType = CellTypeConstants.CellTypeStaticText
@@ -234,9 +234,9 @@ Partial Public Class frmProjectedProfitReport
 
 
                                 .Col = 24 : .Text = dt(i).Item("EXPSHIPDATE") : .CellType = CellTypeConstants.CellTypeStaticText
-                                .Col = 25 : .Text = dt(i).Item("ACTUALSHIPDATE") : .CellType = CellTypeConstants.CellTypeStaticText
+                                .Col = 25 : .Text = dt(i).Item("ACTUALSHIPDATE").ToString : .CellType = CellTypeConstants.CellTypeStaticText
                                 .Col = 26 : .Text = dt(i).Item("SHIPMODE") : .CellType = CellTypeConstants.CellTypeStaticText
-                                .Col = 27 : .Text = dt(i).Item("REMARKS") : .CellType = CellTypeConstants.CellTypeStaticText
+                                .Col = 27 : .Text = dt(i).Item("REMARKS").ToString : .CellType = CellTypeConstants.CellTypeStaticText
 
                                 ' TopRow scrolls to the newest row, and DoEvents lets the form
                                 ' repaint while a long report is filled.
