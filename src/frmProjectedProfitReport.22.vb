@@ -53,6 +53,7 @@ Partial Public Class frmProjectedProfitReport
             Dim GroupTotalPrjProfit As Double = 0
             Dim GroupTotalPrjNo As Double = 0
             Dim GroupTotalProfitValue As Double = 0
+            Dim GroupTotalRowCount As Double = 0
 
             ' Row 1 is reserved for the grand total, which is only written after every detail and
             ' subtotal row has been appended below it. Row 0 is the column header row, and the 27
@@ -205,6 +206,7 @@ Partial Public Class frmProjectedProfitReport
                                 .Col = 17 : .Text = Format(Val(dt(i).Item("PROFITPER")), "#0.00") & "%" : .CellType = CellTypeConstants.CellTypeStaticText : .TypeHAlign = TypeHAlignConstants.TypeHAlignRight
                                 x_TotalProfitPer = x_TotalProfitPer + Val(dt(i).Item("PROFITPER"))
                                 GroupTotalProfitPer = GroupTotalProfitPer + Val(dt(i).Item("PROFITPER"))
+                                GroupTotalRowCount = GroupTotalRowCount + 1
                                 Per_TotalProfitPer = Per_TotalProfitPer + Val(dt(i).Item("PROFITPER"))
 
                                 .Col = 18 : .Text = "$" & Format(Val(dt(i).Item("PROFITPERPC")), "#0.00") : .CellType = CellTypeConstants.CellTypeStaticText : .TypeHAlign = TypeHAlignConstants.TypeHAlignRight
@@ -254,7 +256,7 @@ Partial Public Class frmProjectedProfitReport
 
                             ' Columns 1 to 10 are merged so the label can sit right-aligned in
                             ' column 11.
-                            .AddCellSpan(1, .Row, 10, .Row)
+                            .AddCellSpan(1, .Row, 10, 1)
                             ' Freezing row 1 keeps the grand total visible while scrolling.
                             .RowsFrozen = 1
                             .Col = 11 : .Text = "Buyer Total :" : .CellType = CellTypeConstants.CellTypeStaticText : .TypeHAlign = TypeHAlignConstants.TypeHAlignRight : .FontBold = True : .FontSize = 10
@@ -264,7 +266,7 @@ Partial Public Class frmProjectedProfitReport
                             ' The buyer profit % is the plain average of PROFITPER over this
                             ' buyer's rows. For example, 12.5 and 7.5 over 2 rows give 10.00%.
                             ' Because IIf evaluates both branches, the division always runs.
-                            .Col = 17 : .Text = IIf(GroupTotalProfitPer > 0, Format(Val(Per_TotalProfitPer) / Val(dt.Length), "#0.00") & "%", 0) : .CellType = CellTypeConstants.CellTypeStaticText : .TypeHAlign = TypeHAlignConstants.TypeHAlignRight : .FontBold = True
+                            .Col = 17 : .Text = IIf(Per_TotalProfitPer > 0, Format(Val(Per_TotalProfitPer) / Val(dt.Length), "#0.00") & "%", 0) : .CellType = CellTypeConstants.CellTypeStaticText : .TypeHAlign = TypeHAlignConstants.TypeHAlignRight : .FontBold = True
                             .Col = 19 : .Text = "$" & Format(Math.Round(Val(Per_TotalPrjProfit)), "#0") : .CellType = CellTypeConstants.CellTypeStaticText : .TypeHAlign = TypeHAlignConstants.TypeHAlignRight : .FontBold = True
                             .Col = 21 : .Text = Per_TotalPrjNo : .CellType = CellTypeConstants.CellTypeStaticText : .TypeHAlign = TypeHAlignConstants.TypeHAlignRight : .FontBold = True
                             .Col = 22 : .Text = "$" & Format(Per_TotalProfitValue, "#0.00") : .CellType = CellTypeConstants.CellTypeStaticText : .TypeHAlign = TypeHAlignConstants.TypeHAlignRight : .FontBold = True
@@ -299,14 +301,14 @@ Partial Public Class frmProjectedProfitReport
                         .Row = .MaxRows
                         .set_RowHeight(.Row, 25)
 
-                        .AddCellSpan(1, .Row, 10, .Row)
+                        .AddCellSpan(1, .Row, 10, 1)
                         .RowsFrozen = 1
                         ' Column 11 is widened to fit the longer group label.
                         .Col = 11 : .Text = "Buyer Group Total :" : .CellType = CellTypeConstants.CellTypeStaticText : .TypeHAlign = TypeHAlignConstants.TypeHAlignRight : .set_ColWidth(11, 20) : .FontBold = True : .FontSize = 10
                         .Col = 12 : .Text = GroupTotalOrderQty : .CellType = CellTypeConstants.CellTypeStaticText : .TypeHAlign = TypeHAlignConstants.TypeHAlignRight : .FontBold = True
                         .Col = 15 : .Text = "$" & Format(Math.Round(GroupTotalFactoryValue), "#0") : .CellType = CellTypeConstants.CellTypeStaticText : .TypeHAlign = TypeHAlignConstants.TypeHAlignRight : .FontBold = True
                         .Col = 16 : .Text = "$" & Format(Math.Round(GroupTotalBuyerValue), "#0") : .CellType = CellTypeConstants.CellTypeStaticText : .TypeHAlign = TypeHAlignConstants.TypeHAlignRight : .FontBold = True
-                        .Col = 17 : .Text = IIf(GroupTotalProfitPer > 0, Format(Val(GroupTotalProfitPer) / Val(dt.Length), "#0.00") & "%", 0) : .CellType = CellTypeConstants.CellTypeStaticText : .TypeHAlign = TypeHAlignConstants.TypeHAlignRight : .FontBold = True
+                        .Col = 17 : .Text = IIf(GroupTotalProfitPer > 0, Format(Val(GroupTotalProfitPer) / GroupTotalRowCount, "#0.00") & "%", 0) : .CellType = CellTypeConstants.CellTypeStaticText : .TypeHAlign = TypeHAlignConstants.TypeHAlignRight : .FontBold = True
                         .Col = 19 : .Text = "$" & Format(Math.Round(Val(GroupTotalPrjProfit)), "#0") : .CellType = CellTypeConstants.CellTypeStaticText : .TypeHAlign = TypeHAlignConstants.TypeHAlignRight : .FontBold = True
                         .Col = 21 : .Text = GroupTotalPrjNo : .CellType = CellTypeConstants.CellTypeStaticText : .TypeHAlign = TypeHAlignConstants.TypeHAlignRight : .FontBold = True
                         .Col = 22 : .Text = "$" & Format(GroupTotalProfitValue, "#0.00") : .CellType = CellTypeConstants.CellTypeStaticText : .TypeHAlign = TypeHAlignConstants.TypeHAlignRight : .FontBold = True
@@ -327,6 +329,7 @@ Partial Public Class frmProjectedProfitReport
                         GroupTotalPrjProfit = 0
                         GroupTotalPrjNo = 0
                         GroupTotalProfitValue = 0
+                        GroupTotalRowCount = 0
                     End With
 
                 Next
