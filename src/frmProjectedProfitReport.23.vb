@@ -70,14 +70,17 @@ Partial Public Class frmProjectedProfitReport
                 ' second table by position.
                 If MainDS.Tables(0).Rows.Count = 0 Then
                     MessageBox.Show("Records Not Found", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    frm.Dispose()
                     Exit Sub
                 End If
             Else
                 MessageBox.Show("Records Not Found", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                frm.Dispose()
                 Exit Sub
             End If
         Else
             MessageBox.Show("Records Not Found", Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            frm.Dispose()
             Exit Sub
         End If
 
