@@ -41,13 +41,13 @@ Partial Public Class frmProjectedProfitReport
 			ReDim Preserve StrCondition(UBound(StrCondition) + 1) : StrCondition(UBound(StrCondition)) = txtBuyer.Text
 		End If
 		
-		' The checkbox decides whether the style box's Tag is matched against Style or IPONO. The
-		' caption reads " Style " either way.
+		' The checkbox decides whether the style box is matched against Style (its text) or IPONO
+		' (its Tag). The caption reads " Style " either way.
 		If CheckBoxWithIPO.Checked = False Then
 			If Trim(txtStyle.Text).Length > 0 Then
-				' The Tag is inserted between the parentheses as it stands, so it must already be
-				' a formatted value list.
-				StrCondition(0) = StrCondition(0) & " And " & StrAlias & "Style in (" & Trim(txtStyle.Tag) & ")"
+				' The text is split at its commas into a quoted value list, so a style typed by
+				' hand filters as one picked from the list.
+				StrCondition(0) = StrCondition(0) & " And " & StrAlias & "Style in ('" & Trim(txtStyle.Text).Replace("'", "''").Replace(",", "','") & "')"
 				ReDim Preserve StrCondition(UBound(StrCondition) + 1) : StrCondition(UBound(StrCondition)) = " Style "
 				ReDim Preserve StrCondition(UBound(StrCondition) + 1) : StrCondition(UBound(StrCondition)) = txtStyle.Text
 			End If

@@ -42,7 +42,7 @@ Partial Public Class frmProjectedProfitReport
                 If Val(txtSeason.Tag) > 0 Then Str = Str & " and SeasonId=" & Val(txtSeason.Tag)
                 If Val(txtGarment.Tag) > 0 Then Str = Str & " and GarmentId=" & Val(txtGarment.Tag)
                 If Val(txtCountry.Tag) > 0 Then Str = Str & " and CountryId=" & Val(txtCountry.Tag)
-                If Trim(txtStyle.Text).Length > 0 Then Str = Str & " and Style in (" & UCase(Trim(txtStyle.Tag)) & ")"
+                If Trim(txtStyle.Text).Length > 0 Then Str = Str & " and Style in ('" & UCase(Trim(txtStyle.Text)).Replace("'", "''").Replace(",", "','") & "')"
                 If cboType.Text = "Bulk" Then
                     Str += " and OrderType= 'B'"
                 Else
@@ -83,7 +83,7 @@ Partial Public Class frmProjectedProfitReport
                     txtBuyer.Text = Trim(hlp.Buyer(0))
                     txtBuyer.Tag = Val(hlp.BuyerID(0))
                 End If
-                txtIPONO.Text = Val(hlp.Ipono(0))
+                txtIPONO.Text = Trim(CStr(hlp.Ipono(0)))
                 txtIPONO.Tag = "'" & Trim(CStr(hlp.Ipono(0))).Replace("'", "''") & "'"
                 For i As Integer = 1 To UBound(hlp.Ipono)
                     txtIPONO.Text = txtIPONO.Text & "," & Trim(CStr(hlp.Ipono(i)))
