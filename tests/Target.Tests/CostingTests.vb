@@ -758,6 +758,38 @@ Public Class CostingTests
         End Try
     End Sub
 
+    ' M I S › Projected Profit Report: a buyer group's profit % averages all its buyers' IPOs, and a
+    ' style typed by hand into the style box picks that style's IPO alone.
+    <Fact>
+    Public Sub TheProjectedProfitAveragesAGroupAndFiltersATypedStyle()
+        Dim service = Server.Service()
+        service.ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer, GBuyerId) values (930, 'GROUP 93', 0), (931, 'BUYER 931', 930), (932, 'BUYER 932', 930)")
+        service.ExecuteQuery("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType, StyleNo) values (931, 1, 931, 'B', 'ST-931'), (932, 1, 931, 'B', 'ST-932'), (933, 1, 932, 'B', 'ST-933')")
+        service.ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, Style, Qty, Rate) values (9310, 931, 1, 931, 'PO-931', 'ST-931', 100, 6), (9320, 932, 1, 931, 'PO-932', 'ST-932', 100, 6), (9330, 933, 1, 932, 'PO-933', 'ST-933', 100, 6)")
+        Target.gblUserDet.strBuyerIds = "(931,932)"
+        Dim f As New Target.frmProjectedProfitReport With {.Tag = "PPR"}
+        Try
+            f.Show()
+            Dim grid As Object = f.Controls.Find("GrdDetails", True)(0)
+            Dim column = Function(c As Integer)
+                             Dim texts As New List(Of String)
+                             For r = 1 To grid.MaxRows
+                                 grid.Row = r : grid.Col = c : texts.Add(grid.Text)
+                             Next
+                             Return texts
+                         End Function
+            Answering(Sub() CType(f.Controls.Find("butShow", True)(0), Button).PerformClick(), "OK")
+            ' Each IPO has no factory price, so each makes 100% and so does the group.
+            Assert.Equal("100.00%", column(17)(column(11).IndexOf("Buyer Group Total :")))
+            CType(f.Controls.Find("txtStyle", True)(0), TextBox).Text = "ST-932"
+            Answering(Sub() CType(f.Controls.Find("butShow", True)(0), Button).PerformClick(), "OK")
+            Assert.Equal({"932 / ST-932"}, column(6).Where(Function(v) v.Contains(" / ")))
+        Finally
+            Target.gblUserDet.strBuyerIds = "(501)"
+            f.Close()
+        End Try
+    End Sub
+
     ' Supplier Costing: an order line's costing processes come in at their average cost, the
     ' supplier's costs are entered and saved, and the costing reads back under its number.
     <Fact>
