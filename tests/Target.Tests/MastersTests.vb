@@ -430,6 +430,20 @@ Public Class MastersTests
         End Using
         Assert.Equal(1, Rows("select TrimId from tblTrimMst where ItemDesc = 'COLLAR STAY'").Rows.Count)
     End Sub
+    ' A trim the master already holds is refused ("EX" and its number); the user code box goes back
+    ' to what was typed, so the next save doesn't add the company's code prefix twice.
+    <Fact>
+    Public Sub ARefusedTrimLeavesTheUserCodeAsTyped()
+        Server.Service().ExecuteQuery("insert into tblTrimMst (TrimId, TypeId, ItemDesc, ItSize, ItColor, ItStyle) values (77, 0, 'TAB COLLAR', '', '', '')")
+        Dim form = Opened(Of Target.frmTrimMst)()
+        Field(form, "txtitemdesc").Text = "TAB COLLAR" : Field(form, "txtUserCode").Text = "TC"
+        Field(form, "txtUOM").Tag = 76 : Field(form, "txtRateUOM").Tag = 76
+        Using boxes As New Dialogs("OK")
+            Press(form, "Save")
+            Assert.Contains(boxes.Seen, Function(m) m.EndsWith("EX77"))
+        End Using
+        Assert.Equal("TC", Field(form, "txtUserCode").Text)
+    End Sub
     ' Search (the help list) finds what the screens saved; each record comes back whole.
     <Fact>
     Public Sub ASalesCountryFoundBySearchIsEdited()

@@ -255,6 +255,27 @@ Public Class PurchaseTests
         f.Close()
         Assert.Equal(5.0, CDbl(Run("select RecQty from tblTrimRecDtl where RecNo = " & recNo).Rows(0)(0)))
     End Sub
+    ' Trim Receipt, Fix Qty: 100 received at 10% over an order's lines of 30 (already QC-passed),
+    ' 95 and 50 of one trim: the passed line stays Close, the next takes no more than the 100 and
+    ' the last gets nothing and is left unticked.
+    <Fact>
+    Public Sub TrimReceiptFixQtySpreadsNoMoreThanIsReceivedOverTheOpenLines()
+        Dim poNo = NewOrder()
+        Run("update tblTrimPurDtl set nQty = 30 where PoNo = " & poNo)
+        Run("insert into tblTrimPurDtl (PoNo, POSLNo, TrimId, nQty, Unit) values (" & poNo & ", 2, 601, 95, 'NOS'), (" & poNo & ", 3, 601, 50, 'NOS')")
+        Dim f As New frmTrimReceipt With {.Tag = "TRIMRECEIPT"}
+        f.Show()
+        Click(f, "Add")
+        Member(f, "txtPoNo").Tag = poNo
+        Invoke(f, "RetrieveNew", poNo)
+        Dim grid = Member(f, "grdDetails")
+        grid.SetText(1, 1, "Close")
+        Invoke(f, "lblFixQty_Click", f, EventArgs.Empty)
+        Member(f, "grdOrder").SetText(8, 1, 100) : Member(f, "grdOrder").SetText(9, 1, 10)
+        Invoke(f, "cmdFFix_Click", f, EventArgs.Empty)
+        Assert.Equal("Close|0.000 1|100 0|0", String.Join(" ", {1, 2, 3}.Select(Function(r) Cells(grid, r, 1, 11))))
+        f.Close()
+    End Sub
     ' Other Issues (frmTrimGeneralIssues as the menu opens it): Add, Save takes the quantity out of
     ' stock, the saved issue shows again with the unit the item is issued in, Delete puts it back.
     <Fact>
