@@ -23,10 +23,10 @@ Partial Public Class frmSample
         ' Any error while fetching, decoding or saving is dropped silently, so the picture box and
         ' not-found label keep whatever state they had before.
         Try
-            If dsImage.Tables.Count > 0 Then
+            If dsImage.Tables.Count > 0 AndAlso dsImage.Tables(0).Rows.Count > 0 Then
                 ' The photo counts as present only when the stored SampPic value is longer than 10
                 ' bytes; anything shorter shows the not-found label instead.
-                If Val(dsImage.Tables(0).Rows(0).Item("SampPic").length) > 10 Then
+                If Not IsDBNull(dsImage.Tables(0).Rows(0).Item("SampPic")) AndAlso Val(dsImage.Tables(0).Rows(0).Item("SampPic").length) > 10 Then
                     buffer = dsImage.Tables(0).Rows(0).Item("SampPic")
                     aFullFileName = New System.IO.MemoryStream(buffer)
                     TempImg = Image.FromStream(aFullFileName)
@@ -41,10 +41,10 @@ Partial Public Class frmSample
                     lblnotfound.Visible = False
                     BtnClearImg.Enabled = True
                 Else
-                    lblnotfound.Visible = True
+                    ClearPhoto()
                 End If
             Else
-                lblnotfound.Visible = True
+                ClearPhoto()
             End If
         Catch oException As Exception
         End Try
@@ -352,6 +352,7 @@ Partial Public Class frmSample
                 End If
             End If
         Catch ex As Exception
+            VB.MsgBox(ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OKOnly, Me.Text)
         End Try
     End Function
     ''' <summary>
