@@ -121,7 +121,7 @@ Partial Public Class frmSample
         If OptRegular.Checked Then sQry = sQry & " And Assorted='Y'"
         If OptRegular.Checked Then
             If Val(txtCompany.Tag) <> 0 Then
-                sQry = " And CompanyID= " & Val(txtCompany.Tag)
+                sQry = sQry & " And CompanyID= " & Val(txtCompany.Tag)
             End If
             Ipo = Costs.IPOHelp(Trim(txtIpoNo.Text), sQry, False, False, False, 1)
             If Ipo.Ret Then
@@ -149,7 +149,7 @@ Partial Public Class frmSample
                 SetQty() : Ena_Head(False) : Ena_Det(True)
             End If
         ElseIf OptEnquiry.Checked Then
-            If Val(txtCompany.Tag) <> 0 Then sQry = " And C.CompanyID= " & Val(txtCompany.Tag)
+            If Val(txtCompany.Tag) <> 0 Then sQry = sQry & " And C.CompanyID= " & Val(txtCompany.Tag)
             Enq = Costs.EnqHelp(Trim(txtIpoNo.Text), sQry, False)
             If Enq.Ret Then
                 txtIpoNo.Text = Val(Enq.EnqsNo)
