@@ -38,9 +38,10 @@ Public Class SamplingTests
         AddHandler timer.Tick, Sub()
                                    For Each window As Form In Application.OpenForms
                                        If window Is screen OrElse Not window.Visible OrElse Not window.Modal Then Continue For
-                                       If TypeOf window Is Target.frmHelp Then
-                                           ' A help list: its first row picked with Enter.
+                                       If TypeOf window Is Target.frmHelp OrElse TypeOf window Is Target.frmHelpmulti Then
+                                           ' A help list: its first row picked (ticked in a many-row help) with Enter.
                                            Dim list = CType(window.Controls.Find("lstView", True)(0), ListView)
+                                           If TypeOf window Is Target.frmHelpmulti Then list.Items(0).Checked = True
                                            messages.Add(window.Text & ": " & list.Items(0).Text)
                                            list.Items(0).Selected = True
                                            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {New KeyEventArgs(Keys.Enter)})
@@ -346,19 +347,24 @@ Public Class SamplingTests
         Target.modCommon.gblUserDet.strBuyerIds = buyers
     End Sub
 
-    ' Sampling, Regular: Enter in IPO No lists the assorted orders of the company, newest first;
-    ' picking one shows its order date, and the reference names the IPO with that date.
+    ' Sampling, Regular: Enter in IPO No lists the assorted orders of the company and of the user's
+    ' buyers, newest first; picking one shows its order date, and the reference names the IPO with
+    ' that date.
     <Fact>
     Public Sub AnIpoPickedInSamplingShowsItsOrderDate()
         AddMasters()
         Dim service = Server.Service()
-        service.ExecuteQuery("insert into tblOrderHdr (IPONO, IPODt, CompanyId, BuyerId, Sample) values (861, '2026-12-01', 1, 71, ''), (862, '2027-01-05', 1, 71, '')")
-        service.ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, CountryId, GarmentId, OrderNo, Style, OrderDt, Assorted) values (8610, 861, 1, 71, 0, 73, 'NW-861', 'NW-861', '2026-11-03', 'Y'), (8620, 862, 1, 71, 0, 73, 'NW-862', 'NW-862', '2027-01-20', 'Y')")
+        service.ExecuteQuery("insert into tblOrderHdr (IPONO, IPODt, CompanyId, BuyerId, Sample) values (861, '2026-12-01', 1, 71, ''), (862, '2027-01-05', 1, 71, ''), (863, '2027-01-06', 1, 72, '')")
+        service.ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, CountryId, GarmentId, OrderNo, Style, OrderDt, Assorted) values (8610, 861, 1, 71, 0, 73, 'NW-861', 'NW-861', '2026-11-03', 'Y'), (8620, 862, 1, 71, 0, 73, 'NW-862', 'NW-862', '2027-01-20', 'Y'), (8630, 863, 1, 72, 0, 73, 'OT-863', 'OT-863', '2027-01-21', 'Y')")
         Dim screen As New Target.frmSample
         screen.Show()
         Press(screen, "Add")
         Find(screen, "txtCompany").Tag = 1
+        ' The buyers the login gives the user; buyer 72's newer order is not among them.
+        Dim buyers = Target.modCommon.gblUserDet.strBuyerIds
+        Target.modCommon.gblUserDet.strBuyerIds = "(71)"
         Assert.Equal({"IPO Selection: 8620"}, Run(screen, "txtIpoNo_KeyDown", Find(screen, "txtIpoNo"), New KeyEventArgs(Keys.Enter)))
+        Target.modCommon.gblUserDet.strBuyerIds = buyers
         Assert.Equal(#1/20/2027#, Find(screen, "txtOrderDT").Value.Date)
         Assert.Equal(" IpoNo - 862,20/01/2027", Find(screen, "txtReference").Text)
         screen.Close()
@@ -468,6 +474,23 @@ Public Class SamplingTests
             Target.modCommon.gblUserDet.strBuyerIds = buyers
             status.Close()
         End Try
+    End Sub
+
+    ' M I S › Sample Status: a buyer's program ref picked in its help moves on to the style; the style
+    ' help then lists that ref's style, and the one style picked moves on to the garment.
+    <Fact>
+    Public Sub TheSampleStatusStyleHelpTakesThePickedProgramRef()
+        Server.Service().ExecuteQuery("insert into tblSampleHdr (SampNo, SamplesNo, SampDate, BuyerID, CompID, Quantity, Purpose, Style) values (830, 830, '2027-03-04', 83, 1, 2, 'PR-830', 'NW-830')")
+        Dim status As New Target.frmSampDetails With {.Tag = "S"}
+        status.Show()
+        Find(status, "txtBuyer").Tag = 83
+        Run(status, "ProgramRefHelp")
+        Assert.Equal("PR-830|'PR-830'", Find(status, "txtProgramRef").Text & "|" & Find(status, "txtProgramRef").Tag)
+        Assert.Same(Find(status, "txtStyle"), status.ActiveControl)
+        Run(status, "StyleHelp")
+        Assert.Equal("NW-830|'NW-830'", Find(status, "txtStyle").Text & "|" & Find(status, "txtStyle").Tag)
+        Assert.Same(Find(status, "txtGarment"), status.ActiveControl)
+        status.Close()
     End Sub
 
     ' Goods Receipt Note: a received roll saved from the screen is kept with its GRN number, and the
