@@ -541,8 +541,8 @@ Partial Public Class frmSupplierCosting
         ' Any other non-empty text is an error message shown to the user. An empty reply shows
         ' nothing.
         RetNo = Ret
-        txtSuppCostNo.Text = RetNo
         If Val(RetNo) <> 0 Then
+            txtSuppCostNo.Text = RetNo
             Me.Cursor = Cursors.Default
             If OpType <> "Delete" Then
                 MsgBox("Record Saved", MsgBoxStyle.Information, Me.Text)
@@ -749,9 +749,10 @@ Partial Public Class frmSupplierCosting
 
             ' Header before detail. RetrieveHdr sets cmbCost, and its change event runs
             ' CalAmount on the grid as it is at that moment. RetrieveEdit then reloads the
-            ' grid and rewrites the two total boxes, but not the cost-per boxes.
+            ' grid and rewrites the two total boxes, so CalAmount runs again on the loaded grid.
             RetrieveHdr(Val(txtSuppCostNo.Text))
             RetrieveEdit(Val(txtSuppCostNo.Text))
+            CalAmount()
             If Me.Tag = "Approval" Then
                 txtIPoNo.Enabled = False
                 dtpAppDt.Enabled = False
@@ -925,8 +926,10 @@ Partial Public Class frmSupplierCosting
                     ' start at index 1.
                     TXTFactoryPrice.Text = Format(Val(ds.Tables(0).Rows(0).Item("AvgCost")), "#0.000")
                     ' Result index Cnt goes to grid row Cnt, so result row 1 lands on grid row
-                    ' 1. Grid rows past the result keep what they held before; after Cleartext
-                    ' they are blank.
+                    ' 1. The grid is emptied first, so grid rows past the result are blank.
+                    Dim RowsKept As Integer = .MaxRows
+                    .MaxRows = 0
+                    .MaxRows = RowsKept
                     For Cnt = 1 To ds.Tables(0).Rows.Count - 1
                         .Row = Cnt
                         .Col = colSel
@@ -1014,7 +1017,7 @@ Partial Public Class frmSupplierCosting
         End If
         Me.Cursor = Cursors.Default
         Try
-            ' When DsPhoto has no rows, the photo file is left as it was.
+            ' When DsPhoto has no rows, any earlier photo file is deleted.
             If DsPhoto.Tables(0).Rows.Count > 0 Then
 
                 If Not IsDBNull(DsPhoto.Tables(0).Rows(0).Item("SampPic")) Then
@@ -1027,6 +1030,8 @@ Partial Public Class frmSupplierCosting
                         TempImg = System.Drawing.Image.FromStream(mstream)
                         ' The HTML refers to this fixed path, and each print overwrites it.
                         TempImg.Save(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
+                        TempImg.Dispose()
+                        mstream.Dispose()
                     Else
                         If System.IO.File.Exists(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg")) Then
                             System.IO.File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
@@ -1036,6 +1041,10 @@ Partial Public Class frmSupplierCosting
                     If System.IO.File.Exists(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg")) Then
                         System.IO.File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                     End If
+                End If
+            Else
+                If System.IO.File.Exists(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg")) Then
+                    System.IO.File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                 End If
             End If
         Catch ex As Exception
@@ -1058,6 +1067,8 @@ Partial Public Class frmSupplierCosting
             End If
             fs = New System.IO.FileStream(Application.CommonAppDataPath & "\Report.html", IO.FileMode.Create)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
+            Exit Sub
         End Try
 
         Try
