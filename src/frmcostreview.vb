@@ -870,7 +870,7 @@ Public Class frmcostreview
                ''''''''''''''''''''''''''''Group2 Values Loadning'''''''''''''''''
 
                If Not (Trim(FabDS.Tables("tblFabricDetails").Rows(0)("Group2")) = "") Then
-                   .Row = 1
+                   .Row = ROW_MAINGROUP2
                    .Col = 2 + i
                    If i = 0 Then
                        .Text = Format(Val(FabDS.Tables("tblCostingSummary").Rows(Val(FabDS.Tables("tblNoofAmends").Rows(0)(0) - 1)).Item("Group2")), "#0.000")
@@ -888,7 +888,7 @@ Public Class frmcostreview
                ''''''''''''''''''''''''''''Group3 Values Loadning'''''''''''''''''
 
                If Not (Trim(FabDS.Tables("tblFabricDetails").Rows(0)("Group3")) = "") Then
-                   .Row = 1
+                   .Row = ROW_MAINGROUP3
                    .Col = 2 + i
                    If i = 0 Then
                        .Text = Format(Val(FabDS.Tables("tblCostingSummary").Rows(Val(FabDS.Tables("tblNoofAmends").Rows(0)(0) - 1)).Item("Group3")), "#0.000")
@@ -906,7 +906,7 @@ Public Class frmcostreview
                ''''''''''''''''''''''''''''Group4 Values Loadning'''''''''''''''''
 
                If Not (Trim(FabDS.Tables("tblFabricDetails").Rows(0)("Group4")) = "") Then
-                   .Row = 1
+                   .Row = ROW_MAINGROUP4
                    .Col = 2 + i
                    If i = 0 Then
                        .Text = Format(Val(FabDS.Tables("tblCostingSummary").Rows(Val(FabDS.Tables("tblNoofAmends").Rows(0)(0) - 1)).Item("Group4")), "#0.000")
