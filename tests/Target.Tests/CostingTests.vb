@@ -810,8 +810,11 @@ Public Class CostingTests
         SetTag(f, "txtSupplierId", "STITCH WORKS", 507)
         Dim company = f.Controls.Find("lblCompany", True)(0)
         company.Text = "TARGET GARMENTS" : company.Tag = 1
-        GetType(Target.frmSupplierCosting).GetMethod("RetrieveNew", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {9070L})
+        ' A process row left marked by an order picked before is not carried into this costing.
         Dim grid As Object = f.Controls.Find("grdDetails", True)(0)
+        grid.Row = 2 : grid.Col = 1 : grid.Text = "1" : grid.Col = 2 : grid.Text = "DYEING"
+        grid.Col = 3 : grid.Text = "USD" : grid.Col = 4 : grid.Text = "3" : grid.Col = 5 : grid.Text = "2"
+        GetType(Target.frmSupplierCosting).GetMethod("RetrieveNew", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {9070L})
         grid.Row = 1
         grid.Col = 2 : Assert.Equal("WASHING", grid.Text)
         grid.Col = 4 : Assert.Equal(2, Val(grid.Text))

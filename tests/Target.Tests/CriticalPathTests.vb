@@ -110,6 +110,16 @@ Public Class CriticalPathTests
                      String.Join("|", Cell(grid, 1, 1), Cell(grid, 1, 2), Cell(grid, 1, 3), Cell(grid, 2, 1), Cell(grid, 2, 2), Cell(grid, 2, 3), Cell(grid, 2, 4), Cell(grid, 2, 5)))
         Assert.Equal("Woven", Rows("select TemplateGroup from ViewTrackAssign where Type = 'T45'").Rows(0)(0))
 
+        ' Unticking the task's only user and saving leaves the task with none.
+        Press(again, "Edit")
+        again.UserListOnLoad(2)
+        Dim users = Ctl(Of CheckedListBox)(again, "ChkLstUser")
+        users.SetItemChecked(users.Items.IndexOf("Administrator"), False)
+        Run(again, "lblUserOk_LinkClicked", again, Nothing)
+        Press(again, "Save")
+        Assert.Equal("", Rows("select ifnull(UserList, '') from tblTrackAssign where Type = 'T45' and TrackID = 102").Rows(0)(0))
+        Ctl(Of TextBox)(again, "txtdays").Text = "T45"
+        again.DisplayTATemplate()
         Press(again, "Delete")
         Assert.Equal(0, Rows("select * from tblTrackAssign where Type = 'T45'").Rows.Count)
         again.Close()
@@ -323,6 +333,7 @@ Public Class CriticalPathTests
         Sql("insert into tblTrackAssign (TrackID, Slno, Type, Days, DependID, TemplateGroup) values (401, 1, 'T60', 10, 0, 'Knits')")
         Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType) values (9201, 1, 1, 'B')")
         Sql("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, Style, Qty, ShipDt, Closed, Cancelled) values (92011, 9201, 1, 1, 'ST-20', 300, '2026-05-30', 'N', 'N')")
+        Sql("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, Style, Qty, ShipDt, Closed, Cancelled) values (92012, 9201, 1, 1, 'ST-20', 200, '2026-06-30', 'N', 'N')")
         Sql("insert into tblCPhdr (TANo, Type, CompanyID, BuyerID, Ipono, Style, Qty, Template_Type) values (601, 'B', 1, 1, 9201, 'ST-20', 300, 'T60')")
         Sql("insert into tblCPdtl (TANo, TaSlno, TrackID, PlannedDt) values (601, 1, 401, '2026-04-15')")
         Sql("insert into tblCPuserdtl (TANo, TrackID, ColorID, UserID, ActualDt, Status) values (601, 401, 0, 1, '2026-04-15', 'N')")
@@ -336,6 +347,9 @@ Public Class CriticalPathTests
         Dim grid = Ctl(Of AxFPSpreadADO.AxfpSpread)(status, "GridDetail")
         Assert.Equal("9201|ST-20|300", Cell(grid, 2, 1) & "|" & Cell(grid, 2, 2) & "|" & Cell(grid, 2, 6))
         Assert.Contains("15/04/2026", Enumerable.Range(7, 3).Select(Function(c) Cell(grid, 2, c)))
+        ' Moving onto the order's row lists both its shipments.
+        Run(status, "GridDetail_LeaveRow", grid, New AxFPSpreadADO._DSpreadEvents_LeaveRowEvent(1, False, False, True, 2, 0, False))
+        Assert.Equal(2, Ctl(Of ListView)(status, "ListView1").Items.Count)
         status.Close()
         f.Close()
     End Sub
