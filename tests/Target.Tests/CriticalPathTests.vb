@@ -479,15 +479,22 @@ Public Class CriticalPathTests
         Sql("insert into tblTAhdr (TANo, TADt, CompanyId, BuyerId, Style, Type, RefDt, UserId) values (701, '2026-03-01', 1, 1, 'ST-7', 'O', '2026-03-01', 1)")
         Sql("insert into tbltadtl (TANo, TASlNo, TrackId, PlannedDt, LeadDays) values (701, 1, 701, '2026-03-10', 9)")
         Sql("insert into tblTAUserDtl (TANo, TASlNo, SlNo, UserId, ActualDt, Status) values (701, 1, 1, 1, '2026-03-01', '')")
+        Sql("insert into tblTAhdr (TANo, TADt, CompanyId, BuyerId, Style, Type, RefDt, UserId) values (702, '2026-03-01', 1, 1, 'ST-8', 'O', '2026-03-01', 1)")
+        Sql("insert into tbltadtl (TANo, TASlNo, TrackId, PlannedDt, LeadDays) values (702, 1, 701, '2026-03-10', 9)")
+        Sql("insert into tblTAUserDtl (TANo, TASlNo, SlNo, UserId, ActualDt, Status) values (702, 1, 1, 2, '2026-03-01', '')")
         Target.modCommon.gblUserDet.intUserId = 1
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
         Dim f As New Target.frmUpdateTA
         f.Show()
+        ' Another user's task, shown first, leaves the user's own task open to update.
+        Ctl(Of TextBox)(f, "txtSampNo").Text = "702"
+        Answering(Sub() f.Display())
         Ctl(Of TextBox)(f, "txtSampNo").Text = "701"
         Answering(Sub() f.Display())
         Dim grid = Ctl(Of AxFPSpread.AxvaSpread)(f, "grduser")
         Assert.Equal("Sewing start|Administrator", Cell(grid, 1, 1) & "|" & Cell(grid, 1, 6))
+        Assert.False(grid.Lock)
         grid.Row = 1 : grid.Col = 3 : grid.Text = "12/03/2026"
         grid.Col = 5 : grid.Text = "1"
         grid.Col = 7 : grid.Text = "Line 4 started"
