@@ -474,6 +474,28 @@ Public Class CriticalPathTests
     End Sub
 
     <Fact>
+    Public Sub ATaskIsPlannedFromTheDateOfTheTaskItDependsOn()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Dim f As New Target.frmShedTA
+        f.Show()
+        Dim grid = Ctl(Of AxFPSpread.AxvaSpread)(f, "grdUser")
+        grid.MaxRows = 2
+        grid.Row = 1 : grid.Col = 2 : grid.CellTag = "601" : grid.Col = 3 : grid.Text = "20/03/2026" : grid.Col = 4 : grid.Text = "5"
+        grid.Row = 2 : grid.Col = 2 : grid.CellTag = "602" : grid.Col = 3 : grid.Text = "01/01/2026" : grid.Col = 4 : grid.Text = "3"
+        grid.Col = 5 : grid.CellTag = "601"
+        ' As Display does once a schedule is in the grid: the task 3 days before its prerequisite, which stays.
+        Run(f, "LoadTempTable")
+        Run(f, "Evaluate")
+        grid.Col = 3
+        grid.Row = 1 : Dim first = grid.Text
+        grid.Row = 2
+        Assert.Equal("20/03/2026|17/03/2026", first & "|" & grid.Text)
+        f.Close()
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+    End Sub
+
+    <Fact>
     Public Sub AUserMarksATaskOfTheScheduleDoneInTheUpdateScreen()
         Sql("insert into tblTrackMst (TrackId, TrackName) values (701, 'Sewing start')")
         Sql("insert into tblTAhdr (TANo, TADt, CompanyId, BuyerId, Style, Type, RefDt, UserId) values (701, '2026-03-01', 1, 1, 'ST-7', 'O', '2026-03-01', 1)")
