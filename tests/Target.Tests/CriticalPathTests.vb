@@ -398,6 +398,7 @@ Public Class CriticalPathTests
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
         Dim f As New Target.frmSchedule
         f.Show()
+        Run(f, "FrmSchedule_Activated", f, EventArgs.Empty)
         Ctl(Of TextBox)(f, "TxtCompany").Text = "TARGET GARMENTS" : Ctl(Of TextBox)(f, "TxtCompany").Tag = 1
         Ctl(Of DateTimePicker)(f, "dtpAssortYear").Value = New Date(2026, 1, 1)
         For Each choice In {"RadOrdered", "Rad1Half", "RadioButtonBuyer"}
@@ -414,6 +415,13 @@ Public Class CriticalPathTests
         Ctl(Of RadioButton)(f, "RadioButtonFactory").Checked = True
         Answering(Sub() Run(f, "CmdPrint_Click", f, EventArgs.Empty))
         Assert.Matches("MAIN UNIT</TD>(<TD[^>]*><Font[^>]*>&nbsp;</TD>){3}<TD[^>]*><Font[^>]*>1200</TD>", IO.File.ReadAllText(report))
+        ' A custom range over the same month of two years, still set when the user comes back to the screen.
+        Ctl(Of RadioButton)(f, "RadCustom").Checked = True
+        Ctl(Of DateTimePicker)(f, "DtpCustomFrom").Value = New Date(2025, 4, 1)
+        Ctl(Of DateTimePicker)(f, "DtpCustomTo").Value = New Date(2026, 4, 30)
+        Run(f, "FrmSchedule_Activated", f, EventArgs.Empty)
+        Answering(Sub() Run(f, "CmdPrint_Click", f, EventArgs.Empty))
+        Assert.Matches("(?s)>Apr-2025</TD>.*MAIN UNIT</TD>(<TD[^>]*><Font[^>]*>&nbsp;</TD>){12}<TD[^>]*><Font[^>]*>1200</TD>", IO.File.ReadAllText(report))
         For Each window In Application.OpenForms.OfType(Of Target.frmReports)().ToArray()
             window.Close()
         Next
