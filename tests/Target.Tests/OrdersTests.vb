@@ -348,6 +348,22 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    ' Factory Order Sheet: an entry over its size's total is refused and put back to 0 (Enter),
+    ' and the balance row under it shows the whole total again.
+    <Fact>
+    Public Sub TheFactoryOrderSheetsBalanceComesBackWhenAnEntryOverTheTotalIsRefused()
+        Using boxes As New Dialogs(), f = NewSheet("WO-5", 20)
+            Dim grid = Member(f, "grdDetails")
+            grid.SetActiveCell(3, 2)
+            grid.Row = 2 : grid.Col = 3 : grid.Text = "25"
+            Run(f, "grdDetails_Change", grid, New AxFPSpread._DSpreadEvents_ChangeEvent(3, 2))
+            Run(f, "grdDetails_KeyDownEvent", grid, New AxFPSpread._DSpreadEvents_KeyDownEvent(Keys.Enter, 0))
+            Assert.Contains(boxes.Seen, Function(m) m.Contains("Less than the Total Qty"))
+            grid.Row = 4
+            Assert.Equal("20", grid.Text)
+        End Using
+    End Sub
+
     ' A Factory Order Sheet made from the IPO list (Style unticked, no order picked) of an IPO of two
     ' lines in one colour: Logistics > Production Entry lays it out with its order and both lines'
     ' quantities of the colour.
