@@ -64,7 +64,7 @@ Partial Public Class frmReq
         DsSampleRetrive = GetDataSet(_hs, FileLocation)
 
         ' Only the first row of the first photo table is used.
-        If DsSamplePhoto.Tables.Count > 0 Then
+        If DsSamplePhoto.Tables.Count > 0 AndAlso DsSamplePhoto.Tables(0).Rows.Count > 0 Then
             If Not IsDBNull(DsSamplePhoto.Tables(0).Rows(0).Item("SamplePict")) Then
                 If Val(DsSamplePhoto.Tables(0).Rows(0).Item("SamplePict").length) > 10 Then
                     Dim MyData As Byte()
@@ -88,6 +88,10 @@ Partial Public Class frmReq
                 End If
             End If
 
+        Else
+            If System.IO.File.Exists(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg")) Then
+                System.IO.File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
+            End If
         End If
 
 
@@ -189,7 +193,7 @@ Partial Public Class frmReq
                 strImg = strImg & "<H6><U>YARN DETAILS </U><H6>"
                 ' If tblSampleYarnDetails is absent, Tables returns Nothing and the
                 ' NullReferenceException is caught here. The heading and header row already
-                ' appended to strImg stay on the page.
+                ' appended to strImg stay on the page, and the table is closed.
                 Try
                     strImg = strImg & "<TABLE border=1 cellspacing = 0 height =5 width=675 bordercolordark=white bordercolorlight=gray>"
                     strImg = strImg & "<TR bordercolordark=White  bordercolorlight=Gray> <TD> <Font Face=Verdana size=1 color=Black><B>Yarn Type</B> </FONT> </TD> "
@@ -225,6 +229,7 @@ Partial Public Class frmReq
 
                     strImg = strImg & " </Table><P></P>"
                 Catch ex As System.NullReferenceException
+                    strImg = strImg & " </Table><P></P>"
                 End Try
 
             End If
@@ -427,7 +432,7 @@ Partial Public Class frmReq
         Catch ex As Exception
             Me.Cursor = Cursors.Default
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
-            objWriter.Close()
+            If objWriter IsNot Nothing Then objWriter.Close()
             ' A report that failed part way is deleted so no partial page is left behind.
             If Len(Dir(Application.CommonAppDataPath & "\Report.html", FileAttribute.Normal)) Then
                 Kill(System.Windows.Forms.Application.CommonAppDataPath & "\Report.html")
