@@ -69,7 +69,7 @@ Partial Public Class frmReq
             ' usable photo, the file is deleted so a photo left by an earlier print cannot appear
             ' on this sheet.
             If rstImage.Tables.Count > 0 Then
-                If Not IsDBNull(rstImage.Tables(0).Rows(0)("SampPic")) Then
+                If rstImage.Tables(0).Rows.Count > 0 AndAlso Not IsDBNull(rstImage.Tables(0).Rows(0)("SampPic")) Then
                     ' A stored value of 10 bytes or fewer is treated as no photo, the same as
                     ' DBNull.
                     If Val(rstImage.Tables(0).Rows(0)("SampPic").length) > 10 Then
@@ -87,6 +87,8 @@ Partial Public Class frmReq
                         ' This path must match the existence check and the IMG src further down.
                         ' The page links to the file rather than embedding it.
                         TempImg.Save(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
+                        TempImg.Dispose()
+                        ms.Dispose()
 
 
                     Else
@@ -99,6 +101,10 @@ Partial Public Class frmReq
                     If File.Exists(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg")) Then
                         File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                     End If
+                End If
+            Else
+                If File.Exists(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg")) Then
+                    File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                 End If
             End If
 
@@ -115,12 +121,15 @@ Partial Public Class frmReq
         End Try
         Try
             ' Any existing report is removed and the file is created again. Errors here are
-            ' swallowed, so a failure shows up later when the StreamWriter is opened on oSSamp.
+            ' shown and end the print before anything is written.
             If Len(Dir(Application.CommonAppDataPath & "\Report.html")) <> 0 Then
                 Kill(Application.CommonAppDataPath & "\Report.html")
             End If
             oSSamp = New FileStream((Application.CommonAppDataPath & "\Report.html"), FileMode.Create)
         Catch excH As Exception
+            Cursor = Cursors.Default
+            MsgBox(excH.Message, MsgBoxStyle.Critical, Text)
+            Exit Sub
         End Try
         Try
             ' Amendment rule: when the record has an amendment and the caller passed 0, the stored
@@ -298,10 +307,10 @@ Partial Public Class frmReq
                 End If
             Catch exe As Exception
             End Try
-            ' This section must be built before the cost summary. dblMisc is totalled only inside
-            ' this loop and feeds the MiscCost and Total Cost lines. When the section is skipped
-            ' because the first Amount is 0, or it throws, MiscCost stays at 0 or at a partial
-            ' sum.
+            ' This section must be built before the cost summary. dblMisc is totalled inside
+            ' this loop for the section's Total row, and is set again from the stored charges
+            ' after it for the MiscCost and Total Cost lines. When the section is skipped
+            ' because the first Amount is 0, or it throws, the charge rows are not printed.
             Try
                 If rstHTML.Tables(3).Rows.Count > 0 Then
                     If Val(rstHTML.Tables(3).Rows(0)("Amount")) <> 0 Then
@@ -389,6 +398,7 @@ Partial Public Class frmReq
                 End If
             Catch exx As Exception
             End Try
+            dblMisc = Val(rstHTML.Tables(0).Rows(0)("OverHead")) + Val(rstHTML.Tables(0).Rows(0)("Rejection")) + Val(rstHTML.Tables(0).Rows(0)("Interest")) + Val(rstHTML.Tables(0).Rows(0)("OthExp")) + Val(rstHTML.Tables(0).Rows(0)("Freight"))
             ' Total Cost = FabricCost + TrimCost + ProcessCost + dblMisc. For example, 10.00 +
             ' 2.00 + 3.00 + 1.50 = 16.50.
             Dim dblCost As Double = 0
@@ -511,7 +521,7 @@ Partial Public Class frmReq
         Catch E As Exception
             Cursor = Cursors.Default
             MsgBox(E.Message, MsgBoxStyle.Critical, Text)
-            oSSamp.Close()
+            If oSSamp IsNot Nothing Then oSSamp.Close()
             oSSamp = Nothing
             If Len(Dir(Application.CommonAppDataPath & "\Report.html")) <> 0 Then
 
