@@ -398,6 +398,20 @@ Public Class MastersTests
         Assert.Equal("DYE|2", String.Join("|", Rows("select ShCode, POAllow from tblProcessMst where Process = 'DYEING'").Rows(0).ItemArray))
         Assert.Equal(0, Rows("select Snapshot from tblRestore where Snapshot like '%DYEING%'").Rows.Count)
     End Sub
+    ' An entry left unsaved in add mode comes back on the next opening with its garment type, and
+    ' is saved with it.
+    <Fact>
+    Public Sub AnUnsavedProcessComesBackWithItsGarmentType()
+        Dim form = Opened(Of Target.frmProcessMst)()
+        For Each pair In {"txtProcess=WASHING", "txtShCode=WSH", "txtSpecName=W Spec", "txtPoName=W PO", "txtQcName=W QC", "txtRecName=W Rec", "txtRetName=W Ret", "txtIssueName=W Iss"}
+            Field(form, pair.Split("="c)(0)).Text = pair.Split("="c)(1)
+        Next
+        CType(Field(form, "OptWoven"), RadioButton).Checked = True
+        form.SaveRestore()
+        Dim again = Opened(Of Target.frmProcessMst)()
+        Click(again, "Save")
+        Assert.Equal("W", Rows("select GarmentType from tblProcessMst where Process = 'WASHING'").Rows(0)(0))
+    End Sub
     <Fact>
     Public Sub ACountryMappedToABuyerIsSavedAndListedAgain()
         Server.Service().ExecuteQuery("insert into tblBuyerMst (BuyerId, Buyer, ShCode) values (63, 'GAMMA WEAR', 'GW')")
@@ -563,6 +577,25 @@ Public Class MastersTests
                                                                                                   Return grid.Text
                                                                                               End Function)))
         Assert.Equal({"Closed|CUTTING|2|", "1|STITCHING|5|CUTTING"}, shown.ToArray())
+    End Sub
+    ' Moving a process down with the arrow column takes its code and flags along, so each is saved
+    ' against its own process.
+    <Fact>
+    Public Sub AMovedProcessKeepsItsCodeAndFlags()
+        Server.Service().ExecuteQuery("insert into tblProdProcessMst (ProdProcessId, ProdName, ProdCode, Type, LeadDays, ProdPurchase, PaidByTorsatra, Active, Slno) values (91, 'PRESSING', 'PR', 'N', 1, 'N', 'Y', 'Y', 91), (92, 'PACKING', 'PK', 'N', 1, 'N', 'N', 'N', 92)")
+        Dim form = Opened(Of Target.frmProdPurchase)()
+        Dim grid = CType(Field(form, "grdDetails"), AxFPSpread.AxvaSpread)
+        grid.Col = 2
+        Dim r = 1
+        Do
+            grid.Row = r : r += 1
+        Loop Until grid.Text = "PRESSING"
+        grid.SetActiveCell(9, grid.Row)
+        GetType(Target.frmProdPurchase).GetMethod("grdDetails_ClickEvent", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {grid, New AxFPSpread._DSpreadEvents_ClickEvent(9, grid.Row)})
+        Click(form, "Save")
+        Dim saved = Rows("select ProdName || ProdCode || PaidByTorsatra || Active from tblProdProcessMst where ProdProcessId in (91, 92) order by ProdProcessId")
+        Server.Service().ExecuteQuery("delete from tblProdProcessMst where ProdProcessId in (91, 92)")
+        Assert.Equal({"PRESSINGPRYY", "PACKINGPKNN"}, saved.Rows.Cast(Of Data.DataRow)().Select(Function(x) CStr(x(0))).ToArray())
     End Sub
     ' The lookups lower-case their whole query; text still compares as SQL Server's does.
     <Fact>
