@@ -6,7 +6,7 @@ Public Class HelpQueryTests
     <Fact>
     Public Sub TypedTextNarrowsAQueryWithoutWhere()
         Dim sql = Target.modHelp.QueryValidator("Select BuyerName, BuyerCode From Buyer Order By BuyerName", "Ab'c", "BuyerName")
-        Assert.Equal("select buyername, buyercode from buyer  Where BuyerName Like 'Ab''c%' order by  buyername asc", sql)
+        Assert.Equal("Select BuyerName, BuyerCode From Buyer  Where BuyerName Like 'Ab''c%' order by  BuyerName asc", sql)
     End Sub
 
     <Fact>

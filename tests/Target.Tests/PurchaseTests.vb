@@ -160,6 +160,22 @@ Public Class PurchaseTests
         Assert.Equal("903|ST-7|Y|OPO|Administrator", String.Join("|", {"IPONO", "STYLE", "Prefix", "PoCode", "preparedby"}.Select(Function(k) given(k))))
         viewer.Close()
     End Sub
+    ' Print, Format2, of an order bought for two IPOs of styles ST-17 and ST-1: each IPO and style
+    ' is handed to the report, though one style's text holds the other's.
+    <Fact>
+    Public Sub OtherPurchaseFormat2ListsEveryIpoAndStyleItWasBoughtFor()
+        Run("insert or ignore into tblOrderHdr (IPONO, CompanyId, BuyerId, StyleNo) values (905, 1, 702, 'ST-17'), (906, 1, 702, 'ST-1')")
+        Run("insert or ignore into tblTrimSpec (InsertId, Spno, Ipono, OrderId, TrimId, Estimate, Qty_UOMID, Rate, Rate_UOMId, Source) values (55, 55, 905, 805, 601, 50, 1, 2, 1, 'LS'), (56, 56, 906, 806, 601, 50, 1, 2, 1, 'LS')")
+        Dim poNo = NewOrder()
+        Run("update tblTrimPurHdr set Approved = 'Y' where PoNo = " & poNo)
+        Run("update tblTrimPurDtl set SPNO = 55 where PoNo = " & poNo)
+        Run("insert into tblTrimPurDtl (PoNo, POSLNo, TrimId, nQty, nRate, Amount, Unit, SPNO) values (" & poNo & ", 2, 601, 10, 2.5, 25, 'NOS', 56)")
+        PrintOrder(poNo, "RADCry")
+        Dim viewer = Application.OpenForms.OfType(Of frmCryReport)().Last()
+        Dim given = CType(CType(Member(viewer, "crv"), CrystalDecisions.Windows.Forms.CrystalReportViewer).ReportSource.Parameters(), List(Of KeyValuePair(Of String, String))).ToDictionary(Function(p) p.Key, Function(p) p.Value)
+        Assert.Equal("905, 906|ST-17, ST-1", given("IPONO") & "|" & given("STYLE"))
+        viewer.Close()
+    End Sub
     ' Print with Format1 (the HTML order) of an order whose goods go to a unit: its lines, its total
     ' and, under "Goods to be Delivered", the unit's name.
     <Fact>
