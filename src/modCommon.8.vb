@@ -27,7 +27,7 @@ Partial Module modCommon
     Public Function PrintFabricDOS(ByVal lngPoNo As Long, ByVal lngCompanyId As Long, _
                                 ByVal PrePrinted As Boolean, Optional ByVal TopMargin As Integer = 6)
         Try
-            If Len(lngPoNo) = 0 Then Exit Function
+            If lngPoNo = 0 Then Exit Function
 
             Dim xmlDoc As XmlDocument
             Dim ds As DataSet
@@ -329,7 +329,7 @@ Partial Module modCommon
             strPayTerm = "Terms Payment : " & Trim(dr1.Item("FTerms"))
             strDesp = "Despatch : " & Trim(dr1.Item("FMode"))
             strDest = "Dest : " & Trim(dr1.Item("UnitName"))
-            strRem = "B.O No : " & Trim(strOrderItemNoVal)
+            strRem = "B.O No : " & Trim(strOrderExp).TrimEnd(","c)
             strOrderStyleExp = "Style : " & Trim(strOrderStyleExp)
             dr1 = Nothing
 

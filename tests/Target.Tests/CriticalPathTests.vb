@@ -110,6 +110,16 @@ Public Class CriticalPathTests
                      String.Join("|", Cell(grid, 1, 1), Cell(grid, 1, 2), Cell(grid, 1, 3), Cell(grid, 2, 1), Cell(grid, 2, 2), Cell(grid, 2, 3), Cell(grid, 2, 4), Cell(grid, 2, 5)))
         Assert.Equal("Woven", Rows("select TemplateGroup from ViewTrackAssign where Type = 'T45'").Rows(0)(0))
 
+        ' Unticking the task's only user and saving leaves the task with none.
+        Press(again, "Edit")
+        again.UserListOnLoad(2)
+        Dim users = Ctl(Of CheckedListBox)(again, "ChkLstUser")
+        users.SetItemChecked(users.Items.IndexOf("Administrator"), False)
+        Run(again, "lblUserOk_LinkClicked", again, Nothing)
+        Press(again, "Save")
+        Assert.Equal("", Rows("select ifnull(UserList, '') from tblTrackAssign where Type = 'T45' and TrackID = 102").Rows(0)(0))
+        Ctl(Of TextBox)(again, "txtdays").Text = "T45"
+        again.DisplayTATemplate()
         Press(again, "Delete")
         Assert.Equal(0, Rows("select * from tblTrackAssign where Type = 'T45'").Rows.Count)
         again.Close()
@@ -323,6 +333,7 @@ Public Class CriticalPathTests
         Sql("insert into tblTrackAssign (TrackID, Slno, Type, Days, DependID, TemplateGroup) values (401, 1, 'T60', 10, 0, 'Knits')")
         Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType) values (9201, 1, 1, 'B')")
         Sql("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, Style, Qty, ShipDt, Closed, Cancelled) values (92011, 9201, 1, 1, 'ST-20', 300, '2026-05-30', 'N', 'N')")
+        Sql("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, Style, Qty, ShipDt, Closed, Cancelled) values (92012, 9201, 1, 1, 'ST-20', 200, '2026-06-30', 'N', 'N')")
         Sql("insert into tblCPhdr (TANo, Type, CompanyID, BuyerID, Ipono, Style, Qty, Template_Type) values (601, 'B', 1, 1, 9201, 'ST-20', 300, 'T60')")
         Sql("insert into tblCPdtl (TANo, TaSlno, TrackID, PlannedDt) values (601, 1, 401, '2026-04-15')")
         Sql("insert into tblCPuserdtl (TANo, TrackID, ColorID, UserID, ActualDt, Status) values (601, 401, 0, 1, '2026-04-15', 'N')")
@@ -336,6 +347,9 @@ Public Class CriticalPathTests
         Dim grid = Ctl(Of AxFPSpreadADO.AxfpSpread)(status, "GridDetail")
         Assert.Equal("9201|ST-20|300", Cell(grid, 2, 1) & "|" & Cell(grid, 2, 2) & "|" & Cell(grid, 2, 6))
         Assert.Contains("15/04/2026", Enumerable.Range(7, 3).Select(Function(c) Cell(grid, 2, c)))
+        ' Moving onto the order's row lists both its shipments.
+        Run(status, "GridDetail_LeaveRow", grid, New AxFPSpreadADO._DSpreadEvents_LeaveRowEvent(1, False, False, True, 2, 0, False))
+        Assert.Equal(2, Ctl(Of ListView)(status, "ListView1").Items.Count)
         status.Close()
         f.Close()
     End Sub
@@ -384,6 +398,7 @@ Public Class CriticalPathTests
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
         Dim f As New Target.frmSchedule
         f.Show()
+        Run(f, "FrmSchedule_Activated", f, EventArgs.Empty)
         Ctl(Of TextBox)(f, "TxtCompany").Text = "TARGET GARMENTS" : Ctl(Of TextBox)(f, "TxtCompany").Tag = 1
         Ctl(Of DateTimePicker)(f, "dtpAssortYear").Value = New Date(2026, 1, 1)
         For Each choice In {"RadOrdered", "Rad1Half", "RadioButtonBuyer"}
@@ -400,6 +415,13 @@ Public Class CriticalPathTests
         Ctl(Of RadioButton)(f, "RadioButtonFactory").Checked = True
         Answering(Sub() Run(f, "CmdPrint_Click", f, EventArgs.Empty))
         Assert.Matches("MAIN UNIT</TD>(<TD[^>]*><Font[^>]*>&nbsp;</TD>){3}<TD[^>]*><Font[^>]*>1200</TD>", IO.File.ReadAllText(report))
+        ' A custom range over the same month of two years, still set when the user comes back to the screen.
+        Ctl(Of RadioButton)(f, "RadCustom").Checked = True
+        Ctl(Of DateTimePicker)(f, "DtpCustomFrom").Value = New Date(2025, 4, 1)
+        Ctl(Of DateTimePicker)(f, "DtpCustomTo").Value = New Date(2026, 4, 30)
+        Run(f, "FrmSchedule_Activated", f, EventArgs.Empty)
+        Answering(Sub() Run(f, "CmdPrint_Click", f, EventArgs.Empty))
+        Assert.Matches("(?s)>Apr-2025</TD>.*MAIN UNIT</TD>(<TD[^>]*><Font[^>]*>&nbsp;</TD>){12}<TD[^>]*><Font[^>]*>1200</TD>", IO.File.ReadAllText(report))
         For Each window In Application.OpenForms.OfType(Of Target.frmReports)().ToArray()
             window.Close()
         Next
@@ -460,20 +482,49 @@ Public Class CriticalPathTests
     End Sub
 
     <Fact>
+    Public Sub ATaskIsPlannedFromTheDateOfTheTaskItDependsOn()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Dim f As New Target.frmShedTA
+        f.Show()
+        Dim grid = Ctl(Of AxFPSpread.AxvaSpread)(f, "grdUser")
+        grid.MaxRows = 2
+        grid.Row = 1 : grid.Col = 2 : grid.CellTag = "601" : grid.Col = 3 : grid.Text = "20/03/2026" : grid.Col = 4 : grid.Text = "5"
+        grid.Row = 2 : grid.Col = 2 : grid.CellTag = "602" : grid.Col = 3 : grid.Text = "01/01/2026" : grid.Col = 4 : grid.Text = "3"
+        grid.Col = 5 : grid.CellTag = "601"
+        ' As Display does once a schedule is in the grid: the task 3 days before its prerequisite, which stays.
+        Run(f, "LoadTempTable")
+        Run(f, "Evaluate")
+        grid.Col = 3
+        grid.Row = 1 : Dim first = grid.Text
+        grid.Row = 2
+        Assert.Equal("20/03/2026|17/03/2026", first & "|" & grid.Text)
+        f.Close()
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+    End Sub
+
+    <Fact>
     Public Sub AUserMarksATaskOfTheScheduleDoneInTheUpdateScreen()
         Sql("insert into tblTrackMst (TrackId, TrackName) values (701, 'Sewing start')")
         Sql("insert into tblTAhdr (TANo, TADt, CompanyId, BuyerId, Style, Type, RefDt, UserId) values (701, '2026-03-01', 1, 1, 'ST-7', 'O', '2026-03-01', 1)")
         Sql("insert into tbltadtl (TANo, TASlNo, TrackId, PlannedDt, LeadDays) values (701, 1, 701, '2026-03-10', 9)")
         Sql("insert into tblTAUserDtl (TANo, TASlNo, SlNo, UserId, ActualDt, Status) values (701, 1, 1, 1, '2026-03-01', '')")
+        Sql("insert into tblTAhdr (TANo, TADt, CompanyId, BuyerId, Style, Type, RefDt, UserId) values (702, '2026-03-01', 1, 1, 'ST-8', 'O', '2026-03-01', 1)")
+        Sql("insert into tbltadtl (TANo, TASlNo, TrackId, PlannedDt, LeadDays) values (702, 1, 701, '2026-03-10', 9)")
+        Sql("insert into tblTAUserDtl (TANo, TASlNo, SlNo, UserId, ActualDt, Status) values (702, 1, 1, 2, '2026-03-01', '')")
         Target.modCommon.gblUserDet.intUserId = 1
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
         Dim f As New Target.frmUpdateTA
         f.Show()
+        ' Another user's task, shown first, leaves the user's own task open to update.
+        Ctl(Of TextBox)(f, "txtSampNo").Text = "702"
+        Answering(Sub() f.Display())
         Ctl(Of TextBox)(f, "txtSampNo").Text = "701"
         Answering(Sub() f.Display())
         Dim grid = Ctl(Of AxFPSpread.AxvaSpread)(f, "grduser")
         Assert.Equal("Sewing start|Administrator", Cell(grid, 1, 1) & "|" & Cell(grid, 1, 6))
+        Assert.False(grid.Lock)
         grid.Row = 1 : grid.Col = 3 : grid.Text = "12/03/2026"
         grid.Col = 5 : grid.Text = "1"
         grid.Col = 7 : grid.Text = "Line 4 started"

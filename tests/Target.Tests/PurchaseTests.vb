@@ -160,6 +160,22 @@ Public Class PurchaseTests
         Assert.Equal("903|ST-7|Y|OPO|Administrator", String.Join("|", {"IPONO", "STYLE", "Prefix", "PoCode", "preparedby"}.Select(Function(k) given(k))))
         viewer.Close()
     End Sub
+    ' Print, Format2, of an order bought for two IPOs of styles ST-17 and ST-1: each IPO and style
+    ' is handed to the report, though one style's text holds the other's.
+    <Fact>
+    Public Sub OtherPurchaseFormat2ListsEveryIpoAndStyleItWasBoughtFor()
+        Run("insert or ignore into tblOrderHdr (IPONO, CompanyId, BuyerId, StyleNo) values (905, 1, 702, 'ST-17'), (906, 1, 702, 'ST-1')")
+        Run("insert or ignore into tblTrimSpec (InsertId, Spno, Ipono, OrderId, TrimId, Estimate, Qty_UOMID, Rate, Rate_UOMId, Source) values (55, 55, 905, 805, 601, 50, 1, 2, 1, 'LS'), (56, 56, 906, 806, 601, 50, 1, 2, 1, 'LS')")
+        Dim poNo = NewOrder()
+        Run("update tblTrimPurHdr set Approved = 'Y' where PoNo = " & poNo)
+        Run("update tblTrimPurDtl set SPNO = 55 where PoNo = " & poNo)
+        Run("insert into tblTrimPurDtl (PoNo, POSLNo, TrimId, nQty, nRate, Amount, Unit, SPNO) values (" & poNo & ", 2, 601, 10, 2.5, 25, 'NOS', 56)")
+        PrintOrder(poNo, "RADCry")
+        Dim viewer = Application.OpenForms.OfType(Of frmCryReport)().Last()
+        Dim given = CType(CType(Member(viewer, "crv"), CrystalDecisions.Windows.Forms.CrystalReportViewer).ReportSource.Parameters(), List(Of KeyValuePair(Of String, String))).ToDictionary(Function(p) p.Key, Function(p) p.Value)
+        Assert.Equal("905, 906|ST-17, ST-1", given("IPONO") & "|" & given("STYLE"))
+        viewer.Close()
+    End Sub
     ' Print with Format1 (the HTML order) of an order whose goods go to a unit: its lines, its total
     ' and, under "Goods to be Delivered", the unit's name.
     <Fact>
@@ -254,6 +270,27 @@ Public Class PurchaseTests
         End Using
         f.Close()
         Assert.Equal(5.0, CDbl(Run("select RecQty from tblTrimRecDtl where RecNo = " & recNo).Rows(0)(0)))
+    End Sub
+    ' Trim Receipt, Fix Qty: 100 received at 10% over an order's lines of 30 (already QC-passed),
+    ' 95 and 50 of one trim: the passed line stays Close, the next takes no more than the 100 and
+    ' the last gets nothing and is left unticked.
+    <Fact>
+    Public Sub TrimReceiptFixQtySpreadsNoMoreThanIsReceivedOverTheOpenLines()
+        Dim poNo = NewOrder()
+        Run("update tblTrimPurDtl set nQty = 30 where PoNo = " & poNo)
+        Run("insert into tblTrimPurDtl (PoNo, POSLNo, TrimId, nQty, Unit) values (" & poNo & ", 2, 601, 95, 'NOS'), (" & poNo & ", 3, 601, 50, 'NOS')")
+        Dim f As New frmTrimReceipt With {.Tag = "TRIMRECEIPT"}
+        f.Show()
+        Click(f, "Add")
+        Member(f, "txtPoNo").Tag = poNo
+        Invoke(f, "RetrieveNew", poNo)
+        Dim grid = Member(f, "grdDetails")
+        grid.SetText(1, 1, "Close")
+        Invoke(f, "lblFixQty_Click", f, EventArgs.Empty)
+        Member(f, "grdOrder").SetText(8, 1, 100) : Member(f, "grdOrder").SetText(9, 1, 10)
+        Invoke(f, "cmdFFix_Click", f, EventArgs.Empty)
+        Assert.Equal("Close|0.000 1|100 0|0", String.Join(" ", {1, 2, 3}.Select(Function(r) Cells(grid, r, 1, 11))))
+        f.Close()
     End Sub
     ' Other Issues (frmTrimGeneralIssues as the menu opens it): Add, Save takes the quantity out of
     ' stock, the saved issue shows again with the unit the item is issued in, Delete puts it back.
