@@ -41,7 +41,7 @@ Partial Module ModReport
                 " and O.OrderId = F.OrderId and o.OrderId = " & Val(strOrder) & _
                 " and O.CompanyId  = C.CompanyId  and B.BuyerId  = " & Val(StrBuyer) & _
                 " and B.BuyerId  = O.BuyerId  and H.IpoNo = O.IpoNo and O.IpoNo = " & Val(StrIpO) & _
-                " and S.SeasonId  = O.SeasonId and Co.CountryId  = o.countryId "
+                " and S.SeasonId  = O.SeasonId and Co.CountryId  = o.countryId and G.GarmentId = O.GarmentId "
 
         ' Decimal(10,2) holds at most 99,999,999.99. A larger quantity makes SQL Server raise an
         ' arithmetic overflow, and the whole query fails. The three production quantities are
@@ -87,6 +87,8 @@ Partial Module ModReport
                         " where S.TrimId = M.TrimId and M.TypeId = T.TypeId and C.ContentId = M.ContentId" & _
                         " and OrderId = " & Val(strOrder) & " Order by SpNo"
 
+        Dim objFile As IO.FileStream = Nothing
+        Dim Results As IO.StreamWriter = Nothing
         Try
             Dim strResult As String = Nothing
             wovenServ = New Target.WovenServ.WovenService()
@@ -98,8 +100,8 @@ Partial Module ModReport
             ' The report always goes to the same file under the shared application data folder.
             ' FileMode.Create truncates any earlier report, so the viewer never shows leftover
             ' rows from a previous order.
-            Dim objFile As New IO.FileStream(Application.CommonAppDataPath & "\Report.html", IO.FileMode.Create)
-            Dim Results As New IO.StreamWriter(objFile)
+            objFile = New IO.FileStream(Application.CommonAppDataPath & "\Report.html", IO.FileMode.Create)
+            Results = New IO.StreamWriter(objFile)
 
             strHTML = "<HTML> <Boby>"
             strHTML = strHTML & "<center><Font face ='Courier New' size=4><b>Raw Material Status </b></font></center><BR>"
@@ -308,6 +310,9 @@ Partial Module ModReport
             ' box takes the place of the report, and when the failure comes before Show, no viewer
             ' window opens.
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Raw Material Report")
+        Finally
+            If Results IsNot Nothing Then Results.Close()
+            If objFile IsNot Nothing Then objFile.Close()
         End Try
 
     End Sub
