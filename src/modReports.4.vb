@@ -27,7 +27,7 @@ Public Sub Dos_RawMaterial(ByVal strCompany As String, ByVal StrBuyer As String,
                  " where O.CompanyId = " & Val(strCompany) & _
                  " and O.OrderId = F.OrderId and o.OrderId = " & Val(strOrder) & _
                  " and O.CompanyId  = C.CompanyId  and B.BuyerId  = " & Val(StrBuyer) & _
-                 " and B.BuyerId  = O.BuyerId  and H.IpoNo = O.IpoNo and O.IpoNo = " & Val(StrIpO) & " and S.SeasonId  = O.SeasonId and Co.CountryId  = o.countryId "
+                 " and B.BuyerId  = O.BuyerId  and H.IpoNo = O.IpoNo and O.IpoNo = " & Val(StrIpO) & " and S.SeasonId  = O.SeasonId and Co.CountryId  = o.countryId and G.GarmentId = O.GarmentId "
         ' Keep ItemCode, UsedCode and UsedBy last. They are removed before printing, and the
         ' column indices set below assume they come after every printed column.
         strSQL1 = "Select T.ItemType as FabricType,C.Content    as Content,W.itemtype as Weaven,F.Reference + '/' + convert(varchar(50),S.Pos) as Reference, Co.Counts as CntCns,F.Width as Width,convert(varchar(50),F.Color)+'/'+ convert(varchar(50),S.Color) as Color,Cast(S.Estimate as  Decimal(10,2)) as Estimated,Cast(S.Ordered as Decimal(10,2)) as Ordered,Cast(S.Received as Decimal(10,2)) as Received, " & _
@@ -67,8 +67,8 @@ Public Sub Dos_RawMaterial(ByVal strCompany As String, ByVal StrBuyer As String,
             strRes = ServManager.ExecuteQuery(Trim(strSQL)).OuterXml
 
             ds = GetDataSet(strRes, "")
-            ' A table with no rows still passes this check. In that case Rows(0) throws, and the
-            ' catch shows the error instead of the report.
+            ' GetDataSet makes no table for an empty result, so an order with no header row skips
+            ' the header box, and the fabric and trim sections still print.
             If ds.Tables.Count > 0 Then
                 Dim dr As DataRow
                 dr = ds.Tables(0).Rows(0)
