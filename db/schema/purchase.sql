@@ -1,4 +1,4 @@
--- Purchase, inventory, supplier PI and logistics (issue 12): the trim and other purchase orders,
+-- Purchase, inventory, supplier PI and logistics: the trim and other purchase orders,
 -- their receipts, QC and issues, the LC requests, as the screens save and read them.
 
 -- A purchase order of any kind (PoType O other, G general trim, T trim; PurType R/A).
