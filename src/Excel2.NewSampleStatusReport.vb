@@ -237,9 +237,9 @@ Partial Public Class Excel2
                     ' A picture is attempted only when the Image flag equals 1 and the byte array
                     ' holds more than one byte.
                     If DS.Tables(0).Rows(rowPO).Item("Image") = 1 Then
-                        Dim gfg As Byte() = DS.Tables(0).Rows(rowPO).Item("SamplePict")
-                        If gfg.Length > 1 Then
-                            Using stmThumb As New MemoryStream(gfg)
+                        Dim ImageData As Byte() = DS.Tables(0).Rows(rowPO).Item("SamplePict")
+                        If ImageData.Length > 1 Then
+                            Using stmThumb As New MemoryStream(ImageData)
                             Try
                                 Using bmpThumb As System.Drawing.Image = Bitmap.FromStream(stmThumb)
                                 ' Every picture goes through the same file. It is removed first so
