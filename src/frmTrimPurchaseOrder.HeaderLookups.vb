@@ -4,11 +4,6 @@ Imports Microsoft.Office.Interop
 
 Partial Public Class frmTrimPurchaseOrder
     Inherits System.Windows.Forms.Form
-    ''' <summary>
-    ''' These values serve as slot numbers in the column arrays of OrderIdHelp. COLSTOCK - 1 = 11
-    ''' gives twelve slots (0 to 11), one for each column that HelpQry selects.
-    ''' </summary>
-
     Private Sub txtBuyer_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBuyer.GotFocus
         ' The focus tint is reset to white in the matching LostFocus handler.
         txtBuyer.BackColor = System.Drawing.ColorTranslator.FromOle(RGB(247, 254, 214))

@@ -3,6 +3,10 @@ Imports System.Data.SqlClient
 Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class frmTrimPurchaseOrder
     Inherits System.Windows.Forms.Form
+    ''' <summary>
+    ''' These values serve as slot numbers in the column arrays of OrderIdHelp. COLSTOCK - 1 = 11
+    ''' gives twelve slots (0 to 11), one for each column that HelpQry selects.
+    ''' </summary>
     Private Const COLITSTYLE As Integer = 11
     Private Const COLSTOCK As Integer = 12
     Private Const COLESTQTY As Integer = 13
