@@ -7,7 +7,7 @@ Partial Public Class FrmUnitConversion
     Private Const ColMesUnit As Integer = 14
 
     Public Sub Repeat_InsertItemsWithNoOption(ByVal RDt As DataTable)
-        Dim provides1 As Double
+        Dim dblEstQty As Double
         Dim ntty As Double
 
         If RDt.Rows.Count = 0 Then
@@ -49,20 +49,20 @@ Partial Public Class FrmUnitConversion
 
             ntty = Val(ntty) + (ntty * Val(RDt.Rows(0).Item("Allow"))) / 100
             If Val(RDt.Rows(0).Item("Divide")) > 0 Then
-                provides1 = Math.Round(ntty / Val(RDt.Rows(0).Item("Divide")), 0)
-                If provides1 < Math.Round(ntty / Val(RDt.Rows(0).Item("Divide")), 2) Then provides1 += 1
+                dblEstQty = Math.Round(ntty / Val(RDt.Rows(0).Item("Divide")), 0)
+                If dblEstQty < Math.Round(ntty / Val(RDt.Rows(0).Item("Divide")), 2) Then dblEstQty += 1
                 .Col = ColDivide
                 .Text = Val(RDt.Rows(0).Item("Divide"))
             Else
                 If Math.Round(ntty, 0) < Val(ntty) Then ntty = Math.Round(ntty, 0) + 1 Else ntty = Math.Round(ntty)
-                provides1 = Val(ntty)
+                dblEstQty = Val(ntty)
                 .Col = ColDivide
                 .Text = RDt.Rows(0).Item("Divide") 'Divide
             End If
 
 
             .Col = ColEstQty
-            .Text = Val(provides1) 'EstQty
+            .Text = Val(dblEstQty) 'EstQty
 
             .Col = COlSOurce
             .Text = RDt.Rows(0).Item("Source")
