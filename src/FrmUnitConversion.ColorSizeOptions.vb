@@ -403,7 +403,7 @@ Partial Public Class FrmUnitConversion
                             dblEstQty = Math.Round(dblQty)
                         End If
                     End If
-                    .Col = ColEstQty : .Text = CStr(dblEstQty)
+                    .Col = ColEstQty : .Text = dblEstQty
 
                 Case 16
             End Select
