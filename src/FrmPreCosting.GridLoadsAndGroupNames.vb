@@ -354,7 +354,7 @@ Partial Public Class FrmPreCosting
             End If
             ' The Tag holds the current image id sent to the service, and it is replaced by the id
             ' the service returns when that id is above 0. A return of 0 means no success message is shown.
-            Dim NewImageId As Integer = Val(SaveImage(Val(pbxPhoto.Tag), PicOface))
+            Dim NewImageId As Integer = SaveImage(Val(pbxPhoto.Tag), PicOface)
             If NewImageId > 0 Then pbxPhoto.Tag = NewImageId : MsgBox("Image SucessFully Updated", MsgBoxStyle.Information, Text)
         Catch ex As Exception
             ' On any failure the photo is cleared, so the user must pick the image again before
