@@ -1,8 +1,0 @@
-Partial Public Class frmTrimPurchaseOrder
-    Inherits System.Windows.Forms.Form
-
-#Region " Windows Form Designer generated code "
-
-#End Region
-
-End Class
