@@ -33,7 +33,7 @@ Partial Public Class frmTrimGenPurchase
     Private Sub txtUnit_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtUnit.KeyDown
         ' F2 or Enter opens the factory lookup here, but only while delivery to
         ' factory is selected.
-        If ((e.KeyCode = 113) Or (e.KeyCode = Keys.Enter)) And RBDelFactory.Checked Then
+        If ((e.KeyCode = Keys.F2) Or (e.KeyCode = Keys.Enter)) And RBDelFactory.Checked Then
             DelivertoFactoryHelp()
         End If
     End Sub
