@@ -196,7 +196,7 @@ Partial Public Class frmTrimReceipt
             dblAQty = Val(grdOrder.Text)
             For lngBRow = 1 To grdDetails.MaxRows
                 grdDetails.Row = lngBRow
-                grdDetails.Col = 1
+                grdDetails.Col = COLSEL
                 If ((grdDetails.Text = "Locked") Or (grdDetails.Text = "Close") Or (grdDetails.Text = "NA")) Then Continue For
                 grdDetails.Col = COLTRIMID
                 If Val(grdDetails.Text) = Val(lngTrimId) Then
