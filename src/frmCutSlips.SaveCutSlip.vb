@@ -129,7 +129,7 @@ EndFn:
                     .Row = Cnt
                     .Col = 2
                     Colour = Trim(.Text)
-                    .Col = 1
+                    .Col = ColSel
                     If Val(.Text) <> 1 Then Colour = ""
                     .Col = .MaxCols - 1
                     If Len(Colour) <> 0 Then Flag = True
