@@ -294,7 +294,7 @@ Partial Public Class frmShedTA
             For i = 1 To .MaxRows
                 TempDR = TempDT.NewRow
                 .Row = i
-                .Col = 2
+                .Col = ColTaskName
                 TempDR("Dependid") = Val(.CellTag)
                 .Col = 4
                 TempDR("LeadDays") = Val(.Text)
