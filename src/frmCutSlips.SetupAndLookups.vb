@@ -12,7 +12,6 @@ Partial Public Class frmCutSlips
         txtStyle.Text = "" : txtStyle.Tag = ""
         txtCutSlipNo.Text = "" : txtCutSlipNo.Tag = ""
         txtCutSlipDt.Text = Today
-        ' The parts are not zero-padded, so 9:05:07 is written as 9:5:7.
         txtSampTime.Text = Format(Now, "HH:mm:ss")
         txtWarp.Text = ""
         txtFabType.Text = ""

@@ -26,7 +26,6 @@ Partial Public Class frmDispatch
         txtDispatchNo.Text = ""
         txtDispatchNo.Tag = ""
         txtDispatchDt.Text = Today
-        ' The parts are not zero-padded, so 9:05:03 is written as 9:5:3.
         txtSampTime.Text = Format(Now, "HH:mm:ss")
         txtWarp.Text = ""
         txtDispatchTo.Text = ""

@@ -135,7 +135,7 @@ Partial Public Class frmTrimReceipt
         Try
 
             ' The general option uses the "TrimGen" report set, and the other option uses
-            ' "TrimReg". Report1 and Report2 map to different routines in each set.
+            ' "TrimReg". DOS and Crystal map to different routines in each set.
             If OptGeneral.Checked = True Then
 
 
