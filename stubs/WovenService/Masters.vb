@@ -1,4 +1,4 @@
-' Server stand-in operations of the Admin and Master screens (issue 9): the saves write the rows
+' Server stand-in operations of the Admin and Master screens: the saves write the rows
 ' of the DataSet the screen sends (its GetXml(), an XmlNode) into their tables, the deletes remove
 ' them, the retrieves and the prints read them back as the screens parse them. A save or a delete
 ' answers "" when it is done and the database's message when it is not.

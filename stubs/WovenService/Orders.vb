@@ -1,4 +1,4 @@
-' Server stand-in operations of the merchandising and order screens (issue 11): the buyer order
+' Server stand-in operations of the merchandising and order screens: the buyer order
 ' (frmBuyerOrder) saved, read back and deleted in tblOrderHdr, tblOrderDtl, tblOrderCountryDtl,
 ' tblInstDtl and tblOrderProcMst; the assortment of an order line (frmAssortment); the fabric
 ' specification (frmFabSpec).

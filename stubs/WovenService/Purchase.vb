@@ -1,5 +1,5 @@
-' Server stand-in operations of the purchase, inventory, supplier PI and logistics screens
-' (issue 12): the saves write the rows of the DataSet the screen sends (its GetXml) into the tables
+' Server stand-in operations of the purchase, inventory, supplier PI and logistics screens:
+' the saves write the rows of the DataSet the screen sends (its GetXml) into the tables
 ' of db/schema/purchase.sql, the retrieves and prints read them back in the shape the screens
 ' parse.
 Imports System.Text.RegularExpressions
