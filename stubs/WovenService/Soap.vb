@@ -106,7 +106,7 @@ Public Module Soap
         Dim request = CType(doc.SelectSingleNode("/soap:Envelope/soap:Body/*", ns), XmlElement)
         Dim output As New MemoryStream
         Dim w = Envelope(output)
-        Dim status = 200
+        Dim status = HttpStatusCode.OK
         Try
             Dim op = request.LocalName
             Dim method = GetType(Operations).GetMethod(op, BindingFlags.Public Or BindingFlags.Static)
@@ -129,7 +129,7 @@ Public Module Soap
             Next
             w.WriteEndElement()
         Catch ex As Exception
-            status = 500
+            status = HttpStatusCode.InternalServerError
             ' The fault goes in an envelope of its own, as the reply's writer may have failed part way (on a
             ' character that XML cannot hold, which the message then quotes and leaves out here).
             output = New MemoryStream
@@ -178,10 +178,6 @@ Public Module Soap
             ds.WriteXml(w, XmlWriteMode.DiffGram)
         ElseIf TypeOf result Is Rows Then
             CType(result, Rows).Write(w)
-        ElseIf TypeOf result Is String() Then
-            For Each item As String In CType(result, String())
-                w.WriteElementString("string", item)
-            Next
         Else
             Dim type = "string"
             If TypeOf result Is Date Then type = "dateTime"
