@@ -316,13 +316,13 @@ Namespace AxFPSpread
         End Sub
 
         Private Function DecPlaces(ByVal c As Integer, ByVal r As Integer) As Integer
-            Return CInt(CellValue(c, r, If(CellValue(c, r, "CellType", 1) = FPSpread.CellTypeConstants.CellTypeFloat, "TypeFloatDecimalPlaces", "TypeNumberDecPlaces"), 2))
+            Return CInt(CellValue(c, r, If(CellValue(c, r, "CellType", FPSpread.CellTypeConstants.CellTypeEdit) = FPSpread.CellTypeConstants.CellTypeFloat, "TypeFloatDecimalPlaces", "TypeNumberDecPlaces"), 2))
         End Function
 
         ' The text a cell shows: number cells show their decimals.
         Private Function CellText(ByVal c As Integer, ByVal r As Integer) As String
             Dim t = CStr(CellValue(c, r, "Text", ""))
-            Dim ct As Integer = CellValue(c, r, "CellType", 1)
+            Dim ct As Integer = CellValue(c, r, "CellType", FPSpread.CellTypeConstants.CellTypeEdit)
             If (ct = FPSpread.CellTypeConstants.CellTypeNumber OrElse ct = FPSpread.CellTypeConstants.CellTypeFloat) AndAlso t <> "" AndAlso IsNumeric(t) Then
                 Return CDbl(t).ToString("F" & DecPlaces(c, r))
             End If
@@ -372,7 +372,7 @@ Namespace AxFPSpread
 
         Public Property TypeHAlign As FPSpread.TypeHAlignConstants
             Get
-                Return GetP("TypeHAlign", 0)
+                Return GetP("TypeHAlign", FPSpread.TypeHAlignConstants.TypeHAlignLeft)
             End Get
             Set(ByVal value As FPSpread.TypeHAlignConstants)
                 SetP("TypeHAlign", CInt(value))
@@ -381,7 +381,7 @@ Namespace AxFPSpread
 
         Public Property TypeVAlign As FPSpread.TypeVAlignConstants
             Get
-                Return GetP("TypeVAlign", 2)
+                Return GetP("TypeVAlign", FPSpread.TypeVAlignConstants.TypeVAlignCenter)
             End Get
             Set(ByVal value As FPSpread.TypeVAlignConstants)
                 SetP("TypeVAlign", CInt(value))
@@ -602,7 +602,7 @@ Namespace AxFPSpread
 
         Public Property TypeButtonAlign As FPSpread.TypeButtonAlignConstants
             Get
-                Return GetP("TypeButtonAlign", 0)
+                Return GetP("TypeButtonAlign", FPSpread.TypeButtonAlignConstants.TypeButtonAlignBottom)
             End Get
             Set(ByVal value As FPSpread.TypeButtonAlignConstants)
                 SetP("TypeButtonAlign", CInt(value))
@@ -629,7 +629,7 @@ Namespace AxFPSpread
 
         Public Property TypeCheckTextAlign As FPSpread.TypeCheckTextAlignConstants
             Get
-                Return GetP("TypeCheckTextAlign", 1)
+                Return GetP("TypeCheckTextAlign", FPSpread.TypeCheckTextAlignConstants.TypeCheckTextAlignRight)
             End Get
             Set(ByVal value As FPSpread.TypeCheckTextAlignConstants)
                 SetP("TypeCheckTextAlign", CInt(value))
@@ -674,7 +674,7 @@ Namespace AxFPSpread
 
         Public Property TypeDateFormat As FPSpread.TypeDateFormatConstants
             Get
-                Return GetP("TypeDateFormat", 1)
+                Return GetP("TypeDateFormat", FPSpread.TypeDateFormatConstants.TypeDateFormatDDMMYY)
             End Get
             Set(ByVal value As FPSpread.TypeDateFormatConstants)
                 SetP("TypeDateFormat", CInt(value))
@@ -1034,13 +1034,13 @@ Namespace AxFPSpread
         End Sub
 
         Private Sub DrawCell(ByVal g As Graphics, ByVal c As Integer, ByVal r As Integer, ByVal rc As Rectangle, ByVal header As Boolean)
-            Dim ct As Integer = If(header, FPSpread.CellTypeConstants.CellTypeStaticText, CellValue(c, r, "CellType", 1))
+            Dim ct As Integer = If(header, FPSpread.CellTypeConstants.CellTypeStaticText, CellValue(c, r, "CellType", FPSpread.CellTypeConstants.CellTypeEdit))
             Dim fore As Color = CellValue(c, r, "ForeColor", Color.Black)
             Dim inner = Rectangle.Inflate(rc, -2, -1)
             Dim flags = TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPrefix Or TextFormatFlags.EndEllipsis
             If CBool(CellValue(c, r, "TypeTextWordWrap", False)) OrElse CBool(CellValue(c, r, "TypeEditMultiLine", False)) Then flags = flags Or TextFormatFlags.WordBreak
-            Dim align As Integer = CellValue(c, r, "TypeHAlign", If(ct = FPSpread.CellTypeConstants.CellTypeNumber OrElse ct = FPSpread.CellTypeConstants.CellTypeFloat OrElse ct = FPSpread.CellTypeConstants.CellTypeInteger, 1, If(header, 2, 0)))
-            flags = flags Or If(align = 1, TextFormatFlags.Right, If(align = 2, TextFormatFlags.HorizontalCenter, TextFormatFlags.Left))
+            Dim align As FPSpread.TypeHAlignConstants = CellValue(c, r, "TypeHAlign", If(ct = FPSpread.CellTypeConstants.CellTypeNumber OrElse ct = FPSpread.CellTypeConstants.CellTypeFloat OrElse ct = FPSpread.CellTypeConstants.CellTypeInteger, FPSpread.TypeHAlignConstants.TypeHAlignRight, If(header, FPSpread.TypeHAlignConstants.TypeHAlignCenter, FPSpread.TypeHAlignConstants.TypeHAlignLeft)))
+            flags = flags Or If(align = FPSpread.TypeHAlignConstants.TypeHAlignRight, TextFormatFlags.Right, If(align = FPSpread.TypeHAlignConstants.TypeHAlignCenter, TextFormatFlags.HorizontalCenter, TextFormatFlags.Left))
             Select Case ct
                 Case FPSpread.CellTypeConstants.CellTypeButton
                     Using br As New SolidBrush(CellValue(c, r, "TypeButtonColor", SystemColors.Control))
@@ -1107,14 +1107,14 @@ Namespace AxFPSpread
         End Function
 
         Private Function IsNumberCell(ByVal c As Integer, ByVal r As Integer) As Boolean
-            Dim ct As Integer = CellValue(c, r, "CellType", 1)
+            Dim ct As Integer = CellValue(c, r, "CellType", FPSpread.CellTypeConstants.CellTypeEdit)
             Return ct = FPSpread.CellTypeConstants.CellTypeNumber OrElse ct = FPSpread.CellTypeConstants.CellTypeFloat OrElse ct = FPSpread.CellTypeConstants.CellTypeInteger
         End Function
 
         ' Opens the active cell for typing, starting from the given text (Nothing keeps the cell's text).
         Private Sub BeginEdit(ByVal start As String)
             If mEditing IsNot Nothing OrElse Not Editable(mActiveCol, mActiveRow) Then Return
-            Dim ct As Integer = CellValue(mActiveCol, mActiveRow, "CellType", 1)
+            Dim ct As Integer = CellValue(mActiveCol, mActiveRow, "CellType", FPSpread.CellTypeConstants.CellTypeEdit)
             Select Case ct
                 Case FPSpread.CellTypeConstants.CellTypeStaticText, FPSpread.CellTypeConstants.CellTypeButton, FPSpread.CellTypeConstants.CellTypeCheckBox, FPSpread.CellTypeConstants.CellTypePicture
                     Return
@@ -1345,7 +1345,7 @@ Namespace AxFPSpread
 #Region "Mouse"
         ' A click on a button or check box cell: the check box turns over; both raise ButtonClicked.
         Private Function ClickCell(ByVal c As Integer, ByVal r As Integer) As Boolean
-            Dim ct As Integer = CellValue(c, r, "CellType", 1)
+            Dim ct As Integer = CellValue(c, r, "CellType", FPSpread.CellTypeConstants.CellTypeEdit)
             If ct <> FPSpread.CellTypeConstants.CellTypeButton AndAlso ct <> FPSpread.CellTypeConstants.CellTypeCheckBox Then Return False
             If Not Editable(c, r) Then Return True
             If ct = FPSpread.CellTypeConstants.CellTypeCheckBox Then
@@ -1371,7 +1371,7 @@ Namespace AxFPSpread
             End If
             RaiseEvent ClickEvent(Me, New _DSpreadEvents_ClickEvent(c, r))
             If e.Button <> MouseButtons.Left OrElse r < 1 OrElse c < 1 OrElse ClickCell(c, r) Then Return
-            If CInt(CellValue(c, r, "CellType", 1)) = FPSpread.CellTypeConstants.CellTypeComboBox Then
+            If CInt(CellValue(c, r, "CellType", FPSpread.CellTypeConstants.CellTypeEdit)) = FPSpread.CellTypeConstants.CellTypeComboBox Then
                 BeginEdit(Nothing)
                 If mEditing Is mCombo Then mCombo.DroppedDown = True
             End If
