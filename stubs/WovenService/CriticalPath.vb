@@ -224,23 +224,22 @@ Partial Public Class Operations
     ''' </summary>
     Public Shared Function GetTA(ByVal c As SoapCall) As Object
         Dim taskCond = c.Text("TrackIdCond"), userCond = c.Text("TrackCond"), cond = c.Text("StrCond")
-        Dim ds = Db.Query("select TD.TrackID as TrackId, M.TrackName from tblTrackAssign TD join tblTrackMst M on M.TrackId = TD.TrackID where 1=1 " &
-                          taskCond & " " & c.Text("StrTempType") & " group by TD.TrackID, M.TrackName order by min(TD.Slno), TD.TrackID;" &
-                          "select T.Ipono, T.TANo as TaNo, T.Style, ifnull(B.Buyer, '') as Buyer, strftime('%d/%m/%Y', min(O.ShipDt)) as ShipDDt, " &
-                          "cast(julianday(min(O.ShipDt)) - julianday(date('now','localtime')) as integer) as ToGo, T.Qty as OrderQty" & TrackFrom & cond & " " & userCond & " " & taskCond &
-                          " group by T.TANo order by T.Ipono;" &
-                          "select T.Ipono as IPONO, TD.TrackID as Trackid, T.TANo as TaNo, TU.Status, TU.UserID as UserId, ifnull(U.UserName, '') as UserName, ifnull(TU.Remarks, '') as Remarks, " &
-                          "strftime('%d/%m/%Y', TD.PlannedDt) as PlanDt, case when TU.Status = 'Y' then strftime('%d/%m/%Y', TU.ActualDt) else '' end as ActualDt, " &
-                          "cast(julianday(case when TU.Status = 'Y' then TU.ActualDt else date('now','localtime') end) - julianday(TD.PlannedDt) as integer) as Devation" &
-                          TrackFrom & cond & " " & userCond & " " & taskCond & " group by T.TANo, TD.TrackID, TU.UserID order by T.Ipono, TD.TaSlno;" &
-                          "select L.IPONO, L.Style, L.OrderNo, strftime('%d/%m/%Y', L.OrderDt) as OrderDt, ifnull(S.Season, '') as Season, ifnull(GM.Garment, '') as Garment, L.Qty, " &
-                          "strftime('%d/%m/%Y', L.ShipDt) as ShipDt, cast(julianday(L.ShipDt) - julianday(date('now','localtime')) as integer) as ToGo, ifnull(L.ShipMode, '') as ShipMode, " &
-                          "ifnull(CO.Country, '') as Country, L.FabSpec, L.TrimSpec, L.WdQty as WDQty from tblOrderDtl L left join tblSeasonMst S on S.SeasonId = L.SeasonId " &
-                          "left join tblGarmentMst GM on GM.GarmentId = L.GarmentId left join tblCountryMst CO on CO.CountryId = L.CountryId " &
-                          "where L.IPONO in (select T.Ipono" & TrackFrom & cond & " " & userCond & " " & taskCond & ") order by L.IPONO, L.OrderId;" &
-                          "select W.TANo as TaNo, W.UserId, W.TrackId, strftime('%d/%m/%Y %H:%M', W.WIPDt) as WorkDt, W.WIP as WorkDesc from tblCPhistorydtl W " &
-                          "where W.TANo in (select T.TANo" & TrackFrom & cond & " " & userCond & " " & taskCond & ") order by W.WIPDt")
-        Return ds
+        Return Db.Query("select TD.TrackID as TrackId, M.TrackName from tblTrackAssign TD join tblTrackMst M on M.TrackId = TD.TrackID where 1=1 " &
+                        taskCond & " " & c.Text("StrTempType") & " group by TD.TrackID, M.TrackName order by min(TD.Slno), TD.TrackID;" &
+                        "select T.Ipono, T.TANo as TaNo, T.Style, ifnull(B.Buyer, '') as Buyer, strftime('%d/%m/%Y', min(O.ShipDt)) as ShipDDt, " &
+                        "cast(julianday(min(O.ShipDt)) - julianday(date('now','localtime')) as integer) as ToGo, T.Qty as OrderQty" & TrackFrom & cond & " " & userCond & " " & taskCond &
+                        " group by T.TANo order by T.Ipono;" &
+                        "select T.Ipono as IPONO, TD.TrackID as Trackid, T.TANo as TaNo, TU.Status, TU.UserID as UserId, ifnull(U.UserName, '') as UserName, ifnull(TU.Remarks, '') as Remarks, " &
+                        "strftime('%d/%m/%Y', TD.PlannedDt) as PlanDt, case when TU.Status = 'Y' then strftime('%d/%m/%Y', TU.ActualDt) else '' end as ActualDt, " &
+                        "cast(julianday(case when TU.Status = 'Y' then TU.ActualDt else date('now','localtime') end) - julianday(TD.PlannedDt) as integer) as Devation" &
+                        TrackFrom & cond & " " & userCond & " " & taskCond & " group by T.TANo, TD.TrackID, TU.UserID order by T.Ipono, TD.TaSlno;" &
+                        "select L.IPONO, L.Style, L.OrderNo, strftime('%d/%m/%Y', L.OrderDt) as OrderDt, ifnull(S.Season, '') as Season, ifnull(GM.Garment, '') as Garment, L.Qty, " &
+                        "strftime('%d/%m/%Y', L.ShipDt) as ShipDt, cast(julianday(L.ShipDt) - julianday(date('now','localtime')) as integer) as ToGo, ifnull(L.ShipMode, '') as ShipMode, " &
+                        "ifnull(CO.Country, '') as Country, L.FabSpec, L.TrimSpec, L.WdQty as WDQty from tblOrderDtl L left join tblSeasonMst S on S.SeasonId = L.SeasonId " &
+                        "left join tblGarmentMst GM on GM.GarmentId = L.GarmentId left join tblCountryMst CO on CO.CountryId = L.CountryId " &
+                        "where L.IPONO in (select T.Ipono" & TrackFrom & cond & " " & userCond & " " & taskCond & ") order by L.IPONO, L.OrderId;" &
+                        "select W.TANo as TaNo, W.UserId, W.TrackId, strftime('%d/%m/%Y %H:%M', W.WIPDt) as WorkDt, W.WIP as WorkDesc from tblCPhistorydtl W " &
+                        "where W.TANo in (select T.TANo" & TrackFrom & cond & " " & userCond & " " & taskCond & ") order by W.WIPDt")
     End Function
 
     ''' <summary>

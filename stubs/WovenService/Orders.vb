@@ -78,7 +78,7 @@ Partial Public Class Operations
     ''' </summary>
     Public Shared Function tBuyerOrderRetrieve(ByVal c As SoapCall) As Object
         Dim key As New Dictionary(Of String, Object) From {{"@IpoNo", Val(c.Text("IPONO"))}}
-        Dim ds = Db.Run(
+        Return Db.Run(
             "select h.*, ifnull(cm.Company,'') as Company, ifnull(b.Buyer,'') as Buyer, ifnull(u.UserName,'') as UserName," &
             " ifnull(ct.Content,'') as Composition, ifnull(d.Division,'') as Division, ifnull(s.Season,'') as Season," &
             " h.F_SeasonId as SeasonId, ifnull(g.Garment,'') as Garment, h.F_GarmentId as GarmentId, ifnull(b.LeadDays,0) as BufferDays," &
@@ -101,7 +101,6 @@ Partial Public Class Operations
             "select p.Ipono, p.ProdProcessId, ifnull(m.ProdName,'') as ProdName, p.StylishId, ifnull(st.StylishDesc,'') as StylishDesc, p.FromTorsatra, p.Slno" &
             " from tblOrderProcMst p left join tblProdProcessMst m on m.ProdProcessId = p.ProdProcessId left join tblStylishMst st on st.StylishId = p.StylishId" &
             " where p.Ipono = @IpoNo order by p.Slno; select 'tblOrderProcMst'", key)
-        Return ds
     End Function
 
     ''' <summary>
