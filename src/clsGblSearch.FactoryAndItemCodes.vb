@@ -4,11 +4,6 @@ Imports Microsoft.Office.Interop
 Imports System.Data.SqlClient
 Partial Public Class clsGblSearch
     ''' <summary>
-    ''' Ret is True only when the dialog left at least one row in HelpDT. Otherwise issueTo stays
-    ''' Nothing.
-    ''' </summary>
-
-    ''' <summary>
     ''' The list holds each distinct Issue_to value from tbl_Fabric_Issue_Hdr. Only the first row of
     ''' HelpDT is read back.
     ''' </summary>

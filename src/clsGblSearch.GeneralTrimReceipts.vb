@@ -168,9 +168,6 @@ Partial Public Class clsGblSearch
         End Try
     End Function
     ''' <summary>
-    ''' This is the result of FabPORecHelp, and Ret False means nothing was returned.
-    ''' </summary>
-    ''' <summary>
     ''' This looks up open fabric purchase orders, highest PONO first.
     ''' </summary>
     Function FabPORecHelp(ByVal DefText As String, ByVal StrCond As String) As FabPOType

@@ -21,10 +21,6 @@ Partial Public Class clsGblSearch
 
 
     ''' <summary>
-    ''' Shared by SalesCountryMasterHelp and SalesCountryHelp, so both fill the same fields from the
-    ''' chosen row.
-    ''' </summary>
-    ''' <summary>
     ''' Lists every sales country. "where 1 = 1" lets StrCond be appended as it is, so it must be
     ''' empty or start with " And". ORDER BY is added after it.
     ''' </summary>
@@ -282,10 +278,6 @@ Partial Public Class clsGblSearch
     End Function
 
 
-    ''' <summary>
-    ''' PurNo is kept as text and is the first visible column, captioned PoNo. PONO is the numeric
-    ''' order key.
-    ''' </summary>
     ''' <summary>
     ''' Lists fabric purchase orders. StrCond goes after the join conditions and before ORDER BY, so
     ''' it must be empty or begin with " and". With blnPoClose True, the default, only orders with
