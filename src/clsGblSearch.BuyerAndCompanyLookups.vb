@@ -149,8 +149,8 @@ Partial Public Class clsGblSearch
              " tblUserMst  UM join tblBuyerLog BL on UM.UserId = BL.UserId where 1=1 "
         If cbinausr <> "Y" Then HelpQry = HelpQry & cbinausr.ToString
 
-        ' cbinausr is appended as raw SQL right after the WHERE, so it must be a whole condition
-        ' starting with " and". ORDER BY must stay last.
+        ' Unless it is "Y", cbinausr is appended as raw SQL right after the WHERE, so it must be a
+        ' whole condition starting with " and". ORDER BY must stay last.
         HelpQry = HelpQry & " Order by Username Asc"
         Dim lsthelp As New frmHelpmulti
 
