@@ -846,8 +846,8 @@ Samesamp:
             ' Reads the CopyFolder value from the Mail/Path section of the VB registry settings,
             ' falling back to HtmlFilePath_For_Write when it is not set.
             FlName = GetSetting("Mail", "Path", "CopyFolder", HtmlFilePath_For_Write)
-            ' The file name is fixed, so each run targets the same SampleStatusReport.Xls in that
-            ' folder.
+            ' The file name is fixed, so each run first tries the same SampleStatusReport.Xls in
+            ' that folder.
             FlName = FlName & "\" & "SampleStatusReport" & ".Xls"
             XLWB.SaveAs(FlName)
         Catch ex As Exception
