@@ -15,10 +15,10 @@ Partial Public Class Form1
 #End Region
 
     ''' <summary>
-    ''' Each direct child of the document element becomes one row. Consecutive siblings with the
-    ''' same element name share one table named after them, and the first sibling of each run
-    ''' supplies the columns. For example, Root holding Header, Detail, Detail gives a Header table
-    ''' with 1 row and a Detail table with 2 rows.
+    ''' Each direct child of the document element becomes one row. Siblings with the same
+    ''' element name share one table named after them, and the first of them supplies the columns;
+    ''' a later one adds any column it lacks. For example, Root holding Header, Detail, Detail gives
+    ''' a Header table with 1 row and a Detail table with 2 rows.
     ''' </summary>
     Public Function cnvtToDs(ByVal xdoc As XmlDocument) As DataSet
 
