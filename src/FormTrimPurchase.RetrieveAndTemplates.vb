@@ -11,9 +11,7 @@ Partial Public Class FormTrimPurchase
 #End Region
 
 #Region "Constants For Grid"
-	''' <summary>
-	''' Grid columns are 1-based; columns 1 to 9 and 16 are addressed by literal numbers.
-	''' </summary>
+	' Grid columns are 1-based; columns 1 to 9 and 16 are addressed by literal numbers.
 
 
 #End Region
