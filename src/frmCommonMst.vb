@@ -442,9 +442,10 @@ Public Class frmCommonMst
         End Try
         ' HistorySave reads OpType, so it must run before OpType is cleared below.
         HistorySave()
-        ' For Trim Description the save result is not read as an error message. On New it is
-        ' parsed as the id of the record just created, and the supplier links are written against
-        ' that id. On Edit the id already in txt.Tag is used.
+        ' For Trim Description, on New the save result is parsed as the id of the record just
+        ' created, and the supplier links are written against that id; a result that gives no id
+        ' is shown as the error. On Edit the result is not read, and the id already in txt.Tag is
+        ' used.
         If Me.Tag = "Trim Description" Then
             If OpType = "New" Then
                 If Val(Result) = 0 Then
