@@ -912,7 +912,8 @@ Public Class frmCostingStatusApp
 
         If Len(txtstyle.Text) > 0 Then
             ' txtstyle.Tag holds the quoted, comma-separated list built by stylehelp, so it goes
-            ' straight into the IN list; a style typed without the lookup leaves it empty.
+            ' straight into the IN list. A style typed without the lookup leaves it empty, and
+            ' the typed name is quoted in its place.
             strCriteria = strCriteria & " and  Style in(" & IIf(Trim(txtstyle.Tag) = "", "'" & Replace(Trim(txtstyle.Text), "'", "''") & "'", Trim(txtstyle.Tag)) & ")"
         End If
 
