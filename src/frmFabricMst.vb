@@ -434,8 +434,8 @@ Public Class frmFabricMst
         dtRw("Rate") = Format(Val(txtRate.Text), "#.000")
         dtRw("OpStock") = Format(Val(txtOpStock.Text), "#0.00")
         dtRw("ItemCode") = Trim(txtITCode.Text)
-        ' These fields belong to the group box hidden at load. They are sent as fixed blanks and
-        ' zeros whatever their controls hold.
+        ' These fields belong to the group box hidden at load. Apart from Active, which follows
+        ' chkActive, they are sent as fixed blanks and zeros whatever their controls hold.
         dtRw("Width") = ""
         dtRw("CountID") = 0
         dtRw("WeavenID") = 0
