@@ -114,8 +114,8 @@ Public Class FrmFieldSelection
                 AddTable(TableName)
             End If
             For i = 0 To ChkLstCol.Items.Count - 1
-                ' Check states are written back by position, so the table needs at least as many
-                ' rows as the list has items.
+                ' Check states are written back by position, so a row is first added for each
+                ' list item the table lacks.
                 If i >= XmlDs.Tables(TableName).Rows.Count Then
                     XmlDs.Tables(TableName).Rows.Add(ChkLstCol.Items(i).ToString, True)
                 End If
