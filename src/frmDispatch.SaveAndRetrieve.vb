@@ -325,8 +325,8 @@ Partial Public Class frmDispatch
         End Try
     End Sub
     ''' <summary>
-    ''' Opens the dispatch search, narrowed by company when one is chosen. It copies the picked
-    ''' header into the form, then loads its rows.
+    ''' Opens the dispatch search, narrowed by company and buyer when they are chosen. It copies
+    ''' the picked header into the form, then loads its rows.
     ''' </summary>
     Public Sub Retrieve()
         Dim xmlDoc As New XmlDocument
