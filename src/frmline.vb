@@ -1435,10 +1435,10 @@ Public Class frmline
             .Col = 5
             strOwner = Trim(.Text)
 
-            .Col = 4
+            .Col = DCol.Target
             intdefaultTarget = Val(.Text)
 
-            .Col = 6
+            .Col = DCol.Active
             intActive = Val(.Text)
 
             If Val(txtCopytimes.Text) > .MaxRows Then
@@ -1469,9 +1469,9 @@ Public Class frmline
 
                 .Col = 5
                 .Text = strOwner
-                .Col = 4
+                .Col = DCol.Target
                 .Text = intdefaultTarget
-                .Col = 6
+                .Col = DCol.Active
                 .Text = intActive
             Next ilntUTimes
 
