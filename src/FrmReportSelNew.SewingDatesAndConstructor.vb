@@ -17,8 +17,8 @@ Partial Public Class FrmReportSelNew
         Dim I, J, K As Integer
         Dim tmpDay As Date
         J = 0
-        ' Inclusive of both ends; ts.Days drops any leftover hours, so only the date difference
-        ' counts.
+        ' Inclusive of both ends; both ends are taken without their time of day, so only the date
+        ' difference counts.
         For I = 0 To ts.Days
             If Not F.AddDays(I).DayOfWeek = DayOfWeek.Sunday Then
                 ' The month abbreviation follows the current culture.
