@@ -13,9 +13,8 @@ Partial Public Class FrmTrimSpec
                 Dim ll As Integer
                 If ChkInsert.Checked = True Then
                     ' Insert mode opens space for every dataset row with a positive OrdQty at the
-                    ' active row. MaxRows is
-                    ' enlarged first so the inserted block fits. Append mode instead grows MaxRows
-                    ' one written row at a time.
+                    ' active row. MaxRows is enlarged first so the inserted block fits. Append mode
+                    ' instead grows MaxRows one written row at a time.
                     Introw = .ActiveRow
                     Dim IntIns As Integer = 0
                     For r2 As Integer = 0 To ds.Tables(0).Rows.Count - 1
