@@ -109,7 +109,7 @@ Partial Public Class frmShedTA
                     dsUser = ExecuateQuery(HelpQry)
                     ' Column 6 is cleared first, so a task with no users is left with an empty
                     ' cell.
-                    grdUser.Col = 6
+                    grdUser.Col = ColUserName
                     grdUser.Text = ""
                     grdUser.CellTag = ""
                     If dsUser.Tables.Count = 0 Then Continue For
