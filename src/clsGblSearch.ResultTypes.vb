@@ -1079,6 +1079,8 @@ Partial Public Class clsGblSearch
     ''' <summary>
     ''' CreatedDate and ModifiedDate are Strings, so ordering or comparing them compares text, not
     ''' dates. CreatedBy and ModifiedBy are Long ids.
+    ''' Shared by SalesCountryMasterHelp and SalesCountryHelp, so both fill the same fields from the
+    ''' chosen row.
     ''' </summary>
     Public Structure structSalesCountries
         Dim Ret As Boolean

@@ -181,6 +181,10 @@ Partial Public Class clsGblSearch
         Dim Width As String
     End Structure
 
+    ''' <summary>
+    ''' Ret is True only when the dialog left at least one row in HelpDT. Otherwise issueTo stays
+    ''' Nothing.
+    ''' </summary>
     Structure FabricIssueType
         Dim Gdn_no As Long
         Dim Gdn_date As String
@@ -984,6 +988,11 @@ Partial Public Class clsGblSearch
         Dim Ret As Boolean
     End Structure
 
+    ''' <summary>
+    ''' This is the result of FabPORecHelp, and Ret False means nothing was returned.
+    ''' PurNo is kept as text and is the first visible column, captioned PoNo. PONO is the numeric
+    ''' order key.
+    ''' </summary>
     Structure FabPOType
         Dim Ret As Boolean
         Dim PurNo As String
