@@ -19,10 +19,8 @@ Partial Public Class frmTrimPurchaseOrder
         TAXAMOUNT2 = 7
     End Enum
 
-    ''' <summary>
-    ''' Spread columns are 1-based. Columns 1 to 9 and 16 are addressed by number, and col 16 is the
-    ''' quantity being ordered.
-    ''' </summary>
+    ' Spread columns are 1-based. Columns 1 to 9 and 16 are addressed by number, and col 16 is the
+    ' quantity being ordered.
 
 
 #End Region
