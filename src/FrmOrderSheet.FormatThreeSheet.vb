@@ -186,7 +186,7 @@ Partial Public Class FrmOrderSheet
                                 Else
                                     Found3 = DsForPrint.Tables(3).Select(" OrderId = '" & DsForPrint.Tables(1).Rows(i).Item("OrderId") & "' and Color = '" & Found(j).Item("Color").ToString.Replace("'", "''") & "' and ASize = '" & DsForPrint.Tables(0).Rows(k).Item("ASize") & "'")
                                 End If
-                                ' A size missing for this order and color gets a blank cell and
+                                ' A size missing for this order and color gets four blank cells and
                                 ' adds nothing to any total.
                                 If Found3.Length > 0 Then
                                     ObjStrBuil.Append("<td align = right>" & mStrFontSize & Found3(0).Item("OrderQty") & "</td>")
