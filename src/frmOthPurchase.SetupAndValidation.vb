@@ -155,8 +155,7 @@ Partial Public Class frmOthPurchase
         Ena_Head(False)
         txtVendor.Enabled = True
         txtPoNo.Enabled = True
-        ' Ena_Det also sets txtVendor, so whichever of these calls runs last decides whether the
-        ' vendor box is enabled.
+        ' Ena_Det also sets txtVendor, so the vendor box is enabled again after it.
         Ena_Det(False)
         txtVendor.Enabled = True
         ' Button 8 starts hidden, so no shortcut reaches it until it is shown again.
