@@ -478,7 +478,7 @@ Public Class frmOthReceipt
         End Select
     End Sub
     ''' <summary>
-    ''' The printer choice prints the text slip and the Crystal choice shows the report. Errors are
+    ''' The DOS choice prints the text slip and the Crystal choice shows the report. Errors are
     ''' shown rather than thrown.
     ''' </summary>
     Private Function Print()
