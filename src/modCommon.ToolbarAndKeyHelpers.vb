@@ -271,10 +271,10 @@ f_ValidKey_Err:
         ' trimmed.
         If xdoc.DocumentElement.HasChildNodes Then
             For Each xnode In xdoc.DocumentElement.ChildNodes
-                ' Each run of consecutive same-named children of the root becomes one table, whose
-                ' columns come from the first element of that run. A later element with a child
-                ' not in the first one adds its column. A name that returns after a different
-                ' one adds rows to the table already opened with that name.
+                ' The children of the root that share a name become one table, whose columns
+                ' come from the first of them. A later element with a child not in the first one
+                ' adds its column. A name that returns after a different one adds rows to the
+                ' table already opened with that name.
                 If strTblName <> xnode.Name AndAlso Not dstXml.Tables.Contains(xnode.Name) Then
                     strTblName = xnode.Name
                     dtbl = New DataTable(strTblName)
