@@ -6,10 +6,6 @@ Partial Public Class SamFabricReceipt
 
 #Region "Variables and Constants"
 
-    'Grid column constant
-
-
-
 #End Region
 
 #Region "Form Specific function"
