@@ -6,6 +6,7 @@ Imports Microsoft.Reporting.WinForms
 Partial Public Class SamFabricReceipt
     Inherits System.Windows.Forms.Form
 
+    'Grid column constant
     Const ColSeason As Integer = 10
     Const ColFabType As Integer = 12
     Const ColGSM As Integer = 15
