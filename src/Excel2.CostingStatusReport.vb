@@ -795,9 +795,8 @@ Partial Public Class Excel2
             System.Diagnostics.Process.Start(strFileSave)
             System.Windows.Forms.Application.DoEvents()
 
+            Xl.Quit()
             Xl = Nothing
-
-            KillAllExcelApps()
 
             ' Collecting, waiting for finalizers, and collecting again lets the runtime release
             ' the COM wrappers still held for Excel objects.

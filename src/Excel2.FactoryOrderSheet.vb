@@ -1039,8 +1039,8 @@ Partial Public Class Excel2
             Xl.Workbooks.Close()
             System.Diagnostics.Process.Start(strDestinationPath)
             System.Windows.Forms.Application.DoEvents()
+            Xl.Quit()
             Xl = Nothing
-            KillAllExcelApps()
             System.GC.Collect()
             System.GC.WaitForPendingFinalizers()
             System.GC.Collect()

@@ -398,8 +398,8 @@ AAA:
             System.Diagnostics.Process.Start(mySaveFolderLocation)
 
             System.Windows.Forms.Application.DoEvents()
+            Xl.Quit()
             Xl = Nothing
-            KillAllExcelApps()
             ' Collecting, waiting for finalizers, then collecting again lets the released COM
             ' wrappers finalize so their references to Excel are dropped.
             GC.Collect()

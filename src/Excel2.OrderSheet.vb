@@ -1054,8 +1054,8 @@ Partial Public Class Excel2
             Xl.Workbooks.Close()
             Process.Start(s)
             Application.DoEvents()
+            Xl.Quit()
             Xl = Nothing
-            KillAllExcelApps()
             ' The first collect finds unreferenced COM wrappers and queues their finalizers, the
             ' wait runs those finalizers, and the second collect reclaims what they released. This
             ' is the usual sequence for letting go of Interop references.

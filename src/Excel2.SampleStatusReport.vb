@@ -1003,8 +1003,8 @@ Skip:
             System.Diagnostics.Process.Start(xmlpath)
             Application.DoEvents()
 
+            Xl.Quit()
             Xl = Nothing
-            KillAllExcelApps()
             ' Collect, wait for finalizers, then collect again, so the runtime wrappers around the
             ' Excel COM objects are finalized and released.
             GC.Collect()
