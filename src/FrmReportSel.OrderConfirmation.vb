@@ -159,6 +159,8 @@ Partial Public Class FrmReportSel
             ' Any failure, whether in the service call, parsing, a missing column or a date
             ' conversion, only shows this message, and no report window opens.
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Order Confirmation Report")
+        Finally
+            If objStream IsNot Nothing Then objStream.Close()
         End Try
 
     End Sub

@@ -115,6 +115,16 @@ Public Class ReportTests
         screen.Close()
     End Sub
 
+    ' Order Confirmation (FrmReportSel) with no order: nothing is printed, and the report page is
+    ' left free for the next report to write.
+    <Fact>
+    Public Sub AnOrderConfirmationWithNoOrderLeavesTheReportPageFree()
+        Using screen As New Target.FrmReportSel With {.Tag = "OT"}
+            screen.GetType().GetMethod("OrderConfirmPrint", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(screen, {0L})
+        End Using
+        IO.File.WriteAllText(Application.CommonAppDataPath & "\Report.html", "<Html><Body>Order Review</Body></Html>")
+    End Sub
+
     ' Order Transfer (FrmReportSel, Tag OT): the IPO and its lines move to the new company and
     ' buyer once the user confirms and gives a reason, which the deletion log keeps.
     <Fact>
