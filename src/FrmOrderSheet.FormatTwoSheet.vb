@@ -210,8 +210,6 @@ Partial Public Class FrmOrderSheet
             ColorVal = ColorVal & "<TD ALIGN = CENTER colspan = 3><b>" & sIn & "Delivery Dates</TD>"
             ColorVal = ColorVal & "<TD ALIGN = CENTER ><b>" & sIn & "Remarks</TD></TR>"
             iUsz = 0
-            ' Value here uses etstr as the last order in the main grid left it. It is 0 if
-            ' Tables(4) had no rows.
             For j = 0 To DS.Tables(10).Rows.Count - 1
 
                 RowSpan = ""
@@ -268,8 +266,13 @@ Partial Public Class FrmOrderSheet
                 ColorVal = ColorVal & "<td align = right>" & sIn & "" & Format(iUsz / 12, "#0.00") & "</td>"
                 SizeGrantTot(UBound(SizeGrantTot) - 1) = SizeGrantTot(UBound(SizeGrantTot) - 1) + Val(Format(iUsz / 12, "#0.00"))
 
-                ColorVal = ColorVal & "<td align = right>" & sIn & "" & Format(Math.Round((iUsz * etstr)), "#0.00") & "</td>"
-                SizeGrantTot(UBound(SizeGrantTot)) = SizeGrantTot(UBound(SizeGrantTot)) + Val(Format(Math.Round((iUsz * etstr)), "#0.00"))
+                ' The value prices each order's pieces of the colour at their own rate in Tables(2), as the grid does.
+                etstr = 0
+                For Each RateDr As DataRow In DS.Tables(2).Select(" Color = '" & DS.Tables(10).Rows(j).Item("Color").ToString.Replace("'", "''") & "'")
+                    etstr = etstr + Val(RateDr.Item("WoQty")) * Val(RateDr.Item("Rate"))
+                Next
+                ColorVal = ColorVal & "<td align = right>" & sIn & "" & Format(Math.Round(etstr), "#0.00") & "</td>"
+                SizeGrantTot(UBound(SizeGrantTot)) = SizeGrantTot(UBound(SizeGrantTot)) + Val(Format(Math.Round(etstr), "#0.00"))
 
                 iUsz = 0
                 ' These four blanks sit under the three Delivery Dates columns and Remarks.
@@ -335,10 +338,13 @@ Partial Public Class FrmOrderSheet
                 For j = 0 To DS.Tables(12).Rows.Count - 1
 
                     RowSpan = ""
+                    etstr = 0
                     ' Order numbers are gathered per country and colour pair and joined with the
                     ' same shortening rule as the colour summary.
                     RateRow = DS.Tables(13).Select(" Country = '" & DS.Tables(12).Rows(j).Item("Country").ToString.Replace("'", "''") & "' and Color = '" & DS.Tables(12).Rows(j).Item("Color").ToString.Replace("'", "''") & "'")
                     If RateRow.Length > 0 Then
+                        ' The row's pieces are valued at the rate of its first order's colour.
+                        etstr = Val(DS.Tables(2).Select(" OrderNo = '" & RateRow(0).Item("OrderNo").ToString.Replace("'", "''") & "' and Color = '" & DS.Tables(12).Rows(j).Item("Color").ToString.Replace("'", "''") & "'")(0).Item("Rate"))
                         [rem] = RateRow(0).Item("OrderNo")
                         RowSpan = [rem]
                         For k1 = 1 To RateRow.Length - 1

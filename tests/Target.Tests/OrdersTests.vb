@@ -470,6 +470,26 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    ' Order Sheet Format2 (OrderSheetF2): two orders at rates 2 and 3, RED in both; the colour and
+    ' country summaries value each order's pieces at its own rate, so their totals match the grid's.
+    <Fact>
+    Public Sub TheOrderSheetsSummariesValueEachOrderAtItsOwnRate()
+        Dim ds As New DataSet
+        For Each t In {"ASize|S", "OrderNo,StyleArt,Color|A,ST,RED|B,ST,RED|B,ST,BLUE", "OrderNo,Color,ASize,StyleArt,WoQty,Rate|A,RED,S,ST,10,2|B,RED,S,ST,5,3|B,BLUE,S,ST,10,3", "X",
+                       "OrderNo|A|B", "OrderNo,ShipDate", "X", "X", "Color,ASize,TotQty|RED,S,15|BLUE,S,10", "Color,OrderNo|RED,A|RED,B|BLUE,B", "Color|RED|BLUE",
+                       "Country,Color,ASize,TotQty|UK,RED,S,10|DE,RED,S,5|DE,BLUE,S,10", "Country,Color,Dest,DelDt|UK,RED,LONDON,01/02/2027|DE,RED,HAMBURG,01/02/2027|DE,BLUE,HAMBURG,01/02/2027", "Country,Color,OrderNo|UK,RED,A|DE,RED,B|DE,BLUE,B"}
+            Dim lines = t.Split("|"c), table = ds.Tables.Add()
+            For Each c In lines(0).Split(","c) : table.Columns.Add(c) : Next
+            For Each r In lines.Skip(1) : table.Rows.Add(r.Split(","c)) : Next
+        Next
+        Using f As New Target.FrmOrderSheet With {.Tag = "FORMAT1"}
+            Member(f, "ChkCtryWise").Checked = True
+            Dim sheet = CStr(Run(f, "OrderSheetF2", ds))
+            ' The grid's grand total, the colour summary's and the country summary's: 10 x 2 + 5 x 3 + 10 x 3.
+            Assert.Equal(3, sheet.Split({"verdana>65.00</td>"}, StringSplitOptions.None).Length - 1)
+        End Using
+    End Sub
+
     ' Request Prn > Factory Order Sheet (frmWO, Tag FBOM, Format 1): the print hands the report the
     ' work order's colours and sizes with the factory it goes to and its delivery date, day/month/year.
     <Fact>
