@@ -82,7 +82,7 @@ Partial Public Class FrmOrderSheet
                         sb.Append(strFooter)
 
 
-                    Case OrderSheet.Format2
+                    Case OrderSheet.Format2, OrderSheet.Format3
 
                         sb.Append("<Table width=650 border=1 CellSpacing  = 0 boldercolorlight = black bordercolordark = white>")
                         sb.Append("<TR bordercolordark=White  bordercolorlight=Gray><TD width = 20%><Font size=2 face = verdana>Company</TD><TD width = 30%><Font size=2 face = verdana>&nbsp;" & Trim(.Item("Company")) & "</font></TD>")

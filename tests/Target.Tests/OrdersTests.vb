@@ -490,6 +490,16 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    ' Order Sheet Format3 (Tag FORMAT2): the first page carries the order's header block, as later pages do.
+    <Fact>
+    Public Sub TheOrderSheetsFormat3HeaderShowsTheOrder()
+        Dim order As New DataSet
+        order.Tables.Add(Table("Order", "Company", "MAIN", "Agent", "AGENT", "Buyer", "ACME", "ipo", "7-01/12/2026", "OrderType", "Bulk", "Terms", "FOB/30", "Label", "OWN"))
+        Using f As New Target.FrmOrderSheet With {.Tag = "FORMAT2"}
+            Assert.Contains("ACME", f.OrderSheetHeader(order, New DataSet, 150, Target.FrmOrderSheet.OrderSheet.Format3))
+        End Using
+    End Sub
+
     ' Request Prn > Factory Order Sheet (frmWO, Tag FBOM, Format 1): the print hands the report the
     ' work order's colours and sizes with the factory it goes to and its delivery date, day/month/year.
     <Fact>
