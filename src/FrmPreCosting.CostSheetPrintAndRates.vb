@@ -300,12 +300,12 @@ Partial Public Class FrmPreCosting
             parm.Value = txtCostNo.Tag
 
             fprice.ParameterName = "@BuyerPrice"
-            fprice.DbType = WovenServ.DbType.DateTime
+            fprice.DbType = WovenServ.DbType.Double
             ' Val reads the label text, so empty or non-numeric text is sent as 0.
             fprice.Value = Val(lblBuyAppVal.Text)
 
             Bport.ParameterName = "@FactoryPrice"
-            Bport.DbType = WovenServ.DbType.Date
+            Bport.DbType = WovenServ.DbType.Double
             Bport.Value = Val(lblFApprovedval.Text)
 
             ' The parameters go in the order Costno, BuyerPrice, FactoryPrice. params1 carries
