@@ -64,6 +64,7 @@ Public Class frmCostingStatusApp
         txtseason.Text = ""
         txtseason.Tag = ""
         txtcostno.Text = ""
+        txtcostno.Tag = ""
         txtstyle.Text = ""
         txtstyle.Tag = ""
         txtBGroup.Text = ""
@@ -166,7 +167,7 @@ Public Class frmCostingStatusApp
                 End If
             End If
             If Val(txtcostno.Text) > 0 Then
-                strCriteria = strCriteria & " and H.CostNo=" & Val(txtcostno.Tag).ToString
+                strCriteria = strCriteria & " and H." & IIf(Val(txtcostno.Tag) > 0, "CostNo=" & Val(txtcostno.Tag), "CostSno=" & Val(txtcostno.Text))
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
@@ -922,7 +923,9 @@ Public Class frmCostingStatusApp
             strCriteria = strCriteria & " and  SeasonId = " & Val(txtseason.Tag)
         End If
         If Val(txtcostno.Text) > 0 Then
-            strCriteria = strCriteria & " and  CostNo = " & Val(txtcostno.Tag)
+            ' The Tag holds the CostNo of a costing picked through CostingHelp; a number typed in
+            ' without it is the CostSno that the box shows.
+            strCriteria = strCriteria & " and  " & IIf(Val(txtcostno.Tag) > 0, "CostNo = " & Val(txtcostno.Tag), "CostSno = " & Val(txtcostno.Text))
         End If
 
         If ChkWithDate.Checked = True Then
@@ -1298,7 +1301,7 @@ Public Class frmCostingStatusApp
                     CostingHelp()
                 End If
             ElseIf eventArgs.KeyCode = System.Windows.Forms.Keys.Back Then
-                txtcostno.Text = ""
+                txtcostno.Text = "" : txtcostno.Tag = ""
             End If
         End If
     End Sub

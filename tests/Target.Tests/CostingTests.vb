@@ -274,6 +274,27 @@ Public Class CostingTests
         Return sheet
     End Function
 
+    ' PreCosting Approval: a cost number typed by hand after Clear, or after Backspace, lists that
+    ' costing and not the one picked before.
+    <Fact>
+    Public Sub TheApprovalListShowsACostNumberTypedIn()
+        Dim sheets = {SaveCosting("precost", "ST-918"), SaveCosting("precost", "ST-919")}
+        Dim numbers = sheets.Select(Function(s) Find(Of TextBox)(s, "txtCostNo")).Select(Function(b) {b.Text, b.Tag}).ToArray()
+        For Each s In sheets : s.Close() : Next
+        Dim app As New Target.frmCostingStatusApp With {.Tag = "C"}
+        app.Show()
+        Dim box = Find(Of TextBox)(app, "txtcostno"), grid As Object = app.Controls.Find("GrdDetails", True)(0)
+        For Each reset As Action In {Sub() Find(Of Button)(app, "CmdClear").PerformClick(), Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(Keys.Back)})}
+            SetTag(app, "txtcostno", numbers(0)(0), numbers(0)(1))
+            reset()
+            box.Text = numbers(1)(0)
+            Answering(Sub() app.GetType().GetMethod("CostStatus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing), "OK")
+            grid.Row = 1 : grid.Col = 4
+            Assert.Equal("1 ST-919", grid.MaxRows & " " & grid.Text)
+        Next
+        app.Close()
+    End Sub
+
     ' Factory costing: PreCosting Approval lists the pre costing and the approver approves its group
     ' on the sheet, which begins its factory costing; under Factory Costing, Search finds it, showing
     ' the pre costing's number (P.CostNo), and it is saved, approved under FactoryCosting Approval
