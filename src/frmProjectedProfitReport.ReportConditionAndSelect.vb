@@ -281,7 +281,7 @@ Partial Public Class frmProjectedProfitReport
                     GetSelect = GetSelect & "Qty * Rate AS TotalValue"
             End Select
         Else
-            GetSelect = Microsoft.VisualBasic.Left(GetSelect, Len(GetSelect) - 1)
+            If Microsoft.VisualBasic.Right(GetSelect, 1) = "," Then GetSelect = Microsoft.VisualBasic.Left(GetSelect, Len(GetSelect) - 1)
         End If
 
     End Function
