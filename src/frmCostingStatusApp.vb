@@ -167,7 +167,7 @@ Public Class frmCostingStatusApp
                 End If
             End If
             If Val(txtcostno.Text) > 0 Then
-                strCriteria = strCriteria & " and H." & IIf(Val(txtcostno.Tag) > 0, "CostNo=" & Val(txtcostno.Tag), "CostSno=" & Val(txtcostno.Text))
+                strCriteria = strCriteria & " and H.CostNo=" & Val(txtcostno.Tag).ToString
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)

@@ -47,6 +47,7 @@ Public Class frmFactoryCostingStatusApp
         txtseason.Text = ""
         txtseason.Tag = ""
         txtcostno.Text = ""
+        txtcostno.Tag = ""
         txtstyle.Text = ""
         txtstyle.Tag = ""
         txtBGroup.Text = ""
@@ -749,7 +750,9 @@ L1:
             StrFilter = StrFilter & " and  SeasonId = " & Val(txtseason.Tag)
         End If
         If Val(txtcostno.Text) > 0 Then
-            StrFilter = StrFilter & " and  CostNo = " & Val(txtcostno.Tag)
+            ' The Tag holds the CostNo of a costing picked through CostingHelp; a number typed in
+            ' without it is the CostSno that the box shows.
+            StrFilter = StrFilter & " and  " & IIf(Val(txtcostno.Tag) > 0, "CostNo = " & Val(txtcostno.Tag), "CostSno = " & Val(txtcostno.Text))
         End If
 
         If ChkWithDate.Checked Then
@@ -1073,7 +1076,7 @@ L1:
                     CostingHelp()
                 End If
             ElseIf e.KeyCode = Keys.Back Then
-                txtcostno.Text = ""
+                txtcostno.Text = "" : txtcostno.Tag = ""
             End If
         End If
 
