@@ -27,7 +27,7 @@ Public Class frmChangePass
     End Sub
 
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
-        If Me.Tag <> "F" AndAlso UCase(Trim(txtOldPass.Text)) <> UCase(Trim(SplashScreen.log.txtPassword.Tag)) Then
+        If Me.Tag <> "F" AndAlso Trim(txtOldPass.Text) <> Trim(SplashScreen.log.txtPassword.Tag) Then
             MsgBox("Invalid Old Password...,Try again", MsgBoxStyle.Critical, Me.Text)
             txtOldPass.Focus()
             Exit Sub

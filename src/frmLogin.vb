@@ -56,7 +56,7 @@ Public Class frmLogin
             MsgBox("Please Enter User Code Correctly....", MsgBoxStyle.Critical, Me.Text)
             txtUserCode.Focus()
             Return
-        ElseIf UCase(Trim(txtPassword.Text)) = UCase(Trim(txtPassword.Tag)) Then
+        ElseIf Trim(txtPassword.Text) = Trim(txtPassword.Tag) Then
 
         Else
             MsgBox("Invalid Password...,Try again", MsgBoxStyle.Critical, Me.Text)

@@ -146,7 +146,8 @@ Public Class StartTests
             LogInWith(login, "", "admin")
             LogInWith(login, "ADMIN", "")
             LogInWith(login, "ADMIN", "wrong")
-            Assert.Equal({"Please Enter User Code ....", "Please Enter Password....", "Invalid Password...,Try again"}, Said(dialogs))
+            LogInWith(login, "ADMIN", "ADMIN")
+            Assert.Equal({"Please Enter User Code ....", "Please Enter Password....", "Invalid Password...,Try again", "Invalid Password...,Try again"}, Said(dialogs))
         End Using
         Assert.True(login.Visible)
         Assert.False(Target.modCommon.Loggedin)
@@ -212,14 +213,16 @@ Public Class ChangePasswordTests
         LogInWith(login, "ADMIN", "admin")
         MenuItem(Target.frmLogin.FMain, "mnuChangePass").PerformClick()
         Dim change = Target.frmLogin.FMain.MdiChildren.OfType(Of Target.frmChangePass)().Single()
-        Field(change, "txtOldPass").Text = "admin"
+        Field(change, "txtOldPass").Text = "ADMIN"
         Field(change, "txtNewPass").Text = "secret"
         Field(change, "txtConfirmPass").Text = "secret"
         Using dialogs As New Dialogs()
             CType(Field(change, "BtnSave"), Button).PerformClick()
+            Field(change, "txtOldPass").Text = "admin"
+            CType(Field(change, "BtnSave"), Button).PerformClick()
             MenuItem(Target.frmLogin.FMain, "mnuLogOff").PerformClick()
             LogInWith(login, "ADMIN", "admin")
-            Assert.Equal({"Password Changed....", "Invalid Password...,Try again"}, Said(dialogs))
+            Assert.Equal({"Invalid Old Password...,Try again", "Password Changed....", "Invalid Password...,Try again"}, Said(dialogs))
         End Using
         LogInWith(login, "ADMIN", "secret")
         Assert.True(Target.frmLogin.FMain.Visible)
