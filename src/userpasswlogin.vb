@@ -128,7 +128,7 @@ Public Class userpasswlogin
 
     ''' <summary>
     ''' Runs Proc_SelectedFields with the trimmed login, the trimmed field name and the type.
-    ''' bolReturn comes back False on every path.
+    ''' bolReturn is True only when the service ran it without an error.
     ''' </summary>
     Public Function savePermissions(ByVal Loginname As String, ByVal FieldName As String, ByVal [Type] As Integer) As loginuserType
         Dim UserType As loginuserType
@@ -154,6 +154,7 @@ Public Class userpasswlogin
                 UserType.bolReturn = False
                 Exit Try
             End If
+            UserType.bolReturn = True
         Catch ex As Exception
             StrResult = ex.Message
         End Try
