@@ -31,7 +31,7 @@ Public Class FrmCountryMapping
       System.EventArgs) Handles MyBase.Load
       Init()
   End Sub
-  Private Sub Save()
+  Private Function Save() As Boolean
     Dim DsTemp As New DataSet
     'delete all recordes and insert all again
       Dim Str, ds1 As String
@@ -39,6 +39,7 @@ Public Class FrmCountryMapping
       Dim Oservice As New WovenServ.WovenService
       ' Every stored mapping is removed first, and the loop below then inserts the grid rows
       ' again, so the table ends up holding exactly what the grid shows.
+      Try
       Str = "dELETE FROM TblCountryMapping"
       ds1 = oservice.ExecuteQuery(str).outerxml
       With grddetails
@@ -61,19 +62,20 @@ Public Class FrmCountryMapping
           End If
         Next
       End With
-      Try
           MsgBox("Records Added", MsgBoxStyle.Information, Me.Text)
+          Return True
       Catch Excep As Exception
           MsgBox(Excep.Message, MsgBoxStyle.Critical, Me.Text)
       End Try
-  End Sub
+  End Function
   Private Sub tbrGeneral_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles tbrGeneral.ButtonClick
       With e.Button
           Select Case .Tag
               Case "Save"
                   If GridValid() = False Then Exit Sub
-                  Save()
-                  ' Init reloads from the server, so the grid shows what was actually stored.
+                  If Not Save() Then Exit Sub
+                  ' Init reloads from the server, so the grid shows what was actually stored. A failed
+                  ' save keeps the grid as it is, so Save can be pressed again.
                   Init()
               Case "Edit"
                   Me.OpType = "Edit"
