@@ -319,8 +319,8 @@ Public Class frmline
         Dim pvarLineId As New WovenServ.SqlParameter
         pvarLineId.ParameterName = "@LineID"
         pvarLineId.DbType = WovenServ.DbType.Int32
-        ' The parameter is InputOutput, but its returned value is never read here, so
-        ' tbLineName.Tag is not updated after a new line is saved.
+        ' The parameter is InputOutput: the procedure hands back the line's ID, which goes into
+        ' tbLineName.Tag, so a new line's next save or delete targets it.
         pvarLineId.Direction = WovenServ.ParameterDirection.InputOutput
         If Mode = "New" Then
             pvarLineId.Value = -33
@@ -357,6 +357,7 @@ Public Class frmline
                 MsgBox(strResult, MsgBoxStyle.Critical, Me.Text)
                 Return False
             End If
+            If Mode = "New" Then tbLineName.Tag = Val(pvararParam(0).Value)
         Catch Ex As Exception
             ' A service exception shows its message and returns False. The Save toolbar case then
             ' leaves the form editable and keeps the current Mode.
