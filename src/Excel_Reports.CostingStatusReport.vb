@@ -1260,11 +1260,10 @@ Partial Public Class Excel_Reports
             ' the file open when the shell opens it.
             XLWB.Close()
             Xl.Workbooks.Close()
+            Xl.Quit()
             ' Only the application field is cleared here. The workbook and sheet fields still
             ' refer to their objects until they are replaced.
             Xl = Nothing
-
-            KillAllExcelApps()
 
 
             ' Collecting, waiting for finalizers, then collecting again lets objects freed by

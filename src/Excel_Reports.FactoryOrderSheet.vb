@@ -1103,7 +1103,6 @@ Partial Public Class Excel_Reports
             System.Windows.Forms.Application.DoEvents()
 
             Xl = Nothing
-            KillAllExcelApps()
             ' Collecting, waiting for finalizers, then collecting again releases the COM wrappers,
             ' so the Excel objects are actually freed.
             GC.Collect()

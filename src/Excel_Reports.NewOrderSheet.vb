@@ -715,9 +715,8 @@ Partial Public Class Excel_Reports
         Try
             XLWB.Close()
             Xl.Workbooks.Close()
+            Xl.Quit()
             Xl = Nothing
-
-            KillAllExcelApps()
 
             ' The second collection picks up the objects whose finalizers ran after the first,
             ' releasing the remaining Excel COM references.

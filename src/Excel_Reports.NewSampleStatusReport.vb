@@ -525,8 +525,8 @@ jump1:
         Try
             XLWB.Close()
             Xl.Workbooks.Close()
+            Xl.Quit()
             Xl = Nothing
-            KillAllExcelApps()
             ' The first collect queues finalizers for the released Excel wrappers, the wait runs
             ' them, and the second collect reclaims what they freed.
             GC.Collect()

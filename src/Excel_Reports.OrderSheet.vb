@@ -1008,7 +1008,6 @@ Partial Public Class Excel_Reports
             Xl.DisplayAlerts = False
             Xl.Quit()
             Xl = Nothing
-            KillAllExcelApps()
             Throw
         End Try
 
@@ -1041,8 +1040,8 @@ Partial Public Class Excel_Reports
             ' associated program rather than by this instance.
             XLWB.Close()
             Xl.Workbooks.Close()
+            Xl.Quit()
             Xl = Nothing
-            KillAllExcelApps()
             ' Collecting, waiting for finalizers and collecting again lets the COM wrappers
             ' release their references to Excel.
             GC.Collect()

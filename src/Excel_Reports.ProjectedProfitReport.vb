@@ -1075,10 +1075,9 @@ Partial Public Class Excel_Reports
 
             'releasing the handles
 
+            Xl.Quit()
             Xl = Nothing
 
-            'KILL ANY INVISIBLE EXCEL PROCESSES AFTER RELEASING HANDLES
-            KillAllExcelApps()
             ' Collect, wait for finalizers, then collect again. The first pass queues the COM
             ' wrappers for finalization, and the second reclaims what those finalizers released,
             ' so the Excel instance can exit.

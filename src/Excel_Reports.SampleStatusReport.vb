@@ -865,11 +865,11 @@ Samesamp:
             ' the copy opened below is not held open here.
             XLWB.Close()
             Xl.Workbooks.Close()
+            Xl.Quit()
             ' Dropping the reference and then running Collect, WaitForPendingFinalizers and
             ' Collect again lets the runtime release its COM wrappers around Excel objects. The
             ' second Collect picks up objects freed by the finalizers.
             Xl = Nothing
-            KillAllExcelApps()
             GC.Collect()
             GC.WaitForPendingFinalizers()
             GC.Collect()
