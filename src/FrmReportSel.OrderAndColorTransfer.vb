@@ -36,7 +36,7 @@ Partial Public Class FrmReportSel
         Dim strRemarks As String
         Hrow = HeadDt.NewRow
         Hrow.Item("UserName") = gblUserDet.strUserName
-        If Me.Tag = "CT" Then
+        If Me.Tag = "OT" Then
             Hrow.Item("TranDesc") = "IPONO:" & TxtIpono.Text & "   OrderNo:" & TxtOrderNo.Text
             strRemarks = ""
             If Not Trim(txtNewCompany.Text) = "" Then
@@ -48,11 +48,11 @@ Partial Public Class FrmReportSel
                 strRemarks = strRemarks & " OldBuyer:" & txtBuyerName.Text & " NewBuyer:" & txtNewBuyer.Text
             End If
             Hrow.Item("Remarks") = Trim(strRemarks)
-            Hrow.Item("FormName") = "Color Transfer "
-        ElseIf Me.Tag = "OT" Then
+            Hrow.Item("FormName") = "Order Transfer "
+        ElseIf Me.Tag = "CT" Then
             Hrow.Item("TranDesc") = "IPONO:" & TxtIpono.Text & "   OrderNo:" & TxtOrderNo.Text
             Hrow.Item("Remarks") = "OldColor:" & txtNewCompany.Text & "   NewColor:" & txtNewBuyer.Text
-            Hrow.Item("FormName") = "Order Transfer "
+            Hrow.Item("FormName") = "Color Transfer "
         End If
         Hrow.Item("Machine") = System.Environment.MachineName
         Hrow.Item("ReadFlag") = "N"

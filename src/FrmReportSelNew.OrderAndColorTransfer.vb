@@ -37,7 +37,7 @@ Partial Public Class FrmReportSelNew
 
         ' The form's Tag, "CT" or "OT", picks which log text is built. Rows for any other Tag get
         ' only the common fields.
-        If Me.Tag = "CT" Then
+        If Me.Tag = "OT" Then
             ro("TranDesc") = "IPONO:" & TxtIpono.Text & "   OrderNo:" & TxtOrderNo.Text
             StrRemarks = ""
             If Trim(txtNewCompany.Text) <> "" Then StrRemarks = "OldCompany:" & txtCompany.Text & " NewCompany:" & txtNewCompany.Text
@@ -46,11 +46,11 @@ Partial Public Class FrmReportSelNew
             If Trim(txtNewBuyer.Text) <> "" Then StrRemarks = StrRemarks & " OldBuyer:" & txtBuyerName.Text & " NewBuyer:" & txtNewBuyer.Text
 
             ro("Remarks") = Trim(StrRemarks)
-            ro("FormName") = "Color Transfer "
-        ElseIf Me.Tag = "OT" Then
+            ro("FormName") = "Order Transfer "
+        ElseIf Me.Tag = "CT" Then
             ro("TranDesc") = "IPONO:" & TxtIpono.Text & "   OrderNo:" & TxtOrderNo.Text
             ro("Remarks") = "OldColor:" & txtNewCompany.Text & "   NewColor:" & txtNewBuyer.Text
-            ro("FormName") = "Order Transfer "
+            ro("FormName") = "Color Transfer "
         End If
         ro("Machine") = System.Environment.MachineName
         ro("ReadFlag") = "N"

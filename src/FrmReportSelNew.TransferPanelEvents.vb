@@ -426,10 +426,10 @@ Partial Public Class FrmReportSelNew
             ' When both fields are filled, the second part is appended to this text, so Remarks
             ' keeps both parts.
             If Not Trim(TextBoxColorOld.Text) = "" Then
-                StrDes = "OldCompany:" & TextBoxComanyNew.Text & " NewCompany:" & TextBoxColorOld.Text
+                StrDes = "OldColor:" & TextBoxColorOld.Text
             End If
             If Not Trim(TextBoxColorNew.Text) = "" Then
-                StrDes = StrDes & " OldBuyer:" & txtBuyerName.Text & " NewBuyer:" & TextBoxColorNew.Text
+                StrDes = StrDes & "   NewColor:" & TextBoxColorNew.Text
             End If
             dtrow("Remarks") = Trim(StrDes)
             dtrow("FormName") = "Color Transfer "

@@ -136,8 +136,10 @@ Public Class ReportTests
         Find(screen, "TxtIpono").Text = "702"
         Find(screen, "TxtOrderNo").Tag = 7020
         Find(screen, "txtCompany").Tag = 1
+        Find(screen, "txtBuyerName").Text = "Buyer 72"
         Find(screen, "txtBuyerName").Tag = 72
         Find(screen, "txtNewCompany").Tag = 1
+        Find(screen, "txtNewBuyer").Text = "Buyer 73"
         Find(screen, "txtNewBuyer").Tag = 73
         Using dialogs As New Dialogs("Yes", "=Wrong buyer")
             Click(screen, "CmdChange")
@@ -146,6 +148,7 @@ Public Class ReportTests
         screen.Close()
         Assert.Equal("73,73", Column("select BuyerId from tblOrderHdr where IPONO = 702 union all select BuyerId from tblOrderDtl where IPONO = 702"))
         Assert.Contains("Wrong buyer", Column("select Remarks from tbldellog"))
+        Assert.Contains("<Remarks>OldBuyer:Buyer 72 NewBuyer:Buyer 73</Remarks>", Column("select Remarks from tbldellog"))
     End Sub
 
     ' Cost Estimation (FrmReportSel, Tag CE): an expense typed on its own counts in the other
@@ -178,6 +181,18 @@ Public Class ReportTests
         End Using
         screen.Close()
         Assert.Equal("MIDNIGHT,MIDNIGHT", Column("select Color from tblAssortHdr where OrderId = 7040 union all select Color from tblAssortDtl where OrderId = 7040"))
+        Assert.Contains("<Remarks>OldColor:NAVY   NewColor:MIDNIGHT</Remarks>", Column("select Remarks from tbldellog"))
+        ' The colour transfer panel of FrmReportSelNew logs its colours alike.
+        Dim panel As New Target.FrmReportSelNew With {.Tag = "CT"}
+        panel.Show()
+        Find(panel, "TextBoxOrdernoNew").Tag = 7040
+        Find(panel, "TextBoxColorOld").Text = "MIDNIGHT"
+        Find(panel, "TextBoxColorNew").Text = "BLACK"
+        Using dialogs As New Dialogs("Yes", "=Darker")
+            Click(panel, "ButtonSave")
+        End Using
+        panel.Close()
+        Assert.Contains("<Remarks>OldColor:MIDNIGHT   NewColor:BLACK</Remarks>", Column("select Remarks from tbldellog"))
     End Sub
 
     ' M I S › Merchandiser Order Summary: an order line of two colours, 10 of it shipped, counts the
