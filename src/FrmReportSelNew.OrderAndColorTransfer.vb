@@ -258,7 +258,7 @@ Partial Public Class FrmReportSelNew
     End Sub
 
     Private Sub txtNewBuyer_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNewBuyer.KeyUp
-        If Val(txtNewBuyer.Text) = 0 Then txtNewBuyer.Tag = ""
+        If Trim(txtNewBuyer.Text) = "" Then txtNewBuyer.Tag = ""
     End Sub
 
     Private Sub NewBuyerHelp()
