@@ -184,6 +184,12 @@ Public Class GblbudgetVvActalReport
                 strCons = strCons & " And CompanyID = " & Val(txtCompany.Tag)
                 strCons2 = strCons2 & "And GBH.CompanyId=" & Val(txtCompany.Tag)
             End If
+            ' A sales country is the budget row's own; the orders count through their buyer's
+            ' assigned countries.
+            If Val(txtCountry.Tag) <> 0 Then
+                strCons = strCons & " And BuyerId in (Select BuyerId From tblCountryAssignDtl Where CountryId = " & Val(txtCountry.Tag) & ")"
+                strCons2 = strCons2 & " And GBD.SalesCountryId = " & Val(txtCountry.Tag)
+            End If
             If RbtBuyerwise.Checked = True Then
                 If Val(txtbuyer.Tag) <> 0 Then
                     strCons = strCons & " And BuyerId in (" & Trim(txtbuyer.Tag) & ")"

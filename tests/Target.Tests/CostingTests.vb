@@ -508,11 +508,16 @@ Public Class CostingTests
         Dim actual As New Target.GblbudgetVvActalReport
         actual.Show()
         SetTag(actual, "txtCompany", "TARGET GARMENTS", 1)
+        ' A country picked through its help narrows the budgets and the orders of its buyers alike.
+        Server.Service().ExecuteQuery("insert into tblCountryAssignDtl (BuyerId, CountryId) values (501, 501)")
+        SetTag(actual, "txtCountry", "NORWAY", 501)
         Answering(Sub() CType(actual.Controls.Find("butShow", True)(0), Button).PerformClick(), "OK")
         viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
         Dim compared = CType(CType(viewer.Controls(0), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources(0).Value, DataTable).Rows(0)
         Assert.Equal("NORDIC WEAR|100|30|12|150.5", compared("Buyer") & "|" & compared("JanBudgetOrder") & "|" & compared("JanActualOrder") & "|" & compared("JanActualShipped") & "|" & compared("TotalBudgetOrder"))
         viewer.Close()
+        SetTag(actual, "txtCountry", "SWEDEN", 502)
+        Assert.Contains("Records not found", String.Join("|", Answering(Sub() CType(actual.Controls.Find("butShow", True)(0), Button).PerformClick(), "OK")))
         actual.Close()
     End Sub
 
