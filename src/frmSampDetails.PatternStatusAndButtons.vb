@@ -333,7 +333,7 @@ Partial Public Class frmSampDetails
         If RadJobCompletedYes.Checked Then
             StrCompCond &= " And CompleteOn between '" & CDate(DtpFromDt.Text) & "' And '" & CDate(dtptoDate.Text) & "'"
         ElseIf RadJobCompletedNo.Checked Then
-            StrCompCond &= " And CompleteOn between '" & CDate(DtpFromDt.Text) & "' And '" & CDate(dtptoDate.Text) & "'"
+            StrCompCond &= " And CompleteOn not between '" & CDate(DtpFromDt.Text) & "' And '" & CDate(dtptoDate.Text) & "'"
         End If
     End Function
 End Class

@@ -184,7 +184,7 @@ Partial Public Class frmSampleStatus
                 sup1 = "H"
             End If
             If Len(txtstyle.Text) > 0 Then
-                strCond = strCond & " and  Style in(" & Trim(CStr(txtstyle.Tag)) & ")"
+                strCond = strCond & " and  Style in(" & IIf(Trim(txtstyle.Tag) = "", "'" & Replace(Trim(txtstyle.Text), "'", "''") & "'", Trim(CStr(txtstyle.Tag))) & ")"
                 Style = "H"
             End If
             strCond = strCond & " and BuyerId in " & gblUserDet.strBuyerIds
@@ -192,7 +192,7 @@ Partial Public Class frmSampleStatus
                 strCond = strCond & " and  SeasonId = " & Val(txtseason.Tag)
                 satus = "H"
             End If
-            If Val(txtcostno.Text) > 0 Then strCond = strCond & " and  H.CostNo = " & Val(txtcostno.Tag)
+            If Val(txtcostno.Text) > 0 Then strCond = strCond & " and  H.CostSNo = " & Val(txtcostno.Text)
             If Me.ChkWithDate.Checked = True Then
                 strCond = strCond & " and CostDt Between '" & DtToYMD(DtpFrom.Value) & "' and '" & DtToYMD(DtpTo.Value) & "'"
             End If

@@ -603,6 +603,34 @@ Public Class CostingTests
         main.Close()
     End Sub
 
+    ' Costing status of frmSampleStatus (Tag C), View with a cost number typed in rather than picked
+    ' from its lookup lists that costing alone; with a style typed in instead, that style's.
+    <Fact>
+    Public Sub TheSampleStatusCostingListsACostNoOrStyleTypedIn()
+        SaveCosting("precost", "ST-918").Close()
+        SaveCosting("precost", "ST-919").Close()
+        Dim main As New Form With {.IsMdiContainer = True}
+        main.Show()
+        Dim f As New Target.frmSampleStatus With {.Tag = "C", .MdiParent = main}
+        f.Show()
+        For Each typed In {New String() {"txtcostno", CStr(Rows(Server.Service(), "select CostSno from tblPreCostHdr where Style = 'ST-919'").Rows(0)(0)), "ST-919"}, New String() {"txtstyle", "ST-918", "ST-918"}}
+            Find(Of TextBox)(f, "txtcostno").Text = "" : Find(Of TextBox)(f, typed(0)).Text = typed(1)
+            Using boxes As New Dialogs()
+                Find(Of Button)(f, "cmdWindows").PerformClick()
+                Assert.Empty(boxes.Seen)
+            End Using
+            Dim shown = Application.OpenForms.OfType(Of Target.FrmOrderStatus)().Last()
+            Dim grid As Object = shown.Controls.Find("grdDetails", True)(0), styles As New List(Of String)
+            For r = 1 To grid.MaxRows
+                grid.Row = r : grid.Col = 6
+                If CStr(grid.Text).StartsWith("ST-") Then styles.Add(grid.Text)
+            Next
+            Assert.Equal({typed(2)}, styles.ToArray())
+            shown.Close()
+        Next
+        main.Close()
+    End Sub
+
     ' M I S › Costing Status, "With Ammend.", View: a costing approved on group 1, with a fabric in
     ' group 2 too, amended twice in Pre Costing with a new fabric rate each time, shows under Amend-1
     ' and Amend-2 the factory and buyer prices it had before each amendment, and a costing never
