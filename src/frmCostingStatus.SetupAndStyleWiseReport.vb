@@ -195,7 +195,7 @@ Partial Public Class frmCostingStatus
                 End If
             End If
             If Val(txtcostno.Text) > 0 Then
-                strCrireria = strCrireria & " and H.CostNo=" & Val(txtcostno.Tag).ToString
+                strCrireria = strCrireria & " and H.CostSNo=" & Val(txtcostno.Text).ToString
             End If
 
         Catch ex As Exception

@@ -586,7 +586,8 @@ Public Class CostingTests
         main.Close()
     End Sub
 
-    ' M I S › Costing Status › View, a style typed in rather than picked from its lookup: its costing is listed.
+    ' M I S › Costing Status › View, a style typed in rather than picked from its lookup: its costing
+    ' is listed; so is it with its cost number typed in instead.
     <Fact>
     Public Sub TheCostingStatusListsAStyleTypedIn()
         SaveCosting("precost", "ST-917").Close()
@@ -594,12 +595,14 @@ Public Class CostingTests
         main.Show()
         Dim f As New Target.frmCostingStatus With {.Tag = "C", .MdiParent = main}
         f.Show()
-        Find(Of TextBox)(f, "txtstyle").Text = "ST-917"
-        Using boxes As New Dialogs()
-            Find(Of Button)(f, "cmdWindows").PerformClick()
-            Assert.Empty(boxes.Seen)
-        End Using
-        Assert.Equal(1, CType(f.Controls.Find("GrdDetails", True)(0), Object).MaxRows)
+        For Each typed In {New String() {"txtstyle", "ST-917"}, New String() {"txtcostno", CStr(Rows(Server.Service(), "select CostSno from tblPreCostHdr where Style = 'ST-917'").Rows(0)(0))}}
+            Find(Of TextBox)(f, "txtstyle").Text = "" : Find(Of TextBox)(f, typed(0)).Text = typed(1)
+            Using boxes As New Dialogs()
+                Find(Of Button)(f, "cmdWindows").PerformClick()
+                Assert.Empty(boxes.Seen)
+            End Using
+            Assert.Equal(1, CType(f.Controls.Find("GrdDetails", True)(0), Object).MaxRows)
+        Next
         main.Close()
     End Sub
 
