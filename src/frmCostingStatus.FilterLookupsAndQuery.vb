@@ -220,7 +220,7 @@ Partial Public Class frmCostingStatus
             End If
 
             If Val(txtcostno.Text) > 0 Then
-                WhString = WhString & " and  H.CostSNo = " & Val(txtcostno.Text)
+                WhString = WhString & " and  H." & IIf(Val(txtcostno.Tag) > 0, "CostNo = " & Val(txtcostno.Tag), "CostSNo = " & Val(txtcostno.Text))
             End If
 
             StrCond = "Select CostSNo as CostNo,Convert(Varchar(10),CostDt,103) as CostDt,Merchant,Buyer,Style," & _

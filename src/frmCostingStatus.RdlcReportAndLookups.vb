@@ -418,7 +418,7 @@ Partial Public Class frmCostingStatus
                     CostingHelp()
                 End If
             ElseIf e.KeyCode = Keys.Back Then
-                txtcostno.Text = ""
+                txtcostno.Text = "" : txtcostno.Tag = ""
             End If
         End If
     End Sub

@@ -34,6 +34,7 @@ Partial Public Class frmCostingStatus
         txtseason.Text = ""
         txtseason.Tag = ""
         txtcostno.Text = ""
+        txtcostno.Tag = ""
         txtstyle.Text = ""
         txtstyle.Tag = ""
         txtBGroup.Text = ""
@@ -195,7 +196,7 @@ Partial Public Class frmCostingStatus
                 End If
             End If
             If Val(txtcostno.Text) > 0 Then
-                strCrireria = strCrireria & " and H.CostSNo=" & Val(txtcostno.Text).ToString
+                strCrireria = strCrireria & " and H." & IIf(Val(txtcostno.Tag) > 0, "CostNo=" & Val(txtcostno.Tag), "CostSNo=" & Val(txtcostno.Text))
             End If
 
         Catch ex As Exception

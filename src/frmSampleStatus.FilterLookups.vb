@@ -181,7 +181,7 @@ Partial Public Class frmSampleStatus
             ElseIf e.KeyCode = Keys.Enter Then
                 If Trim(txtcostno.Text) = "" Then CostingHelp()
             ElseIf e.KeyCode = Keys.Back Then
-                txtcostno.Text = ""
+                txtcostno.Text = "" : txtcostno.Tag = ""
             End If
         End If
     End Sub

@@ -192,7 +192,7 @@ Partial Public Class frmSampleStatus
                 strCond = strCond & " and  SeasonId = " & Val(txtseason.Tag)
                 satus = "H"
             End If
-            If Val(txtcostno.Text) > 0 Then strCond = strCond & " and  H.CostSNo = " & Val(txtcostno.Text)
+            If Val(txtcostno.Text) > 0 Then strCond = strCond & " and  H." & IIf(Val(txtcostno.Tag) > 0, "CostNo = " & Val(txtcostno.Tag), "CostSNo = " & Val(txtcostno.Text))
             If Me.ChkWithDate.Checked = True Then
                 strCond = strCond & " and CostDt Between '" & DtToYMD(DtpFrom.Value) & "' and '" & DtToYMD(DtpTo.Value) & "'"
             End If

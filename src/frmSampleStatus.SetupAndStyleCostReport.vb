@@ -217,7 +217,7 @@ Partial Public Class frmSampleStatus
                 strSql = strSql & " and H.CostDt between '" & DtToYMD(DtpFrom.Value) & "' and  '" & DtToYMD(DtpTo.Value) & "' "
 
             End If
-            If Val(txtcostno.Text) > 0 Then strSql = strSql & " and H.CostSNo=" & Val(txtcostno.Text).ToString
+            If Val(txtcostno.Text) > 0 Then strSql = strSql & " and H." & IIf(Val(txtcostno.Tag) > 0, "CostNo=" & Val(txtcostno.Tag), "CostSNo=" & Val(txtcostno.Text))
             Return strSql
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
