@@ -229,7 +229,7 @@ Partial Public Class frmSchedule
                      " Where  O.CompanyId = C.CompanyId And" & _
                      " O.BuyerId = B.BuyerId  And" & _
                      " Closed = 'N'  And M.IpoNo = O.IpoNo " & _
-                     " And  (O.Qty - O.ShipQty)  > 0 " & _
+                     strWhere & _
                      "  and  Year(ShipDt)= '" & strFromYr & "' " & _
                      " Group By  Year(ShipDt),Day(ShipDt),O.BuyerId   " & _
                      " Order By  Year(ShipDt),Day(ShipDt), O.BuyerId   "
@@ -285,12 +285,12 @@ Partial Public Class frmSchedule
                                 Select Case intDelType
 
                                     Case 1
-                                        Total = Val(Rs(0).ItemArray(2))
+                                        Total = Val(Rs(0).ItemArray(4))
                                     Case 2
                                         Total = Val(Rs(0).ItemArray(3))
 
                                     Case Else
-                                        Total = Val(Rs(0).ItemArray(4))
+                                        Total = Val(Rs(0).ItemArray(2))
 
                                 End Select
 

@@ -76,7 +76,7 @@ Partial Public Class frmSchedule
                 strMonWork = " Factory Wise " & strMonWork
             End If
 
-            CondStr = StrCond & " And Year(ShipDt)='" & dtpAssortYear.Value.Year & "' "
+            CondStr = CondStr & " And ShipDt Between '" & DtToYMD(CDate(strFromDt)) & "' And '" & DtToYMD(CDate(StrToDt)) & "' "
             strMonWork = strMonWork & " Between the " & MonthName(Month(strFromDt)) & " " & CStr(Year(strFromDt)) & " And " & MonthName(Month(StrToDt)) & " " & CStr(Year(StrToDt))
 
             StrHeader = StrHeader + "<Html><Body>"
@@ -240,11 +240,11 @@ Partial Public Class frmSchedule
                     If Val(UBound(afr)) <> -1 Then
                         Select Case intDelType
                             Case 1
-                                dblValue = Val(afr(0).ItemArray(2))
+                                dblValue = Val(afr(0).ItemArray(4))
                             Case 2
                                 dblValue = Val(afr(0).ItemArray(3))
                             Case Else
-                                dblValue = Val(afr(0).ItemArray(4))
+                                dblValue = Val(afr(0).ItemArray(2))
                         End Select
                     End If
                     'Total Columnwise 

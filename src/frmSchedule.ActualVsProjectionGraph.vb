@@ -199,11 +199,11 @@ Partial Public Class frmSchedule
                     If Val(UBound(dr)) <> -1 Then
                         Select Case intDelType
                             Case 1
-                                projTot = Val(dr(0).ItemArray(2))
+                                projTot = Val(dr(0).ItemArray(4))
                             Case 2
                                 projTot = Val(dr(0).ItemArray(3))
                             Case Else
-                                projTot = Val(dr(0).ItemArray(4))
+                                projTot = Val(dr(0).ItemArray(2))
                         End Select
                     End If
 

@@ -355,9 +355,9 @@ Partial Public Class frmSchedule
 
         If RadOrdered.Checked = True Then
             StatusReportFilter = "Ordered"
-            PrimaryStatus = 1
-        ElseIf RadtoDelivered.Checked = True Then
             PrimaryStatus = 3
+        ElseIf RadtoDelivered.Checked = True Then
+            PrimaryStatus = 1
             StatusReportFilter = "To be Delivered"
         ElseIf RadDelivered.Checked = True Then
             PrimaryStatus = 2

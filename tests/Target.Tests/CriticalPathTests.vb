@@ -429,6 +429,43 @@ Public Class CriticalPathTests
         Threading.Thread.CurrentThread.CurrentCulture = culture
     End Sub
 
+    ' The status chosen heads the schedule and picks its orders and figures over the whole range,
+    ' month wise over a fiscal year that runs into the next calendar year, and day wise.
+    <Fact>
+    Public Sub TheScheduleShowsTheChosenStatusOverTheWholeRange()
+        Sql("insert into tblBuyerMst (BuyerId, Buyer, ShCode) values (9402, 'NEXT 94', 'N94'), (9403, 'GAP 94', 'G94')")
+        Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType) values (9402, 1, 9402, 'B'), (9403, 1, 9403, 'B')")
+        Sql("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, Style, Qty, ShipQty, ShipDt, Closed, Cancelled) values (94021, 9402, 1, 9402, 'ST-95', 1000, 400, '2027-02-10', 'N', 'N'), (94031, 9403, 1, 9403, 'ST-96', 500, 500, '2026-05-10', 'N', 'N')")
+        Target.modCommon.gblUserDet.strBuyerIds = "(9402, 9403)"
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Dim f As New Target.frmSchedule
+        f.Show()
+        Run(f, "FrmSchedule_Activated", f, EventArgs.Empty)
+        Ctl(Of TextBox)(f, "TxtCompany").Tag = 1
+        Ctl(Of DateTimePicker)(f, "dtpAssortYear").Value = New Date(2026, 1, 1)
+        Ctl(Of RadioButton)(f, "RadtoDelivered").Checked = True
+        Ctl(Of RadioButton)(f, "RadFiscialYear").Checked = True
+        Dim report = Application.CommonAppDataPath & "\" & "Report.html"
+        Answering(Sub() Run(f, "CmdPrint_Click", f, EventArgs.Empty))
+        Dim html = IO.File.ReadAllText(report)
+        ' Apr-2026 to Jan-2027 empty, the 600 still to deliver in Feb-2027; the shipped order has no row.
+        Assert.Contains("To be Delivered Between", html)
+        Assert.Matches("NEXT 94</TD>(<TD[^>]*><Font[^>]*>&nbsp;</TD>){10}<TD[^>]*><Font[^>]*>600</TD>", html)
+        Assert.DoesNotContain("GAP 94", html)
+        Ctl(Of ComboBox)(f, "CmbMonthAndDay").SelectedIndex = 1
+        Ctl(Of RadioButton)(f, "RadOrdered").Checked = True
+        Answering(Sub() Run(f, "CmdPrint_Click", f, EventArgs.Empty))
+        html = IO.File.ReadAllText(report)
+        Assert.Contains("Actual Ordered Between", html)
+        Assert.Matches("GAP 94</TD>(<TD[^>]*><Font[^>]*>&nbsp;</TD>){4}<TD[^>]*><Font[^>]*>500</TD>", html)
+        For Each window In Application.OpenForms.OfType(Of Target.frmReports)().ToArray()
+            window.Close()
+        Next
+        f.Close()
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+    End Sub
+
     <Fact>
     Public Sub ATAScheduleIsSavedShownAgainAndDeleted()
         Sql("insert into tblTrackMst (TrackId, TrackName) values (601, 'Trims in-house'), (602, 'Cutting start')")
