@@ -101,7 +101,7 @@ Partial Public Class frmSchedule
 
                 strFromDay = DateAdd("M", 1, CDate(strFromDay))
 
-                If (Month(StrToDt) = Month(strFromDay)) And (Year(StrToDt) = Year(strFromDay)) Then
+                If (Year(strFromDay) * 12 + Month(strFromDay)) >= (Year(StrToDt) * 12 + Month(StrToDt)) Then
 
 
                     cnt4 += 1 '12-09-05

@@ -42,7 +42,7 @@ Partial Public Class frmSchedule
                 arrDelivery(intCt).intSlNo = intCt
                 lngTotalWidth = lngTotalWidth + 90
                 strWork = DateAdd("M", 1, CDate(strWork))
-                If Month(StrToDt) = Month(strWork) And Year(StrToDt) = Year(strWork) Then
+                If (Year(strWork) * 12 + Month(strWork)) >= (Year(StrToDt) * 12 + Month(StrToDt)) Then
                     intCt = intCt + 1
                     ReDim Preserve arrDelivery(UBound(arrDelivery) + 1)
                     arrDelivery(intCt).intMonth = Month(strWork)

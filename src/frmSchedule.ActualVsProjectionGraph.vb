@@ -65,7 +65,7 @@ Partial Public Class frmSchedule
                 TotArr(i).intSlNo = i
                 Width = Width + 70
                 strStartDt = DateAdd("M", 1, strStartDt)
-                If Month(StrToDt) = Month(strStartDt) And Year(StrToDt) = Year(strStartDt) Then
+                If (Year(strStartDt) * 12 + Month(strStartDt)) >= (Year(StrToDt) * 12 + Month(StrToDt)) Then
                     i = i + 1
                     ReDim Preserve TotArr(UBound(TotArr) + 1)
                     TotArr(i).intMonth = Month(strStartDt)

@@ -466,6 +466,32 @@ Public Class CriticalPathTests
         Threading.Thread.CurrentThread.CurrentCulture = culture
     End Sub
 
+    ' A range within one month still ends, and shows that month and the next.
+    <Fact>
+    Public Sub AScheduleEndingInItsStartMonthStillEnds()
+        Sql("insert into tblBuyerMst (BuyerId, Buyer, ShCode) values (9404, 'H&M 94', 'H94')")
+        Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType) values (9404, 1, 9404, 'B')")
+        Sql("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, Style, Qty, ShipQty, ShipDt, Closed, Cancelled) values (94041, 9404, 1, 9404, 'ST-97', 300, 100, '2026-06-20', 'N', 'N')")
+        ' No screen keeps projections, so their table is made here for the actual against projection report.
+        Sql("create table if not exists tblProjectionDtl (CompanyId int, BuyerId int, nQty float, mnth int, Yrs int)")
+        Sql("insert into tblProjectionDtl values (1, 9404, 250, 6, 2026)")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Dim f As New Target.frmSchedule
+        f.Show()
+        Run(f, "FrmSchedule_Activated", f, EventArgs.Empty)
+        Dim worker As New Threading.Thread(Sub()
+                                               Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+                                               f.Win_Actual("01/6/2026", "30/06/2026", "")
+                                               f.Win_ActVsProjection("01/06/2026", "30/06/2026", "")
+                                           End Sub) With {.IsBackground = True}
+        worker.Start()
+        Assert.True(worker.Join(30000), "the schedule never stops adding months")
+        Assert.Matches("H&M 94</TD><TD[^>]*><Font[^>]*>250</TD><TD[^>]*><Font[^>]*>200</TD>(<TD[^>]*><Font[^>]*>&nbsp;</TD>){2}<TD[^>]*><Font[^>]*>250</TD><TD[^>]*><Font[^>]*>200</TD></TR>", IO.File.ReadAllText(Application.CommonAppDataPath & "\" & "Report.html"))
+        f.Close()
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+    End Sub
+
     <Fact>
     Public Sub ATAScheduleIsSavedShownAgainAndDeleted()
         Sql("insert into tblTrackMst (TrackId, TrackName) values (601, 'Trims in-house'), (602, 'Cutting start')")
