@@ -65,7 +65,7 @@ Partial Public Class frmSchedule
                 TotArr(i).intSlNo = i
                 Width = Width + 70
                 strStartDt = DateAdd("M", 1, strStartDt)
-                If Month(StrToDt) = Month(strStartDt) And Year(StrToDt) = Year(strStartDt) Then
+                If (Year(strStartDt) * 12 + Month(strStartDt)) >= (Year(StrToDt) * 12 + Month(StrToDt)) Then
                     i = i + 1
                     ReDim Preserve TotArr(UBound(TotArr) + 1)
                     TotArr(i).intMonth = Month(strStartDt)
@@ -199,11 +199,11 @@ Partial Public Class frmSchedule
                     If Val(UBound(dr)) <> -1 Then
                         Select Case intDelType
                             Case 1
-                                projTot = Val(dr(0).ItemArray(2))
+                                projTot = Val(dr(0).ItemArray(4))
                             Case 2
                                 projTot = Val(dr(0).ItemArray(3))
                             Case Else
-                                projTot = Val(dr(0).ItemArray(4))
+                                projTot = Val(dr(0).ItemArray(2))
                         End Select
                     End If
 

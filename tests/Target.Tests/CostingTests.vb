@@ -274,6 +274,27 @@ Public Class CostingTests
         Return sheet
     End Function
 
+    ' PreCosting Approval: a cost number typed by hand after Clear, or after Backspace, lists that
+    ' costing and not the one picked before.
+    <Fact>
+    Public Sub TheApprovalListShowsACostNumberTypedIn()
+        Dim sheets = {SaveCosting("precost", "ST-918"), SaveCosting("precost", "ST-919")}
+        Dim numbers = sheets.Select(Function(s) Find(Of TextBox)(s, "txtCostNo")).Select(Function(b) {b.Text, b.Tag}).ToArray()
+        For Each s In sheets : s.Close() : Next
+        Dim app As New Target.frmCostingStatusApp With {.Tag = "C"}
+        app.Show()
+        Dim box = Find(Of TextBox)(app, "txtcostno"), grid As Object = app.Controls.Find("GrdDetails", True)(0)
+        For Each reset As Action In {Sub() Find(Of Button)(app, "CmdClear").PerformClick(), Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(Keys.Back)})}
+            SetTag(app, "txtcostno", numbers(0)(0), numbers(0)(1))
+            reset()
+            box.Text = numbers(1)(0)
+            Answering(Sub() app.GetType().GetMethod("CostStatus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing), "OK")
+            grid.Row = 1 : grid.Col = 4
+            Assert.Equal("1 ST-919", grid.MaxRows & " " & grid.Text)
+        Next
+        app.Close()
+    End Sub
+
     ' Factory costing: PreCosting Approval lists the pre costing and the approver approves its group
     ' on the sheet, which begins its factory costing; under Factory Costing, Search finds it, showing
     ' the pre costing's number (P.CostNo), and it is saved, approved under FactoryCosting Approval
@@ -487,11 +508,16 @@ Public Class CostingTests
         Dim actual As New Target.GblbudgetVvActalReport
         actual.Show()
         SetTag(actual, "txtCompany", "TARGET GARMENTS", 1)
+        ' A country picked through its help narrows the budgets and the orders of its buyers alike.
+        Server.Service().ExecuteQuery("insert into tblCountryAssignDtl (BuyerId, CountryId) values (501, 501)")
+        SetTag(actual, "txtCountry", "NORWAY", 501)
         Answering(Sub() CType(actual.Controls.Find("butShow", True)(0), Button).PerformClick(), "OK")
         viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
         Dim compared = CType(CType(viewer.Controls(0), Microsoft.Reporting.WinForms.ReportViewer).LocalReport.DataSources(0).Value, DataTable).Rows(0)
         Assert.Equal("NORDIC WEAR|100|30|12|150.5", compared("Buyer") & "|" & compared("JanBudgetOrder") & "|" & compared("JanActualOrder") & "|" & compared("JanActualShipped") & "|" & compared("TotalBudgetOrder"))
         viewer.Close()
+        SetTag(actual, "txtCountry", "SWEDEN", 502)
+        Assert.Contains("Records not found", String.Join("|", Answering(Sub() CType(actual.Controls.Find("butShow", True)(0), Button).PerformClick(), "OK")))
         actual.Close()
     End Sub
 
@@ -560,7 +586,8 @@ Public Class CostingTests
         main.Close()
     End Sub
 
-    ' M I S › Costing Status › View, a style typed in rather than picked from its lookup: its costing is listed.
+    ' M I S › Costing Status › View, a style typed in rather than picked from its lookup: its costing
+    ' is listed; so is it with its cost number typed in instead.
     <Fact>
     Public Sub TheCostingStatusListsAStyleTypedIn()
         SaveCosting("precost", "ST-917").Close()
@@ -568,12 +595,42 @@ Public Class CostingTests
         main.Show()
         Dim f As New Target.frmCostingStatus With {.Tag = "C", .MdiParent = main}
         f.Show()
-        Find(Of TextBox)(f, "txtstyle").Text = "ST-917"
-        Using boxes As New Dialogs()
-            Find(Of Button)(f, "cmdWindows").PerformClick()
-            Assert.Empty(boxes.Seen)
-        End Using
-        Assert.Equal(1, CType(f.Controls.Find("GrdDetails", True)(0), Object).MaxRows)
+        For Each typed In {New String() {"txtstyle", "ST-917"}, New String() {"txtcostno", CStr(Rows(Server.Service(), "select CostSno from tblPreCostHdr where Style = 'ST-917'").Rows(0)(0))}}
+            Find(Of TextBox)(f, "txtstyle").Text = "" : Find(Of TextBox)(f, typed(0)).Text = typed(1)
+            Using boxes As New Dialogs()
+                Find(Of Button)(f, "cmdWindows").PerformClick()
+                Assert.Empty(boxes.Seen)
+            End Using
+            Assert.Equal(1, CType(f.Controls.Find("GrdDetails", True)(0), Object).MaxRows)
+        Next
+        main.Close()
+    End Sub
+
+    ' Costing status of frmSampleStatus (Tag C), View with a cost number typed in rather than picked
+    ' from its lookup lists that costing alone; with a style typed in instead, that style's.
+    <Fact>
+    Public Sub TheSampleStatusCostingListsACostNoOrStyleTypedIn()
+        SaveCosting("precost", "ST-918").Close()
+        SaveCosting("precost", "ST-919").Close()
+        Dim main As New Form With {.IsMdiContainer = True}
+        main.Show()
+        Dim f As New Target.frmSampleStatus With {.Tag = "C", .MdiParent = main}
+        f.Show()
+        For Each typed In {New String() {"txtcostno", CStr(Rows(Server.Service(), "select CostSno from tblPreCostHdr where Style = 'ST-919'").Rows(0)(0)), "ST-919"}, New String() {"txtstyle", "ST-918", "ST-918"}}
+            Find(Of TextBox)(f, "txtcostno").Text = "" : Find(Of TextBox)(f, typed(0)).Text = typed(1)
+            Using boxes As New Dialogs()
+                Find(Of Button)(f, "cmdWindows").PerformClick()
+                Assert.Empty(boxes.Seen)
+            End Using
+            Dim shown = Application.OpenForms.OfType(Of Target.FrmOrderStatus)().Last()
+            Dim grid As Object = shown.Controls.Find("grdDetails", True)(0), styles As New List(Of String)
+            For r = 1 To grid.MaxRows
+                grid.Row = r : grid.Col = 6
+                If CStr(grid.Text).StartsWith("ST-") Then styles.Add(grid.Text)
+            Next
+            Assert.Equal({typed(2)}, styles.ToArray())
+            shown.Close()
+        Next
         main.Close()
     End Sub
 

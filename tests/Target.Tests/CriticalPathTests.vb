@@ -429,6 +429,69 @@ Public Class CriticalPathTests
         Threading.Thread.CurrentThread.CurrentCulture = culture
     End Sub
 
+    ' The status chosen heads the schedule and picks its orders and figures over the whole range,
+    ' month wise over a fiscal year that runs into the next calendar year, and day wise.
+    <Fact>
+    Public Sub TheScheduleShowsTheChosenStatusOverTheWholeRange()
+        Sql("insert into tblBuyerMst (BuyerId, Buyer, ShCode) values (9402, 'NEXT 94', 'N94'), (9403, 'GAP 94', 'G94')")
+        Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType) values (9402, 1, 9402, 'B'), (9403, 1, 9403, 'B')")
+        Sql("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, Style, Qty, ShipQty, ShipDt, Closed, Cancelled) values (94021, 9402, 1, 9402, 'ST-95', 1000, 400, '2027-02-10', 'N', 'N'), (94031, 9403, 1, 9403, 'ST-96', 500, 500, '2026-05-10', 'N', 'N')")
+        Target.modCommon.gblUserDet.strBuyerIds = "(9402, 9403)"
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Dim f As New Target.frmSchedule
+        f.Show()
+        Run(f, "FrmSchedule_Activated", f, EventArgs.Empty)
+        Ctl(Of TextBox)(f, "TxtCompany").Tag = 1
+        Ctl(Of DateTimePicker)(f, "dtpAssortYear").Value = New Date(2026, 1, 1)
+        Ctl(Of RadioButton)(f, "RadtoDelivered").Checked = True
+        Ctl(Of RadioButton)(f, "RadFiscialYear").Checked = True
+        Dim report = Application.CommonAppDataPath & "\" & "Report.html"
+        Answering(Sub() Run(f, "CmdPrint_Click", f, EventArgs.Empty))
+        Dim html = IO.File.ReadAllText(report)
+        ' Apr-2026 to Jan-2027 empty, the 600 still to deliver in Feb-2027; the shipped order has no row.
+        Assert.Contains("To be Delivered Between", html)
+        Assert.Matches("NEXT 94</TD>(<TD[^>]*><Font[^>]*>&nbsp;</TD>){10}<TD[^>]*><Font[^>]*>600</TD>", html)
+        Assert.DoesNotContain("GAP 94", html)
+        Ctl(Of ComboBox)(f, "CmbMonthAndDay").SelectedIndex = 1
+        Ctl(Of RadioButton)(f, "RadOrdered").Checked = True
+        Answering(Sub() Run(f, "CmdPrint_Click", f, EventArgs.Empty))
+        html = IO.File.ReadAllText(report)
+        Assert.Contains("Actual Ordered Between", html)
+        Assert.Matches("GAP 94</TD>(<TD[^>]*><Font[^>]*>&nbsp;</TD>){4}<TD[^>]*><Font[^>]*>500</TD>", html)
+        For Each window In Application.OpenForms.OfType(Of Target.frmReports)().ToArray()
+            window.Close()
+        Next
+        f.Close()
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+    End Sub
+
+    ' A range within one month still ends, and shows that month and the next.
+    <Fact>
+    Public Sub AScheduleEndingInItsStartMonthStillEnds()
+        Sql("insert into tblBuyerMst (BuyerId, Buyer, ShCode) values (9404, 'H&M 94', 'H94')")
+        Sql("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType) values (9404, 1, 9404, 'B')")
+        Sql("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, Style, Qty, ShipQty, ShipDt, Closed, Cancelled) values (94041, 9404, 1, 9404, 'ST-97', 300, 100, '2026-06-20', 'N', 'N')")
+        ' No screen keeps projections, so their table is made here for the actual against projection report.
+        Sql("create table if not exists tblProjectionDtl (CompanyId int, BuyerId int, nQty float, mnth int, Yrs int)")
+        Sql("insert into tblProjectionDtl values (1, 9404, 250, 6, 2026)")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Dim f As New Target.frmSchedule
+        f.Show()
+        Run(f, "FrmSchedule_Activated", f, EventArgs.Empty)
+        Dim worker As New Threading.Thread(Sub()
+                                               Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+                                               f.Win_Actual("01/6/2026", "30/06/2026", "")
+                                               f.Win_ActVsProjection("01/06/2026", "30/06/2026", "")
+                                           End Sub) With {.IsBackground = True}
+        worker.Start()
+        Assert.True(worker.Join(30000), "the schedule never stops adding months")
+        Assert.Matches("H&M 94</TD><TD[^>]*><Font[^>]*>250</TD><TD[^>]*><Font[^>]*>200</TD>(<TD[^>]*><Font[^>]*>&nbsp;</TD>){2}<TD[^>]*><Font[^>]*>250</TD><TD[^>]*><Font[^>]*>200</TD></TR>", IO.File.ReadAllText(Application.CommonAppDataPath & "\" & "Report.html"))
+        f.Close()
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+    End Sub
+
     <Fact>
     Public Sub ATAScheduleIsSavedShownAgainAndDeleted()
         Sql("insert into tblTrackMst (TrackId, TrackName) values (601, 'Trims in-house'), (602, 'Cutting start')")
