@@ -428,25 +428,17 @@ Public Class MastersTests
         Dim shown = CType(Field(again, "grddetails"), AxFPSpreadADO.AxfpSpread)
         shown.Row = 1 : shown.Col = 1
         Assert.Equal("GAMMA WEAR", shown.Text)
-    End Sub
-    ' A row the server refuses is shown as the error, not as "Records Added", and the grid keeps
-    ' the rows to be saved again.
-    <Fact>
-    Public Sub ARefusedCountryMappingIsNotShownAsAddedAndStaysInTheGrid()
+        ' A row the server refuses is shown as the error, not as "Records Added", and the grid keeps
+        ' it to be saved again.
         Server.Service().ExecuteQuery("create trigger RefuseAtlantis before insert on TblCountryMapping when new.Country = 'Atlantis' begin select raise(abort, 'refused'); end")
-        Dim form = Opened(Of Target.FrmCountryMapping)()
-        Click(form, "Edit")
-        CType(Field(form, "btnColorAdd"), Button).PerformClick()
-        Dim grid = CType(Field(form, "grddetails"), AxFPSpreadADO.AxfpSpread)
-        grid.Row = grid.MaxRows
-        grid.Col = 1 : grid.Text = "GAMMA WEAR" : grid.CellTag = "63"
-        grid.Col = 2 : grid.Text = "Atlantis"
+        Click(again, "Edit")
+        shown.Row = 1 : shown.Col = 2 : shown.Text = "Atlantis"
         Using boxes As New Dialogs()
-            Press(form, "Save")
+            Press(again, "Save")
             Assert.DoesNotContain(boxes.Seen, Function(m) m.EndsWith("Records Added"))
         End Using
-        grid.Row = grid.MaxRows : grid.Col = 2
-        Assert.Equal("Atlantis", grid.Text)
+        shown.Row = 1 : shown.Col = 2
+        Assert.Equal("Atlantis", shown.Text)
     End Sub
     ' The trim master reads the new item's number from bTrimSave; any other answer it shows as an
     ' error instead of "Record Saved".
