@@ -635,11 +635,11 @@ Public Class CostingTests
     End Sub
 
     ' M I S › Costing Status, "With Ammend.", View: a costing approved on group 1, with a fabric in
-    ' group 2 too, amended twice in Pre Costing with a new fabric rate each time, shows under Amend-1
-    ' and Amend-2 the factory and buyer prices it had before each amendment, and a costing never
-    ' amended 0; with "Fabric wise", the same on its confirmed group's line, and its group 2 line
-    ' shows that group's prices as each amendment kept them. Print without "Fabric wise" gives the
-    ' approval, Confirm Status and amendment columns each its own.
+    ' group 2 too, amended five times in Pre Costing with a new fabric rate each time, shows under
+    ' Amend-1 and Amend-2 the factory and buyer prices it had before each amendment, and a costing
+    ' never amended 0; with "Fabric wise", the same on its confirmed group's line, and its group 2
+    ' line shows that group's prices as each amendment kept them. Print without "Fabric wise" gives
+    ' the approval, Confirm Status and the five amendments' columns each its own.
     <Fact>
     Public Sub TheCostingStatusShowsThePricesEachAmendmentKept()
         Dim service = Server.Service()
@@ -664,7 +664,7 @@ Public Class CostingTests
         Dim costNo = CInt(Rows(service, "select CostNo from tblPreCostHdr where Style = 'ST-915'").Rows(0)(0))
         ' The costing's factory and buyer price, then group 2's, as each amendment finds them.
         Dim kept As New List(Of String())
-        For Each price In {"3.5", "4"}
+        For Each price In {"3.5", "4", "4.5", "5", "5.5"}
             kept.Add(Rows(service, "select H.ArrivedPrice_Factory, H.ArrivedPrice_Buyer, F.Group2, B.Group2 from tblPreCostHdr H join tblPreCostBreakDownDtl F on F.CostNo = H.CostNo and F.Slno = 7 join tblPreCostBreakDownDtl B on B.CostNo = H.CostNo and B.Slno = 12 where H.CostNo = " & costNo).Rows(0).ItemArray.Select(Function(v) Format(Val(v), "0.00")).ToArray())
             Dim f As New Target.FrmPreCosting With {.Tag = "precost"}
             f.Show()
@@ -734,7 +734,7 @@ Public Class CostingTests
                         Dim sheet = IO.File.ReadAllLines(folder & "\CostingStatusReport.Xls").Select(Function(l) l.Split(","c)).ToList()
                         Dim row = sheet.First(Function(f) f(0) = costSno)
                         Dim printed = Enumerable.Range(17, row.Length - 17).Select(Function(c) Trim(sheet(5)(c) & " " & sheet(6)(c)) & "=" & If(c > 21, Format(Val(row(c)), "0.00"), row(c)))
-                        Dim amends = {kept(0)(0), kept(0)(1), kept(1)(0), kept(1)(1), "0.00", "0.00", "0.00", "0.00", "0.00", "0.00"}.Select(Function(v, i) "Amend-" & (i \ 2 + 1) & If(i Mod 2 = 0, " Factory Price=", " Buyer Price=") & v)
+                        Dim amends = kept.SelectMany(Function(k) k.Take(2)).Select(Function(v, i) "Amend-" & (i \ 2 + 1) & If(i Mod 2 = 0, " Factory Price=", " Buyer Price=") & v)
                         Assert.Equal(If(withAmmend, approval.Concat(amends), approval), printed)
                     Next
                 Finally
