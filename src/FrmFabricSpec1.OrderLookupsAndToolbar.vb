@@ -10,18 +10,18 @@ Partial Public Class FrmFabricSpec1
     Private Const COLALLOW As Integer = 14
     Private Const COLREMARKS As Integer = 24
 
-    Public Shared Property DefInstance() As FrmTrimSpec
+    Public Shared Property DefInstance() As FrmFabricSpec1
         Get
             ' A disposed form is replaced by a new one. m_InitializingDefInstance is True only
             ' while that form is being built.
             If m_vb6FormDefInstance Is Nothing OrElse m_vb6FormDefInstance.IsDisposed Then
                 m_InitializingDefInstance = True
-                m_vb6FormDefInstance = New FrmTrimSpec()
+                m_vb6FormDefInstance = New FrmFabricSpec1()
                 m_InitializingDefInstance = False
             End If
             DefInstance = m_vb6FormDefInstance
         End Get
-        Set(ByVal Value As FrmTrimSpec)
+        Set(ByVal Value As FrmFabricSpec1)
             m_vb6FormDefInstance = Value
         End Set
     End Property

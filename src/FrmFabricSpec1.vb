@@ -25,7 +25,7 @@ Partial Public Class FrmFabricSpec1
     ''' <summary>
     ''' Shared, so a single value is held for every instance of the form, not one per window.
     ''' </summary>
-    Private Shared m_vb6FormDefInstance As FrmTrimSpec
+    Private Shared m_vb6FormDefInstance As FrmFabricSpec1
     ''' <summary>
     ''' Shared like the field above. It starts as False until set.
     ''' </summary>

@@ -494,7 +494,7 @@ Partial Public Class FrmPreCosting
                 .Col = 7
                 Gppd4 = Val(.CellTag)
 
-                If Gppd1 <> 0 Then
+                If OW1 <> 0 Or OW2 <> 0 Or OW3 <> 0 Or OW4 <> 0 Then
                     .Row = 6
                     .Col = 4
                     Gpd1 = Val(.Text)
@@ -506,7 +506,7 @@ Partial Public Class FrmPreCosting
                     Gpd4 = Val(.Text)
                 End If
 
-                If Gppd1 <> 0 Then
+                If OW1 <> 0 Or OW2 <> 0 Or OW3 <> 0 Or OW4 <> 0 Then
                     If (Me.Tag = "FCostingApproval" Or Me.Tag = "factory") Then
                         .Row = 6
                         .Col = 4

@@ -356,7 +356,7 @@ Partial Public Class frmDispatch
             txtCutNo.Text = typDispHdr.SCutSlipNo
             txtBuyer.Tag = Val(typDispHdr.BuyerId)
             txtBuyer.Text = typDispHdr.Buyer
-            txtSampleType.Tag = Val(typDispHdr.StyleId)
+            txtSampleType.Tag = Val(typDispHdr.STypeId)
             txtSampleType.Text = typDispHdr.SampleType
             txtSeason.Tag = Val(typDispHdr.SeasonId)
             txtSeason.Text = typDispHdr.Season

@@ -121,7 +121,7 @@ Partial Public Class frmIPOReq
                 Str = Str & "<TD><Font Face=Verdana size=0.5 Color=Black> Garment  </FONT> </B></TD>"
                 Str = Str & "<TD><Font Face=Verdana size=0.5> " & HtmlText(Trim(trow!Garment)) & "&nbsp; </FONT> </TD> "
                 Str = Str & "<TR bordercolordark=White  bordercolorlight=Gray> <TD> <Font Face=Verdana size=0.5 color=Black>ReqDt</FONT> </TD> "
-                Str = Str & "<TD><Font Face=Verdana size=0.5> " & CDate(trow!DelDt) & "&nbsp; </FONT> </TD> "
+                Str = Str & "<TD><Font Face=Verdana size=0.5> " & CDate(trow!ReqDt) & "&nbsp; </FONT> </TD> "
                 Str = Str & "<TD><Font Face=Verdana size=0.5 Color=Black> Quantity  </FONT> </TD>"
                 Str = Str & "<TD><Font Face=Verdana size=0.5> " & Val(trow!TotalQty) & " " & HtmlText(Trim(trow!Unit)) & "&nbsp; </FONT> </TD> "
                 Str = Str & " </Table>"

@@ -919,7 +919,8 @@ Public Class CostingTests
     End Sub
 
     ' The sheet's fabric rule: each ticked row costs its consumption times its rate, the rows add up
-    ' by group, and the allowance percent goes on top; a sheet without a buyer is not saved.
+    ' by group, and the allowance percent goes on top, each group priced from it; a sheet without a
+    ' buyer is not saved.
     <Fact>
     Public Sub TheFabricCostAddsUpByGroupWithTheAllowanceAndABuyerIsRequired()
         Dim f As New Target.FrmPreCosting With {.Tag = "precost"}
@@ -938,6 +939,23 @@ Public Class CostingTests
         GetType(Target.FrmPreCosting).GetMethod("FabricCalculation", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing)
         Assert.Equal("10.000|6.000|0.000", Find(Of Control)(f, "txtGroup1").Text & "|" & Find(Of Control)(f, "txtGroup2").Text & "|" & Find(Of Control)(f, "txtGroup3").Text)
         Assert.Equal("10.400|6.240", Find(Of Control)(f, "txtNet1").Text & "|" & Find(Of Control)(f, "txtNet2").Text)
+        ' Without a commission each group's price per dozen (row 10) and per piece (row 12) is its
+        ' cost; with group 1 emptied and a 10% commission, group 2 is still priced.
+        Dim misc = Find(Of AxFPSpread.AxvaSpread)(f, "GrdMisc")
+        Dim prices = Function() String.Join("|", {10, 12}.SelectMany(Function(r) {4, 5}.Select(Function(c)
+                                                                                                   Dim v As Object = Nothing
+                                                                                                   misc.GetText(c, r, v)
+                                                                                                   Return CStr(v)
+                                                                                               End Function)))
+        Assert.Equal("10.400|6.240|0.867|0.520", prices())
+        With Find(Of AxFPSpread.AxvaSpread)(f, "GrdFabric")
+            .Col = 1
+            .Row = 1 : .Text = "0"
+            .Row = 2 : .Text = "0"
+        End With
+        misc.Row = 9 : misc.Col = 2 : misc.Text = "10"
+        GetType(Target.FrmPreCosting).GetMethod("FabricCalculation", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing)
+        Assert.Equal("0.000|6.933|0.000|0.578", prices())
 
         SetTag(f, "txtStyle", "ST-909", Nothing)
         Assert.Equal({"Select the Buyer"}, Answering(Sub() Click(f, "Save"), "OK"))

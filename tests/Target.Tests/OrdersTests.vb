@@ -647,7 +647,7 @@ Public Class OrdersTests
     End Sub
 
     ' Trim Requisition (frmIPOReq by its Tag TRIMIPO): Print writes the IPO's trim specification
-    ' into the report it shows.
+    ' and its required date into the report it shows.
     <Fact>
     Public Sub TheTrimRequisitionPrintsTheIposTrims()
         Dim orderId = NewOrder("TR-1", 60)
@@ -665,6 +665,8 @@ Public Class OrdersTests
             Run(f, "CmdPrint_Click", f, EventArgs.Empty)
             Assert.True(IO.File.Exists(Application.CommonAppDataPath & "\Report.html"), String.Join(" / ", boxes.Seen))
             Assert.Contains("ZIP 7 INCH", IO.File.ReadAllText(Application.CommonAppDataPath & "\Report.html"))
+            ' ReqDt shows the IPO's required date (its PckDt), not the lines' delivery date.
+            Assert.Contains("ReqDt</FONT> </TD> <TD><Font Face=Verdana size=0.5> " & CStr(New Date(2026, 12, 20)) & "&nbsp;", IO.File.ReadAllText(Application.CommonAppDataPath & "\Report.html"))
             ' Filter lists the IPO's trim items in the grid.
             Run(f, "CmdFilter_Click", f, EventArgs.Empty)
             Dim grid = Member(f, "grdOrder")

@@ -178,7 +178,7 @@ Public Class SamplingTests
     End Sub
 
     ' Dispatch: with a buyer chosen, the dispatch search offers that buyer's dispatches and the one
-    ' picked loads.
+    ' picked loads, and saves again with its own sample type.
     <Fact>
     Public Sub TheDispatchSearchFindsTheChosenBuyersDispatch()
         Dim id = SaveCutSlip("B11", 7005)("SCutSlipId")
@@ -189,6 +189,7 @@ Public Class SamplingTests
         Find(screen, "txtDispatchTo").Tag = 71
         Find(screen, "txtCutNo").Tag = id
         Find(screen, "txtBuyer").Tag = 71
+        Find(screen, "txtSampleType").Tag = 72
         Dim grid = Find(screen, "grdGarmentDetails")
         SetCell(grid, 1, 1, "1")
         SetCell(grid, 1, 2, "7005", Rows("select SAssortDtlId from TblSample_CutSlipAssortDtl where SCutSlipId = " & id).Rows(0)(0))
@@ -203,6 +204,10 @@ Public Class SamplingTests
         Find(search, "txtBuyer").Tag = 71
         Run(search, "Retrieve")
         Assert.Equal(saved, Find(search, "txtDispatchNo").Text)
+        ' Saved again after Edit, it keeps its sample type.
+        Press(search, "Edit")
+        Assert.Contains("Record Saved", Press(search, "Save"))
+        Assert.Equal("72", Rows("select STypeId from tblSample_DispatchHdr where DispatchNo = " & saved).Rows(0)(0).ToString)
         search.Close()
     End Sub
 
