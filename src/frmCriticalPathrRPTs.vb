@@ -474,6 +474,10 @@ Public Class frmCriticalPathrRPTs
                 System.Windows.Forms.Application.DoEvents()
             End If
             If RptStr = "" Then Exit Function
+            IO.File.WriteAllText(Application.CommonAppDataPath & "\Report.html", RptStr)
+            Dim RepFrm As New frmReports
+            RepFrm.WebControl.Navigate2(Application.CommonAppDataPath & "\Report.html")
+            RepFrm.Show()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try

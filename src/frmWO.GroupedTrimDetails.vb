@@ -74,7 +74,7 @@ Partial Public Class frmWO
                 Else
                     dTrimTotalQty = Val(WoDs.Tables(GSDS).Rows(0).Item("TotalQty"))
                 End If
-                sSize = Trim(WoDs.Tables(GSDS).Rows(0).Item("ITGRSize"))
+                sSize = Trim(WoDs.Tables(GSDS).Rows(0).Item("ITGRSize").ToString)
                 ' The loop stops one row short because each pass looks at row i+1. For example,
                 ' two rows with TrimId 5, cons 0.5, QtyPcs 100 and 200, and TotalQty 50 and 100
                 ' give one row with Order 300 and Required 150.00.
@@ -89,20 +89,20 @@ Partial Public Class frmWO
                             Else
                                 dTrimTotalQty = dTrimTotalQty + Val(WoDs.Tables(GSDS).Rows(i + 1).Item("TotalQty"))
                             End If
-                            sSize = sSize & "," & Trim(WoDs.Tables(GSDS).Rows(i + 1).Item("ITGRSize"))
+                            sSize = sSize & "," & Trim(WoDs.Tables(GSDS).Rows(i + 1).Item("ITGRSize").ToString)
                         Else
                             ' A differing next row closes the group. Its descriptive cells come
                             ' from row i, the group's last row, while the totals cover the whole
                             ' group.
                             TrimStr = TrimStr & "<TR bordercolordark=White  bordercolorlight=Gray>"
-                            If Trim(.Item("Type")).Length > 0 Or Trim(.Item("Content")).Length > 0 Then
-                                TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(.Item("Type")) & "/" & Trim(.Item("Content")) & "&nbsp;</FONT> </TD> "
+                            If Trim(.Item("Type").ToString).Length > 0 Or Trim(.Item("Content").ToString).Length > 0 Then
+                                TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(.Item("Type").ToString) & "/" & Trim(.Item("Content").ToString) & "&nbsp;</FONT> </TD> "
                             Else
                                 TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>&nbsp;</FONT> </TD> "
                             End If
-                            TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(.Item("ItemDesc")) & "&nbsp;</FONT> </TD> "
-                            TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(.Item("ITStyle")) & "&nbsp;</FONT> </TD> "
-                            TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(.Item("ITGRColor")) & "&nbsp;</FONT> </TD> "
+                            TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(.Item("ItemDesc").ToString) & "&nbsp;</FONT> </TD> "
+                            TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(.Item("ITStyle").ToString) & "&nbsp;</FONT> </TD> "
+                            TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(.Item("ITGRColor").ToString) & "&nbsp;</FONT> </TD> "
                             TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(sSize) & "&nbsp;</FONT> </TD> "
                             If ShowConsEst Then
                                 ' EstCons always shows the Cons column, even under FBOM.
@@ -115,7 +115,7 @@ Partial Public Class frmWO
                             ' quantity to two decimals.
                             TrimStr = TrimStr & "<TD Align=Right> <Font Face=Verdana size=1 color=Black>" & Val(dTrimTotalCons) & "&nbsp;</FONT> </TD> "
                             TrimStr = TrimStr & "<TD Align=Right> <Font Face=Verdana size=1 color=Black>" & Format(Val(dTrimTotalQty), "#0.00") & "&nbsp;</FONT> </TD> "
-                            TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(.Item("unit")) & "&nbsp;</FONT> </TD></TR> "
+                            TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(.Item("unit").ToString) & "&nbsp;</FONT> </TD></TR> "
 
                             ' The next group starts from row i+1, replacing the totals rather than
                             ' adding to them.
@@ -128,21 +128,21 @@ Partial Public Class frmWO
                             Else
                                 dTrimTotalQty = Val(WoDs.Tables(GSDS).Rows(i + 1).Item("TotalQty"))
                             End If
-                            sSize = Trim(WoDs.Tables(GSDS).Rows(i + 1).Item("ITGRSize"))
+                            sSize = Trim(WoDs.Tables(GSDS).Rows(i + 1).Item("ITGRSize").ToString)
                         End If
                     End With
                 Next
                 ' After the loop, i equals Rows.Count - 1, or 0 for a single row. The final group
                 ' is never closed inside the loop, so it is written here.
                 TrimStr = TrimStr & "<TR bordercolordark=White  bordercolorlight=Gray>"
-                If Trim(WoDs.Tables(GSDS).Rows(i).Item("Type")).Length > 0 Or Trim(WoDs.Tables(GSDS).Rows(i).Item("Content")).Length > 0 Then
-                    TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(WoDs.Tables(GSDS).Rows(i).Item("Type")) & "/" & Trim(WoDs.Tables(GSDS).Rows(i).Item("Content")) & "&nbsp;</FONT> </TD> "
+                If Trim(WoDs.Tables(GSDS).Rows(i).Item("Type").ToString).Length > 0 Or Trim(WoDs.Tables(GSDS).Rows(i).Item("Content").ToString).Length > 0 Then
+                    TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(WoDs.Tables(GSDS).Rows(i).Item("Type").ToString) & "/" & Trim(WoDs.Tables(GSDS).Rows(i).Item("Content").ToString) & "&nbsp;</FONT> </TD> "
                 Else
                     TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>&nbsp;</FONT> </TD> "
                 End If
-                TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(WoDs.Tables(GSDS).Rows(i).Item("ItemDesc")) & "&nbsp;</FONT> </TD> "
-                TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(WoDs.Tables(GSDS).Rows(i).Item("ITStyle")) & "&nbsp;</FONT> </TD> "
-                TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(WoDs.Tables(GSDS).Rows(i).Item("ITGRColor")) & "&nbsp;</FONT> </TD> "
+                TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(WoDs.Tables(GSDS).Rows(i).Item("ItemDesc").ToString) & "&nbsp;</FONT> </TD> "
+                TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(WoDs.Tables(GSDS).Rows(i).Item("ITStyle").ToString) & "&nbsp;</FONT> </TD> "
+                TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(WoDs.Tables(GSDS).Rows(i).Item("ITGRColor").ToString) & "&nbsp;</FONT> </TD> "
                 TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(sSize) & "&nbsp;</FONT> </TD> "
                 If ShowConsEst Then
                     TrimStr = TrimStr & "<TD Align=Right> <Font Face=Verdana size=1 color=Black>" & Format(Val(dCurUnitCons), "#0.000") & "&nbsp;</FONT> </TD> "
@@ -152,13 +152,14 @@ Partial Public Class frmWO
                 End If
                 TrimStr = TrimStr & "<TD Align=Right> <Font Face=Verdana size=1 color=Black>" & Val(dTrimTotalCons) & "&nbsp;</FONT> </TD> "
                 TrimStr = TrimStr & "<TD Align=Right> <Font Face=Verdana size=1 color=Black>" & Format(Val(dTrimTotalQty), "#0.00") & "&nbsp;</FONT> </TD> "
-                TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(WoDs.Tables(GSDS).Rows(i).Item("unit")) & "&nbsp;</FONT> </TD></TR> "
+                TrimStr = TrimStr & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(WoDs.Tables(GSDS).Rows(i).Item("unit").ToString) & "&nbsp;</FONT> </TD></TR> "
                 TrimStr = TrimStr & " </Table><P></P>"
             End If
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         End Try
-        ' Any exception ends the build early, and the HTML built up to that point is returned.
-        ' That output may lack the closing table tag.
+        ' Any exception ends the build early with its message shown, and the HTML built up to that
+        ' point is returned. That output may lack the closing table tag.
         Return TrimStr
     End Function
 End Class

@@ -14,8 +14,8 @@ Partial Public Class frmWO
 
     ''' <summary>
     ''' Returns the trims section as HTML: a heading, then one table row per trim. The table is
-    ''' split across pages when paging is on. If an exception is thrown part-way through, the HTML
-    ''' built up to that point is returned.
+    ''' split across pages when paging is on. If an exception is thrown part-way through, its message
+    ''' is shown and the HTML built up to that point is returned.
     ''' </summary>
     Private Function TrimDetailFormat1(ByVal WoDs As System.Data.DataSet) As String
         Dim ss1 As String = ""
@@ -89,17 +89,17 @@ Partial Public Class frmWO
                         ss1 = ss1 & "<TR bordercolordark=White bordercolorlight=Gray>"
                         ' The Type/Content cell is filled only if either part has text, so that no
                         ' lone "/" appears. The Trims branch always writes the slash.
-                        If Trim(CType(r("Type"), String)).Length > 0 Or Trim(CType(r("Content"), String)).Length > 0 Then
-                            ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(CType(r("Type"), String)) & "/" & Trim(CType(r("Content"), String)) & "&nbsp;</FONT> </TD> "
+                        If Trim(r("Type").ToString).Length > 0 Or Trim(r("Content").ToString).Length > 0 Then
+                            ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(r("Type").ToString) & "/" & Trim(r("Content").ToString) & "&nbsp;</FONT> </TD> "
                         Else
                             ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>&nbsp;</FONT> </TD> "
                         End If
                         ' The trailing &nbsp; keeps every cell non-empty, so that cells with no
                         ' value still draw their borders.
-                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(CType(r("ItemDesc"), String)) & "&nbsp;</FONT> </TD> "
-                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(CType(r("ITStyle"), String)) & "&nbsp;</FONT> </TD> "
-                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(CType(r("ITGRColor"), String)) & "&nbsp;</FONT> </TD> "
-                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(CType(r("ITGRSize"), String)) & "&nbsp;</FONT> </TD> "
+                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(r("ItemDesc").ToString) & "&nbsp;</FONT> </TD> "
+                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(r("ITStyle").ToString) & "&nbsp;</FONT> </TD> "
+                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(r("ITGRColor").ToString) & "&nbsp;</FONT> </TD> "
+                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(r("ITGRSize").ToString) & "&nbsp;</FONT> </TD> "
 
                         ' FBOM output reads the ActCons and ActTotalQty columns. Other output
                         ' reads Cons and TotalQty. The header labels stay the same in both cases.
@@ -127,7 +127,7 @@ Partial Public Class frmWO
                             ss1 = ss1 & "<TD Align=Right> <Font Face=Verdana size=1 color=Black>" & Format(Val(CType(r("TotalQty"), Object)), "#0.00") & "&nbsp;</FONT> </TD> "
                         End If
 
-                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(CType(r("unit"), String)) & "&nbsp;</FONT> </TD></TR> "
+                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(r("unit").ToString) & "&nbsp;</FONT> </TD></TR> "
 
                         r = Nothing
                     Next i
@@ -148,11 +148,11 @@ Partial Public Class frmWO
                             End If
                         End If
                         r1 = WoDs.Tables("Trims").Rows(i)
-                        ss1 = ss1 & "<TR bordercolordark=White bordercolorlight=Gray> <TD> <Font Face=Verdana size=1 color=Black>" & Trim(CType(r1("Type"), String)) & "/" & Trim(CType(r1("Content"), String)) & "&nbsp;</FONT> </TD> "
-                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(CType(r1("ItemDesc"), String)) & "&nbsp;</FONT> </TD> "
-                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(CType(r1("ITStyle"), String)) & "&nbsp;</FONT> </TD> "
-                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(CType(r1("ITGRColor"), String)) & "&nbsp;</FONT> </TD> "
-                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(CType(r1("ITGRSize"), String)) & "&nbsp;</FONT> </TD> "
+                        ss1 = ss1 & "<TR bordercolordark=White bordercolorlight=Gray> <TD> <Font Face=Verdana size=1 color=Black>" & Trim(r1("Type").ToString) & "/" & Trim(r1("Content").ToString) & "&nbsp;</FONT> </TD> "
+                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(r1("ItemDesc").ToString) & "&nbsp;</FONT> </TD> "
+                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(r1("ITStyle").ToString) & "&nbsp;</FONT> </TD> "
+                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(r1("ITGRColor").ToString) & "&nbsp;</FONT> </TD> "
+                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(r1("ITGRSize").ToString) & "&nbsp;</FONT> </TD> "
 
 
                         If Me.Tag = "FBOM" Then
@@ -178,7 +178,7 @@ Partial Public Class frmWO
                         End If
 
 
-                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(CType(r1("unit"), String)) & "&nbsp;</FONT> </TD></TR> "
+                        ss1 = ss1 & "<TD> <Font Face=Verdana size=1 color=Black>" & Trim(r1("unit").ToString) & "&nbsp;</FONT> </TD></TR> "
                         r1 = Nothing
                     Next i
 
@@ -191,6 +191,7 @@ Partial Public Class frmWO
             End If
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
         Finally
 
         End Try

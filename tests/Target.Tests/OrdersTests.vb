@@ -524,6 +524,27 @@ Public Class OrdersTests
         End Using
     End Sub
 
+    ' The factory order sheet's trim details, row by row and grouped: a trim with no style of its own
+    ' still has its row, and the table is closed; a section that cannot be built says so.
+    <Fact>
+    Public Sub TheFactoryOrderSheetsTrimDetailsKeepATrimWithNoStyle()
+        Dim wo As New DataSet
+        wo.Tables.Add(Table("Trims", "TrimId", 1, "Type", "ZIP", "Content", "METAL", "ItemDesc", "ZIP 7 INCH", "ITStyle", "Z7", "ITGRColor", "BLACK", "ITGRSize", "M", "EstCons", 1, "Cons", 1, "ActCons", 1, "QtyPcs", 20, "TotalQty", 20, "unit", "PCS"))
+        wo.Tables("Trims").Rows.Add(2, "LABEL", "", "CARE LABEL", DBNull.Value, "WHITE", "M", 1, 1, 1, 20, 20, "PCS")
+        Using f As New Target.frmWO With {.Tag = "WO"}, boxes As New Dialogs()
+            For Each builder In {"TrimDetailFormat1", "TrimDetailFormat2"}
+                Dim html = CStr(Run(f, builder, wo))
+                Assert.Contains("CARE LABEL", html)
+                Assert.EndsWith("</Table><P></P>", html)
+            Next
+            ' A trims table without its unit column cannot be built: each says so.
+            wo.Tables("Trims").Columns.Remove("unit")
+            Run(f, "TrimDetailFormat1", wo)
+            Run(f, "TrimDetailFormat2", wo)
+            Assert.Equal(2, boxes.Seen.Count)
+        End Using
+    End Sub
+
     ' Request Prn > Factory Order Sheet, Format2 (Excel2.FactoryOrderSheet): the work order's
     ' colours in each size, and the production processes of the costing the IPO was booked from.
     <Fact>
