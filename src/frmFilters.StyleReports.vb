@@ -123,8 +123,8 @@ Partial Public Class frmFilters
         End If
         Dim ParamDivision As New ReportParameter
         ParamDivision.Name = "Division"
-        If Len(txtStyle.Text) > 0 Then
-            ParamDivision.Values.Add(txtStyle.Text)
+        If CboDiv.SelectedIndex <> 0 Then
+            ParamDivision.Values.Add(CboDiv.Text)
         Else
             ParamDivision.Values.Add("")
         End If

@@ -131,8 +131,8 @@ Partial Public Class frmProjectedProfitReport
 
         Dim reportParameterDivison As New Microsoft.Reporting.WinForms.ReportParameter
         reportParameterDivison.Name = "Division"
-        If Len(Me.txtStyle.Text) > 0 Then
-            reportParameterDivison.Values.Add(Me.txtStyle.Text)
+        If CboDiv.SelectedIndex <> 0 Then
+            reportParameterDivison.Values.Add(Me.CboDiv.Text)
         Else
             reportParameterDivison.Values.Add("")
         End If

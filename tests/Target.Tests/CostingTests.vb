@@ -841,6 +841,17 @@ Public Class CostingTests
             CType(f.Controls.Find("txtStyle", True)(0), TextBox).Text = "ST-932"
             Answering(Sub() CType(f.Controls.Find("butShow", True)(0), Button).PerformClick(), "OK")
             Assert.Equal({"932 / ST-932"}, column(6).Where(Function(v) v.Contains(" / ")))
+            ' Its booked-order print takes the typed style as the style and the picked division as the division.
+            Dim division = CType(f.Controls.Find("CboDiv", True)(0), ComboBox)
+            division.SelectedIndex = division.FindStringExact("GENERAL")
+            Dim booked As New DataSet
+            booked.Tables.Add().Rows.Add()
+            GetType(Target.frmProjectedProfitReport).GetMethod("RDLCPrint", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(DataSet)}, Nothing).Invoke(f, {booked})
+            Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+            Dim report = CType(viewer.Controls(0), Microsoft.Reporting.WinForms.ReportViewer).LocalReport
+            Dim shown = CType(report.GetType().GetField("Parameters", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(report), List(Of Microsoft.Reporting.WinForms.ReportParameter))
+            Assert.Equal({"ST-932", "GENERAL"}, {"Style", "Division"}.Select(Function(n) CStr(shown.First(Function(p) p.Name = n).Values(0))))
+            viewer.Close()
         Finally
             Target.gblUserDet.strBuyerIds = "(501)"
             f.Close()
