@@ -283,6 +283,7 @@ Partial Public Class frmFilters
             Else
                 GetSelect &= "Qty * Rate AS TotalValue"
             End If
+            If Microsoft.VisualBasic.Right(GetSelect, 1) = "," Then GetSelect = Microsoft.VisualBasic.Left(GetSelect, Len(GetSelect) - 1)
         Else
             If Microsoft.VisualBasic.Right(GetSelect, 1) = "," Then GetSelect = Microsoft.VisualBasic.Left(GetSelect, Len(GetSelect) - 1)
         End If

@@ -280,6 +280,7 @@ Partial Public Class frmProjectedProfitReport
                 Case Else
                     GetSelect = GetSelect & "Qty * Rate AS TotalValue"
             End Select
+            If Microsoft.VisualBasic.Right(GetSelect, 1) = "," Then GetSelect = Microsoft.VisualBasic.Left(GetSelect, Len(GetSelect) - 1)
         Else
             If Microsoft.VisualBasic.Right(GetSelect, 1) = "," Then GetSelect = Microsoft.VisualBasic.Left(GetSelect, Len(GetSelect) - 1)
         End If
