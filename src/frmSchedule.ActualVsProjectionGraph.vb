@@ -180,8 +180,8 @@ Partial Public Class frmSchedule
                     fin = DelCond & " And Mth = '" & Val(TotArr(cnt).intMonth) _
                     & "' And Yr = '" & Val(TotArr(cnt).IntYear) & "'"
 
-                    Dim drProj() As DataRow
-                    drProj = rs2.Tables(0).Select(fin)
+                    Dim drProj() As DataRow = {}
+                    If rs2.Tables.Count <> 0 Then drProj = rs2.Tables(0).Select(fin)
 
                     If Val(UBound(drProj)) <> -1 Then
                         projTot = Val(drProj(0).ItemArray(2))

@@ -480,14 +480,20 @@ Public Class CriticalPathTests
         Dim f As New Target.frmSchedule
         f.Show()
         Run(f, "FrmSchedule_Activated", f, EventArgs.Empty)
+        Ctl(Of DateTimePicker)(f, "dtpAssortYear").Value = New Date(2026, 1, 1)
         Dim worker As New Threading.Thread(Sub()
                                                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+                                               f.Win_ActualDay("01/06/2026", "30/06/2026", "")
                                                f.Win_Actual("01/6/2026", "30/06/2026", "")
                                                f.Win_ActVsProjection("01/06/2026", "30/06/2026", "")
                                            End Sub) With {.IsBackground = True}
         worker.Start()
         Assert.True(worker.Join(30000), "the schedule never stops adding months")
         Assert.Matches("H&M 94</TD><TD[^>]*><Font[^>]*>250</TD><TD[^>]*><Font[^>]*>200</TD>(<TD[^>]*><Font[^>]*>&nbsp;</TD>){2}<TD[^>]*><Font[^>]*>250</TD><TD[^>]*><Font[^>]*>200</TD></TR>", IO.File.ReadAllText(Application.CommonAppDataPath & "\" & "Report.html"))
+        ' With no projection in the period the orders still show, against an empty plan.
+        Sql("delete from tblProjectionDtl")
+        Answering(Sub() f.Win_ActVsProjection("01/06/2026", "30/06/2026", ""))
+        Assert.Matches("H&M 94</TD><TD[^>]*><Font[^>]*>&nbsp;</TD><TD[^>]*><Font[^>]*>200</TD>", IO.File.ReadAllText(Application.CommonAppDataPath & "\" & "Report.html"))
         f.Close()
         Threading.Thread.CurrentThread.CurrentCulture = culture
     End Sub
