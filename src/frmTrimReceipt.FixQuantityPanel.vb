@@ -98,9 +98,9 @@ Partial Public Class frmTrimReceipt
         Else
             Exit Sub
         End If
-        ' In New mode the quantity to receive is ordered minus already received. Otherwise receipt
-        ' detail rows are joined in, their quantities are subtracted from the received total for
-        ' AlRecQty, and RecQty is the received total.
+        ' In New mode the quantity to receive is ordered minus already received. Otherwise this
+        ' receipt's own rows of the trim are subtracted from the received total for AlRecQty, and
+        ' RecQty is this receipt's quantity.
         If OpType = "New" Then
             StrQuery = " Select distinct t.content,T.Type as ItemType" & _
                ",T.ItemCode" & _
@@ -115,10 +115,10 @@ Partial Public Class frmTrimReceipt
             StrQuery = " Select distinct t.content,T.Type as ItemType" & _
                ",T.ItemCode" & _
             ",T.ItemDesc,T.ItColor,T.ItSize," & _
-                          "T.ItStyle,sum(P.nQty) as OrdQty,Sum(P.Received)-sum(r.RecQty) as " & _
-                          "AlRecQty, sum(P.Received) as RecQty, T.Unit,T.TrimId " & _
-                          "from QryTrimmst as T,tblTrimPurDtl P,tblTrimRecdtl R where 1=1 and P.TrimID=T.TrimID" & _
-                          " And R.PoNo=P.PoNo and R.PoslNo=P.PoslNo and P.PoNo = " & Val(txtPoNo.Tag) & "" & StrImgSql & _
+                          "T.ItStyle,sum(P.nQty) as OrdQty,Sum(P.Received)-isnull((select sum(R.RecQty) from tblTrimRecdtl R where R.RecNo = " & Val(txtGrNo.Tag) & " and R.TrimID = T.TrimID),0) as " & _
+                          "AlRecQty, isnull((select sum(R.RecQty) from tblTrimRecdtl R where R.RecNo = " & Val(txtGrNo.Tag) & " and R.TrimID = T.TrimID),0) as RecQty, T.Unit,T.TrimId " & _
+                          "from QryTrimmst as T,tblTrimPurDtl P where 1=1 and P.TrimID=T.TrimID" & _
+                          " and P.PoNo = " & Val(txtPoNo.Tag) & "" & StrImgSql & _
                           " Group by T.content,T.Type,t.Itemcode,T.ItemDesc,T.Itcolor,T.ItSize,T.ItStyle,T.Unit,T.TrimID " & _
                           " Order by T.TrimId "
         End If

@@ -292,6 +292,30 @@ Public Class PurchaseTests
         Assert.Equal("Close|0.000 1|100 0|0", String.Join(" ", {1, 2, 3}.Select(Function(r) Cells(grid, r, 1, 11))))
         f.Close()
     End Sub
+    ' Trim Receipt, Edit, Fix Qty: the order's lines of 30 and 50 of one trim; another receipt took
+    ' 5 of the first, this one 10 and 20. The panel shows 80 ordered, 5 already received and this
+    ' receipt's 30, which Fix Qty spreads again over the lines' balances of 25 and 50.
+    <Fact>
+    Public Sub TrimReceiptEditFixQtyCountsOnlyTheOtherReceiptsAsAlreadyReceived()
+        Dim poNo = NewOrder()
+        Run("update tblTrimPurDtl set nQty = 30 where PoNo = " & poNo)
+        Run("insert into tblTrimPurDtl (PoNo, POSLNo, TrimId, nQty, Unit) values (" & poNo & ", 2, 601, 50, 'NOS')")
+        Dim recNo = CLng(Run("select ifnull(max(RecNo), 0) + 1 from tblTrimRecHdr").Rows(0)(0))
+        Run("insert into tblTrimRecHdr (RecNo, RecSNo, PONo, RecDt, RecType) values (" & recNo & ", " & recNo & ", " & poNo & ", date('now'), 'T'), (" & recNo + 1 & ", " & recNo + 1 & ", " & poNo & ", date('now'), 'T')")
+        Run("insert into tblTrimRecDtl (RecNo, RecSLNO, PONo, POSLNo, TrimID, RecQty, Unit) values (" & recNo & ", 1, " & poNo & ", 1, 601, 5, 'NOS'), " &
+            "(" & recNo + 1 & ", 1, " & poNo & ", 1, 601, 10, 'NOS'), (" & recNo + 1 & ", 2, " & poNo & ", 2, 601, 20, 'NOS')")
+        Dim f As New frmTrimReceipt With {.Tag = "TRIMRECEIPT"}
+        f.Show()
+        Click(f, "Edit")
+        Member(f, "txtPoNo").Tag = poNo
+        Member(f, "txtGrNo").Tag = recNo + 1
+        Invoke(f, "RetrieveEdit", recNo + 1)
+        Invoke(f, "lblFixQty_Click", f, EventArgs.Empty)
+        Assert.Equal("80.00|5.00|30", Cells(Member(f, "grdOrder"), 1, 6, 7, 8))
+        Invoke(f, "cmdFFix_Click", f, EventArgs.Empty)
+        Assert.Equal("25|5", Cells(Member(f, "grdDetails"), 1, 11) & "|" & Cells(Member(f, "grdDetails"), 2, 11))
+        f.Close()
+    End Sub
     ' Other Issues (frmTrimGeneralIssues as the menu opens it): Add, Save takes the quantity out of
     ' stock, the saved issue shows again with the unit the item is issued in, Delete puts it back.
     <Fact>
