@@ -316,8 +316,11 @@ Public Class PurchaseTests
         Assert.Equal("25|5", Cells(Member(f, "grdDetails"), 1, 11) & "|" & Cells(Member(f, "grdDetails"), 2, 11))
         f.Close()
     End Sub
-    ' Other Issues (frmTrimGeneralIssues as the menu opens it): Add, Save takes the quantity out of
-    ' stock, the saved issue shows again with the unit the item is issued in, Delete puts it back.
+    ' Other Issues (frmTrimGeneralIssues as the menu opens it): Add; an issue of 30 above the stock of
+    ' 20 is cleared and flashes the banner, on the screen's own thread, back to its colour, each time
+    ' it is entered; Save takes the quantity out of stock, the saved issue shows again with the unit
+    ' the item is issued in, Delete puts it back. No thread of the closed screen keeps the program
+    ' running.
     <Fact>
     Public Sub OtherIssuesSavesAnIssueOutOfStockAndDeleteReturnsIt()
         Run("update tblTrimMst set StockQty = 20, Unit = 'NOS' where TrimId = 601")
@@ -331,14 +334,29 @@ Public Class PurchaseTests
             .Row = 1 : .Col = 1 : .Text = "1"
             .Col = 3 : .Text = "PACKING TAPE" : .CellTag = 601
             .Col = 8 : .Text = "20"
-            .Col = 9 : .Text = "3"
             .Col = 11 : .Text = "NOS"
+            .SetActiveCell(9, 1)
         End With
+        Dim banner = CType(Member(f, "P2"), Panel), flash = CType(Member(f, "D"), Threading.Thread), threads As New Concurrent.ConcurrentQueue(Of Integer)
+        AddHandler banner.BackColorChanged, Sub() threads.Enqueue(Threading.Thread.CurrentThread.ManagedThreadId)
+        For Each flashes In {6, 12}
+            Member(f, "grdDetails").SetText(9, 1, "30")
+            Invoke(f, "grdDetails_KeyDownEvent", f, New AxFPSpreadADO._DSpreadEvents_KeyDownEvent(13, 0))
+            Dim until = Now.AddSeconds(10)
+            Do Until (threads.Count = flashes AndAlso (flash.ThreadState And Threading.ThreadState.Suspended) <> 0) OrElse Now > until
+                Application.DoEvents()
+            Loop
+            Assert.Equal(Enumerable.Repeat(Threading.Thread.CurrentThread.ManagedThreadId, flashes), threads)
+            Assert.Equal(Drawing.Color.RoyalBlue, banner.BackColor)
+            Assert.Equal("0", Cells(Member(f, "grdDetails"), 1, 9))
+        Next
+        Member(f, "grdDetails").SetText(9, 1, "3")
         Using d As New Dialogs("OK", "Cancel")
             Click(f, "Save")
             Assert.Contains("Record Saved", String.Join("|", d.Seen))
         End Using
         f.Close()
+        Assert.False(flash.IsAlive AndAlso Not flash.IsBackground)
         Dim issueNo = Run("select max(IssueNo) from tblTrimIssueHdr").Rows(0)(0)
         Assert.Equal("17", CStr(Run("select StockQty from tblTrimMst where TrimId = 601").Rows(0)(0)))
         f = New frmTrimGeneralIssues
