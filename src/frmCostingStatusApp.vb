@@ -1261,7 +1261,7 @@ Public Class frmCostingStatusApp
         End If
 
         If Len(txtstyle.Text) > 0 Then
-            strCriteria = strCriteria & " and Style='" & Replace(Trim(txtstyle.Text), "'", "''") & "'"
+            strCriteria = strCriteria & " and Style in(" & IIf(Trim(txtstyle.Tag) = "", "'" & Replace(Trim(txtstyle.Text), "'", "''") & "'", Trim(txtstyle.Tag)) & ")"
         End If
         If Val(txtDivision.Tag) > 0 Then
             strCriteria = strCriteria & " and DivId=" & Val(txtDivision.Tag)

@@ -1046,7 +1046,7 @@ L1:
         If Val(txtseason.Tag) > 0 Then
             StrCond = StrCond & " and SeasonId=" & Val(txtseason.Tag)
         End If
-        If Len(txtstyle.Text) > 0 Then StrCond = StrCond & " and Style='" & Replace(Trim(txtstyle.Text), "'", "''") & "'"
+        If Len(txtstyle.Text) > 0 Then StrCond = StrCond & " and Style in(" & IIf(Trim(txtstyle.Tag) = "", "'" & Replace(Trim(txtstyle.Text), "'", "''") & "'", Trim(txtstyle.Tag)) & ")"
         If Val(txtDivision.Tag) > 0 Then StrCond = StrCond & " and DivId=" & Val(txtDivision.Tag)
         If Val(TxtGarment.Tag) > 0 Then
             StrCond = StrCond & " and GarmentId=" & Val(TxtGarment.Tag)

@@ -292,6 +292,12 @@ Public Class CostingTests
             grid.Row = 1 : grid.Col = 4
             Assert.Equal("1 ST-919", grid.MaxRows & " " & grid.Text)
         Next
+        ' Both styles picked in the style lookup: the Cost No lookup lists their costings, the
+        ' latest (an ST-919) first.
+        SetTag(app, "txtstyle", "ST-918,ST-919", "'ST-918','ST-919'")
+        SetTag(app, "txtcostno", "", "")
+        Answering(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(Keys.F2)}), "OK")
+        Assert.Equal({"ST-919"}, Rows(Server.Service(), "select Style from tblPreCostHdr where CostNo = " & Val(box.Tag)).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
         app.Close()
     End Sub
 
@@ -345,6 +351,10 @@ Public Class CostingTests
         Click(sheet, "Edit")
         Find(Of CheckBox)(sheet, "ChckApp").Checked = True
         Assert.Contains("Record Updated", Answering(Sub() Click(sheet, "Save"), "No", "OK"))
+        ' Its Cost No lookup, with ST-902 and another style picked in the style lookup, finds it.
+        SetTag(factoryApp, "txtstyle", "ST-902,ST-901", "'ST-902','ST-901'")
+        Answering(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Find(Of TextBox)(factoryApp, "txtcostno"), {New KeyEventArgs(Keys.F2)}), "OK")
+        Assert.Equal(CStr(costNo), CStr(Find(Of TextBox)(factoryApp, "txtcostno").Tag))
         factoryApp.Close()
         Assert.Equal("Y", Rows(service, "select Approved from tblFactoryCostHdr where CostNo = " & costNo).Rows(0)(0))
 
