@@ -352,10 +352,10 @@ Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As Sys
             End If
 
             ' ProEfficiency is a dash-separated list of percentages for successive sewing days. An
-            ' empty string splits into one empty item, which Val reads as 0.
+            ' empty string gives none, so every day is padded.
             ProEfficiencySplit = StrProEfficiency.Split("-")
 
-            Dim SplitLength As Integer = ProEfficiencySplit.Length
+            Dim SplitLength As Integer = IIf(StrProEfficiency = "", 0, ProEfficiencySplit.Length)
             ' Missing entries are padded with "100", so five are always available. Entries after
             ' the fifth are ignored.
             If SplitLength < 5 Then ReDim Preserve ProEfficiencySplit(4)

@@ -321,8 +321,9 @@ Partial Public Class FrmReportSelNew
 
             ' Padded to five entries so arrStr(0) to arrStr(4) can always be read below, even when
             ' ProEfficiency held fewer dash-separated values or was empty.
+            Dim Given As Integer = IIf(TempPercntageVal = "", 0, arrStr.Length)
             If arrStr.Length < 5 Then ReDim Preserve arrStr(4)
-            For I As Integer = arrStr.Length To 4
+            For I As Integer = Given To 4
                 arrStr(I) = 100
             Next
 
