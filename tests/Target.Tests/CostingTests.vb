@@ -292,6 +292,12 @@ Public Class CostingTests
             grid.Row = 1 : grid.Col = 4
             Assert.Equal("1 ST-919", grid.MaxRows & " " & grid.Text)
         Next
+        ' Both styles picked in the style lookup: the Cost No lookup lists their costings, the
+        ' latest (an ST-919) first.
+        SetTag(app, "txtstyle", "ST-918,ST-919", "'ST-918','ST-919'")
+        SetTag(app, "txtcostno", "", "")
+        Answering(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {New KeyEventArgs(Keys.F2)}), "OK")
+        Assert.Equal({"ST-919"}, Rows(Server.Service(), "select Style from tblPreCostHdr where CostNo = " & Val(box.Tag)).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
         app.Close()
     End Sub
 
@@ -345,6 +351,10 @@ Public Class CostingTests
         Click(sheet, "Edit")
         Find(Of CheckBox)(sheet, "ChckApp").Checked = True
         Assert.Contains("Record Updated", Answering(Sub() Click(sheet, "Save"), "No", "OK"))
+        ' Its Cost No lookup, with ST-902 and another style picked in the style lookup, finds it.
+        SetTag(factoryApp, "txtstyle", "ST-902,ST-901", "'ST-902','ST-901'")
+        Answering(Sub() GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Find(Of TextBox)(factoryApp, "txtcostno"), {New KeyEventArgs(Keys.F2)}), "OK")
+        Assert.Equal(CStr(costNo), CStr(Find(Of TextBox)(factoryApp, "txtcostno").Tag))
         factoryApp.Close()
         Assert.Equal("Y", Rows(service, "select Approved from tblFactoryCostHdr where CostNo = " & costNo).Rows(0)(0))
 
@@ -635,11 +645,11 @@ Public Class CostingTests
     End Sub
 
     ' M I S › Costing Status, "With Ammend.", View: a costing approved on group 1, with a fabric in
-    ' group 2 too, amended twice in Pre Costing with a new fabric rate each time, shows under Amend-1
-    ' and Amend-2 the factory and buyer prices it had before each amendment, and a costing never
-    ' amended 0; with "Fabric wise", the same on its confirmed group's line, and its group 2 line
-    ' shows that group's prices as each amendment kept them. Print without "Fabric wise" gives the
-    ' approval, Confirm Status and amendment columns each its own.
+    ' group 2 too, amended five times in Pre Costing with a new fabric rate each time, shows under
+    ' Amend-1 and Amend-2 the factory and buyer prices it had before each amendment, and a costing
+    ' never amended 0; with "Fabric wise", the same on its confirmed group's line, and its group 2
+    ' line shows that group's prices as each amendment kept them. Print without "Fabric wise" gives
+    ' the approval, Confirm Status and the five amendments' columns each its own.
     <Fact>
     Public Sub TheCostingStatusShowsThePricesEachAmendmentKept()
         Dim service = Server.Service()
@@ -664,7 +674,7 @@ Public Class CostingTests
         Dim costNo = CInt(Rows(service, "select CostNo from tblPreCostHdr where Style = 'ST-915'").Rows(0)(0))
         ' The costing's factory and buyer price, then group 2's, as each amendment finds them.
         Dim kept As New List(Of String())
-        For Each price In {"3.5", "4"}
+        For Each price In {"3.5", "4", "4.5", "5", "5.5"}
             kept.Add(Rows(service, "select H.ArrivedPrice_Factory, H.ArrivedPrice_Buyer, F.Group2, B.Group2 from tblPreCostHdr H join tblPreCostBreakDownDtl F on F.CostNo = H.CostNo and F.Slno = 7 join tblPreCostBreakDownDtl B on B.CostNo = H.CostNo and B.Slno = 12 where H.CostNo = " & costNo).Rows(0).ItemArray.Select(Function(v) Format(Val(v), "0.00")).ToArray())
             Dim f As New Target.FrmPreCosting With {.Tag = "precost"}
             f.Show()
@@ -734,7 +744,7 @@ Public Class CostingTests
                         Dim sheet = IO.File.ReadAllLines(folder & "\CostingStatusReport.Xls").Select(Function(l) l.Split(","c)).ToList()
                         Dim row = sheet.First(Function(f) f(0) = costSno)
                         Dim printed = Enumerable.Range(17, row.Length - 17).Select(Function(c) Trim(sheet(5)(c) & " " & sheet(6)(c)) & "=" & If(c > 21, Format(Val(row(c)), "0.00"), row(c)))
-                        Dim amends = {kept(0)(0), kept(0)(1), kept(1)(0), kept(1)(1), "0.00", "0.00", "0.00", "0.00", "0.00", "0.00"}.Select(Function(v, i) "Amend-" & (i \ 2 + 1) & If(i Mod 2 = 0, " Factory Price=", " Buyer Price=") & v)
+                        Dim amends = kept.SelectMany(Function(k) k.Take(2)).Select(Function(v, i) "Amend-" & (i \ 2 + 1) & If(i Mod 2 = 0, " Factory Price=", " Buyer Price=") & v)
                         Assert.Equal(If(withAmmend, approval.Concat(amends), approval), printed)
                     Next
                 Finally
@@ -841,6 +851,17 @@ Public Class CostingTests
             CType(f.Controls.Find("txtStyle", True)(0), TextBox).Text = "ST-932"
             Answering(Sub() CType(f.Controls.Find("butShow", True)(0), Button).PerformClick(), "OK")
             Assert.Equal({"932 / ST-932"}, column(6).Where(Function(v) v.Contains(" / ")))
+            ' Its booked-order print takes the typed style as the style and the picked division as the division.
+            Dim division = CType(f.Controls.Find("CboDiv", True)(0), ComboBox)
+            division.SelectedIndex = division.FindStringExact("GENERAL")
+            Dim booked As New DataSet
+            booked.Tables.Add().Rows.Add()
+            GetType(Target.frmProjectedProfitReport).GetMethod("RDLCPrint", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(DataSet)}, Nothing).Invoke(f, {booked})
+            Dim viewer = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().Last()
+            Dim report = CType(viewer.Controls(0), Microsoft.Reporting.WinForms.ReportViewer).LocalReport
+            Dim shown = CType(report.GetType().GetField("Parameters", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(report), List(Of Microsoft.Reporting.WinForms.ReportParameter))
+            Assert.Equal({"ST-932", "GENERAL"}, {"Style", "Division"}.Select(Function(n) CStr(shown.First(Function(p) p.Name = n).Values(0))))
+            viewer.Close()
         Finally
             Target.gblUserDet.strBuyerIds = "(501)"
             f.Close()
@@ -919,7 +940,8 @@ Public Class CostingTests
     End Sub
 
     ' The sheet's fabric rule: each ticked row costs its consumption times its rate, the rows add up
-    ' by group, and the allowance percent goes on top; a sheet without a buyer is not saved.
+    ' by group, and the allowance percent goes on top, each group priced from it; a sheet without a
+    ' buyer is not saved.
     <Fact>
     Public Sub TheFabricCostAddsUpByGroupWithTheAllowanceAndABuyerIsRequired()
         Dim f As New Target.FrmPreCosting With {.Tag = "precost"}
@@ -938,6 +960,23 @@ Public Class CostingTests
         GetType(Target.FrmPreCosting).GetMethod("FabricCalculation", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing)
         Assert.Equal("10.000|6.000|0.000", Find(Of Control)(f, "txtGroup1").Text & "|" & Find(Of Control)(f, "txtGroup2").Text & "|" & Find(Of Control)(f, "txtGroup3").Text)
         Assert.Equal("10.400|6.240", Find(Of Control)(f, "txtNet1").Text & "|" & Find(Of Control)(f, "txtNet2").Text)
+        ' Without a commission each group's price per dozen (row 10) and per piece (row 12) is its
+        ' cost; with group 1 emptied and a 10% commission, group 2 is still priced.
+        Dim misc = Find(Of AxFPSpread.AxvaSpread)(f, "GrdMisc")
+        Dim prices = Function() String.Join("|", {10, 12}.SelectMany(Function(r) {4, 5}.Select(Function(c)
+                                                                                                   Dim v As Object = Nothing
+                                                                                                   misc.GetText(c, r, v)
+                                                                                                   Return CStr(v)
+                                                                                               End Function)))
+        Assert.Equal("10.400|6.240|0.867|0.520", prices())
+        With Find(Of AxFPSpread.AxvaSpread)(f, "GrdFabric")
+            .Col = 1
+            .Row = 1 : .Text = "0"
+            .Row = 2 : .Text = "0"
+        End With
+        misc.Row = 9 : misc.Col = 2 : misc.Text = "10"
+        GetType(Target.FrmPreCosting).GetMethod("FabricCalculation", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing)
+        Assert.Equal("0.000|6.933|0.000|0.578", prices())
 
         SetTag(f, "txtStyle", "ST-909", Nothing)
         Assert.Equal({"Select the Buyer"}, Answering(Sub() Click(f, "Save"), "OK"))
