@@ -963,11 +963,16 @@ Public Class CostingTests
         ' Without a commission each group's price per dozen (row 10) and per piece (row 12) is its
         ' cost; with group 1 emptied and a 10% commission, group 2 is still priced.
         Dim misc = Find(Of AxFPSpread.AxvaSpread)(f, "GrdMisc")
-        Dim prices = Function() String.Join("|", {10, 12}.SelectMany(Function(r) {4, 5}.Select(Function(c)
-                                                                                                   Dim v As Object = Nothing
-                                                                                                   misc.GetText(c, r, v)
-                                                                                                   Return CStr(v)
-                                                                                               End Function)))
+        Dim prices = Function()
+                         Dim shown As New List(Of String)
+                         For Each row In {10, 12}
+                             For Each col In {4, 5}
+                                 misc.Row = row : misc.Col = col
+                                 shown.Add(misc.Text)
+                             Next
+                         Next
+                         Return String.Join("|", shown)
+                     End Function
         Assert.Equal("10.400|6.240|0.867|0.520", prices())
         With Find(Of AxFPSpread.AxvaSpread)(f, "GrdFabric")
             .Col = 1
