@@ -181,7 +181,7 @@ Partial Public Class frmProjectedProfitReport
                                 If LCase(ChkLstCol.Items(I).ToString) = "shipdt" Then
                                     strCol = strCol & " Convert(varchar(30),ShipDt,103) as ShipDt,"
                                 ElseIf LCase(ChkLstCol.Items(I).ToString) = "facdeldt" Then
-                                    strCol = strCol & " Convert(varchar(30),ShipDt,103) as ShipDate,"
+                                    strCol = strCol & " Convert(varchar(30),FacDelDt,103) as FacDelDt,"
                                 ElseIf LCase(VB.Trim(ChkLstCol.Items(I).ToString)) <> "balqty" Then
                                     strCol = strCol & VB.Trim(ChkLstCol.Items(I).ToString) & ","
                                 End If

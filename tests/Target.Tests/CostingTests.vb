@@ -868,6 +868,31 @@ Public Class CostingTests
         End Try
     End Sub
 
+    ' M I S › Booked Order Detail (frmProjectedProfitReport, Tag BOR), Graph: the factory delivery
+    ' date column ticked shows the line's factory delivery date, not its ship date.
+    <Fact>
+    Public Sub TheBookedOrderGraphShowsTheFactoryDeliveryDate()
+        Dim service = Server.Service()
+        service.ExecuteQuery("insert into tblOrderHdr (IPONO, CompanyId, BuyerId, OrderType, StyleNo) values (941, 1, 501, 'B', 'ST-941')")
+        service.ExecuteQuery("insert into tblOrderDtl (OrderId, IPONO, CompanyId, BuyerId, OrderNo, Style, Qty, Rate, ShipDt, FacDelDt) values (9410, 941, 1, 501, 'PO-941', 'ST-941', 100, 6, '2030-05-20', '2030-04-15')")
+        Dim f As New Target.frmProjectedProfitReport With {.Tag = "BOR"}
+        f.Show()
+        Find(Of TextBox)(f, "txtIPONO").Text = "941" : Find(Of TextBox)(f, "txtIPONO").Tag = "941"
+        Dim columns = Find(Of CheckedListBox)(f, "ChkLstCol")
+        For i = 0 To columns.Items.Count - 1
+            columns.SetItemChecked(i, {"OrderNo", "FacDelDt"}.Contains(CStr(columns.Items(i))))
+        Next
+        Answering(Sub() Find(Of Button)(f, "BtnGraph").PerformClick(), "OK")
+        Dim shown = Application.OpenForms.OfType(Of Target.FrmOrderStatus)().Last()
+        Dim grid As Object = shown.Controls.Find("grdDetails", True)(0), texts As New List(Of String)
+        For r = 0 To 1
+            grid.Row = r : grid.Col = 2 : texts.Add(grid.Text)
+        Next
+        Assert.Equal({"FacDelDt", "15/04/2030"}, texts)
+        shown.Close()
+        f.Close()
+    End Sub
+
     ' Supplier Costing: an order line's costing processes come in at their average cost, the
     ' supplier's costs are entered and saved, and the costing reads back under its number.
     <Fact>
