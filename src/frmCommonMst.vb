@@ -1291,6 +1291,24 @@ Public Class frmCommonMst
             Case "Sample"
                 History_Form_Id = 28
                 History_Transaction_Comments = "Sample Type : " & Trim(txt.Text)
+            Case "Component"
+                History_Form_Id = 54
+                History_Transaction_Comments = "Component : " & Trim(txt.Text)
+            Case "Count Construction"
+                History_Form_Id = 55
+                History_Transaction_Comments = "Count : " & Trim(txt.Text)
+            Case "Yarn Type"
+                History_Form_Id = 56
+                History_Transaction_Comments = "Yarn Type : " & Trim(txt.Text)
+            Case "Weave Type"
+                History_Form_Id = 57
+                History_Transaction_Comments = "Weave Type : " & Trim(txt.Text)
+            Case "Trim Description"
+                History_Form_Id = 58
+                History_Transaction_Comments = "Trim Description : " & Trim(txt.Text)
+            Case "Tax"
+                History_Form_Id = 59
+                History_Transaction_Comments = "Tax : " & Trim(txt.Text)
         End Select
 
 

@@ -101,7 +101,8 @@ insert into tblFormdtl (Form_id, Form_Name) values
   (14, 'UOM Converter'), (15, 'Country Master'), (16, 'Stylish Master'), (17, 'Season Master'),
   (18, 'Task Master'), (20, 'Composition Master'), (21, 'Size Master'), (22, 'Fabric Type Master'),
   (23, 'Fabric Master'), (24, 'Trim Master'), (25, 'Buyer Log'), (27, 'Production Process Master'),
-  (28, 'Sample Type'), (29, 'Holiday Master');
+  (28, 'Sample Type'), (29, 'Holiday Master'), (54, 'Garment Part'), (55, 'Count Construction Master'),
+  (56, 'Yarn Type Master'), (57, 'Weave Type Master'), (58, 'Trim Description Master'), (59, 'Tax Master');
 
 -- The records that others use, which the master screens may not delete (modCommon.Check4Del
 -- reads "select count from MstV... where id = N"): one view a master, its ids as used.

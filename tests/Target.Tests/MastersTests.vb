@@ -636,6 +636,8 @@ Public Class MastersTests
         Click(form, "Edit")
         Click(form, "Save")
         Assert.Equal("40x40|40x40 R132 P72", String.Join("|", Rows("select Counts, CntCns from tblCountMst where CountId = 57").Rows(0).ItemArray))
+        ' Its history row names the count master and the count.
+        Assert.Equal("55|Count : 40x40", String.Join("|", Rows("select Form_Id, Transaction_Comments from TblHistory order by rowid desc limit 1").Rows(0).ItemArray))
     End Sub
     ' A garment searched after one with more parts and measurements shows only its own.
     <Fact>
