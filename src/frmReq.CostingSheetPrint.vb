@@ -221,8 +221,8 @@ Partial Public Class frmReq
                 strHead &= strBody
             End If
 
-            ' Each detail section has its own empty Catch. If a row fails, the section keeps the
-            ' HTML appended so far and the rest of the sheet is still produced.
+            ' Each detail section has its own Catch. If a row fails, its message is shown, the
+            ' section keeps the HTML appended so far and the rest of the sheet is still produced.
             Try
                 If rstHTML.Tables(1).Rows.Count > 0 Then
                     ' The first row's Cons alone decides whether the fabric section appears. Later
@@ -265,6 +265,7 @@ Partial Public Class frmReq
                     End If
                 End If
             Catch exS As Exception
+                MsgBox(exS.Message, MsgBoxStyle.Critical, Text)
             End Try
 
             Try
@@ -306,6 +307,7 @@ Partial Public Class frmReq
                     End If
                 End If
             Catch exe As Exception
+                MsgBox(exe.Message, MsgBoxStyle.Critical, Text)
             End Try
             ' This section must be built before the cost summary. dblMisc is totalled inside
             ' this loop for the section's Total row, and is set again from the stored charges
@@ -397,6 +399,7 @@ Partial Public Class frmReq
                     End If
                 End If
             Catch exx As Exception
+                MsgBox(exx.Message, MsgBoxStyle.Critical, Text)
             End Try
             dblMisc = Val(rstHTML.Tables(0).Rows(0)("OverHead")) + Val(rstHTML.Tables(0).Rows(0)("Rejection")) + Val(rstHTML.Tables(0).Rows(0)("Interest")) + Val(rstHTML.Tables(0).Rows(0)("OthExp")) + Val(rstHTML.Tables(0).Rows(0)("Freight"))
             ' Total Cost = FabricCost + TrimCost + ProcessCost + dblMisc. For example, 10.00 +
@@ -534,11 +537,10 @@ Partial Public Class frmReq
 
     ''' <summary>
     ''' Trims a field and HTML-encodes it, so that characters such as &lt; or &amp; in the data are
-    ''' shown literally instead of being read as markup. Trim converts the value to String first; a
-    ''' value that cannot be converted throws into the caller's Try block.
+    ''' shown literally instead of being read as markup. A null field gives an empty cell.
     ''' </summary>
     Private Shared Function EncodeCell(ByVal value As Object) As String
-        Return System.Net.WebUtility.HtmlEncode(Trim(value))
+        Return System.Net.WebUtility.HtmlEncode(Trim(value.ToString))
     End Function
 
 End Class
