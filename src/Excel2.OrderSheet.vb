@@ -59,7 +59,7 @@ Partial Public Class Excel2
         Dim s As String
         Dim intMaxX As Integer
         Dim intStTot As Integer
-        Dim FB As String
+        Dim FB As String = intIpono.ToString
 
         ' Each call starts its own Excel instance and a new workbook, and fills only the first
         ' sheet.

@@ -43,7 +43,7 @@ Partial Public Class Excel_Reports
         Dim blnMainS As Boolean
 
         Dim strSysPath As String
-        Dim strFCUn As String
+        Dim strFCUn As String = intIpono.ToString
 
         Try
             ds = objWWS.OrderSheetReteriveForPrint(intIpono)

@@ -246,6 +246,20 @@ Public Class ReportTests
         Assert.Contains(sheet, Function(line) line.Contains(",-BLUE,,Solid,0,100,100,"))
         Assert.Contains(sheet, Function(line) line.StartsWith(",Grand Total") AndAlso line.Contains(",120,180,300,300,"))
         Assert.Contains(",,Fold and poly bag,,,,,,,,,,,,,,,,,,", sheet)
+        ' The other two formats of the order sheet, which find a colour's sizes by its colour id, are
+        ' saved under the IPO's number too.
+        service.ExecuteQuery("update tblAssortHdr set ColorId = AssortId where OrderId = 7050")
+        IO.File.Delete(folder & "\OrderSheet - 705.Xls")
+        SaveSetting("Mail", "Path", "CopyFolder", folder)
+        Try
+            Using New Dialogs()
+                Call New Target.Excel_Reports().OrderSheetPrint_New(705)
+                Call New Target.Excel2().OrderSheetPrint(705)
+            End Using
+        Finally
+            DeleteSetting("Mail", "Path")
+        End Try
+        Assert.Equal({"FactoryOrderSheet - 705.Xls", "OrderSheet - 705.Xls"}, IO.Directory.GetFiles(folder).Select(Function(f) IO.Path.GetFileName(f)).OrderBy(Function(f) f).ToArray())
     End Sub
 
     ' The order sheet's ratio packing section: an assorted colour whose sizes have no ratio yet gets
