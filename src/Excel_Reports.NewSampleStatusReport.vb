@@ -108,7 +108,7 @@ Partial Public Class Excel_Reports
             XLWS.Cells(4, 1).Value = "Company"
 
             XLWS.Range(XLWS.Cells(4, 3), XLWS.Cells(4, 7)).Merge()
-            XLWS.Cells(4, 4).Value = StrCompany
+            XLWS.Cells(4, 3).Value = StrCompany
             XLWS.Cells(4, 8).Value = "Buyer"
 
             XLWS.Range(XLWS.Cells(4, 9), XLWS.Cells(4, ColFull)).Merge()
@@ -119,7 +119,7 @@ Partial Public Class Excel_Reports
             XLWS.Cells(4, ColFabRcd).Value = StrGarment
             XLWS.Cells(4, ColEmb).Value = "Merchand."
             XLWS.Range(XLWS.Cells(4, ColPrint), XLWS.Cells(4, ColGSM)).Merge()
-            XLWS.Cells(4, ColCont).Value = StrMerchandiser
+            XLWS.Cells(4, ColPrint).Value = StrMerchandiser
 
             With XLWS.Range("A" & CStr(5), "Y" & CStr(5))
                 .HorizontalAlignment = Excel.Constants.xlLeft
@@ -135,7 +135,7 @@ Partial Public Class Excel_Reports
             XLWS.Cells(5, 1).Value = "Program Ref"
 
             XLWS.Range(XLWS.Cells(5, 3), XLWS.Cells(5, 7)).Merge()
-            XLWS.Cells(5, 4).Value = StrProgramRef
+            XLWS.Cells(5, 3).Value = StrProgramRef
             XLWS.Cells(5, 8).Value = "Style"
 
             XLWS.Range(XLWS.Cells(5, 9), XLWS.Cells(5, ColFull)).Merge()

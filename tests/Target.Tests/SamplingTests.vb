@@ -407,6 +407,10 @@ Public Class SamplingTests
             Find(status, "ChkColor").Checked = True
             Find(status, "CheckBoxWithImage").Checked = True
             Find(status, "txtStyle").Text = "NW-820,NW-819,NW-818" : Find(status, "txtStyle").Tag = "'NW-820','NW-819','NW-818'"
+            Find(status, "txtCompany").Text = "MAIN COMPANY" : Find(status, "txtCompany").Tag = 1
+            Find(status, "txtProgramRef").Text = "FIT" : Find(status, "txtProgramRef").Tag = "'FIT'"
+            service.ExecuteQuery("update tblSampleHdr set UserID = 1 where SampNo between 818 and 820")
+            Find(status, "txtMerchandiser").Text = "Administrator" : Find(status, "txtMerchandiser").Tag = 1
             Assert.Empty(Run(status, "cmdPrint_Click", Nothing, EventArgs.Empty))
             Dim grid = Find(status, "grdDetails")
             Dim lines As New List(Of String)
@@ -436,6 +440,12 @@ Public Class SamplingTests
                           "2|819|NW-819|FB-TWILL|180|BODY|LOCAL||NW-819|4|RUSH",
                           "3|818|NW-818||||OWN||NW-818|2|"},
                          sheet({"Sl No", "Samp No", "Style No", "Fabric Description", "GSM", "Position", "Fabric Origin", "Fabric Factory", "Style Description", "Total Pcs", "Remarks"}))
+            ' The company, merchandiser and program ref picked stand in the first cell of their merged
+            ' ranges, beside their labels, where the sheet shows them.
+            Dim top = IO.File.ReadAllLines(folder & "\SampleStatusReport.Xls")
+            Assert.StartsWith("Company,,MAIN COMPANY,", top(3))
+            Assert.Contains(",Merchand.,Administrator,", top(3))
+            Assert.StartsWith("Program Ref,,FIT,", top(4))
             Find(status, "ChkColor").Checked = False
             Assert.Empty(Run(status, "cmdPrint_Click", Nothing, EventArgs.Empty))
             Run(status, "ButtonPrint_Click", Nothing, EventArgs.Empty)
