@@ -315,7 +315,7 @@ Partial Public Class FabricInventoryReport
                                 .BorderStyle = BorderStyle.Fixed3D
 
                             End With
-                            TempImg.Save("C:\TempPhoto.jpeg")
+                            TempImg.Save(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "TempPhoto.jpeg"))
                         Else
                         End If
 

@@ -1199,7 +1199,7 @@ Public Class SamFabricIssue
                                 MsgBox("No Swatch Available", MsgBoxStyle.Information, Me.Text) : Exit Sub
                             End If
                         Catch ex As Exception
-
+                            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
                         End Try
 
                 End Select
@@ -1224,7 +1224,7 @@ Public Class SamFabricIssue
 
         pnlImage.Visible = True
         pbImage.Image = img.GetThumbnailImage(i_Width, i_Height, Nothing, IntPtr.Zero)
-        pbImage.Image.Save("C:\jnew.jpg")
+        pbImage.Image.Save(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "jnew.jpg"))
     End Sub
 
     Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click

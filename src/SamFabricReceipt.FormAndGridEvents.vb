@@ -399,7 +399,7 @@ Partial Public Class SamFabricReceipt
         End If
         pnlImage.Visible = True
         pbImage.Image = img.GetThumbnailImage(w, h, Nothing, System.IntPtr.Zero)
-        pbImage.Image.Save("C:\jnew.jpg")
+        pbImage.Image.Save(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "jnew.jpg"))
     End Sub
 
     ''' <summary>
