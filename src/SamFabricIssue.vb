@@ -218,8 +218,8 @@ Public Class SamFabricIssue
                         Using qrImage = rvc.Write(str.ToString)
                             imageQR1 = New System.Drawing.Bitmap(qrImage)
                             Using imageQR1
-                                IO.File.Delete("c:/QR1Code.png")
-                                imageQR1.Save("c:/QR1Code.png")
+                                IO.File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "QR1Code.png"))
+                                imageQR1.Save(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "QR1Code.png"))
                             End Using
                         End Using
                         qrSaved = True
@@ -231,7 +231,7 @@ Public Class SamFabricIssue
                     '-----------------------------------------------QR Code---------------------------------------------------------
                     Dim parameter7 As New Microsoft.Reporting.WinForms.ReportParameter
                     parameter7.Name = "QRCODE"
-                    str = "C:\QR1Code.png"
+                    str = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "QR1Code.png")
                     If qrSaved AndAlso System.IO.File.Exists(str) = True Then
                         ' ReportViewer takes external images only as "File:" URIs, and only when
                         ' EnableExternalImages is set below.

@@ -153,8 +153,8 @@ Partial Public Class SamFabricReceipt
                         Using qrImage = _barcodeWriter.Write(printstring.ToString())
                             Using bitmap = New Bitmap(qrImage)
                                 ' The QR image goes to one fixed path that every label overwrites in turn.
-                                IO.File.Delete("c:/QR1Code.png")
-                                bitmap.Save("c:/QR1Code.png")
+                                IO.File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "QR1Code.png"))
+                                bitmap.Save(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "QR1Code.png"))
                             End Using
                         End Using
                         qrSaved = True
@@ -164,7 +164,7 @@ Partial Public Class SamFabricReceipt
 
                     Dim Rparam1 As New ReportParameter
                     Rparam1.Name = "QRCODE"
-                    LogoImagePath = "C:\QR1Code.png"
+                    LogoImagePath = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "QR1Code.png")
                     If qrSaved AndAlso File.Exists(LogoImagePath) Then
                         ' The "File:" prefix makes the path a URI that the report can load as an
                         ' external image. This only works because EnableExternalImages is set

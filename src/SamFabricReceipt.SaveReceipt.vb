@@ -506,14 +506,14 @@ Partial Public Class SamFabricReceipt
 
 
         Try
-            ' The same file is overwritten on every call, and a failed write is ignored.
+            ' One file in the temp folder is overwritten on every call, and a failed write is shown.
             Using src As Bitmap = qrWriter.Write(strError.ToString())
                 Using bm As New Bitmap(src)
-                    bm.Save("c:/QR1Code.png")
+                    bm.Save(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "QR1Code.png"))
                 End Using
             End Using
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub

@@ -192,13 +192,14 @@ Partial Public Class frmCutSlips
                         Using QrSource As Bitmap = nQr1.Write(sQRCode.ToString)
                             Using QrCodeImage As New Bitmap(QrSource)
                                 ' The QR image goes to one fixed file, which every label overwrites. On
-                                ' any failure the report shows the logo instead.
-                                System.IO.File.Delete("c:/QRCCode.png")
-                                QrCodeImage.Save("c:/QRCCode.png")
+                                ' any failure the message is shown and the report shows the logo instead.
+                                System.IO.File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "QRCCode.png"))
+                                QrCodeImage.Save(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "QRCCode.png"))
                             End Using
                         End Using
                     Catch ex As Exception
                         QrSaved = False
+                        MsgBox(ex.Message)
                     End Try
 
 
@@ -206,7 +207,7 @@ Partial Public Class frmCutSlips
                     Dim rpt2 As New Microsoft.Reporting.WinForms.ReportParameter
                     rpt2.Name = "QRCODE"
 
-                    sPath = "C:\QRCCode.png"
+                    sPath = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "QRCCode.png")
                     If QrSaved AndAlso System.IO.File.Exists(sPath) = True Then
                         ' The report reads images through external file URIs, so the path needs
                         ' the "File:" prefix. EnableExternalImages below must also be on.

@@ -104,6 +104,11 @@ Public Class SamplingTests
         Dim reopened As New Target.frmCutSlips(CLng(slip("SCutSlipId")))
         Assert.Equal("5001|POPLIN", Cell(reopened.grdFabDetails, 1, 2) & "|" & Cell(reopened.grdFabDetails, 1, 4))
         Assert.Equal("NAVY|M|12|7001", Cell(reopened.GrdAssort, 1, 2) & "|" & Cell(reopened.GrdAssort, 1, 3) & "|" & Cell(reopened.GrdAssort, 1, 4) & "|" & Cell(reopened.GrdAssort, 1, 5))
+        ' Its label shows the slip's QR code, written where the user may write.
+        reopened.txtCutSlipNo.Tag = slip("SCutSlipId")
+        Press(reopened, "Print")
+        CloseViewers()
+        Assert.Equal("File:" & IO.Path.Combine(IO.Path.GetTempPath(), "QRCCode.png"), PrintedQR)
         reopened.Dispose()
     End Sub
 
@@ -515,6 +520,16 @@ Public Class SamplingTests
         Dim roll = ReceiveRoll("CH-11", "8101", 40)
         Assert.Equal("NAVY|40|0", roll("Color") & "|" & roll("Qty_Received") & "|" & roll("updateIssQty"))
         Assert.Equal("CH-11|NAVY|40", Printed.Rows(0)("ChallanRef") & "|" & Printed.Rows(0)("Color") & "|" & Printed.Rows(0)("Qty_Received"))
+        ' Its label, printed from the screen, shows the roll's QR code, written where the user may
+        ' write.
+        Dim screen As New Target.SamFabricReceipt
+        screen.Show()
+        Find(screen, "txtGrnNo").Tag = roll("FabRecid")
+        Find(screen, "CheckBarcode").Checked = True
+        Press(screen, "Print")
+        screen.Close()
+        CloseViewers()
+        Assert.Equal("File:" & IO.Path.Combine(IO.Path.GetTempPath(), "QR1Code.png"), PrintedQR)
     End Sub
 
     ' Goods Delivery Note: a roll loaded by its barcode and issued in part; the receipt's line
@@ -534,6 +549,16 @@ Public Class SamplingTests
         issue.Close()
         Dim printed = CloseViewers()
         Assert.Equal("NAVY|10", printed.Rows(0)("Color") & "|" & printed.Rows(0)("Issue_Qty"))
+        ' The roll's label, printed from the note, shows its QR code, written where the user may
+        ' write.
+        issue = New Target.SamFabricIssue
+        issue.Show()
+        Find(issue, "txtGdnNo").Tag = Rows("select max(FabricIssue_id) from tblFabricIssueHdr").Rows(0)(0)
+        Find(issue, "CheckBarcode").Checked = True
+        Press(issue, "Print")
+        issue.Close()
+        CloseViewers()
+        Assert.Equal("File:" & IO.Path.Combine(IO.Path.GetTempPath(), "QR1Code.png"), PrintedQR)
         Assert.Equal("10", Rows("select updateIssQty from tblFabricRecDtl where Fbarcode = '8102'").Rows(0)(0))
 
         Dim report As New Target.FabricInventoryReport
@@ -567,13 +592,17 @@ Public Class SamplingTests
         issue.Close()
     End Sub
 
-    ' The lines of the last print the screens showed, whose report windows it closes.
+    ' The lines of the last print the screens showed, whose report windows it closes, and the
+    ' QR code image ("File:" and its path) that the print showed.
     Private Printed As DataTable
+    Private Shared PrintedQR As String
 
     Private Shared Function CloseViewers() As DataTable
         Dim viewers = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().ToList()
         Dim report As Object = viewers.Last().Controls.Cast(Of Control)().First(Function(c) c.GetType().Name = "ReportViewer")
         Dim lines = CType(report.LocalReport.DataSources(0).Value, DataTable)
+        Dim shown = CType(report.LocalReport.GetType().GetField("Parameters", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(report.LocalReport), List(Of Microsoft.Reporting.WinForms.ReportParameter))
+        PrintedQR = String.Join("", shown.Where(Function(p) p.Name = "QRCODE").SelectMany(Function(p) p.Values.Cast(Of String)()))
         viewers.ForEach(Sub(v) v.Close())
         Return lines
     End Function
