@@ -218,8 +218,8 @@ Public Class SamFabricIssue
                         Using qrImage = rvc.Write(str.ToString)
                             imageQR1 = New System.Drawing.Bitmap(qrImage)
                             Using imageQR1
-                                IO.File.Delete("c:/QR1Code.png")
-                                imageQR1.Save("c:/QR1Code.png")
+                                IO.File.Delete(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "QR1Code.png"))
+                                imageQR1.Save(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "QR1Code.png"))
                             End Using
                         End Using
                         qrSaved = True
@@ -231,7 +231,7 @@ Public Class SamFabricIssue
                     '-----------------------------------------------QR Code---------------------------------------------------------
                     Dim parameter7 As New Microsoft.Reporting.WinForms.ReportParameter
                     parameter7.Name = "QRCODE"
-                    str = "C:\QR1Code.png"
+                    str = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "QR1Code.png")
                     If qrSaved AndAlso System.IO.File.Exists(str) = True Then
                         ' ReportViewer takes external images only as "File:" URIs, and only when
                         ' EnableExternalImages is set below.
@@ -1199,7 +1199,7 @@ Public Class SamFabricIssue
                                 MsgBox("No Swatch Available", MsgBoxStyle.Information, Me.Text) : Exit Sub
                             End If
                         Catch ex As Exception
-
+                            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
                         End Try
 
                 End Select
@@ -1224,7 +1224,7 @@ Public Class SamFabricIssue
 
         pnlImage.Visible = True
         pbImage.Image = img.GetThumbnailImage(i_Width, i_Height, Nothing, IntPtr.Zero)
-        pbImage.Image.Save("C:\jnew.jpg")
+        pbImage.Image.Save(System.IO.Path.Combine(System.IO.Path.GetTempPath(), "jnew.jpg"))
     End Sub
 
     Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click

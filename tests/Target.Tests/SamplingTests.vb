@@ -104,6 +104,11 @@ Public Class SamplingTests
         Dim reopened As New Target.frmCutSlips(CLng(slip("SCutSlipId")))
         Assert.Equal("5001|POPLIN", Cell(reopened.grdFabDetails, 1, 2) & "|" & Cell(reopened.grdFabDetails, 1, 4))
         Assert.Equal("NAVY|M|12|7001", Cell(reopened.GrdAssort, 1, 2) & "|" & Cell(reopened.GrdAssort, 1, 3) & "|" & Cell(reopened.GrdAssort, 1, 4) & "|" & Cell(reopened.GrdAssort, 1, 5))
+        ' Its label shows the slip's QR code, written where the user may write.
+        reopened.txtCutSlipNo.Tag = slip("SCutSlipId")
+        Press(reopened, "Print")
+        CloseViewers()
+        Assert.Equal("File:" & IO.Path.Combine(IO.Path.GetTempPath(), "QRCCode.png"), PrintedQR)
         reopened.Dispose()
     End Sub
 
@@ -407,6 +412,10 @@ Public Class SamplingTests
             Find(status, "ChkColor").Checked = True
             Find(status, "CheckBoxWithImage").Checked = True
             Find(status, "txtStyle").Text = "NW-820,NW-819,NW-818" : Find(status, "txtStyle").Tag = "'NW-820','NW-819','NW-818'"
+            Find(status, "txtCompany").Text = "MAIN COMPANY" : Find(status, "txtCompany").Tag = 1
+            Find(status, "txtProgramRef").Text = "FIT" : Find(status, "txtProgramRef").Tag = "'FIT'"
+            service.ExecuteQuery("update tblSampleHdr set UserID = 1 where SampNo between 818 and 820")
+            Find(status, "txtMerchandiser").Text = "Administrator" : Find(status, "txtMerchandiser").Tag = 1
             Assert.Empty(Run(status, "cmdPrint_Click", Nothing, EventArgs.Empty))
             Dim grid = Find(status, "grdDetails")
             Dim lines As New List(Of String)
@@ -436,6 +445,12 @@ Public Class SamplingTests
                           "2|819|NW-819|FB-TWILL|180|BODY|LOCAL||NW-819|4|RUSH",
                           "3|818|NW-818||||OWN||NW-818|2|"},
                          sheet({"Sl No", "Samp No", "Style No", "Fabric Description", "GSM", "Position", "Fabric Origin", "Fabric Factory", "Style Description", "Total Pcs", "Remarks"}))
+            ' The company, merchandiser and program ref picked stand in the first cell of their merged
+            ' ranges, beside their labels, where the sheet shows them.
+            Dim top = IO.File.ReadAllLines(folder & "\SampleStatusReport.Xls")
+            Assert.StartsWith("Company,,MAIN COMPANY,", top(3))
+            Assert.Contains(",Merchand.,Administrator,", top(3))
+            Assert.StartsWith("Program Ref,,FIT,", top(4))
             Find(status, "ChkColor").Checked = False
             Assert.Empty(Run(status, "cmdPrint_Click", Nothing, EventArgs.Empty))
             Run(status, "ButtonPrint_Click", Nothing, EventArgs.Empty)
@@ -505,6 +520,16 @@ Public Class SamplingTests
         Dim roll = ReceiveRoll("CH-11", "8101", 40)
         Assert.Equal("NAVY|40|0", roll("Color") & "|" & roll("Qty_Received") & "|" & roll("updateIssQty"))
         Assert.Equal("CH-11|NAVY|40", Printed.Rows(0)("ChallanRef") & "|" & Printed.Rows(0)("Color") & "|" & Printed.Rows(0)("Qty_Received"))
+        ' Its label, printed from the screen, shows the roll's QR code, written where the user may
+        ' write.
+        Dim screen As New Target.SamFabricReceipt
+        screen.Show()
+        Find(screen, "txtGrnNo").Tag = roll("FabRecid")
+        Find(screen, "CheckBarcode").Checked = True
+        Press(screen, "Print")
+        screen.Close()
+        CloseViewers()
+        Assert.Equal("File:" & IO.Path.Combine(IO.Path.GetTempPath(), "QR1Code.png"), PrintedQR)
     End Sub
 
     ' Goods Delivery Note: a roll loaded by its barcode and issued in part; the receipt's line
@@ -524,6 +549,16 @@ Public Class SamplingTests
         issue.Close()
         Dim printed = CloseViewers()
         Assert.Equal("NAVY|10", printed.Rows(0)("Color") & "|" & printed.Rows(0)("Issue_Qty"))
+        ' The roll's label, printed from the note, shows its QR code, written where the user may
+        ' write.
+        issue = New Target.SamFabricIssue
+        issue.Show()
+        Find(issue, "txtGdnNo").Tag = Rows("select max(FabricIssue_id) from tblFabricIssueHdr").Rows(0)(0)
+        Find(issue, "CheckBarcode").Checked = True
+        Press(issue, "Print")
+        issue.Close()
+        CloseViewers()
+        Assert.Equal("File:" & IO.Path.Combine(IO.Path.GetTempPath(), "QR1Code.png"), PrintedQR)
         Assert.Equal("10", Rows("select updateIssQty from tblFabricRecDtl where Fbarcode = '8102'").Rows(0)(0))
 
         Dim report As New Target.FabricInventoryReport
@@ -557,13 +592,17 @@ Public Class SamplingTests
         issue.Close()
     End Sub
 
-    ' The lines of the last print the screens showed, whose report windows it closes.
+    ' The lines of the last print the screens showed, whose report windows it closes, and the
+    ' QR code image ("File:" and its path) that the print showed.
     Private Printed As DataTable
+    Private Shared PrintedQR As String
 
     Private Shared Function CloseViewers() As DataTable
         Dim viewers = Application.OpenForms.OfType(Of Target.frmRDLCReportViewer)().ToList()
         Dim report As Object = viewers.Last().Controls.Cast(Of Control)().First(Function(c) c.GetType().Name = "ReportViewer")
         Dim lines = CType(report.LocalReport.DataSources(0).Value, DataTable)
+        Dim shown = CType(report.LocalReport.GetType().GetField("Parameters", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(report.LocalReport), List(Of Microsoft.Reporting.WinForms.ReportParameter))
+        PrintedQR = String.Join("", shown.Where(Function(p) p.Name = "QRCODE").SelectMany(Function(p) p.Values.Cast(Of String)()))
         viewers.ForEach(Sub(v) v.Close())
         Return lines
     End Function
